@@ -1,0 +1,4 @@
+Partial Class frmCOMBIDSC
+    Inherits belvovia.controles.frmBaseA
+
+End Class

@@ -1,0 +1,76 @@
+Imports belvovia.controles
+
+Partial Class frmCTT
+    Inherits controles.frmBaseA
+
+    Friend WithEvents spcGrande As Windows.Forms.SplitContainer
+    Friend WithEvents tsMenu As Windows.Forms.ToolStrip
+    Friend WithEvents msjTotal As Windows.Forms.ToolStripLabel
+    Friend WithEvents btnInfo As Windows.Forms.ToolStripButton
+    Friend WithEvents s1 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsCalculo As Windows.Forms.ToolStripButton
+    Friend WithEvents tsReset As Windows.Forms.ToolStripButton
+    Friend WithEvents s2 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsFiltroSi As Windows.Forms.ToolStripButton
+    Friend WithEvents msjFiltro As Windows.Forms.ToolStripLabel
+    Friend WithEvents s3 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsConfor As Windows.Forms.ToolStripButton
+    Friend WithEvents tsProyecto As Windows.Forms.ToolStripButton
+    Friend WithEvents tsFicha As Windows.Forms.ToolStripButton
+    Friend WithEvents tsAlmacen As Windows.Forms.ToolStripButton
+    Friend WithEvents tsDocumentos As Windows.Forms.ToolStripButton
+    Friend WithEvents s4 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsSalir As Windows.Forms.ToolStripButton
+    Friend WithEvents tsFiltroNo As Windows.Forms.ToolStripButton
+    Friend WithEvents spnInicio As Windows.Forms.Panel
+    Friend WithEvents pnCalculo As controles.miPanelTitulo
+    Friend WithEvents pnDatos As controles.miPanelTitulo
+    Friend WithEvents pnVr As Windows.Forms.Panel
+    Friend WithEvents lblCalculo As Windows.Forms.Label
+    Friend WithEvents cmbCalculo As controles.FlatComboBox
+    Friend WithEvents LblCalor01 As Windows.Forms.Label
+    Friend WithEvents lblFrio01 As Windows.Forms.Label
+    Friend WithEvents Label1 As Windows.Forms.Label
+    Friend WithEvents lblCW As Windows.Forms.Label
+    Friend WithEvents lblHR As Windows.Forms.Label
+    Friend WithEvents Label6 As Windows.Forms.Label
+    Friend WithEvents lblTr As Windows.Forms.Label
+    Friend WithEvents Label4 As Windows.Forms.Label
+    Friend WithEvents lblTSW As Windows.Forms.Label
+    Friend WithEvents Label2 As Windows.Forms.Label
+    Friend WithEvents lblTEW As Windows.Forms.Label
+    Friend WithEvents Label11 As Windows.Forms.Label
+    Friend WithEvents lblBateria As Windows.Forms.Label
+    Friend WithEvents cmbUso As controles.FlatComboBox
+    Friend WithEvents lblFamilia As Windows.Forms.Label
+    Friend WithEvents cmbFamilia As controles.FlatComboBox
+    Friend WithEvents picCTT As PictureBox
+    Friend WithEvents spnImg As Windows.Forms.Panel
+    Friend WithEvents visorHtml As WebBrowser
+    Friend WithEvents Botonera As controles.miVector
+    Friend WithEvents txtVr As controles.mCaja
+    Friend WithEvents txtCW_C As controles.mCaja
+    Friend WithEvents txtCW_F As controles.mCaja
+    Friend WithEvents txtHR_C As controles.mCaja
+    Friend WithEvents txtHR_F As controles.mCaja
+    Friend WithEvents txtTR_C As controles.mCaja
+    Friend WithEvents txtTR_F As controles.mCaja
+    Friend WithEvents txtTSW_C As controles.mCaja
+    Friend WithEvents txtTSW_F As controles.mCaja
+    Friend WithEvents txtTEW_C As controles.mCaja
+    Friend WithEvents txtTEW_F As controles.mCaja
+    Friend WithEvents cmbGama As controles.FlatComboBox
+    Friend WithEvents lblGama As Windows.Forms.Label
+    Friend WithEvents spnResultado As Windows.Forms.Panel
+    Friend WithEvents pnRes1 As controles.miPanelRayas
+    Friend WithEvents txtHRr_C As Windows.Forms.Label
+    Friend WithEvents lblHRr As Windows.Forms.Label
+    Friend WithEvents txtHRr_F As Windows.Forms.Label
+    Friend WithEvents Label22 As Windows.Forms.Label
+    Friend WithEvents lblCalor03 As Windows.Forms.Label
+    Friend WithEvents lblFrio03 As Windows.Forms.Label
+    Friend WithEvents txtCWr_C As Windows.Forms.Label
+    Friend WithEvents txtTRr_C As Windows.Forms.Label
+    Friend WithEvents txtTEWr_C As Windows.Forms.Label
+    Friend WithEvents txtTSWr_C As Windows.Forms.Label
+End Class

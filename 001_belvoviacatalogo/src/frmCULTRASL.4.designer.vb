@@ -1,0 +1,74 @@
+Imports belvovia.controles
+
+Partial Class frmCULTRASL
+    Inherits belvovia.controles.frmBaseA
+
+    Friend WithEvents lstVpr As System.Windows.Forms.ComboBox
+    Friend WithEvents lblCalor04 As System.Windows.Forms.Label
+    Friend WithEvents lblFrio04 As System.Windows.Forms.Label
+    Friend WithEvents txtHRP_C As belvovia.controles.mCaja
+    Friend WithEvents lblHRp As System.Windows.Forms.Label
+    Friend WithEvents txtHRP_F As belvovia.controles.mCaja
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents lblAltitud As System.Windows.Forms.Label
+    Friend WithEvents txtAltitud As belvovia.controles.mCaja
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents cmbBOCAPOS As belvovia.controles.FlatComboBox
+    Friend WithEvents cmbVrVar As System.Windows.Forms.ComboBox
+    Friend WithEvents MiPanelTitulo1 As belvovia.controles.miPanelTitulo
+    Friend WithEvents FlatComboBox1 As belvovia.controles.FlatComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents FlatComboBox2 As belvovia.controles.FlatComboBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents FlatComboBox3 As belvovia.controles.FlatComboBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents FlatComboBox4 As belvovia.controles.FlatComboBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents FlatComboBox5 As belvovia.controles.FlatComboBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents FlatComboBox6 As belvovia.controles.FlatComboBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents FlatComboBox7 As belvovia.controles.FlatComboBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents FlatComboBox8 As belvovia.controles.FlatComboBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents FlatComboBox9 As belvovia.controles.FlatComboBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents FlatComboBox10 As belvovia.controles.FlatComboBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents picE As System.Windows.Forms.PictureBox
+    Friend WithEvents picD As System.Windows.Forms.PictureBox
+    Friend WithEvents picJ As System.Windows.Forms.PictureBox
+    Friend WithEvents picP As System.Windows.Forms.PictureBox
+    Friend WithEvents lblALTURA As System.Windows.Forms.Label
+    Friend WithEvents cmbDIFABCOLOR As belvovia.controles.FlatComboBox
+    Friend WithEvents lblDIFAB As System.Windows.Forms.Label
+    Friend WithEvents cmbDIFAB As belvovia.controles.FlatComboBox
+    Friend WithEvents cmbDIFZU As belvovia.controles.FlatComboBox
+    Friend WithEvents cmbDIFZUCOLOR As FlatComboBox
+    Friend WithEvents lblDIFZU As System.Windows.Forms.Label
+    Friend WithEvents cmbMONTAJE As FlatComboBox
+    Friend WithEvents lblMONTAJE As Label
+    Friend WithEvents cmbCARCASACOLOR As FlatComboBox
+    Friend WithEvents lblCARCASACOLOR As Label
+    Friend WithEvents cmbCONTROL As FlatComboBox
+    Friend WithEvents lblCONTROL As Label
+    Friend WithEvents cmbCNXELEC As FlatComboBox
+    Friend WithEvents lblCNXELEC As Label
+    Friend WithEvents cmbBOMBA As FlatComboBox
+    Friend WithEvents lblBOMBA As Label
+    Friend WithEvents cmbEVACUACION As FlatComboBox
+    Friend WithEvents lblEVACUACION As Label
+    Friend WithEvents cmbCNXHIDRAPOS As FlatComboBox
+    Friend WithEvents lblCNXHIDRAPOS As Label
+    Friend WithEvents tsBIM As ToolStripButton
+    Friend WithEvents cmbALTURA As FlatComboBox
+    Friend WithEvents lblPrimario As Label
+    Friend WithEvents lblCNXHIDRAREG As Label
+    Friend WithEvents cmbCNXHIDRAREG As FlatComboBox
+    Friend WithEvents cmbMARCO As FlatComboBox
+    Friend WithEvents lblMARCO As Label
+    Friend WithEvents cmbSUJECION As FlatComboBox
+    Friend WithEvents lblSUJECION As Label
+    Friend WithEvents cmbInstalacion As FlatComboBox
+End Class

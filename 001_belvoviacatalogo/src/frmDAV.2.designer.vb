@@ -1,0 +1,66 @@
+Partial Class frmDAV
+    Inherits controles.frmBaseA
+
+    Friend WithEvents spcGrande As System.Windows.Forms.SplitContainer
+    Friend WithEvents spnInicio As System.Windows.Forms.Panel
+    Friend WithEvents pnDatos As controles.miPanelTitulo
+    Friend WithEvents picDAV As System.Windows.Forms.PictureBox
+    Friend WithEvents spnImg As System.Windows.Forms.Panel
+    Friend WithEvents visorHtml As System.Windows.Forms.WebBrowser
+    Friend WithEvents Botonera As controles.miVector
+    Friend WithEvents dgModels As controles.miDGW
+    Friend WithEvents lblAire As System.Windows.Forms.Label
+    Friend WithEvents cmbAire As controles.FlatComboBox
+    Friend WithEvents lblCompuerta As System.Windows.Forms.Label
+    Friend WithEvents cmbCompuerta As controles.FlatComboBox
+    Friend WithEvents picD As System.Windows.Forms.PictureBox
+    Friend WithEvents tsMenu As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsPB As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents msjTotal As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tsInfo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents s1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsCalculo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsReset As System.Windows.Forms.ToolStripButton
+    Friend WithEvents s2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsFiltroSi As System.Windows.Forms.ToolStripButton
+    Friend WithEvents msjFiltro As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tsFiltroNo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents s3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsConfor As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsProyecto As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsFicha As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsAlmacen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsDocumentos As System.Windows.Forms.ToolStripButton
+    Friend WithEvents s4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsSalir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lblTipo As System.Windows.Forms.Label
+    Friend WithEvents cmbTipo As controles.FlatComboBox
+    Friend WithEvents lblEjecucion As System.Windows.Forms.Label
+    Friend WithEvents cmbEjecucion As controles.FlatComboBox
+    Friend WithEvents pnCalculo As controles.miPanelTitulo
+    Friend WithEvents rApt As System.Windows.Forms.Label
+    Friend WithEvents rTv As System.Windows.Forms.Label
+    Friend WithEvents rI As System.Windows.Forms.Label
+    Friend WithEvents rXa As System.Windows.Forms.Label
+    Friend WithEvents rAtk As System.Windows.Forms.Label
+    Friend WithEvents rVmax As System.Windows.Forms.Label
+    Friend WithEvents rX As System.Windows.Forms.Label
+    Friend WithEvents rLwa As System.Windows.Forms.Label
+    Friend WithEvents rVzu As System.Windows.Forms.Label
+    Friend WithEvents txtTV As controles.mCaja
+    Friend WithEvents txtI As controles.mCaja
+    Friend WithEvents txtXa As controles.mCaja
+    Friend WithEvents txtATK As controles.mCaja
+    Friend WithEvents txtVMAX As controles.mCaja
+    Friend WithEvents txtX As controles.mCaja
+    Friend WithEvents txtLWA As controles.mCaja
+    Friend WithEvents txtAPT As controles.mCaja
+    Friend WithEvents txtVZU As controles.mCaja
+    Friend WithEvents lblTv As System.Windows.Forms.Label
+    Friend WithEvents lblI As System.Windows.Forms.Label
+    Friend WithEvents lblXa As System.Windows.Forms.Label
+    Friend WithEvents lblXa_u As System.Windows.Forms.Label
+    Friend WithEvents lblAtk As System.Windows.Forms.Label
+    Friend WithEvents lblAtk_u As System.Windows.Forms.Label
+
+End Class

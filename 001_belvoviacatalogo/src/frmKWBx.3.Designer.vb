@@ -1,0 +1,72 @@
+Imports belvovia.controles
+
+Partial Class frmKWBx
+    Inherits frmBaseA
+
+    Friend WithEvents lblrVab As Label
+    Friend WithEvents lblrVab_u As Label
+    Friend WithEvents lblrAptab As Label
+    Friend WithEvents lblrAptab_u As Label
+    Friend WithEvents lblrAptzu As Label
+    Friend WithEvents lblrAptzu_u As Label
+    Friend WithEvents lblrLwa As Label
+    Friend WithEvents lblrLwa_u As Label
+    Friend WithEvents lblrVzu As Label
+    Friend WithEvents lblrVzu_u As Label
+    Friend WithEvents lblBIMPlenum As Label
+    Friend WithEvents tsBIM As ToolStripButton
+    Friend WithEvents txtL As mCaja
+    Friend WithEvents Label2 As Label
+    Friend WithEvents lblL As Label
+    Friend WithEvents cmbLamasPos As FlatComboBox
+    Friend WithEvents lblLama As Label
+    Friend WithEvents txtTV As mCaja
+    Friend WithEvents txtI As mCaja
+    Friend WithEvents txtXKR As mCaja
+    Friend WithEvents txtATK As mCaja
+    Friend WithEvents txtVMAX As mCaja
+    Friend WithEvents txtX As mCaja
+    Friend WithEvents lblTv As Label
+    Friend WithEvents lblI As Label
+    Friend WithEvents lblXkr As Label
+    Friend WithEvents lblXkr_u As Label
+    Friend WithEvents lblAtk As Label
+    Friend WithEvents lblAtk_u As Label
+    Friend WithEvents lblVmax As Label
+    Friend WithEvents lblVmax_u As Label
+    Friend WithEvents lblX As Label
+    Friend WithEvents lblX_u As Label
+    Friend WithEvents rTv As Label
+    Friend WithEvents rI As Label
+    Friend WithEvents rXkr As Label
+    Friend WithEvents rVmax As Label
+    Friend WithEvents rX As Label
+    Friend WithEvents lblrTV As Label
+    Friend WithEvents lblrI As Label
+    Friend WithEvents lblrXkr As Label
+    Friend WithEvents lblrXkr_u As Label
+    Friend WithEvents lblrVmax As Label
+    Friend WithEvents lblrVmax_u As Label
+    Friend WithEvents lblrX As Label
+    Friend WithEvents lblrX_u As Label
+    Friend WithEvents txtY As mCaja
+    Friend WithEvents lblY As Label
+    Friend WithEvents lblY_u As Label
+    Friend WithEvents rY As Label
+    Friend WithEvents lblrY As Label
+    Friend WithEvents lblrY_u As Label
+    Friend WithEvents lblLWAab As Label
+    Friend WithEvents lblLwaab_u As Label
+    Friend WithEvents txtLWAAB As mCaja
+    Friend WithEvents lblTemperatura As Label
+    Friend WithEvents cmbTemperatura As FlatComboBox
+    Friend WithEvents txtATH As mCaja
+    Friend WithEvents lblAth As Label
+    Friend WithEvents lblAth_u As Label
+    Friend WithEvents rAt As Label
+    Friend WithEvents lblrAt As Label
+    Friend WithEvents lblrAt_u As Label
+    Friend WithEvents rAtk As Label
+    Friend WithEvents lblrAtk As Label
+    Friend WithEvents lblrAtk_u As Label
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmMINODSX
+    Inherits belvovia.controles.frmBaseA
+
+End Class

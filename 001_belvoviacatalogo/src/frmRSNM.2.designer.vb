@@ -1,0 +1,70 @@
+Imports belvovia.controles
+
+Partial Class frmRSNM
+    Inherits controles.frmBaseA
+
+    Friend WithEvents tsMenu As ToolStrip
+    Friend WithEvents tsPB As ToolStripProgressBar
+    Friend WithEvents msjTotal As ToolStripLabel
+    Friend WithEvents tsInfo As ToolStripButton
+    Friend WithEvents s1 As ToolStripSeparator
+    Friend WithEvents tsBIM As ToolStripButton
+    Friend WithEvents tsCalculo As ToolStripButton
+    Friend WithEvents tsReset As ToolStripButton
+    Friend WithEvents s2 As ToolStripSeparator
+    Friend WithEvents tsFiltroSi As ToolStripButton
+    Friend WithEvents msjFiltro As ToolStripLabel
+    Friend WithEvents tsFiltroNo As ToolStripButton
+    Friend WithEvents s3 As ToolStripSeparator
+    Friend WithEvents tsProyecto As ToolStripButton
+    Friend WithEvents tsFicha As ToolStripButton
+    Friend WithEvents tsAlmacen As ToolStripButton
+    Friend WithEvents tsDocumentos As ToolStripButton
+    Friend WithEvents s4 As ToolStripSeparator
+    Friend WithEvents tsSalir As ToolStripButton
+    Friend WithEvents spcGrande As SplitContainer
+    Friend WithEvents spnInicio As Panel
+    Friend WithEvents pnDatos As miPanelTitulo
+    Friend WithEvents picRS As PictureBox
+    Friend WithEvents spnImg As Panel
+    Friend WithEvents visorHtml As WebBrowser
+    Friend WithEvents Botonera As miVector
+    Friend WithEvents dgModels As miDGW
+    Friend WithEvents lblNW As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents lstNW As ListBox
+    Friend WithEvents lblEjecucion As Label
+    Friend WithEvents lblTipo As Label
+    Friend WithEvents cmbTipo As FlatComboBox
+    Friend WithEvents pnCalculo As miPanelTitulo
+    Friend WithEvents pnRI As miPanelRayas
+    Friend WithEvents lblRI As Label
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Label14 As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents Label16 As Label
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Label19 As Label
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label21 As Label
+    Friend WithEvents Label22 As Label
+    Friend WithEvents txtDBI As Label
+    Friend WithEvents txtDBAI As Label
+    Friend WithEvents txtPOI As mCaja
+    Friend WithEvents txt8000i As mCaja
+    Friend WithEvents txt4000i As mCaja
+    Friend WithEvents txt2000i As mCaja
+    Friend WithEvents txt1000i As mCaja
+    Friend WithEvents txt500i As mCaja
+    Friend WithEvents txt250i As mCaja
+    Friend WithEvents txt125i As mCaja
+    Friend WithEvents txt63i As mCaja
+    Friend WithEvents txtVc As mCaja
+    Friend WithEvents txtVs As mCaja
+    Friend WithEvents lblVs As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents lblVc As Label
+    Friend WithEvents Label9 As Label
+End Class

@@ -1,0 +1,74 @@
+Imports belvovia.controles
+
+Partial Class frmVAQS
+    Inherits belvovia.controles.frmBaseA
+
+    Friend WithEvents spcGrande As SplitContainer
+    Friend WithEvents tsMenu As ToolStrip
+    Friend WithEvents msjTotal As ToolStripLabel
+    Friend WithEvents btnInfo As ToolStripButton
+    Friend WithEvents s1 As ToolStripSeparator
+    Friend WithEvents tsCalculo As ToolStripButton
+    Friend WithEvents tsReset As ToolStripButton
+    Friend WithEvents s2 As ToolStripSeparator
+    Friend WithEvents tsFiltroSi As ToolStripButton
+    Friend WithEvents msjFiltro As ToolStripLabel
+    Friend WithEvents s3 As ToolStripSeparator
+    Friend WithEvents tsProyecto As ToolStripButton
+    Friend WithEvents tsFicha As ToolStripButton
+    Friend WithEvents tsAlmacen As ToolStripButton
+    Friend WithEvents tsDocumentos As ToolStripButton
+    Friend WithEvents s4 As ToolStripSeparator
+    Friend WithEvents tsSalir As ToolStripButton
+    Friend WithEvents tsSD As ToolStripButton
+    Friend WithEvents tsFiltroNo As ToolStripButton
+    Friend WithEvents tsPB As ToolStripProgressBar
+    Friend WithEvents spnInicio As Panel
+    Friend WithEvents pnCalculo As miPanelTitulo
+    Friend WithEvents pnDatos As miPanelTitulo
+    Friend WithEvents lblMotor As Label
+    Friend WithEvents lblTipo As Label
+    Friend WithEvents cmbModelo As FlatComboBox
+    Friend WithEvents picVAQS As PictureBox
+    Friend WithEvents spnResultado As Panel
+    Friend WithEvents spnImg As Panel
+    Friend WithEvents visorHtml As WebBrowser
+    Friend WithEvents Botonera As miVector
+    Friend WithEvents lstB As ListBox
+    Friend WithEvents lblB As Label
+    Friend WithEvents cmbCaudal As FlatComboBox
+    Friend WithEvents lblCaudal As Label
+    Friend WithEvents txtVzuBis As mCaja
+    Friend WithEvents Label56 As Label
+    Friend WithEvents Label58 As Label
+    Friend WithEvents txtApt As mCaja
+    Friend WithEvents Label54 As Label
+    Friend WithEvents Label55 As Label
+    Friend WithEvents txtLwaAB As mCaja
+    Friend WithEvents Label52 As Label
+    Friend WithEvents Label53 As Label
+    Friend WithEvents txtLwaST As mCaja
+    Friend WithEvents lblVs As Label
+    Friend WithEvents lblVs_u As Label
+    Friend WithEvents txtVs As mCaja
+    Friend WithEvents txtVsBis As mCaja
+    Friend WithEvents lblVzu As Label
+    Friend WithEvents lblVzu_u As Label
+    Friend WithEvents txtVzu As mCaja
+    Friend WithEvents lblCalculo As Label
+    Friend WithEvents cmbCalculo As FlatComboBox
+    Friend WithEvents pnLim As miPanelTitulo
+    Friend WithEvents txtVZUmin As Label
+    Friend WithEvents txtVZUMax As Label
+    Friend WithEvents pnGrid As Panel
+    Friend WithEvents dgSeleccion As miDGW
+    Friend WithEvents lblVZUmin As Label
+    Friend WithEvents lblVZUmax As Label
+    Friend WithEvents lblIntervalo As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents lblMin As Label
+    Friend WithEvents lblMax As Label
+    Friend WithEvents pnEIK As Panel
+    Friend WithEvents lblEK As Label
+End Class

@@ -1,0 +1,71 @@
+Imports belvovia.controles
+
+Partial Class frmVAS
+    Inherits belvovia.controles.frmBaseA
+
+    Friend WithEvents spcGrande As System.Windows.Forms.SplitContainer
+    Friend WithEvents tsMenu As System.Windows.Forms.ToolStrip
+    Friend WithEvents msjTotal As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents btnInfo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents s1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsCalculo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsReset As System.Windows.Forms.ToolStripButton
+    Friend WithEvents s2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsFiltroSi As System.Windows.Forms.ToolStripButton
+    Friend WithEvents msjFiltro As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents s3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsProyecto As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsFicha As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsAlmacen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsDocumentos As System.Windows.Forms.ToolStripButton
+    Friend WithEvents s4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsSalir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsSD As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsFiltroNo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsPB As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents spnInicio As System.Windows.Forms.Panel
+    Friend WithEvents pnCalculo As miPanelTitulo
+    Friend WithEvents pnDatos As miPanelTitulo
+    Friend WithEvents lblDS As System.Windows.Forms.Label
+    Friend WithEvents lblAire As System.Windows.Forms.Label
+    Friend WithEvents cmbFlujo As FlatComboBox
+    Friend WithEvents lblMotor As System.Windows.Forms.Label
+    Friend WithEvents cmbMotor As FlatComboBox
+    Friend WithEvents lblModelo As System.Windows.Forms.Label
+    Friend WithEvents cmbModelo As FlatComboBox
+    Friend WithEvents picVAS As System.Windows.Forms.PictureBox
+    Friend WithEvents spnResultado As System.Windows.Forms.Panel
+    Friend WithEvents spnImg As System.Windows.Forms.Panel
+    Friend WithEvents visorHtml As System.Windows.Forms.WebBrowser
+    Friend WithEvents Botonera As belvovia.controles.miVector
+    Friend WithEvents cmbNW As FlatComboBox
+    Friend WithEvents lstNW As System.Windows.Forms.ListBox
+    Friend WithEvents lblNW As System.Windows.Forms.Label
+    Friend WithEvents cmbCaudal As FlatComboBox
+    Friend WithEvents lblCaudal As System.Windows.Forms.Label
+    Friend WithEvents txtVzuBis As mCaja
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents txtApt As mCaja
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents txtLwaAB As mCaja
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents txtLwaST As mCaja
+    Friend WithEvents lblVs As System.Windows.Forms.Label
+    Friend WithEvents lblVs_u As System.Windows.Forms.Label
+    Friend WithEvents txtVs As mCaja
+    Friend WithEvents txtVsBis As mCaja
+    Friend WithEvents lblVzu As System.Windows.Forms.Label
+    Friend WithEvents lblVzu_u As System.Windows.Forms.Label
+    Friend WithEvents txtVzu As mCaja
+    Friend WithEvents lblCalculo As System.Windows.Forms.Label
+    Friend WithEvents cmbCalculo As FlatComboBox
+    Friend WithEvents pnLim As miPanelTitulo
+    Friend WithEvents txtVZUmin As System.Windows.Forms.Label
+    Friend WithEvents txtVZUMax As System.Windows.Forms.Label
+    Friend WithEvents pnGrid As System.Windows.Forms.Panel
+    Friend WithEvents dgSeleccion As miDGW
+    Friend WithEvents lblVZUmin As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,74 @@
+Imports belvovia.controles
+
+Partial Class frmVQEX
+    Inherits controles.frmBaseA
+
+    Friend WithEvents spcGrande As System.Windows.Forms.SplitContainer
+    Friend WithEvents tsMenu As System.Windows.Forms.ToolStrip
+    Friend WithEvents msjTotal As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents btnInfo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents s1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsCalculo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsReset As System.Windows.Forms.ToolStripButton
+    Friend WithEvents s2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsFiltroSi As System.Windows.Forms.ToolStripButton
+    Friend WithEvents msjFiltro As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents s3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsProyecto As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsFicha As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsAlmacen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsDocumentos As System.Windows.Forms.ToolStripButton
+    Friend WithEvents s4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsSalir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsSD As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsFiltroNo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsPB As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents spnInicio As System.Windows.Forms.Panel
+    Friend WithEvents pnCalculo As controles.miPanelTitulo
+    Friend WithEvents pnDatos As controles.miPanelTitulo
+    Friend WithEvents lblMotor As System.Windows.Forms.Label
+    Friend WithEvents lblTipo As System.Windows.Forms.Label
+    Friend WithEvents cmbModelo As controles.FlatComboBox
+    Friend WithEvents picVQEX As System.Windows.Forms.PictureBox
+    Friend WithEvents spnResultado As System.Windows.Forms.Panel
+    Friend WithEvents spnImg As System.Windows.Forms.Panel
+    Friend WithEvents visorHtml As System.Windows.Forms.WebBrowser
+    Friend WithEvents Botonera As controles.miVector
+    Friend WithEvents lstB As System.Windows.Forms.ListBox
+    Friend WithEvents lblB As System.Windows.Forms.Label
+    Friend WithEvents cmbCaudal As controles.FlatComboBox
+    Friend WithEvents lblCaudal As System.Windows.Forms.Label
+    Friend WithEvents txtVzuBis As controles.mCaja
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents txtApt As controles.mCaja
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents txtLwaAB As controles.mCaja
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents txtLwaST As controles.mCaja
+    Friend WithEvents lblVs As System.Windows.Forms.Label
+    Friend WithEvents lblVs_u As System.Windows.Forms.Label
+    Friend WithEvents txtVs As controles.mCaja
+    Friend WithEvents txtVsBis As controles.mCaja
+    Friend WithEvents lblVzu As System.Windows.Forms.Label
+    Friend WithEvents lblVzu_u As System.Windows.Forms.Label
+    Friend WithEvents txtVzu As controles.mCaja
+    Friend WithEvents lblCalculo As System.Windows.Forms.Label
+    Friend WithEvents cmbCalculo As controles.FlatComboBox
+    Friend WithEvents pnLim As controles.miPanelTitulo
+    Friend WithEvents txtVZUmin As System.Windows.Forms.Label
+    Friend WithEvents txtVZUMax As System.Windows.Forms.Label
+    Friend WithEvents pnGrid As System.Windows.Forms.Panel
+    Friend WithEvents dgSeleccion As controles.miDGW
+    Friend WithEvents lblVZUmin As System.Windows.Forms.Label
+    Friend WithEvents lblVZUmax As System.Windows.Forms.Label
+    Friend WithEvents lblIntervalo As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lblMin As System.Windows.Forms.Label
+    Friend WithEvents lblMax As System.Windows.Forms.Label
+    Friend WithEvents pnEIK As System.Windows.Forms.Panel
+    Friend WithEvents lblEK As System.Windows.Forms.Label
+End Class

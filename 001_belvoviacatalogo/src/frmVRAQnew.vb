@@ -1,0 +1,100 @@
+Imports belvovia.controles
+Imports belvovia.controles.Rutinas
+Imports ZenvaLio.Reguladores
+Imports ZenvaLio.caudal
+Imports belvovia.entidades
+Imports belvovia.catalogo.colaboracion
+Imports belvovia.datos.Aplicacion.Grupos
+Imports System.Drawing.Imaging
+Imports System.ComponentModel
+Imports ZenvaLio
+Imports ZenvaLio.num
+Imports belvovia.catalogo.calculo
+Imports belvovia.catalogo.cosas
+Imports belvovia.datos
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Public Class frmVRAQnew
+    Inherits belvovia.controles.frmBaseA
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents rVSbis As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents rVZUbis As System.Windows.Forms.Label
+    Friend WithEvents pnMaximo As belvovia.controles.miPanelRayas
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents lblAtenuacion As System.Windows.Forms.Label
+    Friend WithEvents Lpa As System.Windows.Forms.Label
+    Friend WithEvents rLWAAb As System.Windows.Forms.Label
+    Friend WithEvents rLWASt As System.Windows.Forms.Label
+    Friend WithEvents r63Ab As System.Windows.Forms.Label
+    Friend WithEvents r125Ab As System.Windows.Forms.Label
+    Friend WithEvents r250Ab As System.Windows.Forms.Label
+    Friend WithEvents r500Ab As System.Windows.Forms.Label
+    Friend WithEvents r1000Ab As System.Windows.Forms.Label
+    Friend WithEvents r2000Ab As System.Windows.Forms.Label
+    Friend WithEvents r4000Ab As System.Windows.Forms.Label
+    Friend WithEvents r8000Ab As System.Windows.Forms.Label
+    Friend WithEvents rLPAb As System.Windows.Forms.Label
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents r63St As System.Windows.Forms.Label
+    Friend WithEvents r125St As System.Windows.Forms.Label
+    Friend WithEvents r250St As System.Windows.Forms.Label
+    Friend WithEvents r500St As System.Windows.Forms.Label
+    Friend WithEvents r1000St As System.Windows.Forms.Label
+    Friend WithEvents r2000St As System.Windows.Forms.Label
+    Friend WithEvents r4000St As System.Windows.Forms.Label
+    Friend WithEvents r8000St As System.Windows.Forms.Label
+    Friend WithEvents rLPSt As System.Windows.Forms.Label
+    Friend WithEvents rAPT As System.Windows.Forms.Label
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents Label97 As System.Windows.Forms.Label
+    Friend WithEvents Label98 As System.Windows.Forms.Label
+    Friend WithEvents Label99 As System.Windows.Forms.Label
+    Friend WithEvents Label100 As System.Windows.Forms.Label
+    Friend WithEvents Label101 As System.Windows.Forms.Label
+    Friend WithEvents Label102 As System.Windows.Forms.Label
+    Friend WithEvents Label92 As System.Windows.Forms.Label
+    Friend WithEvents rVS As System.Windows.Forms.Label
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents rVZU As System.Windows.Forms.Label
+    Friend WithEvents btnInfoRegler As Button
+
+    ''' <summary>
+    ''' These fields are Protected, so any form derived from this one can read and replace them;
+    ''' renaming them or narrowing their access breaks such forms.
+    ''' </summary>
+    Protected idiomaForm As clsIdiomas
+    Protected iModel As IVRAQ
+    Protected iMedidas As IVRAQdim
+
+    '=============================
+    ''' <summary>
+    ''' datosIni and llamado start as Nothing; any member access on them before assignment throws
+    ''' NullReferenceException.
+    ''' </summary>
+    Private datosIni As DataRow
+    Private llamado As Form
+    '=======================================
+
+End Class

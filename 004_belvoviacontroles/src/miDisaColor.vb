@@ -1,0 +1,63 @@
+Option Strict Off
+''' <summary>
+''' Same construction and selection rules as miColColor, but the flag chooses the text colour and
+''' the background is left alone.
+''' </summary>
+Public Class miDisaColor
+    Inherits DataGridTextBoxColumn
+
+    Dim color As Integer
+
+    Dim folor As Integer
+
+    Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Sub New(ByRef ts As DataGridTableStyle, ByVal campo As String,
+            ByVal titulo As String, ByVal ancho As Integer, Optional ByVal alinea As String = "I",
+            Optional ByVal nulo As String = "", Optional ByVal formato As String = "", Optional ByVal color As Integer = 0)
+        MyBase.New()
+        Me.color = color
+
+        MappingName = campo
+        HeaderText = titulo & If(alinea = "D", " |", "")
+        Width = ancho
+        NullText = nulo
+        Format = formato
+
+
+        Select Case alinea
+            Case "D"
+                Alignment = HorizontalAlignment.Right
+            Case "I"
+                Alignment = HorizontalAlignment.Left
+            Case "C"
+                Alignment = HorizontalAlignment.Center
+        End Select
+
+        Dim xItem As DataGridTextBoxColumn = Me
+        ts.GridColumnStyles.Add(xItem)
+
+    End Sub
+
+    Protected Overrides Sub Paint(ByVal g As Graphics, ByVal bounds As Rectangle, ByVal source As CurrencyManager, ByVal rowNum As Integer, ByVal backBrush As Brush, ByVal foreBrush As Brush, ByVal alignToRight As Boolean)
+        Dim valor = Me.GetColumnValueAtRow(source, rowNum)
+
+        ' DBNull is replaced by its string form before the column Format is applied.
+        Dim dato As String = Strings.Format(IIf(IsDBNull(valor), valor.ToString, valor), Me.Format)
+        Dim DatoIZ As Integer = Me.GetColumnValueAtRow(source, rowNum)
+        'PINTAR COLUMNA DEL DATOGRID
+        '/* Si la fila esta seleccionada */
+
+
+        If source.Position = rowNum Then
+            PaintText(g, bounds, dato, New SolidBrush(Me.DataGridTableStyle.SelectionBackColor), New SolidBrush(Me.DataGridTableStyle.SelectionForeColor), alignToRight)
+        Else
+            ' A nonzero flag paints text in RGB 20,143,204, zero in RGB 204,20,92.
+            PaintText(g, bounds, dato, backBrush, IIf(color, New SolidBrush(System.Drawing.Color.FromArgb(CType(20, Byte), CType(143, Byte), CType(204, Byte))), New SolidBrush(System.Drawing.Color.FromArgb(CType(204, Byte), CType(20, Byte), CType(92, Byte)))), alignToRight)
+        End If
+
+
+    End Sub
+End Class

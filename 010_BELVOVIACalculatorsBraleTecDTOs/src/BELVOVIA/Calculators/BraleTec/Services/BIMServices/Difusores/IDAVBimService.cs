@@ -1,0 +1,24 @@
+using BELVOVIA.Calculators.BraleTec.DTOs.CalculationsDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.DataArraysDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.LimitsDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.UnitsDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.VariablesGeoDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.ParametersDTOs;
+
+namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
+{
+    /// <summary>
+    /// Every type argument is specific to DAV.
+    /// </summary>
+    public interface IDAVBimService : IBimService<
+        DAVLimitDTO,
+        DAVCalculationDTO,
+        AirUnitsDTO,
+        DAVDataArrayDTO,
+        DAVVariableGeoDTO,
+        DAVParameterDTO>
+    {
+        string idioma { get; set; }
+        DAVDataPointDTO dPoint { get; set; }    }
+}

@@ -1,0 +1,23 @@
+using BELVOVIA.Calculators.BraleTec.DTOs.CalculationsDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.DataArraysDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.LimitsDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.UnitsDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.VariablesGeoDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.ParametersDTOs;
+
+namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
+{
+    /// <summary>
+    /// Every type argument is specific to DHV.
+    /// </summary>
+    public interface IDHVBimService : IBimService<
+        DHVLimitDTO,
+        DHVCalculationDTO,
+        AirUnitsDTO,
+        DHVDataArrayDTO,
+        DHVVariableGeoDTO,
+        DHVParameterDTO>
+    { string idioma { get; set; }
+        DHVDataPointDTO dPoint { get; set; }}
+}

@@ -1,0 +1,23 @@
+using BELVOVIA.Calculators.BraleTec.DTOs.CalculationsDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.DataArraysDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.LimitsDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.UnitsDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.VariablesGeoDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.ParametersDTOs;
+
+namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
+{
+    /// <summary>
+    /// Every type argument is specific to DO.
+    /// </summary>
+    public interface IDOBimService : IBimService<
+        DOLimitDTO,
+        DOCalculationDTO,
+        AirUnitsDTO,
+        DODataArrayDTO,
+        DOVariableGeoDTO,
+        DOParameterDTO>
+    { string idioma { get; set; }
+        DODataPointDTO dPoint { get; set; }}
+}

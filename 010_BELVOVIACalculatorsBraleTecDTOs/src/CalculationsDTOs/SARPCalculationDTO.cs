@@ -1,0 +1,10 @@
+namespace BELVOVIA.Calculators.BraleTec.DTOs.CalculationsDTOs
+{
+    public class SARPCalculationDTO : CalculationDTO
+    {
+        /// <summary>
+        /// Needs Type of at least 4 characters.
+        /// </summary>
+        public string Model => Type.Substring(0, 4);
+    }
+}

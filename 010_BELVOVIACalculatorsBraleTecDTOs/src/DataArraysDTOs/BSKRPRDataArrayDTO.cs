@@ -1,0 +1,13 @@
+using System;
+using System.Xml.Serialization;
+using BELVOVIA.Calculators.BraleTec.DTOs.SettingsDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.UnitsDTOs;
+
+namespace BELVOVIA.Calculators.BraleTec.DTOs.DataArraysDTOs{
+    [Serializable]
+    public class BSKRPRDataArrayDTO :DataArrayDTO<AirUnitsDTO>
+    {
+        [XmlElement("setting")]
+        public BSKRPRSettingDTO[] Settings { get; set; }
+    }
+}

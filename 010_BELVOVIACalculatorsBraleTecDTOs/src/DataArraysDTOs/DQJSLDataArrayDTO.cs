@@ -1,0 +1,13 @@
+using System;
+using System.Xml.Serialization;
+using BELVOVIA.Calculators.BraleTec.DTOs.SettingsDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.UnitsDTOs;
+
+namespace BELVOVIA.Calculators.BraleTec.DTOs.DataArraysDTOs{
+    [Serializable]
+    public class DQJSLDataArrayDTO :DataArrayDTO<AirUnitsDTO>
+    {
+        [XmlElement("setting")]
+        public DQJSLSettingDTO[] Settings { get; set; }
+    }
+}

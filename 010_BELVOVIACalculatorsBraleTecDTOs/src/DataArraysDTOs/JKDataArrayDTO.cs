@@ -1,0 +1,12 @@
+using System;
+using System.Xml.Serialization;
+using BELVOVIA.Calculators.BraleTec.DTOs.SettingsDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.UnitsDTOs;
+
+namespace BELVOVIA.Calculators.BraleTec.DTOs.DataArraysDTOs {
+    [Serializable]
+    public class JKDataArrayDTO : DataArrayDTO<AirUnitsDTO> {
+        [XmlElement("setting")]
+        public JKSettingDTO[] Settings { get; set; }
+    }
+}

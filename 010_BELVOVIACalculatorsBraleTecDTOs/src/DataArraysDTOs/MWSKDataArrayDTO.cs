@@ -1,0 +1,21 @@
+using BELVOVIA.Calculators.BraleTec.DTOs.SettingsDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.UnitsDTOs;
+using System;
+using System.Xml.Serialization;
+
+namespace BELVOVIA.Calculators.BraleTec.DTOs.DataArraysDTOs
+{
+    /// <summary>
+    /// Uses MWSKUnitsDTO rather than the AirUnitsDTO shared by most arrays.
+    /// </summary>
+    [Serializable]
+    public class MWSKDataArrayDTO : DataArrayDTO<MWSKUnitsDTO>
+    {
+        /// <summary>
+        /// XmlElement makes the settings appear directly under the array element, with no wrapping
+        /// element.
+        /// </summary>
+        [XmlElement("setting")]
+        public MWSKSettingDTO[] Settings { get; set; }
+    }
+}

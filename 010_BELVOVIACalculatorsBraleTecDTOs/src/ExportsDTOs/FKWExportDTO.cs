@@ -1,0 +1,102 @@
+using System;
+using System.Collections.Generic;
+using System.Xml;
+using System.Xml.Serialization;
+using BELVOVIA.Calculators.BraleTec.DTOs.DataArraysDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.VariablesGeoDTOs;
+
+namespace BELVOVIA.Calculators.BraleTec.DTOs.ExportsDTOs;
+
+/// <summary>
+/// XML root for a filter box of series FKW; members are redeclared with new so this type sets the
+/// element names and order.
+/// </summary>
+[Serializable()]
+[XmlRoot("product")]
+public class FKWExportDTO : ExportDTO<DTOs.UnitsDTOs.AirUnitsDTO, FKWDataArrayDTO, DTOs.AttributesDTOs.FKWAttributeDTO, FKWVariableGeoDTO, DTOs.AccessoriesDTOs.AccessoryDTO>
+{
+    [XmlElement]
+    public new string manufacturer {
+        get { return _manufacturer; }
+        set { _manufacturer = value; } }
+
+    [XmlElement]
+    public new string orderCode {
+        get { return _orderCode; }
+        set { _orderCode = value; } }
+
+    [XmlElement]
+    public new string internalSeries {
+        get { return _internalSeries; }
+        set { _internalSeries = value; } }
+
+    [XmlElement]
+    public new string typeVentilation {
+        get { return _typeVentilation; }
+        set { _typeVentilation = value; } }
+
+    [XmlElement]
+    public new string componentType { get; set; }
+
+    [XmlElement]
+    public new string shortDescription {
+        get { return _shortDescription; }
+        set { _shortDescription = value; } }
+
+    [XmlIgnore]
+    public new string longDescription {
+        get { return _longDescription; }
+        set { _longDescription = value; } }
+
+    /// <summary>
+    /// Each read creates a new XmlDocument to build the CDATA node; on reading the XML back only
+    /// Value is kept.
+    /// </summary>
+    [XmlElement("longDescription")]
+    public XmlCDataSection longDescriptionCDATA {
+        get { return new XmlDocument().CreateCDataSection(longDescription); }
+        set { longDescription = value.Value; }
+    }
+
+    [XmlArray]
+    [XmlArrayItem("attribute")]
+    public new List<DTOs.AttributesDTOs.FKWAttributeDTO> attributes {
+        get { return _attributes; }
+        set { _attributes = value; }
+    }
+
+    [XmlElement("ventilationData")]
+    public new FKWDataArrayDTO dataArray {
+        get { return _dataArray; }
+        set { _dataArray = value; }
+    }
+
+    [XmlIgnore]
+    public new string lineasBIM {
+        get { return _lineasBIM; }
+        set { _lineasBIM = value; } }
+
+    /// <summary>
+    /// Written as the cadGeometry element so the geometry text goes out as CDATA and is not
+    /// escaped; lineasBIM is marked XmlIgnore so the value is written once.
+    /// </summary>
+    [XmlElement("cadGeometry")]
+    public XmlCDataSection lineasBIMCDATA {
+        get { return new XmlDocument().CreateCDataSection(lineasBIM); }
+        set { lineasBIM = value.Value; } }
+
+    [XmlArray]
+    [XmlArrayItem("variable")]
+    public new List<FKWVariableGeoDTO> cadGeometryVariables {
+        get { return _VarialbleGeoDTO; }
+        set { _VarialbleGeoDTO = value; } }
+
+    /// <summary>
+    /// Same type and description as FKF and FKU; only the series value differs.
+    /// </summary>
+    public FKWExportDTO() {
+        _typeVentilation = "L_FK";
+        _internalSeries = "FKW";
+        _shortDescription = "Schwebstofffilterkasten";
+    }
+}

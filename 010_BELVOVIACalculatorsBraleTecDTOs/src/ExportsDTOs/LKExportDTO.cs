@@ -1,0 +1,69 @@
+using System;
+using System.Xml;
+using System.Xml.Serialization;
+using System.Collections.Generic;
+using BELVOVIA.Calculators.BraleTec.DTOs.VariablesGeoDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.UnitsDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.AttributesDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.DataArraysDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.AccessoriesDTOs;
+
+namespace BELVOVIA.Calculators.BraleTec.DTOs.ExportsDTOs
+{
+    /// <summary>
+    /// XML export record for one LK product; uses the generic AccessoryDTO and has no accessories
+    /// property, so no accessory list is written.
+    /// </summary>
+    [Serializable()]
+    [XmlRoot("product")]
+    public class LKExportDTO : ExportDTO<AirUnitsDTO, LKDataArrayDTO, LKAttributeDTO, LKVariableGeoDTO, AccessoryDTO>
+    {
+        [XmlElement]
+        public String manufacturer { get => _manufacturer; set => _manufacturer = value; }
+        [XmlElement]
+        public String orderCode { get => _orderCode; set => _orderCode = value; }
+        [XmlElement]
+        public String internalSeries { get => _internalSeries; set => _internalSeries = value; }
+        [XmlElement]
+        public String typeVentilation { get => _typeVentilation; set => _typeVentilation = value; }
+        [XmlElement]
+        public String componentType { get; set; }
+        [XmlElement]
+        public String shortDescription { get => _shortDescription; set => _shortDescription = value; }
+        [XmlIgnore]
+        public String longDescription { get => _longDescription; set => _longDescription = value; }
+        /// <summary>
+        /// Wrapping in CDATA keeps the description unescaped in the output.
+        /// </summary>
+        [XmlElement("longDescription")]
+        public XmlCDataSection longDescriptionCDATA { get => new XmlDocument().CreateCDataSection(longDescription); set => longDescription = value.Value; }
+        [XmlArray]
+        [XmlArrayItem("attribute")]
+        public List<LKAttributeDTO> attributes { get => _attributes; set => _attributes = value; }
+
+        [XmlElement("ventilationData")]
+        public LKDataArrayDTO dataArray { get => _dataArray; set => _dataArray = value; }
+
+        /// <summary>
+        /// Lineas para dibujar en revit
+        /// </summary>
+        [XmlIgnore]
+        public String lineasBIM { get => _lineasBIM; set => _lineasBIM = value; }
+        /// <summary>
+        /// Lineas para dibujar en revit
+        /// </summary>
+        [XmlElement("cadGeometry")]
+        public XmlCDataSection lineasBIMCDATA { get => new XmlDocument().CreateCDataSection(lineasBIM); set => lineasBIM = value.Value; }
+        [XmlArray]
+        [XmlArrayItem("variable")]
+        public List<LKVariableGeoDTO> cadGeometryVariables { get => _VarialbleGeoDTO; set => _VarialbleGeoDTO = value; }
+
+        public LKExportDTO()
+        {   
+            _typeVentilation = "L_KGI";
+            // Only the series differs from the other grille defaults.
+            _internalSeries = "LK";
+            _shortDescription = "Kanalgitter";
+        }
+    }
+}

@@ -1,0 +1,13 @@
+using System.Xml.Serialization;
+
+namespace BELVOVIA.Calculators.BraleTec.DTOs.LimitsDTOs
+{
+    /// <summary>
+    /// An IBR limit row; DS stays as text.
+    /// </summary>
+    public class IBRLimitDTO : LimitDTO
+    {
+        [XmlElement("DS")]
+        public string DS { get; set; }     // Δ Schalldruck in dB
+    }
+}

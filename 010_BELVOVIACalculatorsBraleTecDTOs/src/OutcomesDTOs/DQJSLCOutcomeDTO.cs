@@ -1,0 +1,17 @@
+using System;
+using System.Xml.Serialization;
+
+namespace BELVOVIA.Calculators.BraleTec.DTOs.OutcomesDTOs
+{
+    /// <summary>
+    /// Serialises under a "Value" root with AirFlow, PressureLoss and SoundLevel.
+    /// </summary>
+    [Serializable]
+    [XmlRoot("Value")]
+    public class DQJSLCOutcomeDTO : OutcomeDTO
+    {
+        [XmlElement]
+        public int SoundLevel { get; set; }
+
+    }
+}

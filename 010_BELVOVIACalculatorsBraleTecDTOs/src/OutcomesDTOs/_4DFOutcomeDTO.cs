@@ -1,0 +1,17 @@
+using System;
+using System.Xml.Serialization;
+
+namespace BELVOVIA.Calculators.BraleTec.DTOs.OutcomesDTOs
+{
+    /// <summary>
+    /// Leading underscore is required because C# identifiers cannot start with a digit.
+    /// </summary>
+    [Serializable]
+    [XmlRoot("Value")]
+    public class _4DFOutcomeDTO : OutcomeDTO
+    {
+        [XmlElement]
+        public int SoundLevel { get; set; }
+
+    }
+}

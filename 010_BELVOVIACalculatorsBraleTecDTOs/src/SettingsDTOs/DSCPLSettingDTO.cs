@@ -1,0 +1,20 @@
+using BELVOVIA.Calculators.BraleTec.DTOs.OutcomesDTOs;
+using System.Linq;
+using System.Xml.Serialization;
+
+namespace BELVOVIA.Calculators.BraleTec.DTOs.SettingsDTOs
+{
+    [System.Serializable]
+    public class DSCPLSettingDTO : SettingDTO<DSCPLOutcomeDTO>
+    {
+        /// <summary>
+        /// The empty setter lets XmlSerializer write this computed value. Anything read back from
+        /// XML is discarded and recomputed from OutComes.
+        /// </summary>
+        [XmlElement]
+        public string soundLevelCurveX { get => string.Join(";", OutComes.Select(oc => oc.AirFlow.ToString())); set { } }
+
+        [XmlElement]
+        public string soundLevelCurveY { get => string.Join(";", OutComes.Select(oc => oc.SoundLevel.ToString())); set { } }
+    }
+}

@@ -1,0 +1,20 @@
+using BELVOVIA.Calculators.BraleTec.DTOs.OutcomesDTOs;
+using System.Linq;
+using System.Xml.Serialization;
+
+namespace BELVOVIA.Calculators.BraleTec.DTOs.SettingsDTOs
+{
+    [System.Serializable]
+    public class DSXSettingDTO : SettingDTO<DSXOutcomeDTO>
+    {
+        /// <summary>
+        /// The no-op setter exists only so XmlSerializer includes this derived property. Values are
+        /// exported and never read back.
+        /// </summary>
+        [XmlElement]
+        public string soundLevelCurveX { get => string.Join(";", OutComes.Select(oc => oc.AirFlow.ToString())); set { } }
+
+        [XmlElement]
+        public string soundLevelCurveY { get => string.Join(";", OutComes.Select(oc => oc.SoundLevel.ToString())); set { } }
+    }
+}

@@ -1,0 +1,42 @@
+using BELVOVIA.Calculators.BraleTec.DTOs.OutcomesDTOs;
+using System;
+using System.Linq;
+using System.Xml.Serialization;
+
+namespace BELVOVIA.Calculators.BraleTec.DTOs.SettingsDTOs;
+
+[Serializable]
+public class JKSettingDTO : SettingDTO<JKOutcomeDTO>
+{
+    /// <summary>
+    /// XmlSerializer only writes public properties with both get and set, so the setter exists and
+    /// ignores input.
+    /// </summary>
+    [XmlElement]
+    public string soundLevelCurveX
+    {
+        get
+        {
+            // One airflow per outcome joined by ";"; no outcomes gives an empty string.
+            return string.Join(";", OutComes.Select(oc => oc.AirFlow.ToString()));
+        }
+        set
+        {
+            return;
+        }
+    }
+
+    [XmlElement]
+    public string soundLevelCurveY
+    {
+        get
+        {
+            // Sound levels in the same order as soundLevelCurveX, so entries pair by position.
+            return string.Join(";", OutComes.Select(oc => oc.SoundLevel.ToString()));
+        }
+        set
+        {
+            return;
+        }
+    }
+}

@@ -1,0 +1,20 @@
+using BELVOVIA.Calculators.BraleTec.DTOs.OutcomesDTOs;
+using System.Linq;
+using System.Xml.Serialization;
+
+namespace BELVOVIA.Calculators.BraleTec.DTOs.SettingsDTOs
+{
+    [System.Serializable]
+    public class PILSettingDTO : SettingDTO<PILOutcomeDTO>
+    {
+        /// <summary>
+        /// The Y values follow the same OutComes order as X, so index n in each curve describes one
+        /// outcome.
+        /// </summary>
+        [XmlElement]
+        public string soundLevelCurveX { get => string.Join(";", OutComes.Select(oc => oc.AirFlow.ToString())); set { } }
+
+        [XmlElement]
+        public string soundLevelCurveY { get => string.Join(";", OutComes.Select(oc => oc.SoundLevel.ToString())); set { } }
+    }
+}

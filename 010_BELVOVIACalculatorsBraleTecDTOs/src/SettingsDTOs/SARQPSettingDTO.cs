@@ -1,0 +1,20 @@
+using BELVOVIA.Calculators.BraleTec.DTOs.OutcomesDTOs;
+using System.Linq;
+using System.Xml.Serialization;
+
+namespace BELVOVIA.Calculators.BraleTec.DTOs.SettingsDTOs
+{
+    [System.Serializable]
+    public class SARQPSettingDTO : SettingDTO<SARQPOutcomeDTO>
+    {
+        /// <summary>
+        /// The setter discards its input. The element text is always regenerated from OutComes when
+        /// serializing, so it cannot drift from the outcomes.
+        /// </summary>
+        [XmlElement]
+        public string soundLevelCurveX { get => string.Join(";", OutComes.Select(oc => oc.AirFlow.ToString())); set { } }
+
+        [XmlElement]
+        public string soundLevelCurveY { get => string.Join(";", OutComes.Select(oc => oc.SoundLevel.ToString())); set { } }
+    }
+}

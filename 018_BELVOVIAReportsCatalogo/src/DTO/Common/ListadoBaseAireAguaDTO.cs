@@ -1,0 +1,10 @@
+namespace BELVOVIA.Reports.Catalogo.DTO.Common
+{
+	/// <summary>
+	/// Items para la lista resultados
+	/// </summary>
+	public class ListadoBaseAireAguaDTO
+	{
+	}
+
+}

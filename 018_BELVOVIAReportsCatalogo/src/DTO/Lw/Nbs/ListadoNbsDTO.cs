@@ -1,0 +1,16 @@
+using BELVOVIA.Calculators.SLDTO.AguaWSS;
+
+namespace BELVOVIA.Reports.Catalogo.DTO.Lw.Nbs
+{
+    /// <summary>
+    /// Items para la lista resultados
+    /// </summary>
+    [System.CLSCompliant(true)]
+    public class ListadoNbsDTO : NBS_DTO
+    {
+        /// <summary>
+        /// ID is the only member added to the inherited calculator fields.
+        /// </summary>
+        public string ID { get; set; }
+    }
+}

@@ -1,0 +1,16 @@
+using BELVOVIA.Reports.Web;
+
+namespace BELVOVIA.Reports.Products.MINO.Web
+{
+    /// <summary>
+    /// CreateReport returns the concrete web manager for this family, not the base IReportManager.
+    /// </summary>
+    public interface IReportManagerMino : IReportManager
+    {
+        /// <summary>
+        /// Create a report and return it
+        /// </summary>
+        /// <returns></returns>
+        ReportManagerMino CreateReport();
+    }
+}

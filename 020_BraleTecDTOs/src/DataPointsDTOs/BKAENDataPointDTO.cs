@@ -1,0 +1,25 @@
+using System;
+using System.Xml.Serialization;
+
+namespace BraleTec.DTOs.DataPointsDTOs
+{
+    /// <summary>
+    /// Data point element for this series under the shared root name "DataPoint".
+    /// </summary>
+    [Serializable]
+    [XmlRoot("DataPoint")]
+    public class BKAENDataPointDTO : DataPointDTO
+    {
+        /// <summary>
+        /// B, H and L are ints, so each defaults to 0 when absent.
+        /// </summary>
+        [XmlElement]
+        public int B { get; set; }
+        [XmlElement]
+        public int H { get; set; }
+        [XmlElement]
+        public int L { get; set; }
+        [XmlElement]
+        public string ASG { get; set; }
+    }
+}

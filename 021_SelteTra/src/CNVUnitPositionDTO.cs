@@ -1,0 +1,11 @@
+using System.Xml.Serialization; namespace SelteTra.DTOs.ParametersDTOs
+{
+    public class CNVUnitPositionDTO:ParameterDTO
+    {
+        /// <summary>
+        /// The only field added to the inherited TYP key.
+        /// </summary>
+        [XmlElement("P")]
+        public string P { get; set; }
+    }
+}

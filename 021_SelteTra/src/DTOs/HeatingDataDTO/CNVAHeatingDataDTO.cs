@@ -1,0 +1,13 @@
+using SelteTra.DTOs.UnitsDTOs;
+
+namespace SelteTra.DTOs.HeatingDataDTO
+{
+    /// <summary>
+    /// Adds nothing; it only fixes the generic units type to WaterUnitsDTO.
+    /// </summary>
+    [System.Serializable]
+    public class CNVAHeatingDataDTO:HeatingDataDTO<WaterUnitsDTO>
+    { 
+        
+    }
+}

@@ -1,0 +1,21 @@
+using SelteTra.DTOs.DataPointsDTOs;
+using SelteTra.DTOs.UnitsDTOs;
+using SelteTra.DTOs.VariablesGeoDTOs;
+
+
+namespace SelteTra.Services.BimServices
+{
+    /// <summary>
+    /// Binds the generic service to the base unit and geometry types and adds the CNV data point.
+    /// </summary>
+    public interface ICNVBimService : IBimService<WaterUnitsDTO, AirUnitsDTO, VariableGeoDTO>
+    {
+        #region Propiedades
+
+        string idioma { get; set; }
+        CNVDataPointDTO dPoint { get; set; }
+
+        #endregion
+
+    }
+}

@@ -1,0 +1,18 @@
+Namespace CULTRASL
+''' <summary>
+''' Band fields use the same names and types as in CULTRASLDTO, so values copy across one to one.
+''' </summary>
+Public Class CULTRASLLwaDto
+    Public Property Modelo As String
+    Public Property Velocidad As Integer
+    Public Property F63 As Integer
+    Public Property F125 As Integer
+    Public Property F250 As Integer
+    Public Property F500 As Integer
+    Public Property F1000 As Integer
+    Public Property F2000 As Integer
+    Public Property F4000 As Integer
+    Public Property F8000 As Integer
+    Public Property LWA As Integer
+End Class
+End Namespace

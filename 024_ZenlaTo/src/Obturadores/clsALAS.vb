@@ -1,0 +1,268 @@
+Imports ZenlaTo.datos
+Namespace Obturadores
+Public Class clsALAS
+    Inherits clsBaseObtura
+
+    ' *****************************
+    ' DECLARACION VARIABLES PRIVADAS
+    ' *****************************
+    Protected dtPatron As DataTable
+    Protected Coef As New DataSet
+
+    Public Sub New()
+        SLdata = New clsSacaDatosObturadores("ALAS")
+        Obturadores = SLdata.sacaDatos("MOD")                   ' Catalog de Persianas
+        iniLimites()
+
+    End Sub
+
+    ' ******************************
+    ' SECCION: REALIZADOR MODELOS
+    ' ******************************
+    Public Sub misModelos()
+        miConteo = 0
+        ' Coefficients are reloaded and the count reset on every call, so miConteo counts the
+        ' current run only.
+        Coef = SLdata.sacaDatos("COE")                          ' Coeficientes para Ala de aspiracion
+        creaPatron()
+        llenaTIPOs()
+
+
+    End Sub
+
+    Private Sub creaPatron()
+        dtPatron = New DataTable
+        dtPatron.TableName = "PATRON"
+        '===================
+        ' CREA COLUMNAS PATRON
+        '===================
+        dtPatron.Columns.Add("TIPO", GetType(String))
+        dtPatron.Columns.Add("H", GetType(Integer))
+        dtPatron.Columns.Add("B", GetType(Integer))
+        dtPatron.AcceptChanges()
+
+        '=========
+        ' MONTA PATRON
+        '=========
+
+        Dim espejo As String
+        espejo = ""
+        ' The filter always starts with TIPO. A height or width of 0 adds no condition on it,
+        ' which is why "0" leads the Bases and Alturas lists.
+        espejo = espejo & "TIPO = 'ALAS'"
+        If miH <> 0 Then
+            ' 0 means equal, 1 means at most and 2 means at least. Any other value adds no
+            ' condition on H.
+            Select Case miHx
+                Case 0 : espejo = espejo & " AND H = " & miH
+                Case 1 : espejo = espejo & " AND H <= " & miH
+                Case 2 : espejo = espejo & " AND H >= " & miH
+            End Select
+
+        End If
+        If miB <> 0 Then
+            Select Case miBx
+                Case 0 : espejo = espejo & " AND B = " & miB
+                Case 1 : espejo = espejo & " AND B <= " & miB
+                Case 2 : espejo = espejo & " AND B >= " & miB
+            End Select
+        End If
+        For Each fila As DataRow In Obturadores.Tables(1).Select(espejo)
+            dtPatron.ImportRow(fila)
+        Next
+
+    End Sub
+
+    Public Sub llenaTIPOs()
+        For Each linea As DataRow In dtPatron.Rows
+            unALAS(linea)
+        Next
+
+    End Sub
+
+    Private Sub unALAS(ByVal linea As DataRow)
+        Dim nofa As DataRow
+        Dim Cale As DataRow
+        Dim lala As Integer
+        Const nA = 4
+
+        nofa = nuevalinea(dtModelos)
+        nofa("TIPO") = miTIPO
+        nofa("H") = linea("H")
+        nofa("B") = linea("B")
+        '===================
+        ' Coeficientes
+        '===================
+        Cale = buscaCoe(nofa)
+
+        '===================
+        'Calculo de las incertidumbres
+        '===================
+        For lala = 1 To nA
+            ' Each pass only fills fields that are still 0, and values found late in one pass feed
+            ' the earlier steps of the next. Given only LWA, pass 1 sets VSTIRN and APT, and pass
+            ' 2 then sets VZU.
+            calculoALAS(nofa, Cale)
+        Next
+
+        ' Rows that fail lineaValida are dropped and not counted.
+        If (lineaValida(nofa)) Then
+            dtModelos.Rows.Add(nofa)
+            miConteo += 1
+        End If
+
+    End Sub
+
+    'new line 
+    Public Function nuevalinea(ByRef dtModelos As DataTable) As DataRow
+        Dim nola As DataRow
+        nola = dtModelos.NewRow
+        nola("TIPO") = ""
+        nola("H") = 0
+        nola("B") = 0
+        ' An empty air code is stored as "Z".
+        nola("AIRE") = If(miAire = "", "Z", miAire)
+        nola("OPCIONES") = miOpc
+        nola("RANURAS") = miRanura
+        nola("VZU") = miVzu
+        nola("VSTIRN") = miVSTIRN
+        nola("VLECK") = miVleck
+        nola("VZU") = miVzu
+        nola("LWA") = miLwa
+        nola("APT") = miAPT
+        nola("X") = miX
+        nola("Y") = miY
+        nola("VMAX") = miVMAX
+        nola("ATOH") = miATOH
+        nola("ATOK") = miATOK
+        nola("XKR") = miXKR
+        nola("YH") = miYH
+        nola("I") = miI
+        nola("TV") = miTV
+        nola("PRECIO") = 0
+        nola("PG") = ""
+
+        Return nola
+    End Function
+
+
+    Public Sub calculoALAS(ByRef la As DataRow, ByVal C As DataRow)
+        Dim u As Double
+        Dim CorLWA As Double
+        '================
+        ' Caudal por cada 3600 segundos
+        '================
+        u = (la("B") * (la("H") - 80)) / 1000000 * 3600
+        '===========
+        ' CONVERSORES de unidades
+        '===========
+        ' Calculo de la velocidad del aire a dado el caudal
+        '===========
+
+        If (la("VSTIRN") = 0 And la("VZU") <> 0) Then
+            la("VSTIRN") = calGen.miRedondeo(la("VZU") / u, 1)
+        End If
+
+        ' Calculo del caudal dada la velocidad del aire
+        '===========
+
+        If (la("VZU") = 0 And la("VSTIRN") <> 0) Then
+            la("VZU") = calGen.miRedondeo(la("VSTIRN") * u, 0)
+        End If
+
+        ' This correction takes the place of the single f999 term used by clsALA and grows with
+        ' the log of AREA. AREA must be positive; a value of 0 makes the log negative infinity.
+        CorLWA = C("f199") + C("f198") * Math.Log(C("AREA"))
+
+        '===========
+        ' Calculo de la Turbulencia a partir de la potencia
+        '===========
+        If (la("VSTIRN") = 0 And la("LWA") <> 0) Then
+            ' This is the inverse of the LWA formula below: LWA = f101 + f102·ln(VSTIRN) + CorLWA.
+            la("VSTIRN") = calGen.miRedondeo(Math.Exp((la("LWA") - CorLWA - C("f101")) / C("f102")), 1)
+        End If
+
+        '===========
+        ' Calculo de la Turbulencia a partir de la potencia total
+        '===========
+        If (la("VSTIRN") = 0 And la("APT") <> 0) Then
+            ' This is the inverse of APT = f105·VSTIRN^f106 below.
+            la("VSTIRN") = calGen.miRedondeo(Math.Pow(la("APT") / C("f105"), 1 / C("f106")), 1)
+        End If
+
+        '===========
+        ' Calculo de la Potencia a partir de la velocidad
+        '===========
+        If (la("LWA") = 0 And la("VSTIRN") <> 0) Then
+            la("LWA") = calGen.miRedondeo(C("f101") + C("f102") * (Math.Log(la("VSTIRN"))) + CorLWA, 0)
+        End If
+
+        '===========
+        ' Calculo de la Potencia total a partir de la potencia especifica
+        '===========
+        If (la("APT") = 0 And la("VSTIRN") <> 0) Then
+            la("APT") = calGen.miRedondeo(C("f105") * Math.Pow(la("VSTIRN"), C("f106")), 0)
+        End If
+
+    End Sub
+
+    Public Function buscaCoe(ByVal linACT As DataRow) As DataRow
+        Dim espejo As String
+        Dim rejicoe() As DataRow
+
+        ' The match is on TIPO, the OPCIONES value used as ACCION, and the exact B and H.
+        espejo = "TIPO ='ALAS' AND ACCION ='" & linACT("OPCIONES") & "' AND B=" & linACT("B") & " AND H=" & linACT("H")
+        rejicoe = Coef.Tables(1).Select(espejo)
+        ' Zero matches and duplicate matches both give Nothing. Only a single matching row is
+        ' returned.
+        If rejicoe.Length = 1 Then
+            buscaCoe = rejicoe(0)
+
+        Else
+            buscaCoe = Nothing
+
+        End If
+
+    End Function
+
+    Public Sub iniLimites()
+        Dim limEnteros(1) As Integer
+        Dim limReales(1) As Double
+
+        ' Each limit is a {min, max} pair.
+        VZULim = {400, 65000}
+
+        VSTIRNLim = {1.0, 6.0}
+        AptLim = {0, 200}
+        LwaLim = {0, 70}
+        ' Every real-valued limit below points to the same zeroed array, so changing one changes
+        ' them all.
+        VLECKLim = limEnteros
+        XLim = limReales
+        YLim = limReales
+        VmaxLim = limReales
+        AthLim = limReales
+        AtkLim = limReales
+        XkrLim = limReales
+        YhLim = limReales
+        ILim = limReales
+        TvLim = limReales
+
+    End Sub
+
+    Default Public Overloads ReadOnly Property Bases(tipo As String) As String()
+        Get
+            Return {"0", "400", "600", "800", "1000", "1200", "1400", "1600", "1800", "2000"}
+        End Get
+    End Property
+
+    Public Overloads ReadOnly Property Alturas(tipo As String) As String()
+        Get
+            Return {"0", "345", "510", "675", "840", "1005", "1170", "1335", "1500", "1665", "1830", "1995"}
+        End Get
+
+    End Property
+
+
+End Class
+End Namespace
