@@ -111,11 +111,11 @@ Namespace Audix.Services
         ''' Each limit array is read as {lower, upper}. All of them are Nothing until a caller
         ''' assigns them.
         ''' </summary>
-        Public Property VZULim As Integer()
-        Public Property VABLim As Integer()
-        Public Property AptZuLim As Integer()
-        Public Property AptABLim As Integer()
-        Public Property LwaLim As Integer()
+        Public Property VZULim As Integer() Implements iAudix.VZULim
+        Public Property VABLim As Integer() Implements iAudix.VABLim
+        Public Property AptZuLim As Integer() Implements iAudix.AptZuLim
+        Public Property AptABLim As Integer() Implements iAudix.AptABLim
+        Public Property LwaLim As Integer() Implements iAudix.LwaLim
 
 #End Region
 
