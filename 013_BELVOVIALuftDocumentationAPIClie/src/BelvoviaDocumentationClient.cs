@@ -21,7 +21,8 @@ namespace BELVOVIA.Luft.Documentation.API.Client
 
         static BelvoviaDocumentationClient()
         {
-            ApiUri = new Uri(ApiUrlString);
+            // The appSettings key BelvoviaDocumentationApiUrl, when present, points the client at another server.
+            ApiUri = new Uri(System.Configuration.ConfigurationManager.AppSettings["BelvoviaDocumentationApiUrl"] ?? ApiUrlString);
             _crypto = new Crypto();
             _RestClient = new HttpClient { BaseAddress = ApiUri };
             // The header holds the encrypted id, UTF-8 encoded and then Base64 encoded, so the

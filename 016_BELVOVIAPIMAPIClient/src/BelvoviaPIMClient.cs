@@ -17,7 +17,8 @@ namespace BELVOVIA.PIM.API.Client
 
 		static BelvoviaPIMClient()
 		{
-			ApiUri = new Uri(ApiUrlString);
+			// The appSettings key BelvoviaPIMApiUrl, when present, points the client at another server.
+			ApiUri = new Uri(System.Configuration.ConfigurationManager.AppSettings["BelvoviaPIMApiUrl"] ?? ApiUrlString);
 
 			RestClient = new HttpClient();
 			RestClient.BaseAddress = ApiUri;
