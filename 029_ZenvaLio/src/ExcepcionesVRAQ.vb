@@ -9,7 +9,7 @@ Public Class ExcepcionesVRAQ
 
     Protected _XMLService As IXMLService
     Protected _Excepciones As List(Of ExcepcionesVRAQDTO)
-    Public ReadOnly Property Excepciones As List(Of ExcepcionesVRAQDTO)
+    Public ReadOnly Property Excepciones As List(Of ExcepcionesVRAQDTO) Implements IExcepcionesVRAQ.Excepciones
         Get
             ' Returns a new list, so callers cannot add or remove rules.
             Return _Excepciones.ToList()
@@ -70,7 +70,7 @@ Public Class ExcepcionesVRAQ
         End If
 
         Dim QR = (From t In _Excepciones.AsQueryable().Where(predicado) _
-                  Select t.MOTOR.ToString).OrderBy(Function(t As String) t).Distinct()
+                  Select valor = t.MOTOR.ToString).OrderBy(Function(t As String) t).Distinct()
 
         salida = QR.ToList
 

@@ -8,12 +8,14 @@ Public Interface IMotoresPIANO
     ReadOnly Property Motores As List(Of MotoresPIANODTO)
     Function sacaMotores(params As MotoresParamsDTO(Of ZenvaLio.Reguladores.ModelosPIANODTO)) As List(Of MotoresPIANODTO)
     Function sacaMotor(idMotor As String) As MotoresPIANODTO
+    Function GetSingle(filter As Func(Of MotoresPIANODTO, Boolean)) As MotoresPIANODTO
 End Interface
 
 Public Interface IMotoresVRAQ
     ReadOnly Property Motores As List(Of MotoresVRAQDTO)
     Function sacaMotores(params As MotoresParamsDTO(Of ZenvaLio.Reguladores.ModelosVRAQDTO)) As List(Of MotoresVRAQDTO)
     Function sacaMotor(idMotor As String) As MotoresVRAQDTO
+    Function GetSingle(filter As Func(Of MotoresVRAQDTO, Boolean)) As MotoresVRAQDTO
 
 End Interface
 
@@ -21,6 +23,7 @@ Public Interface IMotoresVAQS
     ReadOnly Property Motores As List(Of MotoresVAQSDTO)
     Function sacaMotores(params As MotoresParamsDTO(Of ZenvaLio.Reguladores.ModelosVAQSDTO)) As List(Of MotoresVAQSDTO)
     Function sacaMotor(idMotor As String) As MotoresVAQSDTO
+    Function GetSingle(filter As Func(Of MotoresVAQSDTO, Boolean)) As MotoresVAQSDTO
 
 End Interface
 
@@ -30,21 +33,25 @@ End Interface
 Public Interface IMotoresVLV
     ReadOnly Property Motores As List(Of MotoresVLVDTO)
     Function sacaMotor(idMotor As String) As MotoresVLVDTO
+    Function GetSingle(filter As Func(Of MotoresVLVDTO, Boolean)) As MotoresVLVDTO
 End Interface
 
 Public Interface IMotoresVAS
     ReadOnly Property Motores As List(Of MotoresVASDTO)
     Function sacaMotor(idMotor As String) As MotoresVASDTO
+    Function GetSingle(filter As Func(Of MotoresVASDTO, Boolean)) As MotoresVASDTO
 End Interface
 
 Public Interface IMotoresVRAPPS
     ReadOnly Property Motores As List(Of MotoresVRAPPSDTO)
     Function sacaMotor(idMotor As String) As MotoresVRAPPSDTO
+    Function GetSingle(filter As Func(Of MotoresVRAPPSDTO, Boolean)) As MotoresVRAPPSDTO
 End Interface
 
 Public Interface IMotoresVRAR
     ReadOnly Property Motores As List(Of MotoresVRARDTO)
     Function sacaMotor(idMotor As String) As MotoresVRARDTO
+    Function GetSingle(filter As Func(Of MotoresVRARDTO, Boolean)) As MotoresVRARDTO
     ''' <summary>
     ''' VRAR filters by nw and nwx instead of a parameter DTO. vs is optional and defaults to 0.
     ''' </summary>
@@ -54,4 +61,5 @@ End Interface
 Public Interface IMotoresVARS
     ReadOnly Property Motores As List(Of MotoresVARSDTO)
     Function sacaMotor(idMotor As String) As MotoresVARSDTO
+    Function GetSingle(filter As Func(Of MotoresVARSDTO, Boolean)) As MotoresVARSDTO
 End Interface

@@ -21,7 +21,7 @@ Public Class MotoresVAQS
 
 #Region "PROPERTIES"
 
-    Public ReadOnly Property Motores As List(Of Reguladores.Motores.DTOs.MotoresVAQSDTO)
+    Public ReadOnly Property Motores As List(Of Reguladores.Motores.DTOs.MotoresVAQSDTO) Implements IMotoresVAQS.Motores
         Get
             ' Returns a new list on each call, so callers can reorder or shorten it without
             ' touching the loaded catalogue. The items themselves are shared.

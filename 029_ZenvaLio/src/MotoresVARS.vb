@@ -20,7 +20,7 @@ Public Class MotoresVARS
 
 #Region "PROPERTIES"
 
-    Public ReadOnly Property Motores As List(Of Reguladores.Motores.DTOs.MotoresVARSDTO)
+    Public ReadOnly Property Motores As List(Of Reguladores.Motores.DTOs.MotoresVARSDTO) Implements IMotoresVARS.Motores
         Get
             ' A new list on each call, so callers cannot change the cached catalogue's order or
             ' contents.

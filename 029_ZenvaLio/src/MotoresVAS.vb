@@ -20,7 +20,7 @@ Public Class MotoresVAS
 
 #Region "PROPERTIES"
 
-    Public ReadOnly Property Motores As List(Of Reguladores.Motores.DTOs.MotoresVASDTO)
+    Public ReadOnly Property Motores As List(Of Reguladores.Motores.DTOs.MotoresVASDTO) Implements IMotoresVAS.Motores
         Get
             ' A new list on each call, so callers cannot change the cached catalogue's order or
             ' contents.

@@ -14,7 +14,7 @@ Public Class MotoresVRAR
     ''' <summary>
     ''' Each read builds a new list, so adding or removing items does not change _Motores.
     ''' </summary>
-    Public ReadOnly Property Motores As List(Of MotoresVRARDTO)
+    Public ReadOnly Property Motores As List(Of MotoresVRARDTO) Implements IMotoresVRAR.Motores
         Get
             Return _Motores.ToList()
         End Get
@@ -37,7 +37,7 @@ Public Class MotoresVRAR
     ''' Both ids are trimmed and compared case-insensitively. No match, a Nothing idMotor, or
     ''' any exception returns Nothing.
     ''' </summary>
-    Public Function sacaMotor(ByVal idMotor As String) As MotoresVRARDTO
+    Public Function sacaMotor(ByVal idMotor As String) As MotoresVRARDTO Implements IMotoresVRAR.sacaMotor
         Try
             Return GetSingle(Function(mo) mo.Id.Trim().Equals(idMotor.Trim(), StringComparison.InvariantCultureIgnoreCase))
         Catch ex As Exception
@@ -45,7 +45,7 @@ Public Class MotoresVRAR
         End Try
     End Function
 
-    Public Function GetSingle(ByVal filter As Func(Of MotoresVRARDTO, Boolean)) As MotoresVRARDTO
+    Public Function GetSingle(ByVal filter As Func(Of MotoresVRARDTO, Boolean)) As MotoresVRARDTO Implements IMotoresVRAR.GetSingle
         Return _Motores.FirstOrDefault(filter)
     End Function
 
@@ -55,7 +55,7 @@ Public Class MotoresVRAR
     ''' for nw &lt;= 0, the _Motores list itself is returned. For example, nw=300 with nwx=2
     ''' returns every motor.
     ''' </summary>
-    Public Function sacaMotores(ByVal nw As Integer, ByVal nwx As Integer, Optional ByVal vs As Double = 0.0R) As List(Of MotoresVRARDTO)
+    Public Function sacaMotores(ByVal nw As Integer, ByVal nwx As Integer, Optional ByVal vs As Double = 0.0R) As List(Of MotoresVRARDTO) Implements IMotoresVRAR.sacaMotores
         Try
             Dim lm As List(Of MotoresVRARDTO) = _Motores
             If nw > 0 Then

@@ -287,7 +287,7 @@ Public Class ClsVAQS
             dtPatron.ImportRow(item)
         Next
     End Sub
-    Public Sub llenaModelos()
+    Public Sub llenaModelos() Implements IVAQS.llenaModelos
         For Each lPat As DataRow In dtPatron.Rows
             ' A nonzero bis value switches to range mode. The bis values are then the lower end,
             ' and VZU and VS the upper end.
@@ -638,7 +638,7 @@ Public Class ClsVAQS
     ''' The fields at index 1 and 2 of the dash-separated code are read as width and height. Any
     ''' parse failure returns 0, and Vs defaults to 12.
     ''' </summary>
-    Public Function VzuMax(ByVal codigo As String, Optional ByVal Vs As Double = 12) As Integer
+    Public Function VzuMax(ByVal codigo As String, Optional ByVal Vs As Double = 12) As Integer Implements IVAQS.VzuMax
         Try
             Dim b As Integer = CInt(codigo.Split("-")(1))
             Dim h As Integer = CInt(codigo.Split("-")(2))
@@ -654,7 +654,7 @@ Public Class ClsVAQS
     ''' Without VZU_bis the range runs from VZU up to VZUmax. With VZU_bis it runs from VZU_bis to
     ''' VZU. The nominal flow is always VZUmax, so rTPmin and rTPmax are percentages of it.
     ''' </summary>
-    Public Sub Regulacion(ByVal l As DataRow)
+    Public Sub Regulacion(ByVal l As DataRow) Implements IVAQS.Regulacion
         If l("VZU_bis") = 0 Then
             'NO EXISTE VZU BIS REGULA CON VZU
             l("rVZUmin") = l("VZU")
@@ -672,7 +672,7 @@ Public Class ClsVAQS
     ''' Must keep the same rules as the DataRow overload above, so that table and object results
     ''' agree.
     ''' </summary>
-    Public Sub Regulacion(ByVal l As objVAQS)
+    Public Sub Regulacion(ByVal l As objVAQS) Implements IVAQS.Regulacion
         If l.VZU_bis = 0 Then
             'NO EXISTE VZU BIS REGULA CON VZU
             l.rVZUmin = l.VZU
@@ -698,7 +698,7 @@ Public Class ClsVAQS
     ''' The code has eleven dash-separated fields. B and H are padded to 4 digits and the range
     ''' flows to 5, so B=300 gives "0300" and rVZUmin 850 gives "00850". Longer values are not cut.
     ''' </summary>
-    Public Function creaCodigo(ByVal l As DataRow) As String
+    Public Function creaCodigo(ByVal l As DataRow) As String Implements IVAQS.creaCodigo
         Return String.Format("{0}-{1}-{2}-{3}-{4}-{5}-{6}-{7}-{8}-{9}-{10}",
                         l("MODELO"),
                         l("EJECUCION"),
@@ -717,7 +717,7 @@ Public Class ClsVAQS
     ''' [B], [H] and [V] are replaced in the looked-up texts, and the motor text comes from the
     ''' motor service, not from _textos.
     ''' </summary>
-    Public Function sacaTexto(ByVal l As DataRow) As String
+    Public Function sacaTexto(ByVal l As DataRow) As String Implements IVAQS.sacaTexto
         Return "" &
         String.Format("{0}{1}", bTexto("VAQS", "--"), " | ") &
         String.Format("{0}{1}", bTexto("EJECUCION", l("EJECUCION")), " | ") &
@@ -735,7 +735,7 @@ Public Class ClsVAQS
     ''' <summary>
     ''' Must produce the same layout as the DataRow overload.
     ''' </summary>
-    Public Function creaCodigo(ByVal l As objVAQS) As String
+    Public Function creaCodigo(ByVal l As objVAQS) As String Implements IVAQS.creaCodigo
         Return String.Format("{0}-{1}-{2}-{3}-{4}-{5}-{6}-{7}-{8}-{9}-{10}",
                         l.MODELO,
                         l.EJECUCION,
@@ -749,7 +749,7 @@ Public Class ClsVAQS
                         l.DS,
                         l.COMPUERTA)
     End Function
-    Public Function sacaTexto(ByVal l As objVAQS) As String
+    Public Function sacaTexto(ByVal l As objVAQS) As String Implements IVAQS.sacaTexto
         Return "" &
         String.Format("{0}{1}", bTexto("VAQS", "--"), " | ") &
         String.Format("{0}{1}", bTexto("EJECUCION", l.EJECUCION), " | ") &

@@ -1058,7 +1058,7 @@ salirVk:
         ''' <summary>
         ''' The new row is not added to dtModelos; the caller decides whether to add it.
         ''' </summary>
-        Public Function ObjectToRow(o As objVARS) As DataRow
+        Public Function ObjectToRow(o As objVARS) As DataRow Implements IVARS.ObjectToRow
 
             Dim dr As DataRow = Me.dtModelos.NewRow
 

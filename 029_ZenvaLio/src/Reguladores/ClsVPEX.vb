@@ -81,7 +81,7 @@ Namespace Reguladores
         '                                   propiedades READ WRITE
         '
         '---------------------------------------------------------------------------------------------------------
-        Public WriteOnly Property Idioma As String
+        Public WriteOnly Property Idioma As String Implements IVPEX.Idioma
             Set(value As String)
                 ' An unknown language falls back to the first list entry, not to EN. EN is used
                 ' only when that language has no texts.
@@ -89,105 +89,105 @@ Namespace Reguladores
                 _textos = If(SLdata.sacaTextos(_lengua).Rows.Count = 0, SLdata.sacaTextos("EN"), SLdata.sacaTextos(_lengua))
             End Set
         End Property
-        Public ReadOnly Property PresionMinima As Boolean
+        Public ReadOnly Property PresionMinima As Boolean Implements IVPEX.PresionMinima
             Get
                 Return psMin
             End Get
         End Property
-        Public ReadOnly Property Mensaje() As String
+        Public ReadOnly Property Mensaje() As String Implements IVPEX.Mensaje
             Get
                 Return miMensaje
             End Get
         End Property
-        Public ReadOnly Property Contador() As Integer
+        Public ReadOnly Property Contador() As Integer Implements IVPEX.Contador
             Get
                 Return miConteo
             End Get
         End Property
-        Public ReadOnly Property Total() As Integer
+        Public ReadOnly Property Total() As Integer Implements IVPEX.Total
             Get
                 Return miTotal
             End Get
         End Property
 
-        Public WriteOnly Property Modelo() As String
+        Public WriteOnly Property Modelo() As String Implements IVPEX.Modelo
             Set(value As String)
                 miModelo = value
             End Set
         End Property
-        Public WriteOnly Property Motor() As String
+        Public WriteOnly Property Motor() As String Implements IVPEX.Motor
             Set(value As String)
                 miMotor = value
             End Set
         End Property
-        Public WriteOnly Property MotorTexto() As String
+        Public WriteOnly Property MotorTexto() As String Implements IVPEX.MotorTexto
             Set(value As String)
                 miMotorTexto = value
             End Set
         End Property
-        Public WriteOnly Property Modo() As String
+        Public WriteOnly Property Modo() As String Implements IVPEX.Modo
             Set(value As String)
                 miModo = value
             End Set
         End Property
-        Public WriteOnly Property Conexion() As String
+        Public WriteOnly Property Conexion() As String Implements IVPEX.Conexion
             Set(value As String)
                 miConexion = value
             End Set
         End Property
-        Public WriteOnly Property Compuerta() As String
+        Public WriteOnly Property Compuerta() As String Implements IVPEX.Compuerta
             Set(value As String)
                 miCompuerta = value
             End Set
         End Property
 
-        Public WriteOnly Property NWX() As Integer
+        Public WriteOnly Property NWX() As Integer Implements IVPEX.NWX
             Set(value As Integer)
                 miNWX = value
             End Set
         End Property
-        Public WriteOnly Property NW() As Integer
+        Public WriteOnly Property NW() As Integer Implements IVPEX.NW
             Set(value As Integer)
                 miNW = value
             End Set
         End Property
-        Public WriteOnly Property VZU() As Integer
+        Public WriteOnly Property VZU() As Integer Implements IVPEX.VZU
             Set(value As Integer)
                 miVzu = value
             End Set
         End Property
-        Public WriteOnly Property VZUbis() As Integer
+        Public WriteOnly Property VZUbis() As Integer Implements IVPEX.VZUbis
             Set(value As Integer)
                 miVzuBis = value
             End Set
         End Property
-        Public WriteOnly Property VS() As Double
+        Public WriteOnly Property VS() As Double Implements IVPEX.VS
             Set(value As Double)
                 miVs = value
             End Set
         End Property
-        Public WriteOnly Property VSbis() As Double
+        Public WriteOnly Property VSbis() As Double Implements IVPEX.VSbis
             Set(value As Double)
                 miVsBis = value
             End Set
         End Property
 
-        Public WriteOnly Property limitesVS As Integer()
+        Public WriteOnly Property limitesVS As Integer() Implements IVPEX.limitesVS
             Set(value As Integer())
                 limVs = value
             End Set
         End Property
-        Public WriteOnly Property AP() As Double
+        Public WriteOnly Property AP() As Double Implements IVPEX.AP
             Set(value As Double)
                 miAP = value
             End Set
         End Property
-        Public WriteOnly Property LwaAB() As Double
+        Public WriteOnly Property LwaAB() As Double Implements IVPEX.LwaAB
             Set(value As Double)
                 miLwaAB = value
             End Set
         End Property
-        Public WriteOnly Property LwaST() As Double
+        Public WriteOnly Property LwaST() As Double Implements IVPEX.LwaST
             Set(value As Double)
                 miLwaST = value
             End Set
@@ -195,13 +195,13 @@ Namespace Reguladores
         ''' <summary>
         ''' Returns the live table, so later runs keep adding to what the caller holds.
         ''' </summary>
-        Public Function getModelos() As DataTable
+        Public Function getModelos() As DataTable Implements IVPEX.getModelos
             Return dtModelos
         End Function
         ''' <summary>
         ''' Returns the live list, not a copy.
         ''' </summary>
-        Public ReadOnly Property GetVPEX() As List(Of objVPEX)
+        Public ReadOnly Property GetVPEX() As List(Of objVPEX) Implements IVPEX.GetVPEX
             Get
                 Return _listVPEX
             End Get
@@ -210,7 +210,7 @@ Namespace Reguladores
         ''' Appends the matching rows to dtPatron without clearing it. Only miConteo is reset;
         ''' dtModelos, _listVPEX and psMin keep what earlier runs added.
         ''' </summary>
-        Public Sub Iniciame()
+        Public Sub Iniciame() Implements IVPEX.Iniciame
             llenaPatron()
             miConteo = 0
         End Sub
@@ -240,7 +240,7 @@ Namespace Reguladores
 #End Region
 #Region "calculo de modelo de VPEX"
 
-        Public Sub llenaModelos()
+        Public Sub llenaModelos() Implements IVPEX.llenaModelos
             For Each lPat As DataRow In dtPatron.Rows
                 'primero cogemos Vs y VzuBis
                 If (miVzuBis <> 0 Or miVsBis <> 0) Then
@@ -718,7 +718,7 @@ Namespace Reguladores
         ''' including when no rows match: Compute then yields DBNull, which cannot convert to
         ''' Double.
         ''' </summary>
-        Public Function SacaVzuVPEX(Modelo As String, VsMin As Double, VsMax As Double, d As Integer, Optional cd As String = "") As Integer()
+        Public Function SacaVzuVPEX(Modelo As String, VsMin As Double, VsMax As Double, d As Integer, Optional cd As String = "") As Integer() Implements IVPEX.SacaVzuVPEX
             Try
 
                 Dim lr(1) As Integer
@@ -765,7 +765,7 @@ Namespace Reguladores
         ''' <summary>
         ''' The flows are padded to four digits, so 90 becomes "0090". Longer values are not cut.
         ''' </summary>
-        Public Function creaCodigo(l As DataRow) As String
+        Public Function creaCodigo(l As DataRow) As String Implements IVPEX.creaCodigo
             Dim codigo As String = String.Format("{0}-{1}-{2}-{3}-{4}-{5}-{6}-{7}",
                                                  l.Item("MODELO"),
                                                  l.Item("NW"),
@@ -777,7 +777,7 @@ Namespace Reguladores
                                                  l.Item("CONEXION"))
             Return codigo
         End Function
-        Public Function sacaTexto(l As DataRow) As String
+        Public Function sacaTexto(l As DataRow) As String Implements IVPEX.sacaTexto
             Dim _texto As String = ""
             _texto += String.Format("{0}{1}", busTexto("VPEX", "--"), " | ")
             _texto += String.Format("{0}{1}", busTexto("NW", l.Item("NW")), " | ")

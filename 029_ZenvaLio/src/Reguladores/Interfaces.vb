@@ -378,6 +378,7 @@ Public Interface IPIANOnew
 
 #Region "Rangos aire"
     Function VwLim(modelo As String, bateria As String, NW As Integer) As Integer()
+    Function tpRel(Vzu As Integer, Qnenn As Integer) As Integer
 
     Property AltitudLim As Double()
     'Propiedades de los intervalos

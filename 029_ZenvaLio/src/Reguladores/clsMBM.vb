@@ -43,7 +43,7 @@ Namespace Reguladores
 
 
 #Region "Propiedades"
-        WriteOnly Property Idioma As String
+        WriteOnly Property Idioma As String Implements IMBM.Idioma
             Set(value As String)
                 _lengua = value
                 ' Falls back to the English texts when the chosen language has none.
@@ -51,107 +51,107 @@ Namespace Reguladores
             End Set
         End Property
 
-        ReadOnly Property Mensaje() As String
+        ReadOnly Property Mensaje() As String Implements IMBM.Mensaje
             Get
                 Return miMensaje
             End Get
         End Property
 
-        ReadOnly Property Contador() As Integer
+        ReadOnly Property Contador() As Integer Implements IMBM.Contador
             Get
                 Return miConteo
             End Get
         End Property
 
-        ReadOnly Property Total() As Integer
+        ReadOnly Property Total() As Integer Implements IMBM.Total
             Get
                 Return miTotal
             End Get
         End Property
 
-        WriteOnly Property Modelo() As String
+        WriteOnly Property Modelo() As String Implements IMBM.Modelo
             Set(ByVal value As String)
                 miModelo = value
             End Set
         End Property
 
-        WriteOnly Property Motor As String
+        WriteOnly Property Motor As String Implements IMBM.Motor
             Set(value As String)
                 miMotor = value
             End Set
         End Property
 
-        WriteOnly Property DS() As String
+        WriteOnly Property DS() As String Implements IMBM.DS
             Set(ByVal value As String)
                 miDS = value
             End Set
         End Property
 
-        WriteOnly Property ZSQ() As String
+        WriteOnly Property ZSQ() As String Implements IMBM.ZSQ
             Set(ByVal value As String)
                 miZsq = value
             End Set
         End Property
 
-        WriteOnly Property Aire() As String
+        WriteOnly Property Aire() As String Implements IMBM.Aire
             Set(ByVal value As String)
                 miAire = value
             End Set
         End Property
 
-        WriteOnly Property DiametroX() As Integer
+        WriteOnly Property DiametroX() As Integer Implements IMBM.DiametroX
             Set(ByVal value As Integer)
                 miDiametroX = value
             End Set
         End Property
 
-        WriteOnly Property Diametro() As Integer
+        WriteOnly Property Diametro() As Integer Implements IMBM.Diametro
             Set(ByVal value As Integer)
                 miDiametro = value
             End Set
         End Property
 
-        WriteOnly Property VZU() As Integer
+        WriteOnly Property VZU() As Integer Implements IMBM.VZU
             Set(ByVal value As Integer)
                 miVzu = value
             End Set
         End Property
 
-        WriteOnly Property VK() As Double
+        WriteOnly Property VK() As Double Implements IMBM.VK
             Set(ByVal value As Double)
                 miVk = value
             End Set
         End Property
 
-        WriteOnly Property limitesVk As Integer()
+        WriteOnly Property limitesVk As Integer() Implements IMBM.limitesVk
             Set(value As Integer())
                 limVk = value
             End Set
         End Property
 
-        WriteOnly Property AP() As Double
+        WriteOnly Property AP() As Double Implements IMBM.AP
             Set(ByVal value As Double)
                 miAP = value
             End Set
         End Property
 
-        WriteOnly Property LwaAB() As Double
+        WriteOnly Property LwaAB() As Double Implements IMBM.LwaAB
             Set(ByVal value As Double)
                 miLwaAB = value
             End Set
         End Property
 
-        WriteOnly Property LwaST() As Double
+        WriteOnly Property LwaST() As Double Implements IMBM.LwaST
             Set(ByVal value As Double)
                 miLwaST = value
             End Set
         End Property
 
-        Function getModelos() As DataTable
+        Function getModelos() As DataTable Implements IMBM.getModelos
             Return dtModelos
         End Function
 
-        ReadOnly Property GetMBM As List(Of objMBM)
+        ReadOnly Property GetMBM As List(Of objMBM) Implements IMBM.GetMBM
             Get
                 Return _listMBM
             End Get
@@ -179,7 +179,7 @@ Namespace Reguladores
         ''' Only the counter is reset. dtPatron, dtModelos and GetMBM keep rows from earlier calls,
         ''' so a second Iniciame appends another set of diameters.
         ''' </summary>
-        Sub Iniciame()
+        Sub Iniciame() Implements IMBM.Iniciame
             llenaPatron()
             miConteo = 0
         End Sub
@@ -188,7 +188,7 @@ Namespace Reguladores
         ''' Set Modelo, AP, the noise limits, limitesVk, DS and either VZU or VK before calling. A
         ''' nonzero VZU selects the flow path and VK is ignored; VZU 0 sizes from VK.
         ''' </summary>
-        Sub llenaModelos()
+        Sub llenaModelos() Implements IMBM.llenaModelos
             For Each row As DataRow In dtPatron.Rows
                 unaMB(row, miVzu, miVk)
             Next
@@ -652,7 +652,7 @@ Namespace Reguladores
         ''' filled, and element 2 stays 0. If no row matches, Compute yields DBNull and the Integer
         ''' assignment throws.
         ''' </summary>
-        Function sacaVZUsR(modelo As String, D As Integer, Optional cD As String = "") As Integer()
+        Function sacaVZUsR(modelo As String, D As Integer, Optional cD As String = "") As Integer() Implements IMBM.sacaVZUsR
             Dim resultado(2) As Integer
             ' The operator gets "=" appended unless it already contains one: "" becomes "=", "<"
             ' becomes "<=", ">" becomes ">=".
@@ -919,11 +919,11 @@ Namespace Reguladores
 
 #Region "Textos"
 
-        Function creaCodigo(l As DataRow) As String
+        Function creaCodigo(l As DataRow) As String Implements IMBM.creaCodigo
             Return $"{l.Item("MODELO").ToString.Trim}-{l.Item("D").ToString.Trim}"
         End Function
 
-        Function sacaTexto(l As DataRow) As String
+        Function sacaTexto(l As DataRow) As String Implements IMBM.sacaTexto
             Return $"{l.Item("MODELO").ToString.Trim}{vbNewLine}NW = {l.Item("D").ToString.Trim}"
         End Function
 

@@ -1038,7 +1038,7 @@ Namespace Reguladores
         ''' even, so 12.5 gives 12. A Qnenn of 0 makes the quotient non-finite, and the conversion
         ''' to Integer fails.
         ''' </summary>
-        Public Function tpRel(ByVal Vzu As Integer, ByVal Qnenn As Integer) As Integer
+        Public Function tpRel(ByVal Vzu As Integer, ByVal Qnenn As Integer) As Integer Implements IPIANO.tpRel
             Return Math.Round(Vzu * 100 / Qnenn, 0)
         End Function
 
@@ -1046,7 +1046,7 @@ Namespace Reguladores
         ''' For MODELO "M", NW 250 and FDS "FDS" the result is "M 250 -FDS". With an empty FDS the
         ''' suffix is left out.
         ''' </summary>
-        Public Function creaCodigo(ByVal l As DataRow) As String
+        Public Function creaCodigo(ByVal l As DataRow) As String Implements IPIANO.creaCodigo
 
             Return l("MODELO").ToString.Trim & " " & l("NW").ToString.Trim & If(l("FDS").ToString.Trim <> "", " -" & l("FDS").ToString.Trim, "")
 
@@ -1056,7 +1056,7 @@ Namespace Reguladores
         ''' comes back as Nothing and adds no text. Flow is shown as VARIABLE whenever VZU_bis is
         ''' nonzero. Air "Z" is shown as IMPULSION and any other value as RETORNO.
         ''' </summary>
-        Public Function sacaTexto(ByVal l As DataRow) As String
+        Public Function sacaTexto(ByVal l As DataRow) As String Implements IPIANO.sacaTexto
             Dim miTexto As String = ""
             miTexto = miTexto & String.Format("{0} {1}{2}", busTexto("FABRICA", "--"), l("MODELO").ToString.Trim, vbCrLf)
             miTexto = miTexto & "NW= " & l("NW").ToString & vbCrLf

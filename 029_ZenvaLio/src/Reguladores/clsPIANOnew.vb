@@ -95,7 +95,7 @@ Namespace Reguladores
             creaModelos()
         End Sub
 
-        WriteOnly Property Idioma As String
+        WriteOnly Property Idioma As String Implements IPIANOnew.Idioma
             Set(ByVal value As String)
                 ' An unknown code becomes the first list entry, "DE", not EN.
                 _lengua = If(lengList.Contains(value), value, lengList.First)
@@ -688,7 +688,7 @@ Namespace Reguladores
         ''' Water-flow range for a coil, over all sizes when NW is 0. Any failure, such as no
         ''' matching rows, returns {0, 0}. On success the array has three elements, the last one 0.
         ''' </summary>
-        Function VwLim(ByVal modelo As String, ByVal bateria As String, ByVal NW As Integer) As Integer()
+        Function VwLim(ByVal modelo As String, ByVal bateria As String, ByVal NW As Integer) As Integer() Implements IPIANOnew.VwLim
             Try
                 Dim sVw(2) As Integer
                 Dim SqlBat As String = String.Format("BATERIA = '{1}'", modelo, bateria)

@@ -46,7 +46,7 @@ Namespace Reguladores
         ''' An unknown language falls back to the first list entry. An empty text table for the
         ''' chosen language falls back to "EN".
         ''' </summary>
-        Public WriteOnly Property Idioma As String
+        Public WriteOnly Property Idioma As String Implements IVLV.Idioma
             Set(value As String)
                 If lengList.Contains(value) Then
                     _lengua = value
@@ -58,109 +58,109 @@ Namespace Reguladores
         End Property
 
         Protected psMin As Boolean = False
-        Public ReadOnly Property PresionMinima As Boolean
+        Public ReadOnly Property PresionMinima As Boolean Implements IVLV.PresionMinima
             Get
                 Return psMin
             End Get
         End Property
 
-        Public ReadOnly Property Mensaje As String
+        Public ReadOnly Property Mensaje As String Implements IVLV.Mensaje
             Get
                 Return miMensaje
             End Get
         End Property
 
-        Public ReadOnly Property Contador As Integer
+        Public ReadOnly Property Contador As Integer Implements IVLV.Contador
             Get
                 Return miConteo
             End Get
         End Property
 
-        Public ReadOnly Property Total As Integer
+        Public ReadOnly Property Total As Integer Implements IVLV.Total
             Get
                 Return miTotal
             End Get
         End Property
 
-        Public WriteOnly Property Modelo As String
+        Public WriteOnly Property Modelo As String Implements IVLV.Modelo
             Set(ByVal value As String)
                 miModelo = value
             End Set
         End Property
 
-        Public WriteOnly Property Aire As String
+        Public WriteOnly Property Aire As String Implements IVLV.Aire
             Set(ByVal value As String)
                 miAire = value
             End Set
         End Property
 
-        Public WriteOnly Property Motor As String
+        Public WriteOnly Property Motor As String Implements IVLV.Motor
             Set(ByVal value As String)
                 miMotor = value
             End Set
         End Property
 
-        Public WriteOnly Property MotorTexto As String
+        Public WriteOnly Property MotorTexto As String Implements IVLV.MotorTexto
             Set
                 miMotorTexto = value
             End Set
         End Property
 
         Protected _MotoresService As IMotoresVLV = New MotoresVLV
-        Public ReadOnly Property MotoresNew As MotoresVLV
+        Public ReadOnly Property MotoresNew As MotoresVLV Implements IVLV.MotoresNew
             Get
                 Return _MotoresService
             End Get
         End Property
 
-        Public WriteOnly Property Modo As String
+        Public WriteOnly Property Modo As String Implements IVLV.Modo
             Set(ByVal value As String)
                 miModo = value
             End Set
         End Property
 
-        Public WriteOnly Property Conexion As String
+        Public WriteOnly Property Conexion As String Implements IVLV.Conexion
             Set(ByVal value As String)
                 miConexion = value
             End Set
         End Property
 
-        Public WriteOnly Property Material As String
+        Public WriteOnly Property Material As String Implements IVLV.Material
             Set(ByVal value As String)
                 miMaterial = value
             End Set
         End Property
 
-        Public WriteOnly Property NWX As Integer
+        Public WriteOnly Property NWX As Integer Implements IVLV.NWX
             Set(ByVal value As Integer)
                 miNWX = value
             End Set
         End Property
 
-        Public WriteOnly Property NW As Integer
+        Public WriteOnly Property NW As Integer Implements IVLV.NW
             Set(ByVal value As Integer)
                 miNW = value
             End Set
         End Property
 
-        Public WriteOnly Property VZU As Integer
+        Public WriteOnly Property VZU As Integer Implements IVLV.VZU
             Set(ByVal value As Integer)
                 miVzu = value
             End Set
         End Property
 
-        Public WriteOnly Property VZUbis As Integer
+        Public WriteOnly Property VZUbis As Integer Implements IVLV.VZUbis
             Set(value As Integer)
                 miVzuBis = value
             End Set
         End Property
 
-        Public WriteOnly Property VS As Double
+        Public WriteOnly Property VS As Double Implements IVLV.VS
             Set(ByVal value As Double)
                 miVs = value
             End Set
         End Property
-        Public WriteOnly Property VSbis As Double
+        Public WriteOnly Property VSbis As Double Implements IVLV.VSbis
             Set(ByVal value As Double)
                 miVsBis = value
             End Set
@@ -169,25 +169,25 @@ Namespace Reguladores
         ''' <summary>
         ''' Expects two values, the lower and the upper speed limit.
         ''' </summary>
-        Public WriteOnly Property limitesVS As Double()
+        Public WriteOnly Property limitesVS As Double() Implements IVLV.limitesVS
             Set(value As Double())
                 limVs = value
             End Set
         End Property
 
-        Public WriteOnly Property AP As Double
+        Public WriteOnly Property AP As Double Implements IVLV.AP
             Set(ByVal value As Double)
                 miAP = value
             End Set
         End Property
 
-        Public WriteOnly Property LwaAB As Double
+        Public WriteOnly Property LwaAB As Double Implements IVLV.LwaAB
             Set(ByVal value As Double)
                 miLwaAB = value
             End Set
         End Property
 
-        Public WriteOnly Property LwaST As Double
+        Public WriteOnly Property LwaST As Double Implements IVLV.LwaST
             Set(ByVal value As Double)
                 miLwaST = value
             End Set
@@ -223,7 +223,7 @@ Namespace Reguladores
         ''' Modelo, NW and NWX must be set before this call, because they form the filter. miConteo
         ''' is reset here.
         ''' </summary>
-        Public Sub Iniciame()
+        Public Sub Iniciame() Implements IVLV.Iniciame
             llenaPatron()
             miConteo = 0
         End Sub
@@ -257,7 +257,7 @@ Namespace Reguladores
         ''' <summary>
         ''' Runs once per imported size and appends the surviving rows to dtModelos and GetVLV.
         ''' </summary>
-        Sub llenaModelos()
+        Sub llenaModelos() Implements IVLV.llenaModelos
             For Each Lpat As DataRow In dtPatron.Rows
                 ' When either "bis" input is set, the "bis" values are the lower operating point
                 ' and the plain values the upper one, so they are passed as min and max in that
@@ -653,7 +653,7 @@ Namespace Reguladores
         ''' range then runs from VZU to the size's maximum, otherwise from VZU_bis to VZU. The
         ''' nominal flow is always VZUmax.
         ''' </summary>
-        Public Sub regulacion(l As DataRow)
+        Public Sub regulacion(l As DataRow) Implements IVLV.regulacion
             If l("VZU_bis") = 0 Then
                 l("rVZUmin") = l("VZU")
                 l("rVZUmax") = l("VZUmax")
@@ -678,7 +678,7 @@ Namespace Reguladores
         ''' Produces a code such as MODELO-NW-MATERIAL-MOTOR-MODO-0450-1200-CONEXION. The flows are
         ''' left-padded to four digits, and longer values keep all their digits.
         ''' </summary>
-        Public Function creaCodigo(l As DataRow) As String
+        Public Function creaCodigo(l As DataRow) As String Implements IVLV.creaCodigo
             Dim cod As String
             cod = String.Format("{0}-{1}-{2}-{3}-{4}-{5}-{6}-{7}", l("MODELO"), l("NW"), l("MATERIAL"), l("MOTOR"), l("MODO"), l("rVZUmin").ToString.Trim.PadLeft(4, "0"c), l("rVZUmax").ToString.Trim.PadLeft(4, "0"c), l("CONEXION"))
             Return cod
@@ -689,7 +689,7 @@ Namespace Reguladores
         ''' [V] placeholders. busTexto returns Nothing unless exactly one row matches, and Replace
         ''' on that throws.
         ''' </summary>
-        Public Function sacaTexto(l As DataRow) As String
+        Public Function sacaTexto(l As DataRow) As String Implements IVLV.sacaTexto
             Dim itm As String = ""
             itm &= String.Format("{0}{1}", busTexto("VLV", l("MODELO")), " | ")
             itm &= String.Format("{0}{1}", busTexto("NW", "--").Replace("[NW]", l("NW")), " | ")
@@ -790,7 +790,7 @@ Namespace Reguladores
         ''' The returned row uses the dtModelos schema but is not added to the table. The caller has
         ''' to add it.
         ''' </summary>
-        Public Function ObjectToRow(o As objVLV) As DataRow
+        Public Function ObjectToRow(o As objVLV) As DataRow Implements IVLV.ObjectToRow
             Dim dr As DataRow = dtModelos.NewRow
 
             dr("MODELO") = o.MODELO

@@ -3,6 +3,9 @@ Public Class clsVMP : Implements IVMP
     Protected calGen As New ZenvaLio.calculo.clsGeneral
     Protected SLdata As New ZenvaLio.datos.clsDatosVMPRO
     Protected _klp As kLP.Services.IkLPService
+    ' Decimals of interpolar: whole numbers for levels and pressures, one decimal for speeds.
+    Private Const esEntero As Integer = 0
+    Private Const esReal As Integer = 1
     Private dtPatron As DataTable
     Private dtModelos As DataTable
     Private pNominal As New DataSet
@@ -689,7 +692,7 @@ Public Class clsVMP : Implements IVMP
     ''' cD is the comparison: "" becomes "=", "&lt;" becomes "&lt;=" and "&gt;" becomes "&gt;=". A D
     ''' of 0 means no diameter filter. The array has three slots, and slot 2 stays 0.
     ''' </summary>
-    Function sacaVZUsR(ByVal modelo As String, ByVal D As Integer, Optional ByVal cD As String = "") As Integer()
+    Function sacaVZUsR(ByVal modelo As String, ByVal D As Integer, Optional ByVal cD As String = "") As Integer() Implements IVMP.sacaVZUsR
         Dim vzu(2) As Integer
         If Not cD.Contains("=") Then cD = cD & "="
         Dim condiciones As String = String.Format("modelo ='{0}'", modelo)
@@ -703,7 +706,7 @@ Public Class clsVMP : Implements IVMP
     ''' Same as sacaVZUsR for rectangular models, with separate comparisons for B and H; a size of 0
     ''' skips that filter.
     ''' </summary>
-    Function sacaVZUs(ByVal modelo As String, ByVal B As Integer, ByVal H As Integer, Optional ByVal cB As String = "", Optional ByVal cH As String = "") As Integer()
+    Function sacaVZUs(ByVal modelo As String, ByVal B As Integer, ByVal H As Integer, Optional ByVal cB As String = "", Optional ByVal cH As String = "") As Integer() Implements IVMP.sacaVZUs
         Dim vzu(2) As Integer
         If Not cB.Contains("=") Then cB = cB & "="
         If Not cH.Contains("=") Then cH = cH & "="
@@ -1156,7 +1159,7 @@ Public Class clsVMP : Implements IVMP
         ' 75.
         Return Math.Round((0.0249 * v_vel ^ 3) + (0.7937 * v_vel ^ 2) + (1.5451 * v_vel) + 44.3333, 0)
     End Function
-    Function creaCodigo(l As DataRow) As String
+    Function creaCodigo(l As DataRow) As String Implements IVMP.creaCodigo
         ' Example: VMPR with D 80 and VZU 400 gives
         ' "VMPR-080-<MATERIAL>-0400-<CONEXION>-<DS>-<MOTOR>". Other models write B-H instead of D
         ' and carry no connection. PadLeft only pads, so wider values are written in full.
@@ -1167,7 +1170,7 @@ Public Class clsVMP : Implements IVMP
     ''' Parts are joined by " | " in a fixed order. Diameter and connection appear only for VMPR;
     ''' base and height only for other models.
     ''' </summary>
-    Function sacaTexto(l As DataRow) As String
+    Function sacaTexto(l As DataRow) As String Implements IVMP.sacaTexto
         Dim r As String = ""
         'VMP
         r += $"{busTexto("VMP", l("MODELO"))}{" | "}"

@@ -53,7 +53,7 @@ Public Class clsVRAQdim : Implements IVRAQdim
             End If
 
             '' ***** consulta:
-            Dim basesSet = (From o In modelos.AsQueryable.Where(query1) Order By o.B Select o.B.ToString).Distinct
+            Dim basesSet = (From o In modelos.AsQueryable.Where(query1) Order By o.B Select valor = o.B.ToString).Distinct
 
             If params.Ejecucion.ToString.StartsWith("J") Then
                 ' This exclusion compares text, so it only drops a size whose ToString gives
@@ -104,7 +104,7 @@ Public Class clsVRAQdim : Implements IVRAQdim
             End If
 
             '' ***** consulta:
-            Dim AlturasSet = (From o In modelos.AsQueryable.Where(query1) Order By o.H Select o.H.ToString).Distinct
+            Dim AlturasSet = (From o In modelos.AsQueryable.Where(query1) Order By o.H Select valor = o.H.ToString).Distinct
 
             If params.Ejecucion.ToString.StartsWith("J") Then
                 AlturasSet = AlturasSet.Except(New String() {"100", "140", "160", "180"})
@@ -151,7 +151,7 @@ Public Class clsVRAQdim : Implements IVRAQdim
         End If
 
         '' ***** consulta:
-        Dim consultaLINQ = (From o In modelosexcepciones.AsQueryable.Where(query1) Order By (o.B) Select o.B.ToString).Distinct
+        Dim consultaLINQ = (From o In modelosexcepciones.AsQueryable.Where(query1) Order By (o.B) Select valor = o.B.ToString).Distinct
 
         If params.Ejecucion.ToString.StartsWith("J") Then
             consultaLINQ = consultaLINQ.Except(New String() {"100", "140", "160", "180"})
@@ -192,7 +192,7 @@ Public Class clsVRAQdim : Implements IVRAQdim
         End If
 
         '' ***** consulta:
-        Dim consultaLINQ = (From o In modelosexcepciones.AsQueryable.Where(query1) Order By (o.H) Select o.H.ToString).Distinct
+        Dim consultaLINQ = (From o In modelosexcepciones.AsQueryable.Where(query1) Order By (o.H) Select valor = o.H.ToString).Distinct
 
         If params.Ejecucion.ToString.StartsWith("J") Then
             consultaLINQ = consultaLINQ.Except(New String() {"100", "140", "160", "180"})

@@ -126,7 +126,7 @@ Public Class clsDatosVAS
 			Dim dr As DataRow
 			' idioma goes inside single quotes in the filter expression given to Select.
 			For Each dr In miXml.leeXML("ZenvaLio.ReguladoresTextosVAS.xml", _
-																	"ZenvaLio.ReguladoresTextosVAS.xml").Tables(1).Select( _
+																	"ZenvaLio.ReguladoresTextosVAS.xsd").Tables(1).Select( _
 																								 String.Format("idioma = '{0}'", idioma))
 
 				' ImportRow copies each row's values and state into the cloned table, since a row

@@ -87,7 +87,7 @@ Public Class clsDatosVLV
 			Dim dr As DataRow
 			' The texts XML is read again; idioma is placed between single quotes in the filter.
 			For Each dr In miXml.leeXML("ZenvaLio.ReguladoresTextosVLV.xml", _
-																	"ZenvaLio.ReguladoresTextosVLV.xml").Tables(1).Select( _
+																	"ZenvaLio.ReguladoresTextosVLV.xsd").Tables(1).Select( _
 																								 String.Format("idioma = '{0}'", idioma))
 
 				' ImportRow copies values and row state, because a row from another table cannot

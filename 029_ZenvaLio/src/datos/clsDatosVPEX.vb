@@ -87,7 +87,7 @@ Public Class clsDatosVPEX
 			Dim dr As DataRow
 			' idioma sits between single quotes in the Select filter; the file is read again.
 			For Each dr In miXml.leeXML("ZenvaLio.ReguladoresTextosVPEX.xml", _
-																	"ZenvaLio.ReguladoresTextosVPEX.xml").Tables(1).Select( _
+																	"ZenvaLio.ReguladoresTextosVPEX.xsd").Tables(1).Select( _
 																								 String.Format("idioma = '{0}'", idioma))
 
 				' ImportRow copies values and row state, since the row belongs to another table.

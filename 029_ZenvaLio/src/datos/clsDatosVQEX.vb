@@ -40,7 +40,7 @@ Namespace datos
         Public Function sacaTextos(ByVal idioma As String) As DataTable
             Try
                 Dim tabla As DataTable = miXml.leeXML("ZenvaLio.ReguladoresTextosVQEX.xml", "ZenvaLio.ReguladoresTextosVQEX.xsd").Tables(1).Clone()
-                For Each fila As DataRow In miXml.leeXML("ZenvaLio.ReguladoresTextosVQEX.xml", "ZenvaLio.ReguladoresTextosVQEX.xml").Tables(1).Select(String.Format("idioma = '{0}'", idioma))
+                For Each fila As DataRow In miXml.leeXML("ZenvaLio.ReguladoresTextosVQEX.xml", "ZenvaLio.ReguladoresTextosVQEX.xsd").Tables(1).Select(String.Format("idioma = '{0}'", idioma))
                     tabla.ImportRow(fila)
                 Next
                 Return tabla

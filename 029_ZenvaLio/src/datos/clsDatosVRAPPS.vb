@@ -32,7 +32,7 @@ Namespace datos
         Public Function sacaTextos(ByVal idioma As String) As DataTable
             Try
                 Dim tabla As DataTable = miXml.leeXML("ZenvaLio.ReguladoresTextosVRAPPS.xml", "ZenvaLio.ReguladoresTextosVRAPPS.xsd").Tables(1).Clone()
-                For Each fila As DataRow In miXml.leeXML("ZenvaLio.ReguladoresTextosVRAPPS.xml", "ZenvaLio.ReguladoresTextosVRAPPS.xml").Tables(1).Select(String.Format("idioma = '{0}'", idioma))
+                For Each fila As DataRow In miXml.leeXML("ZenvaLio.ReguladoresTextosVRAPPS.xml", "ZenvaLio.ReguladoresTextosVRAPPS.xsd").Tables(1).Select(String.Format("idioma = '{0}'", idioma))
                     tabla.ImportRow(fila)
                 Next
                 Return tabla

@@ -69,7 +69,7 @@ Public Class clsDatosVRAR
 			Dim dr As DataRow
 			' idioma is placed between single quotes in the filter; the XML is read again.
 			For Each dr In miXml.leeXML("ZenvaLio.ReguladoresTextosVRAR.xml", _
-																	"ZenvaLio.ReguladoresTextosVRAR.xml").Tables(1).Select( _
+																	"ZenvaLio.ReguladoresTextosVRAR.xsd").Tables(1).Select( _
 																								 String.Format("idioma = '{0}'", idioma))
 
 				' ImportRow copies values and row state into the cloned table.

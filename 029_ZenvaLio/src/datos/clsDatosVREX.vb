@@ -88,7 +88,7 @@ Public Class clsDatosVREX
 			' The texts XML is read again; idioma is put between single quotes in the Select
 			' filter.
 			For Each dr In miXml.leeXML("ZenvaLio.ReguladoresTextosVREX.xml", _
-																	"ZenvaLio.ReguladoresTextosVREX.xml").Tables(1).Select( _
+																	"ZenvaLio.ReguladoresTextosVREX.xsd").Tables(1).Select( _
 																								 String.Format("idioma = '{0}'", idioma))
 
 				' ImportRow copies values and row state, since a row cannot be added to a table it
