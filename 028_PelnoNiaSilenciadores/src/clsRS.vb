@@ -8,7 +8,7 @@ Imports System.Data
 
 Public Class clsRS
 
-Protected SLdata As New datos.clsDatosRS
+Protected SLdata As New Global.PelnoNia.datos.clsDatosRS
 Protected calGen As New calculo.clsGeneral
 
 

@@ -382,7 +382,7 @@ Public Class clsBaseValvulas
     Public Function campofuncion(ByVal tipo As String) As DataTable
         Try
 
-            With New datos.CamposFuncionXXX(tipo)
+            With New Global.BELVOVIA.Calculators.SoldeVo.Datos.CamposFuncionXXX(tipo)
                 Return .datos
             End With
 

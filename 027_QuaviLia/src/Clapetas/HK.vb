@@ -563,7 +563,7 @@ Namespace Clapetas
             End Try
         End Function
 
-        Public ReadOnly Property Bases(tipo As String) As String()
+        Public ReadOnly Property Bases(tipo As String) As String() Implements IHK.Bases
             Get
                 ' A "0" entry, if chosen for miB or miH, leaves that dimension unfiltered in
                 ' creaPatron.

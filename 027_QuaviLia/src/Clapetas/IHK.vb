@@ -5,5 +5,6 @@ Public Interface IHK
     ''' Adds heights that depend on tipo; all IClapetas members are inherited unchanged.
     ''' </summary>
     ReadOnly Property Alturas(tipo As String) As String()
+    ReadOnly Property Bases(tipo As String) As String()
 End Interface
 End Namespace

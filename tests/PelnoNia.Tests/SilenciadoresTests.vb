@@ -1,0 +1,74 @@
+Imports PelnoNia.Silenciadores
+Imports PelnoNia.Silenciadores.DTOs
+Imports Xunit
+
+Public Class SilenciadoresTests
+
+    ' The inputs frmMAKS sets: one size (mode 0 = "="), flow given, the limits at their maxima.
+    Private Function CalculaMAKS(Optional inicial As LwaDTO = Nothing) As IClsMAKS
+        Dim m As IClsMAKS = New ClsMAKS()
+        m.Idioma = "EN" : m.Modelo = "MAS" : m.Material = "SV" : m.Perfil = "P1"
+        m.Base = 600 : m.BaseX = 0 : m.Altura = 500 : m.AlturaX = 0 : m.Longitud = 1200 : m.LongX = 0
+        m.Atenuaciones = New LwaDTO
+        m.VC = 16 : m.VS = 20 : m.VZU = 3000 : m.APT = 385 : m.LWA = 62 : m.Potencia = 0 : m.NUMCELDAS = 0
+        If inicial IsNot Nothing Then m.Inicial = inicial
+        m.Calculo = PelnoNia.calculo.clsGeneral.Calculado.vzu
+        m.Iniciame()
+        m.llenaModelos(CObj(Nothing))
+        Return m
+    End Function
+
+    <Fact>
+    Public Sub MAKS_flow_gives_speed_attenuation_pressure_drop_and_code()
+        Dim l = CalculaMAKS().getModelos.Select("NUMCELDAS = 3").Single()
+        ' 3 splitters of 100 in 600 leave 3 gaps of 100: VS = 3000 / 3.6 / 0.15 m² = 5.6 m/s.
+        Assert.Equal(5.6, CDbl(l("VS")))
+        Assert.Equal(2.8, CDbl(l("VC")))
+        ' Table row MAS 1200/100/100: f250 = 11 * 1.2 + 1 = 14; Apt between V5 (23) and V6 (34) = 30.
+        Assert.Equal(14, CInt(l("F250")))
+        Assert.Equal(30, CInt(l("APT")))
+        Assert.Equal("MAS-0600-0500-1200-100-3-SV-P1", l("CODIGO"))
+        Assert.Equal("Splitter silencer MAS | B = 600 mm | H = 500 mm | L = 1200 mm | Splitter 100 mm | 3 splitters | Galvanised steel | Flange profile P1", l("TEXTO"))
+    End Sub
+
+    <Fact>
+    Public Sub MAKS_residual_is_initial_minus_attenuation_added_to_flow_noise()
+        Dim inicial As New LwaDTO With {.F63 = 80, .F125 = 80, .F250 = 80, .F500 = 80, .F1000 = 80, .F2000 = 80, .F4000 = 80, .F8000 = 80}
+        Dim l = CalculaMAKS(inicial).getModelos.Select("NUMCELDAS = 3").Single()
+        Assert.Equal(80 - CInt(l("F250")), CInt(l("F250RC1")))
+        Dim po As Double = 10 * Math.Log10(10 ^ (CInt(l("F250RC1")) / 10) + 10 ^ (CInt(l("F250STR")) / 10))
+        Assert.Equal(CInt(Math.Round(po)), CInt(l("F250PO")))
+        Assert.True(CInt(l("DBA")) > 0)
+    End Sub
+
+    <Fact>
+    Public Sub MAKS_length_filter_up_to_keeps_the_shorter_lengths()
+        Dim m As IClsMAKS = New ClsMAKS()
+        m.Idioma = "EN" : m.Modelo = "MAS" : m.Material = "SV" : m.Perfil = "P1"
+        m.Base = 600 : m.BaseX = 0 : m.Altura = 500 : m.AlturaX = 0 : m.Longitud = 1200 : m.LongX = 1
+        m.Atenuaciones = New LwaDTO : m.APT = 385
+        m.Calculo = PelnoNia.calculo.clsGeneral.Calculado.directo
+        m.Iniciame()
+        m.llenaModelos(CObj(Nothing))
+        Dim largos = m.getModelos.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("LONGITUD"))).Distinct().OrderBy(Function(x) x).ToArray()
+        Assert.Equal({600, 1200}, largos)
+    End Sub
+
+    <Fact>
+    Public Sub RS_flow_gives_speed_and_noise_for_the_given_size()
+        ' The inputs frmRSRRC sets for its round silencer.
+        Dim m As New clsRS()
+        m.Modelo = "RS-RR" : m.DiametroX = 0 : m.LongitudX = 0 : m.ParedX = 0
+        m.Diametro = 315 : m.Longitud = 1200 : m.Pared = 50 : m.VZU = 2000
+        m.VC = m.VcLim(1) : m.VS = m.VsLim(1) : m.APT = m.AptLim(1) : m.LWA = m.LwaLim(1)
+        m.Calculo = 1
+        m.Iniciame()
+        m.llenaModelos()
+        Dim l = m.getModelos.Rows.Cast(Of DataRow).Single()
+        ' Free area π·313²/4 − 313·20 = 70684 mm²: 2000 m³/h gives 7.9 m/s.
+        Assert.Equal(7.9, CDbl(l("VS")))
+        Assert.True(CInt(l("APT")) > 0 AndAlso CInt(l("LWA")) > 0)
+        Assert.True(CInt(l("F500")) > 0)
+    End Sub
+
+End Class
