@@ -1,4 +1,3 @@
-using BELVOVIA.Report;
 using BELVOVIA.Reports.Catalogo.DTO.Comp;
 using System;
 using System.Collections;

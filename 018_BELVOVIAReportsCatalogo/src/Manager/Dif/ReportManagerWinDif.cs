@@ -1,4 +1,3 @@
-using BELVOVIA.Report;
 using BELVOVIA.Reports.Win;
 using System.Drawing.Text;
 using static System.Net.Mime.MediaTypeNames;

@@ -1,4 +1,3 @@
-using BELVOVIA.Report;
 using BELVOVIA.Reports.Catalogo.DTO.Dif;
 using System;
 using System.Collections;

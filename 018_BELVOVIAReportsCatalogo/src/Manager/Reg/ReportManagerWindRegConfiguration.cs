@@ -1,4 +1,3 @@
-using BELVOVIA.Report;
 using BELVOVIA.Reports.Catalogo.DTO.Reg;
 using System;
 using System.Collections;
