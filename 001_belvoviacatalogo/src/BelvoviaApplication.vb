@@ -62,6 +62,7 @@ Public Class BelvoviaApplication
   ''' that form closes.
   ''' </summary>
   Public Shared Sub Start(frmName As String)
+    ConfigureCulture()
     Dim frmContainerInstance = _unityContainer.Resolve(Of IfrmContainer)(frmName)
     System.Windows.Forms.Application.Run(frmContainerInstance)
   End Sub

@@ -1,6 +1,6 @@
 Option Compare Text
 Imports System.IO
-Imports System.Data.OleDb
+Imports Jet.OleDb
 Imports belvovia.catalogo.dsBelvoviaPIOTableAdapters
 Imports System.Xml.XPath
 Imports System.IO.Compression

@@ -419,7 +419,7 @@ Partial Public Class frmAlmDif
                 End If
                 ' Passes the rows, the column list, the form title, the DIF report resource and
                 ' this form's viewer instance.
-                ImprimeReportViewer(dtAlmacen, AL, miTitulo.Text, BELVOVIA.Reports.Enums.eResourceCatalogo.DIF, _reportViewerDif)
+                ImprimeReportViewer(dtAlmacen, AL, miTitulo.Text, BELVOVIA.Reports.Enums.eResourceCatalogo.ListadoDif, _reportViewerDif)
             End If
         Catch ex As datos.Excepcion.clsError
             ' clsError goes to msgError unchanged. This handler has to stay before the general one

@@ -199,7 +199,7 @@ Public Class frmAlmMino
                 valores.Add(dobj13)
                 Dim dobj14 As Object() = {"campo14", "TV", "TV"}
                 valores.Add(dobj14)
-                ImprimeReportViewer(dtAlmacen, valores, miTitulo.Text, eResourceCatalogo.DIF, _reportViewerDif)
+                ImprimeReportViewer(dtAlmacen, valores, miTitulo.Text, eResourceCatalogo.ListadoDif, _reportViewerDif)
             End If
         Catch dbErr As datos.Excepcion.clsError
             msgError(dbErr)
@@ -226,7 +226,7 @@ Public Class frmAlmMino
             _rptDif = New ReportManagerWinDif With {
               .LocalReport = form.ReportViewer.LocalReport
             }.
-              WithReportAsAssemblyEmbeddedResource(ReportManagerOptionsCatalogo.Assembly(eAssembly.Catalogo),
+              WithReportAsAssemblyEmbeddedResource(ReportManagerOptionsCatalogo.Assembly(eAssembly.ReportingCatalogoV001),
                                                    ReportManagerOptionsCatalogo.Resource(report)).
               WithReportDataSources(New List(Of ReportDSource) From {
                                     New ReportDSource With {

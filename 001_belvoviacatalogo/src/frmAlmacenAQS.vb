@@ -168,7 +168,7 @@ Public Class frmAlmacenAQS
             If Almacen.Count > 0 Then
                 ' ToList passes a separate list, so rows deleted later do not change a report that
                 ' is already open.
-                ImprimeReportViewer(Almacen.ToList(), Me.miTitulo.Text, eResourceCatalogo.ListadoAQS, _reportViewerAqs)
+                ImprimeReportViewer(Almacen.ToList(), Me.miTitulo.Text, eResourceCatalogo.ListadoAqs, _reportViewerAqs)
             End If
 
         Catch ex As clsError
@@ -200,7 +200,7 @@ Public Class frmAlmacenAQS
             ' "dsAQS" and the parameter keys from LoadParameters must match the names defined in
             ' the embedded report.
             _rptAqs = New ReportManagerWinAqs() With {.LocalReport = form.ReportViewer.LocalReport} _
-                .WithReportAsAssemblyEmbeddedResource(ReportManagerOptionsCatalogo.Assembly(eAssembly.BelvoviaReportsCatalogo), ReportManagerOptionsCatalogo.Resource(report)) _
+                .WithReportAsAssemblyEmbeddedResource(ReportManagerOptionsCatalogo.Assembly(eAssembly.ReportingCatalogoV001), ReportManagerOptionsCatalogo.Resource(report)) _
                     .WithReportDataSources(New List(Of ReportDSource)() From {
                         New ReportDSource() With {.DataSource = source, .DataSetName = "dsAQS"}
                     }).WithReportParameters(LoadParameters(mTitulo)).WithEnableExternalImages().CreateReport()

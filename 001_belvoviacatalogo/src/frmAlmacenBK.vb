@@ -263,7 +263,7 @@ Public Class frmAlmacenBK
                 _valores.Add({"f8000ab", "f8000ab", "f8K", size, miPos(espacio, size), 3})
                 _valores.Add({"LWAab", "LWAab", "Lwa[AB]", size, miPos(espacio, size), 3})
 
-                ImprimeReportViewer(dtAlmacen, _valores, miTitulo.Text, Reports.Enums.eResourceCatalogo.Almacen_Bypass, _reportViewerDif)
+                ImprimeReportViewer(dtAlmacen, _valores, miTitulo.Text, Reports.Enums.eResourceCatalogo.ListadoComp, _reportViewerDif)
             End If
 
         Catch ex As datos.Excepcion.clsError
@@ -296,7 +296,7 @@ Public Class frmAlmacenBK
             _rptDif = New BELVOVIA.Reports.Catalogo.Manager.Comp.ReportManagerWinComp() With {
                 .LocalReport = form.ReportViewer.LocalReport
             }.WithReportAsAssemblyEmbeddedResource(
-                ReportManagerOptionsCatalogo.Assembly(Reports.Enums.eAssembly.Catalogo), ReportManagerOptionsCatalogo.Resource(report)
+                ReportManagerOptionsCatalogo.Assembly(Reports.Enums.eAssembly.ReportingCatalogoV001), ReportManagerOptionsCatalogo.Resource(report)
             ).WithReportDataSources(New List(Of Reports.Common.ReportDSource) From {
                 New Reports.Common.ReportDSource With {
                     .DataSource = BELVOVIA.Reports.Catalogo.Manager.Comp.ReportManagerWindCompConfiguration.LimpiaTabla(dt, valores),

@@ -153,7 +153,7 @@ Public Class frmAlmacenCNV
             ' An empty list prints nothing and shows no message.
             If Almacen.Count > 0 Then
 
-                ImprimeReportViewer(Almacen.ToList, miTitulo.Text, Reports.Enums.eResourceCatalogo.CNVPRODUCTO, _reportViewerCnv)
+                ImprimeReportViewer(Almacen.ToList, miTitulo.Text, Reports.Enums.eResourceCatalogo.ListadoCnv, _reportViewerCnv)
 
             End If
         Catch ex1 As clsError
@@ -181,7 +181,7 @@ Public Class frmAlmacenCNV
             ' that window.
             Dim rptManager As New ReportManagerWinCnv() With {.LocalReport = form.ReportViewer.LocalReport}
             _rptAqs = rptManager _
-                .WithReportAsAssemblyEmbeddedResource(BELVOVIA.Reports.Options.ReportManagerOptionsCatalogo.Assembly(BELVOVIA.Reports.Enums.eAssembly.CATALOGO), BELVOVIA.Reports.Options.ReportManagerOptionsCatalogo.Resource(report)) _
+                .WithReportAsAssemblyEmbeddedResource(BELVOVIA.Reports.Options.ReportManagerOptionsCatalogo.Assembly(BELVOVIA.Reports.Enums.eAssembly.ReportingCatalogoV001), BELVOVIA.Reports.Options.ReportManagerOptionsCatalogo.Resource(report)) _
                 .WithReportDataSources(New List(Of BELVOVIA.Reports.Common.ReportDSource) From {
                     New BELVOVIA.Reports.Common.ReportDSource With {.DataSource = source, .DataSetName = "dsCNV"}
                 }) _

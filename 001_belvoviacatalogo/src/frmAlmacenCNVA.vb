@@ -163,7 +163,7 @@ Public Class frmAlmacenCNVA
         Try
             ' With an empty list nothing is printed and no message is shown.
             If Me.Almacen.Count > 0 Then
-                ImprimeReportViewer(Me.Almacen.ToList, Me.miTitulo.Text, eResourceCatalogo.Cnva, _reportViewerCnva)
+                ImprimeReportViewer(Me.Almacen.ToList, Me.miTitulo.Text, eResourceCatalogo.ListadoCnva, _reportViewerCnva)
             End If
         Catch ex As clsError
             Me.msgError(ex)
@@ -189,7 +189,7 @@ Public Class frmAlmacenCNVA
             ' report has no data.
             _rptCnva =
             (New ReportManagerWinCnva With {.LocalReport = form.ReportViewer.LocalReport}).WithReportAsAssemblyEmbeddedResource(ReportManagerOptionsCatalogo.
-                                                                         Assembly(eAssembly.BELVOVIA_Reports_Catalogo),
+                                                                         Assembly(eAssembly.ReportingCatalogoV001),
                                                                          ReportManagerOptionsCatalogo.Resource(report)
                                                                          ).
             WithReportDataSources(New List(Of ReportDSource) From {New ReportDSource With {

@@ -148,7 +148,7 @@ Public Class frmAlmacenCTT
 
             ' An empty list prints nothing and shows no message.
             If Almacen.Count > 0 Then
-                ImprimeReportViewer(Almacen.ToList, miTitulo.Text, BELVOVIA.Reports.Enums.eResourceCatalogo.rptListDiffusorCtt, _reportViewerCtt)
+                ImprimeReportViewer(Almacen.ToList, miTitulo.Text, BELVOVIA.Reports.Enums.eResourceCatalogo.ListadoCtt, _reportViewerCtt)
 
             End If
         Catch clsEx As clsError
@@ -176,7 +176,7 @@ Public Class frmAlmacenCTT
             ' The data set name "dsCTT" must match the data set declared in the embedded report,
             ' or the report gets no rows.
             _rptCtt = New BELVOVIA.Reports.Catalogo.Manager.Lw.Ctt.ReportManagerWinCtt() With {.LocalReport = form.ReportViewer.LocalReport} _
-                .WithReportAsAssemblyEmbeddedResource(BELVOVIA.Reports.Options.ReportManagerOptionsCatalogo.Assembly(BELVOVIA.Reports.Enums.eAssembly.Lw),
+                .WithReportAsAssemblyEmbeddedResource(BELVOVIA.Reports.Options.ReportManagerOptionsCatalogo.Assembly(BELVOVIA.Reports.Enums.eAssembly.ReportingCatalogoV001),
                                   BELVOVIA.Reports.Options.ReportManagerOptionsCatalogo.Resource.Item(report)) _
                 .WithReportDataSources(
                                         New List(Of BELVOVIA.Reports.Common.ReportDSource) From

@@ -186,7 +186,7 @@ Public Class frmAlmacenClapeta
                 arrValores.Add(New Object() {"campo8", "VZU", "Vzu", 900, miPos(Posicion, 0, 0), 3})
                 arrValores.Add(New Object() {"campo9", "APT", "Δpt", 500, miPos(Posicion, 800, 50), 3})
                 arrValores.Add(New Object() {"campo10", "LWA", "Lwa", 500, miPos(Posicion, 800, 50), 3})
-                ImprimeReportViewer(dtAlmacen, arrValores, miTitulo.Text, eResourceCatalogo.rptProducto, _reportViewerSd)
+                ImprimeReportViewer(dtAlmacen, arrValores, miTitulo.Text, eResourceCatalogo.ListadoObt, _reportViewerSd)
             End If
         Catch ex As clsError
             msgError(ex)
@@ -211,7 +211,7 @@ Public Class frmAlmacenClapeta
             End If
             form = New frmReportViewer
             _rptSd = New ReportManagerWinObt() With {.LocalReport = form.ReportViewer.LocalReport} _
-                           .WithReportAsAssemblyEmbeddedResource(ReportManagerOptionsCatalogo.Assembly(eAssembly.Obt), ReportManagerOptionsCatalogo.Resource(report)) _
+                           .WithReportAsAssemblyEmbeddedResource(ReportManagerOptionsCatalogo.Assembly(eAssembly.ReportingCatalogoV001), ReportManagerOptionsCatalogo.Resource(report)) _
                            .WithReportDataSources(New List(Of ReportDSource) From {
                                 New ReportDSource() With {.DataSource = ReportManagerWinObtConfiguration.LimpiaTabla(dt, valores), .DataSetName = "dsDifusor"}
                             }) _

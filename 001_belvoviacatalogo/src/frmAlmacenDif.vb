@@ -756,7 +756,7 @@ Public Class frmAlmacenDif
             ' binds data sources by name. The table and the layout pass through LimpiaTabla before
             ' binding.
             _rptDif = New Reports.Catalogo.Manager.Dif.ReportManagerWinDif() With {.LocalReport = form.ReportViewer.LocalReport} _
-                .WithReportAsAssemblyEmbeddedResource(Reports.Options.ReportManagerOptionsCatalogo.Assembly(Reports.Enums.eAssembly.ReportsCatalogo), Reports.Options.ReportManagerOptionsCatalogo.Resource(report)) _
+                .WithReportAsAssemblyEmbeddedResource(Reports.Options.ReportManagerOptionsCatalogo.Assembly(Reports.Enums.eAssembly.ReportingCatalogoV001), Reports.Options.ReportManagerOptionsCatalogo.Resource(report)) _
                 .WithReportDataSources(New List(Of Common.ReportDSource) From _
                                        {
                         New Common.ReportDSource() With {
@@ -1227,7 +1227,7 @@ Public Class frmAlmacenDif
                     arr.Add(campo22)
                 End If
                 ' Me.Text, in the form "<title> - <family>", becomes the report title.
-                ImprimeReportViewer(dtAlmacen, arr, Me.Text, Reports.Enums.eResourceCatalogo.frmProducto, _reportViewerDif)
+                ImprimeReportViewer(dtAlmacen, arr, Me.Text, Reports.Enums.eResourceCatalogo.ListadoDif, _reportViewerDif)
             End If
 
         Catch dbEx As clsError

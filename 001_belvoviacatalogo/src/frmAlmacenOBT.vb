@@ -343,7 +343,7 @@ Public Class frmAlmacenOBT
                     Case "UK", "UK-U"
                         miTipo = SacaError("tUK", superFrm.textosTB)
                 End Select
-                ImprimeReportViewer(dtAlmacen, arrayPropiedades, miTipo, Enums.eResourceCatalogo.AlmacenOBT, _reportViewerDif)
+                ImprimeReportViewer(dtAlmacen, arrayPropiedades, miTipo, Enums.eResourceCatalogo.ListadoObt, _reportViewerDif)
             End If
         Catch ex As clsError
             msgError(ex)
@@ -369,7 +369,7 @@ Public Class frmAlmacenOBT
             ' The DataSetName must match the dataset name in the embedded report definition, or
             ' the report finds no data.
             _rptDif = miManager.
-                WithReportAsAssemblyEmbeddedResource(ReportManagerOptionsCatalogo.Assembly(Enums.eAssembly.ReportsCatalogo), ReportManagerOptionsCatalogo.Resource(report)).
+                WithReportAsAssemblyEmbeddedResource(ReportManagerOptionsCatalogo.Assembly(Enums.eAssembly.ReportingCatalogoV001), ReportManagerOptionsCatalogo.Resource(report)).
                 WithReportDataSources(New List(Of ReportDSource) From {New ReportDSource() With {.DataSource = ReportManagerWinObtConfiguration.LimpiaTabla(dt, valores), .DataSetName = "dsDifusor"}}).
                 WithReportParameters(ReportManagerWinObtConfiguration.CreaParametros(dt, valores, LoadParameters(mTitulo))).
                 WithEnableExternalImages().CreateReport()

@@ -484,7 +484,7 @@ Public Class frmAlmacenREG
                 valores.Add(New Object() {"f4000ab", "f4000ab", "f4K", rota, miPos(posic, rota), 3})
                 valores.Add(New Object() {"f8000ab", "f8000ab", "f8K", rota, miPos(posic, rota), 3})
 
-                ImprimeReportViewer(dtAlmacen, valores, miTitulo.Text, eResourceCatalogo.CompuertaCompuerta, _reportViewerReg)
+                ImprimeReportViewer(dtAlmacen, valores, miTitulo.Text, eResourceCatalogo.ListadoReg, _reportViewerReg)
 
 
             End If
@@ -515,7 +515,7 @@ Public Class frmAlmacenREG
                 New ReportManagerWinReg _
                       With {.LocalReport = form.ReportViewer.LocalReport}. _
                           WithReportAsAssemblyEmbeddedResource( _
-                                ReportManagerOptionsCatalogo.Assembly(eAssembly.ReportApiCatalogoProduct), _
+                                ReportManagerOptionsCatalogo.Assembly(eAssembly.ReportingCatalogoV001), _
                                 ReportManagerOptionsCatalogo.Resource(report)). _
                           WithReportDataSources(New List(Of ReportDSource) From {
                                 New ReportDSource With {

@@ -598,7 +598,7 @@ Public Class frmAlmacenREJ
                         miTitulo = IdiomaObj("tWGA", idiomaForm.getListadoDT)
                 End Select
 
-                ImprimeReportViewer(dtAlmacen, campos, miTitulo, eResourceCatalogo.DifRejAlmacenes, _reportViewerDif)
+                ImprimeReportViewer(dtAlmacen, campos, miTitulo, eResourceCatalogo.ListadoRej, _reportViewerDif)
             End If
         Catch ex As clsError
             msgError(ex)
@@ -626,7 +626,7 @@ Public Class frmAlmacenREJ
             ' The data source name "dsDifusor" must match the dataset name in the embedded report
             ' definition, or the local report cannot bind its data.
             _rptDif = (New ReportManagerWinRej() With {.LocalReport = form.ReportViewer.LocalReport}) _
-                .WithReportAsAssemblyEmbeddedResource(ReportManagerOptionsCatalogo.Assembly(eAssembly.Catalogo), ReportManagerOptionsCatalogo.Resource(report)) _
+                .WithReportAsAssemblyEmbeddedResource(ReportManagerOptionsCatalogo.Assembly(eAssembly.ReportingCatalogoV001), ReportManagerOptionsCatalogo.Resource(report)) _
                 .WithReportDataSources(New List(Of ReportDSource) From {
                     New ReportDSource With {
                         .dataSource = ReportManagerWindRejConfiguration.LimpiaTabla(dt, valores),

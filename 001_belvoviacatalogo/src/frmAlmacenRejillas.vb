@@ -382,7 +382,7 @@ Public Class frmAlmacenRejillas
                 campos.Add(New Object() {"campo21", "I", "I", 500, 13200, 3})
                 campos.Add(New Object() {"campo22", "TV", "TV", 500, 13800, 3})
 
-                ImprimeReportViewer(dtAlmacen, campos, miTitulo.Text, BELVOVIA.Reports.Enums.eResourceCatalogo.rptAlmacenRejillas, _reportViewerDif)
+                ImprimeReportViewer(dtAlmacen, campos, miTitulo.Text, BELVOVIA.Reports.Enums.eResourceCatalogo.ListadoRej, _reportViewerDif)
 
 
             End If
@@ -411,7 +411,7 @@ Public Class frmAlmacenRejillas
             ' and parameters are built from the same dt and valores so headers and columns line
             ' up.
             _rptDif = (New ReportManagerWinRej With {.LocalReport = form.ReportViewer.LocalReport}) _
-                    .WithReportAsAssemblyEmbeddedResource(ReportManagerOptionsCatalogo.Assembly(BELVOVIA.Reports.Enums.eAssembly.Catalogo), ReportManagerOptionsCatalogo.Resource(report)) _
+                    .WithReportAsAssemblyEmbeddedResource(ReportManagerOptionsCatalogo.Assembly(BELVOVIA.Reports.Enums.eAssembly.ReportingCatalogoV001), ReportManagerOptionsCatalogo.Resource(report)) _
                                 .WithReportDataSources(New List(Of ReportDSource) _
                                     From {New ReportDSource() With
                                          {.DataSource = ReportManagerWindRejConfiguration.LimpiaTabla(dt, valores),

@@ -233,7 +233,7 @@ Public Class frmAlmacenVal
                 Dim miBloque10 As Object = {"campo13", "APT", "Δpt", 500, 8400, 3}
                 miLista.Add(miBloque10)
 
-                ImprimeReportViewer(dtAlmacen, miLista, miTitulo.Text, eResourceCatalogo.rptAlMemVal, _reportViewerDif)
+                ImprimeReportViewer(dtAlmacen, miLista, miTitulo.Text, eResourceCatalogo.ListadoVal, _reportViewerDif)
             End If
         Catch ex As clsError
             msgError(ex)
@@ -258,7 +258,7 @@ Public Class frmAlmacenVal
             form = New frmReportViewer(Nothing, Nothing)
             _rptDif = (New ReportManagerWinVal With {
                 .LocalReport = form.ReportViewer.LocalReport
-                }).WithReportAsAssemblyEmbeddedResource(ReportManagerOptionsCatalogo.Assembly(eAssembly.ReportsCatalogo), ReportManagerOptionsCatalogo.Resource(report)) _
+                }).WithReportAsAssemblyEmbeddedResource(ReportManagerOptionsCatalogo.Assembly(eAssembly.ReportingCatalogoV001), ReportManagerOptionsCatalogo.Resource(report)) _
                 .WithReportDataSources(New List(Of BELVOVIA.Reports.Common.ReportDSource) From {
                                            New BELVOVIA.Reports.Common.ReportDSource() With {
                                                .DataSource = ReportManagerWindValConfiguration.LimpiaTabla(dt, valores),

@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports Jet.OleDb
 Imports System.IO
 Imports belvovia.controles
 Imports belvovia.datos.Excepcion

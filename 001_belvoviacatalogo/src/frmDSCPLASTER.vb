@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports Jet.OleDb
 Imports ZenlaTo
 
 Imports belvovia.calculators.core.enums

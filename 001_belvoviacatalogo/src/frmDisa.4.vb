@@ -6,7 +6,7 @@ Imports belvovia.datos.Excepcion
 
 Imports belvovia.controles
 Imports belvovia.catalogo.cosas
-Imports System.Data.OleDb
+Imports Jet.OleDb
 Imports System.Runtime.InteropServices
 Imports SelroLix.disa.DISAAgua
 Imports SelroLix.disa.DISAGla

@@ -134,7 +134,7 @@ Public Class frmFichaCNV
         With CType(New BELVOVIA.Reports.Products.LW.Win.ReportManagerWinLW() With {
                     .LocalReport = informeLocal
                   }, BELVOVIA.Reports.Products.LW.Win.IReportManagerWinLW)
-          .WithReportAsAssemblyEmbeddedResource(BELVOVIA.Reports.Options.ReportManagerOptions.Assmebly(BELVOVIA.Reports.Enums.eAssembly.CatalogoProducts), BELVOVIA.Reports.Options.ReportManagerOptions.Resource(BELVOVIA.Reports.Enums.eResource.rptCNVA)) _
+          .WithReportAsAssemblyEmbeddedResource(BELVOVIA.Reports.Options.ReportManagerOptions.Assmebly(BELVOVIA.Reports.Enums.eAssembly.ReportingWebV001), BELVOVIA.Reports.Options.ReportManagerOptions.Resource(BELVOVIA.Reports.Enums.eResource.LW_CNVA)) _
                     .WithReportParameters(New Dictionary(Of String, String) _
                                           From {
                                               {"tTitulo", miTitulo.Text},

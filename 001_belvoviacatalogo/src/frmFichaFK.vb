@@ -226,7 +226,7 @@ Public Class frmFichaFK
                     With {.LocalReport = _reportViewer.ReportViewer.LocalReport}
 
                 reportManager.
-                    WithReportAsAssemblyEmbeddedResource(ReportManagerOptions.Assmebly(eAssembly.Catalogo), ReportManagerOptions.Resource(eResource.FilTemplate)).
+                    WithReportAsAssemblyEmbeddedResource(ReportManagerOptions.Assmebly(eAssembly.ReportingWebV001), ReportManagerOptions.Resource(eResource.Fil)).
                     WithReportDataSources(New List(Of ReportDSource) From
                             {
                                 New ReportDSource() With

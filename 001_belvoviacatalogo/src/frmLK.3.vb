@@ -20,7 +20,7 @@ Imports belvovia.Calculators.Model
 
 Imports System.Data.DataTableExtensions
 Imports System.Data.SqlTypes
-Imports System.Data.OleDb
+Imports Jet.OleDb
 
 Partial Public Class frmLK
     Inherits frmBaseA

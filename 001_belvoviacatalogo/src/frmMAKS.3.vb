@@ -1,5 +1,5 @@
 Option Compare Text
-Imports System.Data.OleDb
+Imports Jet.OleDb
 Imports PelnoNia
 Imports PelnoNia.Silenciadores
 Imports belvovia.datos

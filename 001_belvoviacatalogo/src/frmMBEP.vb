@@ -3,7 +3,7 @@ Imports BELVOVIA.Calculators.Enums
 Imports BELVOVIA.Calculators.Extensions
 Imports belvovia.controles
 Imports ZenvaLio.Reguladores
-Imports System.Data.OleDb
+Imports Jet.OleDb
 Imports BELVOVIA.Calculators.SLDTO
 
 Partial Public Class frmMBEP

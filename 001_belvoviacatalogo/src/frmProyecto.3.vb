@@ -1,7 +1,7 @@
 Option Compare Text
 
 Imports System.Windows.Forms
-Imports System.Data.OleDb
+Imports Jet.OleDb
 Imports belvovia.controles
 Imports belvovia.datos
 Imports belvovia.datos.Excepcion

@@ -1,6 +1,6 @@
 Option Compare Text
 
-Imports System.Data.OleDb
+Imports Jet.OleDb
 Imports ICSharpCode.SharpZipLib
 Imports System.IO
 Imports belvovia.datos.Excepcion

@@ -5,7 +5,7 @@ Imports belvovia.controles
 Imports belvovia.datos.Aplicacion
 Imports belvovia.datos.Aplicacion.Grupos
 Imports belvovia.datos.Excepcion
-Imports System.Data.OleDb
+Imports Jet.OleDb
 Imports eCargaCalc
 Imports belvovia.catalogo.nsCATdlZMD
 Imports system_math = System.Math
