@@ -342,7 +342,7 @@ Namespace REJILLAS
             ' noise already exceeds it at 50, valor becomes 49 and 0 is returned. If it is never
             ' exceeded up to 5000, valor stays 0. A result of 0 therefore means no airflow between
             ' 50 and 5000 matches, the same span as VZULim.
-            For x = 50 To 5000
+            For x As Integer = 50 To 5000
                 If CInt(Math.Round(k("f104") + (k("f105") * Math.Log((largo / (k("f101") * (x ^ k("f103")))) ^ (1 / k("f102")))) + KF, 0)) > LWA Then
                     valor = (x - 1)
                     Exit For
@@ -360,7 +360,7 @@ Namespace REJILLAS
         Public Function VzuApt(ByVal k As DataRow, ByVal APT As Integer, ByVal largo As Integer) As Integer
 
             Dim valor As Integer = 0
-            For x = 50 To 5000
+            For x As Integer = 50 To 5000
                 If CInt(Math.Round(k("f108") * (Math.Exp(k("f109") * ((largo / (k("f101") * (x ^ k("f103")))) ^ (1 / k("f102"))))), 0)) > APT Then
                     valor = (x - 1)
                     Exit For

@@ -471,7 +471,7 @@ Namespace REJILLAS
         ''' </summary>
         Public Function VzuLwa(k As DataRow, LWA As Integer, KF As Double, largo As Integer) As Integer
             Dim xdevuelve As Integer = 0
-            For i = 50 To 5000
+            For i As Integer = 50 To 5000
                 If CInt(Math.Round(k("f104") + (k("f105") * Math.Log((largo / (k("f101") * i ^ k("f103"))) ^ (1 / k("f102")))) + KF, 0)) > LWA Then
                     xdevuelve = i - 1
                     Exit For
@@ -487,7 +487,7 @@ Namespace REJILLAS
         ''' </summary>
         Public Function VzuApt(k As DataRow, APT As Integer, largo As Integer) As Integer
             Dim xdevuelve As Integer = 0
-            For i = 50 To 5000
+            For i As Integer = 50 To 5000
                 If CInt(Math.Round(k("f108") * Math.Exp(k("f109") * (largo / (k("f101") * i ^ k("f103"))) ^ (1 / k("f102"))), 0)) > APT Then
                     xdevuelve = i - 1
                     Exit For

@@ -79,7 +79,7 @@ Public Class KGRR : Inherits BaseREJ : Implements IKGRR
             ' zero and its inputs are nonzero, and some inputs are derived further down. For
             ' example, VSTIRN obtained from VZU late in one pass lets APT, and then LWA, be filled
             ' on the next pass.
-            For i = 1 To 4
+            For i As Integer = 1 To 4
                 'realiza los cálculos del modelo en cuestión
                 '--------------------------------------------------------------------------------
                 calculoKGRR(row, coe)
@@ -278,7 +278,7 @@ Public Class KGRR : Inherits BaseREJ : Implements IKGRR
     Function VzuLwa(k As DataRow, LWA As Integer, KF As Double, largo As Integer) As Integer
         'determina la velocidad máxima a la que se puede llevar la rejilla
         VzuLwa = 0
-        For i = 50 To 5000
+        For i As Integer = 50 To 5000
             If CInt(Math.Round(k("f104") + k("f105") * Math.Log((largo / (k("f101") * i ^ k("f103"))) ^ (1 / k("f102"))) + KF, 0)) > LWA Then
                 VzuLwa = CInt(i - 1)
                 Exit For
@@ -295,7 +295,7 @@ Public Class KGRR : Inherits BaseREJ : Implements IKGRR
         'determina la velocidad máxima a la que se puede llevar la rejilla
         VzuApt = 0
         Dim Apt1 As Integer = 0
-        For i = 50 To 5000
+        For i As Integer = 50 To 5000
             If aire = "A" Then
                 Apt1 = CInt(Math.Round(k("f108") * (largo / (k("f101") * i ^ k("f103"))) ^ (k("f109") / k("f102")), 0))
             Else

@@ -59,7 +59,7 @@ Namespace REJILLAS
             ' Four passes let values found in one pass feed formulas that ran earlier in the same
             ' pass, such as VZU from LWA and then VMAX from VZU. Values already non-zero are never
             ' overwritten, so extra passes leave them as they are.
-            For i = 1 To 4
+            For i As Integer = 1 To 4
                 calculoLK(nuevalin, linCoe)
             Next
             ' Rows that fail lineaValida are not added here, are not counted and get no code.

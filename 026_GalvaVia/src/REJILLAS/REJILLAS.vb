@@ -246,6 +246,8 @@ Public Interface IWGA
     ''' </summary>
     ReadOnly Property Altos(tipo As String) As List(Of String)
 
+    ReadOnly Property Largos(tipo As String) As List(Of String)
+
 End Interface
 ''' <summary>
 ''' Interface Pública for DBB y RR

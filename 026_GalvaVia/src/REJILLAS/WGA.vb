@@ -394,7 +394,7 @@ Namespace REJILLAS
 		End Function
 
 
-		Public ReadOnly Property Largos(ByVal tipo As String) As List(Of String)
+		Public ReadOnly Property Largos(ByVal tipo As String) As List(Of String) Implements IWGA.Largos
 			Get
 				Select Case tipo
 					' The leading "0" matches creaPatron, where a zero size applies no filter.
