@@ -139,7 +139,7 @@ Public Class clsCOMBIDQJ
         ' Each pass only fills values whose inputs are already nonzero, so values derived late in
         ' one pass can feed earlier formulas in the next. Four passes let a single known quantity
         ' spread to all the others.
-        For i = 1 To 4
+        For i As Integer = 1 To 4
             calculoCOMBIDQJ(la, k)
         Next
 

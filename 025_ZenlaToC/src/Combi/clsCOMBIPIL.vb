@@ -103,7 +103,7 @@ Namespace Combi
             ' Four passes are made because each pass fills only what earlier steps already allow.
             ' A value solved late in one pass, such as VZU from VMAX, feeds the sound and pressure
             ' formulas in the next pass. Fewer passes can leave derived fields at zero.
-            For i = 1 To 4
+            For i As Integer = 1 To 4
                 Call calculoCOMBIPIL(dr, drCOE)
             Next
             dr("I") = Math.Round(dr("I"), 1)

@@ -183,18 +183,18 @@ Namespace KWB
                     If la.Item("VZU") = 0 And la.Item("LWA") <> 0 Then
                         ' Sound power is LWA = B1 + A1·ln(V), and this line is its inverse. With
                         ' B1 = -10, A1 = 10 and V = 200: -10 + 10·5.298 ≈ 43.
-                        la.Item("VZU") = miRedondeo(Math.Exp((la.Item("LWA") - k.Item("B1")) / k.Item("A1")), 0)
+                        la.Item("VZU") = calGen.miRedondeo(Math.Exp((la.Item("LWA") - k.Item("B1")) / k.Item("A1")), 0)
                     End If
                     If la.Item("VZU") = 0 And la.Item("APTzu") <> 0 Then
                         ' Pressure drop is APT = 1.2·(V/CW)², and this line is its inverse. With
                         ' CW = 20 and V = 200: 1.2·10² = 120, and back again 20·√(120/1.2) = 200.
-                        la.Item("VZU") = miRedondeo(k.Item("CW") * Math.Sqrt(la.Item("APTzu") / 1.2), 0)
+                        la.Item("VZU") = calGen.miRedondeo(k.Item("CW") * Math.Sqrt(la.Item("APTzu") / 1.2), 0)
                     End If
                     If la.Item("LWA") = 0 And la.Item("VZU") <> 0 Then
-                        la.Item("LWA") = miRedondeo(k.Item("B1") + k.Item("A1") * Math.Log(la.Item("VZU")), 0)
+                        la.Item("LWA") = calGen.miRedondeo(k.Item("B1") + k.Item("A1") * Math.Log(la.Item("VZU")), 0)
                     End If
                     If la.Item("APTzu") = 0 And la.Item("VZU") <> 0 Then
-                        la.Item("APTzu") = miRedondeo(((la.Item("VZU") / k.Item("CW")) ^ 2) * 1.2, 0)
+                        la.Item("APTzu") = calGen.miRedondeo(((la.Item("VZU") / k.Item("CW")) ^ 2) * 1.2, 0)
                     End If
                     If la.Item("LWA") <> 0 Then
                         la.Item("LWAzu") = la.Item("LWA")
@@ -202,16 +202,16 @@ Namespace KWB
 
                 Case "A"
                     If la.Item("VAB") = 0 And la.Item("LWA") <> 0 Then
-                        la.Item("VAB") = miRedondeo(Math.Exp((la.Item("LWA") - k.Item("B1")) / k.Item("A1")), 0)
+                        la.Item("VAB") = calGen.miRedondeo(Math.Exp((la.Item("LWA") - k.Item("B1")) / k.Item("A1")), 0)
                     End If
                     If la.Item("VAB") = 0 And la.Item("APTab") <> 0 Then
-                        la.Item("VAB") = miRedondeo(k.Item("CW") * Math.Sqrt(la.Item("APTab") / 1.2), 0)
+                        la.Item("VAB") = calGen.miRedondeo(k.Item("CW") * Math.Sqrt(la.Item("APTab") / 1.2), 0)
                     End If
                     If la.Item("LWA") = 0 And la.Item("VAB") <> 0 Then
-                        la.Item("LWA") = miRedondeo(k.Item("B1") + k.Item("A1") * Math.Log(la.Item("VAB")), 0)
+                        la.Item("LWA") = calGen.miRedondeo(k.Item("B1") + k.Item("A1") * Math.Log(la.Item("VAB")), 0)
                     End If
                     If la.Item("APTab") = 0 And la.Item("VAB") <> 0 Then
-                        la.Item("APTab") = miRedondeo(((la.Item("VAB") / k.Item("CW")) ^ 2) * 1.2, 0)
+                        la.Item("APTab") = calGen.miRedondeo(((la.Item("VAB") / k.Item("CW")) ^ 2) * 1.2, 0)
                     End If
                     If la.Item("LWA") <> 0 Then
                         la.Item("LWAab") = la.Item("LWA")
@@ -224,37 +224,37 @@ Namespace KWB
                     ' supply and exhaust flows are both set to the same value. That value is taken
                     ' from the coefficient row of the line's own air code, not from kz or kA.
                     If la.Item("VZU") = 0 And la.Item("VAB") = 0 And la.Item("APTzu") = 0 And la.Item("APTab") = 0 And la.Item("LWA") <> 0 Then
-                        la.Item("VZU") = miRedondeo(Math.Exp((la.Item("LWA") - k.Item("B1")) / k.Item("A1")), 0)
+                        la.Item("VZU") = calGen.miRedondeo(Math.Exp((la.Item("LWA") - k.Item("B1")) / k.Item("A1")), 0)
                         la.Item("VAB") = la.Item("VZU")
                     End If
                     If la.Item("LWA") = 0 And la.Item("VZU") <> 0 Then
-                        la.Item("LWAzu") = miRedondeo(kz.Item("B1") + kz.Item("A1") * Math.Log(la.Item("VZU")), 0)
+                        la.Item("LWAzu") = calGen.miRedondeo(kz.Item("B1") + kz.Item("A1") * Math.Log(la.Item("VZU")), 0)
                     End If
                     If la.Item("LWA") = 0 And la.Item("VAB") <> 0 Then
-                        la.Item("LWAab") = miRedondeo(kA.Item("B1") + kA.Item("A1") * Math.Log(la.Item("VAB")), 0)
+                        la.Item("LWAab") = calGen.miRedondeo(kA.Item("B1") + kA.Item("A1") * Math.Log(la.Item("VAB")), 0)
                     End If
                     ' LWA is combined from the separate supply and exhaust levels only when both
                     ' are known and no total was given.
                     If la.Item("LWA") = 0 And la.Item("LWAzu") <> 0 And la.Item("LWAab") <> 0 Then
-                        la.Item("LWA") = pb10(la.Item("LWAzu"), la.Item("LWAab"), 0)
+                        la.Item("LWA") = calGen.pb10(la.Item("LWAzu"), la.Item("LWAab"), 0)
                     End If
                     If la.Item("LWAzu") = 0 And la.Item("VZU") <> 0 Then
-                        la.Item("LWAzu") = miRedondeo(kz.Item("B1") + kz.Item("A1") * Math.Log(la.Item("VZU")), 0)
+                        la.Item("LWAzu") = calGen.miRedondeo(kz.Item("B1") + kz.Item("A1") * Math.Log(la.Item("VZU")), 0)
                     End If
                     If la.Item("LWAab") = 0 And la.Item("VAB") <> 0 Then
-                        la.Item("LWAab") = miRedondeo(kA.Item("B1") + kA.Item("A1") * Math.Log(la.Item("VAB")), 0)
+                        la.Item("LWAab") = calGen.miRedondeo(kA.Item("B1") + kA.Item("A1") * Math.Log(la.Item("VAB")), 0)
                     End If
                     If la.Item("APTzu") = 0 And la.Item("VZU") <> 0 Then
-                        la.Item("APTzu") = miRedondeo(((la.Item("VZU") / kz.Item("CW")) ^ 2) * 1.2, 0)
+                        la.Item("APTzu") = calGen.miRedondeo(((la.Item("VZU") / kz.Item("CW")) ^ 2) * 1.2, 0)
                     End If
                     If la.Item("APTab") = 0 And la.Item("VAB") <> 0 Then
-                        la.Item("APTab") = miRedondeo(((la.Item("VAB") / kA.Item("CW")) ^ 2) * 1.2, 0)
+                        la.Item("APTab") = calGen.miRedondeo(((la.Item("VAB") / kA.Item("CW")) ^ 2) * 1.2, 0)
                     End If
                     If la.Item("VZU") = 0 And la.Item("APTzu") <> 0 Then
-                        la.Item("VZU") = miRedondeo(kz.Item("CW") * Math.Sqrt(la.Item("APTzu") / 1.2), 0)
+                        la.Item("VZU") = calGen.miRedondeo(kz.Item("CW") * Math.Sqrt(la.Item("APTzu") / 1.2), 0)
                     End If
                     If la.Item("VAB") = 0 And la.Item("APTab") <> 0 Then
-                        la.Item("VAB") = miRedondeo(kA.Item("CW") * Math.Sqrt(la.Item("APTab") / 1.2), 0)
+                        la.Item("VAB") = calGen.miRedondeo(kA.Item("CW") * Math.Sqrt(la.Item("APTab") / 1.2), 0)
                     End If
             End Select
 
@@ -265,39 +265,39 @@ Namespace KWB
                     ' VMAX = KV·VZU^NV·X^MV. Each of the three is solved for when the other two
                     ' are known. The same pattern applies to XKR with ATK, and to TV with NW and
                     ' X.
-                    la.Item("VMAX") = miRedondeo(k.Item("KV") * la.Item("VZU") ^ k.Item("NV") * la.Item("X") ^ k.Item("MV"), 2)
+                    la.Item("VMAX") = calGen.miRedondeo(k.Item("KV") * la.Item("VZU") ^ k.Item("NV") * la.Item("X") ^ k.Item("MV"), 2)
                 End If
                 If la.Item("VZU") = 0 And la.Item("VMAX") <> 0 And la.Item("X") <> 0 Then
-                    la.Item("VZU") = miRedondeo((la.Item("VMAX") / (k.Item("KV") * la.Item("X") ^ k.Item("MV"))) ^ (1 / k.Item("NV")), 0)
+                    la.Item("VZU") = calGen.miRedondeo((la.Item("VMAX") / (k.Item("KV") * la.Item("X") ^ k.Item("MV"))) ^ (1 / k.Item("NV")), 0)
                 End If
                 If la.Item("X") = 0 And la.Item("VZU") <> 0 And la.Item("VMAX") <> 0 Then
-                    la.Item("X") = miRedondeo(((la.Item("VMAX") / (k.Item("KV") * la.Item("VZU") ^ k.Item("NV"))) ^ (1 / k.Item("MV"))), 1)
+                    la.Item("X") = calGen.miRedondeo(((la.Item("VMAX") / (k.Item("KV") * la.Item("VZU") ^ k.Item("NV"))) ^ (1 / k.Item("MV"))), 1)
                 End If
 
                 If la.Item("XKR") = 0 And la.Item("VZU") <> 0 And la.Item("ATK") <> 0 Then
-                    la.Item("XKR") = miRedondeo(k.Item("KX") * la.Item("ATK") ^ k.Item("NX") * la.Item("VZU") ^ k.Item("MX"), 1)
+                    la.Item("XKR") = calGen.miRedondeo(k.Item("KX") * la.Item("ATK") ^ k.Item("NX") * la.Item("VZU") ^ k.Item("MX"), 1)
                 End If
                 If la.Item("VZU") = 0 And la.Item("XKR") <> 0 And la.Item("ATK") <> 0 Then
-                    la.Item("VZU") = miRedondeo((la.Item("XKR") / (k.Item("KX") * la.Item("ATK") ^ k.Item("NX"))) ^ (1 / k.Item("MX")), 0)
+                    la.Item("VZU") = calGen.miRedondeo((la.Item("XKR") / (k.Item("KX") * la.Item("ATK") ^ k.Item("NX"))) ^ (1 / k.Item("MX")), 0)
                 End If
                 If la.Item("ATK") = 0 And la.Item("VZU") <> 0 And la.Item("XKR") <> 0 Then
-                    la.Item("ATK") = miRedondeo((la.Item("XKR") / (k.Item("KX") * la.Item("VZU") ^ k.Item("MX"))) ^ (1 / k.Item("NX")), 1)
+                    la.Item("ATK") = calGen.miRedondeo((la.Item("XKR") / (k.Item("KX") * la.Item("VZU") ^ k.Item("MX"))) ^ (1 / k.Item("NX")), 1)
                 End If
 
                 If la.Item("TV") = 0 And la.Item("X") <> 0 Then
-                    la.Item("TV") = miRedondeo(k.Item("KR") * la.Item("NW") ^ k.Item("NR") * la.Item("X") ^ k.Item("MR"), 3)
+                    la.Item("TV") = calGen.miRedondeo(k.Item("KR") * la.Item("NW") ^ k.Item("NR") * la.Item("X") ^ k.Item("MR"), 3)
                 End If
 
                 If la.Item("X") = 0 And la.Item("TV") <> 0 Then
-                    la.Item("X") = miRedondeo((la.Item("TV") / (k.Item("KR") * la.Item("NW") ^ k.Item("NR"))) ^ (1 / k.Item("MR")), 1)
+                    la.Item("X") = calGen.miRedondeo((la.Item("TV") / (k.Item("KR") * la.Item("NW") ^ k.Item("NR"))) ^ (1 / k.Item("MR")), 1)
                 End If
 
                 If la.Item("I") = 0 And la.Item("TV") <> 0 Then
-                    la.Item("I") = miRedondeo(1 / la.Item("TV"), 2)
+                    la.Item("I") = calGen.miRedondeo(1 / la.Item("TV"), 2)
                 End If
 
                 If la.Item("TV") = 0 And la.Item("I") <> 0 Then
-                    la.Item("TV") = miRedondeo(1 / la.Item("I"), 3)
+                    la.Item("TV") = calGen.miRedondeo(1 / la.Item("I"), 3)
                 End If
             End If
 

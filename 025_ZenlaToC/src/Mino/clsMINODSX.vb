@@ -97,7 +97,7 @@ Namespace Mino
             ' Four passes are needed because values found late in one pass feed formulas earlier
             ' in the next. With only LWA given, VZU is found at the LWA-to-VZU step, after the APT
             ' step has run, so APT is filled on the second pass.
-            For i = 1 To 4
+            For i As Integer = 1 To 4
                 calculoMINODSX(la, k)
             Next
 

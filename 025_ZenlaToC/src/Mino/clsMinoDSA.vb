@@ -133,7 +133,7 @@ Public Class clsMINODSA
         ' pass. For example, VZU found from VMAX then yields LWA and APT. Each formula only fills
         ' a field that is still zero, so later passes never overwrite given or already derived
         ' values.
-        For i = 1 To 4 'Hago 4 iteraciones para que haga todas las opciones de cálculo
+        For i As Integer = 1 To 4 'Hago 4 iteraciones para que haga todas las opciones de cálculo
             calculoMINODSA(lin, drCOEFS)
 
         Next
