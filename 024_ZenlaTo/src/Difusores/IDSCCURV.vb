@@ -6,6 +6,7 @@ Namespace Difusores
     ''' Adds only Radio; Descripcion is inherited from IDifusores, not shadowed here.
     ''' </summary>
     WriteOnly Property Radio As Integer
+    ReadOnly Property VZULimDsc(L As Integer) As Integer()
   End Interface
 
 End Namespace

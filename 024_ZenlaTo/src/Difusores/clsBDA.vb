@@ -91,33 +91,35 @@ Namespace Difusores
         End Sub
 
         Private Function nuevalinea(ByRef dtModelos As DataTable) As DataRow
-            nuevalinea = addLin(dtModelos)
-            nuevalinea("TIPO") = miTIPO
-            nuevalinea("NW") = 0
-            nuevalinea("AIRE") = "Z"
-            nuevalinea("COMPUERTA") = miCompuerta
-            nuevalinea("VZU") = miVzu
-            nuevalinea("LWA") = miLwa
-            nuevalinea("APT") = miAPT
-            nuevalinea("X") = miX
-            nuevalinea("Y") = miY
-            nuevalinea("VMAX") = miVMAX
+            Dim nl As DataRow = addLin(dtModelos)
+            nl("TIPO") = miTIPO
+            nl("NW") = 0
+            nl("AIRE") = "Z"
+            nl("COMPUERTA") = miCompuerta
+            nl("VZU") = miVzu
+            nl("LWA") = miLwa
+            nl("APT") = miAPT
+            nl("X") = miX
+            nl("Y") = miY
+            nl("VMAX") = miVMAX
 
-            nuevalinea("ATOH") = miATOH
-            nuevalinea("ATOK") = miATOK
-            nuevalinea("XKR") = miXKR
-            nuevalinea("YH") = miYH
-            nuevalinea("I") = miI
-            nuevalinea("TV") = miTV
-            nuevalinea("PRECIO") = 0
-            nuevalinea("PG") = ""
+            nl("ATOH") = miATOH
+            nl("ATOK") = miATOK
+            nl("XKR") = miXKR
+            nl("YH") = miYH
+            nl("I") = miI
+            nl("TV") = miTV
+            nl("PRECIO") = 0
+            nl("PG") = ""
 
             ' _xCodigo must have at least four dash-separated parts, or the indexing below fails.
             Dim aPartes() As String = _xCodigo.Split("-")
-            nuevalinea("xTipo") = aPartes(0)
-            nuevalinea("xMaterial") = aPartes(1)
-            nuevalinea("xNW") = aPartes(2)
-            nuevalinea("xCanasta") = aPartes(3)
+            nl("xTipo") = aPartes(0)
+            nl("xMaterial") = aPartes(1)
+            nl("xNW") = aPartes(2)
+            nl("xCanasta") = aPartes(3)
+
+            Return nl
 
         End Function
 

@@ -1196,6 +1196,21 @@ Namespace Difusores
         End Function
 
         ''' <summary>
+        ''' The calGen helpers that the subclasses call without their object.
+        ''' </summary>
+        Protected Function miRedondeo(ByVal X As Double, Optional ByVal decimales As Integer = 0) As Double
+            Return calGen.miRedondeo(X, decimales)
+        End Function
+
+        Protected Function DBA(ByVal f63 As Double, ByVal f125 As Double, ByVal f250 As Double, ByVal f500 As Double, ByVal f1000 As Double, ByVal f2000 As Double, ByVal f4000 As Double, ByVal f8000 As Double) As Integer
+            Return calGen.DBA(f63, f125, f250, f500, f1000, f2000, f4000, f8000)
+        End Function
+
+        Protected Function interpolar(ByVal X As Double, ByVal Xuno As Double, ByVal Xdos As Double, ByVal Yuno As Double, ByVal Ydos As Double, Optional decimales As Integer = 0) As Double
+            Return calGen.interpolar(X, Xuno, Xdos, Yuno, Ydos, decimales)
+        End Function
+
+        ''' <summary>
         ''' Empty in the base. Subclasses fill the result table here.
         ''' </summary>
         Public Overridable Sub misModelos() Implements IDifusores.misModelos

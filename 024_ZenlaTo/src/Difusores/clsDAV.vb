@@ -3,7 +3,7 @@ Imports ZenlaTo.Difusores.datos
 
 Namespace Difusores
     Public Class clsDAV
-        Inherits ZenlaTo.Difusores.clsBaseDif
+        Inherits Global.ZenlaTo.Difusores.clsBaseDif
         '================================================================================
         '--------------------------------------DATOS&COEFICIENTES------------------------
         '================================================================================

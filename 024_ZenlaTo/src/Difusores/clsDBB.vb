@@ -87,7 +87,7 @@ Public Class clsDBB
 
         Dim coe As DataRow = buscaCoe(la)
 
-        For i = 1 To 4
+        For i As Integer = 1 To 4
             Call calculoDBB(la, coe)
         Next
 

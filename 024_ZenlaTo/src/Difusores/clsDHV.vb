@@ -92,44 +92,45 @@ Namespace Difusores
 		End Sub
 
         Private Function nuevalinea(ByRef dtModelos As DataTable) As DataRow
-            nuevalinea = Me.addLin(dtModelos)
+            Dim nl As DataRow = Me.addLin(dtModelos)
             'limpia valores
-            nuevalinea("TIPO") = ""
-            nuevalinea("NW") = 0
+            nl("TIPO") = ""
+            nl("NW") = 0
             ' An empty air setting defaults to "Z", which selects coefficient rows and band
             ' offsets.
-            nuevalinea("AIRE") = If(miAire = "", "Z", miAire)
-            nuevalinea("COMPUERTA") = miCompuerta
-            nuevalinea("SAK") = miSak
-            nuevalinea("VZU") = miVzu
-            nuevalinea("LWA") = miLwa
-            nuevalinea("APT") = miAPT
-            nuevalinea("X") = miX
-            nuevalinea("Y") = miY
-            nuevalinea("VMAX") = miVMAX
-            nuevalinea("ATOH") = miATOH
-            nuevalinea("ATOK") = miATOK
-            nuevalinea("XKR") = miXKR
-            nuevalinea("YH") = miYH
-            nuevalinea("I") = miI
-            nuevalinea("TV") = miTV
-            nuevalinea("SK_CODIGO") = If(String.IsNullOrEmpty(miSK), "", miSK)
-            nuevalinea("SK_TEXTO") = If(String.IsNullOrEmpty(miSKTexto), "", miSKTexto)
-            nuevalinea("PRECIO") = 0
-            nuevalinea("PG") = ""
+            nl("AIRE") = If(miAire = "", "Z", miAire)
+            nl("COMPUERTA") = miCompuerta
+            nl("SAK") = miSak
+            nl("VZU") = miVzu
+            nl("LWA") = miLwa
+            nl("APT") = miAPT
+            nl("X") = miX
+            nl("Y") = miY
+            nl("VMAX") = miVMAX
+            nl("ATOH") = miATOH
+            nl("ATOK") = miATOK
+            nl("XKR") = miXKR
+            nl("YH") = miYH
+            nl("I") = miI
+            nl("TV") = miTV
+            nl("SK_CODIGO") = If(String.IsNullOrEmpty(miSK), "", miSK)
+            nl("SK_TEXTO") = If(String.IsNullOrEmpty(miSKTexto), "", miSKTexto)
+            nl("PRECIO") = 0
+            nl("PG") = ""
 
             ' _xCodigo needs at least nine dash-separated parts; fewer makes the index fail, and
             ' unDHV then drops the model.
             Dim ss() As String = _xCodigo.Split("-")
-            nuevalinea("xTipo") = ss(0)
-            nuevalinea("xEjecucion") = ss(1)
-            nuevalinea("xAire") = ss(2)
-            nuevalinea("xNW") = ss(3)
-            nuevalinea("xMaterial") = ss(4)
-            nuevalinea("xBarniz") = ss(5)
-            nuevalinea("xMontaje") = ss(6)
-            nuevalinea("xPlaca") = ss(7)
-            nuevalinea("xUnion") = ss(8)
+            nl("xTipo") = ss(0)
+            nl("xEjecucion") = ss(1)
+            nl("xAire") = ss(2)
+            nl("xNW") = ss(3)
+            nl("xMaterial") = ss(4)
+            nl("xBarniz") = ss(5)
+            nl("xMontaje") = ss(6)
+            nl("xPlaca") = ss(7)
+            nl("xUnion") = ss(8)
+            Return nl
         End Function
 
         ''' <summary>

@@ -77,7 +77,7 @@ Namespace Difusores
             ' formulas can produce values that earlier ones need. Repeating the pass four times
             ' lets a value found late in one pass, such as VZU from XKR and ATOK, feed APT and LWA
             ' in the next.
-            For i = 1 To 4
+            For i As Integer = 1 To 4
                 calculoDOSR(laLin, coe)
             Next
 

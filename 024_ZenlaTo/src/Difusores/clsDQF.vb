@@ -104,38 +104,39 @@ Namespace Difusores
         End Sub
 
         Private Function nuevalinea(ByRef dtModelos As DataTable) As System.Data.DataRow
-            nuevalinea = addLin(dtModelos)
-            nuevalinea("TIPO") = ""
-            nuevalinea("NW") = 0
-            nuevalinea("AIRE") = If(miAire = "", "Z", miAire)
-            nuevalinea("COMPUERTA") = miCompuerta
-            nuevalinea("VZU") = miVzu
-            nuevalinea("LWA") = miLwa
-            nuevalinea("APT") = miAPT
-            nuevalinea("X") = miX
-            nuevalinea("Y") = miY
-            nuevalinea("VMAX") = miVMAX
-            nuevalinea("ATOH") = miATOH
-            nuevalinea("ATOK") = miATOK
-            nuevalinea("XKR") = miXKR
-            nuevalinea("YH") = miYH
-            nuevalinea("I") = miI
-            nuevalinea("TV") = miTV
-            nuevalinea("SK_CODIGO") = If(String.IsNullOrEmpty(miSK), "", miSK)
-            nuevalinea("SK_TEXTO") = If(String.IsNullOrEmpty(miSKTexto), "", miSKTexto)
-            nuevalinea("PRECIO") = 0
-            nuevalinea("PG") = ""
+            Dim nl As DataRow = addLin(dtModelos)
+            nl("TIPO") = ""
+            nl("NW") = 0
+            nl("AIRE") = If(miAire = "", "Z", miAire)
+            nl("COMPUERTA") = miCompuerta
+            nl("VZU") = miVzu
+            nl("LWA") = miLwa
+            nl("APT") = miAPT
+            nl("X") = miX
+            nl("Y") = miY
+            nl("VMAX") = miVMAX
+            nl("ATOH") = miATOH
+            nl("ATOK") = miATOK
+            nl("XKR") = miXKR
+            nl("YH") = miYH
+            nl("I") = miI
+            nl("TV") = miTV
+            nl("SK_CODIGO") = If(String.IsNullOrEmpty(miSK), "", miSK)
+            nl("SK_TEXTO") = If(String.IsNullOrEmpty(miSKTexto), "", miSKTexto)
+            nl("PRECIO") = 0
+            nl("PG") = ""
 
             'partimos miCodigo "DZ-Taras-Todos-600-GalTp-Pintado-Sin-Sin"
             Dim aaa() As String = _xCodigo.Split("-")
-            nuevalinea("xTipo") = aaa(0)
-            nuevalinea("xEjecucion") = aaa(1)
-            nuevalinea("xAire") = aaa(2)
-            nuevalinea("xNW") = aaa(3)
-            nuevalinea("xMaterial") = aaa(4)
-            nuevalinea("xBarniz") = aaa(5)
-            nuevalinea("xMontaje") = aaa(6)
-            nuevalinea("xProteccion") = aaa(7)
+            nl("xTipo") = aaa(0)
+            nl("xEjecucion") = aaa(1)
+            nl("xAire") = aaa(2)
+            nl("xNW") = aaa(3)
+            nl("xMaterial") = aaa(4)
+            nl("xBarniz") = aaa(5)
+            nl("xMontaje") = aaa(6)
+            nl("xProteccion") = aaa(7)
+            Return nl
         End Function
 
         Private Sub calculoDQF(ByRef la As DataRow, ByVal c As DataRow)

@@ -69,7 +69,7 @@ Public Class clsDQJSL
         Dim coeActivo As DataRow = buscaCoe(nL)
         ' Four passes let derived values feed earlier steps. For example, with only TV given, X is
         ' found late in pass one, and VMAX is computed from it in pass two.
-        For i = 1 To 4
+        For i As Integer = 1 To 4
             Call calculoDQJ(nL, coeActivo)
         Next
 

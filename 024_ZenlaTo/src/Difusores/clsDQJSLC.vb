@@ -88,7 +88,7 @@ Public Class clsDQJSLC
         ' Each pass only fills fields that are still zero, so repeating never overwrites a known
         ' value. Values found late in a pass, such as VZU from XKR and ATOK or X from I, feed the
         ' earlier formulas on the next pass.
-        For i = 1 To 4
+        For i As Integer = 1 To 4
             calculoDQJ(la, C)
         Next
 

@@ -227,7 +227,7 @@ Public Class clsDSA
 #End Region
 
 #Region "Funciones Publicas"
-    Public Overrides Function Descripcion(ByVal codigo As String) As String
+    Public Overrides Function Descripcion(ByVal codigo As String) As String Implements IDSA.Descripcion
         Dim division As String()
         division = codigo.Split("-")
         Dim Texto As String = String.Format("{0} | {1} | {2} | {3} | {4} | {5} | {6} | {7} | {8} | {9} | {10}", busTexto("TIPO", CStr(division(0))), busTexto("EJECUCION", CStr(division(1))), busTexto("LONGITUD", CStr(division(2))), busTexto("ALTURA", CStr(division(3))), busTexto("EJECUCIONTIPO", CStr(division(4))), busTexto("MATERIAL", CStr(division(5))), busTexto("BARNIZ", CStr(division(6))), busTexto("COLORTOBERAS", CStr(division(7))), busTexto("FIJACION", CStr(division(8))), busTexto("COMPUERTA", CStr(division(9))), busTexto("PROTECCION", CStr(division(10))))

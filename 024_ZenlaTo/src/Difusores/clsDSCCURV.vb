@@ -184,7 +184,7 @@ Public Class clsDSCCURV
         Return fila
     End Function
 
-    Public ReadOnly Property VZULimDsc(L As Integer) As Integer()
+    Public ReadOnly Property VZULimDsc(L As Integer) As Integer() Implements IDSCCURV.VZULimDsc
         Get
             ' Example: L=1000 gives 20 and 600; L=300 gives 6, raised to the floor of 10, and 180.
             Dim Vzu1 As Integer = Round(((20 * L) / 1000))

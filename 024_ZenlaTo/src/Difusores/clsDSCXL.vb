@@ -4,7 +4,7 @@ Namespace Difusores
 ''' </summary>
 Public Class clsDSCXL
     Inherits clsBaseDif
-    Implements ZenlaTo.Difusores.IDSCXL
+    Implements Global.ZenlaTo.Difusores.IDSCXL
 
     Protected DSCXLService As DSCXLservices
     Protected dtPatron As DataTable
@@ -137,7 +137,7 @@ Public Class clsDSCXL
             Return Nothing
         End If
     End Function
-Public Overloads ReadOnly Property VZULimDSCXL(L As Integer) As Integer()
+Public Overloads ReadOnly Property VZULimDSCXL(L As Integer) As Integer() Implements IDSCXL.VZULimDSCXL
     Get
         Dim arrayValor() As Integer = {0, 0}
         ' The range scales with length. For L = 1000 it is 100..500. For L = 50 the minimum of 5

@@ -70,7 +70,7 @@ Public Class clsDSCXLS
 
         ' This is Nothing when zero or several coefficient rows match.
         Dim linCoe As DataRow = buscaCoe(lin)
-        For i = 1 To 4
+        For i As Integer = 1 To 4
             DSCXLService.calculoDSCXL(lin, linCoe, False)
         Next
 

@@ -67,7 +67,7 @@ Public Class clsDSXW
         ' The formulas feed each other, so four passes let a value found late in one pass feed the
         ' earlier lines in the next, e.g. X from TV and then VZU from VMAX and X. Each line fills
         ' only a field still at zero, so later passes never overwrite a value.
-        For i = 1 To 4
+        For i As Integer = 1 To 4
             calculoDSXW(la, coe)
         Next
         If lineaValidaLineal(la) Then
@@ -300,7 +300,7 @@ Public Class clsDSXW
         ' both. A field that contains "-" would shift every later field.
         Return String.Format("{0}-{1}-{2}-{3}-{4}-{5}-{6}-{7}-{8}-{9}-{10}-{11}", l("xTipo"), l("xEjecucion"), l("xAire"), l("xMarcoPerfil"), l("xMarcoSuperficie"), l("xLamasColor"), l("xLamasPosicion"), l("xEjecucionTipo"), l("xLongitud").ToString.Trim.PadLeft(5, "0"), l("xMontaje"), l("xPiezaExtremo"), l("xPiezaCiega"))
     End Function
-    Public Overrides Function Descripcion(codigo As String) As String
+    Public Overrides Function Descripcion(codigo As String) As String Implements IDSXW.Descripcion
         Dim xLin As String() = codigo.Split("-")
         Return String.Format("{0} | {1} | {2} | {3} | {4} | {5} | {6} | {7} | {8} | {9} | {10} | {11}",
                              busTexto("TIPO", xLin(0)), busTexto("EJECUCION", xLin(1)), busTexto("AIRE", xLin(2)), busTexto("MARCOPERFIL", xLin(3)),

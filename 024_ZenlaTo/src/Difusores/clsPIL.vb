@@ -252,7 +252,7 @@ Public Class clsPIL
 
 #Region "Limites"
 
-    Public ReadOnly Property VZULimPIL(modelo As String) As Integer()
+    Public ReadOnly Property VZULimPIL(modelo As String) As Integer() Implements IPIL.VZULimPIL
         Get
             Dim myLim(1) As Integer
             ' The limit sets switch on the "PIL-G" prefix of the full order code passed in from
@@ -319,8 +319,8 @@ Public Class clsPIL
         XLim = myXLim
         YLim = myYLim
         VmaxLim = myVmaxLim
-        AthLim = aTHLim
-        AtkLim = aTKLim
+        Me.AthLim = aTHLim
+        Me.AtkLim = aTKLim
         YhLim = myYHLim
         ILim = myILim
         TvLim = myTVLim
@@ -444,7 +444,7 @@ Public Class clsPIL
     End Function
 #End Region
 
-    Public Overrides Function Descripcion(codigo As String) As String
+    Public Overrides Function Descripcion(codigo As String) As String Implements IPIL.Descripcion
 
         Dim vcodigos() As String = codigo.Split("-")
 

@@ -8,7 +8,6 @@ Imports TagWinV
 Imports WinvBusiness.Calculadoras
 Imports System.Math
 Imports System.Data.DataTableExtensions
-Imports Microsoft.VisualBasic.Logging
 Imports ZenlaTo.Difusores.utilidades
 
 Namespace Difusores

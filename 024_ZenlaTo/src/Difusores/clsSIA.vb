@@ -3,7 +3,7 @@ Public Class clsSIA : Inherits clsBaseDif
     Protected dtPatron As DataTable
     Protected Coef As DataSet = New DataSet
     Sub New()
-        SLdata = New ZenlaTo.Difusores.datos.clsSacaDatosDifusores("SIA")
+        SLdata = New Global.ZenlaTo.Difusores.datos.clsSacaDatosDifusores("SIA")
         iniLimites()
         miConteo = 0
     End Sub
@@ -14,7 +14,7 @@ Public Class clsSIA : Inherits clsBaseDif
     Private Sub unSIA()
         Dim linACT As DataRow = nuevalinea(dtModelos)
         Dim coe As DataRow = buscaCoe(linACT)
-        For i = 1 To 4
+        For i As Integer = 1 To 4
             calculoSIA(linACT, coe)
         Next
 

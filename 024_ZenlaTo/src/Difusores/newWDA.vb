@@ -76,7 +76,7 @@ Public Class newWDA : Inherits clsBaseDif : Implements IWDA
         ' Each pass only fills values whose inputs are already non-zero, and later formulas in
         ' calculoWDA feed earlier ones (Y from TV feeds VMAX, for example). Four passes let such
         ' chains settle; a value that needs a longer chain stays 0.
-        For i = 1 To 4
+        For i As Integer = 1 To 4
             calculoWDA(nuevaL, CoefL)
         Next
         ' Rows that fail lineaValida are discarded, so miConteo counts only the rows added.

@@ -8,8 +8,8 @@ Namespace REJILLAS
 ''' </summary>
 Public Class clsBaseREJ
 
-    Protected difPol As New ZenlaTo.Calculo.clsDifPol
-    Protected calGen As New ZenlaTo.Calculo.clsGeneral
+    Protected difPol As New Global.ZenlaTo.Calculo.clsDifPol
+    Protected calGen As New Global.ZenlaTo.Calculo.clsGeneral
     Protected dtModelos As New DataTable
     Protected REJILLAS As DataSet = New DataSet
 

@@ -79,7 +79,7 @@ Public Class clsFDW
             ' Each rule fills only a zero field and never overwrites one, so repeating is
             ' harmless. A value found late in one pass feeds earlier rules in the next. With only
             ' VSTIRN given, pass 1 sets VZU and pass 2 sets LWA and APT.
-            For i = 1 To 4
+            For i As Integer = 1 To 4
 
                 calculoFDW(linact, dtrcoe)
 

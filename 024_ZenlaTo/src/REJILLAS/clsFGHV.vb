@@ -77,7 +77,7 @@ Public Class clsFGHV
 
             ' Fill-only-zero rules as in clsFDW. With only VSTIRN given, pass 1 sets VZU, and pass
             ' 2 sets APT from VZU and then LWA from APT.
-            For i = 1 To 4
+            For i As Integer = 1 To 4
 
                 calculoFDW(linact, dtrcoe)
 

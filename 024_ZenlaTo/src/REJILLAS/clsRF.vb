@@ -64,7 +64,7 @@ Public Class clsRF
             ' Each pass fills only fields still at zero, and a value found late in one pass can
             ' feed an earlier formula in the next. Given only VSTIRN, pass 1 sets VZU, then pass 2
             ' sets APT and LWA.
-            For i = 1 To 4
+            For i As Integer = 1 To 4
                 calculoRF(la, lac)
             Next
             If lineaValida(la) Then

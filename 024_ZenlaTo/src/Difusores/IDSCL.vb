@@ -1,0 +1,9 @@
+Namespace Difusores
+
+  Public Interface IDSCL
+    Inherits IDifusores
+    Function VelocidadInicial(Vzu As Integer, AreaInicial As Double) As Double
+    Function NumeroArquímedes(Vzu As Integer, DeltaT As Double, AreaInicial As Double, kH0 As Double) As Double
+  End Interface
+
+End Namespace

@@ -1,0 +1,7 @@
+Namespace Difusores
+
+  Public Interface IDSCPLASTER
+    Inherits IDifusores
+  End Interface
+
+End Namespace

@@ -1,0 +1,7 @@
+Namespace Difusores
+
+  Public Interface IDSX
+    Inherits IDifusores
+  End Interface
+
+End Namespace

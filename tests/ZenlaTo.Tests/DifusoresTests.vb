@@ -1,0 +1,169 @@
+Imports Xunit
+Imports ZenlaTo.Difusores
+
+''' <summary>
+''' One calculation per diffuser family, set up as its form's Calcula does, and the branches the
+''' calculators rest on.
+''' </summary>
+Public Class DifusoresTests
+
+    ''' <summary>Inputs that every diffuser form sends: language, supply air, open damper, flow, throw.</summary>
+    Private Shared Function Calcula(m As IDifusores, codigo As String, vzu As Integer, Optional x As Double = 0) As DataTable
+        m.Idioma = "ES"
+        m.Aire = "Z"
+        m.Compuerta = "100"
+        m.VZU = vzu
+        m.X = x
+        m.NuevoCodigo = codigo
+        m.misModelos()
+        Return m.getModelos
+    End Function
+
+    Private Shared Function Fila(t As DataTable, filtro As String) As DataRow
+        Dim r = t.Select(filtro)
+        Assert.Single(r)
+        Return r(0)
+    End Function
+
+    <Fact>
+    Public Sub DQJ_CalculaPorTamano()
+        Dim m As New clsDQJ
+        m.TIPO = "DQJ-R-SR" : m.Lama = "B" : m.Techo = "NO"
+        Dim r = Fila(Calcula(m, "DQJ-R-SR-Z-310-SB-9010-000-PS-L9010-A-SM-A0", 300, 3), "NW = 300")
+        Assert.Equal(300, r("VZU")) : Assert.Equal(30, r("APT")) : Assert.Equal(30, r("LWA"))
+        Assert.Equal(0.3, CDbl(r("VMAX")), 2)
+        Assert.Equal(34, r("F63str"))
+        Assert.Equal("DQJ-R-SR-Z-300-SB-9010-000-PS-L9010-A-SM-A0", r("CODIGO"))
+        Assert.StartsWith("Difusor cuadrado de techo | Ejecución R", CStr(r("TEXTO")))
+        Assert.Equal("Compuerta abierta | Vena libre", r("DC_TEXTO"))
+    End Sub
+
+    <Fact>
+    Public Sub DQJF_UsaLosDatosDeDQJ()
+        Dim m As New clsDQJF
+        m.TIPO = "DQJF-R-SR" : m.Lama = "B" : m.Techo = "NO" : m.Vena = "B"
+        Dim r = Fila(Calcula(m, "DQJF-R-SR-Z-310-SB-9010-000-PS-L9010-A-SM-A0", 300, 3), "NW = 300")
+        Assert.Equal("DQJF-R-SR", r("TIPO"))
+        Assert.Equal(30, r("APT")) : Assert.Equal(30, r("LWA"))
+    End Sub
+
+    <Fact>
+    Public Sub DQJ_CeroEsIncognita_ElCaudalSaleDelRuido()
+        Dim m As New clsDQJ
+        m.TIPO = "DQJ-R-SR" : m.Lama = "B" : m.Techo = "NO" : m.LWA = 30
+        Dim r = Fila(Calcula(m, "DQJ-R-SR-Z-310-SB-9010-000-PS-L9010-A-SM-A0", 0), "NW = 300")
+        Assert.InRange(CInt(r("VZU")), 295, 305)
+        Assert.Equal(30, r("APT"))
+    End Sub
+
+    <Fact>
+    Public Sub DQJ_CompuertaCerradaYRetorno()
+        Dim cerrada As New clsDQJ
+        cerrada.TIPO = "DQJ-R-SR" : cerrada.Lama = "B" : cerrada.Techo = "NO"
+        cerrada.Idioma = "ES" : cerrada.Aire = "Z" : cerrada.Compuerta = "0" : cerrada.VZU = 300 : cerrada.X = 3
+        cerrada.NuevoCodigo = "DQJ-R-SR-Z-310-SB-9010-000-PS-L9010-A-SM-A0"
+        cerrada.misModelos()
+        Assert.Equal(54, Fila(cerrada.getModelos, "NW = 300")("APT"))
+
+        Dim retorno As New clsDQJ
+        retorno.TIPO = "DQJ-R-SR" : retorno.Lama = "C" : retorno.Techo = "NO"
+        retorno.Idioma = "EN" : retorno.Aire = "A" : retorno.Compuerta = "100" : retorno.VZU = 300 : retorno.X = 3
+        retorno.NuevoCodigo = "DQJ-R-SR-A-310-SB-9010-000-P0-0000-C-SM-A0"
+        retorno.misModelos()
+        Dim r = Fila(retorno.getModelos, "NW = 300")
+        Assert.Equal(0.0, CDbl(r("VMAX")))
+        Assert.StartsWith("Square ceiling diffuser", CStr(r("TEXTO")))
+    End Sub
+
+    <Fact>
+    Public Sub DQJ_FueraDeLimitesNoDaModelos()
+        Dim m As New clsDQJ
+        m.TIPO = "DQJ-R-SR" : m.Lama = "B" : m.Techo = "NO"
+        Assert.Equal(0, Calcula(m, "DQJ-R-SR-Z-310-SB-9010-000-PS-L9010-A-SM-A0", 5000).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub DQJSL_DQF_CuadradosDeTecho()
+        Dim sl As New clsDQJSL
+        sl.Vena = "B"
+        Dim r = Fila(Calcula(sl, "DQJSL-Z-300-SB-9010-L9010-B-SM-A0", 300, 3), "NW = 300")
+        Assert.Equal(30, r("APT")) : Assert.Equal(0.3, CDbl(r("VMAX")), 2)
+
+        Dim dqf As New clsDQF
+        dqf.TIPO = "DQF"
+        r = Fila(Calcula(dqf, "DQF-R-Z-300-SB-9010-SM-0", 300, 3), "NW = 400")
+        Assert.Equal(10, r("APT")) : Assert.Equal(25, r("LWA"))
+    End Sub
+
+    <Fact>
+    Public Sub CuatroVias_4DE_4DF()
+        Dim e As New cls4DE
+        e.TIPO = "4DE" : e.Lama = "H" : e.OPC = "SAK"
+        Dim r = Fila(Calcula(e, "4DE-Z-000-SB-9010-L9010-H-SM-SN-B0", 300, 3), "NW = 315")
+        Assert.Equal(22, r("APT")) : Assert.Equal(29, r("LWA")) : Assert.Equal(0.26, CDbl(r("VMAX")), 2)
+        Assert.Equal("SAK", r("SAK"))
+        Assert.Equal("4DE-Z-315-SB-9010-L9010-H-SM-SN-B0", r("CODIGO"))
+
+        Dim f As New cls4DF
+        f.TIPO = "4DF"
+        r = Fila(Calcula(f, "4DF-Z-000-SB-9010-SM", 300, 3), "NW = 315")
+        Assert.Equal(22, r("APT")) : Assert.Equal(29, r("LWA"))
+    End Sub
+
+    <Fact>
+    Public Sub Rotacionales_SAR_Y_PlacaSARP()
+        Dim sar As New clsSARQP
+        sar.TIPO = "SAR"
+        Dim r = Fila(Calcula(sar, "SAR-000-SB-9010-SM-A0", 300, 3), "NW = 250")
+        Assert.Equal(32, r("APT")) : Assert.Equal(32, r("LWA")) : Assert.Equal(300, r("VZUpu"))
+
+        ' Four diffusers share the flow: each gets a quarter, the noise adds 10·log10(4) = 6 dB.
+        Dim sarp As New clsSARQP
+        sarp.TIPO = "SARP" : sarp.Ranura = 4
+        r = Fila(Calcula(sarp, "SARP-000-SB-0-xxxx-xxx-9010-SM", 600, 3), "NW = 200")
+        Assert.Equal(150, r("VZUpu")) : Assert.Equal(20, r("APT")) : Assert.Equal(35, r("LWA"))
+        Assert.Contains("4 difusores", CStr(r("TEXTO")))
+    End Sub
+
+    <Fact>
+    Public Sub Lineales_DSC_DSCPLASTER_DSCCURV_DSCXL()
+        Dim dsc As New clsDSC
+        dsc.Largo = 1000 : dsc.Lama = "H"
+        Dim r = Fila(Calcula(dsc, "DSC-1-Z-V-9010-9010-H-0-01000-SM-0-0", 300, 3), "RANURAS = 3")
+        Assert.Equal(25, r("APT")) : Assert.Equal(30, r("LWA")) : Assert.Equal(0.3, CDbl(r("VMAX")), 2)
+        Assert.Contains("Longitud 1000 mm", CStr(r("TEXTO")))
+
+        ' The plaster frame rows (FCS = SI) are 2 dB louder.
+        Dim pl As New clsDSCPLASTER
+        pl.Largo = 1000 : pl.Lama = "H"
+        Assert.Equal(32, Fila(Calcula(pl, "DSC-1-Z-V-9010-9010-H-0-01000-SM-0-0", 300, 3), "RANURAS = 3")("LWA"))
+
+        Dim curv As New clsDSCCURV
+        curv.Largo = 1000 : curv.Lama = "H" : curv.Temperatura = "I" : curv.Radio = 1500
+        r = Fila(Calcula(curv, "DSCU-1-Z-V-9010-9010-H-0-01000-01000-SM-0-0", 300, 3), "RANURAS = 3")
+        Assert.Equal("DSCU", r("TIPO")) : Assert.Equal(1500, r("R")) : Assert.Equal(25, r("APT"))
+
+        Dim xl As New clsDSCXL
+        xl.Largo = 1000 : xl.Lama = "H" : xl.Sak = "NO" : xl.Ranura = 1
+        r = Fila(Calcula(xl, "DSCXL-1-Z-V-9010-9010-H-0-01000-SM-15-0-0", 300, 3), "RANURAS = 1")
+        Assert.Equal(36, r("APT")) : Assert.Equal(34, r("LWA"))
+    End Sub
+
+    <Fact>
+    Public Sub Redondos_DHV_PIL_Y_Toberas_DSA()
+        Dim dhv As New clsDHV
+        dhv.TIPO = "DHV" : dhv.Sak = "NO"
+        Dim r = Fila(Calcula(dhv, "DHV-R-Z-200-SB-9010-SM-0-0", 300, 3), "NW = 200")
+        Assert.Equal(34, r("APT")) : Assert.Equal(31, r("LWA"))
+
+        Dim pil As New clsPIL
+        pil.TIPO = "PIL"
+        r = Fila(Calcula(pil, "PIL-R-Z-200-SB-9010-000-SM-0-0-0", 300), "NW = 200")
+        Assert.Equal(31, r("LWA"))
+
+        Dim dsa As New clsDSA
+        dsa.TIPO = "DSA-F0" : dsa.Temperatura = "I"
+        r = Fila(Calcula(dsa, "DSA-F0-1000-1-0-SB-9010-0-0-0-0", 300), "RANURAS = 3")
+        Assert.Equal(30, r("APT")) : Assert.Equal(30, r("LWA"))
+    End Sub
+End Class
