@@ -12,6 +12,13 @@ Public Class clsProyectoDocumentos
     Protected Pro_Id As Long
     Protected Disco As String
     ''' <summary>
+    ''' A new record, as with id 0.
+    ''' </summary>
+    Public Sub New(Disco As String)
+        Me.New(Disco, 0)
+    End Sub
+
+    ''' <summary>
     ''' Id 0 adds a placeholder row. A positive id with no match raises "Error 1". Several matches
     ''' raise "Error 2".
     ''' </summary>

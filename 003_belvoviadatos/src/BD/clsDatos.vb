@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports Jet.OleDb
 Imports belvovia.datos.Excepcion
 
 Namespace BD
@@ -154,7 +154,7 @@ Public Class clsDatos
     ''' <param>nombreFilas: nombre de la columna que se va a aplicar en el dataset</param>
     ''' <param>schema: define si queremos usar o no schema</param>
     ''' </summary>
-    Public Function SQL_Consultar(ByVal sql As String, ByVal nombreFilas As String, Optional ByVal schema As Boolean = False, Optional ByVal OrigenDeLaLLamada As String = "") As DataSet
+    Public Function SQL_Consultar(ByVal sql As String, ByVal nombreFilas As String, Optional ByVal schema As Boolean = False, Optional ByVal OrigenDeLaLLamada As String = "", Optional ByVal valores As Object() = Nothing) As DataSet
         Dim miDataSet As DataSet = New DataSet
         Try
 
@@ -166,6 +166,12 @@ Public Class clsDatos
             ' Replaces the adapter's select so the query runs inside the current transaction.
             ' OleDb rejects commands that lack the pending transaction.
             Adaptador.SelectCommand = New OleDbCommand(sql, miConexion, miTransaccion)
+            ' Each ? in sql takes the next of valores.
+            If valores IsNot Nothing Then
+                For Each valor As Object In valores
+                    Adaptador.SelectCommand.Parameters.AddWithValue("?", valor)
+                Next
+            End If
             Adaptador.Fill(miDataSet, nombreFilas)
             If schema Then
                 Adaptador.FillSchema(miDataSet.Tables(0), SchemaType.Source)
@@ -268,7 +274,7 @@ Public Class clsDatos
     ''' Si insertar = true => comprobamos si existe => en caso de no exitir hacemos un insert.
     ''' En casi de existir hacemos un update.
     ''' </summary>
-    Public Sub SQL_Actualizar(ByVal Tabla As String, ByVal Valores As DataSet, ByVal Where As String, ByVal Insertar As Boolean)
+    Public Sub SQL_Actualizar(ByVal Tabla As String, ByVal Valores As DataSet, ByVal Where As String, Optional ByVal Insertar As Boolean = False)
 
         ' Only the first row is used, and names differing only in case make Hashtable.Add throw
         ' unwrapped.
@@ -286,7 +292,7 @@ Public Class clsDatos
     ''' Si insertar = true => comprobamos si existe => en caso de no exitir hacemos un insert.
     ''' En casi de existir hacemos un update.
     ''' </summary>
-    Public Sub SQL_Actualizar(ByVal Tabla As String, ByVal Valores As Hashtable, ByVal Where As String, ByVal Insertar As Boolean)
+    Public Sub SQL_Actualizar(ByVal Tabla As String, ByVal Valores As Hashtable, ByVal Where As String, Optional ByVal Insertar As Boolean = False)
 
         Try
             If miConexion.State = ConnectionState.Open Then
