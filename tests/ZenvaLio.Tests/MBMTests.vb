@@ -1,0 +1,36 @@
+Imports ZenvaLio.Reguladores
+
+Public Class MBMTests
+
+    <Fact>
+    Public Sub Calcula_DevuelveModeloConCaudalPresionYRuido()
+        ' The inputs frmMBM sets.
+        Dim iModel As IMBM = New clsMBM()
+        iModel.Idioma = "ES"
+        iModel.Modelo = "MBM"
+        iModel.DS = "NO"
+        iModel.Aire = "Z"
+        iModel.VZU = 400
+        iModel.VK = 0
+        iModel.AP = 150
+        iModel.Diametro = 160
+        iModel.DiametroX = 0
+        iModel.LwaST = 80
+        iModel.LwaAB = 80
+        iModel.limitesVk = New Integer() {1, 12}
+        iModel.Iniciame()
+        iModel.llenaModelos()
+        Dim dt = iModel.getModelos()
+        Assert.Equal(1, dt.Rows.Count)
+        Dim l = dt.Rows(0)
+        Assert.Equal(160, CInt(l("D")))
+        Assert.Equal(400, CInt(l("VZU")))
+        Assert.Equal(150, CInt(l("AP")))
+        ' Interpolated between the 4 and 6 m/s rows at 150 Pa.
+        Assert.InRange(CDbl(l("VK")), 5.5, 6)
+        Assert.InRange(CInt(l("LWAst")), 30, 50)
+        Assert.True(CInt(l("LWAab")) < CInt(l("LWAst")))
+        Assert.Equal("MBM-160", CStr(l("CODIGO")))
+    End Sub
+
+End Class
