@@ -38,6 +38,7 @@ Public Interface iClsMWSK
     ''' Length limits take nbs, so the range returned depends on that flag.
     ''' </summary>
     ReadOnly Property lLim(nbs As Boolean) As Integer()
+    Function getMedidas(nbs As Boolean) As String()
     WriteOnly Property Longitud As Integer
     WriteOnly Property LongX As Integer
     WriteOnly Property LWA As Integer

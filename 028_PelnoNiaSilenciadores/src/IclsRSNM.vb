@@ -24,6 +24,7 @@ Public Interface IClsRSNM
     ''' </summary>
     ReadOnly Property NW(tipo As String) As List(Of String)
     ReadOnly Property NWLim(tipo As String) As Integer()
+    ReadOnly Property Longitudes(tipo As String) As List(Of String)
 
     ReadOnly Property RiLim As Integer()
     ReadOnly Property Total As Integer

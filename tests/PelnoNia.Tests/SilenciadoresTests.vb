@@ -71,4 +71,52 @@ Public Class SilenciadoresTests
         Assert.True(CInt(l("F500")) > 0)
     End Sub
 
+    ' The inputs frmMWSK.Calcula sets, for two checked executions.
+    <Fact>
+    Public Sub MWSK_flow_per_execution_gives_speed_attenuation_and_code()
+        Dim m As iClsMWSK = New ClsMWSK With {.Idioma = "EN"}
+        m.Tipo = "MWS" : m.Atenuaciones = New LwaDTO
+        m.Celda100 = True : m.Celda200 = False : m.salto = 100 : m.Material = "SV" : m.Barniz = "0000" : m.Marco = "M3"
+        m.Origen = "" : m.BaseX = 0 : m.AlturaX = 0 : m.LongX = 0
+        m.Base = 600 : m.Altura = 500 : m.Longitud = 1200
+        m.VC = 16 : m.VS = 20 : m.VZU = 3000 : m.APT = 385 : m.LWA = 62
+        m.S = 200 : m.NUMCELDAS = 0 : m.LIMCELDAS = 0 : m.CeldaAero = False : m.Potencia = 0
+        m.Calculo = PelnoNia.calculo.clsGeneral.Calculado.vzu
+        m.Iniciame()
+        For Each ejecucion In {"OB", "MB"}
+            m.Modelo = ejecucion
+            m.llenaModelos(CObj(Nothing))
+        Next
+        Dim l = m.getModelos.Select("NUMCELDAS = 3 AND MODELO = 'MB'").Single()
+        Assert.Equal(5.6, CDbl(l("VS")))
+        Assert.Equal(14, CInt(l("F250")))
+        Assert.Equal("MWS-0600-0500-1200-100-3-SV-M3", l("CODIGO"))
+        Assert.EndsWith("Galvanised steel | Frame M3", CStr(l("TEXTO")))
+        Assert.Equal(2, m.GetMWSK.Where(Function(d) d.NUMCELDAS = 3).Count)
+        Assert.Equal({"0", "600", "900"}, m.getMedidas(False).Take(3).ToArray())
+    End Sub
+
+    ' The inputs frmRSNM.Calcula sets: type RS, execution N, one size, flow given.
+    <Fact>
+    Public Sub RSNM_flow_gives_speed_and_noise_for_the_given_size()
+        Dim m As IClsRSNM = New ClsRSNM With {.Idioma = "EN"}
+        m.Tipo = "RS" : m.Modelo = "N"
+        m.Atenuaciones = New LwaDTO
+        m.Material = "SV" : m.Barniz = "0000" : m.Conexion = "KA0" : m.Origen = ""
+        m.DiametroX = 0 : m.LongitudX = 0 : m.ParedX = 0
+        m.Diametro = 315 : m.Longitud = 1200 : m.Pared = 50
+        m.VC = m.VcLim(1) : m.VS = m.VsLim(1) : m.VZU = 2000 : m.APT = m.AptLim(1) : m.LWA = m.LwaLim(1) : m.Potencia = 0
+        m.Calculo = PelnoNia.calculo.clsGeneral.Calculado.vzu
+        m.Iniciame()
+        m.llenaModelos()
+        Dim l = m.getModelos.Rows.Cast(Of DataRow).Single()
+        ' Free area π·313²/4 = 76 945 mm²: 2000 m³/h gives 7.2 m/s.
+        Assert.Equal(7.2, CDbl(l("VS")))
+        Assert.True(CInt(l("F500")) > 0 AndAlso CInt(l("LWA")) > 0)
+        Dim d = m.GetRS.Single()
+        Assert.Equal("N", d.MODELO)
+        Assert.Equal("KA0", d.CONEXION)
+        Assert.Equal(1994, CInt(m.VSToVzu("RS", 315, 0, 7.2)))
+    End Sub
+
 End Class

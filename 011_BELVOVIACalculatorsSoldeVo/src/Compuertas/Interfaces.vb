@@ -59,6 +59,7 @@ Public Interface IBKQ
     WriteOnly Property Altura As Integer
     ReadOnly Property getBKQ As List(Of objBKQ)
     ReadOnly Property alturas(modelo As String) As String()
+    ReadOnly Property bases(modelo As String) As String()
     ReadOnly Property bLim(modelo As String) As Integer()
     ReadOnly Property hLim(modelo As String) As Integer()
 End Interface
@@ -72,8 +73,19 @@ Public Interface IBKR
     WriteOnly Property Diametro As Integer
 
     ReadOnly Property getBKR As List(Of objBKR)
+    ReadOnly Property diametros(modelo As String) As String()
 
     ReadOnly Property dLim(modelo As String) As Integer()
+End Interface
+
+''' <summary>
+''' The generic damper calculator: rectangular (IBKQ) and round (IBKR) models in one, with the
+''' airflow range of a model for the chosen sizes.
+''' </summary>
+Public Interface IBKx
+    Inherits IBKQ, IBKR
+
+    ReadOnly Property VzuLim(modelo As String, medida As Object, medidaX As Object, Optional medida2 As Object = Nothing, Optional medida2X As Object = Nothing) As Integer()
 End Interface
 
 ''' <summary>
