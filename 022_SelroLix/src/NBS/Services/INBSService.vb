@@ -52,6 +52,8 @@ Public Interface INBSService
     ReadOnly Property TR_HLim As Double()
     ReadOnly Property HR_HLim As Double()
     ReadOnly Property VelocidadLim As Integer()
+    ReadOnly Property VzuLim As Double()
+    ReadOnly Property PsLim As Double()
 
     Function creaCodigo(l As DTOs.NBSDTO) As String
     Function sacaTexto(l As DTOs.NBSDTO) As String
