@@ -1,4 +1,3 @@
-using BELVOVIA.Calculators.BraleTec.DTOs.PartsDTOs;
 using System;
 using System.Xml.Serialization;
 

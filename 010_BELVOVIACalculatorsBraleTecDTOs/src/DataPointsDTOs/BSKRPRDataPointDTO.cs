@@ -1,5 +1,3 @@
-using BELVOVIA.Calculators.DTOs.Airflows;
-using BELVOVIA.Calculators.DTOs.Pressures;
 using System;
 using System.Xml.Serialization;
 

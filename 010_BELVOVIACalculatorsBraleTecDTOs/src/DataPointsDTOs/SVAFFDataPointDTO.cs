@@ -1,4 +1,3 @@
-using BELVOVIA.Calculators.BraleTec.DTOs.BimLComponentsDTOs;
 using System;
 using System.Xml.Serialization;
 

@@ -1,6 +1,3 @@
-using BELVOVIA.Calculators.DTOs.Airflows;
-using BELVOVIA.Calculators.DTOs.Geometries;
-using BELVOVIA.Calculators.DTOs.Pressures;
 using System;
 using System.Xml.Serialization;
 

@@ -1,5 +1,3 @@
-using BELVOVIA.Calculators.DTOs.Geometries;
-using BELVOVIA.Calculators.DTOs.Units;
 using BELVOVIA.Calculators.BraleTec.DTOs.AccessoriesDTOs;
 using BELVOVIA.Calculators.BraleTec.DTOs.AttributesDTOs;
 using BELVOVIA.Calculators.BraleTec.DTOs.DataArraysDTOs;

@@ -11,6 +11,7 @@ Public Interface ICombiDQJ
     WriteOnly Property SAKJunta As String
     Sub RowToObject(l As DataRow)
     ReadOnly Property getCOMBIDQJ As List(Of objCombiDQJ)
+    ReadOnly Property limVZU(nw As String) As Integer()
 End Interface
 
 End Namespace

@@ -9,6 +9,7 @@ Public Interface ICombiDSC
     WriteOnly Property SAKBoca As String
     Sub RowToObject(l As DataRow)
     ReadOnly Property getCOMBIDSC As List(Of objCombiDSC)
+    ReadOnly Property limVZU(L As Integer) As Integer()
     ReadOnly Property limVAB(L As Integer) As Integer()
     ''' <summary>
     ''' Hides ICombi.Descripcion; an implementing class must implement both, and one method may list

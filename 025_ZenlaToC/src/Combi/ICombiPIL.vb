@@ -10,6 +10,7 @@ Public Interface ICombiPIL
     WriteOnly Property SAKJunta As String
     Sub RowToObject(l As DataRow)
     ReadOnly Property getCOMBIPIL As List(Of objCombiPIL)
+    ReadOnly Property limVZU(nw As String) As Integer()
 End Interface
 
 End Namespace

@@ -429,7 +429,7 @@ Public Class clsCOMBIDQJ
     ''' <summary>
     ''' Sizes 600 and 625 share limits. Unknown sizes fall back to the 400 limits.
     ''' </summary>
-    Public ReadOnly Property limVZU(ByVal nw As String) As Integer()
+    Public ReadOnly Property limVZU(ByVal nw As String) As Integer() Implements ICombiDQJ.limVZU
         Get
             Select Case nw
                 Case "400"

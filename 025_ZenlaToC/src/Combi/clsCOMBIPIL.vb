@@ -322,7 +322,7 @@ Namespace Combi
         ''' <summary>
         ''' The lookup is keyed by NW as text, and unlisted sizes fall back to {90, 600}.
         ''' </summary>
-        Public ReadOnly Property limVZU(ByVal nw As String) As Integer()
+        Public ReadOnly Property limVZU(ByVal nw As String) As Integer() Implements ICombiPIL.limVZU
             Get
                 Dim limite As Integer()
                 Select Case nw

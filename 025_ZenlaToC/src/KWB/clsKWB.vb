@@ -336,8 +336,10 @@ Namespace KWB
 
 
             XLim = New Double() {0.5, 10}
+            YLim = New Double() {0.5, 5}
             VmaxLim = New Double() {0.1, 1}
             AtkLim = New Double() {4, 10}
+            AthLim = New Double() {4, 10}
             XkrLim = New Double() {1, 5}
 
             ILim = New Double() {1, 70}

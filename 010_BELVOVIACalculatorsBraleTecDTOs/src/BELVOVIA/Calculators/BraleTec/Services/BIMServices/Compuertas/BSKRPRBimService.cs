@@ -19,7 +19,6 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Compuertas
     using System.Text;
     using System.Xml.Serialization;
 
-    using static BELVOVIA.Calculators.BraleTec.Const;
 
     /// <summary>
     /// Turns a damper order code into a building-model XML export for the BSKRPR line: geometry

@@ -19,7 +19,6 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Compuertas
     using System.Text;
     using System.Xml.Serialization;
 
-    using static BELVOVIA.Calculators.BraleTec.Const;
 
     /// <summary>
     /// Same export flow as the BSKRPR service, but for the BSKRPREU line, with its own limit file,

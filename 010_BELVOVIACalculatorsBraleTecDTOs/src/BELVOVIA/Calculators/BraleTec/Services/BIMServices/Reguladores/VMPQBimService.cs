@@ -10,7 +10,6 @@ using BELVOVIA.Calculators.BraleTec.DTOs.SettingsDTOs;
 using BELVOVIA.Calculators.BraleTec.DTOs.UnitsDTOs;
 using BELVOVIA.Calculators.BraleTec.DTOs.VariablesGeoDTOs;
 using BELVOVIA.Calculators.BraleTec.Interfaces.BIMInterfaces;
-using BELVOVIA.Calculators.BraleTec.Services.BIMServices.Base;
 using ZenvaLio.Reguladores;
 using System;
 using System.Collections.Generic;

@@ -9,7 +9,6 @@ using BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs;
 using BELVOVIA.Calculators.BraleTec.DTOs.ParametersDTOs;
 using BELVOVIA.Calculators.BraleTec.DTOs.SettingsDTOs;
 using BELVOVIA.Calculators.BraleTec.DTOs.VariablesGeoDTOs;
-using BELVOVIA.Calculators.BraleTec.Services.BimServices;
 using System;
 using System.Collections.Generic;
 using System.Linq;

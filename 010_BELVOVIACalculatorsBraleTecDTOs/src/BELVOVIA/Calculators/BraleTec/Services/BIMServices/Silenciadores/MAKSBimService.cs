@@ -77,8 +77,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Silenciadores
             // Limit.Min and Limit.Max hold velocities and are parsed with the current culture.
             // They become airflows through the cell count Ka and the S and H dimensions, so dPoint
             // must be set before this is called.
-            var min = _SLdlMAKS.VsToVzu(double.Parse(Limit.Min), dPoint.Ka, dPoint.S, dPoint.H);
-            var max = _SLdlMAKS.VsToVzu(double.Parse(Limit.Max), dPoint.Ka, dPoint.S, dPoint.H);
+            double min = _SLdlMAKS.VsToVzu(double.Parse(Limit.Min), dPoint.Ka, dPoint.S, dPoint.H);
+            double max = _SLdlMAKS.VsToVzu(double.Parse(Limit.Max), dPoint.Ka, dPoint.S, dPoint.H);
 
             List<MAKSCalculationDTO> Calculadoras;
             Calculadoras = new List<MAKSCalculationDTO>();
@@ -104,8 +104,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Silenciadores
 
             foreach (var Limit in Limits)
             {
-                var min = _SLdlMAKS.VsToVzu(double.Parse(Limit.Min), dPoint.Ka, dPoint.S, dPoint.H);
-                var max = _SLdlMAKS.VsToVzu(double.Parse(Limit.Max), dPoint.Ka, dPoint.S, dPoint.H);
+                double min = _SLdlMAKS.VsToVzu(double.Parse(Limit.Min), dPoint.Ka, dPoint.S, dPoint.H);
+                double max = _SLdlMAKS.VsToVzu(double.Parse(Limit.Max), dPoint.Ka, dPoint.S, dPoint.H);
 
                 // This uses the same eight-step spacing as the single-limit overload, repeated for
                 // each limit in order. Steps from different limits are all added to one list.
@@ -166,13 +166,13 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Silenciadores
                 _SLdlMAKS.Longitud = _dPoint.L;
                 _SLdlMAKS.VZU = Calc.AirFlow;
                 // The velocity, pressure and sound inputs start from element 1 of the calculator's
-                // own limit arrays. Because Calculo is PorVzu, VZU is the driving input.
+                // own limit arrays. Because Calculo is vzu, VZU is the driving input.
                 _SLdlMAKS.VC = _SLdlMAKS.VcLim[1];
                 _SLdlMAKS.VS = _SLdlMAKS.VsLim[1];
                 _SLdlMAKS.APT = _SLdlMAKS.AptLim[1];
                 _SLdlMAKS.LWA = _SLdlMAKS.LwaLim[1];
                 _SLdlMAKS.NUMCELDAS = _dPoint.Ka;
-                _SLdlMAKS.Calculo = clsGeneral.Calculado.PorVzu;
+                _SLdlMAKS.Calculo = clsGeneral.Calculado.vzu;
                 _SLdlMAKS.Iniciame();
 
                 object vTodos = null;

@@ -79,8 +79,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Silenciadores
         /// </summary>
         public override IEnumerable<RSCalculationDTO> CreateCalculators(RSLimitDTO Limit)
         {
-            var minAirflow = _SLdlRS.VsToVzu(_dPoint.Model, _dPoint.D, _dPoint.K, double.Parse(Limit.Min));
-            var maxAirflow = _SLdlRS.VsToVzu(_dPoint.Model, _dPoint.D, _dPoint.K, double.Parse(Limit.Max));
+            var minAirflow = _SLdlRS.VSToVzu(_dPoint.Model, _dPoint.D, _dPoint.K, double.Parse(Limit.Min));
+            var maxAirflow = _SLdlRS.VSToVzu(_dPoint.Model, _dPoint.D, _dPoint.K, double.Parse(Limit.Max));
             var result = new List<RSCalculationDTO>();
             for (int i = 0; i <= 7; i++)
             {
@@ -103,8 +103,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Silenciadores
             var result = new List<RSCalculationDTO>();
             foreach (var limit in Limits)
             {
-                var minAirflow = _SLdlRS.VsToVzu(_dPoint.Model, _dPoint.D, _dPoint.K, double.Parse(limit.Min));
-                var maxAirflow = _SLdlRS.VsToVzu(_dPoint.Model, _dPoint.D, _dPoint.K, double.Parse(limit.Max));
+                var minAirflow = _SLdlRS.VSToVzu(_dPoint.Model, _dPoint.D, _dPoint.K, double.Parse(limit.Min));
+                var maxAirflow = _SLdlRS.VSToVzu(_dPoint.Model, _dPoint.D, _dPoint.K, double.Parse(limit.Max));
                 for (int i = 0; i <= 7; i++)
                 {
                     result.Add(new RSCalculationDTO()
@@ -178,7 +178,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Silenciadores
                 _SLdlRS.APT = _SLdlRS.AptLim[1];
                 _SLdlRS.LWA = _SLdlRS.LwaLim[1];
                 // Marks airflow (VZU) as the driving input for this calculation.
-                _SLdlRS.Calculo = PelnoNia.calculo.clsGeneral.Calculado.VZU;
+                _SLdlRS.Calculo = PelnoNia.calculo.clsGeneral.Calculado.vzu;
                 _SLdlRS.Iniciame();
                 // Modelo is assigned again after Iniciame and before llenaModelos; keep this order
                 // when changing the sequence.

@@ -133,7 +133,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Valvulas
                 _SLdlVAL.Idioma = _idioma;
                 _SLdlVAL.TIPO = "SVAFS";
                 _SLdlVAL.NW = _dPoint.NW;
-                _SLdlVAL.NWx = 0d;
+                _SLdlVAL.NWx = 0;
                 // DS comes from the limit as text and is parsed here; CreateCalculators(Limit)
                 // sets no DS, so calculators from that overload fail at this parse.
                 _SLdlVAL.Separa = double.Parse(Calculation.DS);
@@ -275,7 +275,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Valvulas
                     _SLdlVAL.Idioma = _idioma;
                     _SLdlVAL.TIPO = "SVAFS";
                     _SLdlVAL.NW = _dPoint.NW;
-                    _SLdlVAL.NWx = 0d;
+                    _SLdlVAL.NWx = 0;
                     _SLdlVAL.Separa = _dPoint.GapWidth;
                     _SLdlVAL.LWA = i;
                     _SLdlVAL.NuevoCodigo = _newCode;
@@ -296,7 +296,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Valvulas
                     _SLdlVAL.Idioma = _idioma;
                     _SLdlVAL.TIPO = "SVAFS";
                     _SLdlVAL.NW = _dPoint.NW;
-                    _SLdlVAL.NWx = 0d;
+                    _SLdlVAL.NWx = 0;
                     _SLdlVAL.Separa = _dPoint.GapWidth;
                     _SLdlVAL.LWA = i;
                     _SLdlVAL.NuevoCodigo = _newCode;

@@ -1,0 +1,146 @@
+using System.Collections.Generic;
+using System.Xml.Serialization;
+
+namespace BELVOVIA.Calculators.BraleTec.DTOs.LimitsDTOs
+{
+    [XmlRoot("dataroot")]
+    public class DSCLlimitsDTO : LimitsDTO<DSCLLimitDTO>
+    {
+        private List<DSCLLimitDTO> _LimitsList;
+        [XmlElement("tbl_DSCL_Limites", typeof(DSCLLimitDTO))]
+        public List<DSCLLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<DSCLLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class DSCLLimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
+    public class DSCXLlimitsDTO : LimitsDTO<DSCXLLimitDTO>
+    {
+        private List<DSCXLLimitDTO> _LimitsList;
+        [XmlElement("tbl_DSCXL_Limites", typeof(DSCXLLimitDTO))]
+        public List<DSCXLLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<DSCXLLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class DSCXLLimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
+    public class DSXWlimitsDTO : LimitsDTO<DSXWLimitDTO>
+    {
+        private List<DSXWLimitDTO> _LimitsList;
+        [XmlElement("tbl_DSXW_Limites", typeof(DSXWLimitDTO))]
+        public List<DSXWLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<DSXWLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class DSXWLimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
+    public class IDAlimitsDTO : LimitsDTO<IDALimitDTO>
+    {
+        private List<IDALimitDTO> _LimitsList;
+        [XmlElement("tbl_IDA_Limites", typeof(IDALimitDTO))]
+        public List<IDALimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<IDALimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class IDALimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
+    public class IKAlimitsDTO : LimitsDTO<IKALimitDTO>
+    {
+        private List<IKALimitDTO> _LimitsList;
+        [XmlElement("tbl_IKA_Limites", typeof(IKALimitDTO))]
+        public List<IKALimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<IKALimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class IKALimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
+    public class LWDlimitsDTO : LimitsDTO<LWDLimitDTO>
+    {
+        private List<LWDLimitDTO> _LimitsList;
+        [XmlElement("tbl_LWD_Limites", typeof(LWDLimitDTO))]
+        public List<LWDLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<LWDLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class LWDLimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
+    public class PUSHlimitsDTO : LimitsDTO<PUSHLimitDTO>
+    {
+        private List<PUSHLimitDTO> _LimitsList;
+        [XmlElement("tbl_PUSH_Limites", typeof(PUSHLimitDTO))]
+        public List<PUSHLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<PUSHLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class PUSHLimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
+    public class WDAlimitsDTO : LimitsDTO<WDALimitDTO>
+    {
+        private List<WDALimitDTO> _LimitsList;
+        [XmlElement("tbl_WDA_Limites", typeof(WDALimitDTO))]
+        public List<WDALimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<WDALimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class WDALimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
+    public class ALlimitsDTO : LimitsDTO<ALLimitDTO>
+    {
+        private List<ALLimitDTO> _LimitsList;
+        [XmlElement("tbl_AL_Limites", typeof(ALLimitDTO))]
+        public List<ALLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<ALLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    [XmlRoot("dataroot")]
+    public class VARSlimitsDTO : LimitsDTO<VARSLimitDTO>
+    {
+        private List<VARSLimitDTO> _LimitsList;
+        [XmlElement("tbl_VARS_Limites", typeof(VARSLimitDTO))]
+        public List<VARSLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<VARSLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class VARSLimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
+    public class VASlimitsDTO : LimitsDTO<VASLimitDTO>
+    {
+        private List<VASLimitDTO> _LimitsList;
+        [XmlElement("tbl_VAS_Limites", typeof(VASLimitDTO))]
+        public List<VASLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<VASLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class VASLimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
+    public class VLVlimitsDTO : LimitsDTO<VLVLimitDTO>
+    {
+        private List<VLVLimitDTO> _LimitsList;
+        [XmlElement("tbl_VLV_Limites", typeof(VLVLimitDTO))]
+        public List<VLVLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<VLVLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class VLVLimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
+    public class VREXlimitsDTO : LimitsDTO<VREXLimitDTO>
+    {
+        private List<VREXLimitDTO> _LimitsList;
+        [XmlElement("tbl_VREX_Limites", typeof(VREXLimitDTO))]
+        public List<VREXLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<VREXLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class VREXLimitDTO : LimitDTO
+    {
+    }
+}

@@ -1,0 +1,16 @@
+using BELVOVIA.Calculators.BraleTec.DTOs.OutcomesDTOs;
+using System.Linq;
+using System.Xml.Serialization;
+
+namespace BELVOVIA.Calculators.BraleTec.DTOs.SettingsDTOs
+{
+    [System.Serializable]
+    public class DQFSettingDTO : SettingDTO<DQFOutcomeDTO>
+    {
+        [XmlElement]
+        public string soundLevelCurveX { get => string.Join(";", OutComes.Select(oc => oc.AirFlow.ToString())); set { } }
+
+        [XmlElement]
+        public string soundLevelCurveY { get => string.Join(";", OutComes.Select(oc => oc.SoundLevel.ToString())); set { } }
+    }
+}

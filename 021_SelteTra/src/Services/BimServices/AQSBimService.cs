@@ -1,0 +1,95 @@
+using SelteTra.DTOs.AccessoriesDTOs;
+using SelteTra.DTOs.AttributesDTOs;
+using SelteTra.DTOs.CoolingDataDTO;
+using SelteTra.DTOs.DataPointsDTOs;
+using SelteTra.DTOs.ExportsDTOs;
+using SelteTra.DTOs.HeatingDataDTO;
+using SelteTra.DTOs.ParametersDTOs;
+using SelteTra.DTOs.UnitsDTOs;
+using SelteTra.DTOs.VariablesGeoDTOs;
+using SelteTra.DTOs.VentilationDataDTO;
+using System;
+using System.Collections.Generic;
+
+namespace SelteTra.Services.BimServices
+{
+    /// <summary>
+    /// Builds the BIM export of a AQS fan coil from the calculated row in dPoint.
+    /// </summary>
+    public class AQSBimService : BimService<AQSParameterDTO>, IAQSBimService
+    {
+        private AQSDataPointDTO _dPoint;
+
+        public string idioma { get; set; }
+
+        /// <summary>
+        /// Setting the data point loads the parameters and geometry of its code.
+        /// </summary>
+        public AQSDataPointDTO dPoint
+        {
+            get { return _dPoint; }
+            set
+            {
+                _dPoint = value;
+                ChargeData("AQS", _dPoint.Type);
+            }
+        }
+
+        public override string GEOFileName(string nwCod)
+        {
+            return _RutaGEO + "AQS.vdi";
+        }
+
+        /// <summary>
+        /// Any failure, such as a code without a parameter row, is reported as a "BIM" exception.
+        /// </summary>
+        public override string CreateExport(string nwCod)
+        {
+            try
+            {
+                var export = new AQSExportDTO
+                {
+                    orderCode = nwCod,
+                    longDescription = _dPoint.TEXTO,
+                    attributes = new List<AQSAttributeDTO>
+                    {
+                        Attribute<AQSAttributeDTO>("airFlow", _dPoint.VR, "15001"),
+                        Attribute<AQSAttributeDTO>("soundLevel", _dPoint.LWA, "25002"),
+                        Attribute<AQSAttributeDTO>("heatingOutput", _dPoint.QTT_C, "W"),
+                        Attribute<AQSAttributeDTO>("coolingOutput", _dPoint.QTT_F, "W")
+                    },
+                    ventilationData = new AQSVentilationDataDTO
+                    {
+                        units = new AirUnitsDTO(),
+                        airflow = Text(_dPoint.VR),
+                        soundLevel = Text(_dPoint.LWA)
+                    },
+                    heatingData = new AQSHeatingDataDTO
+                    {
+                        units = new WaterUnitsDTO(),
+                        thermalOutput = Text(_dPoint.QTT_C),
+                        massFlow = Text(_dPoint.CW_C),
+                        pressureLoss = Text(_dPoint.APW_C)
+                    },
+                    coolingData = new AQSCoolingDataDTO
+                    {
+                        units = new WaterUnitsDTO(),
+                        thermalOutput = Text(_dPoint.QTT_F),
+                        massFlow = Text(_dPoint.CW_F),
+                        pressureLoss = Text(_dPoint.APW_F)
+                    },
+                    accessories = new List<AQSAccessoryDTO>(),
+                    lineasBIM = _GEOLines,
+                    cadGeometryVariables = GeoVariables<AQSVariableGeoDTO>()
+                };
+                if (withBIMTrimble)
+                    export.componentType = "fanCoil";
+                return Serialize(export);
+            }
+            catch (Exception)
+            {
+                throw new Exception("BIM");
+            }
+        }
+    }
+}
