@@ -64,7 +64,7 @@ Public Class BelvoviaApplication
   Public Shared Sub Start(frmName As String)
     ConfigureCulture()
     Dim frmContainerInstance = _unityContainer.Resolve(Of IfrmContainer)(frmName)
-    System.Windows.Forms.Application.Run(frmContainerInstance)
+    System.Windows.Forms.Application.Run(CType(frmContainerInstance, Form))
   End Sub
 
   Private Shared Sub ConfigureCulture()

@@ -159,8 +159,7 @@ Partial Public Class frm4DE
                     'Valido la posicion original
                     If linProyecto <> 0 Then
                         'Podemos pedir la reposicion de la linea existente
-                        Using fAviso As New frmAvisoNw(SacaError("5211", textosTB) & "?", ,
-                                avTipo:=TipoAviso.Preguntar, BtnPulsado:=controles.frmBase.BotonAviso.Si)
+                        Using fAviso As New frmAvisoNw(SacaError("5211", textosTB) & "?", "", frmAvisoNw.TipoAviso.Preguntar, 1, Nothing)
                             fAviso.ShowDialog()
                             ' Answering Yes releases the original line and sets linProyecto to 0,
                             ' so FichaLin writes a new line instead of overwriting the old one.

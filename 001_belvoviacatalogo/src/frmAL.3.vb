@@ -13,8 +13,6 @@ Partial Public Class frmAL
     Inherits belvovia.controles.frmBaseA
 
 
-    Private Pos2 As String
-    Private Observa As String
 
 
 #Region "Cambios de elementos"
@@ -398,7 +396,7 @@ Partial Public Class frmAL
             ' If the stored project is not valid, the user is warned and may open one. Saving
             ' stops if there is still no open project.
             If frmContainer.ProActID = 0 Then
-                Dim fSN As New controles.frmAvisoNw(SacaError("202", textosTB), "", Btn.Aceptar, 1, Nothing)
+                Dim fSN As New controles.frmAvisoNw(SacaError("202", textosTB), "", controles.frmAvisoNw.TipoAviso.Informacion, 1, Nothing)
                 fSN.ShowDialog() : fSN.Dispose()
                 cosas.abreProDia(Me) : If frmContainer.ProActID = 0 Then Exit Sub
             End If
@@ -426,7 +424,7 @@ Partial Public Class frmAL
                     If linProyecto Then
                         ' If the user answers yes, the held line is unlocked and linProyecto is
                         ' set to 0. FichaLin then receives Id 0 instead of the held line.
-                        Using aviso As New controles.frmAvisoNw(SacaError("5211", textosTB) & "?", "", Btn.YesNo, 1, Nothing)
+                        Using aviso As New controles.frmAvisoNw(SacaError("5211", textosTB) & "?", "", controles.frmAvisoNw.TipoAviso.Preguntar, 1, Nothing)
                             aviso.ShowDialog()
                             If aviso.DialogResult = Windows.Forms.DialogResult.Yes Then
                                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto) : linProyecto = 0

@@ -272,7 +272,7 @@ Partial Public Class frmAUDIX
             frm.Focus()
         Else
             ' With a project, the store opens as a modal dialog for the caller's project.
-            Dim frm As New FrmAlmacenAudix(Almacen, "AUDIX", altLlamada.Proyecto)
+            Dim frm As New FrmAlmacenAudix(Almacen, "AUDIX", Proyecto)
             frm.ShowDialog()
             frm.Focus()
         End If

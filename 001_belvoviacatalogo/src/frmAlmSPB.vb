@@ -211,7 +211,7 @@ Public Class frmAlmSPB
                     ' The whole row is stored as XML with the type "SPB" next to the values typed
                     ' in the dialog.
                     modLineas.FichaLin(0, frmContainer.ProActID, linea.txtPos1.Text, linea.txtPos2.Text, linea.txtArticulo.Text, linea.txtDescripcion.Text, linea.txtUnidades.Text, linea.txtPrecio.Text, "SPB", linea.txtObservaciones.Text, "", varios.filaXML(Lin), "", linea.comercialXML)
-                    modLineas.setLinea()
+                    modLineas.setLinea(0)
                     cosas.revisaLP(Me)
                 End If
                 linea.Dispose()

@@ -10,6 +10,7 @@ Imports belvovia.controles
 Imports belvovia.catalogo.cosas
 Imports belvovia.catalogo.utilidades
 Imports BELVOVIA.Reports.Catalogo.DTO.Lw.Cnv
+Imports BELVOVIA.Reports.Win
 ''' <summary>
 ''' Window listing saved cooling-unit results in a grid, with delete, print and an option to clear
 ''' the list when it closes.

@@ -12,6 +12,7 @@ Imports BELVOVIA.Reports.Win
 Imports belvovia.datos
 Imports belvovia.datos.Aplicacion.Grupos
 Imports belvovia.datos.Excepcion
+Imports belvovia.controles
 Imports belvovia.datos.Proyectos
 Imports BELVOVIA.Reports.Enums.eResourceCatalogo
 

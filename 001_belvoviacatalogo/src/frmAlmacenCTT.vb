@@ -6,6 +6,7 @@ Imports belvovia.catalogo.cosas
 Imports belvovia.controles
 Imports belvovia.datos.Aplicacion.Grupos
 Imports belvovia.datos.Excepcion
+Imports BELVOVIA.Reports.Win
 
 Public Class frmAlmacenCTT
     Inherits frmBaseA

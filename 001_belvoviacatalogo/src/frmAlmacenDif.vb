@@ -10,6 +10,7 @@ Imports belvovia.datos.Aplicacion.Grupos
 
 Imports Reports = BELVOVIA.Reports
 Imports Common = BELVOVIA.Reports.Common
+Imports BELVOVIA.Reports.Win
 Imports Control = belvovia.controles
 Imports cosas = belvovia.catalogo.cosas
 

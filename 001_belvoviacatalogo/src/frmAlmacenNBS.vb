@@ -9,6 +9,8 @@ Imports BELVOVIA.Reports.Catalogo.Manager.Lw.Nbs
 Imports BELVOVIA.Reports.Catalogo.DTO.Lw.Nbs
 Imports belvovia.catalogo.cosas
 Imports belvovia.catalogo.paramRPT
+Imports System.ComponentModel
+Imports BELVOVIA.Reports.Win
 Partial Public Class frmAlmacenNBS
     Inherits frmBaseA
 

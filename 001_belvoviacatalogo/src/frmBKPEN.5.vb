@@ -153,7 +153,7 @@ Partial Public Class frmBKPEN
                     sfiltro = String.Format("{0}={1} ", CABECERA, miC.Value)
                 End If
             End If
-            If Filtro <> "" Then FILTRO(Filtro, sfiltro)
+            If Filtro <> "" Then Me.FILTRO(Filtro, sfiltro)
         Catch ex As Exception
             msgError(ex.Message)
         End Try
@@ -266,7 +266,7 @@ Partial Public Class frmBKPEN
                 .Focus()
             End With
         Else
-            Using alm As New frmAlmacenBK(almacenBK.getAlmacen, "BK", clsEnum.modo.solose)
+            Using alm As New frmAlmacenBK(almacenBK.getAlmacen, "BK", 9)
                 alm.ShowDialog()
                 alm.Focus()
             End Using

@@ -162,7 +162,7 @@ Partial Public Class frmBSKRPR
 
             ' An active project that fails okProyecto is treated as no project. The user is then
             ' asked to open one, and the save is abandoned if none is chosen.
-            If Not okProyecto(frmContainer.ProActID) Then
+            If Not modProyecto.okProyecto(frmContainer.ProActID) Then
                 frmContainer.ProActID = 0
             End If
             If frmContainer.ProActID = 0 Then
@@ -182,7 +182,7 @@ Partial Public Class frmBSKRPR
             End If
             ' The project line stays locked while the dialog is open. It is released after the
             ' dialog whether it was accepted or cancelled.
-            If lockLinea(frmContainer.ProActID, linProyecto) Then
+            If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
                 Dim Codigo As String = Lin.Item("CODIGO")
                 Dim descrip As String = Lin.Item("TEXTO")
                 ' A price is carried over only when editing an existing line. A new line starts at
@@ -199,16 +199,16 @@ Partial Public Class frmBSKRPR
                         avno = New controles.frmAvisoNw(SacaError("5211", textosTB) & "?", "", 3, 1, Nothing)
                         avno.ShowDialog()
                         If avno.DialogResult = Windows.Forms.DialogResult.Yes Then
-                            unlockLinea(frmContainer.ProActID, linProyecto)
+                            modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
                     End If
-                    FichaLin(linProyecto, frmContainer.ProActID, ficha.txtPos1.Text, ficha.txtPos2.Text, ficha.txtArticulo.Text, ficha.txtDescripcion.Text, ficha.txtUnidades.Text, ficha.txtPrecio.Text, "BK", ficha.txtObservaciones.Text, "", filaXML(Lin), "", ficha.comercialXML)
-                    setLinea(linProyecto)
+                    modLineas.FichaLin(linProyecto, frmContainer.ProActID, ficha.txtPos1.Text, ficha.txtPos2.Text, ficha.txtArticulo.Text, ficha.txtDescripcion.Text, ficha.txtUnidades.Text, ficha.txtPrecio.Text, "BK", ficha.txtObservaciones.Text, "", filaXML(Lin), "", ficha.comercialXML)
+                    modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
                 ficha.Dispose()
-                unlockLinea(frmContainer.ProActID, linProyecto)
+                modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
             Else
                 msgError(SacaError("930", textosTB))
             End If

@@ -28,17 +28,17 @@ Partial Public Class frmBSKRPR
         Call df.Columns.Clear()
         df.colorBelvovia = True
         Call df.miStilo(, True, misFiltros, False)
-        Call New controles.miCol(df, "MODELO", , 40, True, controles.alin.izquierda, , True, True, , , )
-        Call New controles.miCol(df, "NW", "NW", 40, True, controles.alin.izquierda, , _
+        Dim colMODELO As New controles.miCol(df, "MODELO", "", 40, True, controles.alin.izquierda, , True, True, , , )
+        Dim colNW As New controles.miCol(df, "NW", "NW", 40, True, controles.alin.izquierda, , _
                                  True, True, , , )
-        Call New controles.miCol(df, "L", "L", 40, True, controles.alin.izquierda, , True, , , , )
-        Call New controles.miCol(df, "AREA", "S", 40, False, controles.alin.derecha, "[m²]", True, , , , )
-        Call New controles.miCol(df, "PESO", "Kg", 40, False, controles.alin.derecha, "[Kg]", True, , , , )
-        Call New controles.miCol(df, "VZU", "Vzu", 45, False, controles.alin.derecha, "[m³/h]", True, , , , )
-        Call New controles.miCol(df, "VS", "Vstirn", 45, False, controles.alin.derecha, "[m/s]", True, , , , )
-        Call New controles.miCol(df, "AP", "Δpts", 45, False, controles.alin.derecha, "[Pa]", True, , , , )
-        Call New controles.miCol(df, "LWAstr", "Lwa[st]", 45, False, controles.alin.derecha, "[dB(A)]", True, , , , )
-        Call New controles.miCol(df, "LWAab", "Lwa[ab]", 45, False, controles.alin.derecha, "[dB(A)]", True, , , , )
+        Dim colL As New controles.miCol(df, "L", "L", 40, True, controles.alin.izquierda, , True, , , , )
+        Dim colAREA As New controles.miCol(df, "AREA", "S", 40, False, controles.alin.derecha, "[m²]", True, , , , )
+        Dim colPESO As New controles.miCol(df, "PESO", "Kg", 40, False, controles.alin.derecha, "[Kg]", True, , , , )
+        Dim colVZU As New controles.miCol(df, "VZU", "Vzu", 45, False, controles.alin.derecha, "[m³/h]", True, , , , )
+        Dim colVS As New controles.miCol(df, "VS", "Vstirn", 45, False, controles.alin.derecha, "[m/s]", True, , , , )
+        Dim colAP As New controles.miCol(df, "AP", "Δpts", 45, False, controles.alin.derecha, "[Pa]", True, , , , )
+        Dim colLWAstr As New controles.miCol(df, "LWAstr", "Lwa[st]", 45, False, controles.alin.derecha, "[dB(A)]", True, , , , )
+        Dim colLWAab As New controles.miCol(df, "LWAab", "Lwa[ab]", 45, False, controles.alin.derecha, "[dB(A)]", True, , , , )
         Me.pnLWAab.Visible = True
 
         Call df.reCol(pnGrid.Width - 15)

@@ -172,7 +172,7 @@ Partial Public Class frmBSKRPREU
         Try
             ' An invalid active project is reset to 0 so the user is asked to open one. The method
             ' stops if none is chosen.
-            If Not okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0
+            If Not modProyecto.okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0
             If frmContainer.ProActID = 0 Then
                 Dim aviso = SacaError("202", textosTB)
                 Dim nMsg = New frmAvisoNw(aviso, "", 0, 1, Nothing)
@@ -187,7 +187,7 @@ Partial Public Class frmBSKRPREU
 
             ' The line is locked while the dialog is open and unlocked afterwards. If the lock
             ' fails, nothing is edited.
-            If lockLinea(frmContainer.ProActID, linProyecto) Then
+            If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
                 Dim codigo As String = Lin("CODIGO")
                 Dim texto As String = Lin("TEXTO")
                 ' A price is carried over only when editing an existing project line; a new line
@@ -203,17 +203,17 @@ Partial Public Class frmBSKRPREU
                         ' Answering Yes releases the existing line and passes 0 to FichaLin
                         ' instead of its number.
                         If nMsg.DialogResult = Windows.Forms.DialogResult.Yes Then
-                            unlockLinea(frmContainer.ProActID, linProyecto)
+                            modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
                     End If
 
-                    FichaLin(linProyecto, frmContainer.ProActID, mPrjLin.txtPos1.Text, mPrjLin.txtPos2.Text, mPrjLin.txtArticulo.Text, mPrjLin.txtDescripcion.Text, mPrjLin.txtUnidades.Text, mPrjLin.txtPrecio.Text, "BK", mPrjLin.txtObservaciones.Text, "", filaXML(Lin), "", mPrjLin.comercialXML)
-                    setLinea(linProyecto)
+                    modLineas.FichaLin(linProyecto, frmContainer.ProActID, mPrjLin.txtPos1.Text, mPrjLin.txtPos2.Text, mPrjLin.txtArticulo.Text, mPrjLin.txtDescripcion.Text, mPrjLin.txtUnidades.Text, mPrjLin.txtPrecio.Text, "BK", mPrjLin.txtObservaciones.Text, "", filaXML(Lin), "", mPrjLin.comercialXML)
+                    modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
                 mPrjLin.Dispose()
-                unlockLinea(frmContainer.ProActID, linProyecto)
+                modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
             Else
                 msgError(SacaError("930", textosTB))
             End If

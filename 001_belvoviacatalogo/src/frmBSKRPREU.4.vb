@@ -255,7 +255,7 @@ Partial Public Class frmBSKRPREU
             f0.Show() : f0.Focus()
         Else
             Dim tt = almacenBK.getAlmacen
-            Using frmM = New frmAlmacenBK(tt, "BK", frmAlmacenBK.Role.rObservador)
+            Using frmM = New frmAlmacenBK(tt, "BK", 9)
                 frmM.ShowDialog() : frmM.Focus()
             End Using
         End If

@@ -323,11 +323,11 @@ Partial Public Class frmCDD
     End Sub
 
     Public Sub showlimits()
-        Dim ctrlFG As New List(Of mCaja)
+        Dim ctrlFG As New List(Of controles.mCaja)
         For Each ctrl As Control In pnCalculo.Controls
             ' Only mCaja inputs whose names start with "txt" in pnCalculo are passed in for
             ' limits, so the result boxes are excluded.
-            If TypeOf ctrl Is mCaja AndAlso ctrl.Name.StartsWith("txt") Then ctrlFG.Add(ctrl)
+            If TypeOf ctrl Is controles.mCaja AndAlso ctrl.Name.StartsWith("txt") Then ctrlFG.Add(ctrl)
         Next
         Dim frmLimites As New frmLimitesNew(ctrlFG, "CDD", "Z")
         frmLimites.MdiParent = Me.ParentForm

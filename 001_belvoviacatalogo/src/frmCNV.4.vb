@@ -24,7 +24,7 @@ Partial Public Class frmCNV
         Dim opcModel As String
 
         Try
-            If Not okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0
+            If Not modProyecto.okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0
 
             ' With no valid project the user is told and the project dialog opens. Nothing is
             ' saved unless a project is chosen there.
@@ -38,7 +38,7 @@ Partial Public Class frmCNV
 
             ' The line is locked for the whole edit and unlocked after the dialog closes, whether
             ' or not it was saved.
-            If lockLinea(frmContainer.ProActID, linProyecto) Then
+            If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
                 opcModel = Lin.CODIGO
                 Dim opcDesc As String = CStr(Lin.TEXTO)
                 ' The old price is carried over only when editing an existing line. A new line
@@ -55,17 +55,17 @@ Partial Public Class frmCNV
                         Dim fv7 As Form = New controles.frmAvisoNw(SacaError("5211", textosTB) & "?", "", 3, 1, Nothing)
                         fv7.ShowDialog()
                         If fv7.DialogResult = DialogResult.Yes Then
-                            unlockLinea(frmContainer.ProActID, linProyecto)
+                            modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
                     End If
-                    FichaLin(linProyecto, frmContainer.ProActID, fL.txtPos1.Text, fL.txtPos2.Text, fL.txtArticulo.Text, fL.txtDescripcion.Text, fL.txtUnidades.Text, fL.txtPrecio.Text, "CNV", fL.txtObservaciones.Text, "", filaXML(miLin), "", fL.comercialXML)
-                    setLinea(linProyecto)
+                    modLineas.FichaLin(linProyecto, frmContainer.ProActID, fL.txtPos1.Text, fL.txtPos2.Text, fL.txtArticulo.Text, fL.txtDescripcion.Text, fL.txtUnidades.Text, fL.txtPrecio.Text, "CNV", fL.txtObservaciones.Text, "", filaXML(miLin), "", fL.comercialXML)
+                    modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
 
                 fL.Dispose()
-                unlockLinea(frmContainer.ProActID, linProyecto)
+                modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
             Else
                 msgError(SacaError("930", textosTB))
             End If

@@ -393,7 +393,7 @@ Partial Public Class frmCNVA
                 If lista.estado Then
                     If linProyecto Then
                         Dim preg As Form
-                        preg = New frmAvisoNw(SacaError("5211", superFrm.textosTB) & "?", "", Avisos.Avisos.eTipoMsg.Question)
+                        preg = New frmAvisoNw(SacaError("5211", superFrm.textosTB) & "?", "", frmAvisoNw.TipoAviso.Preguntar)
                         preg.ShowDialog()
                         If preg.DialogResult = DialogResult.Yes Then
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
@@ -402,7 +402,7 @@ Partial Public Class frmCNVA
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, lista.txtPos1.Text, lista.txtPos2.Text, lista.txtArticulo.Text, _
                     lista.txtDescripcion.Text, lista.txtUnidades.Text, lista.txtPrecio.Text, "CNVA", lista.txtObservaciones.Text, _
-                        , varios.filaXML(datCnva),, lista.comercialXML)
+                        "", varios.filaXML(datCnva), "", lista.comercialXML)
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If

@@ -10,10 +10,6 @@ Imports BELVOVIA.Calculators.BraleTec.Services.BIMServices.Combis
 Partial Public Class frmCOMBIDSC
     Inherits belvovia.controles.frmBaseA
 
-    Private Pos2 As String
-    Private Observa As String
-    Private linProyecto As Integer
-    Private Unidades As Integer
 
     Private Sub GrabarLinea(Lin As DataRow)
         Try

@@ -15,7 +15,6 @@ Imports ZenlaToC.Combi
 Partial Public Class frmCOMBIDSC
     Inherits controles.frmBaseA
 
-    Private Proyecto As Integer
 #Region "Propiedades de mi pantalla"
 
 

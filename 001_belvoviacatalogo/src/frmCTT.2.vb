@@ -14,8 +14,8 @@ Partial Public Class frmCTT
     Protected calGen As New calculo.clsGeneral
     Protected cosas As New cosas.clsCosas
     Public Llenar As New clsLista
-    Protected modProyecto As New datos.dxClases.clsProyecto(disco)
-    Protected modLineas As New datos.dxClases.clsLineas(disco)
+    Protected modProyecto As New clsProyecto(disco)
+    Protected modLineas As New clsLineas(disco)
     Private Pos1 As String = ""
     Private Pos2 As String = ""
     Private Observa As String = ""

@@ -581,21 +581,22 @@ Public Class frmComfort
         dt.AcceptChanges()
         dt.AcceptChanges()
 
-        InterTemp = dt.NewRow
+        Dim fila As DataRow = dt.NewRow
 
-        InterTemp("Temperatura") = temp
-        InterTemp("Punto100") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto100"), linSU("Punto100"))
-        InterTemp("Punto90") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto90"), linSU("Punto90"))
-        InterTemp("Punto80") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto80"), linSU("Punto80"))
-        InterTemp("Punto70") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto70"), linSU("Punto70"))
-        InterTemp("Punto60") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto60"), linSU("Punto60"))
-        InterTemp("Punto50") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto50"), linSU("Punto50"))
-        InterTemp("Punto40") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto40"), linSU("Punto40"))
-        InterTemp("Punto30") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto30"), linSU("Punto30"))
-        InterTemp("Punto20") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto20"), linSU("Punto20"))
-        InterTemp("Punto10") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto10"), linSU("Punto10"))
-        InterTemp("Punto0") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto0"), linSU("Punto0"))
-        dt.Rows.Add(InterTemp)
+        fila("Temperatura") = temp
+        fila("Punto100") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto100"), linSU("Punto100"))
+        fila("Punto90") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto90"), linSU("Punto90"))
+        fila("Punto80") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto80"), linSU("Punto80"))
+        fila("Punto70") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto70"), linSU("Punto70"))
+        fila("Punto60") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto60"), linSU("Punto60"))
+        fila("Punto50") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto50"), linSU("Punto50"))
+        fila("Punto40") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto40"), linSU("Punto40"))
+        fila("Punto30") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto30"), linSU("Punto30"))
+        fila("Punto20") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto20"), linSU("Punto20"))
+        fila("Punto10") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto10"), linSU("Punto10"))
+        fila("Punto0") = interpolar(temp, linIN("Temperatura"), linSU("Temperatura"), linIN("Punto0"), linSU("Punto0"))
+        dt.Rows.Add(fila)
+        InterTemp = fila
 
     End Function
     ''' <summary>

@@ -12,7 +12,7 @@ Imports Unity
 Public Class frmContainer
 #Enable Warning IDE1006 ' Naming Styles
 
-    Inherits controles.clsFormulario
+    Inherits controles.superFrm
     Implements IfrmContainer
 
     ''' <summary>
@@ -892,7 +892,7 @@ Public Class frmContainer
         dllGIT = FileVersionInfo.GetVersionInfo(Application.StartupPath + "\GalvaVia.dll").ProductVersion
         dllKLP = FileVersionInfo.GetVersionInfo(Application.StartupPath + "\QuaviLia.dll").ProductVersion
         dllAUDIX = FileVersionInfo.GetVersionInfo(Application.StartupPath + "\TorraTec.dll").ProductVersion
-        dllPlenum = FileVersionInfo.GetVersionInfo(Application.StartupPath + "\SLPlenum.dll").ProductVersion
+        dllPlenum = FileVersionInfo.GetVersionInfo(Application.StartupPath + "\SelroLix.dll").ProductVersion
         dllBIMLuft = FileVersionInfo.GetVersionInfo(Application.StartupPath + "\BELVOVIA.Calculators.BraleTec.dll").ProductVersion
         dllBIMWasser = FileVersionInfo.GetVersionInfo(Application.StartupPath + "\SelteTra.dll").ProductVersion
 
@@ -909,29 +909,9 @@ Public Class frmContainer
 #Enable Warning IDE1006 ' Naming Styles
         Try
             revisaBIM()
-            Try
-                Static GW_CHILD As Integer = 5
-                Static GW_HWNDNEXT As Integer = 2
-                ' Walks the form's child windows, using GW_CHILD (5) for the first child and
-                ' GW_HWNDNEXT (2) for the next sibling, until one converts to an MdiClient.
-                ' Myclient's Paint and Resize handlers then draw the MDI background.
-                Dim h As Integer = GetWindow(Handle.ToInt32, GW_CHILD)
-                Dim flag As Boolean = False
-                While Not flag
-                    Try
-                        ' The implicit conversion to MdiClient throws for any other control type,
-                        ' which moves the walk to the next sibling. A handle with no managed
-                        ' control, including 0 once the siblings run out, gives Nothing. Nothing
-                        ' converts without error and ends the loop with Myclient unset.
-                        Myclient = Control.FromHandle(New IntPtr(h))
-                        flag = True
-                    Catch
-                        h = GetWindow(h, GW_HWNDNEXT)
-                        flag = False
-                    End Try
-                End While
-            Catch
-            End Try
+            ' The MDI client area among the form's controls; its Paint and Resize handlers draw
+            ' the background. (user32's GetWindow walk exists only on Windows.)
+            Myclient = Me.Controls.OfType(Of MdiClient)().FirstOrDefault()
 
             textosTB = New DataTable
 

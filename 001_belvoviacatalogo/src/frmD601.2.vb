@@ -21,8 +21,8 @@ Partial Public Class frmD601
     ''' <summary>
     ''' Both models take superFrm.disco as it is at construction time.
     ''' </summary>
-    Protected modProyecto As New cDB.clsProyecto(belvovia.controles.superFrm.disco)
-    Protected modLineas As New code.cDB.clsLineas(belvovia.controles.superFrm.disco)
+    Protected modProyecto As New clsProyecto(belvovia.controles.superFrm.disco)
+    Protected modLineas As New clsLineas(belvovia.controles.superFrm.disco)
 
     Private Pos1 As String = ""
     Private Pos2 As String = ""

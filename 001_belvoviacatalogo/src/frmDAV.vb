@@ -35,7 +35,7 @@ Partial Public Class frmDAV
     Friend WithEvents lblEH_u As Windows.Forms.Label
     Friend WithEvents lblBIMPlenum As Windows.Forms.Label
 
-    Private Sub frmDAV_Load(sender As Object, e As EventArgs)
+    Private Sub frmDAV_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' Linear wins when both BIM options are set, and an empty name is passed when neither
             ' is.

@@ -152,7 +152,7 @@ Partial Class frmDBBRR
         Try
             Dim lista As New List(Of cmbItems)
             lista.Add(New cmbItems("DBBRR", ""))
-            frmBaseA.IniCombo(cmbTipo, lista, "")
+            controles.frmBaseA.IniCombo(cmbTipo, lista, "")
         Catch ex As Exception
 
         End Try
@@ -162,7 +162,7 @@ Partial Class frmDBBRR
         Try
             Dim lista As List(Of String)
             lista = iModel.NWs
-            frmBaseA.IniCombo(cmbNW, lista, "")
+            controles.frmBaseA.IniCombo(cmbNW, lista, "")
         Catch ex As Exception
 
         End Try
@@ -176,7 +176,7 @@ Partial Class frmDBBRR
             item.Add(New cmbItems("V", ""))
             item.Add(New cmbItems("K", ""))
             ' E, B, V and K are the supply modes; B is the default.
-            frmBaseA.IniCombo(cmbModImpulsion, item, "B")
+            controles.frmBaseA.IniCombo(cmbModImpulsion, item, "B")
         Catch ex As Exception
 
         End Try
@@ -198,7 +198,7 @@ Partial Class frmDBBRR
             item.Add(New cmbItems("SN", ""))
             item.Add(New cmbItems("SS", ""))
             ' SN is the default, so the SS panel starts hidden.
-            frmBaseA.IniCombo(cmbSSK, item, "SN")
+            controles.frmBaseA.IniCombo(cmbSSK, item, "SN")
         Catch ex As Exception
 
         End Try
@@ -215,7 +215,7 @@ Partial Class frmDBBRR
             item.Add(New cmbItems("50", ""))
             item.Add(New cmbItems("100", ""))
             ' A damper of 100 is the default, the same value SS forces.
-            frmBaseA.IniCombo(cmbCompuerta, item, "100")
+            controles.frmBaseA.IniCombo(cmbCompuerta, item, "100")
         Catch ex As Exception
 
         End Try

@@ -210,7 +210,7 @@ Partial Public Class frmDBBRR
             dPoint.PressureLoss = miFila("APT")
             dPoint.SoundLevel = miFila("LWA")
 
-            Dim BImAL = New BIMServices.Rejillas.DBBRRBimService
+            Dim BImAL = New Services.BIMServices.Rejillas.DBBRRBimService
             BImAL.withBIMTrimble = withBIMTrimble
             BImAL.idioma = idioma
             BImAL.dPoint = dPoint
@@ -225,8 +225,8 @@ Partial Public Class frmDBBRR
 
                 Try
                     Dim miDoc = .CreateExport(.dPoint.Type)
-                    saveBIMtest(.dPoint.Type, miDoc, rutaTemp)
-                    OutBIM(miDoc, withBIMLinear)  '13-03-2024 
+                    ServicioGlobal.saveBIMtest(.dPoint.Type, miDoc, rutaTemp)
+                    ServicioGlobal.OutBIM(miDoc, withBIMLinear)  '13-03-2024 
                 Catch ex As Exception
                     ' The message text decides which error is shown: one containing "BIM" is a
                     ' data problem; anything else is reported as a communication problem.

@@ -225,7 +225,7 @@ Partial Public Class frmDQJF
                         End Using
 
                     End If
-                    modLineas.FichaLin(linProyecto, frmContainer.ProActID, fichaLin.txtPos1.Text, fichaLin.txtPos2.Text, fichaLin.txtArticulo.Text, fichaLin.txtDescripcion.Text, CDbl(fichaLin.txtUnidades.Text), CDbl(fichaLin.txtPrecio.Text), Lin.Item("TIPO").ToString.Trim(), fichaLin.txtObservaciones.Text, , varios.filaXML(Lin), , fichaLin.comercialXML)
+                    modLineas.FichaLin(linProyecto, frmContainer.ProActID, fichaLin.txtPos1.Text, fichaLin.txtPos2.Text, fichaLin.txtArticulo.Text, fichaLin.txtDescripcion.Text, CDbl(fichaLin.txtUnidades.Text), CDbl(fichaLin.txtPrecio.Text), Lin.Item("TIPO").ToString.Trim(), fichaLin.txtObservaciones.Text, "", varios.filaXML(Lin), "", fichaLin.comercialXML)
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
@@ -308,7 +308,7 @@ Partial Public Class frmDQJF
             ' text and filter state are cleared.
             Dim f As String = dtModels.DefaultView.RowFilter
             dtModels = iModel.getModelos
-            Dim modificadores As DataTable = iModel.getDifusores
+            Dim modificadores = iModel.getDifusores
             If Not rFiltro(f, dtModels) Then
                 msjFiltro.Text = ""
                 FILTRO()

@@ -41,7 +41,7 @@ Partial Public Class frmDQJF
     Friend WithEvents lblBIMPlenum As Label
 
 #Region "Carga Inicial"
-    Private Sub frmDQJF_Load(sender As Object, e As EventArgs)
+    Private Sub frmDQJF_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' Linear wins when both BIM flags are set; with neither set an empty name is passed.
             tsMenuBIMCheck(If(controles.superFrm.withBIMLinear, "Linear", If(controles.superFrm.withBIMTrimble, "Trimble", "")))

@@ -32,7 +32,7 @@ Partial Public Class frmDQJSL
     Friend WithEvents lblXkr As Label
     Friend WithEvents lblXkr_u As Label
 
-    Private Sub frmDQJSL_Load(sender As Object, e As EventArgs)
+    Private Sub frmDQJSL_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' Linear wins when both BIM flags are set. With neither set, an empty type hides BIM.
             tsMenuBIMCheck(If(superFrm.withBIMLinear, "Linear", If(superFrm.withBIMTrimble, "Trimble", "")))

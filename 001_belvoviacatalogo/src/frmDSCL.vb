@@ -45,7 +45,7 @@ Partial Public Class frmDSCL
 #Region "constructores"
 #End Region
 #Region "Load"
-    Private Sub frmDSC_Load(sender As Object, e As System.EventArgs)
+    Private Sub frmDSC_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Try
             ' Linear wins if both BIM flags are set. With neither set, the empty mode hides the
             ' BIM button and the plenum notice.

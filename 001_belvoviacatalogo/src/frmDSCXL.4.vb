@@ -85,7 +85,7 @@ Partial Public Class frmDSCXL
             Next
             Dim myDt As DataTable
             myDt = almacenDSC.getAlmacen
-            With New frmAlmDif(myDt, "DSCXL", enumLlamaAlm.Normal)
+            With New frmAlmDif(myDt, "DSCXL", tipoForm.Normal)
                 .MdiParent = Me.ParentForm
                 .Show()
                 .Focus()
@@ -94,7 +94,7 @@ Partial Public Class frmDSCXL
         Else
             Dim myDt As DataTable
             myDt = almacenDSC.getAlmacen
-            With New frmAlmDif(myDt, "DSCXL", enumLlamaAlm.Calculo)
+            With New frmAlmDif(myDt, "DSCXL", tipoForm.Proyecto)
                 .ShowDialog()
                 .Focus()
             End With
@@ -144,7 +144,7 @@ Partial Public Class frmDSCXL
                 End If
                 texto = String.Format("{0}={1} ", Titulo, celdaActual.Value)
             End If
-            If Filtro <> "" Then FILTRO(Filtro, texto)
+            If Filtro <> "" Then Me.FILTRO(Filtro, texto)
         Catch ex As Exception
             msgError(ex.Message)
         End Try

@@ -42,7 +42,7 @@ Partial Public Class frmDSCXL
     Friend WithEvents lblAth As Label
     Friend WithEvents lblAth_u As Label
 
-    Private Sub frmDSC_Load(sender As Object, e As EventArgs)
+    Private Sub frmDSC_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             tsMenuBIMCheck(If(withBIMLinear, "Linear", If(withBIMTrimble, "Trimble", "")))
             chargeTxtList()

@@ -366,7 +366,7 @@ Partial Public Class frmEBEP
             ' This repeats the toolbar's guard so Informa can be called on its own with an empty
             ' result.
             If dtReguladores.Rows.Count <= 0 Then Exit Sub
-            Dim frmFicha As Form = New frmFichaREG(dtReguladores.DefaultView(dgSeleccion.CurrentRowIndex).Row, "EBEP")
+            Dim frmFicha As Form = New frmFichaREGnew(dtReguladores.DefaultView(dgSeleccion.CurrentRowIndex).Row, "EBEP")
             frmFicha.Show() : frmFicha.BringToFront() : frmFicha.Focus()
         Catch ex_belvovia As datos.Excepcion.clsError
             MyBase.msgError(ex_belvovia)
@@ -381,18 +381,18 @@ Partial Public Class frmEBEP
     Private Sub GrabarLinea(ByVal Lin As DataRow)
         Try
             ' An active project id that no longer checks out is treated as no project.
-            If Not okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0
+            If Not modProyecto.okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0
             If frmContainer.ProActID = 0 Then
                 Dim msjAviso1 As frmAvisoNw = New frmAvisoNw(MyBase.SacaError("202", superFrm.textosTB), "", 0, 1)
                 msjAviso1.ShowDialog() : msjAviso1.Dispose()
                 ' The user may pick or create a project in this dialog. If none is active
                 ' afterwards, nothing is saved.
-                MyBase.cosas.abreProDia(Me)
+                Me.cosas.abreProDia(Me)
                 If frmContainer.ProActID = 0 Then Exit Sub
             End If
             ' The line is locked before editing. If the lock fails, message 930 is shown and
             ' nothing is written.
-            If lockLinea(frmContainer.ProActID, linProyecto) Then
+            If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
                 'Preparamos la cadena de N.Comercial
                 Dim ncomercial As String = Lin("MODELO").ToString.Trim
                 ncomercial = ncomercial & "-" & Lin("AIRE").ToString.Trim
@@ -425,18 +425,18 @@ Partial Public Class frmEBEP
                         Dim msjAviso2 As Form = New frmAvisoNw(MyBase.SacaError("5211", superFrm.textosTB) & "?", "", 3, 1)
                         msjAviso2.ShowDialog()
                         If msjAviso2.DialogResult = System.Windows.Forms.DialogResult.Yes Then
-                            unlockLinea(frmContainer.ProActID, linProyecto)
+                            modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
                     End If
                     ' The saved values are read from the dialog's boxes, not from Lin. Only MODELO
                     ' and the XML row come from the catalogue row.
-                    FichaLin(linProyecto, frmContainer.ProActID, frmLin.txtPos1.Text, frmLin.txtPos2.Text, frmLin.txtArticulo.Text, frmLin.txtDescripcion.Text, frmLin.txtUnidades.Text, frmLin.txtPrecio.Text, Lin("MODELO").ToString.Trim, frmLin.txtObservaciones.Text, "", filaXML(Lin), "", frmLin.comercialXML)
-                    setLinea(linProyecto)
-                    MyBase.cosas.revisaLP(Me, llamado)
+                    modLineas.FichaLin(linProyecto, frmContainer.ProActID, frmLin.txtPos1.Text, frmLin.txtPos2.Text, frmLin.txtArticulo.Text, frmLin.txtDescripcion.Text, frmLin.txtUnidades.Text, frmLin.txtPrecio.Text, Lin("MODELO").ToString.Trim, frmLin.txtObservaciones.Text, "", filaXML(Lin), "", frmLin.comercialXML)
+                    modLineas.setLinea(linProyecto)
+                    Me.cosas.revisaLP(Me, llamado)
                 End If
                 frmLin.Dispose()
-                unlockLinea(frmContainer.ProActID, linProyecto)
+                modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
             Else
                 MyBase.msgError(MyBase.SacaError("930", superFrm.textosTB))
             End If

@@ -5,6 +5,7 @@ Imports SelroLix.DTOs
 Imports BELVOVIA.Calculators.SLDTO
 Imports System.Configuration
 Imports BELVOVIA.PIM.API.Client
+Imports BELVOVIA.Reports.Win
 
 
 Public Class frmFichaCNV

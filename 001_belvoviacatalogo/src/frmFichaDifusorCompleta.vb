@@ -57,6 +57,15 @@ Partial Public Class frmFichaDifusorCompleta
     ''' Backing field for the report viewer exposed through IReportViewerReference.
     ''' </summary>
     Private _reportViewer As frmReportViewer
+
+    Protected Friend Property ReportViewer As frmReportViewer Implements IReportViewerReference.ReportViewer
+        Get
+            Return _reportViewer
+        End Get
+        Set(value As frmReportViewer)
+            _reportViewer = value
+        End Set
+    End Property
     ''' <summary>
     ''' Exact type codes held in a list. A Contains lookup on it is case-sensitive, so a code must
     ''' match letter for letter.

@@ -78,7 +78,7 @@ Public Class frmFichaFK
         Location = New System.Drawing.Point(0, 0)
 
         CARGAmodelo(_ficha)
-        lblVersion.Text = "Prg Ver:" & superFrm.version
+        lblVersion.Text = "Prg Ver:" & controles.superFrm.version
         lblFecha.Text = Now().Date
 
         txtTexto.Focus()
@@ -303,9 +303,9 @@ Public Class frmFichaFK
                 If CallApi Then 'busca el texto en la api
                     ' The family code is the part before the first hyphen; a code without a hyphen
                     ' is passed whole.
-                    Dim apiResponse = BelvoviaPIMClient.GetProductByCode(txtCajaCode.Text, _ficha.CODIGO_CAJA.Split("-").First, BelvoviaApplication.ParseLanguage(superFrm.idioma))
-                    Dim apiResponse2 = BelvoviaPIMClient.GetProductByCode(txtDifusorCode.Text, _ficha.CODIGO_DIFUSOR.Split("-").First, BelvoviaApplication.ParseLanguage(superFrm.idioma))
-                    Dim apiResponse3 = BelvoviaPIMClient.GetProductByCode(txtFiltroCode.Text, ConvertCode(_ficha.CODIGO_FILTRO), BelvoviaApplication.ParseLanguage(superFrm.idioma))
+                    Dim apiResponse = BelvoviaPIMClient.GetProductByCode(txtCajaCode.Text, _ficha.CODIGO_CAJA.Split("-").First, BelvoviaApplication.ParseLanguage(controles.superFrm.idioma))
+                    Dim apiResponse2 = BelvoviaPIMClient.GetProductByCode(txtDifusorCode.Text, _ficha.CODIGO_DIFUSOR.Split("-").First, BelvoviaApplication.ParseLanguage(controles.superFrm.idioma))
+                    Dim apiResponse3 = BelvoviaPIMClient.GetProductByCode(txtFiltroCode.Text, ConvertCode(_ficha.CODIGO_FILTRO), BelvoviaApplication.ParseLanguage(controles.superFrm.idioma))
 
                     If apiResponse.StatusCode.Equals(200) Then
                         ' Only the shown text gets the "PIM:" prefix; _ficha keeps the plain text,

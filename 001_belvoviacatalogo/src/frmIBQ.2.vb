@@ -175,7 +175,7 @@ Partial Public Class frmIBQ
         Try
             Dim kCmb As New List(Of controles.comun.cmbItems)
             kCmb.Add(New controles.comun.cmbItems("IB", ""))
-            frmBaseA.IniCombo(Me.cmbTipo, kCmb, "")
+            controles.frmBaseA.IniCombo(Me.cmbTipo, kCmb, "")
         Catch ex As Exception
             objError.MsgAnexo = "IBQ"
             objError.Excepcion = ex
@@ -187,7 +187,7 @@ Partial Public Class frmIBQ
         Try
             Dim kCmb As New List(Of controles.comun.cmbItems)
             kCmb.Add(New controles.comun.cmbItems("Q", ""))
-            frmBaseA.IniCombo(Me.cmbEjecucion, kCmb, "")
+            controles.frmBaseA.IniCombo(Me.cmbEjecucion, kCmb, "")
         Catch ex As Exception
             objError.MsgAnexo = "IBQ"
             objError.Excepcion = ex
@@ -208,7 +208,7 @@ Partial Public Class frmIBQ
             kCmb.Add(New controles.comun.cmbItems("16", ""))
             ' "01" is preselected, while the single-item lists for type and design pass no
             ' default.
-            frmBaseA.IniCombo(cmbLamas, kCmb, "01")
+            controles.frmBaseA.IniCombo(cmbLamas, kCmb, "01")
         Catch ex As Exception
             objError.MsgAnexo = "IBQ"
             objError.Excepcion = ex
@@ -236,7 +236,7 @@ Partial Public Class frmIBQ
             kCmb.Add(New controles.comun.cmbItems("Z", IdiomaObj("btnImpulsion", idiomaForm.getListadoDT)))
             kCmb.Add(New controles.comun.cmbItems("A", IdiomaObj("btnRetorno", idiomaForm.getListadoDT)))
             ' Supply ("Z") is the default direction.
-            frmBaseA.IniCombo(Me.cmbAire, kCmb, "Z")
+            controles.frmBaseA.IniCombo(Me.cmbAire, kCmb, "Z")
         Catch ex As Exception
             objError.MsgAnexo = "IBQ"
             objError.Excepcion = ex
@@ -260,7 +260,7 @@ Partial Public Class frmIBQ
             ' "SI" is shown with the btnTecho text and "NO" with the btnVena text.
             kCmb.Add(New controles.comun.cmbItems("SI", IdiomaObj("btnTecho", idiomaForm.getListadoDT)))
             kCmb.Add(New controles.comun.cmbItems("NO", IdiomaObj("btnVena", idiomaForm.getListadoDT)))
-            frmBaseA.IniCombo(Me.cmbTecho, kCmb, "")
+            controles.frmBaseA.IniCombo(Me.cmbTecho, kCmb, "")
         Catch ex As Exception
             objError.MsgAnexo = "IBQ"
             objError.Excepcion = ex

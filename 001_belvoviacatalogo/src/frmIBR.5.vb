@@ -99,7 +99,7 @@ Partial Public Class frmIBR
     ''' </summary>
     Private Sub DataGridView1_CellMouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgModels.CellMouseDoubleClick
 
-        If Not superFrm.withBIMLinear Then
+        If Not controles.superFrm.withBIMLinear Then
 
 
             ' Header and row-header double-clicks report an index of -1 and are ignored.

@@ -84,7 +84,7 @@ Partial Public Class frmIKA
             If codeRefresh(myrow, _nwCode) Then
                 ' The line is locked for the whole edit. If the lock fails, message 930 is shown
                 ' and nothing is saved.
-                If lockLinea(frmContainer.ProActID, linProyecto) Then
+                If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
                     Dim miCodigo As String = CStr(Lin("CODIGO"))
                     Dim miTexto As String = CStr(Lin("TEXTO"))
                     ' An existing line keeps its stored price. A new line starts at 0.
@@ -100,21 +100,21 @@ Partial Public Class frmIKA
                                 ' so FichaLin is called with no line.
                                 If frmMsg.DialogResult = Windows.Forms.DialogResult.Yes Then
                                     'Borrado de linea
-                                    unlockLinea(frmContainer.ProActID, linProyecto)
+                                    modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                                     linProyecto = Nothing
                                 End If
                             End Using
                         End If
 
-                        FichaLin(linProyecto, frmContainer.ProActID, frmIns.txtPos1.Text, frmIns.txtPos2.Text, frmIns.txtArticulo.Text, frmIns.txtDescripcion.Text,
+                        modLineas.FichaLin(linProyecto, frmContainer.ProActID, frmIns.txtPos1.Text, frmIns.txtPos2.Text, frmIns.txtArticulo.Text, frmIns.txtDescripcion.Text,
                                  CDbl(frmIns.txtUnidades.Text), CDbl(frmIns.txtPrecio.Text), "IKA", frmIns.txtObservaciones.Text, "",
                                  filaXML(Lin), "", frmIns.comercialXML)
 
-                        setLinea(linProyecto)
+                        modLineas.setLinea(linProyecto)
                         cosas.revisaLP(Me, llamado)
                     End If
                     frmIns.Dispose()
-                    unlockLinea(frmContainer.ProActID, linProyecto)
+                    modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 Else
                     msgError(SacaError("930", textosTB))
                 End If

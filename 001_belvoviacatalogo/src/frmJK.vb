@@ -287,7 +287,7 @@ Public Class frmJK
         Dim controles() As String = {"lblLwa", "lblLwa_U", "txtLWA", "rLwa"}
         ' Lwa applies only to the duct connection.
         If cmbConexion.SelectedValue = "C" Then
-            saCam(controles)
+            saCam(controles, True)
         Else
             saCam(controles, False)
         End If
@@ -708,7 +708,7 @@ fin:
     Sub Estilo(ByRef df As belvovia.controles.miDGW)
         df.Columns.Clear()
         df.colorBelvovia = True
-        df.miStilo(autoFill:=False, filter:=True, filtros:=misFiltros)
+        df.miStilo(filtros:=misFiltros)
 
         Dim colTipo As New belvovia.controles.miCol(df, "TIPO", "Mod.", 30, True, belvovia.controles.alin.izq, "", True, True)
         Dim colB As New belvovia.controles.miCol(df, "B", "B", 30, True, belvovia.controles.alin.cen, "", True, True)

@@ -13,13 +13,6 @@ Imports BELVOVIA.controles
 Partial Public Class frmKG
     Inherits controles.frmBaseA
 
-    Private miL As String
-
-    Private Pos2 As String
-    Private Observa As String
-    Private linProyecto As Integer
-    Private Unidades As Integer
-    Private precio As Integer
 
     Public Sub IniCmbTemperatura()
         Try
@@ -398,7 +391,7 @@ Partial Public Class frmKG
             End If
             If FrmContainer.ProActID = 0 Then
                 Dim avisonw = New frmAvisoNw(SacaError("202", textosTB),
-                                             "", TipoAvisoNw.Informacion, ButtonNw.OK, Nothing)
+                                             "", frmAvisoNw.TipoAviso.Informacion, 1, Nothing)
                 avisonw.ShowDialog()
                 avisonw.Dispose()
 
@@ -430,7 +423,7 @@ Partial Public Class frmKG
 
                     If linProyecto <> 0 Then
                         Using native As New frmAvisoNw(SacaError("5211", textosTB) + "?",
-                                                       "", TipoAvisoNw.Pregunta, ButtonNw.OK, Nothing)
+                                                       "", frmAvisoNw.TipoAviso.Preguntar, 1, Nothing)
                             native.ShowDialog()
                             If native.DialogResult = DialogResult.Yes Then
                                 modLineas.unlockLinea(

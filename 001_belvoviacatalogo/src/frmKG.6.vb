@@ -6,7 +6,6 @@ Partial Public Class frmKG
     Inherits controles.frmBaseA
 
     ' declaraciones
-    Private Proyecto As Integer
 
     Private Sub limitesForm()
         Try

@@ -60,9 +60,9 @@ Partial Public Class frmKGRR
         Dim varZ8 As String() = {"lblI", "txtI", "rI"}
         Dim varZ9 As String() = {"lblTv", "txtTv", "rTv"}
 
-        ' Every group is first passed to saCam without the flag. Only the groups for the current
+        ' Every group is first passed to saCam with False. Only the groups for the current
         ' air, temperature and ceiling combination are then passed with True.
-        saCam(varZ2) : saCam(varZ1) : saCam(varZ3) : saCam(varZ4) : saCam(varZ5) : saCam(varZ6) : saCam(varZ7) : saCam(varZ8) : saCam(varZ9)
+        saCam(varZ2, False) : saCam(varZ1, False) : saCam(varZ3, False) : saCam(varZ4, False) : saCam(varZ5, False) : saCam(varZ6, False) : saCam(varZ7, False) : saCam(varZ8, False) : saCam(varZ9, False)
 
         ' Only air type "Z" enables fields here. For any other air type every group stays in its
         ' reset state, so all values below become zero.
@@ -325,7 +325,7 @@ Partial Public Class frmKGRR
                     'Antes de que vaya lo pide, si viene de línea no nueva (linProyecto<>0) debemos avisar de que desaparecerá la puerta original.
                     If linProyecto <> 0 Then
 
-                        Using avNw = New frmAvisoNw(SacaError("5211", textosTB) & "?", "", avisoYesNo)
+                        Using avNw = New frmAvisoNw(SacaError("5211", textosTB) & "?", "", frmAvisoNw.TipoAviso.Preguntar, 1)
                             avNw.ShowDialog()
 
                             ' On Yes the original line is unlocked and linProyecto becomes 0, so

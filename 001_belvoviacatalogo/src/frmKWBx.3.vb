@@ -9,8 +9,6 @@ Imports BELVOVIA.Calculators.Extensions
 Partial Public Class frmKWBx
     Inherits belvovia.controles.frmBaseA
 
-    Private linProyecto As Integer
-    Private precio As Integer
 
     Private Sub GrabarLinea(Lin As DataRow)
         Try

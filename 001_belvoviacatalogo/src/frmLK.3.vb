@@ -25,9 +25,6 @@ Imports Jet.OleDb
 Partial Public Class frmLK
     Inherits frmBaseA
 
-    Private miL As String
-    Private miNwCode As String
-    Private _AK, _AKTexto As String
 
 
 #Region "V4059"

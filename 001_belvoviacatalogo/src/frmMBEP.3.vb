@@ -348,7 +348,7 @@ Partial Public Class frmMBEP
     'Abre Formulario de Configuaciòn 
     Private Sub Informa()
         Try
-            Dim elFicha As Control = New frmFichaREG(dtReguladores.DefaultView(dgSeleccion.CurrentRowIndex).Row, "MBEP")
+            Dim elFicha As Control = New frmFichaREGnew(dtReguladores.DefaultView(dgSeleccion.CurrentRowIndex).Row, "MBEP")
             elFicha.Show() : elFicha.BringToFront() : elFicha.Focus()
         Catch exErr As datos.Excepcion.clsError
             msgError(exErr)

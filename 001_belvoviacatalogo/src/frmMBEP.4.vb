@@ -2,7 +2,6 @@ Option Compare Text
 Imports belvovia.calculators.language.Language
 Imports Belvovia.Reports.Products
 Imports belvovia.Reports.strClases
-Imports belvovia.controles.miColColor
 Imports belvovia.controles.Utils
 Imports Belvovia.Entries.Config
 Imports ZenvaLio.Reguladores

@@ -365,7 +365,7 @@ Public Class frmMBM
 
     Private Sub Informa()
         Try
-            Dim frmReguladores As Control = New frmFichaREG(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRowIndex).Row, "MBM")
+            Dim frmReguladores As Control = New frmFichaREGnew(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRowIndex).Row, "MBM")
 
             frmReguladores.Show()
             frmReguladores.BringToFront()

@@ -247,7 +247,7 @@ Partial Public Class frmMWSK
         Try
 
             ' A stored project ID that fails okProyecto is treated as having no project open.
-            If okProyecto(frmContainer.ProActID) = False Then frmContainer.ProActID = 0
+            If modProyecto.okProyecto(frmContainer.ProActID) = False Then frmContainer.ProActID = 0
 
             If frmContainer.ProActID = 0 Then
                 Dim OofrmAvisoNw = New frmAvisoNw(SacaError("202", textosTB), "", 0) : OofrmAvisoNw.ShowDialog() : OofrmAvisoNw.Dispose() : cosas.abreProDia(Me)
@@ -257,7 +257,7 @@ Partial Public Class frmMWSK
             End If
 
             ' If the line cannot be locked, the save is refused with message 930.
-            If lockLinea(frmContainer.ProActID, linProyecto) Then
+            If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
                 Dim Art As String = Lin("CODIGO")
                 Dim Des As String = Lin("TEXTO")
                 ' A price is carried over only when an existing line is being edited.
@@ -268,16 +268,16 @@ Partial Public Class frmMWSK
                     If .estado Then
                         If linProyecto <> 0 Then
                             Dim OofrmAvisoNw = New frmAvisoNw(SacaError("5211", textosTB) & "?", "", 3, 1) : OofrmAvisoNw.ShowDialog()
-                            If OofrmAvisoNw.DialogResult = DialogResult.Yes Then unlockLinea(frmContainer.ProActID, linProyecto) : linProyecto = 0
+                            If OofrmAvisoNw.DialogResult = DialogResult.Yes Then modLineas.unlockLinea(frmContainer.ProActID, linProyecto) : linProyecto = 0
                         End If
-                        FichaLin(linProyecto, frmContainer.ProActID, .txtPos1.Text, .txtPos2.Text, .txtArticulo.Text, .txtDescripcion.Text, .txtUnidades.Text, .txtPrecio.Text, Lin("TIPO").ToString.Trim, .txtObservaciones.Text, , filaXML(Lin), , IIf(Lin("TIPO") = "MWK", "", .comercialXML))
-                        setLinea(linProyecto)
+                        modLineas.FichaLin(linProyecto, frmContainer.ProActID, .txtPos1.Text, .txtPos2.Text, .txtArticulo.Text, .txtDescripcion.Text, .txtUnidades.Text, .txtPrecio.Text, Lin("TIPO").ToString.Trim, .txtObservaciones.Text, "", filaXML(Lin), "", IIf(Lin("TIPO") = "MWK", "", .comercialXML))
+                        modLineas.setLinea(linProyecto)
                         cosas.revisaLP(Me)
                     End If
                     .Dispose()
                 End With
                 ' The lock is released after the dialog, whether or not the line was saved.
-                unlockLinea(frmContainer.ProActID, linProyecto)
+                modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
             Else
                 msgError(SacaError("930", textosTB))
             End If

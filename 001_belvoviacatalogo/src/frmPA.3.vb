@@ -328,7 +328,7 @@ Partial Public Class frmPA
         Try
             ' An active project that no longer exists counts as no project. If none is chosen
             ' after the dialog, nothing is saved.
-            If Not okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0 ' Por si Eliminan el Proyecto Activo
+            If Not modProyecto.okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0 ' Por si Eliminan el Proyecto Activo
             If frmContainer.ProActID = 0 Then
                 Dim c As New frmAvisoNw(SacaError("202", superFrm.textosTB), "", 0, 1, Nothing)
                 c.ShowDialog()
@@ -340,7 +340,7 @@ Partial Public Class frmPA
             Dim rs As DataRow = dtModels.DefaultView(dgModels.CurrentRow.Index).Row
             If Not codeRefresh(rs, _nwCode) Then Exit Sub
             ' Ok a grabar la linea
-            If lockLinea(frmContainer.ProActID, linProyecto) Then
+            If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
                 Dim codigo As String = Lin.Item("CODIGO")
                 Dim Texto As String = Lin.Item("TEXTO")
                 ' A price is carried over only when an existing line is edited. A new line starts
@@ -355,19 +355,19 @@ Partial Public Class frmPA
                             ' Yes releases the existing line and clears linProyecto before
                             ' FichaLin, so FichaLin receives 0 instead of that line's id.
                             If l.DialogResult = System.Windows.Forms.DialogResult.Yes Then
-                                unlockLinea(frmContainer.ProActID, linProyecto)
+                                modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                                 linProyecto = 0
                             End If
                         End Using
                     End If
-                    FichaLin(linProyecto, frmContainer.ProActID, Ficha.txtPos1.Text, Ficha.txtPos2.Text,
+                    modLineas.FichaLin(linProyecto, frmContainer.ProActID, Ficha.txtPos1.Text, Ficha.txtPos2.Text,
                                  Ficha.txtArticulo.Text, Ficha.txtDescripcion.Text, Ficha.txtUnidades.Text,
                                  Ficha.txtPrecio.Text, "PA", Ficha.txtObservaciones.Text, "", filaXML(Lin), "", Ficha.comercialXML)
-                    Call setLinea(linProyecto)
+                    Call modLineas.setLinea(linProyecto)
                     Call cosas.revisaLP(Me, llamado)
                 End If
                 Ficha.Dispose()
-                Call unlockLinea(frmContainer.ProActID, linProyecto)
+                Call modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
             Else
                 msgError(SacaError("930", superFrm.textosTB))
             End If

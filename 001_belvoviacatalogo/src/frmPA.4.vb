@@ -10,34 +10,7 @@ Imports BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs
 Partial Public Class frmPA
     Inherits frmBaseA
 
-    Friend WithEvents spcGrande As System.Windows.Forms.SplitContainer
-    Friend WithEvents visorHtml As System.Windows.Forms.WebBrowser
-    Friend WithEvents dgModels As controles.miDGW
-    Friend WithEvents txtTV As controles.mCaja
-    Friend WithEvents txtI As controles.mCaja
-    Friend WithEvents txtXKR As controles.mCaja
-    Friend WithEvents txtATK As controles.mCaja
-    Friend WithEvents txtVMAX As controles.mCaja
-    Friend WithEvents txtY As controles.mCaja
-    Friend WithEvents txtX As controles.mCaja
-    Friend WithEvents rY As System.Windows.Forms.Label
-    Friend WithEvents rApt As System.Windows.Forms.Label
-    Friend WithEvents rTv As System.Windows.Forms.Label
-    Friend WithEvents rI As System.Windows.Forms.Label
-    Friend WithEvents rXkr As System.Windows.Forms.Label
-    Friend WithEvents rAtk As System.Windows.Forms.Label
-    Friend WithEvents rVmax As System.Windows.Forms.Label
-    Friend WithEvents rX As System.Windows.Forms.Label
-    Friend WithEvents rLwa As System.Windows.Forms.Label
-    Friend WithEvents rVzu As System.Windows.Forms.Label
-    Friend WithEvents txtYH As controles.mCaja
-    Friend WithEvents txtATH As controles.mCaja
-    Friend WithEvents rYH As System.Windows.Forms.Label
-    Friend WithEvents rATH As System.Windows.Forms.Label
-    Friend WithEvents cmbAire As belvovia.controles.FlatComboBox
 
-    Dim almacenPA As clsREJalmacen
-    Dim dtModels As DataTable
    
 
 #Region "comun"
@@ -113,7 +86,6 @@ Partial Public Class frmPA
 
 #End Region
 
-    Private _nwCode As Boolean
     ''' el datagrid es parte de la interface , esta pocision fue tomada de la antigua funcion de actualizacion de datos
     Protected Sub actDatos(dgw As miDGW, tabla As DataTable)
         Try
@@ -140,7 +112,6 @@ Partial Public Class frmPA
 
     End Sub
     ''' parametros diferidos para esta linea
-    Dim misFiltros As String()
     Public Sub Estilo(ByRef df As miDGW)
         df.Columns.Clear()
         df.colorBelvovia = True

@@ -27,11 +27,6 @@ Partial Public Class frmPIANONew
 
     Protected idiomaForm As belvovia.datos.Aplicacion.Grupos.clsIdiomas
     Protected iModel As ZenvaLio.Reguladores.IPIANOnew
-    Private Pos2 As String
-    Private Observa As String
-    Private linProyecto As Integer
-    Private Unidades As Integer
-    Private precio As Integer
     Private datosIni As DataRow
     Private llamado As Form
 

@@ -304,7 +304,7 @@ Partial Public Class frmPIANONew
                                     .Modelos = iModel.Modelos
                                    }
                                   ).ForEach(Sub(obj As ZenvaLio.Reguladores.Motores.DTOs.MotoresPIANODTO)
-                                                l.Add(New cmbItems(obj.Motor.Descripcion, obj.Motor.Descripcion))
+                                                l.Add(New cmbItems(obj.Id, obj.Texto))
                                             End Sub)
 
             ' The first matching motor is preselected. When no motor fits the size and

@@ -413,14 +413,14 @@ Partial Public Class frmPIANONew
             Next
             ' The current second-point texts go with the store so it can show them.
             Dim ll As New frmAlmacenREG(almacenPIANONEW.getAlmacen, "PIANONEW",
-                                        objRot:=New Dictionary(Of String, String) From {
+                                        params:=New Dictionary(Of String, String) From {
                                                             {"txtVsBis", txtVsBis.Text},
                                                             {"txtVzuBis", txtVzuBis.Text}
                                                     })
             ll.MdiParent = Me.ParentForm : ll.Show() : ll.Focus()
         Else
             Dim ll As New frmAlmacenREG(almacenPIANONEW.getAlmacen, "PIANONEW", 9,
-                                        objRot:=New Dictionary(Of String, String) From {
+                                        params:=New Dictionary(Of String, String) From {
                                                             {"txtVsBis", txtVsBis.Text},
                                                             {"txtVzuBis", txtVzuBis.Text}
                                                     })

@@ -7,6 +7,7 @@ Imports ZenlaTo.DifusoresComun
 Imports belvovia.Controles.comun
 Imports belvovia.catalogo.res
 Imports System.Resources
+Imports belvovia.controles
 Imports belvovia.Datos.Aplicacion.Grupos
 
 Partial Public Class frmPUSH

@@ -132,7 +132,7 @@ Partial Public Class frmPUSH
         InicmbAngulo()
         IniCmbCompuerta()
 
-        Call BontonClick(spnInicio.Tag)
+        Call Botonera.BontonClick(spnInicio.Tag)
         ' Passing Nothing unbinds the grid after the reset.
         actDatos(dgModels, Nothing)
 
@@ -143,7 +143,7 @@ Partial Public Class frmPUSH
         Try
             If codeRefresh(l, _nwCode) = False Then Exit Sub
 
-            Dim frmF As Control = New frmFichaDifusorOctSK(l, "PUSH")
+            Dim frmF As Control = New frmFichaDifusorCompleta(l, "PUSH")
 
             frmF.Show()
             frmF.BringToFront()
@@ -163,7 +163,7 @@ Partial Public Class frmPUSH
         Try
             ' A stored project ID that fails okProyecto is treated as no project. The user is then
             ' asked to open one, and the method exits if none is chosen.
-            If okProyecto(frmContainer.ProActID) = False Then frmContainer.ProActID = 0
+            If modProyecto.okProyecto(frmContainer.ProActID) = False Then frmContainer.ProActID = 0
 
             If frmContainer.ProActID = 0 Then
                 Dim Av As New frmAvisoNw(SacaError("202", superFrm.textosTB), "", 0, 1, Nothing)
@@ -177,7 +177,7 @@ Partial Public Class frmPUSH
 
             ' The project line must be locked before the dialog opens. Otherwise error 930 is
             ' shown and nothing is written.
-            If lockLinea(frmContainer.ProActID, linProyecto) = True Then
+            If modLineas.lockLinea(frmContainer.ProActID, linProyecto) = True Then
 
                 Dim Articulo As String = Lin.Item("CODIGO")
                 Dim Descripcion As String = Lin.Item("TEXTO")
@@ -194,22 +194,22 @@ Partial Public Class frmPUSH
                             ' On Yes, the existing line is released and linProyecto is set to 0
                             ' before FichaLin and setLinea run.
                             If Av.DialogResult = System.Windows.Forms.DialogResult.Yes Then
-                                unlockLinea(frmContainer.ProActID, linProyecto)
+                                modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                                 linProyecto = 0
                             End If
 
                         End Using
                     End If
 
-                    FichaLin(linProyecto, frmContainer.ProActID, FL.txtPos1.Text, FL.txtPos2.Text, FL.txtArticulo.Text, FL.txtDescripcion.Text, FL.txtUnidades.Text, FL.txtPrecio.Text, "PUSH", FL.txtObservaciones.Text, "", varios.filaXML(Lin), "", FL.comercialXML)
+                    modLineas.FichaLin(linProyecto, frmContainer.ProActID, FL.txtPos1.Text, FL.txtPos2.Text, FL.txtArticulo.Text, FL.txtDescripcion.Text, FL.txtUnidades.Text, FL.txtPrecio.Text, "PUSH", FL.txtObservaciones.Text, "", varios.filaXML(Lin), "", FL.comercialXML)
 
-                    setLinea(linProyecto)
+                    modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
 
                 End If
                 FL.Dispose()
                 ' Unlock runs whether the dialog was accepted or cancelled.
-                unlockLinea(frmContainer.ProActID, linProyecto)
+                modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
             Else
                 msgError(SacaError("930", superFrm.textosTB))
             End If
@@ -402,39 +402,39 @@ Partial Public Class frmPUSH
         df.miStilo(CBool(False), True, misFiltros, False)
 
 
-        Call New miCol(df, "TIPO", "Mod.", 30, True, CType(alin.central, Integer), "", True, True, Nothing, "", False)
-        Call New miCol(df, "NW", "NW", 20, True, CType(alin.central, Integer), "", True, True, Nothing, "", False)
+        With New miCol(df, "TIPO", "Mod.", 30, True, CType(alin.central, Integer), "", True, True, Nothing, "", False) : End With
+        With New miCol(df, "NW", "NW", 20, True, CType(alin.central, Integer), "", True, True, Nothing, "", False) : End With
 
-        Call New miCol(df, "VZU", "Vzu", 30, False, CType(alin.Derecha, Integer), "[m³/h]", True, False, Nothing, "", False)
+        With New miCol(df, "VZU", "Vzu", 30, False, CType(alin.Derecha, Integer), "[m³/h]", True, False, Nothing, "", False) : End With
 
-        Call New miCol(df, "APT", "Δpt", 30, False, CType(alin.Derecha, Integer), "[Pa]", True, False, Nothing, "", False)
-        Call New miCol(df, "LWA", "Lwa", 30, False, CType(alin.Derecha, Integer), "[dB(A)]", True, False, Nothing, "", False)
+        With New miCol(df, "APT", "Δpt", 30, False, CType(alin.Derecha, Integer), "[Pa]", True, False, Nothing, "", False) : End With
+        With New miCol(df, "LWA", "Lwa", 30, False, CType(alin.Derecha, Integer), "[dB(A)]", True, False, Nothing, "", False) : End With
 
         If txtX.visibleGrid = True Then
-            Call New miCol(df, "X", "x", 30, False,
-                           CType(alin.Derecha, Integer), "[m]", True, False, Nothing, "", False)
+            With New miCol(df, "X", "x", 30, False,
+                           CType(alin.Derecha, Integer), "[m]", True, False, Nothing, "", False) : End With
         End If
 
         If txtVMAX.visibleGrid = True Then
-            Call New miCol(df, "VMAX", "Vmax", 30, False, CType(alin.Derecha, Integer), "[m/s]", True, False, Nothing, "", False)
+            With New miCol(df, "VMAX", "Vmax", 30, False, CType(alin.Derecha, Integer), "[m/s]", True, False, Nothing, "", False) : End With
         End If
 
         If txtATK.visibleGrid = True Then
-            Call New miCol(df, "ATOK", "ΔtK", 30, False, CType(alin.Derecha, Integer), "[k]", True, False, Nothing, "", False)
+            With New miCol(df, "ATOK", "ΔtK", 30, False, CType(alin.Derecha, Integer), "[k]", True, False, Nothing, "", False) : End With
         End If
         If txtATH.visibleGrid = True Then
-            Call New miCol(df, "ATOH", "ΔtH", 30, False, CType(alin.Derecha, Integer), "[k]", True, False, Nothing, "", False)
+            With New miCol(df, "ATOH", "ΔtH", 30, False, CType(alin.Derecha, Integer), "[k]", True, False, Nothing, "", False) : End With
         End If
         If txtYH.visibleGrid = True Then
-            Call New miCol(df, "YH", "Yh", 30, False, CType(alin.Derecha, Integer), "[m]", True, False, Nothing, "", False)
+            With New miCol(df, "YH", "Yh", 30, False, CType(alin.Derecha, Integer), "[m]", True, False, Nothing, "", False) : End With
         End If
 
         If txtI.visibleGrid = True Then
-            Call New miCol(df, "I", "I", 30, False, CType(alin.Derecha, Integer), "", True, False, Nothing, "", False)
+            With New miCol(df, "I", "I", 30, False, CType(alin.Derecha, Integer), "", True, False, Nothing, "", False) : End With
         End If
 
         If txtTV.visibleGrid = True Then
-            Call New miCol(df, "TV", "TV", 30, False, CType(alin.Derecha, Integer), "", True, False, Nothing, "", False)
+            With New miCol(df, "TV", "TV", 30, False, CType(alin.Derecha, Integer), "", True, False, Nothing, "", False) : End With
         End If
 
         df.reCol(spcGrande.Panel2.Width)

@@ -421,7 +421,7 @@ Public Class frmQA
     Private Sub InformaQA(ByVal Lin As System.Data.DataRow)
         Try
             If codeRefresh(Lin, _nwCode) Then
-                Dim ficha As New frmFichaDifusorOctSK(Lin, "QA")
+                Dim ficha As New frmFichaDifusorCompleta(Lin, "QA")
                 ficha.Show()
                 ficha.BringToFront()
                 ficha.Focus()

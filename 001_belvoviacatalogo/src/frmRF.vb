@@ -553,8 +553,8 @@ Public Class frmRF
             ' The line stays locked for the whole edit and is unlocked at the end whether or not
             ' the sheet was accepted.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
-                Dim Art As String = almacenRF.creaCd(Lin).Item(0)
-                Dim Desc As String = almacenRF.creaCd(Lin).Item(1)
+                Dim Art As String = almacenRF.creaCd(Lin)(0)
+                Dim Desc As String = almacenRF.creaCd(Lin)(1)
                 ' A price is carried only when an existing project line is being edited; otherwise
                 ' it starts at 0.
                 Dim pre As Double = IIf(linProyecto <> 0, CType(precio, Double), 0)
@@ -780,18 +780,18 @@ Public Class frmRF
             Dim LwaMaxim As Integer
 
             ' Item(0) is the minimum and Item(1) the maximum.
-            vstirnminim = modelos.VSTIRNLim.Item(0)
-            vstirnmaxim = modelos.VSTIRNLim.Item(1)
+            vstirnminim = modelos.VSTIRNLim(0)
+            vstirnmaxim = modelos.VSTIRNLim(1)
 
-            vzumin = modelos.VZULim.Item(0)
-            Vzumaxim = modelos.VZULim.Item(1)
+            vzumin = modelos.VZULim(0)
+            Vzumaxim = modelos.VZULim(1)
 
-            Aptmin = modelos.AptLim.Item(0)
-            Aptmaxim = modelos.AptLim.Item(1)
+            Aptmin = modelos.AptLim(0)
+            Aptmaxim = modelos.AptLim(1)
 
 
-            LwaMin = modelos.LwaLim.Item(0)
-            LwaMaxim = modelos.LwaLim.Item(1)
+            LwaMin = modelos.LwaLim(0)
+            LwaMaxim = modelos.LwaLim(1)
 
             'Hay que poner los limites permitidos por la combinacion y cargamos los textos
             Me.LimitesAdd("txtVstirn", vstirnminim, vstirnmaxim, ">=" & vstirnminim & ";<=" & vstirnmaxim)
@@ -852,16 +852,16 @@ Public Class frmRF
             miStilo.MappingName = "REJILLAS"
 
             Me.dgSeleccion.Stilo(miStilo, False, False)
-            Call New controles.miColColor(miStilo, "TIPO", "Mod.", CInt("50"), "I", "", "", 1)
-            Call New controles.miColColor(miStilo, "H", "H", CInt("35"), "I", "", "", 1)
-            Call New controles.miColColor(miStilo, "L", "L", CInt("35"), "I", "", "", 1)
+            Dim col1 As New controles.miColColor(miStilo, "TIPO", "Mod.", CInt("50"), "I", "", "", 1)
+            Dim col2 As New controles.miColColor(miStilo, "H", "H", CInt("35"), "I", "", "", 1)
+            Dim col3 As New controles.miColColor(miStilo, "L", "L", CInt("35"), "I", "", "", 1)
 
-            Call New controles.miColColor(miStilo, "VSTIRN", "Vstirn", CInt("35"), "D", "", "N1", 0)
-            Call New controles.miColColor(miStilo, "VZU", "Vab", CInt("35"), "D", "", "N0", 0)
+            Dim col4 As New controles.miColColor(miStilo, "VSTIRN", "Vstirn", CInt("35"), "D", "", "N1", 0)
+            Dim col5 As New controles.miColColor(miStilo, "VZU", "Vab", CInt("35"), "D", "", "N0", 0)
 
-            Call New controles.miColColor(miStilo, "LWA", "Lwa", CInt("30"), "D", "", "N0", 0)
+            Dim col6 As New controles.miColColor(miStilo, "LWA", "Lwa", CInt("30"), "D", "", "N0", 0)
 
-            Call New controles.miColColor(miStilo, "APT", "Δpt", CInt("30"), "D", "", "N0", 0)
+            Dim col7 As New controles.miColColor(miStilo, "APT", "Δpt", CInt("30"), "D", "", "N0", 0)
             Me.dgSeleccion.relleno(miStilo)
             Me.dgSeleccion.TableStyles.Add(miStilo)
             Me.dgSeleccion.Refresh()

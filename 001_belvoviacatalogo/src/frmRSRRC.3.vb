@@ -303,7 +303,7 @@ Partial Public Class frmRSRRC
             ' A stale project id is reset to 0 so the user is asked to open a project.
             If Not modProyecto.okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0
             If frmContainer.ProActID = 0 Then
-                Dim msgErr1 As New frmAvisoNw(SacaError("202", textosTB), "", 0, 1, Nothing)
+                Dim msgErr1 As New controles.frmAvisoNw(SacaError("202", textosTB), "", 0, 1, Nothing)
                 msgErr1.ShowDialog()
                 msgErr1.Dispose()
                 cosas.abreProDia(Me)
@@ -326,7 +326,7 @@ Partial Public Class frmRSRRC
                     ' When editing an existing line, the user is asked whether to save separately.
                     ' Answering Yes releases the old line and writes with line number 0.
                     If linProyecto <> 0 Then
-                        Dim msgErr As Form = New frmAvisoNw(SacaError("5211", textosTB) & "?", "", 3, 1, Nothing)
+                        Dim msgErr As Form = New controles.frmAvisoNw(SacaError("5211", textosTB) & "?", "", 3, 1, Nothing)
                         msgErr.ShowDialog()
                         If msgErr.DialogResult = Windows.Forms.DialogResult.Yes Then
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)

@@ -360,7 +360,7 @@ Public Class frmSARQP
             ' the data sheet.
             If Not codeRefresh(Lin, _nwCode) Then Exit Sub
 
-            Dim fd As Control = New frmFichaDifusorOctSK(Lin, "SARQP")
+            Dim fd As Control = New frmFichaDifusorCompleta(Lin, "SARQP")
             fd.Show() : fd.BringToFront() : fd.Focus()
 
         Catch ex As belvovia.datos.Excepcion.clsError

@@ -219,7 +219,7 @@ Partial Public Class frmVARS
             clear_txtFiltro()
             limitesForm()
             Botonera.BontonClick(spnInicio.Tag)
-            actDatos(dgSeleccion)
+            actDatos(dgSeleccion, dtReguladores)
             txtVzu.Focus()
         Catch exE As datos.Excepcion.clsError
             Throw exE

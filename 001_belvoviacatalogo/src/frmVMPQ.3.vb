@@ -279,7 +279,7 @@ Partial Public Class frmVMPQ
                 frmContainer.ProActID = 0
             End If
             If frmContainer.ProActID = 0 Then
-                Dim aviso = New controles.frmAvisoNw(Me.SacaError("202"))
+                Dim aviso = New controles.frmAvisoNw(Me.SacaError("202", textosTB))
                 aviso.ShowDialog()
                 aviso.Dispose()
                 Me.cosas.abreProDia(Me)
@@ -302,7 +302,7 @@ Partial Public Class frmVMPQ
                 If frmLin.estado Then
                     'solo si estado=si continuo, porque no se cancelo
                     If linProyecto <> 0 Then
-                        Dim aviso As Form = New controles.frmAvisoNw(Me.SacaError("5211") & "?", "", AvisoTipo.Question, 1)
+                        Dim aviso As Form = New controles.frmAvisoNw(Me.SacaError("5211", textosTB) & "?", "", controles.frmAvisoNw.TipoAviso.Preguntar, 1)
                         aviso.ShowDialog()
                         If aviso.DialogResult = Windows.Forms.DialogResult.Yes Then
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
@@ -316,7 +316,7 @@ Partial Public Class frmVMPQ
                 frmLin.Dispose()
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
             Else
-                msgError(SacaError("930"))
+                msgError(SacaError("930", textosTB))
             End If
         Catch exError As datos.Excepcion.clsError
             Throw exError
@@ -332,8 +332,8 @@ Partial Public Class frmVMPQ
         Try
             Dim Cod As String = l.Item("CODIGO").ToString.Trim
             'SD_WSK_Vivienda
-            Dim misOpciones As String() = {SacaError("6002"), SacaError("6001")}
-            Dim aviso As New controles.frmAvisoNw(Me.SacaError("6000"), "SD", AvisoTipo.Opciones, 1, misOpciones)
+            Dim misOpciones As String() = {SacaError("6002", textosTB), SacaError("6001", textosTB)}
+            Dim aviso As New controles.frmAvisoNw(Me.SacaError("6000", textosTB), "SD", 11, 1, misOpciones)
             aviso.ShowDialog()
             ' Any result other than Yes, including closing the dialog, opens frmMWSK.
             If aviso.DialogResult = DialogResult.Yes Then
@@ -363,7 +363,7 @@ Partial Public Class frmVMPQ
         Try
             '____________Primero borro los datos de los reguladores
             dtReguladores.Clear()
-            msjTotal.Text = Me.SacaError("5205")
+            msjTotal.Text = Me.SacaError("5205", textosTB)
             ' Refresh paints the cleared data and the 5205 message before the calculation blocks
             ' the UI thread.
             Me.Refresh()
@@ -407,10 +407,10 @@ Partial Public Class frmVMPQ
             End If
 
             ' The total counts the filtered view, while the emptiness check below counts all rows.
-            msjTotal.Text = String.Format("{0}:{1}", Me.SacaError("5203"), dtReguladores.DefaultView.Count)
+            msjTotal.Text = String.Format("{0}:{1}", Me.SacaError("5203", textosTB), dtReguladores.DefaultView.Count)
             If dtReguladores.Rows.Count <= 0 Then
                 ' With no models the grid is not rebound, and the catch below shows the message.
-                Throw New System.Exception(Me.SacaError("5204"))
+                Throw New System.Exception(Me.SacaError("5204", textosTB))
             End If
             actDatos(Me.dgSeleccion, dtReguladores)
         Catch exError As datos.Excepcion.clsError

@@ -90,9 +90,9 @@ Partial Public Class frmVMPQ
         df.colorBelvovia = True
 
         df.miStilo(False, True, misFiltros, False)
-        Dim c2 = New miCol(df, "MODELO", "", 35, True, alin:=alin.Left, bloqueo:=True)
-        Dim c3 = New miCol(df, "B", "B", 40, , alin.Left, bloqueo:=True)
-        Dim c4 = New miCol(df, "H", "H", 40, , alin.Left, bloqueo:=True)
+        Dim c2 = New miCol(df, "MODELO", "", 35, True, alinea:=alin.Left, ColorFondo:=True)
+        Dim c3 = New miCol(df, "B", "B", 40, , alin.Left, ColorFondo:=True)
+        Dim c4 = New miCol(df, "H", "H", 40, , alin.Left, ColorFondo:=True)
         Dim c6 = New miCol(df, "AREA", "S", 40, False, alin.Center, "[m²]")
         Dim c8 = New miCol(df, "VK", "RS", 45, False, alin.Center, "[m/s]")
         Dim c11 = New miCol(df, "VZU", "VZU", 45, False, alin.Center, "[m³/h]")

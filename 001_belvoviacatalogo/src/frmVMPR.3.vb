@@ -1,5 +1,6 @@
 Option Compare Text
 
+Imports belvovia.controles
 Imports BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs
 Imports BELVOVIA.Calculators.BraleTec.Services
 Imports BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
@@ -198,7 +199,7 @@ Partial Public Class frmVMPR
             If Not modProyecto.okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0
             '-------------------------------------------------------------------------------------------------------------
             If frmContainer.ProActID = 0 Then
-                Dim mf As New frmAvisoNw(SacaError("202"), , 0, 1)
+                Dim mf As New frmAvisoNw(SacaError("202", textosTB), , 0, 1)
                 mf.ShowDialog()
                 mf.Dispose()
                 cosas.abreProDia(Me)
@@ -223,7 +224,7 @@ Partial Public Class frmVMPR
                 If mf.estado = True Then
                     'Revisa DUPLICADOS para no crearlos
                     If linProyecto <> 0 Then
-                        Dim msg As Form = New frmAvisoNw(SacaError("5211") & "?", , 3, 1)
+                        Dim msg As Form = New frmAvisoNw(SacaError("5211", textosTB) & "?", , 3, 1)
                         msg.ShowDialog()
                         If msg.DialogResult = DialogResult.Yes Then
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
@@ -244,7 +245,7 @@ Partial Public Class frmVMPR
                 ' the value locked above.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
             Else
-                msgError(SacaError("930"))
+                msgError(SacaError("930", textosTB))
             End If
         Catch err As datos.Excepcion.clsError
             ' The error is passed up so that the toolbar handler reports it.
@@ -258,8 +259,8 @@ Partial Public Class frmVMPR
     Private Sub reLanza(ByVal l As DataRow)
         Try
             Dim Sub11 As String = l("CODIGO").ToString.Trim
-            Dim aOpc() As String = {SacaError("6002"), SacaError("6001")}
-            Dim mf = New frmAvisoNw(SacaError("6000"), "SD", 11, 1, aOpc)
+            Dim aOpc() As String = {SacaError("6002", textosTB), SacaError("6001", textosTB)}
+            Dim mf = New frmAvisoNw(SacaError("6000", textosTB), "SD", 11, 1, aOpc)
             mf.ShowDialog()
             ' Yes opens frmRSNM and No opens frmMWSK. Any other result closes the prompt without
             ' opening a selector.
@@ -290,7 +291,7 @@ Partial Public Class frmVMPR
             ' Clearing the bound table first empties the grid, and Refresh paints the working
             ' message before the model runs.
             dtReguladores.Clear()
-            msjTotal.Text = SacaError("5205")
+            msjTotal.Text = SacaError("5205", textosTB)
             Refresh()
 
             '-------------------------------------------------------------------------------------------------------------------------------------------------------------------
@@ -336,14 +337,14 @@ Partial Public Class frmVMPR
             '===============================================================================================================================================================================		
             '"NO se alcanza la presion minima"
             If iModel.PresionMinima Then
-                msgError(SacaError("5271"))
+                msgError(SacaError("5271", textosTB))
             End If
             '================================================================================================================================================================================
             '======================
-            msjTotal.Text = String.Format("{0}:{1}", SacaError("5203"), dtReguladores.DefaultView.Count)
+            msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", textosTB), dtReguladores.DefaultView.Count)
             '======================
             'No hay datos con los filtros asignados
-            If dtReguladores.Rows.Count <= 0 Then Throw New Exception(SacaError("5204"))
+            If dtReguladores.Rows.Count <= 0 Then Throw New Exception(SacaError("5204", textosTB))
             actDatos(dgSeleccion, dtReguladores)
         Catch err As datos.Excepcion.clsError
             msgError(err)

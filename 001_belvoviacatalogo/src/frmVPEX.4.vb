@@ -224,7 +224,7 @@ Partial Public Class frmVPEX
     Try
       ' An invalid project counts as none. The user is then asked to open one, and the save stops
       ' if still none is open.
-      If Not okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0
+      If Not modProyecto.okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0
       If frmContainer.ProActID = 0 Then
         Dim f1 As controles.frmAvisoNw = New controles.frmAvisoNw(SacaError("202", controles.superFrm.textosTB)) : f1.ShowDialog() : f1.Dispose()
         Me.cosas.abreProDia(Me)
@@ -232,7 +232,7 @@ Partial Public Class frmVPEX
       End If
       ' The line stays locked while the dialog is open and is unlocked afterwards whether or not
       ' it was saved.
-      If lockLinea(frmContainer.ProActID, Me.linProyecto) Then
+      If modLineas.lockLinea(frmContainer.ProActID, Me.linProyecto) Then
         Dim poD1 As String = CStr(Lin("CODIGO")) : Dim poD2 As String = CStr(Lin("TEXTO"))
         ' The stored price is reused only when an existing line is edited; otherwise the price
         ' starts at 0.
@@ -244,14 +244,14 @@ Partial Public Class frmVPEX
             ' Yes unlocks the edited line and passes 0 as the line to FichaLin, the same value
             ' used when no line was being edited.
             If f.DialogResult = Windows.Forms.DialogResult.Yes Then
-              unlockLinea(frmContainer.ProActID, Me.linProyecto) : Me.linProyecto = 0
+              modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto) : Me.linProyecto = 0
             End If
           End If
-          FichaLin(Me.linProyecto, frmContainer.ProActID, f1.txtPos1.Text, f1.txtPos2.Text, f1.txtArticulo.Text, f1.txtDescripcion.Text, CDbl(f1.txtUnidades.Text), CDbl(f1.txtPrecio.Text), "VPEX", f1.txtObservaciones.Text, "", varios.filaXML(Lin), "", f1.comercialXML)
-          setLinea(Me.linProyecto)
+          modLineas.FichaLin(Me.linProyecto, frmContainer.ProActID, f1.txtPos1.Text, f1.txtPos2.Text, f1.txtArticulo.Text, f1.txtDescripcion.Text, CDbl(f1.txtUnidades.Text), CDbl(f1.txtPrecio.Text), "VPEX", f1.txtObservaciones.Text, "", varios.filaXML(Lin), "", f1.comercialXML)
+          modLineas.setLinea(Me.linProyecto)
           Me.cosas.revisaLP(Me, Me.llamado)
         End If
-        f1.Dispose() : unlockLinea(frmContainer.ProActID, Me.linProyecto)
+        f1.Dispose() : modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto)
       Else
         msgError(SacaError("930", controles.superFrm.textosTB))
       End If
@@ -324,7 +324,7 @@ Partial Public Class frmVPEX
       ' are cleared.
       Dim filtro As String = Me.dtReguladores.DefaultView.RowFilter
       Me.dtReguladores = iModel.getModelos 'MODELOS SACADOS COMO CORRESPONDE
-      If Not rFiltro(filtro, Me.dtReguladores) Then Me.msjFiltro.Text = "" : FILTRO("", "")
+      If Not rFiltro(filtro, Me.dtReguladores) Then Me.msjFiltro.Text = "" : Me.FILTRO("", "")
       ' This is only a warning; the models are still listed.
       If iModel.PresionMinima Then
         msgError(SacaError("5271", controles.superFrm.textosTB))
@@ -370,8 +370,8 @@ Partial Public Class frmVPEX
         Try
           Dim Data As String = .CreateExport(.dPoint.Type)
           ' The export is written to the temp folder before it is sent.
-          saveBIMtest(.dPoint.Type, Data, rutaTemp)
-          OutBIM(Data, controles.superFrm.withBIMLinear)
+          ServicioGlobal.saveBIMtest(.dPoint.Type, Data, rutaTemp)
+          ServicioGlobal.OutBIM(Data, controles.superFrm.withBIMLinear)
         Catch exc As Exception
           ' Errors are classed only by whether the message mentions BIM; anything else is reported
           ' as a communication problem.

@@ -165,7 +165,7 @@ Partial Public Class frmVRAPPSSSS
 
         Try
             ' A project id that okProyecto rejects is treated as no project.
-            If Not okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0
+            If Not modProyecto.okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0
             If frmContainer.ProActID = 0 Then
                 Dim Texto As String = SacaError("202", textosTB)
                 Dim frmNw As frmAvisoNw = New frmAvisoNw(Texto, "", 0, 1, Nothing)
@@ -178,7 +178,7 @@ Partial Public Class frmVRAPPSSSS
             End If
             ' The project line must be locked before the line dialog opens. Without the lock, only
             ' message 930 is shown.
-            If lockLinea(frmContainer.ProActID, linProyecto) Then
+            If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
                 Dim ArtTxt As String = Lin("CODIGO")
                 Dim PosTxt As String = Lin("TEXTO")
                 ' A price is carried over only when editing an existing line. A new line starts at
@@ -193,19 +193,19 @@ Partial Public Class frmVRAPPSSSS
                         Dim frmAv As Form = New frmAvisoNw(SacaError("5211", textosTB) & "?", "", 3, 1, Nothing)
                         frmAv.ShowDialog()
                         If frmAv.DialogResult = Windows.Forms.DialogResult.Yes Then
-                            unlockLinea(frmContainer.ProActID, linProyecto)
+                            modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
                     End If
-                    FichaLin(linProyecto, frmContainer.ProActID, NwProy.txtPos1.Text, NwProy.txtPos2.Text, NwProy.txtArticulo.Text, NwProy.txtDescripcion.Text,
+                    modLineas.FichaLin(linProyecto, frmContainer.ProActID, NwProy.txtPos1.Text, NwProy.txtPos2.Text, NwProy.txtArticulo.Text, NwProy.txtDescripcion.Text,
                                                     NwProy.txtUnidades.Text, NwProy.txtPrecio.Text, "VRA-PPs", NwProy.txtObservaciones.Text, "", filaXML(Lin), "", NwProy.comercialXML)
-                    setLinea(linProyecto)
+                    modLineas.setLinea(linProyecto)
                     Me.cosas.revisaLP(Me, Me.llamado)
                 End If
                 NwProy.Dispose()
                 ' This runs whether the dialog was accepted or cancelled. It releases the line
                 ' lockLinea took, or the one setLinea set after saving.
-                unlockLinea(frmContainer.ProActID, linProyecto)
+                modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
             Else
                 msgError(SacaError("930", textosTB))
             End If
@@ -250,7 +250,7 @@ Partial Public Class frmVRAPPSSSS
         Try
             ' Clearing first leaves the grid empty when the calculation fails partway.
             dtReguladores.Clear()
-            msjTotal.Text = belvovia.controles.SacaError("5205", belvovia.controles.superFrm.textosTB)
+            msjTotal.Text = SacaError("5205", belvovia.controles.superFrm.textosTB)
             ' Repaints so the message set above shows before the calculation blocks the UI thread.
             Me.Refresh()
             fichaRevisada()

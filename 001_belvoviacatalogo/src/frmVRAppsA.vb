@@ -273,7 +273,7 @@ Partial Public Class frmVRAPPS
                 frmContainer.ProActID = 0
             End If
             If frmContainer.ProActID = 0 Then
-                Dim frmx As New frmAvisoNw(SacaError("202", superFrm.textosTB), "", frmAvisoNw.botonesMsg.btnAceptar, 1, Nothing)
+                Dim frmx As New frmAvisoNw(SacaError("202", superFrm.textosTB), "", frmAvisoNw.TipoAviso.Informacion, 1, Nothing)
                 frmx.ShowDialog()
                 frmx.Dispose()
                 cosas.abreProDia(Me)
@@ -294,7 +294,7 @@ Partial Public Class frmVRAPPS
                 Dim ok As Boolean = frm.estado
                 If ok Then
                     If linProyecto <> 0 Then
-                        Dim form1 As New frmAvisoNw(SacaError("5211", superFrm.textosTB) & "?", "", frmAvisoNw.botonesMsg.btnSiNo, 1, Nothing)
+                        Dim form1 As New frmAvisoNw(SacaError("5211", superFrm.textosTB) & "?", "", frmAvisoNw.TipoAviso.Preguntar, 1, Nothing)
                         form1.ShowDialog()
                         ' Answering Yes releases the existing line and sets linProyecto to 0, so
                         ' FichaLin is called as for a new line.
@@ -329,7 +329,7 @@ Partial Public Class frmVRAPPS
             End If
             Dim txtX As String = l("CODIGO").ToString.Trim
             Dim botones As String() = {SacaError("6002", superFrm.textosTB), SacaError("6001", superFrm.textosTB)}
-            Dim frmMsg As New frmAvisoNw(SacaError("6000", superFrm.textosTB), "SD", frmAvisoNw.botonesMsg.btnPersonal, 1, botones)
+            Dim frmMsg As New frmAvisoNw(SacaError("6000", superFrm.textosTB), "SD", 11, 1, botones)
             frmMsg.ShowDialog()
             ' Yes opens frmRSNM and No opens frmMWSK. Any other result, such as closing the
             ' dialog, opens nothing.

@@ -324,7 +324,7 @@ Partial Public Class frmVREX
                     End If
                     ' CDbl throws if units or price are not numeric. The error is rethrown as
                     ' objError to the caller.
-                    modLineas.FichaLin(linProyecto, frmContainer.ProActID, frmLin.txtPos1.Text, frmLin.txtPos2.Text, frmLin.txtArticulo.Text, frmLin.txtDescripcion.Text, CDbl(frmLin.txtUnidades.Text), CDbl(frmLin.txtPrecio.Text), "VREX", frmLin.txtObservaciones.Text, , varios.filaXML(Lin), , frmLin.comercialXML)
+                    modLineas.FichaLin(linProyecto, frmContainer.ProActID, frmLin.txtPos1.Text, frmLin.txtPos2.Text, frmLin.txtArticulo.Text, frmLin.txtDescripcion.Text, CDbl(frmLin.txtUnidades.Text), CDbl(frmLin.txtPrecio.Text), "VREX", frmLin.txtObservaciones.Text, "", varios.filaXML(Lin), "", frmLin.comercialXML)
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If

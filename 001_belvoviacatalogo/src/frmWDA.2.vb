@@ -6,13 +6,13 @@ Partial Public Class frmWDA
     Inherits belvovia.controles.frmBaseA
 
     Protected cosas As catalogo.cosas.clsCosas
-    Dim almacenWDA As datos.clsDIFalmacen
+    Dim almacenWDA As clsDIFalmacen
     Dim dtModels As DataTable
     Dim miNW As Integer
     Dim miNwCode As String
     Dim _nwCode As Boolean
-    Protected modProyecto As datos.clsProyecto
-    Protected modLineas As datos.clsLineas
+    Protected modProyecto As clsProyecto
+    Protected modLineas As clsLineas
     Dim Pos1 As String
     Dim Pos2 As String
     Dim Observa As String
@@ -326,7 +326,7 @@ Partial Public Class frmWDA
     Private Sub InformaWDA(ByVal l As DataRow)
         Try
             If Not codeRefresh(l, _nwCode) Then Exit Sub 'actualizamos el codigo
-            Dim miFicha As Control = New frmFichaDifusorOctSK(l, "WDA")
+            Dim miFicha As Control = New frmFichaDifusorCompleta(l, "WDA")
             miFicha.Show()
             miFicha.BringToFront()
             miFicha.Focus()

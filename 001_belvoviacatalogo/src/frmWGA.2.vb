@@ -7,7 +7,7 @@ Partial Public Class frmWGA
         Try
             ' Linear takes precedence when both BIM options are on; an empty string is passed when
             ' neither is.
-            Me.tsMenuBIMCheck(If(superFrm.withBIMLinear, "Linear", If(superFrm.withBIMTrimble, "Trimble", "")))
+            Me.tsMenuBIMCheck(If(controles.superFrm.withBIMLinear, "Linear", If(controles.superFrm.withBIMTrimble, "Trimble", "")))
             Me.Name = "frmWGA"
             chargeTxtList()
 

@@ -8,13 +8,6 @@ Partial Public Class frmWGA
 
     Inherits controles.frmBaseA
 
-    Private _nwCode As Boolean
-
-    Private Pos2 As String
-    Private Observa As String
-    Private linProyecto As Integer
-    Private Unidades As Integer
-    Private precio As Integer
 
     Public Sub IniCmbTipo()
         Try
@@ -444,7 +437,7 @@ Partial Public Class frmWGA
 
                 Dim msj = SacaError("202", textosTB)
 
-                Dim frmM = New frmAvisoNw(msj, "", 0, 1, Nothing)
+                Dim frmM = New controles.frmAvisoNw(msj, "", 0, 1, Nothing)
                 frmM.ShowDialog()
                 frmM.Dispose()
 
@@ -477,7 +470,7 @@ Partial Public Class frmWGA
                 If frmML.estado Then
 
                     If linProyecto <> 0 Then
-                        Using frmA = New frmAvisoNw(SacaError("5211", textosTB) & "?", "", 3, 1, Nothing)
+                        Using frmA = New controles.frmAvisoNw(SacaError("5211", textosTB) & "?", "", 3, 1, Nothing)
                             frmA.ShowDialog()
                             If frmA.DialogResult = DialogResult.Yes Then
                                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)

@@ -7,7 +7,6 @@ Imports BELVOVIA.Calculators.BraleTec.DTOs
 Partial Public Class frmWGA
     Inherits belvovia.controles.frmBaseA
 
-    Private miNwCode As String
 
 
     Private Sub Calcula()

@@ -9,7 +9,6 @@ Imports belvovia.catalogo.companyInfo
 Partial Public Class frmWGA
     Inherits frmBaseA
 
-    Private Proyecto As Integer
 
     ''' <summary>
     ''' Each *Lim array holds the minimum at index 0 and the maximum at index 1. Any error is

@@ -418,14 +418,9 @@ Public Class superFrm
         Dim s As Size = Me.Size
         Dim MemoryImage As New Bitmap(s.Width, s.Height, myGraphics)
         Dim myCache As Graphics = Graphics.FromImage(MemoryImage)
-        Dim dc1 As IntPtr = myGraphics.GetHdc
-        Dim dc2 As IntPtr = myCache.GetHdc
-        ' 13369376 is the GDI SRCCOPY raster code (0xCC0020), a plain pixel copy.
-        BitBlt(dc2, 0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height, dc1, 0, 0, 13369376)
-        ' Both device contexts must be released before the Graphics objects or the bitmap are used
-        ' again.
-        myGraphics.ReleaseHdc(dc1)
-        myCache.ReleaseHdc(dc2)
+        ' CopyFromScreen copies the client area's pixels from the screen, as gdi32's BitBlt did;
+        ' BitBlt exists only on Windows.
+        myCache.CopyFromScreen(Me.PointToScreen(Point.Empty), Point.Empty, Me.ClientRectangle.Size)
 
         Return MemoryImage
     End Function
@@ -439,11 +434,7 @@ Public Class superFrm
         Dim s As Size = Cuadro.Size
         Dim MemoryImage As New Bitmap(s.Width, s.Height, myGraphics)
         Dim myCache As Graphics = Graphics.FromImage(MemoryImage)
-        Dim dc1 As System.IntPtr = myGraphics.GetHdc
-        Dim dc2 As System.IntPtr = myCache.GetHdc
-        BitBlt(dc2, 0, 0, Cuadro.ClientRectangle.Width, Cuadro.ClientRectangle.Height, dc1, 0, 0, 13369376)
-        myGraphics.ReleaseHdc(dc1)
-        myCache.ReleaseHdc(dc2)
+        myCache.CopyFromScreen(Cuadro.PointToScreen(Point.Empty), Point.Empty, Cuadro.ClientRectangle.Size)
 
         Return MemoryImage
     End Function
@@ -485,11 +476,25 @@ Public Enum alin As Integer
     Izq = 1
     Cen = 2
     Fecha = 3
+    ' Other names that the product forms use for the same three alignments.
+    derecha = Dcha : der = Dcha : right = Dcha : derech = Dcha : dcrn = Dcha : a_derecha = Dcha : cDer = Dcha
+    derROW = Dcha : de = Dcha : dcho = Dcha : d = Dcha : cdrc = Dcha : Defecto = Dcha
+    izquierda = Izq : left = Izq : izda = Izq : izqROW = Izq : izdo = Izq : izqu = Izq : izqda = Izq
+    izqui = Izq : i = Izq : iz = Izq
+    centro = Cen : cnt = Cen : center = Cen : tdCenter = Cen : ce = Cen : centrado = Cen : cCen = Cen
+    ctrROW = Cen : central = Cen : centrada = Cen : cdcn = Cen
 End Enum
 
 Public Enum orientacion As Integer
     Horizontal = 0
     Vertical = 1
+    ' Names the product forms use: a titled panel whose controls start right of the title band
+    ' takes Vertical; the untitled striped panels take Horizontal.
+    derecha = Vertical : izquierda = Vertical : der = Vertical : top = Vertical : centro = Vertical
+    right = Vertical : izq = Vertical : pwderecha = Vertical : titulo_izquierda = Vertical
+    bottom = Vertical : central = Vertical : dcha = Vertical : izy = Vertical : arriba = Vertical
+    abajo = Horizontal : superior = Horizontal : solonormal = Horizontal : sincolores = Horizontal
+    izx = Horizontal
 End Enum
 
 Public Enum tamano As Integer
@@ -499,4 +504,17 @@ Public Enum tamano As Integer
     m = 3
     l = 4
     xl = 5
+    ' Names the product forms use. Their titled panels leave room for the small band (s); the
+    ' panels without a title, and the code that hides a panel's band, take no; the 24-pixel
+    ' title bar of frmDocumentos is xs.
+    mediano = s : grande = s : pequeño = s : medio = s : normal = s : media = s : med = s : ancho = s
+    mini = s : dos = s : contenido = s : vertical = s : pequenio = s : chico = s : tamano2 = s
+    grande_240px = s : amplio = s : free = s : mediana = s : corto = s : determinado = s : semi = s
+    despleg = s : mitad = s : a = s : pwmedio = s : maximo = s : c = s : doblealtura = s
+    cerradodoble = s : grandeMlayouts = s
+    sma = xs : muypequeño = xs : peque = xs
+    cero = no : sin = no : sinaltura = no : sin_cabecera = no : sin_especificar = no : sinrayas = no
+    rayas = no : automatico = no : largo = no : maxi = no : adaptar = no : normales = no : titulo = no
+    mas70 = no : min = no : delgado = no : pwminimo = no : pequeña = no : minimo = no : d = no
+    cerrado = no : doble = no : pequeno = no
 End Enum

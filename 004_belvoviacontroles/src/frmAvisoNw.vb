@@ -7,6 +7,16 @@ Public Class frmAvisoNw
     Private _cartel As Integer
     Private _bTextos As String()
 
+    ''' <summary>
+    ''' Names for the tipo argument: Informacion shows Aceptar, Confirmar Aceptar and Cancelar,
+    ''' Preguntar Añadir and Modificar.
+    ''' </summary>
+    Public Enum TipoAviso As Integer
+        Informacion = 0
+        Confirmar = 1
+        Preguntar = 3
+    End Enum
+
     Public Sub New()
         InitializeComponent()
     End Sub

@@ -1,5 +1,5 @@
 Partial Class frmTras
-    Inherits clsFormulario
+    Inherits superFrm
 
     'Form reemplaza a Dispose para limpiar la lista de componentes.
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

@@ -1,0 +1,801 @@
+' Rebuilt layout: the first part(s) of this form's InitializeComponent were missing; this creates
+' the controls that the form's code uses and places those that the remaining parts do not place.
+Imports System.Windows.Forms
+Imports belvovia.controles
+
+Partial Class frmCTT
+
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.spcGrande = New Windows.Forms.SplitContainer()
+        Me.tsMenu = New Windows.Forms.ToolStrip()
+        Me.msjTotal = New Windows.Forms.ToolStripLabel()
+        Me.btnInfo = New Windows.Forms.ToolStripButton()
+        Me.s1 = New Windows.Forms.ToolStripSeparator()
+        Me.tsCalculo = New Windows.Forms.ToolStripButton()
+        Me.tsReset = New Windows.Forms.ToolStripButton()
+        Me.s2 = New Windows.Forms.ToolStripSeparator()
+        Me.tsFiltroSi = New Windows.Forms.ToolStripButton()
+        Me.msjFiltro = New Windows.Forms.ToolStripLabel()
+        Me.s3 = New Windows.Forms.ToolStripSeparator()
+        Me.tsConfor = New Windows.Forms.ToolStripButton()
+        Me.tsProyecto = New Windows.Forms.ToolStripButton()
+        Me.tsFicha = New Windows.Forms.ToolStripButton()
+        Me.tsAlmacen = New Windows.Forms.ToolStripButton()
+        Me.tsDocumentos = New Windows.Forms.ToolStripButton()
+        Me.s4 = New Windows.Forms.ToolStripSeparator()
+        Me.tsSalir = New Windows.Forms.ToolStripButton()
+        Me.tsFiltroNo = New Windows.Forms.ToolStripButton()
+        Me.spnInicio = New Windows.Forms.Panel()
+        Me.pnCalculo = New belvovia.controles.miPanelTitulo()
+        Me.pnDatos = New belvovia.controles.miPanelTitulo()
+        Me.pnVr = New Windows.Forms.Panel()
+        Me.lblCalculo = New Windows.Forms.Label()
+        Me.cmbCalculo = New belvovia.controles.FlatComboBox()
+        Me.LblCalor01 = New Windows.Forms.Label()
+        Me.lblFrio01 = New Windows.Forms.Label()
+        Me.Label1 = New Windows.Forms.Label()
+        Me.lblCW = New Windows.Forms.Label()
+        Me.lblHR = New Windows.Forms.Label()
+        Me.Label6 = New Windows.Forms.Label()
+        Me.lblTr = New Windows.Forms.Label()
+        Me.Label4 = New Windows.Forms.Label()
+        Me.lblTSW = New Windows.Forms.Label()
+        Me.Label2 = New Windows.Forms.Label()
+        Me.lblTEW = New Windows.Forms.Label()
+        Me.Label11 = New Windows.Forms.Label()
+        Me.lblBateria = New Windows.Forms.Label()
+        Me.cmbUso = New belvovia.controles.FlatComboBox()
+        Me.lblFamilia = New Windows.Forms.Label()
+        Me.cmbFamilia = New belvovia.controles.FlatComboBox()
+        Me.picCTT = New PictureBox()
+        Me.spnImg = New Windows.Forms.Panel()
+        Me.visorHtml = New WebBrowser()
+        Me.Botonera = New belvovia.controles.miVector()
+        Me.txtVr = New belvovia.controles.mCaja()
+        Me.txtCW_C = New belvovia.controles.mCaja()
+        Me.txtCW_F = New belvovia.controles.mCaja()
+        Me.txtHR_C = New belvovia.controles.mCaja()
+        Me.txtHR_F = New belvovia.controles.mCaja()
+        Me.txtTR_C = New belvovia.controles.mCaja()
+        Me.txtTR_F = New belvovia.controles.mCaja()
+        Me.txtTSW_C = New belvovia.controles.mCaja()
+        Me.txtTSW_F = New belvovia.controles.mCaja()
+        Me.txtTEW_C = New belvovia.controles.mCaja()
+        Me.txtTEW_F = New belvovia.controles.mCaja()
+        Me.cmbGama = New belvovia.controles.FlatComboBox()
+        Me.lblGama = New Windows.Forms.Label()
+        Me.spnResultado = New Windows.Forms.Panel()
+        Me.pnRes1 = New belvovia.controles.miPanelRayas()
+        Me.txtHRr_C = New Windows.Forms.Label()
+        Me.lblHRr = New Windows.Forms.Label()
+        Me.txtHRr_F = New Windows.Forms.Label()
+        Me.Label22 = New Windows.Forms.Label()
+        Me.lblCalor03 = New Windows.Forms.Label()
+        Me.lblFrio03 = New Windows.Forms.Label()
+        Me.txtCWr_C = New Windows.Forms.Label()
+        Me.txtTRr_C = New Windows.Forms.Label()
+        Me.txtTEWr_C = New Windows.Forms.Label()
+        Me.txtTSWr_C = New Windows.Forms.Label()
+        Me.lblCWr = New Label()
+        Me.lblTRr = New Label()
+        Me.lblTEWR = New Label()
+        Me.lblVPRr = New Label()
+        Me.lblTSWr = New Label()
+        Me.lblVRr = New Label()
+        Me.txtCWr_F = New Label()
+        Me.txtTRr_F = New Label()
+        Me.txtTEWr_F = New Label()
+        Me.txtTSWr_F = New Label()
+        Me.txtVRr = New Label()
+        Me.txtVRLSr = New Label()
+        Me.Label16 = New Label()
+        Me.Label10 = New Label()
+        Me.Label19 = New Label()
+        Me.Label18 = New Label()
+        Me.Label15 = New Label()
+        Me.Label12 = New Label()
+        Me.pnRes2 = New belvovia.controles.miPanelRayas()
+        Me.txtLWAr = New Label()
+        Me.lblLWAr = New Label()
+        Me.Label9 = New Label()
+        Me.lblCalor02 = New Label()
+        Me.lblFrio02 = New Label()
+        Me.txtTSAr_C = New Label()
+        Me.txtHRSr_C = New Label()
+        Me.txtAPWr_C = New Label()
+        Me.txtQT_C = New Label()
+        Me.lblTSAr = New Label()
+        Me.lblAPWr = New Label()
+        Me.lblQS = New Label()
+        Me.lblHRSr = New Label()
+        Me.lblQT = New Label()
+        Me.txtTSAr_F = New Label()
+        Me.txtHRSr_F = New Label()
+        Me.txtAPWr_F = New Label()
+        Me.Label34 = New Label()
+        Me.Label35 = New Label()
+        Me.Label36 = New Label()
+        Me.Label38 = New Label()
+        Me.Label39 = New Label()
+        Me.pnOpciones = New belvovia.controles.miPanelTitulo()
+        Me.cmbBocasTipo = New belvovia.controles.FlatComboBox()
+        Me.dgModels = New belvovia.controles.miDGW()
+        Me.txtTPR_C = New belvovia.controles.mCaja()
+        Me.lblTpr = New Label()
+        Me.txtTPR_F = New belvovia.controles.mCaja()
+        Me.Label8 = New Label()
+        Me.txtTPRr_C = New Label()
+        Me.lblTPRr = New Label()
+        Me.txtTPRr_F = New Label()
+        Me.Label17 = New Label()
+        Me.txtQTP_C = New Label()
+        Me.lblQTP = New Label()
+        Me.Label26 = New Label()
+        Me.pnPrimario = New Panel()
+        Me.lblVpr = New Label()
+        Me.txtVpr = New belvovia.controles.mCaja()
+        Me.lstVpr = New ComboBox()
+        Me.txtVPRr = New Label()
+        Me.txtVPRLSr = New Label()
+        Me.Label13 = New Label()
+        Me.Label14 = New Label()
+        Me.lblCalor04 = New Label()
+        Me.lblFrio04 = New Label()
+        Me.txtHRP_C = New belvovia.controles.mCaja()
+        Me.lblHRp = New Label()
+        Me.txtHRP_F = New belvovia.controles.mCaja()
+        Me.Label7 = New Label()
+        Me.lblAltitud = New Label()
+        Me.txtAltitud = New belvovia.controles.mCaja()
+        Me.Label3 = New Label()
+        Me.cmbBocasPos = New belvovia.controles.FlatComboBox()
+        Me.lblC = New System.Windows.Forms.Label()
+        Me.lblf = New System.Windows.Forms.Label()
+        Me.lblPrimario1 = New System.Windows.Forms.Label()
+        Me.lblHabitacion1 = New System.Windows.Forms.Label()
+        Me.txtHRPr_C = New System.Windows.Forms.Label()
+        Me.lblHRPr = New System.Windows.Forms.Label()
+        Me.txtHRPr_F = New System.Windows.Forms.Label()
+        Me.Label42 = New System.Windows.Forms.Label()
+        Me.pnPrimarioPar = New System.Windows.Forms.Panel()
+        Me.cmbVrVar = New System.Windows.Forms.ComboBox()
+        Me.lblVENTRADA = New System.Windows.Forms.Label()
+        Me.txtVENTRADA = New System.Windows.Forms.Label()
+        Me.Label25 = New System.Windows.Forms.Label()
+        Me.lblRPM = New System.Windows.Forms.Label()
+        Me.txtTPC = New System.Windows.Forms.Label()
+        Me.Label21 = New System.Windows.Forms.Label()
+        Me.txtConsumo = New System.Windows.Forms.Label()
+        Me.lblConsumo = New System.Windows.Forms.Label()
+        Me.Label30 = New System.Windows.Forms.Label()
+        Me.MiPanelTitulo1 = New belvovia.controles.miPanelTitulo()
+        Me.FlatComboBox1 = New belvovia.controles.FlatComboBox()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.FlatComboBox2 = New belvovia.controles.FlatComboBox()
+        Me.Label20 = New System.Windows.Forms.Label()
+        Me.FlatComboBox3 = New belvovia.controles.FlatComboBox()
+        Me.Label23 = New System.Windows.Forms.Label()
+        Me.FlatComboBox4 = New belvovia.controles.FlatComboBox()
+        Me.Label24 = New System.Windows.Forms.Label()
+        Me.FlatComboBox5 = New belvovia.controles.FlatComboBox()
+        Me.Label28 = New System.Windows.Forms.Label()
+        Me.FlatComboBox6 = New belvovia.controles.FlatComboBox()
+        Me.Label29 = New System.Windows.Forms.Label()
+        Me.FlatComboBox7 = New belvovia.controles.FlatComboBox()
+        Me.Label31 = New System.Windows.Forms.Label()
+        Me.FlatComboBox8 = New belvovia.controles.FlatComboBox()
+        Me.Label32 = New System.Windows.Forms.Label()
+        Me.FlatComboBox9 = New belvovia.controles.FlatComboBox()
+        Me.Label33 = New System.Windows.Forms.Label()
+        Me.FlatComboBox10 = New belvovia.controles.FlatComboBox()
+        Me.Label37 = New System.Windows.Forms.Label()
+        Me.pnPrimarioRes = New System.Windows.Forms.Panel()
+        Me.pnRuido = New belvovia.controles.miPanelTitulo()
+        Me.Label41 = New System.Windows.Forms.Label()
+        Me.txt8000st = New System.Windows.Forms.Label()
+        Me.txt4000st = New System.Windows.Forms.Label()
+        Me.txt2000st = New System.Windows.Forms.Label()
+        Me.txt1000st = New System.Windows.Forms.Label()
+        Me.txt500st = New System.Windows.Forms.Label()
+        Me.txt250st = New System.Windows.Forms.Label()
+        Me.txt125st = New System.Windows.Forms.Label()
+        Me.txt63st = New System.Windows.Forms.Label()
+        Me.Label40 = New System.Windows.Forms.Label()
+        Me.Label43 = New System.Windows.Forms.Label()
+        Me.Label44 = New System.Windows.Forms.Label()
+        Me.Label45 = New System.Windows.Forms.Label()
+        Me.Label46 = New System.Windows.Forms.Label()
+        Me.Label47 = New System.Windows.Forms.Label()
+        Me.Label48 = New System.Windows.Forms.Label()
+        Me.Label49 = New System.Windows.Forms.Label()
+        Me.Label50 = New System.Windows.Forms.Label()
+        Me.picE = New System.Windows.Forms.PictureBox()
+        Me.picD = New System.Windows.Forms.PictureBox()
+        Me.picJ = New System.Windows.Forms.PictureBox()
+        Me.picP = New System.Windows.Forms.PictureBox()
+        Me.lblAlto = New System.Windows.Forms.Label()
+        Me.cmbDifAbColor = New belvovia.controles.FlatComboBox()
+        Me.lblDifAb = New System.Windows.Forms.Label()
+        Me.cmbDifAb = New belvovia.controles.FlatComboBox()
+        Me.cmbDifZu = New belvovia.controles.FlatComboBox()
+        Me.cmbDifZuColor = New belvovia.controles.FlatComboBox()
+        Me.lblDifZu = New System.Windows.Forms.Label()
+        Me.cmbMontaje = New belvovia.controles.FlatComboBox()
+        Me.lblMontaje = New System.Windows.Forms.Label()
+        Me.cmbPosicion = New belvovia.controles.FlatComboBox()
+        Me.lblPosicion = New System.Windows.Forms.Label()
+        Me.cmbControl = New belvovia.controles.FlatComboBox()
+        Me.lblControl = New System.Windows.Forms.Label()
+        Me.cmbCnxElectrica = New belvovia.controles.FlatComboBox()
+        Me.lblCnxElectrica = New System.Windows.Forms.Label()
+        Me.cmbFiltro = New belvovia.controles.FlatComboBox()
+        Me.lblFiltro = New System.Windows.Forms.Label()
+        Me.cmbBandeja = New belvovia.controles.FlatComboBox()
+        Me.lblBandeja = New System.Windows.Forms.Label()
+        Me.cmbPosCnxW = New belvovia.controles.FlatComboBox()
+        Me.lblPosCnxW = New System.Windows.Forms.Label()
+        Me.txtQTP_F = New System.Windows.Forms.Label()
+        Me.txtQT_F = New System.Windows.Forms.Label()
+        Me.txtQS_F = New System.Windows.Forms.Label()
+        Me.tsBIM = New System.Windows.Forms.ToolStripButton()
+        Me.cmbAltura = New belvovia.controles.FlatComboBox()
+        Me.lblPrimario = New System.Windows.Forms.Label()
+        Me.pnRegulacion = New System.Windows.Forms.Panel()
+        Me.lblRpmU = New System.Windows.Forms.Label()
+        Me.pnVmotor = New System.Windows.Forms.Panel()
+        Me.btnRpm100u = New System.Windows.Forms.CheckBox()
+        Me.btnRpm75u = New System.Windows.Forms.CheckBox()
+        Me.btnRpm25u = New System.Windows.Forms.CheckBox()
+        Me.btnRpm50u = New System.Windows.Forms.CheckBox()
+        Me.lblCnxW = New System.Windows.Forms.Label()
+        Me.cmbCnxW = New belvovia.controles.FlatComboBox()
+        Me.Label27 = New System.Windows.Forms.Label()
+        Me.txtQTT_C = New System.Windows.Forms.Label()
+        Me.txtQTT_F = New System.Windows.Forms.Label()
+        Me.lblQTT = New System.Windows.Forms.Label()
+        Me.txtSpfr = New System.Windows.Forms.Label()
+        Me.lblSpfr = New System.Windows.Forms.Label()
+        Me.Label57 = New System.Windows.Forms.Label()
+        CType(Me.spcGrande, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picCTT, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dgModels, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picE, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picD, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picJ, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picP, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.pnTotal.SuspendLayout()
+        Me.pnTitulo.SuspendLayout()
+        Me.spcGrande.Panel1.SuspendLayout()
+        Me.spcGrande.Panel2.SuspendLayout()
+        Me.spcGrande.SuspendLayout()
+        Me.spnInicio.SuspendLayout()
+        Me.pnOpciones.SuspendLayout()
+        Me.pnCalculo.SuspendLayout()
+        Me.pnRegulacion.SuspendLayout()
+        Me.pnVmotor.SuspendLayout()
+        Me.MiPanelTitulo1.SuspendLayout()
+        Me.pnVr.SuspendLayout()
+        Me.pnDatos.SuspendLayout()
+        Me.pnPrimario.SuspendLayout()
+        Me.spnResultado.SuspendLayout()
+        Me.pnRes1.SuspendLayout()
+        Me.pnPrimarioPar.SuspendLayout()
+        Me.pnRes2.SuspendLayout()
+        Me.pnRuido.SuspendLayout()
+        Me.pnPrimarioRes.SuspendLayout()
+        Me.spnImg.SuspendLayout()
+        Me.tsMenu.SuspendLayout()
+        Me.SuspendLayout()
+        Me.pnTotal.Controls.Add(Me.spcGrande)
+        Me.spcGrande.Name = "spcGrande"
+        Me.spcGrande.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnTitulo.Controls.Add(Me.tsMenu)
+        Me.tsMenu.Dock = System.Windows.Forms.DockStyle.Right
+        Me.spcGrande.Panel1.Controls.Add(Me.spnInicio)
+        Me.spnInicio.Name = "spnInicio"
+        Me.spnInicio.Location = New System.Drawing.Point(4, 22)
+        Me.spnInicio.Size = New System.Drawing.Size(980, 290)
+        Me.spnInicio.AutoScroll = True
+        Me.spcGrande.Panel1.Controls.Add(Me.spnImg)
+        Me.spcGrande.Panel1.Controls.Add(Me.Botonera)
+        Me.spcGrande.Panel1.Controls.Add(Me.spnResultado)
+        Me.spnResultado.AutoScroll = True
+        Me.spnInicio.Controls.Add(Me.pnCalculo)
+        Me.pnCalculo.Name = "pnCalculo"
+        Me.pnCalculo.Location = New System.Drawing.Point(4, 4)
+        Me.pnCalculo.Size = New System.Drawing.Size(262, 270)
+        Me.pnCalculo.AutoScroll = True
+        Me.spnInicio.Controls.Add(Me.pnDatos)
+        Me.pnDatos.Name = "pnDatos"
+        Me.pnDatos.Location = New System.Drawing.Point(270, 4)
+        Me.pnDatos.Size = New System.Drawing.Size(1512, 270)
+        Me.pnDatos.AutoScroll = True
+        Me.spnInicio.Controls.Add(Me.pnVr)
+        Me.pnVr.Name = "pnVr"
+        Me.pnVr.Location = New System.Drawing.Point(1786, 4)
+        Me.pnVr.Size = New System.Drawing.Size(262, 102)
+        Me.pnVr.AutoScroll = True
+        Me.spnInicio.Controls.Add(Me.picCTT)
+        Me.spnInicio.Controls.Add(Me.pnOpciones)
+        Me.pnOpciones.Name = "pnOpciones"
+        Me.pnOpciones.Location = New System.Drawing.Point(2052, 4)
+        Me.pnOpciones.Size = New System.Drawing.Size(262, 102)
+        Me.pnOpciones.AutoScroll = True
+        Me.spnInicio.Controls.Add(Me.pnPrimario)
+        Me.pnPrimario.Name = "pnPrimario"
+        Me.pnPrimario.Location = New System.Drawing.Point(2318, 4)
+        Me.pnPrimario.Size = New System.Drawing.Size(262, 102)
+        Me.pnPrimario.AutoScroll = True
+        Me.spnInicio.Controls.Add(Me.MiPanelTitulo1)
+        Me.MiPanelTitulo1.Name = "MiPanelTitulo1"
+        Me.MiPanelTitulo1.Location = New System.Drawing.Point(2584, 4)
+        Me.MiPanelTitulo1.Size = New System.Drawing.Size(262, 102)
+        Me.MiPanelTitulo1.AutoScroll = True
+        Me.spnInicio.Controls.Add(Me.picE)
+        Me.picE.Name = "picE"
+        Me.picE.Location = New System.Drawing.Point(6, 312)
+        Me.picE.Size = New System.Drawing.Size(200, 140)
+        Me.spnInicio.Controls.Add(Me.picD)
+        Me.picD.Name = "picD"
+        Me.picD.Location = New System.Drawing.Point(6, 458)
+        Me.picD.Size = New System.Drawing.Size(200, 140)
+        Me.spnInicio.Controls.Add(Me.picJ)
+        Me.picJ.Name = "picJ"
+        Me.picJ.Location = New System.Drawing.Point(6, 604)
+        Me.picJ.Size = New System.Drawing.Size(200, 140)
+        Me.spnInicio.Controls.Add(Me.picP)
+        Me.picP.Name = "picP"
+        Me.picP.Location = New System.Drawing.Point(256, 22)
+        Me.picP.Size = New System.Drawing.Size(200, 140)
+        Me.spnInicio.Controls.Add(Me.pnRegulacion)
+        Me.pnRegulacion.Name = "pnRegulacion"
+        Me.pnRegulacion.Location = New System.Drawing.Point(2850, 4)
+        Me.pnRegulacion.Size = New System.Drawing.Size(262, 102)
+        Me.pnRegulacion.AutoScroll = True
+        Me.spnInicio.Controls.Add(Me.pnVmotor)
+        Me.pnVmotor.Name = "pnVmotor"
+        Me.pnVmotor.Location = New System.Drawing.Point(3116, 4)
+        Me.pnVmotor.Size = New System.Drawing.Size(262, 102)
+        Me.pnVmotor.AutoScroll = True
+        Me.spcGrande.Panel2.Controls.Add(Me.dgModels)
+        Me.dgModels.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnDatos.Controls.Add(Me.lblCalculo)
+        Me.lblCalculo.Name = "lblCalculo"
+        Me.lblCalculo.Location = New System.Drawing.Point(6, 22)
+        Me.lblCalculo.Size = New System.Drawing.Size(110, 21)
+        Me.lblCalculo.Text = "Calculo"
+        Me.pnDatos.Controls.Add(Me.cmbCalculo)
+        Me.cmbCalculo.Name = "cmbCalculo"
+        Me.cmbCalculo.Location = New System.Drawing.Point(118, 22)
+        Me.cmbCalculo.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.LblCalor01)
+        Me.LblCalor01.Name = "LblCalor01"
+        Me.LblCalor01.Location = New System.Drawing.Point(6, 46)
+        Me.LblCalor01.Size = New System.Drawing.Size(90, 21)
+        Me.LblCalor01.Text = "LblCalor01"
+        Me.pnDatos.Controls.Add(Me.lblFrio01)
+        Me.lblFrio01.Name = "lblFrio01"
+        Me.lblFrio01.Location = New System.Drawing.Point(6, 70)
+        Me.lblFrio01.Size = New System.Drawing.Size(110, 21)
+        Me.lblFrio01.Text = "Frio01"
+        Me.pnDatos.Controls.Add(Me.Label1)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Location = New System.Drawing.Point(6, 94)
+        Me.Label1.Size = New System.Drawing.Size(90, 21)
+        Me.Label1.Text = "Label1"
+        Me.pnDatos.Controls.Add(Me.Label6)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Location = New System.Drawing.Point(6, 118)
+        Me.Label6.Size = New System.Drawing.Size(90, 21)
+        Me.Label6.Text = "Label6"
+        Me.pnDatos.Controls.Add(Me.Label4)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Location = New System.Drawing.Point(6, 142)
+        Me.Label4.Size = New System.Drawing.Size(90, 21)
+        Me.Label4.Text = "Label4"
+        Me.pnDatos.Controls.Add(Me.Label2)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Location = New System.Drawing.Point(6, 166)
+        Me.Label2.Size = New System.Drawing.Size(90, 21)
+        Me.Label2.Text = "Label2"
+        Me.pnDatos.Controls.Add(Me.Label11)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Location = New System.Drawing.Point(6, 190)
+        Me.Label11.Size = New System.Drawing.Size(90, 21)
+        Me.Label11.Text = "Label11"
+        Me.pnDatos.Controls.Add(Me.lblBateria)
+        Me.pnDatos.Controls.Add(Me.cmbUso)
+        Me.pnDatos.Controls.Add(Me.lblFamilia)
+        Me.pnDatos.Controls.Add(Me.cmbFamilia)
+        Me.pnDatos.Controls.Add(Me.cmbGama)
+        Me.cmbGama.Name = "cmbGama"
+        Me.cmbGama.Location = New System.Drawing.Point(256, 46)
+        Me.cmbGama.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.lblGama)
+        Me.lblGama.Name = "lblGama"
+        Me.lblGama.Location = New System.Drawing.Point(348, 46)
+        Me.lblGama.Size = New System.Drawing.Size(110, 21)
+        Me.lblGama.Text = "Gama"
+        Me.pnDatos.Controls.Add(Me.cmbBocasTipo)
+        Me.pnDatos.Controls.Add(Me.Label8)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Location = New System.Drawing.Point(256, 94)
+        Me.Label8.Size = New System.Drawing.Size(90, 21)
+        Me.Label8.Text = "Label8"
+        Me.pnDatos.Controls.Add(Me.lblCalor04)
+        Me.lblCalor04.Name = "lblCalor04"
+        Me.lblCalor04.Location = New System.Drawing.Point(256, 118)
+        Me.lblCalor04.Size = New System.Drawing.Size(110, 21)
+        Me.lblCalor04.Text = "Calor04"
+        Me.pnDatos.Controls.Add(Me.lblFrio04)
+        Me.lblFrio04.Name = "lblFrio04"
+        Me.lblFrio04.Location = New System.Drawing.Point(256, 142)
+        Me.lblFrio04.Size = New System.Drawing.Size(110, 21)
+        Me.lblFrio04.Text = "Frio04"
+        Me.pnDatos.Controls.Add(Me.Label7)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Location = New System.Drawing.Point(256, 166)
+        Me.Label7.Size = New System.Drawing.Size(90, 21)
+        Me.Label7.Text = "Label7"
+        Me.pnDatos.Controls.Add(Me.Label3)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Location = New System.Drawing.Point(256, 190)
+        Me.Label3.Size = New System.Drawing.Size(90, 21)
+        Me.Label3.Text = "Label3"
+        Me.pnDatos.Controls.Add(Me.cmbBocasPos)
+        Me.pnDatos.Controls.Add(Me.cmbVrVar)
+        Me.cmbVrVar.Name = "cmbVrVar"
+        Me.cmbVrVar.Location = New System.Drawing.Point(256, 238)
+        Me.cmbVrVar.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.FlatComboBox1)
+        Me.FlatComboBox1.Name = "FlatComboBox1"
+        Me.FlatComboBox1.Location = New System.Drawing.Point(506, 22)
+        Me.FlatComboBox1.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.Label5)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Location = New System.Drawing.Point(506, 46)
+        Me.Label5.Size = New System.Drawing.Size(90, 21)
+        Me.Label5.Text = "Label5"
+        Me.pnDatos.Controls.Add(Me.FlatComboBox2)
+        Me.FlatComboBox2.Name = "FlatComboBox2"
+        Me.FlatComboBox2.Location = New System.Drawing.Point(506, 70)
+        Me.FlatComboBox2.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.Label20)
+        Me.Label20.Name = "Label20"
+        Me.Label20.Location = New System.Drawing.Point(506, 94)
+        Me.Label20.Size = New System.Drawing.Size(90, 21)
+        Me.Label20.Text = "Label20"
+        Me.pnDatos.Controls.Add(Me.FlatComboBox3)
+        Me.FlatComboBox3.Name = "FlatComboBox3"
+        Me.FlatComboBox3.Location = New System.Drawing.Point(506, 118)
+        Me.FlatComboBox3.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.Label23)
+        Me.Label23.Name = "Label23"
+        Me.Label23.Location = New System.Drawing.Point(506, 142)
+        Me.Label23.Size = New System.Drawing.Size(90, 21)
+        Me.Label23.Text = "Label23"
+        Me.pnDatos.Controls.Add(Me.FlatComboBox4)
+        Me.FlatComboBox4.Name = "FlatComboBox4"
+        Me.FlatComboBox4.Location = New System.Drawing.Point(506, 166)
+        Me.FlatComboBox4.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.Label24)
+        Me.Label24.Name = "Label24"
+        Me.Label24.Location = New System.Drawing.Point(506, 190)
+        Me.Label24.Size = New System.Drawing.Size(90, 21)
+        Me.Label24.Text = "Label24"
+        Me.pnDatos.Controls.Add(Me.FlatComboBox5)
+        Me.FlatComboBox5.Name = "FlatComboBox5"
+        Me.FlatComboBox5.Location = New System.Drawing.Point(506, 214)
+        Me.FlatComboBox5.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.Label28)
+        Me.Label28.Name = "Label28"
+        Me.Label28.Location = New System.Drawing.Point(506, 238)
+        Me.Label28.Size = New System.Drawing.Size(90, 21)
+        Me.Label28.Text = "Label28"
+        Me.pnDatos.Controls.Add(Me.FlatComboBox6)
+        Me.FlatComboBox6.Name = "FlatComboBox6"
+        Me.FlatComboBox6.Location = New System.Drawing.Point(756, 22)
+        Me.FlatComboBox6.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.Label29)
+        Me.Label29.Name = "Label29"
+        Me.Label29.Location = New System.Drawing.Point(756, 46)
+        Me.Label29.Size = New System.Drawing.Size(90, 21)
+        Me.Label29.Text = "Label29"
+        Me.pnDatos.Controls.Add(Me.FlatComboBox7)
+        Me.FlatComboBox7.Name = "FlatComboBox7"
+        Me.FlatComboBox7.Location = New System.Drawing.Point(756, 70)
+        Me.FlatComboBox7.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.Label31)
+        Me.Label31.Name = "Label31"
+        Me.Label31.Location = New System.Drawing.Point(756, 94)
+        Me.Label31.Size = New System.Drawing.Size(90, 21)
+        Me.Label31.Text = "Label31"
+        Me.pnDatos.Controls.Add(Me.FlatComboBox8)
+        Me.FlatComboBox8.Name = "FlatComboBox8"
+        Me.FlatComboBox8.Location = New System.Drawing.Point(756, 118)
+        Me.FlatComboBox8.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.Label32)
+        Me.Label32.Name = "Label32"
+        Me.Label32.Location = New System.Drawing.Point(756, 142)
+        Me.Label32.Size = New System.Drawing.Size(90, 21)
+        Me.Label32.Text = "Label32"
+        Me.pnDatos.Controls.Add(Me.FlatComboBox9)
+        Me.FlatComboBox9.Name = "FlatComboBox9"
+        Me.FlatComboBox9.Location = New System.Drawing.Point(756, 166)
+        Me.FlatComboBox9.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.Label33)
+        Me.Label33.Name = "Label33"
+        Me.Label33.Location = New System.Drawing.Point(756, 190)
+        Me.Label33.Size = New System.Drawing.Size(90, 21)
+        Me.Label33.Text = "Label33"
+        Me.pnDatos.Controls.Add(Me.FlatComboBox10)
+        Me.FlatComboBox10.Name = "FlatComboBox10"
+        Me.FlatComboBox10.Location = New System.Drawing.Point(756, 214)
+        Me.FlatComboBox10.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.Label37)
+        Me.Label37.Name = "Label37"
+        Me.Label37.Location = New System.Drawing.Point(756, 238)
+        Me.Label37.Size = New System.Drawing.Size(90, 21)
+        Me.Label37.Text = "Label37"
+        Me.pnDatos.Controls.Add(Me.lblAlto)
+        Me.lblAlto.Name = "lblAlto"
+        Me.lblAlto.Location = New System.Drawing.Point(1006, 22)
+        Me.lblAlto.Size = New System.Drawing.Size(110, 21)
+        Me.lblAlto.Text = "Alto"
+        Me.pnDatos.Controls.Add(Me.cmbDifAbColor)
+        Me.cmbDifAbColor.Name = "cmbDifAbColor"
+        Me.cmbDifAbColor.Location = New System.Drawing.Point(1006, 46)
+        Me.cmbDifAbColor.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.lblDifAb)
+        Me.lblDifAb.Name = "lblDifAb"
+        Me.lblDifAb.Location = New System.Drawing.Point(1006, 70)
+        Me.lblDifAb.Size = New System.Drawing.Size(110, 21)
+        Me.lblDifAb.Text = "DifAb"
+        Me.pnDatos.Controls.Add(Me.cmbDifAb)
+        Me.cmbDifAb.Name = "cmbDifAb"
+        Me.cmbDifAb.Location = New System.Drawing.Point(1118, 70)
+        Me.cmbDifAb.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.cmbDifZu)
+        Me.cmbDifZu.Name = "cmbDifZu"
+        Me.cmbDifZu.Location = New System.Drawing.Point(1006, 94)
+        Me.cmbDifZu.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.lblDifZu)
+        Me.lblDifZu.Name = "lblDifZu"
+        Me.lblDifZu.Location = New System.Drawing.Point(1098, 94)
+        Me.lblDifZu.Size = New System.Drawing.Size(110, 21)
+        Me.lblDifZu.Text = "DifZu"
+        Me.pnDatos.Controls.Add(Me.cmbDifZuColor)
+        Me.cmbDifZuColor.Name = "cmbDifZuColor"
+        Me.cmbDifZuColor.Location = New System.Drawing.Point(1006, 118)
+        Me.cmbDifZuColor.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.cmbMontaje)
+        Me.cmbMontaje.Name = "cmbMontaje"
+        Me.cmbMontaje.Location = New System.Drawing.Point(1006, 142)
+        Me.cmbMontaje.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.lblMontaje)
+        Me.lblMontaje.Name = "lblMontaje"
+        Me.lblMontaje.Location = New System.Drawing.Point(1098, 142)
+        Me.lblMontaje.Size = New System.Drawing.Size(110, 21)
+        Me.lblMontaje.Text = "Montaje"
+        Me.pnDatos.Controls.Add(Me.cmbPosicion)
+        Me.cmbPosicion.Name = "cmbPosicion"
+        Me.cmbPosicion.Location = New System.Drawing.Point(1006, 166)
+        Me.cmbPosicion.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.lblPosicion)
+        Me.lblPosicion.Name = "lblPosicion"
+        Me.lblPosicion.Location = New System.Drawing.Point(1098, 166)
+        Me.lblPosicion.Size = New System.Drawing.Size(110, 21)
+        Me.lblPosicion.Text = "Posicion"
+        Me.pnDatos.Controls.Add(Me.cmbControl)
+        Me.cmbControl.Name = "cmbControl"
+        Me.cmbControl.Location = New System.Drawing.Point(1006, 190)
+        Me.cmbControl.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.lblControl)
+        Me.lblControl.Name = "lblControl"
+        Me.lblControl.Location = New System.Drawing.Point(1098, 190)
+        Me.lblControl.Size = New System.Drawing.Size(110, 21)
+        Me.lblControl.Text = "Control"
+        Me.pnDatos.Controls.Add(Me.cmbCnxElectrica)
+        Me.cmbCnxElectrica.Name = "cmbCnxElectrica"
+        Me.cmbCnxElectrica.Location = New System.Drawing.Point(1006, 214)
+        Me.cmbCnxElectrica.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.lblCnxElectrica)
+        Me.lblCnxElectrica.Name = "lblCnxElectrica"
+        Me.lblCnxElectrica.Location = New System.Drawing.Point(1098, 214)
+        Me.lblCnxElectrica.Size = New System.Drawing.Size(110, 21)
+        Me.lblCnxElectrica.Text = "CnxElectrica"
+        Me.pnDatos.Controls.Add(Me.cmbFiltro)
+        Me.cmbFiltro.Name = "cmbFiltro"
+        Me.cmbFiltro.Location = New System.Drawing.Point(1006, 238)
+        Me.cmbFiltro.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.lblFiltro)
+        Me.lblFiltro.Name = "lblFiltro"
+        Me.lblFiltro.Location = New System.Drawing.Point(1098, 238)
+        Me.lblFiltro.Size = New System.Drawing.Size(110, 21)
+        Me.lblFiltro.Text = "Filtro"
+        Me.pnDatos.Controls.Add(Me.cmbBandeja)
+        Me.cmbBandeja.Name = "cmbBandeja"
+        Me.cmbBandeja.Location = New System.Drawing.Point(1256, 22)
+        Me.cmbBandeja.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.lblBandeja)
+        Me.lblBandeja.Name = "lblBandeja"
+        Me.lblBandeja.Location = New System.Drawing.Point(1348, 22)
+        Me.lblBandeja.Size = New System.Drawing.Size(110, 21)
+        Me.lblBandeja.Text = "Bandeja"
+        Me.pnDatos.Controls.Add(Me.cmbPosCnxW)
+        Me.cmbPosCnxW.Name = "cmbPosCnxW"
+        Me.cmbPosCnxW.Location = New System.Drawing.Point(1256, 46)
+        Me.cmbPosCnxW.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.lblPosCnxW)
+        Me.lblPosCnxW.Name = "lblPosCnxW"
+        Me.lblPosCnxW.Location = New System.Drawing.Point(1348, 46)
+        Me.lblPosCnxW.Size = New System.Drawing.Size(110, 21)
+        Me.lblPosCnxW.Text = "PosCnxW"
+        Me.pnDatos.Controls.Add(Me.cmbAltura)
+        Me.cmbAltura.Name = "cmbAltura"
+        Me.cmbAltura.Location = New System.Drawing.Point(1256, 70)
+        Me.cmbAltura.Size = New System.Drawing.Size(90, 21)
+        Me.pnDatos.Controls.Add(Me.lblPrimario)
+        Me.lblPrimario.Name = "lblPrimario"
+        Me.lblPrimario.Location = New System.Drawing.Point(1256, 94)
+        Me.lblPrimario.Size = New System.Drawing.Size(110, 21)
+        Me.lblPrimario.Text = "Primario"
+        Me.pnDatos.Controls.Add(Me.lblRpmU)
+        Me.lblRpmU.Name = "lblRpmU"
+        Me.lblRpmU.Location = New System.Drawing.Point(1256, 118)
+        Me.lblRpmU.Size = New System.Drawing.Size(110, 21)
+        Me.lblRpmU.Text = "RpmU"
+        Me.pnDatos.Controls.Add(Me.btnRpm100u)
+        Me.btnRpm100u.Name = "btnRpm100u"
+        Me.btnRpm100u.Location = New System.Drawing.Point(1256, 142)
+        Me.btnRpm100u.Size = New System.Drawing.Size(90, 21)
+        Me.btnRpm100u.Text = "Rpm100u"
+        Me.pnDatos.Controls.Add(Me.btnRpm75u)
+        Me.btnRpm75u.Name = "btnRpm75u"
+        Me.btnRpm75u.Location = New System.Drawing.Point(1256, 166)
+        Me.btnRpm75u.Size = New System.Drawing.Size(90, 21)
+        Me.btnRpm75u.Text = "Rpm75u"
+        Me.pnDatos.Controls.Add(Me.btnRpm25u)
+        Me.btnRpm25u.Name = "btnRpm25u"
+        Me.btnRpm25u.Location = New System.Drawing.Point(1256, 190)
+        Me.btnRpm25u.Size = New System.Drawing.Size(90, 21)
+        Me.btnRpm25u.Text = "Rpm25u"
+        Me.pnDatos.Controls.Add(Me.btnRpm50u)
+        Me.btnRpm50u.Name = "btnRpm50u"
+        Me.btnRpm50u.Location = New System.Drawing.Point(1256, 214)
+        Me.btnRpm50u.Size = New System.Drawing.Size(90, 21)
+        Me.btnRpm50u.Text = "Rpm50u"
+        Me.pnDatos.Controls.Add(Me.lblCnxW)
+        Me.lblCnxW.Name = "lblCnxW"
+        Me.lblCnxW.Location = New System.Drawing.Point(1256, 238)
+        Me.lblCnxW.Size = New System.Drawing.Size(110, 21)
+        Me.lblCnxW.Text = "CnxW"
+        Me.pnDatos.Controls.Add(Me.cmbCnxW)
+        Me.cmbCnxW.Name = "cmbCnxW"
+        Me.cmbCnxW.Location = New System.Drawing.Point(1368, 238)
+        Me.cmbCnxW.Size = New System.Drawing.Size(90, 21)
+        Me.pnCalculo.Controls.Add(Me.lblCW)
+        Me.lblCW.Name = "lblCW"
+        Me.lblCW.Location = New System.Drawing.Point(6, 22)
+        Me.lblCW.Size = New System.Drawing.Size(110, 21)
+        Me.lblCW.Text = "CW"
+        Me.pnCalculo.Controls.Add(Me.txtCW_C)
+        Me.txtCW_C.Name = "txtCW_C"
+        Me.txtCW_C.Location = New System.Drawing.Point(118, 22)
+        Me.txtCW_C.Size = New System.Drawing.Size(90, 21)
+        Me.pnCalculo.Controls.Add(Me.txtCW_F)
+        Me.txtCW_F.Name = "txtCW_F"
+        Me.txtCW_F.Location = New System.Drawing.Point(210, 22)
+        Me.txtCW_F.Size = New System.Drawing.Size(90, 21)
+        Me.pnCalculo.Controls.Add(Me.lblHR)
+        Me.lblHR.Name = "lblHR"
+        Me.lblHR.Location = New System.Drawing.Point(6, 46)
+        Me.lblHR.Size = New System.Drawing.Size(110, 21)
+        Me.lblHR.Text = "HR"
+        Me.pnCalculo.Controls.Add(Me.txtHR_C)
+        Me.txtHR_C.Name = "txtHR_C"
+        Me.txtHR_C.Location = New System.Drawing.Point(118, 46)
+        Me.txtHR_C.Size = New System.Drawing.Size(90, 21)
+        Me.pnCalculo.Controls.Add(Me.txtHR_F)
+        Me.txtHR_F.Name = "txtHR_F"
+        Me.txtHR_F.Location = New System.Drawing.Point(210, 46)
+        Me.txtHR_F.Size = New System.Drawing.Size(90, 21)
+        Me.pnCalculo.Controls.Add(Me.lblTr)
+        Me.lblTr.Name = "lblTr"
+        Me.lblTr.Location = New System.Drawing.Point(6, 70)
+        Me.lblTr.Size = New System.Drawing.Size(110, 21)
+        Me.lblTr.Text = "Tr"
+        Me.pnCalculo.Controls.Add(Me.txtTR_C)
+        Me.txtTR_C.Name = "txtTR_C"
+        Me.txtTR_C.Location = New System.Drawing.Point(118, 70)
+        Me.txtTR_C.Size = New System.Drawing.Size(90, 21)
+        Me.pnCalculo.Controls.Add(Me.txtTR_F)
+        Me.txtTR_F.Name = "txtTR_F"
+        Me.txtTR_F.Location = New System.Drawing.Point(210, 70)
+        Me.txtTR_F.Size = New System.Drawing.Size(90, 21)
+        Me.pnCalculo.Controls.Add(Me.lblTSW)
+        Me.lblTSW.Name = "lblTSW"
+        Me.lblTSW.Location = New System.Drawing.Point(6, 94)
+        Me.lblTSW.Size = New System.Drawing.Size(110, 21)
+        Me.lblTSW.Text = "TSW"
+        Me.pnCalculo.Controls.Add(Me.txtTSW_C)
+        Me.txtTSW_C.Name = "txtTSW_C"
+        Me.txtTSW_C.Location = New System.Drawing.Point(118, 94)
+        Me.txtTSW_C.Size = New System.Drawing.Size(90, 21)
+        Me.pnCalculo.Controls.Add(Me.txtTSW_F)
+        Me.txtTSW_F.Name = "txtTSW_F"
+        Me.txtTSW_F.Location = New System.Drawing.Point(210, 94)
+        Me.txtTSW_F.Size = New System.Drawing.Size(90, 21)
+        Me.pnCalculo.Controls.Add(Me.lblTEW)
+        Me.lblTEW.Name = "lblTEW"
+        Me.lblTEW.Location = New System.Drawing.Point(6, 118)
+        Me.lblTEW.Size = New System.Drawing.Size(110, 21)
+        Me.lblTEW.Text = "TEW"
+        Me.pnCalculo.Controls.Add(Me.txtTEW_C)
+        Me.txtTEW_C.Name = "txtTEW_C"
+        Me.txtTEW_C.Location = New System.Drawing.Point(118, 118)
+        Me.txtTEW_C.Size = New System.Drawing.Size(90, 21)
+        Me.pnCalculo.Controls.Add(Me.txtTEW_F)
+        Me.txtTEW_F.Name = "txtTEW_F"
+        Me.txtTEW_F.Location = New System.Drawing.Point(210, 118)
+        Me.txtTEW_F.Size = New System.Drawing.Size(90, 21)
+        Me.pnCalculo.Controls.Add(Me.txtVr)
+        Me.txtVr.Name = "txtVr"
+        Me.txtVr.Location = New System.Drawing.Point(6, 142)
+        Me.txtVr.Size = New System.Drawing.Size(90, 21)
+        Me.pnCalculo.Controls.Add(Me.txtTPR_C)
+        Me.txtTPR_C.Name = "txtTPR_C"
+        Me.txtTPR_C.Location = New System.Drawing.Point(6, 166)
+        Me.txtTPR_C.Size = New System.Drawing.Size(90, 21)
+        Me.pnCalculo.Controls.Add(Me.lblTpr)
+        Me.lblTpr.Name = "lblTpr"
+        Me.lblTpr.Location = New System.Drawing.Point(98, 166)
+        Me.lblTpr.Size = New System.Drawing.Size(110, 21)
+        Me.lblTpr.Text = "Tpr"
+        Me.pnCalculo.Controls.Add(Me.txtTPR_F)
+        Me.txtTPR_F.Name = "txtTPR_F"
+        Me.txtTPR_F.Location = New System.Drawing.Point(210, 166)
+        Me.txtTPR_F.Size = New System.Drawing.Size(90, 21)
+        Me.pnCalculo.Controls.Add(Me.lblVpr)
+        Me.lblVpr.Name = "lblVpr"
+        Me.lblVpr.Location = New System.Drawing.Point(6, 190)
+        Me.lblVpr.Size = New System.Drawing.Size(110, 21)
+        Me.lblVpr.Text = "Vpr"
+        Me.pnCalculo.Controls.Add(Me.txtVpr)
+        Me.txtVpr.Name = "txtVpr"
+        Me.txtVpr.Location = New System.Drawing.Point(118, 190)
+        Me.txtVpr.Size = New System.Drawing.Size(90, 21)
+        Me.pnCalculo.Controls.Add(Me.lstVpr)
+        Me.lstVpr.Name = "lstVpr"
+        Me.lstVpr.Location = New System.Drawing.Point(210, 190)
+        Me.lstVpr.Size = New System.Drawing.Size(90, 21)
+        Me.pnCalculo.Controls.Add(Me.txtHRP_C)
+        Me.txtHRP_C.Name = "txtHRP_C"
+        Me.txtHRP_C.Location = New System.Drawing.Point(6, 214)
+        Me.txtHRP_C.Size = New System.Drawing.Size(90, 21)
+        Me.pnCalculo.Controls.Add(Me.lblHRp)
+        Me.lblHRp.Name = "lblHRp"
+        Me.lblHRp.Location = New System.Drawing.Point(98, 214)
+        Me.lblHRp.Size = New System.Drawing.Size(110, 21)
+        Me.lblHRp.Text = "HRp"
+        Me.pnCalculo.Controls.Add(Me.txtHRP_F)
+        Me.txtHRP_F.Name = "txtHRP_F"
+        Me.txtHRP_F.Location = New System.Drawing.Point(210, 214)
+        Me.txtHRP_F.Size = New System.Drawing.Size(90, 21)
+        Me.pnCalculo.Controls.Add(Me.lblAltitud)
+        Me.lblAltitud.Name = "lblAltitud"
+        Me.lblAltitud.Location = New System.Drawing.Point(6, 238)
+        Me.lblAltitud.Size = New System.Drawing.Size(110, 21)
+        Me.lblAltitud.Text = "Altitud"
+        Me.pnCalculo.Controls.Add(Me.txtAltitud)
+        Me.txtAltitud.Name = "txtAltitud"
+        Me.txtAltitud.Location = New System.Drawing.Point(118, 238)
+        Me.txtAltitud.Size = New System.Drawing.Size(90, 21)
+        InitializeComponentPart3()
+        InitializeComponentPart4()
+
+    End Sub
+
+End Class

@@ -1,0 +1,85 @@
+Option Compare Text
+
+''' <summary>
+''' Reopening of a project line, the regulation panel and the end check of the PIANO (new)
+''' regulator, after frmVARS.
+''' </summary>
+Partial Public Class frmPIANONew
+    Inherits belvovia.controles.frmBaseA
+
+    ''' <summary>
+    ''' Loads a saved selection. Only calls from the form named frmProyecto are handled, and any
+    ''' error abandons the load without a message.
+    ''' </summary>
+    Public Sub lanzame(li As DataRow)
+        Try
+            If llamado.Name = "frmProyecto" Then
+                cmbTipo.SelectedValue = li.Item("MODELO")
+                cmbNW.SelectedValue = li.Item("NW")
+                lstNW.SelectedIndex = 0
+                cmbMotor.SelectedValue = li.Item("MOTOR")
+                cmbAire.SelectedValue = li.Item("AIRE").ToString()
+                cmbDS.SelectedValue = li.Item("FDS").ToString()
+                cmbEjecucion.SelectedValue = li.Item("EJECUCION").ToString()
+                cmbMaterial.SelectedValue = li.Item("MATERIAL").ToString()
+                cmbModo.SelectedValue = li.Item("MODO").ToString()
+                cmbCompuerta.SelectedValue = li.Item("COMPUERTA").ToString()
+                cmbBateria.SelectedValue = li.Item("BATERIA").ToString()
+                ' Mode "V" is used only when the row has a non-zero VZU_bis column.
+                cmbCaudal.SelectedValue = If(li.Table.Columns.Contains("VZU_bis") AndAlso li.Item("VZU_bis").ToString() <> "0", "V", "C")
+                cmbCalculo.SelectedIndex = 0
+                txtVzu.Text = String.Format("{0:#,##0}", li.Item("VZU").ToString())
+                txtVzuBis.Text = If(li.Table.Columns.Contains("VZU_bis") AndAlso li.Item("VZU_bis").ToString() <> "0", String.Format("{0:#,##0}", li.Item("VZU_bis").ToString()), 0)
+                txtApt.Text = String.Format("{0:#0}", li.Item("AP").ToString())
+                Calcula()
+            End If
+        Catch
+            Return
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows the regulation ranges of one unit.
+    ''' </summary>
+    Public Sub sacaRegulacion(ByVal lin As DataRow)
+        pnEIK.Visible = True
+        txtCN12.Text = CInt(lin("rVZUnom"))
+        txtCNmin.Text = String.Format("{0:#,##0}", lin("rVZUmin").ToString())
+        txtCNmax.Text = String.Format("{0:#,##0}", lin("rVZUmax").ToString())
+        txtTPmin.Text = String.Format("{0:#,##0}", lin("rTPmin").ToString())
+        txtTPmax.Text = String.Format("{0:#,##0}", lin("rTPmax").ToString())
+
+        ' A maximum pressure below the motor's minimum adjustment turns both pressure labels red,
+        ' with white text.
+        If lin("rTPmax") < lin("MOTORAJUSTEMINIMO") Then
+            txtTPmin.BackColor = Color.FromArgb(255, 0, 51)
+            txtTPmax.BackColor = Color.FromArgb(255, 0, 51)
+            txtTPmin.ForeColor = Color.FromArgb(255, 255, 255)
+            txtTPmax.ForeColor = Color.FromArgb(255, 255, 255)
+        Else
+            txtTPmin.BackColor = Color.FromArgb(255, 255, 255)
+            txtTPmax.BackColor = Color.FromArgb(255, 255, 255)
+            txtTPmin.ForeColor = Color.FromArgb(0, 0, 254)
+            txtTPmax.ForeColor = Color.FromArgb(0, 0, 254)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Motors other than A000 pass at once. A000 needs a Yes in the adjustment dialog. A missing
+    ''' row or any error returns False.
+    ''' </summary>
+    Public Function ReglerEnd(ByVal piano As DataRow) As Boolean
+        Try
+            If Not IsNothing(piano) Then
+                If piano.Item("MOTOR").Equals("A000") = False Then Return True
+                Using f As New frmReglerREG(piano)
+                    Return f.ShowDialog() = DialogResult.Yes
+                End Using
+            End If
+        Catch ex As Exception
+            Return False
+        End Try
+        Return False
+    End Function
+
+End Class

@@ -1,0 +1,108 @@
+Imports System.IO
+Imports belvovia.catalogo
+Imports Xunit
+
+''' <summary>
+''' The shell: the start through the Unity container, a project's round trip through the project
+''' window's classes (clsProyecto, clsLineas) and a project's export and import (clsSPIO), on a
+''' copy of the shipped database that 001's build writes to galery\zFile.skc.
+''' </summary>
+Public Class ShellTests
+
+    ''' <summary>
+    ''' A fresh copy of the shipped database, so each test starts from the same data.
+    ''' </summary>
+    Private Shared Function CopiaDB() As String
+        Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Dim origen As String = Nothing
+        While dir IsNot Nothing AndAlso origen Is Nothing
+            Dim f As String = Path.Combine(dir.FullName, "001_belvoviacatalogo", "src", "bin", "Debug", "galery", "zFile.skc")
+            If File.Exists(f) Then origen = f
+            dir = dir.Parent
+        End While
+        Assert.NotNull(origen)
+        Dim destino As String = Path.Combine(Path.GetTempPath(), "shell" & Guid.NewGuid.ToString("N"), "xFile.skc")
+        Directory.CreateDirectory(Path.GetDirectoryName(destino))
+        File.Copy(origen, destino)
+        Return destino
+    End Function
+
+    Private Shared Function NuevoProyecto(disco As String, nombre As String) As Integer
+        Dim pro As New clsProyecto(disco)
+        pro.FichaCab(0, New Date(2026, 3, 1), nombre, "obs", "M1", "Acme Clima", "Calle 1", "28001", "Madrid", "Madrid", "ES", "Spain",
+                     "C1", "Cliente SA", "Av. 2", "08001", "Barcelona", "Barcelona", "ES", "Spain", "", "Ana", "930000000", "", "", "ana@example.com")
+        Return CInt(pro.setCabecera(0))
+    End Function
+
+    Private Shared Sub NuevaLinea(disco As String, idPro As Integer, articulo As String, unidades As Double, precio As Double)
+        Dim lin As New clsLineas(disco)
+        lin.FichaLin(0, idPro, "1", "A", articulo, "Diffuser " & articulo, unidades, precio, "DQJ", "", "",
+                     "<NewDataSet><DATOS><TIPO>DQJ</TIPO><VZU>300</VZU></DATOS></NewDataSet>", "", "")
+        lin.setLinea(0)
+    End Sub
+
+    <Fact>
+    Public Sub Start_ContainerResolvesTheMainWindow_AndItLoads()
+        Dim c As New Unity.UnityContainer
+        BelvoviaApplication.ConfigureServices(c)
+        Dim f As Form = CType(c.Resolve(Of IfrmContainer)("frmContainer"), Form)
+        Try
+            Assert.IsType(Of frmContainer)(f)
+            f.Show()
+            Application.DoEvents()
+            ' The load placed the databases, read the language and texts and built the menu.
+            Assert.False(String.IsNullOrEmpty(belvovia.controles.superFrm.disco))
+            Assert.NotNull(belvovia.controles.superFrm.textosTB)
+            Assert.Contains(f.MdiChildren, Function(m) TypeOf m Is frmDirectorio)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Project_RoundTrip_HeaderAndLinesAreStoredReadAndDeleted()
+        Dim disco As String = CopiaDB()
+        Dim id As Integer = NuevoProyecto(disco, "Oficinas Norte")
+        Assert.True(id > 0)
+        NuevaLinea(disco, id, "DQJ-SL 600", 12, 85.5)
+
+        Dim pro As New clsProyecto(disco)
+        Assert.Equal(id, pro.buscaProyecto("Oficinas Norte"))
+        Dim cab As DataRow = pro.getCabecera(id).Tables("PROYECTOS").Rows(0)
+        Assert.Equal("Acme Clima", cab("Nombre").ToString)
+
+        Dim lineas As DataTable = New clsLineas(disco).lineasProyecto(id)
+        Assert.Single(lineas.Rows)
+        Assert.Equal("DQJ-SL 600", lineas.Rows(0)("Articulo").ToString)
+        Assert.Equal(12.0, CDbl(lineas.Rows(0)("Unidades")))
+
+        ' The print data: header and lines of the project.
+        Dim ds As DataSet = pro.llenaProyecto(id)
+        Assert.Equal(1, ds.Tables(1).Rows.Count)
+
+        pro.delProyecto(id)
+        Assert.False(pro.okProyecto(id))
+        Assert.Empty(New clsLineas(disco).lineasProyecto(id).Rows)
+    End Sub
+
+    <Fact>
+    Public Sub Project_ExportAndImport_GiveANewProjectWithTheSameLines()
+        Dim disco As String = CopiaDB()
+        Dim id As Integer = NuevoProyecto(disco, "Hotel Sur")
+        NuevaLinea(disco, id, "VRA 200", 3, 240)
+        NuevaLinea(disco, id, "DQJ 400", 8, 55)
+
+        Dim spx As String = Path.Combine(Path.GetDirectoryName(disco), "SPIO.spx")
+        clsSPIO.SPIO_PathDocumentos = Path.Combine(Path.GetDirectoryName(disco), "FileStore") & Path.DirectorySeparatorChar
+        clsSPIO.PathBBDD = disco
+        clsSPIO.ExportProyecto(id, spx)
+        Assert.Equal("Hotel Sur", clsSPIO.dimeProyecto(spx))
+
+        Dim nuevo As Integer = clsSPIO.ImportProyecto(spx, "Hotel Sur 2")
+        Assert.True(nuevo > 0 AndAlso nuevo <> id)
+        Dim pro As New clsProyecto(disco)
+        Assert.Equal(nuevo, pro.buscaProyecto("Hotel Sur 2"))
+        Dim lineas As DataTable = New clsLineas(disco).lineasProyecto(nuevo)
+        Assert.Equal({"DQJ 400", "VRA 200"}, lineas.AsEnumerable.Select(Function(r) r("Articulo").ToString).OrderBy(Function(s) s).ToArray)
+    End Sub
+End Class
