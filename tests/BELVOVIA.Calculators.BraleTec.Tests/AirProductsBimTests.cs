@@ -103,6 +103,49 @@ namespace BELVOVIA.Calculators.BraleTec.Tests
             }
             Assert.Equal(8, flows.Count);
             Assert.True(value == Variable(p, variable), family);
+            Assert.False(string.IsNullOrEmpty((string)p.Element("cadGeometry")), family);
+        }
+
+        // Every air service that a product screen creates loads its limits when it is created
+        // (the constructor throws without them).
+        [Theory]
+        [InlineData(typeof(_4DEBimService))] [InlineData(typeof(_4DFBimService))] [InlineData(typeof(AUDIXBimService))] [InlineData(typeof(CDDBimService))]
+        [InlineData(typeof(DAVBimService))] [InlineData(typeof(DOBimService))] [InlineData(typeof(DQJFBimService))] [InlineData(typeof(DSABimService))]
+        [InlineData(typeof(DSCLBimService))] [InlineData(typeof(DSCXLBimService))] [InlineData(typeof(DSXWBimService))] [InlineData(typeof(IDABimService))]
+        [InlineData(typeof(IKABimService))] [InlineData(typeof(LWDBimService))] [InlineData(typeof(PUSHBimService))] [InlineData(typeof(QABimService))]
+        [InlineData(typeof(SARPBimService))] [InlineData(typeof(SARQBimService))] [InlineData(typeof(WDABimService))]
+        [InlineData(typeof(ALBimService))] [InlineData(typeof(BSGBimService))] [InlineData(typeof(DBBRRBimService))] [InlineData(typeof(IBQBimService))]
+        [InlineData(typeof(IBRBimService))] [InlineData(typeof(KGBimService))] [InlineData(typeof(KGRRBimService))] [InlineData(typeof(PABimService))] [InlineData(typeof(WGABimService))]
+        [InlineData(typeof(HKBimService))] [InlineData(typeof(JKBimService))]
+        [InlineData(typeof(COMBIDSCBimService))] [InlineData(typeof(COMBIPILBimService))]
+        [InlineData(typeof(VARSBimService))] [InlineData(typeof(VASBimService))] [InlineData(typeof(VLVBimService))] [InlineData(typeof(VMPQBimService))]
+        [InlineData(typeof(VMPRBimService))] [InlineData(typeof(VPEXBimService))] [InlineData(typeof(VQEXBimService))] [InlineData(typeof(VRAQBimService))]
+        [InlineData(typeof(VRARBimService))] [InlineData(typeof(VREXBimService))]
+        [InlineData(typeof(BKAENBimService))] [InlineData(typeof(MAKSBimService))] [InlineData(typeof(MWSKBimService))]
+        public void Screen_service_loads_its_limits(Type service)
+        {
+            dynamic s = Activator.CreateInstance(service);
+            Assert.True(s.HasLimits());
+        }
+
+        // Rotational diffusers on a plate: the diffuser calculator gives the curves of the code's
+        // size and number of diffusers, the flow shared among them.
+        [Fact]
+        public void SARP_row_exports_curves_from_the_diffuser_calculator()
+        {
+            var bim = new SARPBimService
+            {
+                idioma = "ES",
+                dPoint = new SARPDataPointDTO { Type = "SARP-200-SB-4-0600-0600-9010-SM", AirThrow = "intake", NW = 200, Difusers = 4, L = 600, B = 600, AirFlow = 600, PressureLoss = 20, SoundLevel = 35 }
+            };
+            Assert.True(bim.HasGEOLines());
+            var p = Export(bim.CreateExport(bim.dPoint.Type));
+            var flows = Curve(p, "pressureDiffCurveX");
+            var dp = Curve(p, "pressureDiffCurveY");
+            Assert.NotEmpty(flows);
+            Assert.All(flows, q => Assert.InRange(q, 480, 2800));
+            Assert.True(dp.Zip(dp.Skip(1), (a, b) => b > a).All(x => x));
+            Assert.Contains("4 difusores", (string)p.Element("longDescription"));
         }
 
         [Fact]
