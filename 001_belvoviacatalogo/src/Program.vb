@@ -3,15 +3,17 @@
 ''' </summary>
 Module Program
   ''' <summary>
-  ''' The BIM globals that frmContainer reads. A plain start leaves them empty, which is not the
-  ''' BIM mode.
+  ''' The BIM globals that frmContainer reads. A BIM host starts the program with the product code,
+  ''' the language and the file that receives the export; a plain start leaves them empty, which is
+  ''' not the BIM mode.
   ''' </summary>
   Public xIdioma As String = ""
   Public xForm As String = ""
   Public Server As Object = Nothing
 
   <STAThread>
-  Sub Main()
+  Sub Main(args As String())
+    If args.Length >= 3 Then xForm = args(0) : xIdioma = args(1) : Server = args(2)
     Application.EnableVisualStyles()
     Application.SetCompatibleTextRenderingDefault(False)
     BelvoviaApplication.ConfigureServices(New Unity.UnityContainer())

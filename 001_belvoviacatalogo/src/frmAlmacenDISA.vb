@@ -126,7 +126,7 @@ Public Class frmAlmacenDISA
             dgAlmacen.Stilo(ts, False, False)
 
 
-            Dim col As New miColColor(ts, "LINEA", "", "35")
+            Dim col As DataGridTextBoxColumn = New miColColor(ts, "LINEA", "", "35")
 
             col = New miColColor(ts, "MODELO", "Mod.", "60")
             col = New miColColor(ts, "RANURAS", "S", "15")
@@ -241,7 +241,7 @@ Public Class frmAlmacenDISA
                 If frmContainer.ProActID = 0 Then Exit Sub
             End If
             'CARGA LINEA DE PRODUCTO EN PROYECTO
-            If modLineas.lockLinea(frmContainer.ProActID) Then
+            If modLineas.lockLinea(frmContainer.ProActID, 0) Then
                 Dim CodLinea As String = mDisa.creaCodigo(Lin)
                 Dim des As String = ""
 
@@ -250,13 +250,13 @@ Public Class frmAlmacenDISA
 
                 If frmLin.estado Then
                     ' The line is saved with type "DISA" and keeps the whole result row as XML.
-                    modLineas.FichaLin(0, frmContainer.ProActID, frmLin.txtPos1.Text, frmLin.txtPos2.Text, frmLin.txtArticulo.Text, frmLin.txtDescripcion.Text, frmLin.txtUnidades.Text, frmLin.txtPrecio.Text, "DISA", frmLin.txtObservaciones.Text, , varios.filaXML(Lin), , frmLin.comercialXML)
+                    modLineas.FichaLin(0, frmContainer.ProActID, frmLin.txtPos1.Text, frmLin.txtPos2.Text, frmLin.txtArticulo.Text, frmLin.txtDescripcion.Text, frmLin.txtUnidades.Text, frmLin.txtPrecio.Text, "DISA", frmLin.txtObservaciones.Text, "", varios.filaXML(Lin), "", frmLin.comercialXML)
                     modLineas.setLinea(0)
                     cosas.revisaLP(Me)
                 End If
 
                 frmLin.Dispose()
-                modLineas.unlockLinea(frmContainer.ProActID)
+                modLineas.unlockLinea(frmContainer.ProActID, 0)
             Else
                 msgError(SacaError("930", superFrm.textosTB))
             End If

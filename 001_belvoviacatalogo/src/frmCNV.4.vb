@@ -327,7 +327,7 @@ Partial Public Class frmCNV
                     Dim lOrg = Mapper.Map(Of BELVOVIA.Reports.Catalogo.DTO.Lw.Cnv.ListadoCnvDTO)(CType(dgModels.CurrentRow.DataBoundItem, SelroLix.DTOs.CnvDTO))
                     ' The new ID is the highest existing ID plus one, padded to four digits. For
                     ' example, 0009 gives 0010.
-                    lOrg.ID = (CDbl(Aggregate item In Almacen Into Max(item.ID)) + 1).ToString.PadLeft(4, "0"c)
+                    lOrg.ID = (Almacen.Select(Function(item) CDbl(item.ID)).DefaultIfEmpty(0).Max() + 1).ToString.PadLeft(4, "0"c)
                     Almacen.Add(lOrg)
                 End If
 

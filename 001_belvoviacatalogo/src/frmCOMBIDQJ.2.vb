@@ -596,7 +596,7 @@ Partial Public Class frmCOMBIDQJ
 
             ' A project id that no longer checks out is treated as none. The user is warned and
             ' offered the project dialog. If still no project is chosen, nothing is saved.
-            If Not okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0
+            If Not modProyecto.okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0
             If frmContainer.ProActID = 0 Then
                 Dim f As Form = New controles.frmAvisoNw(SacaError("202", superFrm.textosTB), "", 0, 1, Nothing)
                 f.ShowDialog()
@@ -609,7 +609,7 @@ Partial Public Class frmCOMBIDQJ
 
             ' The line must be locked before the dialog opens. Once the lock succeeds, it is
             ' released after the dialog whether or not the user confirmed.
-            If lockLinea(frmContainer.ProActID, linProyecto) Then
+            If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
                 ' The reference joins both codes with " | ", for example "A1" and "B2" give "A1 |
                 ' B2". The description puts the two texts one blank line apart.
                 Dim referencia As String = Lin("CODIGO") & " | " & Lin("SK_CODIGO")
@@ -630,18 +630,18 @@ Partial Public Class frmCOMBIDQJ
                         Dim f1 As Form = New controles.frmAvisoNw(SacaError("5211", superFrm.textosTB) & "?", "", 3, 1, Nothing)
                         f1.ShowDialog()
                         If f1.DialogResult = DialogResult.Yes Then
-                            unlockLinea(frmContainer.ProActID, linProyecto)
+                            modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
                     End If
-                    FichaLin(linProyecto, CInt(frmContainer.ProActID), f.txtPos1.Text, f.txtPos2.Text, f.txtArticulo.Text, f.txtDescripcion.Text, CDbl(f.txtUnidades.Text), CDbl(f.txtPrecio.Text), "COMBIDQJ", f.txtObservaciones.Text, "", varios.filaXML(Lin), "", f.comercialXML)
-                    setLinea(linProyecto)
+                    modLineas.FichaLin(linProyecto, CInt(frmContainer.ProActID), f.txtPos1.Text, f.txtPos2.Text, f.txtArticulo.Text, f.txtDescripcion.Text, CDbl(f.txtUnidades.Text), CDbl(f.txtPrecio.Text), "COMBIDQJ", f.txtObservaciones.Text, "", varios.filaXML(Lin), "", f.comercialXML)
+                    modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
 
                 f.Dispose()
 
-                unlockLinea(frmContainer.ProActID, linProyecto)
+                modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
 
             Else
                 msgError(SacaError("930", superFrm.textosTB))

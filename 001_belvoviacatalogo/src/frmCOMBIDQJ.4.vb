@@ -15,11 +15,11 @@ Partial Public Class frmCOMBIDQJ
     Inherits controles.frmBaseA
 
 #Region "variables"
-    Protected allTxt As List(Of mCaja)
-    Dim almacenCOMBI As clsCOMBIalmacen
-    Dim dtModels As DataTable
+    Protected allTxt As New List(Of mCaja)
+    Dim almacenCOMBI As New clsCOMBIalmacen(idioma)
+    Dim dtModels As New DataTable
     Dim Proyecto As Integer
-    Dim misFiltros() As String
+    Dim misFiltros() As String = {"NW"}
 
 #End Region
 
@@ -163,7 +163,7 @@ Partial Public Class frmCOMBIDQJ
     Private Sub limitesForm()
 
         Try
-            Dim limZu = iModel.get_limVZU(cmbNW.SelectedValue)
+            Dim limZu = iModel.limVZU(cmbNW.SelectedValue)
             Dim limMin = limZu(0)
             Dim limMax = limZu(1)
             txtVzu.limiteMinimo = limMin

@@ -74,12 +74,12 @@ Partial Public Class frmCOMBIDQJ
     Protected iModel As ZenlaToC.Combi.ICombiDQJ
     Protected cuadros As List(Of ZenlaToC.comun.DTOs.objCuadroFn)
     Private datosIni As DataRow
-    Private _idioma As String
+    Private _idioma As String = belvovia.controles.superFrm.idioma
 #Region "Contrato_Ventilador:Rodete-Motor"
-    Dim kTabControles As String()
+    Dim kTabControles As String() = {"txtVzu", "txtVab", "txtLwazu", "txtAptzu", "txtAptab"}
 #End Region
 
-    Private Sub frmCOMBIDQJ_Load(sender As Object, e As EventArgs)
+    Private Sub frmCOMBIDQJ_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
 
             ' Linear takes precedence when both BIM flags are set. With neither flag set, an empty

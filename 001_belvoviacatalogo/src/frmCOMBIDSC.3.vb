@@ -173,8 +173,8 @@ Partial Public Class frmCOMBIDSC
             Try
                 Dim export = COMBIDSC.CreateExport(COMBIDSC.dPoint.Type)
                 ' The export is saved to the temp folder before it is sent.
-                saveBIMtest(COMBIDSC.dPoint.Type, export, rutaTemp)
-                OutBIM(export, superFrm.withBIMLinear)
+                ServicioGlobal.saveBIMtest(COMBIDSC.dPoint.Type, export, rutaTemp)
+                ServicioGlobal.OutBIM(export, superFrm.withBIMLinear)
             Catch exbim As Exception
                 ' Messages containing "BIM" are reported as data problems. Every other failure is
                 ' reported as a communication problem.

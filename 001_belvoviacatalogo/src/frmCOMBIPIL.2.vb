@@ -390,7 +390,7 @@ Partial Public Class frmCOMBIPIL
 
             ' An invalid current project id is treated as no project. The user is told, and the
             ' project dialog opens. If there is still no project after that, nothing is saved.
-            If Not okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0
+            If Not modProyecto.okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0
 
             If frmContainer.ProActID = 0 Then
                 Dim frm As frmAvisoNw = New frmAvisoNw(SacaError("202", textosTB), "", 0, 1, Nothing)
@@ -402,7 +402,7 @@ Partial Public Class frmCOMBIPIL
 
             ' The project line is locked before editing. The lock is released after the dialog
             ' closes, whether or not it was accepted.
-            If lockLinea(frmContainer.ProActID, linProyecto) Then
+            If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
                 Dim txt1 As String = Lin("CODIGO") & " | " & Lin("SK_CODIGO")
                 Dim txt2 As String = Lin("TEXTO") & vbCrLf & vbCrLf & Lin("SK_TEXTO")
                 ' A price is passed only when an existing line (linProyecto <> 0) is being edited.
@@ -419,20 +419,20 @@ Partial Public Class frmCOMBIPIL
                         ' If the user answers Yes, the old line is unlocked and linProyecto is
                         ' cleared, so FichaLin is called with 0 instead of the existing line.
                         If frmA.DialogResult = DialogResult.Yes Then
-                            unlockLinea(frmContainer.ProActID, linProyecto)
+                            modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
                     End If
 
 
-                    FichaLin(linProyecto, frmContainer.ProActID, frm.txtPos1.Text, frm.txtPos2.Text, frm.txtArticulo.Text, frm.txtDescripcion.Text, frm.txtUnidades.Text, frm.txtPrecio.Text, "COMBIPIL",
+                    modLineas.FichaLin(linProyecto, frmContainer.ProActID, frm.txtPos1.Text, frm.txtPos2.Text, frm.txtArticulo.Text, frm.txtDescripcion.Text, frm.txtUnidades.Text, frm.txtPrecio.Text, "COMBIPIL",
                          frm.txtObservaciones.Text, "", filaXML(Lin), "", frm.comercialXML)
-                    setLinea(linProyecto)
+                    modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
 
                 frm.Dispose()
-                unlockLinea(frmContainer.ProActID, linProyecto)
+                modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
             Else
                 msgError(SacaError("930", textosTB))
             End If

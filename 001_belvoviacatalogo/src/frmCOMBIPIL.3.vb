@@ -109,9 +109,9 @@ Partial Public Class frmCOMBIPIL
                 Try
                     Dim data = bimController.CreateExport(bimController.dPoint.Type)
 
-                    saveBIMtest(bimController.dPoint.Type, data, rutaTemp)
+                    ServicioGlobal.saveBIMtest(bimController.dPoint.Type, data, rutaTemp)
 
-                    OutBIM(data, superFrm.withBIMLinear)
+                    ServicioGlobal.OutBIM(data, superFrm.withBIMLinear)
                 Catch ex As Exception
                     ' The message shown depends only on whether the exception text contains "BIM".
                     If ex.Message.Contains("BIM") Then

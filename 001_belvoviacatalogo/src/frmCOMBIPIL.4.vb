@@ -15,9 +15,9 @@ Partial Public Class frmCOMBIPIL
 #Region "Definiciones"
     Protected iModel As ZenlaToC.Combi.ICombiPIL
     Protected cuadros As List(Of ZenlaToC.comun.DTOs.objCuadroFn)
-    Protected allTxt As List(Of belvovia.controles.mCaja)
-    Private almacenCOMBI As clsCOMBIalmacen
-    Private dtModels As System.Data.DataTable
+    Protected allTxt As New List(Of belvovia.controles.mCaja)
+    Private almacenCOMBI As New clsCOMBIalmacen(idioma)
+    Private dtModels As New System.Data.DataTable
     Private Proyecto As Integer
 
 #End Region
@@ -150,8 +150,8 @@ Partial Public Class frmCOMBIPIL
     ''' </summary>
     Private Sub limitesForm()
         Try
-            Dim VZUanteriormin As Integer = iModel.get_limVZU(cmbNW.SelectedValue)(0)
-            Dim VZUanteriormax As Integer = iModel.get_limVZU(cmbNW.SelectedValue)(1)
+            Dim VZUanteriormin As Integer = iModel.limVZU(cmbNW.SelectedValue)(0)
+            Dim VZUanteriormax As Integer = iModel.limVZU(cmbNW.SelectedValue)(1)
 
 
             Me.txtVzu.limiteMinimo = VZUanteriormin
@@ -235,7 +235,7 @@ Partial Public Class frmCOMBIPIL
     ''' <summary>
     ''' Only columns listed here can be filtered by clicking a cell.
     ''' </summary>
-    Dim misFiltros() As String
+    Dim misFiltros() As String = {"NW"}
 
     Public Sub FILTRO(Optional Valor As String = "", Optional Texto As String = "")
         Try

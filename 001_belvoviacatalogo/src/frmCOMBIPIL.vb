@@ -66,7 +66,7 @@ Partial Public Class frmCOMBIPIL
     Friend WithEvents lblBIMPlenum As Label
     Friend WithEvents tsBIM As ToolStripButton
 
-    Private Sub frmCOMBIPIL_Load(sender As Object, e As EventArgs)
+    Private Sub frmCOMBIPIL_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' Linear wins when both BIM flags are set; an empty name is passed when neither is.
             tsMenuBIMCheck(If(controles.superFrm.withBIMLinear, "Linear", If(controles.superFrm.withBIMTrimble, "Trimble", "")))

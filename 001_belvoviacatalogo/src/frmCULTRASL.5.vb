@@ -74,7 +74,7 @@ Partial Public Class frmCULTRASL
             ' If no item's description contains the requested value, the first item's ID is
             ' preselected instead. Any exception, including a null evacuation value, is swallowed
             ' and leaves the pump combo unchanged.
-            If lstitem.Where(Function(it) it.Descrip.ToUpper.Contains(st)).Count.Equals(0) Then st = lstitem.First.ID
+            If lstitem.Where(Function(it) it.Text.ToUpper.Contains(st)).Count.Equals(0) Then st = lstitem.First.ID
             IniCombo(cmbBOMBA, lstitem, st)
         Catch ex As Exception
 

@@ -25,7 +25,7 @@ Partial Public Class frmDSCCURV
             chargeTxtList()
 
             Me.iModel = New clsDSCCURV()
-            Me.iModel.Idioma = MyBase._idioma
+            Me.iModel.Idioma = Me._idioma
 
             IModelFN = New CamposFuncion()
 
@@ -36,7 +36,7 @@ Partial Public Class frmDSCCURV
             Me.spcGrande.Panel2MinSize = 240
 
             'inicio los grupos de idioma de mis formularios
-            Me.idiomaForm = New clsIdiomas(MyBase._idioma, Me.Name)
+            Me.idiomaForm = New clsIdiomas(Me._idioma, Me.Name)
             Call CargarIdiomas()
             Call iniciaCapas(Me.spcGrande.Panel1)
 

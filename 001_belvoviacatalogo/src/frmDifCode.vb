@@ -203,3 +203,27 @@ Public Class frmDQJcode
         MyBase.New(l)
     End Sub
 End Class
+
+Public Class frmDQJSLcode
+    Inherits frmDifCode
+
+    Public Sub New(ByVal l As DataRow)
+        MyBase.New(l)
+    End Sub
+End Class
+
+Public Class frmDSCLcode
+    Inherits frmDifCode
+
+    Public Sub New(ByVal l As DataRow)
+        MyBase.New(l)
+    End Sub
+End Class
+
+Public Class frmDSCCURVcode
+    Inherits frmDifCode
+
+    Public Sub New(ByVal l As DataRow)
+        MyBase.New(l)
+    End Sub
+End Class

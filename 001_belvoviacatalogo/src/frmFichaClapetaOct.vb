@@ -4,7 +4,7 @@ Imports belvovia.datos.Excepcion
 Imports BELVOVIA.Reports.Common
 Imports BELVOVIA.Reports.Enums
 Imports BELVOVIA.Reports.Options
-Imports BELVOVIA.Reports.Web
+Imports BELVOVIA.Reports.Win
 
 ''' <summary>
 ''' Data sheet of one clapeta result line: code, text and the calculated values, with copy and print.

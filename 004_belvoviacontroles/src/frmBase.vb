@@ -124,6 +124,15 @@ Public Class frmBase
     End Function
 
     ''' <summary>
+    ''' One limit of box var: index 0 is its minimum, 1 its maximum; 0 when the box has none.
+    ''' </summary>
+    Public Function LimVar(ByVal var As String, ByVal i As Integer) As Double
+        Dim fila As DataRow = dtLimitesFrm.Rows.Find(var)
+        If fila Is Nothing Then Return 0
+        Return fila(If(i = 0, "MIN", "MAX"))
+    End Function
+
+    ''' <summary>
     ''' The limit text stored for box var, or "" when it has none.
     ''' </summary>
     Public Function LimTex(ByVal var As String) As String
