@@ -211,7 +211,7 @@ Public Class clsDocumento
         Try
             ' A record that is still locked is not deleted, and 0 is returned. Otherwise the
             ' deleted id is returned, so 0 means "nothing deleted".
-            If miRed.BloqueadaFicha(IdDocumento, "tbl_Proyecto_Documentos") = False Then
+            If miRed.BloqueadaFicha(IdDocumento, "tbl_Proyectos_Documentos") = False Then
 
 
                 ObjetoF = New datos.Aplicacion.clsProyectoDocumentos(disco, IdDocumento)
@@ -465,7 +465,7 @@ Public Class clsLineas
 
         Try
             ' As in delDocumento, 0 means the line was locked and was not deleted.
-            If miRed.BloqueadaFicha(IdLinea, "tbl_Proyecto_Lineas") = False Then
+            If miRed.BloqueadaFicha(IdLinea, "tbl_Proyectos_Lineas") = False Then
 
 
                 ObjetoF = New datos.Aplicacion.clsProyectoLineas(disco, IdLinea)

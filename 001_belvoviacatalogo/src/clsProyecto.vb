@@ -206,7 +206,7 @@ Public Class clsProyecto
 
             ' Returns 0 without deleting when BloqueadaFicha reports the record as held, otherwise
             ' the deleted id, so callers treat 0 as "not deleted".
-            If miRed.BloqueadaFicha(IdProyecto, "PROYECTOS") Then
+            If miRed.BloqueadaFicha(IdProyecto, "tbl_Proyectos") Then
                 Return 0
             Else
                 Dim clsCab As New clsProyectos(disco, IdProyecto)

@@ -25,7 +25,6 @@ Partial Public Class frmAUDIXcode
             pnCodeADSC.Visible = _product.DIFUSOR = "ADSC"
             pnCodeADSX.Visible = _product.DIFUSOR = "ADSX"
             pnCodeADSXW.Visible = _product.DIFUSOR = "ADSXW"
-            _CompuertaCerrada = _product.COMPUERTA <> 0
             _codigoOld = _product.CODIGO
             _codigoOldDif = _product.CODIGO_DIFUSOR
             xCodeAudix.Text = _product.CODIGO

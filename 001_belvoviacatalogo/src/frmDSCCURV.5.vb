@@ -10,12 +10,12 @@ Partial Public Class frmDSCCURV
     Inherits belvovia.controles.frmBaseA
 
     Public Sub miAlmacen()
-        ' Without a project, an open stock window for DSCCURV is reused instead of opening a second
+        ' Without a project, an open stock window for DSCU is reused instead of opening a second
         ' one. With a project, the window opens modally in calculation mode.
         If Proyecto = enumLlamaCalc.NoP Then
             For Each forma As Form In Me.MdiParent.MdiChildren
                 If TypeOf forma Is frmAlmDif Then
-                    If CType(forma, frmAlmDif).miProducto = "DSCCURV" Then
+                    If CType(forma, frmAlmDif).miProducto = "DSCU" Then
                         With CType(forma, frmAlmDif)
                             .Show()
                             .Focus()
@@ -29,7 +29,7 @@ Partial Public Class frmDSCCURV
             Next
             Dim myDt As DataTable
             myDt = almacenDSCCU.getAlmacen
-            With New frmAlmDif(myDt, "DSCCURV", tipoForm.Normal)
+            With New frmAlmDif(myDt, "DSCU", tipoForm.Normal)
                 .MdiParent = Me.ParentForm
                 .Show()
                 .Focus()
@@ -38,7 +38,7 @@ Partial Public Class frmDSCCURV
         Else
             Dim myDt As DataTable
             myDt = almacenDSCCU.getAlmacen
-            With New frmAlmDif(myDt, "DSCCURV", tipoForm.Proyecto)
+            With New frmAlmDif(myDt, "DSCU", tipoForm.Proyecto)
                 .ShowDialog()
                 .Focus()
             End With

@@ -227,3 +227,11 @@ Public Class frmDSCCURVcode
         MyBase.New(l)
     End Sub
 End Class
+
+Public Class frmLWDcode
+    Inherits frmDifCode
+
+    Public Sub New(ByVal l As DataRow)
+        MyBase.New(l)
+    End Sub
+End Class

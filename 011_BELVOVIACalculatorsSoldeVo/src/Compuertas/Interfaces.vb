@@ -126,6 +126,7 @@ Public Interface IBKAEN
 
     WriteOnly Property Idioma As String
     ReadOnly Property getBKAEN As List(Of objBKAEN)
+    ReadOnly Property VzuLim(base As Integer, baseX As String, Optional altura As Integer = 0, Optional alturaX As String = "") As Integer()
     Sub Iniciame()
     Sub misModelos()
 End Interface
@@ -163,6 +164,7 @@ Public Interface IBKPEN
     ReadOnly Property alturas As String()
     WriteOnly Property Idioma As String
     ReadOnly Property getBKPEN As List(Of objBKPEN)
+    ReadOnly Property VzuLim(base As Integer, baseX As String, Optional altura As Integer = 0, Optional alturaX As String = "") As Integer()
     Sub Iniciame()
     Sub misModelos()
 
@@ -203,6 +205,8 @@ Public Interface IBSKRPR
     WriteOnly Property DiametroX As Integer
     WriteOnly Property Idioma As String
     ReadOnly Property getBSKRPR As List(Of objBSKRPR)
+    ReadOnly Property Longitudes(modelo As String) As String()
+    ReadOnly Property VzuLim(D As Integer, Dx As String) As Integer()
     Sub Iniciame()
     Sub misModelos()
 End Interface
@@ -241,6 +245,8 @@ Public Interface IBSKRPREU
     WriteOnly Property DiametroX As Integer
     WriteOnly Property Idioma As String
     ReadOnly Property getBSKRPREU As List(Of objBSKRPREU)
+    ReadOnly Property Longitudes(modelo As String) As String()
+    ReadOnly Property VzuLim(D As Integer, Dx As String) As Integer()
     Sub Iniciame()
     Sub misModelos()
 

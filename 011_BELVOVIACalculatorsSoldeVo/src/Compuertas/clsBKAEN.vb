@@ -883,7 +883,7 @@ Namespace Compuertas
         ''' nonzero value fixes both. The lower VZU limit pairs the smallest area with VsLim(0); the
         ''' upper pairs the largest area with VsLim(1).
         ''' </summary>
-        Public ReadOnly Property VzuLim(base As Integer, baseX As String, Optional altura As Integer = 0, Optional alturaX As String = "") As Integer()
+        Public ReadOnly Property VzuLim(base As Integer, baseX As String, Optional altura As Integer = 0, Optional alturaX As String = "") As Integer() Implements IBKAEN.VzuLim
             Get
                 Dim Bases As Integer() = {CInt(Me.Bases(1)), CInt(Me.Bases(Me.Bases.Length - 1))}
                 Select Case baseX

@@ -688,7 +688,7 @@ Namespace Compuertas
         ''' "&lt;" and "=". An "=" with zero, or any other string, keeps the full range. Start
         ''' values skip index 0, whose "0" means no restriction.
         ''' </summary>
-        Public ReadOnly Property VzuLim(base As Integer, baseX As String, Optional altura As Integer = 0, Optional alturaX As String = "") As Integer()
+        Public ReadOnly Property VzuLim(base As Integer, baseX As String, Optional altura As Integer = 0, Optional alturaX As String = "") As Integer() Implements IBKPEN.VzuLim
             Get
                 Dim validaBase As Integer() = New Integer(1) {bases(1), bases(bases.Length - 1)}
                 Select Case baseX

@@ -633,14 +633,14 @@ Public Class clsBSKRPR
             Return New String() {"0", "100", "125", "140", "160", "180", "200", "224", "250", "280", "315", "355", "400", "450", "500"}
         End Get
     End Property
-    Private ReadOnly Property Longitudes(ByVal modelo As String) As String()
+    Private ReadOnly Property Longitudes(ByVal modelo As String) As String() Implements IBSKRPR.Longitudes
         Get
             If modelo.Contains("BSKRPR-S") Then Return New String() {"580", "455"}
             Return New String() {"500", "375"}
         End Get
     End Property
 
-    Public ReadOnly Property VzuLim(ByVal D As Integer, ByVal Dx As String) As Integer()
+    Public ReadOnly Property VzuLim(ByVal D As Integer, ByVal Dx As String) As Integer() Implements IBSKRPR.VzuLim
         Get
             ' Index 0 of Diametros is "0", so the smallest real diameter is at index 1. The
             ' strings convert to Integer implicitly.

@@ -201,7 +201,7 @@ Namespace Compuertas
                 Return New String() {"0", "100", "125", "140", "160", "180", "200", "224", "250", "280", "315", "355", "400", "450", "500"}
             End Get
         End Property
-        ReadOnly Property Longitudes(modelo As String) As String()
+        ReadOnly Property Longitudes(modelo As String) As String() Implements IBSKRPREU.Longitudes
             Get
                 ' Any model name containing "BSKRPREU-S" gets the longer pair.
                 If modelo.Contains("BSKRPREU-S") Then
@@ -211,7 +211,7 @@ Namespace Compuertas
                 End If
             End Get
         End Property
-        ReadOnly Property VzuLim(D As Integer, Dx As String) As Integer()
+        ReadOnly Property VzuLim(D As Integer, Dx As String) As Integer() Implements IBSKRPREU.VzuLim
             Get
                 ' Index 1 skips the "0" entry, so without a diameter the range runs from 100 to
                 ' 500. The strings convert to Integer implicitly.
