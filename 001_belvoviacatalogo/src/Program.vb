@@ -16,6 +16,14 @@ Module Program
     If args.Length >= 3 Then xForm = args(0) : xIdioma = args(1) : Server = args(2)
     Application.EnableVisualStyles()
     Application.SetCompatibleTextRenderingDefault(False)
+    ' The one AutoMapper configuration: the maps that the stores and data sheets call through the
+    ' static Mapper.Map.
+    AutoMapper.Mapper.Initialize(Sub(cfg)
+                                   WaterMaps.Add(cfg)
+                                   cfg.CreateMap(Of TorraTec.Audix.DTOs.AudixDTO, BELVOVIA.Reports.Catalogo.DTO.Audix.ListadoAudixDTO)()
+                                   cfg.CreateMap(Of BELVOVIA.Calculators.SLDTO.GIT.Rejilla_DTO, BELVOVIA.Reports.Products.DTO.GitDataSheetDTO)()
+                                   cfg.CreateMap(Of BELVOVIA.Calculators.SLDTO.FIL.Filtro_DTO, BELVOVIA.Reports.Products.DTO.FilDataSheetDTO)()
+                                 End Sub)
     BelvoviaApplication.ConfigureServices(New Unity.UnityContainer())
     BelvoviaApplication.Start("frmContainer")
   End Sub

@@ -69,8 +69,8 @@ Partial Public Class frmD601
     ''' </summary>
     Public Sub rellenaPR_F()
         Try
-            txtPR_f.Text = Math.Round(calGen.DewPoint(CDbl(txtTEA_F.Text), CDbl(txtHR_F.Text)), 2)
-            If calGen.CondensatedRisk(CDbl(txtTEA_F.Text), CDbl(txtHR_F.Text), CDbl(txtTEW_F.Text)) Then
+            txtPR_f.Text = Math.Round((New SelroLix.calculo.clsGeneral).DewPoint(CDbl(txtTEA_F.Text), CDbl(txtHR_F.Text)), 2)
+            If (New SelroLix.calculo.clsGeneral).CondensatedRisk(CDbl(txtTEA_F.Text), CDbl(txtHR_F.Text), CDbl(txtTEW_F.Text)) Then
                 Throw New Exception(SacaError("60033", superFrm.textosTB))
             End If
         Catch ex As Exception

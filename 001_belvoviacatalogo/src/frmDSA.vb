@@ -426,7 +426,7 @@ Public Class frmDSA
         Try
             If Not modProyecto.okProyecto(frmContainer.ProActID) Then frmContainer.ProActID = 0
             If frmContainer.ProActID = 0 Then
-                Dim frm2 As New frmAvisoNw(SacaError("202", superFrm.textosTB), "", frmAvisoNw.Botonera.Aceptar, 1, Nothing)  'DIALOGO 202 toca abrir o crear proyecto
+                Dim frm2 As New frmAvisoNw(SacaError("202", superFrm.textosTB), "", frmAvisoNw.TipoAviso.Informacion, 1, Nothing)  'DIALOGO 202 toca abrir o crear proyecto
                 frm2.ShowDialog()
                 frm2.Dispose()
                 cosas.abreProDia(Me)
@@ -449,7 +449,7 @@ Public Class frmDSA
                     ' When editing an existing line, answering Yes unlocks it and sets linProyecto
                     ' to 0 before FichaLin, so the data is not written with the old line number.
                     If linProyecto <> 0 Then
-                        Using FormElim As New frmAvisoNw(SacaError("5211", superFrm.textosTB) & "?", "", frmAvisoNw.Botonera.SiNoCancelar, 1, Nothing)
+                        Using FormElim As New frmAvisoNw(SacaError("5211", superFrm.textosTB) & "?", "", frmAvisoNw.TipoAviso.Preguntar, 1, Nothing)
                             FormElim.ShowDialog()
                             If FormElim.DialogResult = Windows.Forms.DialogResult.Yes Then
                                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
@@ -531,7 +531,7 @@ Public Class frmDSA
             ' reflects the whole table.
             If Not rFiltro(filtro, dtModels) Then
                 msjFiltro.Text = ""
-                FILTRO("", "")
+                Me.FILTRO("", "")
             End If
             msjTotal.Text = SacaError("5203", superFrm.textosTB) & dtModels.DefaultView.Count
 
@@ -645,7 +645,7 @@ Public Class frmDSA
         ' Storing a model is not offered in Linear BIM mode. The row stored is the current grid
         ' row, not the one from the event arguments.
         If Not superFrm.withBIMLinear AndAlso e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
-            Dim formA As New frmAvisoNw(SacaError("5206", superFrm.textosTB), "", frmAvisoNw.Botonera.SiNo, 1, Nothing)
+            Dim formA As New frmAvisoNw(SacaError("5206", superFrm.textosTB), "", frmAvisoNw.TipoAviso.Confirmar, 1, Nothing)
             formA.ShowDialog()
             If formA.DialogResult = Windows.Forms.DialogResult.Yes Then
                 almacenDSA.cargaUno(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)

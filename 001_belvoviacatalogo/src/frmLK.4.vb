@@ -155,19 +155,6 @@ Partial Public Class frmLK
         End Try
     End Sub
 
-    Public Sub IniCmbEjecucion()
-        Try
-            Dim lista As New List(Of cmbItems)
-            lista.Add(New cmbItems("Q", ""))
-            lista.Add(New cmbItems("R", ""))
-            IniCombo(cmbEjecucion, lista, "Q")
-        Catch ex As Exception
-            objError.MsgAnexo = "LK"
-            objError.Excepcion = ex
-            msgError(objError)
-        End Try
-    End Sub
-
     Public Sub IniCmbLamas()
         Try
             Dim lista As New List(Of cmbItems)
@@ -204,16 +191,6 @@ Partial Public Class frmLK
     End Sub
 
     Private Sub cmbAire_CheckedChanged(sender As Object, e As EventArgs) Handles cmbAire.SelectedValueChanged
-        IniCmbProyeccion()
-        ' Projection applies only to supply air (Z); for return air (A) it is disabled.
-        If cmbAire.SelectedValue = "Z" Then
-            cmbProyeccion.Enabled = True
-        Else
-            cmbProyeccion.Enabled = False
-        End If
-        ' The combos are rebuilt first; the checks, pictures and limits below then run on the new
-        ' selection.
-        IniCmbCompuerta()
         controlAire(If(cmbAire.SelectedValue = "Z", True, False))
         checkVar()
         checkPic()

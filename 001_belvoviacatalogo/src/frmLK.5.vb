@@ -30,44 +30,6 @@ Partial Public Class frmLK
             msgError(objError)
         End Try
     End Sub
-    Public Sub IniCmbProyeccion()
-        Try
-            Dim Data As New List(Of controles.comun.cmbItems)
-            Data.Add(New controles.comun.cmbItems("R", IdiomaObj("btnRvena", CType(idiomaForm, datos.Aplicacion.Grupos.clsGrupo).getListadoDT)))
-            Data.Add(New controles.comun.cmbItems("C", IdiomaObj("btnCvena", CType(idiomaForm, datos.Aplicacion.Grupos.clsGrupo).getListadoDT)))
-            IniCombo(Me.cmbProyeccion, Data, "R")
-        Catch ex As Exception
-            objError.MsgAnexo = "LK"
-            objError.Excepcion = ex
-            msgError(objError)
-        End Try
-    End Sub
-
-    Private Sub cmbProyeccion_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbProyeccion.SelectedValueChanged
-        Try
-            ' Changing projection re-applies controlAire, which also resets the damper to "100"
-            ' and Vk to its default.
-            controlAire(If(Me.cmbAire.SelectedValue = "Z", True, False))
-        Catch ex As Exception
-
-        End Try
-    End Sub
-
-    Public Sub IniCmbCompuerta()
-        Try
-            Dim Data As New List(Of controles.comun.cmbItems)
-            ' The 25 setting is offered only for supply air.
-            If Me.cmbAire.SelectedValue = "Z" Then
-                Data.Add(New controles.comun.cmbItems("25", ""))
-            End If
-            Data.Add(New controles.comun.cmbItems("50", ""))
-            Data.Add(New controles.comun.cmbItems("100", ""))
-            IniCombo(Me.cmbCompuerta, Data, "0")
-        Catch ex As Exception
-
-        End Try
-    End Sub
-
     Public Sub IniCmbVena()
         Try
             Dim Data As New List(Of controles.comun.cmbItems)
@@ -194,34 +156,13 @@ Partial Public Class frmLK
     End Sub
 
     ''' <summary>
-    ''' All four diagrams start as their "x" variant. With supply air, exactly one is swapped for
-    ''' its active image: A for ceiling with cooling, J for no ceiling with cooling, B for ceiling
-    ''' with heating, D for no ceiling with heating.
+    ''' The diagram starts as its "x" variant; with supply air, ceiling and cooling it shows the
+    ''' active image.
     ''' </summary>
     Public Sub checkPic()
         picA.Image = CType(rm.GetObject("Ax"), Bitmap)
-        picB.Image = CType(rm.GetObject("Bx"), Bitmap)
-        picD.Image = CType(rm.GetObject("Dx"), Bitmap)
-        picJ.Image = CType(rm.GetObject("Jx"), Bitmap)
-
-        If Me.cmbAire.SelectedValue = "Z" Then
-            If Me.cmbTecho.SelectedValue = "SI" And Me.cmbTemperatura.SelectedValue = "F" Then
-                picA.Image = CType(rm.GetObject("A"), Bitmap)
-            End If
-            If Me.cmbTecho.SelectedValue = "NO" And Me.cmbTemperatura.SelectedValue = "F" Then
-                picJ.Image = CType(rm.GetObject("J"), Bitmap)
-            End If
-            If Me.cmbTecho.SelectedValue = "SI" And Me.cmbTemperatura.SelectedValue = "C" Then
-                picB.Image = CType(rm.GetObject("B"), Bitmap)
-            End If
-            If Me.cmbTecho.SelectedValue = "NO" And Me.cmbTemperatura.SelectedValue = "C" Then
-                picD.Image = CType(rm.GetObject("D"), Bitmap)
-            End If
-        Else
-            picA.Image = CType(rm.GetObject("Ax"), Bitmap)
-            picB.Image = CType(rm.GetObject("Bx"), Bitmap)
-            picD.Image = CType(rm.GetObject("Dx"), Bitmap)
-            picJ.Image = CType(rm.GetObject("Jx"), Bitmap)
+        If Me.cmbAire.SelectedValue = "Z" AndAlso Me.cmbTecho.SelectedValue = "SI" And Me.cmbTemperatura.SelectedValue = "F" Then
+            picA.Image = CType(rm.GetObject("A"), Bitmap)
         End If
     End Sub
 
@@ -232,7 +173,6 @@ Partial Public Class frmLK
     ''' </summary>
     Public Sub controlAire(ByVal zu As Boolean)
         If zu Then
-
             Me.lblVzu.Text = "Vzu"
         Else
             Me.lblVzu.Text = "Vab"
@@ -241,30 +181,7 @@ Partial Public Class frmLK
         Me.cmbTecho.Enabled = zu
         Me.cmbVena.Enabled = zu
         Me.cmbTemperatura.Enabled = zu
-        pnSSK.Visible = False
-        txtVk.Visible = False
-        lblVk.Visible = False
-        lblVkU.Visible = False
-        ' Vk is hidden and reset to 0.0 on every call. Supply then sets it to 3.0, and its inputs
-        ' show only for projection "C".
-        txtVk.Text = 0.ToString("#0.0")
-
-        If zu Then
-            pnSSK.Visible = True
-            ' The damper returns to "100" on every call, for supply and extract alike.
-            Me.cmbCompuerta.SelectedValue = "100"
-            txtVk.Text = 3.ToString("#0.0")
-            If Me.cmbProyeccion.SelectedValue = "C" Then 'Chorro
-                txtVk.Visible = True
-                lblVk.Visible = True
-                lblVkU.Visible = True
-            End If
-        Else
-            Me.cmbTecho.SelectedValue = "NO"
-            pnSSK.Visible = True
-            Me.cmbCompuerta.SelectedValue = "100"
-        End If
-
+        If Not zu Then Me.cmbTecho.SelectedValue = "NO"
     End Sub
 
     Public Sub tsMenuBIMCheck(Optional ByVal TipoBIM As String = "")
@@ -312,7 +229,7 @@ Partial Public Class frmLK
                 Case "tsConfor" : reLanza()
                 Case "tsProyecto" : If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
                 Case "tsFicha" : If dtModels.Rows.Count > 0 Then InformaLK(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
-                Case "tsAlmacen" : If almacenKG.getAlmacen.Rows.Count > 0 Then miAlmacen()
+                Case "tsAlmacen" : If almacenLK.getAlmacen.Rows.Count > 0 Then miAlmacen()
                 ' The documents window is modeless, and each click opens a new one.
                 Case "tsDocumentos" : Dim ctr As New frmDocumentos("LK") : ctr.Show()
                 Case "tsSalir" : Me.Close()
@@ -356,7 +273,6 @@ Partial Public Class frmLK
         iniValues()
 
         IniCmbTipo()
-        IniCmbEjecucion()
         IniCmbLamas()
         IniCmbAire()
         IniCmbTecho()

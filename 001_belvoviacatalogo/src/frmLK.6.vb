@@ -21,8 +21,8 @@ Partial Public Class frmLK
             fichaRevisada()
             iModel = New LK
             iModel.Idioma = _idioma
-            ' Builds the type key from three selections joined by hyphens, for example "A-B-C".
-            iModel.TIPO = $"{cmbTipo.SelectedValue}-{cmbEjecucion.SelectedValue}-{cmbLamas.SelectedValue}"
+            ' Builds the type key from the type and louvre selections, for example "LK-08".
+            iModel.TIPO = $"{cmbTipo.SelectedValue}-{cmbLamas.SelectedValue}"
             ' H and L are used for one calculation only, then reset so a later run does not reuse
             ' them.
             iModel.H = miH : miH = 0
@@ -30,9 +30,6 @@ Partial Public Class frmLK
             iModel.Aire = cmbAire.SelectedValue
             iModel.Techo = cmbTecho.SelectedValue
             iModel.Temperatura = cmbTemperatura.SelectedValue
-            iModel.Vena = cmbProyeccion.SelectedValue
-            iModel.Vk = txtVk.Text
-            iModel.Compuerta = cmbCompuerta.SelectedValue
             ' Option Compare Text makes these comparisons case-insensitive; any value other than
             ' L044 or L084 gives an empty Lama.
             iModel.Lama = If(cmbVena.SelectedValue = "L044", "44", If(cmbVena.SelectedValue = "L084", "84", ""))
@@ -77,69 +74,10 @@ Partial Public Class frmLK
         End Try
     End Sub
 
+    ''' <summary>No BIM export is defined for LK; the user is told so.</summary>
     Private Sub shootLK(ByVal l As DataRow)
-
-        Try
-
-            ' Export is abandoned when codeRefresh returns False.
-            If Not codeRefresh(l, _nwCode) Then
-                Exit Sub
-            End If
-
-
-            Dim product = New LKDataPointDTO() With {
-                    .Type = l("CODIGO"),
-                    .Model = l("xEjecucion"),
-                    .L = l("L"),
-                    .H = l("H"),
-                    .Vk = l("VK"),
-                    .AirThrow = If(l("AIRE") = "Z", "intake", "outtake"),
-                    .OpenDamper = l("COMPUERTA"),
-                    .Blades = l("xLamas"),
-                    .AirJet = l("xVena"),
-                    .CeilingInfluence = l("TECHO"),
-                    .Temperature = l("TEMPERATURA"),
-                    .Proyeccion = l("MONTAJE"),
-                    .AirFlow = l("VZU"),
-                    .PressureLoss = l("APT"),
-                    .SoundLevel = l("LWA"),
-                    .Accesory = l("AK_CODIGO")
-                        }
-
-
-            Dim service = New LKBimService() With {.withBIMTrimble = superFrm.withBIMTrimble, .idioma = superFrm.idioma, .dPoint = product}
-
-            ' Export needs both geometry lines and limits.
-            If Not service.HasGEOLines Or service.HasLimits = False Then
-                MsgBox("Not available BIM data for this product")
-                Exit Sub
-            End If
-
-
-            Try
-                Dim BIMData = service.CreateExport(service.dPoint.Type)
-                ServicioGlobal.saveBIMtest(service.dPoint.Type, BIMData, rutaTemp)
-                ServicioGlobal.OutBIM(BIMData, superFrm.withBIMLinear)
-            Catch ex As Exception
-                ' Errors whose message mentions BIM are data faults; any other failure is treated
-                ' as a communication problem.
-                If ex.Message.Contains("BIM") Then
-                    MsgBox("Data BIM problems for this product")
-                Else
-                    MsgBox("Net PIPE Communication problems")
-                End If
-
-            End Try
-
-        Catch ex As clsError
-            msgError(ex)
-        Catch ex As Exception
-            objError.MsgAnexo = "Configurador"
-            objError.Excepcion = ex
-            msgError(objError)
-        End Try
+        MsgBox("Not available BIM data for this product")
     End Sub
-
 
     Protected Sub actDatos(ByVal dgw As miDGW, ByVal tabla As DataTable)
         Try

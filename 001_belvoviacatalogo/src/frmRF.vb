@@ -63,7 +63,9 @@ Public Class frmRF
     Protected almacenRF As New clsREJalmacen(idioma)
     Protected modProyecto As New clsProyecto(disco)
     Protected modLineas As New clsLineas(disco)
-    Protected modelos As New ZenlaTo.REJILLAS.clsRF
+    ' The calculator and product name; frmFDW, frmFGHV, frmALA and frmUK put their own here.
+    Protected modelos As Object = New ZenlaTo.REJILLAS.clsRF
+    Protected producto As String = "RF"
     Dim dtRejillas As New DataTable
     Dim xlimites As New DataTable
     Dim miModelo As String = ""
@@ -91,7 +93,7 @@ Public Class frmRF
             '3.- Realizamos el reemplazo
             CargarIdiomas()
 
-            Navegar(rutaGaleria & "HELP\RF.mht")
+            Navegar(rutaGaleria & "HELP\" & producto & ".mht")
             ' carga la imagen del rf
             picRF.Image = RFImg.Images.Item("RF.GIF")
             '/*Capas*/
@@ -433,7 +435,7 @@ Public Class frmRF
                         End If
                     Next
                     'y pasaselas al formulario de propiedades de controles.
-                    Dim frmLimites As New frmLimitesREJ(xtitulo, "RF", xlimites)
+                    Dim frmLimites As New frmLimitesREJ(xtitulo, producto, xlimites)
                     frmLimites.MdiParent = Me.ParentForm
                     frmLimites.Show()
 
@@ -475,7 +477,7 @@ Public Class frmRF
 
                 Case 12
                     ' ABRIMOS EL FORMULARIO de documentos
-                    Dim frmXDocumentos As New frmDocumentos("RF")
+                    Dim frmXDocumentos As New frmDocumentos(producto)
                     frmXDocumentos.Show()
 
                 Case 14 'salir
@@ -522,7 +524,7 @@ Public Class frmRF
     Private Sub InformaRF()
         Try
 
-            Dim frmFicha As New frmFichaREJ(dtRejillas.DefaultView.Item(dgSeleccion.CurrentRowIndex).Row, "RF")
+            Dim frmFicha As New frmFichaREJ(dtRejillas.DefaultView.Item(dgSeleccion.CurrentRowIndex).Row, producto)
             frmFicha.Show()
             frmFicha.BringToFront()
             frmFicha.Focus()
@@ -559,7 +561,7 @@ Public Class frmRF
                 ' it starts at 0.
                 Dim pre As Double = IIf(linProyecto <> 0, CType(precio, Double), 0)
                 Dim modificando As Boolean = False
-                Dim miFicha As New frmProyectoLinea(Pos1, Pos2, Art, Desc, Observa, Unidades, pre, modificando, "RF", Lin)
+                Dim miFicha As New frmProyectoLinea(Pos1, Pos2, Art, Desc, Observa, Unidades, pre, modificando, producto, Lin)
                 miFicha.ShowDialog()
                 If miFicha.estado Then
                     If linProyecto <> 0 Then
@@ -604,7 +606,7 @@ Public Class frmRF
 
             'revisa que se hayan tecleado las dimensiones
             fichaRevisada()
-            modelos.TIPO = "RF"
+            modelos.TIPO = If(miModelo = "", producto, miModelo)
             ' The size loaded by lanzame is used for one calculation only and then cleared.
             modelos.L = miL : miL = 0
             modelos.H = miH : miH = 0
@@ -665,7 +667,7 @@ Public Class frmRF
         If Proyecto = 0 Then 'si se abre como excel
             For Each formu In Me.MdiParent.MdiChildren
                 If TypeOf (formu) Is frmAlmacenREJ Then
-                    If CType(formu, frmAlmacenREJ).miProducto = "RF" Then
+                    If CType(formu, frmAlmacenREJ).miProducto = producto Then
                         Dim form1 As frmAlmacenREJ = CType(formu, frmAlmacenREJ)
                         form1.Show()
                         form1.Focus()
@@ -675,13 +677,13 @@ Public Class frmRF
                 End If
             Next
             Dim xalmacen As DataTable = almacenRF.getAlmacen
-            Dim frmXalmacen As New frmAlmacenREJ(xalmacen, "RF", 0)
+            Dim frmXalmacen As New frmAlmacenREJ(xalmacen, producto, 0)
             frmXalmacen.MdiParent = Me.ParentForm
             frmXalmacen.Show()
             frmXalmacen.Focus()
         Else 'si se abre como proyecto
             Dim xalmacen As DataTable = almacenRF.getAlmacen
-            Dim frmXalmacen As New frmAlmacenREJ(xalmacen, "RF", 9)
+            Dim frmXalmacen As New frmAlmacenREJ(xalmacen, producto, 9)
             frmXalmacen.ShowDialog()
             frmXalmacen.Focus()
         End If

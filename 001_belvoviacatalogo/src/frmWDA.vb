@@ -52,7 +52,7 @@ Partial Public Class frmWDA
     Protected rm As System.Resources.ResourceManager
     Private _idioma As String
 
-    Private Sub frmWDA_Load(sender As Object, e As EventArgs)
+    Private Sub frmWDA_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' Linear takes precedence over Trimble when both BIM flags are set; with neither, an
             ' empty name is passed.

@@ -152,7 +152,7 @@ Partial Public Class frmZMD
     End Sub
     Private Sub InformaZMD()
         Try
-            Dim informa As Control = New frmFichaDif(dtDifusores.DefaultView.Item(dgSeleccion.CurrentRowIndex).Row, "ZMD")
+            Dim informa As Control = New frmFichaDifusorCompleta(dtDifusores.DefaultView.Item(dgSeleccion.CurrentRowIndex).Row, "ZMD")
             informa.Show()
             informa.BringToFront()
             informa.Focus()
@@ -211,8 +211,8 @@ Partial Public Class frmZMD
                                       actForm.txtUnidades.Text, _
                                       actForm.txtPrecio.Text, _
                                       "ZMD", _
-                                      actForm.txtObservaciones.Text, , _
-                                      varios.filaXML(Lin), , actForm.comercialXML)
+                                      actForm.txtObservaciones.Text, "", _
+                                      varios.filaXML(Lin), "", actForm.comercialXML)
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If

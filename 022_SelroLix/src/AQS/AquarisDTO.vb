@@ -6,6 +6,7 @@ Namespace AQS
 Public Class AquarisDTO
     Public Property FAMILIA As String
     Public Property GAMA As String
+    Public Property TAMANO As String
     Public Property MODELO As String
     Public Property INSTALACION As String
     Public Property MONTAJE As String

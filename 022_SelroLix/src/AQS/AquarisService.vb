@@ -243,7 +243,7 @@ Public Class AquarisService
         End Select
         If u < c.VelocidadMin OrElse u > c.VelocidadMax OrElse v <= 0 Then Exit Sub
 
-        Dim d As New AquarisDTO With {.FAMILIA = Familia, .GAMA = Gama, .MODELO = String.Format("AQS-{0}-{1}", Gama, Tamano),
+        Dim d As New AquarisDTO With {.FAMILIA = Familia, .GAMA = Gama, .TAMANO = CStr(Tamano), .MODELO = String.Format("AQS-{0}-{1}", Gama, Tamano),
             .INSTALACION = Instalacion, .MONTAJE = Montaje, .POSCNXHIDRA = PosCnxHidra, .VALFR = VALFR, .VALCL = VALCL,
             .ACTUADOR = Actuador, .POSCNXELEC = PosCnxElec, .BANDEJA = Bandeja, .BOMBA = Bomba, .MARCOBOCA = MarcoBoca,
             .FILTRO = Filtro, .ALTITUD = miAltura, .USO = miUso, .CALCULOPOR = miCalculoPor,

@@ -353,9 +353,9 @@ Public Class DISA601Service
         End Get
     End Property
 
-    Public Property HR As Integer = 0
+    Public Property HR As Integer = 0 Implements IDISA601Service.HR
 
-    Public Property ALTITUD As Integer = 0
+    Public Property ALTITUD As Integer = 0 Implements IDISA601Service.ALTITUD
 
 #End Region
 

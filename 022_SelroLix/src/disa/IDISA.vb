@@ -72,6 +72,7 @@ Public Interface IDISA
     ReadOnly Property T1_FLim As Double()
     ReadOnly Property T2_FLim As Double()
     ReadOnly Property ATW_FLim As Double()
+    ReadOnly Property TW_FLim(Modelo As String) As Double()
 
     ReadOnly Property VW_FLim As Integer()
 

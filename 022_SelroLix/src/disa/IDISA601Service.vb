@@ -94,6 +94,8 @@ Public Interface IDISA601Service
     ReadOnly Property getDISA() As List(Of DISA601DTO)
 
     Property NuevoCodigo As String
+    Property HR As Integer
+    Property ALTITUD As Integer
 
 
     ''' <summary>

@@ -391,7 +391,7 @@ Namespace disa
         ''' This range depends on the model and is not part of IDISA. Names containing "W" allow
         ''' water down to 7.0, and all others start at 13.0.
         ''' </summary>
-        Public ReadOnly Property TW_FLim(Modelo As String) As Double()
+        Public ReadOnly Property TW_FLim(Modelo As String) As Double() Implements IDISA.TW_FLim
             Get
                 If Modelo.Contains("W") Then
                     Return {7.0, 25.0}

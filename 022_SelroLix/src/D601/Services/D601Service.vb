@@ -295,9 +295,9 @@ Namespace D601.Services
             End Set
         End Property
 
-        Public Property HR As Integer = 0
+        Public Property HR As Integer = 0 Implements ID601Service.HR
 
-        Public Property ALTITUD As Integer = 0
+        Public Property ALTITUD As Integer = 0 Implements ID601Service.ALTITUD
 
 #End Region
 

@@ -60,6 +60,8 @@ End Interface
 Public Interface ID601Service
     Inherits ID601BaseServices
 
+    Property HR As Integer
+    Property ALTITUD As Integer
     Property Gama() As String
     Property Modelo() As String
     Property Vias() As Integer

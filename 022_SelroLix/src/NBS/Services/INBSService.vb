@@ -47,6 +47,8 @@ Public Interface INBSService
     ReadOnly Property TW2_KLim As Double()
     ReadOnly Property TR_KLim As Double()
     ReadOnly Property HR_KLim As Double()
+    Property VW_KLim As Double()
+    Property VW_HLim As Double()
     ReadOnly Property TW1_HLim As Double()
     ReadOnly Property TW2_HLim As Double()
     ReadOnly Property TR_HLim As Double()

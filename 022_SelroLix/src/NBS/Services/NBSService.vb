@@ -178,8 +178,8 @@ Public Class NBSService
             Return miPsLim
         End Get
     End Property
-    Public Property VW_KLim As Double() = {50, 5000}
-    Public Property VW_HLim As Double() = {50, 5000}
+    Public Property VW_KLim As Double() = {50, 5000} Implements INBSService.VW_KLim
+    Public Property VW_HLim As Double() = {50, 5000} Implements INBSService.VW_HLim
     Public Property Idioma As String = "EN" Implements INBSService.Idioma
 #End Region
 

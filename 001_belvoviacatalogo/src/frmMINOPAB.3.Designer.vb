@@ -1,0 +1,4 @@
+Partial Class frmMINOPAB
+    Inherits belvovia.controles.frmBaseA
+
+End Class
