@@ -19,7 +19,7 @@ Public Class frmALA
     End Sub
 
     Private Sub elModelo(modelo As String)
-        producto = "ALA"
+        producto = If(modelo = "", "ALA", modelo)
         Select Case modelo
             Case "ALA-S" : modelos = New ZenlaTo.Obturadores.clsALAS
             Case "ALA-SO" : modelos = New ZenlaTo.Obturadores.clsALASO
@@ -28,4 +28,11 @@ Public Class frmALA
         End Select
         modelos.OPC = "Z"
     End Sub
+    Protected Overrides Function nuevoAlmacen(xalmacen As DataTable, bloqueo As Integer) As Form
+        Return New frmAlmacenOBT(xalmacen, producto, bloqueo)
+    End Function
+
+    Protected Overrides Function nuevosLimites(xtitulo As Hashtable, xlimites As DataTable) As Form
+        Return New frmLimitesOBT(xtitulo, producto, xlimites)
+    End Function
 End Class

@@ -57,12 +57,11 @@ Public Class frmContainer
     Private Declare Function GetWindow Lib "user32.dll" (ByVal hWnd As Integer, ByVal uCmd As Integer) As Integer
 
     ''' <summary>
-    ''' Start returns at once, and MenuContainer runs on a separate STA thread.
+    ''' The menu is built on the UI thread: Windows Forms under Mono keeps a window on the thread
+    ''' that created it, and a menu built on a worker thread never shows its drop-downs.
     ''' </summary>
     Sub miraMenuContainer()
-        Dim hiloDLL As New Thread(AddressOf MenuContainer)
-        hiloDLL.SetApartmentState(ApartmentState.STA)
-        hiloDLL.Start()
+        MenuContainer()
     End Sub
 
     ''' <summary>
@@ -335,7 +334,7 @@ Public Class frmContainer
             miTMI14.DropDownItems.Add(New ToolStripMenuItem(miDic.trTex("210509"), Nothing, New System.EventHandler(AddressOf lanzaFrm), "frmDSXW"))
             miTMI14.DropDownItems.Add(New ToolStripMenuItem(miDic.trTex("210510"), Nothing, New System.EventHandler(AddressOf lanzaFrm), "frmCOMBIDSC"))
             miTMI14.DropDownItems.Add(New ToolStripMenuItem(miDic.trTex("210511"), Nothing, New System.EventHandler(AddressOf lanzaFrm), "frmMINODSX"))
-            miTMI14.DropDownItems.Add(New ToolStripMenuItem(miDic.trTex("210512"), Nothing, New System.EventHandler(AddressOf lanzaFrm), "frmKWB"))
+            miTMI14.DropDownItems.Add(New ToolStripMenuItem(miDic.trTex("210512"), Nothing, New System.EventHandler(AddressOf lanzaFrm), "frmKWBx"))
             miTMI14.DropDownItems.Add(New ToolStripMenuItem(miDic.trTex("210513"), Nothing, New System.EventHandler(AddressOf lanzaFrm), "frmAUDIX"))
 
             miTMI3.DropDownItems.Add(miTMI14)
@@ -936,7 +935,6 @@ Public Class frmContainer
 
             corIdioma()
 
-            ' Start returns at once, so Load carries on before the menus exist.
             If Not withBIMLinear Then miraMenuContainer()
 
             ' mFast must exist before the first paint, because the paint handler recentres it.

@@ -319,8 +319,8 @@ Partial Public Class frmDAV
             Try
                 Dim sData = myService.CreateExport(myService.dPoint.Type)
                 ' A copy of the export is saved under rutaTemp before it is sent out.
-                Calculators.belvovia.ServicioGlobal.saveBIMtest(myService.dPoint.Type, sData, rutaTemp)
-                Calculators.belvovia.ServicioGlobal.OutBIM(sData, withBIMLinear)
+                ServicioGlobal.saveBIMtest(myService.dPoint.Type, sData, rutaTemp)
+                ServicioGlobal.OutBIM(sData, withBIMLinear)
             Catch ex As Exception
                 ' A message that contains "BIM" is reported as a data problem, and anything else
                 ' as a pipe communication problem.

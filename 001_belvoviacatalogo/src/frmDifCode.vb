@@ -235,3 +235,35 @@ Public Class frmLWDcode
         MyBase.New(l)
     End Sub
 End Class
+
+Public Class frmDSCPcode
+    Inherits frmDifCode
+
+    Public Sub New(ByVal l As DataRow)
+        MyBase.New(l)
+    End Sub
+End Class
+
+Public Class frmDSCPLASTERcode
+    Inherits frmDifCode
+
+    Public Sub New(ByVal l As DataRow)
+        MyBase.New(l)
+    End Sub
+End Class
+
+Public Class frmDSCcode
+    Inherits frmDifCode
+
+    Public Sub New(ByVal l As DataRow)
+        MyBase.New(l)
+    End Sub
+End Class
+
+Public Class frmDSCXLScode
+    Inherits frmDifCode
+
+    Public Sub New(ByVal l As DataRow)
+        MyBase.New(l)
+    End Sub
+End Class

@@ -8,8 +8,9 @@ Option Compare Text
 Public Class frmFDW
     Inherits frmRF
 
+    ''' <summary>From the menu, which names no model: the FD grille.</summary>
     Public Sub New()
-        MyBase.New()
+        MyBase.New("FD")
         producto = "FDW"
         modelos = New ZenlaTo.REJILLAS.clsFDW
     End Sub

@@ -188,9 +188,6 @@ Partial Public Class frmMINOPAB
         End Try
     End Sub
     Private Sub cmbVena_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbVena.SelectedValueChanged
-        ' The direction list depends on the mounting, so it is rebuilt whenever the mounting
-        ' changes.
-        InicmbMarco(cmbVena.SelectedValue)
         checkPic()
     End Sub
     Public Sub IniCmbColorLama()
@@ -205,17 +202,12 @@ Partial Public Class frmMINOPAB
             msgError(objError)
         End Try
     End Sub
-    Public Sub InicmbMarco(vena As String)
+    Public Sub InicmbMarco()
         Try
             Dim cmbItm As New List(Of cmbItems)
-            ' Wall mounting offers only LI, and ceiling mounting offers only LII.
-            If vena = "P" Then
-                cmbItm.Add(New cmbItems("LI", ""))
-            End If
-            If vena = "T" Then
-                cmbItm.Add(New cmbItems("LII", ""))
-            End If
-            IniCombo(cmbMarco, cmbItm, If(vena = "P", "LI", "LII"))
+            cmbItm.Add(New cmbItems("M0", ""))
+            cmbItm.Add(New cmbItems("M1", ""))
+            IniCombo(cmbMarco, cmbItm, "M0")
 
         Catch ex As Exception
             objError.MsgAnexo = "MINO"
@@ -399,6 +391,7 @@ Partial Public Class frmMINOPAB
         IniCmbNW()
         IniCmbVena()
         IniCmbColorLama()
+        InicmbMarco()
         InicmbPlacaFrontal()
 
         InicmbConexion()

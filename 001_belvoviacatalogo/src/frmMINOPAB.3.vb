@@ -223,12 +223,10 @@ Partial Public Class frmMINOPAB
                 If txtXKR.Enabled Then txtXKR.Text = Format(CDbl(l("XKR").ToString), "#0.0")
                 If txtI.Enabled Then txtI.Text = Format(CDbl(l("I").ToString), "#0.0")
                 If txtTV.Enabled Then txtTV.Text = Format(CDbl(l("TV").ToString), "#0.00")
-                cmbColorLama.SelectedValue = l("ColorLamas")
                 cmbPlaca.SelectedValue = l("Placa")
-                cmbMarco.SelectedValue = l("DireccionVena")
+                cmbMarco.SelectedValue = l("Marco")
                 cmbConexion.SelectedValue = l("Conexion")
                 cmbAccesorios.SelectedValue = l("Accesorios")
-                cmbFijacion.SelectedValue = l("Fijacion")
                 BringToFront()
                 Calcula()
             End If

@@ -33,12 +33,10 @@ Partial Public Class frmMINOPAB
                 .Xkr = txtXKR.Text
                 .I = txtI.Text
                 .Tv = txtTV.Text
-                .ColorLamas = cmbColorLama.SelectedValue
                 .Placa = cmbPlaca.SelectedValue
-                .DireccionVena = cmbMarco.SelectedValue
+                .Marco = cmbMarco.SelectedValue
                 .Conexion = cmbConexion.SelectedValue
                 .Accesorios = cmbAccesorios.SelectedValue
-                .Fijacion = cmbFijacion.SelectedValue
                 .misModelos()
                 dtModels = .getModelos
             End With

@@ -190,7 +190,7 @@ Partial Public Class frmProyecto
           Case "PUSH"
             frmAJ = New frmPUSH(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
           Case "KWB"
-            frmAJ = New frmKWB(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
+            frmAJ = New frmKWBx(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
           Case "WDA"
             frmAJ = New frmWDA(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
         Case "LWD"

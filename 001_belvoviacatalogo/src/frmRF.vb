@@ -435,7 +435,7 @@ Public Class frmRF
                         End If
                     Next
                     'y pasaselas al formulario de propiedades de controles.
-                    Dim frmLimites As New frmLimitesREJ(xtitulo, producto, xlimites)
+                    Dim frmLimites As Form = nuevosLimites(xtitulo, xlimites)
                     frmLimites.MdiParent = Me.ParentForm
                     frmLimites.Show()
 
@@ -659,6 +659,16 @@ Public Class frmRF
     End Sub
 
 
+    ''' <summary>The store window of the product; the shutter screens (frmALA, frmUK) use the shutters' one.</summary>
+    Protected Overridable Function nuevoAlmacen(xalmacen As DataTable, bloqueo As Integer) As Form
+        Return New frmAlmacenREJ(xalmacen, producto, bloqueo)
+    End Function
+
+    ''' <summary>The limits window of the product; the shutter screens use the shutters' one.</summary>
+    Protected Overridable Function nuevosLimites(xtitulo As Hashtable, xlimites As DataTable) As Form
+        Return New frmLimitesREJ(xtitulo, producto, xlimites)
+    End Function
+
     Public Sub miAlmacen()
         'Revisa si esta en un proyecto y busca si esta abierto
         Dim formu As Form
@@ -677,13 +687,13 @@ Public Class frmRF
                 End If
             Next
             Dim xalmacen As DataTable = almacenRF.getAlmacen
-            Dim frmXalmacen As New frmAlmacenREJ(xalmacen, producto, 0)
+            Dim frmXalmacen As Form = nuevoAlmacen(xalmacen, 0)
             frmXalmacen.MdiParent = Me.ParentForm
             frmXalmacen.Show()
             frmXalmacen.Focus()
         Else 'si se abre como proyecto
             Dim xalmacen As DataTable = almacenRF.getAlmacen
-            Dim frmXalmacen As New frmAlmacenREJ(xalmacen, producto, 9)
+            Dim frmXalmacen As Form = nuevoAlmacen(xalmacen, 9)
             frmXalmacen.ShowDialog()
             frmXalmacen.Focus()
         End If

@@ -25,4 +25,11 @@ Public Class frmUK
         producto = "UK"
         modelos = New ZenlaTo.Obturadores.clsUK
     End Sub
+    Protected Overrides Function nuevoAlmacen(xalmacen As DataTable, bloqueo As Integer) As Form
+        Return New frmAlmacenOBT(xalmacen, producto, bloqueo)
+    End Function
+
+    Protected Overrides Function nuevosLimites(xtitulo As Hashtable, xlimites As DataTable) As Form
+        Return New frmLimitesOBT(xtitulo, producto, xlimites)
+    End Function
 End Class

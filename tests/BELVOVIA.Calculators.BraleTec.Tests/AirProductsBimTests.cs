@@ -6,6 +6,7 @@ using BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores;
 using BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores;
 using BELVOVIA.Calculators.BraleTec.Services.BIMServices.Rejillas;
 using BELVOVIA.Calculators.BraleTec.Services.BIMServices.Silenciadores;
+using BELVOVIA.Calculators.BraleTec.Services.BIMServices.Valvulas;
 using System;
 using System.Collections.Generic;
 using System.Linq;
@@ -122,6 +123,8 @@ namespace BELVOVIA.Calculators.BraleTec.Tests
         [InlineData(typeof(VMPRBimService))] [InlineData(typeof(VPEXBimService))] [InlineData(typeof(VQEXBimService))] [InlineData(typeof(VRAQBimService))]
         [InlineData(typeof(VRARBimService))] [InlineData(typeof(VREXBimService))]
         [InlineData(typeof(BKAENBimService))] [InlineData(typeof(MAKSBimService))] [InlineData(typeof(MWSKBimService))]
+        [InlineData(typeof(BKPENBimService))] [InlineData(typeof(BSKRPRBimService))] [InlineData(typeof(BSKRPREUBimService))] [InlineData(typeof(COMBIDQJBimService))]
+        [InlineData(typeof(RSBimService))] [InlineData(typeof(SVAFFBimService))] [InlineData(typeof(SVAFSBimService))] [InlineData(typeof(PIANOBimService))]
         public void Screen_service_loads_its_limits(Type service)
         {
             dynamic s = Activator.CreateInstance(service);

@@ -240,10 +240,10 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
                                 }
                             };
                 exportVQEX.lineasBIM = _GEOLines;
-                // The limit key puts together characters 0–3, 12–16 and 7–11 of the order code, in
-                // that order, so nwCod must be at least 17 characters long. Every limit whose Type
+                // The limit key is the model and B-H of the order code (characters 0–3 and 7–16, as
+                // for VRAQ), so nwCod must be at least 17 characters long. Every limit whose Type
                 // contains that key is sampled.
-                exportVQEX.dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type.Contains(nwCod.Substring(0, 4) + nwCod.Substring(12, 5)+nwCod.Substring(7,5)))));
+                exportVQEX.dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type.Contains(nwCod.Substring(0, 4) + nwCod.Substring(7, 10)))));
                 exportVQEX.longDescription = _longDescription;
                 if (withBIMTrimble)
                 {

@@ -1,0 +1,77 @@
+using BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs;
+using BELVOVIA.Calculators.BraleTec.Services.BIMServices.Combis;
+using BELVOVIA.Calculators.BraleTec.Services.BIMServices.Compuertas;
+using BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores;
+using BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores;
+using BELVOVIA.Calculators.BraleTec.Services.BIMServices.Valvulas;
+using System;
+using System.Collections.Generic;
+using System.Globalization;
+using System.Linq;
+using System.Threading;
+using System.Xml.Linq;
+using Xunit;
+
+namespace BELVOVIA.Calculators.BraleTec.Tests
+{
+    /// <summary>
+    /// Services whose curves come from their product's calculator, for the rows that the product
+    /// screens send: eight air flows over the size's limits, each with the calculator's pressure
+    /// loss, and the geometry of the code.
+    /// </summary>
+    public class CalculatedCurvesBimTests
+    {
+        private static XElement Export(string xml) => XDocument.Parse(xml.TrimStart('\uFEFF')).Root;
+
+        private static List<int> Curve(XElement product, string name) =>
+            ((string)product.Element("ventilationData").Element("setting").Element(name)).Split(';').Select(int.Parse).ToList();
+
+        public static IEnumerable<object[]> Rows()
+        {
+            yield return new object[] { "damper", (Func<string>)(() => { var s = new BKPENBimService { idioma = "EN", dPoint = new BKPENDataPointDTO { Type = "BKPEN-200-150-170-SV-0-0-72-HAN-Z00-R0-00", AirThrow = "intake", B = 200, H = 150, ASG = "", AirFlow = 500, PressureLoss = 30, SoundLevel = 42 } }; return s.CreateExport(s.dPoint.Type); }), "Fire damper BKP-EN | B = 200 mm | H = 150 mm" };
+            yield return new object[] { "combi", (Func<string>)(() => { var s = new COMBIDQJBimService { idioma = "EN", dPoint = new COMBIDQJDataPointDTO { Type = "COMBIDQJ-400-LS9005-9010", NW = 400, AirThrow = "intake", BladesColor = "LS9005", FaceplateColor = "9010", SAKCDamper = "DK0", SAKCRubber = "GD0", AirFlow = 300, PressureLoss = 25, SoundLevel = 35, Accesory = "SAKC-DQJ-400-DK0-GD0", AccesoryText = "Plenum box" } }; return s.CreateExport(s.dPoint.Type); }), "Combi COMBIDQJ: diffuser on plenum box | Size 400" };
+            yield return new object[] { "valve", (Func<string>)(() => { var s = new SVAFFBimService { idioma = "EN", dPoint = new SVAFFDataPointDTO { Type = "SVAFF-125-9010", NW = 125, AirThrow = "outtake", GapWidth = 0, Options = "", AirFlow = 108, PressureLoss = 40, SoundLevel = 30 } }; return s.CreateExport(s.dPoint.Type); }), "Extract air valve SVAFF | NW = 125 mm" };
+            yield return new object[] { "plenum regulator", (Func<string>)(() => { var s = new PIANOBimService { idioma = "EN", dPoint = new PIANODataPointDTO { Type = "PIANO-K-20-SV-Z-A068-2-0600-0600-NA-DS0-H0", Model = "K", AirThrow = "intake", NW = 20, Material = "SV", Motor = "A068", MotorText = "A068", Mode = "2", DS = "DS0", HeatingRegister = "H0", DamperPosition = "NA", AirFlow = 600, PressureLoss = 100, SoundLevel = 30 } }; return s.CreateExport(s.dPoint.Type); }), "Plenum box" };
+            // The QA screen's code: its execution, size and material texts must exist for the description.
+            yield return new object[] { "diffuser", (Func<string>)(() => { var s = new QABimService { idioma = "EN", dPoint = new QADataPointDTO { Type = "QA-K-0250-1000-SV-0000-GD0-DV0", AirThrow = "intake", NW = 250, L = 1000, AirFlow = 500, PressureLoss = 20, SoundLevel = 30 } }; return s.CreateExport(s.dPoint.Type); }), "QA diffuser | Execution K | NW = 250 mm | Length 1000 mm | Galvanised steel" };
+        }
+
+        [Theory]
+        [MemberData(nameof(Rows))]
+        public void Row_exports_the_calculators_curves_over_its_limits(string family, Func<string> export, string description)
+        {
+            var p = Export(export());
+            var flows = Curve(p, "pressureDiffCurveX");
+            var dp = Curve(p, "pressureDiffCurveY");
+            var lw = Curve(p, "soundLevelCurveY");
+            Assert.True(flows.Count == 8 && dp.Count == 8, family);
+            Assert.True(dp.Zip(dp.Skip(1), (a, b) => b >= a).All(x => x) && lw.Last() > lw.First(), family);
+            Assert.StartsWith(description, (string)p.Element("longDescription"));
+            Assert.False(string.IsNullOrEmpty((string)p.Element("cadGeometry")), family);
+        }
+
+        // Rectangular VAV regulator: the limits are those of the code's B x H (VQEX-HU-0400-0200 is
+        // B 400, H 200), so the calculator finds the size at every air flow. The regulators read
+        // their minimum pressure back in the program's culture.
+        [Fact]
+        public void VQEX_row_exports_curves_of_its_own_size()
+        {
+            var culture = Thread.CurrentThread.CurrentCulture;
+            Thread.CurrentThread.CurrentCulture = new CultureInfo("es-ES");
+            try
+            {
+                var s = new VQEXBimService { idioma = "ES", dPoint = new VQEXDataPointDTO { Type = "VQEX-HU-0400-0200-SV-A098-2-01500-04800-DS0-NA", AirThrow = "intake", Motor = "A098", MotorText = "A098", Mode = "2", Damper = "NA", DS = "DS0", Material = "SV", B = 400, H = 200, AirFlow = 1500, PressureLoss = 100, SoundLevel = 40 } };
+                var p = Export(s.CreateExport(s.dPoint.Type));
+                Assert.Equal("600;3000", (string)p.Element("ventilationData").Element("airflowMinMax"));
+                var lw = Curve(p, "soundLevelCurveY");
+                Assert.Equal(8, lw.Count);
+                Assert.True(lw.Zip(lw.Skip(1), (a, b) => b > a).All(x => x));
+                Assert.Contains("Ancho B 400 mm | Alto H 200 mm", (string)p.Element("longDescription"));
+            }
+            finally
+            {
+                Thread.CurrentThread.CurrentCulture = culture;
+            }
+        }
+    }
+}
