@@ -143,4 +143,59 @@ namespace BELVOVIA.Calculators.BraleTec.DTOs.LimitsDTOs
     public class VREXLimitDTO : LimitDTO
     {
     }
+    [XmlRoot("dataroot")]
+    public class DSClimitsDTO : LimitsDTO<DSCLimitDTO>
+    {
+        private List<DSCLimitDTO> _LimitsList;
+        [XmlElement("tbl_DSC_Limites", typeof(DSCLimitDTO))]
+        public List<DSCLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<DSCLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class DSCLimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
+    public class DSCPLlimitsDTO : LimitsDTO<DSCPLLimitDTO>
+    {
+        private List<DSCPLLimitDTO> _LimitsList;
+        [XmlElement("tbl_DSCPL_Limites", typeof(DSCPLLimitDTO))]
+        public List<DSCPLLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<DSCPLLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class DSCPLLimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
+    public class DSCXLSlimitsDTO : LimitsDTO<DSCXLSLimitDTO>
+    {
+        private List<DSCXLSLimitDTO> _LimitsList;
+        [XmlElement("tbl_DSCXLS_Limites", typeof(DSCXLSLimitDTO))]
+        public List<DSCXLSLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<DSCXLSLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class DSCXLSLimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
+    public class IGAlimitsDTO : LimitsDTO<IGALimitDTO>
+    {
+        private List<IGALimitDTO> _LimitsList;
+        [XmlElement("tbl_IGA_Limites", typeof(IGALimitDTO))]
+        public List<IGALimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<IGALimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class IGALimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
+    public class PILlimitsDTO : LimitsDTO<PILLimitDTO>
+    {
+        private List<PILLimitDTO> _LimitsList;
+        [XmlElement("tbl_PIL_Limites", typeof(PILLimitDTO))]
+        public List<PILLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<PILLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class PILLimitDTO : LimitDTO
+    {
+    }
 }

@@ -102,4 +102,15 @@ namespace BELVOVIA.Calculators.BraleTec.DTOs.LimitsDTOs
     public class VRARLimitDTO : LimitDTO
     {
     }
+    [XmlRoot("dataroot")]
+    public class VAQSlimitsDTO : LimitsDTO<VAQSLimitDTO>
+    {
+        private List<VAQSLimitDTO> _LimitsList;
+        [XmlElement("tbl_VAQS_Limites", typeof(VAQSLimitDTO))]
+        public List<VAQSLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<VAQSLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class VAQSLimitDTO : LimitDTO
+    {
+    }
 }
