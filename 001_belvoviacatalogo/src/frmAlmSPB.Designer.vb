@@ -20,6 +20,7 @@ Partial Class frmAlmSPB
     Private Sub InitializeComponent()
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Me.tsMenu = New System.Windows.Forms.ToolStrip()
+        Me.tsProyecto = New System.Windows.Forms.ToolStripButton()
         Me.tsBorrar = New System.Windows.Forms.ToolStripButton()
         Me.tsImprimir = New System.Windows.Forms.ToolStripButton()
         Me.s4 = New System.Windows.Forms.ToolStripSeparator()
@@ -61,12 +62,21 @@ Partial Class frmAlmSPB
         Me.tsMenu.Dock = System.Windows.Forms.DockStyle.None
         Me.tsMenu.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.tsMenu.ImageScalingSize = New System.Drawing.Size(24, 24)
-        Me.tsMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsBorrar, Me.tsImprimir, Me.s4, Me.tsSalir})
-        Me.tsMenu.Location = New System.Drawing.Point(577, 0)
+        Me.tsMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsProyecto, Me.tsBorrar, Me.tsImprimir, Me.s4, Me.tsSalir})
+        Me.tsMenu.Location = New System.Drawing.Point(549, 0)
         Me.tsMenu.Name = "tsMenu"
         Me.tsMenu.Padding = New System.Windows.Forms.Padding(5, 0, 1, 0)
-        Me.tsMenu.Size = New System.Drawing.Size(98, 31)
+        Me.tsMenu.Size = New System.Drawing.Size(126, 31)
         Me.tsMenu.TabIndex = 381
+        '
+        'tsProyecto
+        '
+        Me.tsProyecto.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsProyecto.Image = My.Resources.Resources._24proyecto
+        Me.tsProyecto.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsProyecto.Name = "tsProyecto"
+        Me.tsProyecto.Size = New System.Drawing.Size(28, 28)
+        Me.tsProyecto.ToolTipText = "Proyecto"
         '
         'tsBorrar
         '
@@ -169,6 +179,7 @@ Partial Class frmAlmSPB
     End Sub
 
     Friend WithEvents tsMenu As ToolStrip
+    Friend WithEvents tsProyecto As ToolStripButton
     Friend WithEvents tsBorrar As ToolStripButton
     Friend WithEvents tsImprimir As ToolStripButton
     Friend WithEvents s4 As ToolStripSeparator

@@ -132,6 +132,7 @@ Public Class frmAlmSPB
                 '''''''''   P R O Y E C T O
                 ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                 Case "tsProyecto"
+                    If dgAlmacen.CurrentRow IsNot Nothing Then GrabarLinea(CType(dgAlmacen.CurrentRow.DataBoundItem, DataRowView).Row)
                     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                     '''''''''   B O R R A R    L I N E A
                     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''

@@ -142,11 +142,12 @@ Partial Public Class frmD601
     End Function
 
     ''' <summary>
-    ''' The code in its old form: the code fields joined with "-".
+    ''' The code in its old form: the 23 code fields joined with "-", empty where the form has no
+    ''' combo for them (DISA601Service.revisaCodigoDTO reads the fields by position).
     ''' </summary>
     Private Function CodigoOnOld() As String
         Dim cod = CodigoOn()
-        Return String.Join("-", GetType(D601CodigoDTO).GetProperties().Where(Function(p) p.PropertyType Is GetType(String)).Select(Function(p) CStr(p.GetValue(cod, Nothing))).Where(Function(v) Not String.IsNullOrEmpty(v)))
+        Return String.Join("-", GetType(D601CodigoDTO).GetProperties().Where(Function(p) p.PropertyType Is GetType(String)).Select(Function(p) If(CStr(p.GetValue(cod, Nothing)), "")))
     End Function
 
     ''' <summary>

@@ -308,7 +308,7 @@ Partial Public Class frmDSCXLS
     Public Function codeRefresh(ByRef l As DataRow, Optional nwcode As Boolean = True) As Boolean
         Try
 
-            Using f = New frmDSCXLSScode(l)
+            Using f = New frmDSCXLScode(l)
                 With f
                     .ShowDialog()
                     ' If the dialog closes with estado False, it is treated as a failure and the

@@ -267,3 +267,83 @@ Public Class frmDSCXLScode
         MyBase.New(l)
     End Sub
 End Class
+
+Public Class frmDSXcode
+    Inherits frmDifCode
+
+    Public Sub New(ByVal l As DataRow)
+        MyBase.New(l)
+    End Sub
+End Class
+
+Public Class frmDSXLcode
+    Inherits frmDifCode
+
+    Public Sub New(ByVal l As DataRow)
+        MyBase.New(l)
+    End Sub
+End Class
+
+Public Class frmDQFcode
+    Inherits frmDifCode
+
+    Public Sub New(ByVal l As DataRow)
+        MyBase.New(l)
+    End Sub
+End Class
+
+Public Class frmDHVcode
+    Inherits frmDifCode
+
+    Public Sub New(ByVal l As DataRow)
+        MyBase.New(l)
+    End Sub
+End Class
+
+Public Class frmDQJARcode
+    Inherits frmDifCode
+
+    Public Sub New(ByVal l As DataRow)
+        MyBase.New(l)
+    End Sub
+End Class
+
+Public Class frmDQJSLCcode
+    Inherits frmDifCode
+
+    Public Sub New(ByVal l As DataRow)
+        MyBase.New(l)
+    End Sub
+End Class
+
+Public Class frmBDAcode
+    Inherits frmDifCode
+
+    Public Sub New(ByVal l As DataRow)
+        MyBase.New(l)
+    End Sub
+End Class
+
+Public Class frmSTVcode
+    Inherits frmDifCode
+
+    Public Sub New(ByVal l As DataRow)
+        MyBase.New(l)
+    End Sub
+End Class
+
+Public Class frmTVOcode
+    Inherits frmDifCode
+
+    Public Sub New(ByVal l As DataRow)
+        MyBase.New(l)
+    End Sub
+End Class
+
+Public Class frmSIAcode
+    Inherits frmDifCode
+
+    Public Sub New(ByVal l As DataRow)
+        MyBase.New(l)
+    End Sub
+End Class

@@ -231,7 +231,7 @@ Partial Public Class frmProyecto
           Case "FGH", "FGV", "FG-D-L", "FG-W-L"
             frmAJ = New frmFGHV(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
           Case "FK"
-            frmAJ = New frmFK(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones, "")
+            frmAJ = If(tecnicoLinea("TIPO").ToString = "FKU", CType(New frmFKU(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones, ""), Form), If(tecnicoLinea("TIPO").ToString = "FKW", New frmFKW(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones, ""), New frmFKF(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones, "")))
           Case "RF"
             frmAJ = New frmRF(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
           Case "ALA", "ALA-SO", "ALAS-F", "ALA-S"

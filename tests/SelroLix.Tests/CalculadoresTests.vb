@@ -174,3 +174,32 @@ Public Class CalculadoresTests
         Assert.InRange(r.VZU, m.VzuLim(0), m.VzuLim(1))
     End Sub
 End Class
+
+''' <summary>
+''' The convector picture of the data sheet: the code of a calculated CNVA drawn by SLImgLW.
+''' </summary>
+Public Class CnvaPicTests
+    <Fact>
+    Public Sub El_codigo_de_un_CNVA_compone_su_dibujo()
+        Dim m As New SelroLix.CNVA.clsCNVA With {.Modelo = 150, .NL = "0", .Uso = "C", .Bateria = "2", .calculoPor = 0, .LG = 1500,
+                                                .TEW_C = 75, .TR_C = 20, .HR_C = 50, .CW_C = 100}
+        m.Vuso = New List(Of Integer) From {100}
+        m.Rejilla = "00" : m.SoporteRejilla = "G0" : m.Boca = "P2" : m.BocaDiametro = "2" : m.PosicionConexiones = "W2"
+        m.Iniciame()
+        m.llenaModelos()
+        Dim codigo = m.getCNVA.Single.CODIGO
+        Dim pic As SLImgLW.ICnvaPic = New SLImgLW.CnvaPic With {.w = 450, .h = 250, .Codigo = codigo, .Medidas = "LG=1500"}
+        Dim img = pic.getImg
+        Assert.NotNull(img)
+        Assert.Equal(450, img.Width)
+        ' The measurements are written in green in the top right corner.
+        Dim verde As Boolean = False
+        For x As Integer = 300 To 449
+            For y As Integer = 20 To 40
+                Dim c = img.GetPixel(x, y)
+                If c.G > c.R + 50 Then verde = True
+            Next
+        Next
+        Assert.True(verde)
+    End Sub
+End Class

@@ -271,8 +271,10 @@ Public Class clsCNV
         Return d
     End Function
 
-    Private Shared ReadOnly CamposCodigo() As String = {"MODELO", "B", "H", "LG", "CARCASA", "SOPORTEREJILLA", "REJILLA", "BOCA", "BOCADIAMETRO",
-        "POSICIONCONEXIONES", "CNXHIDRAULICA", "REGHIDRAULICA", "CONTROL", "EJECUCION", "AISLAMIENTO", "PATASNIVELACION", "TAPA"}
+    ''' <summary>Orden de los campos del código. El dibujo de SLImgLW (cnvPic) lee la rejilla en el
+    ''' campo 8, la boca en el 10, su diámetro en el 11 y la posición de las conexiones en el 12.</summary>
+    Private Shared ReadOnly CamposCodigo() As String = {"MODELO", "B", "H", "LG", "CARCASA", "EJECUCION", "AISLAMIENTO", "SOPORTEREJILLA", "REJILLA",
+        "TAPA", "BOCA", "BOCADIAMETRO", "POSICIONCONEXIONES", "CNXHIDRAULICA", "REGHIDRAULICA", "CONTROL", "PATASNIVELACION"}
 
     Private Function codigo(d As CnvDTO) As String
         Return String.Join("-", CamposCodigo.Select(Function(c) If(c = "LG", CStr(d.LG).PadLeft(4, "0"c), If(CStr(GetType(CnvDTO).GetProperty(c).GetValue(d)), ""))))

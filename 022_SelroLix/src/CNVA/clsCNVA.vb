@@ -288,10 +288,12 @@ Public Class clsCNVA
         Return dt
     End Function
 
-    ''' <summary>Orden de los campos del código, separados por guiones.</summary>
-    Private Shared ReadOnly CamposCodigo() As String = {"GRUPO", "MODELO", "NL", "BATERIA", "LG", "CARCASA", "SOPORTEREJILLA", "REJILLA",
-        "BOCA", "BOCADIAMETRO", "POSICIONCONEXIONES", "CNXHIDRAULICA", "REGHIDRAULICA", "BOMBA", "CONTROL", "EJECUCION",
-        "AISLAMIENTO", "PATASNIVELACION", "TAPA"}
+    ''' <summary>Orden de los campos del código, separados por guiones. El dibujo de SLImgLW (CnvaPic)
+    ''' lee la rejilla en el campo 8, la boca en el 10, su diámetro en el 11 y la posición de las
+    ''' conexiones en el 12.</summary>
+    Private Shared ReadOnly CamposCodigo() As String = {"GRUPO", "MODELO", "NL", "BATERIA", "LG", "CARCASA", "EJECUCION", "SOPORTEREJILLA",
+        "REJILLA", "TAPA", "BOCA", "BOCADIAMETRO", "POSICIONCONEXIONES", "CNXHIDRAULICA", "REGHIDRAULICA", "BOMBA", "CONTROL",
+        "AISLAMIENTO", "PATASNIVELACION"}
 
     Private Function creaCodigo(d As CnvaDTO) As String
         Return String.Join("-", CamposCodigo.Select(Function(c) If(c = "LG", CStr(d.LG).PadLeft(4, "0"c), If(CStr(GetType(CnvaDTO).GetProperty(c).GetValue(d)), ""))))
