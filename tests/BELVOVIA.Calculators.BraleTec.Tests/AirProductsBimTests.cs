@@ -130,6 +130,9 @@ namespace BELVOVIA.Calculators.BraleTec.Tests
         [InlineData(typeof(DBBBimService))] [InlineData(typeof(DQJBimService))] [InlineData(typeof(DQJSLBimService))] [InlineData(typeof(DSCBimService))]
         [InlineData(typeof(DSCPLBimService))] [InlineData(typeof(DSCXLSBimService))] [InlineData(typeof(IGABimService))] [InlineData(typeof(PILBimService))]
         [InlineData(typeof(VAQSBimService))]
+        [InlineData(typeof(BDABimService))] [InlineData(typeof(DHVBimService))] [InlineData(typeof(DQFBimService))] [InlineData(typeof(DQJARBimService))]
+        [InlineData(typeof(DQJSLCBimService))] [InlineData(typeof(DSXBimService))] [InlineData(typeof(DSXLBimService))] [InlineData(typeof(STVBimService))]
+        [InlineData(typeof(TVOBimService))]
         public void Screen_service_loads_its_limits(Type service)
         {
             dynamic s = Activator.CreateInstance(service);

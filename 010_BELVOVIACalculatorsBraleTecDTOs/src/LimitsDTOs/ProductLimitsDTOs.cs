@@ -37,6 +37,50 @@ namespace BELVOVIA.Calculators.BraleTec.DTOs.LimitsDTOs
     {
     }
     [XmlRoot("dataroot")]
+    public class DSXlimitsDTO : LimitsDTO<DSXLimitDTO>
+    {
+        private List<DSXLimitDTO> _LimitsList;
+        [XmlElement("tbl_DSX_Limites", typeof(DSXLimitDTO))]
+        public List<DSXLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<DSXLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class DSXLimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
+    public class DSXLlimitsDTO : LimitsDTO<DSXLLimitDTO>
+    {
+        private List<DSXLLimitDTO> _LimitsList;
+        [XmlElement("tbl_DSXL_Limites", typeof(DSXLLimitDTO))]
+        public List<DSXLLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<DSXLLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class DSXLLimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
+    public class STVlimitsDTO : LimitsDTO<STVLimitDTO>
+    {
+        private List<STVLimitDTO> _LimitsList;
+        [XmlElement("tbl_STV_Limites", typeof(STVLimitDTO))]
+        public List<STVLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<STVLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class STVLimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
+    public class TVOlimitsDTO : LimitsDTO<TVOLimitDTO>
+    {
+        private List<TVOLimitDTO> _LimitsList;
+        [XmlElement("tbl_TVO_Limites", typeof(TVOLimitDTO))]
+        public List<TVOLimitDTO> LimitsXML { get => _LimitsList; set => _LimitsList = value; }
+        public override List<TVOLimitDTO> LimitsList { get => _LimitsList; set => _LimitsList = value; }
+    }
+    public class TVOLimitDTO : LimitDTO
+    {
+    }
+    [XmlRoot("dataroot")]
     public class IDAlimitsDTO : LimitsDTO<IDALimitDTO>
     {
         private List<IDALimitDTO> _LimitsList;
