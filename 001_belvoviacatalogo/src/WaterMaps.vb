@@ -9,6 +9,7 @@ Public Module WaterMaps
     Public Sub Add(cfg As IMapperConfigurationExpression)
         cfg.CreateMap(Of SelroLix.DTOs.CnvDTO, BELVOVIA.Reports.Catalogo.DTO.Lw.Cnv.ListadoCnvDTO)()
         cfg.CreateMap(Of SelroLix.CNVA.DTOs.CnvaDTO, BELVOVIA.Reports.Catalogo.DTO.Lw.Cnva.ListadoCnvaDTO)()
+        cfg.CreateMap(Of SelroLix.CNVA.DTOs.CnvaDTO, BELVOVIA.Reports.Products.DTO.CnvaDataSheetDTO)()
         cfg.CreateMap(Of SelroLix.CULTRASL.CULTRASLDTO, BELVOVIA.Reports.Catalogo.DTO.Lw.Csl.ListadoCslDTO)()
         cfg.CreateMap(Of SelroLix.AQS.AquarisDTO, BELVOVIA.Reports.Catalogo.DTO.Lw.Aqs.ListadoAqsDTO)()
         cfg.CreateMap(Of SelroLix.CTT.DTOs.CttDTO, BELVOVIA.Reports.Catalogo.DTO.Lw.Ctt.ListadoCttDTO)()

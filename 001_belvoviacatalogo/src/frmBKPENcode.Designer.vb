@@ -74,7 +74,8 @@ Partial Class frmBKPENcode
         'frmBKPENcode
         '
         Me.ClientSize = New System.Drawing.Size(584, 230)
-        Me.Controls.Add(Me.pnCode)
+        Me.pnTotal.Controls.Add(Me.pnCode)
+        Me.pnTotal.Size = New System.Drawing.Size(584, 198)
         Me.Name = "frmBKPENcode"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.pnCode.ResumeLayout(False)

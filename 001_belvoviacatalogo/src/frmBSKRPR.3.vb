@@ -359,6 +359,10 @@ Partial Public Class frmBSKRPR
             .NuevoCodigo = ultCodigo
             .ASG = ultASG
             .Diametro = 0
+            ' Length, execution and actuator are always part of the calculator's filter.
+            .Longitud = cmbL.SelectedItem
+            .EJECUTA = cmbEjecuta.SelectedValue
+            .ACTUADOR = cmbActua.SelectedValue
             .VZU = ultVZU
             .VS = ultVS
             .AP = ultAPT
@@ -366,7 +370,7 @@ Partial Public Class frmBSKRPR
             .Iniciame()
             .misModelos()
             If .getModelos.Rows.Count > 0 Then
-                Dim f = New frmDatosBKQ(.getModelos, ultModelo, ultVZUlim, ultVSlim, ultAPTlim, ultLWAlim)
+                Dim f = New frmDatosBKR(.getModelos, ultModelo, ultVZUlim, ultVSlim, ultAPTlim, ultLWAlim)
                 f.Show()
             End If
         End With

@@ -345,6 +345,10 @@ Partial Public Class frmBSKRPREU
         modeloInforme.NuevoCodigo = ultCodigo
         modeloInforme.ASG = ultASG
         modeloInforme.Diametro = 0
+        ' Length, execution and actuator are always part of the calculator's filter.
+        modeloInforme.Longitud = cmbL.SelectedItem
+        modeloInforme.EJECUTA = cmbEjecuta.SelectedValue
+        modeloInforme.ACTUADOR = cmbActua.SelectedValue
         modeloInforme.VZU = ultVZU
         modeloInforme.VS = ultVS
         modeloInforme.AP = ultAPT
@@ -353,7 +357,7 @@ Partial Public Class frmBSKRPREU
         modeloInforme.misModelos()
         ' The report window opens only when there is data to show.
         If modeloInforme.getModelos.Rows.Count > 0 Then
-            Dim mInformme = New frmDatosBKQ(modeloInforme.getModelos, ultModelo, ultVZUlim, ultVSlim, ultAPTlim, ultLWAlim)
+            Dim mInformme = New frmDatosBKR(modeloInforme.getModelos, ultModelo, ultVZUlim, ultVSlim, ultAPTlim, ultLWAlim)
             mInformme.Show()
         End If
     End Sub

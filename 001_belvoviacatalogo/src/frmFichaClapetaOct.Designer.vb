@@ -101,7 +101,7 @@ Partial Class frmFichaClapetaOct
         'frmFichaClapetaOct
         '
         Me.ClientSize = New System.Drawing.Size(620, 600)
-        Me.Controls.Add(Me.pnPrint)
+        Me.pnTotal.Controls.Add(Me.pnPrint)
         Me.Controls.Add(Me.tsMenu)
         Me.Name = "frmFichaClapetaOct"
         Me.tsMenu.ResumeLayout(False)

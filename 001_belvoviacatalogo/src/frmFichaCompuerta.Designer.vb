@@ -101,7 +101,7 @@ Partial Class frmFichaCompuerta
         'frmFichaCompuerta
         '
         Me.ClientSize = New System.Drawing.Size(620, 600)
-        Me.Controls.Add(Me.pnPrint)
+        Me.pnTotal.Controls.Add(Me.pnPrint)
         Me.Controls.Add(Me.tsMenu)
         Me.Name = "frmFichaCompuerta"
         Me.tsMenu.ResumeLayout(False)

@@ -101,7 +101,7 @@ Partial Class frmFichaSDnew
         'frmFichaSDnew
         '
         Me.ClientSize = New System.Drawing.Size(620, 600)
-        Me.Controls.Add(Me.pnPrint)
+        Me.pnTotal.Controls.Add(Me.pnPrint)
         Me.Controls.Add(Me.tsMenu)
         Me.Name = "frmFichaSDnew"
         Me.tsMenu.ResumeLayout(False)

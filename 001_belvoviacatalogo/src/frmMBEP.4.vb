@@ -46,7 +46,7 @@ Partial Public Class frmMBEP
 				' Index 0 of cmbMotor is MBE and any other index is MBP. CARGAFICHA uses the same
 				' index 0 test to show the regulation panel.
 				.Modelo = IIf(cmbMotor.SelectedIndex = 0, "MBE", "MBP")
-				.Motor = cmbMotor.SelectedItem.Codigo
+				.Motor = cmbMotor.SelectedValue
 				.VZU = txtVzu.Text
 				.VS = txtVS.Text
 				.VZUbis = txtVzuBis.Text
@@ -423,7 +423,7 @@ Partial Public Class frmMBEP
 #End Region
 	Public Function miraMotores() As DataRow
 		Try
-			Return modMB.buscaMotor("MBE/MBP", cmbMotor.SelectedItem.Codigo)
+			Return modMB.buscaMotor("MBE/MBP", cmbMotor.SelectedValue)
 		Catch ex As Excepcion.clsError
 			Throw ex
 		Catch ex As Exception

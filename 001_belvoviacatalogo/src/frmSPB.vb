@@ -90,7 +90,7 @@ Public Class frmSPB
 
             Dim lin As DataRow = almacenSPB.getAlmacen.NewRow
             For Each ctr As Control In pnDatos.Controls
-                If TypeOf ctr Is TextBox AndAlso lin.Table.Columns.Contains(ctr.Name.Substring(3)) Then lin(ctr.Name.Substring(3)) = ctr.Text
+                If TypeOf ctr Is TextBox AndAlso lin.Table.Columns.Contains(ctr.Name.Substring(3)) Then lin(ctr.Name.Substring(3)) = If(ctr.Text = "" AndAlso lin.Table.Columns(ctr.Name.Substring(3)).DataType IsNot GetType(String), "0", ctr.Text)
             Next
             lin("Pr_f") = pr : lin("Atw_f") = atw : lin("Qk_f") = qk
             lin("CODIGO") = almacenSPB.creaCodigo(lin)
