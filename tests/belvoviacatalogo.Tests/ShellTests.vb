@@ -1,5 +1,6 @@
 Imports System.IO
 Imports belvovia.catalogo
+Imports Unity
 Imports Xunit
 
 ''' <summary>
@@ -13,6 +14,16 @@ Public Class ShellTests
     ''' A fresh copy of the shipped database, so each test starts from the same data.
     ''' </summary>
     Private Shared Function CopiaDB() As String
+        Dim destino As String = Path.Combine(Path.GetTempPath(), "shell" & Guid.NewGuid.ToString("N"), "xFile.skc")
+        Directory.CreateDirectory(Path.GetDirectoryName(destino))
+        File.Copy(BaseEnviada(), destino)
+        Return destino
+    End Function
+
+    ''' <summary>
+    ''' The shipped database that 001's build writes beside the program.
+    ''' </summary>
+    Private Shared Function BaseEnviada() As String
         Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
         Dim origen As String = Nothing
         While dir IsNot Nothing AndAlso origen Is Nothing
@@ -21,10 +32,7 @@ Public Class ShellTests
             dir = dir.Parent
         End While
         Assert.NotNull(origen)
-        Dim destino As String = Path.Combine(Path.GetTempPath(), "shell" & Guid.NewGuid.ToString("N"), "xFile.skc")
-        Directory.CreateDirectory(Path.GetDirectoryName(destino))
-        File.Copy(origen, destino)
-        Return destino
+        Return origen
     End Function
 
     Private Shared Function NuevoProyecto(disco As String, nombre As String) As Integer
@@ -43,6 +51,11 @@ Public Class ShellTests
 
     <Fact>
     Public Sub Start_ContainerResolvesTheMainWindow_AndItLoads()
+        ' The test host is not the program's folder: the shipped database is placed in the data
+        ' folder as the program's first start does from galery.
+        Dim datos As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "belvovia-luft")
+        Directory.CreateDirectory(datos)
+        If Not File.Exists(Path.Combine(datos, "zFile.skc")) Then File.Copy(BaseEnviada(), Path.Combine(datos, "zFile.skc"))
         Dim c As New Unity.UnityContainer
         BelvoviaApplication.ConfigureServices(c)
         Dim f As Form = CType(c.Resolve(Of IfrmContainer)("frmContainer"), Form)

@@ -1,0 +1,180 @@
+Imports System.Reflection
+Imports belvovia.catalogo
+Imports Unity
+Imports Xunit
+
+''' <summary>
+''' The water-unit screens, opened from the main window as its menu opens them (cargaFrm), driven
+''' through their own handlers; and the convector and cassette data sheets that they open.
+''' </summary>
+Public Class WaterScreensTests
+
+    Private Shared contenedor As frmContainer
+    Private ReadOnly avisos As New List(Of String)
+
+    Private Shared Function Principal() As frmContainer
+        If contenedor Is Nothing OrElse contenedor.IsDisposed Then
+            Dim c As New Unity.UnityContainer
+            BelvoviaApplication.ConfigureServices(c)
+            contenedor = CType(c.Resolve(Of IfrmContainer)("frmContainer"), frmContainer)
+            contenedor.Show()
+            Application.DoEvents()
+        End If
+        Return contenedor
+    End Function
+
+    ''' <summary>Reads and closes every message box that opens while a screen works.</summary>
+    Private Function Vigila() As Timer
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If TypeOf f Is belvovia.controles.frmAvisoNw AndAlso f.Visible Then
+                                       avisos.Add(f.Controls.Cast(Of Control).Aggregate(f.Text, Function(s, c) s & " " & c.Text))
+                                       f.DialogResult = DialogResult.OK
+                                       f.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    Private Shared Function Abre(nombre As String) As Form
+        Dim p = Principal()
+        p.cargaFrm(nombre, p)
+        Application.DoEvents()
+        Return p.MdiChildren.Last(Function(m) m.GetType.Name = nombre)
+    End Function
+
+    Private Shared Function Control(f As Form, nombre As String) As Control
+        Dim c = f.Controls.Find(nombre, True)
+        Assert.True(c.Length > 0, nombre)
+        Return c(0)
+    End Function
+
+    ''' <summary>As a click on the toolbar item does: the strip raises ItemClicked, which the screen handles.</summary>
+    Private Shared Sub Menu(f As Form, item As String)
+        Dim strip = CType(Control(f, "tsMenu"), ToolStrip)
+        GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.Instance Or BindingFlags.NonPublic).
+            Invoke(strip, {New ToolStripItemClickedEventArgs(strip.Items(item))})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Induction units D601: calculate with the screen's defaults, move to a row and read it in the
+    ''' result panel, then work out the stream again for distances typed in the vena panel.
+    ''' </summary>
+    <Fact>
+    Public Sub D601_Calculates_ShowsTheCurrentRow_AndRecalculatesTheStream()
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Try
+            f = Abre("frmD601")
+            Menu(f, "tsCalculo")
+            Dim dg = CType(Control(f, "dgD601"), DataGridView)
+            Dim dt = CType(dg.DataSource, DataTable)
+            Assert.True(dt.Rows.Count > 0)
+
+            ' A DISA-601 nozzle row (not "V"): the one whose stream the vena panel recalculates.
+            Dim i = dt.Rows.IndexOf(dt.Select("MODELOTOBERA <> 'V'").First)
+            dg.CurrentCell = dg.Rows(i).Cells(dg.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index)
+            Application.DoEvents()
+            Dim fila = dt.Rows(i)
+            Assert.True(CInt(fila("QT_K")) > 0)
+            Assert.Equal(fila("QT_K").ToString, Control(f, "txtQT_Kr").Text)
+            Assert.Equal((CDbl(fila("VZU")) / 3.6).ToString("#0.0"), Control(f, "txtVLSr").Text)
+
+            Control(f, "txtXuno").Text = "2"
+            Control(f, "txtYuno").Text = "1.5"
+            Control(f, "txtLSUuno").Text = "1"
+            CType(Control(f, "btnRecalculaVena"), Button).PerformClick()
+            Application.DoEvents()
+            Assert.Equal(2.0, CDbl(fila("X")))
+            Assert.True(CDbl(fila("TV")) > 0, "throw temperature difference")
+            Assert.True(avisos.All(Function(a) a.Contains("velocity")), String.Join(" | ", avisos))
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>Duct units NBS: calculate with the screen's defaults and open the data sheet of the row.</summary>
+    <Fact>
+    Public Sub NBS_Calculates_AndOpensTheDataSheet()
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Try
+            f = Abre("frmNBS")
+            Menu(f, "tsCalculo")
+            Dim dg = CType(Control(f, "dgModelsNBS"), DataGridView)
+            Assert.True(dg.Rows.Count > 0)
+            Dim nbs = CType(dg.Rows(0).DataBoundItem, SelroLix.NBS.DTOs.NBSDTO)
+            Assert.True(nbs.VZU > 0)
+
+            Menu(f, "tsFicha")
+            Dim ficha = Application.OpenForms.OfType(Of frmFichaNBS).Single
+            Assert.Equal(nbs.CODIGO, Control(ficha, "txtProducto").Text)
+            ficha.Dispose()
+            Assert.Empty(avisos)
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The active convector's data sheet (frmFichaCNVA) shows the row it is given and prints it
+    ''' through the report.
+    ''' </summary>
+    <Fact>
+    Public Sub CNVA_DataSheet_ShowsTheRow_AndPrints()
+        Dim t = Vigila()
+        Principal()
+        Dim fila As New SelroLix.CNVA.DTOs.CnvaDTO With {.CODIGO = "CNVA-150-2F-1200", .TEXTO = "Active floor convector", .MEDIDAS = "150-1200",
+            .ALTITUD = 0, .VR = 120, .VRLS = 33.3, .TEW_F = 16, .TSW_F = 19, .TR_F = 26, .CW_F = 310, .QT_F = 1085, .QTT_F = 1085, .LWA = 31}
+        Dim ficha As New frmFichaCNVA(fila, "CNVA")
+        Try
+            ficha.Show()
+            Application.DoEvents()
+            Assert.Equal("CNVA-150-2F-1200", Control(ficha, "txtProducto").Text)
+            Assert.Equal("1085", Control(ficha, "txtQTT_F").Text)
+            Assert.Equal("310", Control(ficha, "txtCW_F").Text)
+
+            Menu(ficha, "tsImprimir")
+            Dim informe = Application.OpenForms.OfType(Of frmReportViewer).SingleOrDefault
+            Assert.NotNull(informe)
+            informe.Dispose()
+            Assert.Empty(avisos)
+        Finally
+            t.Stop()
+            ficha.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>The cassette's data sheet (frmFichaCTT): cooling (K) and heating (H) of the row, and its print.</summary>
+    <Fact>
+    Public Sub CTT_DataSheet_ShowsTheRow_AndPrints()
+        Dim t = Vigila()
+        Principal()
+        Dim fila As New SelroLix.CTT.DTOs.CttDTO With {.CODIGO = "CTT-600-2", .TEXTO = "Cassette", .Velocidad = 6.5, .VZU = 620,
+            .QT_K = 3150, .VW_K = 540, .QT_H = 4200, .VW_H = 360}
+        Dim ficha As New frmFichaCTT(fila, "CTT")
+        Try
+            ficha.Show()
+            Application.DoEvents()
+            Assert.Equal("CTT-600-2", Control(ficha, "txtProducto").Text)
+            Assert.Equal("3150", Control(ficha, "txtQT_F").Text)
+            Assert.Equal("4200", Control(ficha, "txtQT_C").Text)
+            Assert.Equal("6.5", Control(ficha, "txtVENTRADA").Text)
+
+            Menu(ficha, "tsImprimir")
+            Dim informe = Application.OpenForms.OfType(Of frmReportViewer).SingleOrDefault
+            Assert.NotNull(informe)
+            informe.Dispose()
+            Assert.Empty(avisos)
+        Finally
+            t.Stop()
+            ficha.Dispose()
+        End Try
+    End Sub
+End Class
