@@ -454,7 +454,7 @@ Public Class frmAlmacenREG
                         valores.Add(New Object() {"campo16", "LWAab", "Lwa[ab]", 800, 11000, 3})
                 End Select
 
-                If miProducto = ("VRAQ_VRAR_VARS_VAQS_VRAPPS_VLV_VPEX_VREX_VQEX".Contains(miProducto) = False) Then
+                If "VRAQ_VRAR_VARS_VAQS_VRAPPS_VLV_VPEX_VREX_VQEX".Contains(miProducto) = False Then
                     valores.Add(New Object() {"campo17", "VZUmin", "Vzu(min)", 900, 12500, 3})
                     valores.Add(New Object() {"campo18", "VZUmax", "Vzu(max)", 900, 13500, 3})
                 End If

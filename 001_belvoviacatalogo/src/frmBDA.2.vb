@@ -16,7 +16,7 @@ Partial Public Class frmBDA
     Protected cosas As New catalogo.cosas.clsCosas
     Protected almacenBDA As New clsDIFalmacen(superFrm.idioma)
     Protected iModel As IDifusores = New clsBDA
-    Protected cuadros As List(Of ZenlaTo.DifusoresComun.objCuadroFn)
+    Protected cuadros As List(Of ZenlaTo.DifusoresComun.objCuadroFn) = iModel.cuadroFn("DQJ")
     Protected allTxt As New List(Of mCaja)
     Private dtModels As New DataTable
     Private miNW As Integer = 0

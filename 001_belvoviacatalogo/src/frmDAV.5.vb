@@ -39,6 +39,8 @@ Partial Public Class frmDAV
         misFiltros = New String() {"TIPO", "NW"}
         allTxt = New List(Of mCaja)
         Pos1 = "" : Pos2 = "" : Observa = ""
+        iModel = New ZenlaTo.Difusores.clsDAV
+        cuadros = iModel.cuadroFn("DAV")
         InitializeComponent()
     End Sub
 End Class

@@ -214,13 +214,11 @@ Partial Public Class frmDHV
     Public Sub IniCmbVena()
         Try
             Dim dt As New List(Of cmbItems)
-            ' Aqui poner las opciones en el combo
-            dt.Add(New cmbItems("A", ""))
-            dt.Add(New cmbItems("B", ""))
-            dt.Add(New cmbItems("V", ""))
+            dt.Add(New cmbItems("NO", "NO"))
+            dt.Add(New cmbItems("SRK", "SRK"))
 
-            ' Pattern "A" is the default, which shows the VMAX, ATK and XKR group.
-            IniCombo(cmbVena, dt, "A")
+            IniCombo(cmbVena, dt, "NO")
+            lblVena.Text = "Plenum"
 
         Catch ex As Exception
             objError.MsgAnexo = "DQJ"

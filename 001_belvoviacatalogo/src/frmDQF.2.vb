@@ -16,7 +16,7 @@ Partial Public Class frmDQF
     Protected cosas As New catalogo.cosas.clsCosas
     Protected almacenDQF As New clsDIFalmacen(superFrm.idioma)
     Protected iModel As IDifusores = New clsDQF
-    Protected cuadros As List(Of ZenlaTo.DifusoresComun.objCuadroFn)
+    Protected cuadros As List(Of ZenlaTo.DifusoresComun.objCuadroFn) = iModel.cuadroFn("DQJ")
     Protected allTxt As New List(Of mCaja)
     Private dtModels As New DataTable
     Private miNW As Integer = 0

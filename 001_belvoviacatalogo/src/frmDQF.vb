@@ -214,13 +214,11 @@ Partial Public Class frmDQF
     Public Sub IniCmbVena()
         Try
             Dim dt As New List(Of cmbItems)
-            ' Aqui poner las opciones en el combo
-            dt.Add(New cmbItems("A", ""))
-            dt.Add(New cmbItems("B", ""))
-            dt.Add(New cmbItems("V", ""))
+            dt.Add(New cmbItems("R", "R"))
+            dt.Add(New cmbItems("Q", "Q"))
 
-            ' Pattern "A" is the default, which shows the VMAX, ATK and XKR group.
-            IniCombo(cmbVena, dt, "A")
+            IniCombo(cmbVena, dt, "R")
+            lblVena.Text = "Ausf."
 
         Catch ex As Exception
             objError.MsgAnexo = "DQJ"

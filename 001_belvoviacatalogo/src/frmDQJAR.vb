@@ -214,12 +214,10 @@ Partial Public Class frmDQJAR
     Public Sub IniCmbVena()
         Try
             Dim dt As New List(Of cmbItems)
-            ' Aqui poner las opciones en el combo
             dt.Add(New cmbItems("A", ""))
             dt.Add(New cmbItems("B", ""))
             dt.Add(New cmbItems("V", ""))
 
-            ' Pattern "A" is the default, which shows the VMAX, ATK and XKR group.
             IniCombo(cmbVena, dt, "A")
 
         Catch ex As Exception

@@ -46,6 +46,8 @@ Partial Public Class frmDQJF
         rm = New Resources.ResourceManager("belvovia.catalogo.resDQJ", My.Application.GetType().Assembly)
         misFiltros = New String() {"TIPO", "NW"}
         allTxt = New List(Of mCaja)
+        iModel = New ZenlaTo.Difusores.clsDQJF
+        cuadros = iModel.cuadroFn("DQJ")
         InitializeComponent()
     End Sub
 End Class

@@ -16,7 +16,7 @@ Partial Public Class frmDQJSL
     Protected cosas As New catalogo.cosas.clsCosas
     Protected almacenDQJSL As New clsDIFalmacen(superFrm.idioma)
     Protected iModel As IDQJSL = New clsDQJSL
-    Protected cuadros As List(Of ZenlaTo.DifusoresComun.objCuadroFn)
+    Protected cuadros As List(Of ZenlaTo.DifusoresComun.objCuadroFn) = iModel.cuadroFn("DQJ-SL")
     Protected allTxt As New List(Of mCaja)
     Private dtModels As New DataTable
     Private miNW As Integer = 0

@@ -43,6 +43,8 @@ Partial Public Class frmDSCL
         allTxt = New List(Of mCaja)
         kTabControles = New String() {"cmbAire", "txtVZU", "txtLwa", "txtAPT"}
         rm = New Resources.ResourceManager("belvovia.catalogo.resDSCL", My.Application.GetType().Assembly)
+        iModel = New ZenlaTo.Difusores.clsDSCL
+        cuadros = iModel.cuadroFn("DSCXL")
         InitializeComponent()
     End Sub
 

@@ -38,6 +38,8 @@ Partial Public Class frmDSCXL
         allTxt = New List(Of mCaja)
         kTabControles = New String() {"cmbAire", "txtVZU", "txtLwa", "txtAPT"}
         rm = New Resources.ResourceManager("belvovia.catalogo.resDSCXL", My.Application.GetType().Assembly)
+        iModel = New ZenlaTo.Difusores.clsDSCXL
+        cuadros = iModel.cuadroFn("DSCXL")
         InitializeComponent()
     End Sub
 End Class

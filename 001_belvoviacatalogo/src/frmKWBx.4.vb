@@ -295,6 +295,8 @@ Partial Public Class frmKWBx
             txtL.limiteMinimo = 400 : txtL.limiteMaximo = 1500
             ' iModel must implement ICombi. If it doesn't, the cast fails and the error is
             ' rethrown wrapped in objError.
+            txtVZU.limiteMinimo = CType(iModel, ICombi).VZULim(0) : txtVZU.limiteMaximo = CType(iModel, ICombi).VZULim(1)
+            txtVAB.limiteMinimo = CType(iModel, ICombi).VABLim(0) : txtVAB.limiteMaximo = CType(iModel, ICombi).VABLim(1)
             txtLWAZU.limiteMinimo = CDbl(CType(iModel, ICombi).LwaLim(0)) : txtLWAZU.limiteMaximo = CDbl(CType(iModel, ICombi).LwaLim(1))
             txtAPTZU.limiteMinimo = CDbl(CType(iModel, ICombi).AptZuLim(0)) : txtAPTZU.limiteMaximo = CDbl(CType(iModel, ICombi).AptZuLim(1))
             txtAPTAB.limiteMinimo = CDbl(CType(iModel, ICombi).AptAbLim(0)) : txtAPTAB.limiteMaximo = CDbl(CType(iModel, ICombi).AptAbLim(1))

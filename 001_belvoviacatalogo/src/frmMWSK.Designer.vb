@@ -275,7 +275,7 @@ Partial Class frmMWSK
         '
         Me.miTitulo.Font = New System.Drawing.Font("Tahoma", 14.0!, System.Drawing.FontStyle.Bold)
         Me.miTitulo.Size = New System.Drawing.Size(989, 32)
-        Me.miTitulo.Text = "MAK / MAS"
+        Me.miTitulo.Text = "MWS / MWK"
         '
         'tsMenu
         '
@@ -2643,16 +2643,17 @@ Partial Class frmMWSK
         Me.lblEjecucion.BackColor = System.Drawing.Color.Transparent
         Me.lblEjecucion.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblEjecucion.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(89, Byte), Integer))
-        Me.lblEjecucion.Location = New System.Drawing.Point(5, 256)
+        Me.lblEjecucion.Location = New System.Drawing.Point(44, 256)
         Me.lblEjecucion.Name = "lblEjecucion"
-        Me.lblEjecucion.Size = New System.Drawing.Size(70, 18)
+        Me.lblEjecucion.Size = New System.Drawing.Size(130, 18)
         Me.lblEjecucion.Text = "Execution"
+        Me.lblEjecucion.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.cmbEjecucion.CheckOnClick = True
         Me.cmbEjecucion.Font = New System.Drawing.Font("Tahoma", 8.0!)
         Me.cmbEjecucion.IntegralHeight = False
-        Me.cmbEjecucion.Location = New System.Drawing.Point(78, 256)
+        Me.cmbEjecucion.Location = New System.Drawing.Point(178, 256)
         Me.cmbEjecucion.Name = "cmbEjecucion"
-        Me.cmbEjecucion.Size = New System.Drawing.Size(172, 60)
+        Me.cmbEjecucion.Size = New System.Drawing.Size(72, 60)
         Me.lblNBS.BackColor = System.Drawing.Color.Transparent
         Me.lblNBS.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Bold)
         Me.lblNBS.ForeColor = System.Drawing.Color.Firebrick

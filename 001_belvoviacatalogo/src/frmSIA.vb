@@ -214,13 +214,13 @@ Partial Public Class frmSIA
     Public Sub IniCmbVena()
         Try
             Dim dt As New List(Of cmbItems)
-            ' Aqui poner las opciones en el combo
-            dt.Add(New cmbItems("A", ""))
-            dt.Add(New cmbItems("B", ""))
-            dt.Add(New cmbItems("V", ""))
+            dt.Add(New cmbItems("500", "500"))
+            dt.Add(New cmbItems("1000", "1000"))
+            dt.Add(New cmbItems("1500", "1500"))
+            dt.Add(New cmbItems("2000", "2000"))
 
-            ' Pattern "A" is the default, which shows the VMAX, ATK and XKR group.
-            IniCombo(cmbVena, dt, "A")
+            IniCombo(cmbVena, dt, "1000")
+            lblVena.Text = "L [mm]"
 
         Catch ex As Exception
             objError.MsgAnexo = "DQJ"

@@ -214,13 +214,12 @@ Partial Public Class frmSTV
     Public Sub IniCmbVena()
         Try
             Dim dt As New List(Of cmbItems)
-            ' Aqui poner las opciones en el combo
-            dt.Add(New cmbItems("A", ""))
-            dt.Add(New cmbItems("B", ""))
-            dt.Add(New cmbItems("V", ""))
+            dt.Add(New cmbItems("10", "10"))
+            dt.Add(New cmbItems("20", "20"))
+            dt.Add(New cmbItems("30", "30"))
 
-            ' Pattern "A" is the default, which shows the VMAX, ATK and XKR group.
-            IniCombo(cmbVena, dt, "A")
+            IniCombo(cmbVena, dt, "10")
+            lblVena.Text = "S [mm]"
 
         Catch ex As Exception
             objError.MsgAnexo = "DQJ"

@@ -214,13 +214,12 @@ Partial Public Class frmTVO
     Public Sub IniCmbVena()
         Try
             Dim dt As New List(Of cmbItems)
-            ' Aqui poner las opciones en el combo
-            dt.Add(New cmbItems("A", ""))
-            dt.Add(New cmbItems("B", ""))
-            dt.Add(New cmbItems("V", ""))
+            dt.Add(New cmbItems("1", "1"))
+            dt.Add(New cmbItems("2", "2"))
+            dt.Add(New cmbItems("3", "3"))
 
-            ' Pattern "A" is the default, which shows the VMAX, ATK and XKR group.
-            IniCombo(cmbVena, dt, "A")
+            IniCombo(cmbVena, dt, "1")
+            lblVena.Text = "n"
 
         Catch ex As Exception
             objError.MsgAnexo = "DQJ"

@@ -38,6 +38,8 @@ Partial Public Class frmWDA
         allTxt = New List(Of mCaja)
         kTabControles = New String() {"cmbNW", "txtVZU", "txtLWA", "txtAPT"}
         rm = New Resources.ResourceManager("belvovia.catalogo.resWDA", My.Application.GetType().Assembly)
+        iModel = New ZenlaTo.Difusores.newWDA
+        cuadros = iModel.cuadroFn("WDA")
         InitializeComponent()
     End Sub
 End Class

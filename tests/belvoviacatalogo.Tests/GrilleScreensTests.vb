@@ -30,7 +30,7 @@ Public Class GrilleScreensTests
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                    If TypeOf f Is belvovia.controles.frmAvisoNw AndAlso f.Visible Then
-                                       avisos.Add(f.Controls.Cast(Of Control).Aggregate(f.Text, Function(s, c) s & " " & c.Text))
+                                       avisos.Add(Textos(f))
                                        f.DialogResult = DialogResult.OK
                                        f.Close()
                                    End If
@@ -38,6 +38,10 @@ Public Class GrilleScreensTests
                            End Sub
         t.Start()
         Return t
+    End Function
+
+    Private Shared Function Textos(c As Control) As String
+        Return c.Controls.Cast(Of Control).Aggregate(c.Text, Function(s, h) s & " " & Textos(h))
     End Function
 
     Private Shared Function Abre(nombre As String) As Form
@@ -65,8 +69,13 @@ Public Class GrilleScreensTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Calls a method of the screen, also one that a base screen (frmRF) declares as Private.</summary>
     Private Shared Sub Llama(f As Form, metodo As String)
-        f.GetType.GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(f, Nothing)
+        Dim t As Type = f.GetType
+        While t.GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.DeclaredOnly) Is Nothing
+            t = t.BaseType
+        End While
+        t.GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.DeclaredOnly).Invoke(f, Nothing)
         Application.DoEvents()
     End Sub
 
@@ -108,12 +117,12 @@ Public Class GrilleScreensTests
                                              End Sub)
     End Sub
 
-    ''' <summary>The RF-generation screens: FD grilles from the menu, and the UK shutter.</summary>
+    ''' <summary>The RF-generation screens: FD grilles from the menu (the calculator names them FG-D-M), and the UK shutter.</summary>
     <Theory>
-    <InlineData("frmFDW", "FD")>
-    <InlineData("frmUK", "UK")>
-    Public Sub RFGeneration_CalculatesTheModelOfTheScreen(nombre As String, tipo As String)
-        Dim dt = Calcula(nombre, "txtVzu", "300", "dgSeleccion", False)
+    <InlineData("frmFDW", "FG-D-M", "300")>
+    <InlineData("frmUK", "UK", "1000")>
+    Public Sub RFGeneration_CalculatesTheModelOfTheScreen(nombre As String, tipo As String, vzu As String)
+        Dim dt = Calcula(nombre, "txtVzu", vzu, "dgSeleccion", False)
         Assert.All(dt.Rows.Cast(Of DataRow), Sub(r) Assert.Equal(tipo, r("TIPO").ToString))
     End Sub
 
