@@ -113,6 +113,10 @@ Public Class SilenciadoresTests
         ' Free area π·313²/4 = 76 945 mm²: 2000 m³/h gives 7.2 m/s.
         Assert.Equal(7.2, CDbl(l("VS")))
         Assert.True(CInt(l("F500")) > 0 AndAlso CInt(l("LWA")) > 0)
+        ' The row as frmRSNM shows and stores it: execution in MODELO, code and text.
+        Assert.Equal("N", l("MODELO"))
+        Assert.Equal("RS-N-0315-1200-50-SV-KA0", l("CODIGO"))
+        Assert.StartsWith("Round silencer RS | Execution N | NW = 315 mm", CStr(l("TEXTO")))
         Dim d = m.GetRS.Single()
         Assert.Equal("N", d.MODELO)
         Assert.Equal("KA0", d.CONEXION)

@@ -1,6 +1,3 @@
-' Windows Forms under Mono is not safe across threads: the test classes run one after another.
-<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' The base window and the message window, opened for real (under Xvfb) and read back from their
 ''' controls. The message window reads its texts from the database in the program's data folder
@@ -45,9 +42,9 @@ Public Class Ventanas
         Dim copia As String = local & ".controles.Tests"
         Dim nueva As Boolean = Not IO.Directory.Exists(carpeta)
         IO.Directory.CreateDirectory(carpeta)
-        If IO.File.Exists(local) Then IO.File.Move(local, copia)
+        If IO.File.Exists(local) AndAlso Not IO.File.Exists(copia) Then IO.File.Move(local, copia)
         Try
-            IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "galery", "zFile.skc"), local)
+            IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "galery", "zFile.skc"), local, True)
 
             Using aviso As New frmAvisoNw("¿Borrar la línea?", "Borrar", frmAvisoNw.TipoAviso.Confirmar, 1)
                 aviso.Show()

@@ -13,9 +13,9 @@ Public Class IdiomasTests
         Dim copia As String = local & ".datos.Tests"
         Dim nueva As Boolean = Not IO.Directory.Exists(carpeta)
         IO.Directory.CreateDirectory(carpeta)
-        If IO.File.Exists(local) Then IO.File.Move(local, copia)
+        If IO.File.Exists(local) AndAlso Not IO.File.Exists(copia) Then IO.File.Move(local, copia)
         Try
-            IO.File.Copy(BaseDatos.Shipped, local)
+            IO.File.Copy(BaseDatos.Shipped, local, True)
 
             Assert.Equal("Projects", New clsIdiomas("EN", "TEXTO").getListadoDT.Rows.Find("201")("texto"))
             Assert.Equal("Proyectos", New clsIdiomas("ES", "texto").getListadoDT.Rows.Find("201")("texto"))
