@@ -16,6 +16,19 @@ Public Class ClsRSNM
     Private _Conexion As String
 
     ''' <summary>
+    ''' The result rows also carry what frmRSNM shows and stores of a line: type, execution, splitter
+    ''' size, finish, code and text.
+    ''' </summary>
+    Public Sub New()
+        MyBase.New()
+        With MyBase.getModelos.Columns
+            .Add("TIPO", GetType(String)) : .Add("TAMCELDA", GetType(Integer))
+            .Add("MATERIAL", GetType(String)) : .Add("BARNIZ", GetType(String)) : .Add("CONEXION", GetType(String))
+            .Add("CODIGO", GetType(String)) : .Add("TEXTO", GetType(String)) : .Add("DC_TEXTO", GetType(String))
+        End With
+    End Sub
+
+    ''' <summary>
     ''' The type (RS) selects the catalogue rows of clsRS; the execution (N, M) is kept for the
     ''' size lists and the result rows.
     ''' </summary>
@@ -137,7 +150,29 @@ Public Class ClsRSNM
     End Function
     Private Sub llenaModelosRS() Implements IClsRSNM.llenaModelos
         llenaModelos()
+        ' clsRS keeps the type in MODELO while it calculates; the finished rows get the execution
+        ' there, as frmRSNM reads it, and their code and text, e.g. RS-N-0315-1200-50-SV-KA0.
+        Dim textos As DataTable = New Datos.ClsDatosXML("").sacaTextos("RS", _lengua)
+        If textos.Rows.Count = 0 Then textos = New Datos.ClsDatosXML("").sacaTextos("RS", "EN")
+        For Each l As DataRow In getModelos.Rows
+            l("TIPO") = miTipo : l("MODELO") = miEjecucion : l("TAMCELDA") = l("K")
+            l("MATERIAL") = _Material : l("BARNIZ") = _Barniz : l("CONEXION") = _Conexion
+            l("CODIGO") = String.Format("{0}-{1}-{2}-{3}-{4}-{5}-{6}", miTipo, miEjecucion, l("DIAMETRO").ToString.PadLeft(4, "0"c),
+                                        l("LONGITUD").ToString.PadLeft(4, "0"c), l("PARED"), _Material, _Conexion)
+            l("TEXTO") = String.Format("{0} | {1} | {2} | {3} | {4} | {5} | {6}", buscaTexto(textos, "TIPO", miTipo),
+                                       buscaTexto(textos, "EJECUCION", miEjecucion), buscaTexto(textos, "NW").Replace("[NW]", l("DIAMETRO")),
+                                       buscaTexto(textos, "L").Replace("[L]", l("LONGITUD")), buscaTexto(textos, "PARED").Replace("[S]", l("PARED")),
+                                       buscaTexto(textos, "MATERIAL", _Material), buscaTexto(textos, "CONEXION", _Conexion))
+            l("DC_TEXTO") = buscaTexto(textos, "DC_PESO").Replace("[P]", l("PESO"))
+        Next
     End Sub
+    ''' <summary>
+    ''' The text of one entry of the text table, or "" when it holds none.
+    ''' </summary>
+    Private Function buscaTexto(textos As DataTable, var As String, Optional opc As String = "-") As String
+        Dim filas() As DataRow = textos.Select(String.Format("var ='{0}' AND opc='{1}'", var.Replace("'", "''"), If(opc, "").Replace("'", "''")))
+        Return If(filas.Length = 1, filas(0)("texto").ToString, "")
+    End Function
     Private Function miFiltroRS(Vc As Double, Vs As Double, Vzu As Double) As Boolean Implements IClsRSNM.miFiltro
         Return miFiltro(Vc, Vs, Vzu)
     End Function
