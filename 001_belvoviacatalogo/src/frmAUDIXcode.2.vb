@@ -6,6 +6,8 @@ Imports belvovia.datos.Excepcion
 ' line, describes each as it is edited and writes both back on OK.
 Partial Public Class frmAUDIXcode
 
+    Private _familiaDif As String = ""
+
     Private Sub frmAUDIXcode_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
             btnExit.CausesValidation = False
@@ -19,12 +21,14 @@ Partial Public Class frmAUDIXcode
                 Me.Close()
                 Exit Sub
             End If
-            ' Only the panel of the line's diffuser is shown beside the Audix panel.
+            ' Only the panel of the line's diffuser is shown beside the Audix panel. DIFUSOR holds the
+            ' diffuser's number (e.g. 68); its family is the first segment of its code (ADSXW-1-...).
+            _familiaDif = _product.CODIGO_DIFUSOR.ToString.Split("-"c)(0)
             pnCodeAudix.Visible = True
-            pnCodeADSA.Visible = _product.DIFUSOR = "ADSA"
-            pnCodeADSC.Visible = _product.DIFUSOR = "ADSC"
-            pnCodeADSX.Visible = _product.DIFUSOR = "ADSX"
-            pnCodeADSXW.Visible = _product.DIFUSOR = "ADSXW"
+            pnCodeADSA.Visible = _familiaDif = "ADSA"
+            pnCodeADSC.Visible = _familiaDif = "ADSC"
+            pnCodeADSX.Visible = _familiaDif = "ADSX"
+            pnCodeADSXW.Visible = _familiaDif = "ADSXW"
             _codigoOld = _product.CODIGO
             _codigoOldDif = _product.CODIGO_DIFUSOR
             xCodeAudix.Text = _product.CODIGO
@@ -55,7 +59,7 @@ Partial Public Class frmAUDIXcode
     Private Sub xCodeDif_TextChanged(sender As Object, e As EventArgs) Handles xCodeDif.TextChanged
         _codigoDif = xCodeDif.Text.Trim
         Try
-            Select Case _product.DIFUSOR
+            Select Case _familiaDif
                 Case "ADSA" : xDescripcionDif.Text = iModel.DescripcionADSA(_codigoDif)
                 Case "ADSC" : xDescripcionDif.Text = iModel.DescripcionADSC(_codigoDif)
                 Case "ADSX" : xDescripcionDif.Text = iModel.DescripcionADSX(_codigoDif)

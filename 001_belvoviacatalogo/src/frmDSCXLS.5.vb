@@ -61,6 +61,8 @@ Partial Public Class frmDSCXLS
         allTxt = New List(Of mCaja)
         kTabControles = New String() {"cmbAire", "txtVZU", "txtLwa", "txtAPT"}
         rm = New Resources.ResourceManager("belvovia.catalogo.resDSCXLS", My.Application.GetType().Assembly)
+        iModel = New ZenlaTo.Difusores.clsDSCXLS
+        cuadros = iModel.cuadroFn("DSCXL")
         InitializeComponent()
     End Sub
 End Class

@@ -315,8 +315,8 @@ Partial Public Class frmDSX
             Dim maxVzu As Integer
             ' The Vzu range depends on the current L. L must already hold a whole number here,
             ' because CInt on non-numeric text throws.
-            minVzu = iModel.VZULim(0)
-            maxVzu = iModel.VZULim(1)
+            minVzu = iModel.VZULimDsx(CInt(txtL.Text))(0)
+            maxVzu = iModel.VZULimDsx(CInt(txtL.Text))(1)
 
 
             ' The values named max go to the minimum limit and the ones named min go to the

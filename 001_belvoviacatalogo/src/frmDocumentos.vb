@@ -300,7 +300,7 @@ Public Class frmDocumentos
         Try
             ' Only tags containing "http" anywhere, in any case, are opened.
             If file.IndexOf("http", StringComparison.OrdinalIgnoreCase) >= 0 Then
-                Process.Start("explorer", file)
+                Process.Start(file)
             End If
         Catch ex As clsError
             Throw ex

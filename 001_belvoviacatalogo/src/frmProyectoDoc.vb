@@ -62,21 +62,20 @@ Public Class frmProyectoDoc
     End Sub
     Protected Sub actDoc()
         Try
-            ' Clearing the old table before replacing it empties the grid still bound to it, which
-            ' is what stays on screen when the project has no documents and the rebind below is
-            ' skipped.
+            ' The grid is bound even when the project has no documents: a DataGrid without a
+            ' source fails under Mono when it loses the focus.
             dt.Clear()
             dt = modDoc.DocumentoProyecto(Me.idPro)
+            dgProyectos.DataSource = dt
+            dt.DefaultView.Sort = "Fecha"
+            ' Without AllowNew off the grid adds a blank row that has no ID to load.
+            dgProyectos.DataSource.DefaultView.AllowNew = False
             If dt.Rows.Count = 0 Then
                 limpiadoc()
                 tbdatosOFF()
                 btnBusca.Enabled = True
                 Exit Sub
             End If
-            dgProyectos.DataSource = dt
-            dt.DefaultView.Sort = "Fecha"
-            ' Without AllowNew off the grid adds a blank row that has no ID to load.
-            dgProyectos.DataSource.DefaultView.AllowNew = False
             dgProyectos.TableStyles.Clear()
             Dim ts As New DataGridTableStyle
             ts.MappingName = dt.TableName

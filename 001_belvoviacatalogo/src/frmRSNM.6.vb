@@ -543,4 +543,17 @@ Partial Public Class frmRSNM
 
     End Sub
 
+    ''' <summary>
+    ''' A double-click on a result row asks and then keeps the row in the silencer store, as in
+    ''' frmMWSK; header clicks are ignored.
+    ''' </summary>
+    Private Sub DGdView_CellMouseDoubleClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgModels.CellMouseDoubleClick
+        If superFrm.withBIMLinear = False AndAlso e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
+            Dim aviso = New frmAvisoNw(SacaError("5206", superFrm.textosTB), "", 1, 1, Nothing)
+            aviso.ShowDialog()
+            If aviso.DialogResult = DialogResult.Yes Then almacenSD.cargaSilenciador(dtModels.DefaultView(dgModels.CurrentRow.Index).Row, Nothing)
+            aviso.Dispose()
+        End If
+    End Sub
+
 End Class

@@ -162,6 +162,14 @@ Partial Public Class frmVAS
         Me.btnInfo.Size = New Size(28, 28)
         Me.btnInfo.Visible = False
         '
+        'pnGrid
+        '
+        Me.pnGrid.BorderStyle = BorderStyle.FixedSingle
+        Me.pnGrid.Dock = DockStyle.Fill
+        Me.pnGrid.Location = New Point(0, 0)
+        Me.pnGrid.Name = "pnGrid"
+        Me.pnGrid.Size = New Size(989, 259)
+        '
         'dgSeleccion
         '
         Me.pnGrid.Controls.Add(Me.dgSeleccion)
@@ -618,6 +626,257 @@ Partial Public Class frmVAS
         Me.Label39.Location = New System.Drawing.Point(230, 4)
         Me.Label39.Size = New System.Drawing.Size(40, 18)
         Me.pnResAgua.Controls.Add(Me.Label39)
+        '
+        'tsMenu
+        '
+        Me.tsMenu.Anchor = CType((AnchorStyles.Top Or AnchorStyles.Right), AnchorStyles)
+        Me.tsMenu.BackColor = Color.FromArgb(0, 153, 89)
+        Me.tsMenu.Dock = DockStyle.None
+        Me.tsMenu.Font = New Font("Tahoma", 9.0!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        Me.tsMenu.GripStyle = ToolStripGripStyle.Hidden
+        Me.tsMenu.ImageScalingSize = New Size(24, 24)
+        Me.tsMenu.Location = New Point(643, 1)
+        Me.tsMenu.Name = "tsMenu"
+        Me.tsMenu.Padding = New Padding(5, 0, 1, 0)
+        Me.tsMenu.Size = New Size(340, 31)
+        Me.tsMenu.TabIndex = 383
+        '
+        'Botonera
+        '
+        Me.Botonera.BackColor = Color.White
+        Me.Botonera.Font = New Font("Verdana", 9.75!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        Me.Botonera.ForeColor = Color.White
+        Me.Botonera.Location = New Point(4, 2)
+        Me.Botonera.Margin = New Padding(4)
+        Me.Botonera.Name = "Botonera"
+        Me.Botonera.RightToLeft = RightToLeft.No
+        Me.Botonera.Size = New Size(627, 24)
+        Me.Botonera.TabIndex = 351
+        Me.Botonera.valores = CType(resources.GetObject("Botonera.valores"), Hashtable)
+        '
+        'spnImg
+        '
+        Me.spnImg.BackColor = Color.WhiteSmoke
+        Me.spnImg.Font = New Font("Verdana", 9.75!, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
+        Me.spnImg.Location = New Point(443, 35)
+        Me.spnImg.Name = "spnImg"
+        Me.spnImg.Padding = New Padding(5)
+        Me.spnImg.Size = New Size(97, 44)
+        Me.spnImg.TabIndex = 347
+        Me.spnImg.Tag = "Imagenes"
+        '
+        'pnEIK
+        '
+        Me.pnEIK.Font = New Font("Tahoma", 9.0!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        Me.pnEIK.Location = New Point(3, 4)
+        Me.pnEIK.Name = "pnEIK"
+        Me.pnEIK.Size = New Size(243, 91)
+        Me.pnEIK.TabIndex = 553
+        Me.pnEIK.Visible = False
+        '
+        'Label2
+        '
+        Me.Label2.BackColor = Color.Transparent
+        Me.Label2.FlatStyle = FlatStyle.Popup
+        Me.Label2.Font = New Font("Tahoma", 9.0!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = Color.DarkOrange
+        Me.Label2.ImageAlign = ContentAlignment.MiddleLeft
+        Me.Label2.Location = New Point(378, 31)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New Size(36, 14)
+        Me.Label2.TabIndex = 547
+        Me.Label2.Tag = "12"
+        Me.Label2.Text = "m³/h"
+        Me.Label2.TextAlign = ContentAlignment.MiddleLeft
+        '
+        'Label3
+        '
+        Me.Label3.BackColor = Color.Transparent
+        Me.Label3.FlatStyle = FlatStyle.Popup
+        Me.Label3.Font = New Font("Tahoma", 9.0!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.ForeColor = Color.DarkOrange
+        Me.Label3.ImageAlign = ContentAlignment.MiddleLeft
+        Me.Label3.Location = New Point(378, 54)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New Size(36, 14)
+        Me.Label3.TabIndex = 548
+        Me.Label3.Tag = "12"
+        Me.Label3.Text = "m³/h"
+        Me.Label3.TextAlign = ContentAlignment.MiddleLeft
+        '
+        'lblIntervalo
+        '
+        Me.lblIntervalo.BackColor = Color.Transparent
+        Me.lblIntervalo.FlatStyle = FlatStyle.Popup
+        Me.lblIntervalo.Font = New Font("Tahoma", 9.0!, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
+        Me.lblIntervalo.ForeColor = Color.FromArgb(0, 159, 89)
+        Me.lblIntervalo.Location = New Point(250, 9)
+        Me.lblIntervalo.Name = "lblIntervalo"
+        Me.lblIntervalo.Size = New Size(163, 14)
+        Me.lblIntervalo.TabIndex = 546
+        Me.lblIntervalo.Tag = "12"
+        Me.lblIntervalo.Text = "Intervalo"
+        Me.lblIntervalo.TextAlign = ContentAlignment.MiddleLeft
+        '
+        'lblVZUmin
+        '
+        Me.lblVZUmin.BackColor = Color.Transparent
+        Me.lblVZUmin.FlatStyle = FlatStyle.Popup
+        Me.lblVZUmin.Font = New Font("Tahoma", 9.0!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        Me.lblVZUmin.ForeColor = Color.FromArgb(153, 0, 0)
+        Me.lblVZUmin.ImageAlign = ContentAlignment.MiddleLeft
+        Me.lblVZUmin.Location = New Point(264, 31)
+        Me.lblVZUmin.Name = "lblVZUmin"
+        Me.lblVZUmin.Size = New Size(58, 14)
+        Me.lblVZUmin.TabIndex = 545
+        Me.lblVZUmin.Tag = "12"
+        Me.lblVZUmin.Text = "Min."
+        Me.lblVZUmin.TextAlign = ContentAlignment.MiddleRight
+        '
+        'lblVZUmax
+        '
+        Me.lblVZUmax.BackColor = Color.Transparent
+        Me.lblVZUmax.FlatStyle = FlatStyle.Popup
+        Me.lblVZUmax.Font = New Font("Tahoma", 9.0!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        Me.lblVZUmax.ForeColor = Color.FromArgb(153, 0, 0)
+        Me.lblVZUmax.ImageAlign = ContentAlignment.MiddleLeft
+        Me.lblVZUmax.Location = New Point(264, 54)
+        Me.lblVZUmax.Name = "lblVZUmax"
+        Me.lblVZUmax.Size = New Size(58, 14)
+        Me.lblVZUmax.TabIndex = 544
+        Me.lblVZUmax.Tag = "12"
+        Me.lblVZUmax.Text = "Max."
+        Me.lblVZUmax.TextAlign = ContentAlignment.MiddleRight
+        '
+        'txtVZUmin
+        '
+        Me.txtVZUmin.BackColor = Color.White
+        Me.txtVZUmin.Font = New Font("Tahoma", 9.0!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        Me.txtVZUmin.ForeColor = Color.FromArgb(0, 0, 254)
+        Me.txtVZUmin.Location = New Point(322, 31)
+        Me.txtVZUmin.Name = "txtVZUmin"
+        Me.txtVZUmin.Size = New Size(56, 14)
+        Me.txtVZUmin.TabIndex = 543
+        Me.txtVZUmin.Tag = ""
+        Me.txtVZUmin.TextAlign = ContentAlignment.MiddleRight
+        '
+        'txtVZUMax
+        '
+        Me.txtVZUMax.BackColor = Color.White
+        Me.txtVZUMax.Font = New Font("Tahoma", 9.0!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        Me.txtVZUMax.ForeColor = Color.FromArgb(0, 0, 254)
+        Me.txtVZUMax.Location = New Point(322, 54)
+        Me.txtVZUMax.Name = "txtVZUMax"
+        Me.txtVZUMax.Size = New Size(56, 14)
+        Me.txtVZUMax.TabIndex = 542
+        Me.txtVZUMax.Tag = ""
+        Me.txtVZUMax.TextAlign = ContentAlignment.MiddleRight
+        '
+        'lblIL
+        '
+        Me.lblIL.BackColor = Color.Transparent
+        Me.lblIL.FlatStyle = FlatStyle.Popup
+        Me.lblIL.Font = New Font("Tahoma", 9.0!, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
+        Me.lblIL.ForeColor = Color.FromArgb(0, 159, 89)
+        Me.lblIL.ImageAlign = ContentAlignment.MiddleLeft
+        Me.lblIL.Location = New Point(3, 45)
+        Me.lblIL.Name = "lblIL"
+        Me.lblIL.Size = New Size(211, 28)
+        Me.lblIL.TabIndex = 632
+        Me.lblIL.Tag = "12"
+        Me.lblIL.Text = "Perdida por insercion"
+        Me.lblIL.TextAlign = ContentAlignment.MiddleRight
+        '
+        'r250il
+        '
+        Me.r250il.BackColor = Color.White
+        Me.r250il.BorderStyle = BorderStyle.FixedSingle
+        Me.r250il.Font = New Font("Tahoma", 9.0!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        Me.r250il.ForeColor = Color.FromArgb(0, 0, 254)
+        Me.r250il.Location = New Point(295, 58)
+        Me.r250il.Name = "r250il"
+        Me.r250il.Size = New Size(30, 18)
+        Me.r250il.TabIndex = 634
+        Me.r250il.Tag = ""
+        Me.r250il.Text = "0"
+        Me.r250il.TextAlign = ContentAlignment.MiddleRight
+        '
+        'r500il
+        '
+        Me.r500il.BackColor = Color.White
+        Me.r500il.BorderStyle = BorderStyle.FixedSingle
+        Me.r500il.Font = New Font("Tahoma", 9.0!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        Me.r500il.ForeColor = Color.FromArgb(0, 0, 254)
+        Me.r500il.Location = New Point(322, 58)
+        Me.r500il.Name = "r500il"
+        Me.r500il.Size = New Size(30, 18)
+        Me.r500il.TabIndex = 636
+        Me.r500il.Tag = ""
+        Me.r500il.Text = "0"
+        Me.r500il.TextAlign = ContentAlignment.MiddleRight
+        '
+        'r1000il
+        '
+        Me.r1000il.BackColor = Color.White
+        Me.r1000il.BorderStyle = BorderStyle.FixedSingle
+        Me.r1000il.Font = New Font("Tahoma", 9.0!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        Me.r1000il.ForeColor = Color.FromArgb(0, 0, 254)
+        Me.r1000il.Location = New Point(349, 58)
+        Me.r1000il.Name = "r1000il"
+        Me.r1000il.Size = New Size(30, 18)
+        Me.r1000il.TabIndex = 637
+        Me.r1000il.Tag = ""
+        Me.r1000il.Text = "0"
+        Me.r1000il.TextAlign = ContentAlignment.MiddleRight
+        '
+        'r2000il
+        '
+        Me.r2000il.BackColor = Color.White
+        Me.r2000il.BorderStyle = BorderStyle.FixedSingle
+        Me.r2000il.Font = New Font("Tahoma", 9.0!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        Me.r2000il.ForeColor = Color.FromArgb(0, 0, 254)
+        Me.r2000il.Location = New Point(377, 58)
+        Me.r2000il.Name = "r2000il"
+        Me.r2000il.Size = New Size(30, 18)
+        Me.r2000il.TabIndex = 638
+        Me.r2000il.Tag = ""
+        Me.r2000il.Text = "0"
+        Me.r2000il.TextAlign = ContentAlignment.MiddleRight
+        '
+        'r4000il
+        '
+        Me.r4000il.BackColor = Color.White
+        Me.r4000il.BorderStyle = BorderStyle.FixedSingle
+        Me.r4000il.Font = New Font("Tahoma", 9.0!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        Me.r4000il.ForeColor = Color.FromArgb(0, 0, 254)
+        Me.r4000il.Location = New Point(404, 58)
+        Me.r4000il.Name = "r4000il"
+        Me.r4000il.Size = New Size(30, 18)
+        Me.r4000il.TabIndex = 639
+        Me.r4000il.Tag = ""
+        Me.r4000il.Text = "0"
+        Me.r4000il.TextAlign = ContentAlignment.MiddleRight
+        '
+        'r8000il
+        '
+        Me.r8000il.BackColor = Color.White
+        Me.r8000il.BorderStyle = BorderStyle.FixedSingle
+        Me.r8000il.Font = New Font("Tahoma", 9.0!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        Me.r8000il.ForeColor = Color.FromArgb(0, 0, 254)
+        Me.r8000il.Location = New Point(431, 58)
+        Me.r8000il.Name = "r8000il"
+        Me.r8000il.Size = New Size(30, 18)
+        Me.r8000il.TabIndex = 640
+        Me.r8000il.Tag = ""
+        Me.r8000il.Text = "0"
+        Me.r8000il.TextAlign = ContentAlignment.MiddleRight
+        '
+        'pnResAgua
+        '
+        Me.pnResAgua.Location = New Point(3, 4)
+        Me.pnResAgua.Name = "pnResAgua"
+        Me.pnResAgua.Size = New Size(280, 130)
+        Me.pnResAgua.Visible = False
         '
         'frmVAS
         '

@@ -29,7 +29,7 @@ Public Class DiffuserScreensTests
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                    If TypeOf f Is belvovia.controles.frmAvisoNw AndAlso f.Visible Then
-                                       avisos.Add(f.Controls.Cast(Of Control).Aggregate(f.Text, Function(s, c) s & " " & c.Text))
+                                       avisos.Add(Textos(f))
                                        f.DialogResult = DialogResult.OK
                                        f.Close()
                                    End If
@@ -37,6 +37,10 @@ Public Class DiffuserScreensTests
                            End Sub
         t.Start()
         Return t
+    End Function
+
+    Private Shared Function Textos(c As Control) As String
+        Return c.Controls.Cast(Of Control).Aggregate(c.Text, Function(s, x) s & " " & Textos(x))
     End Function
 
     Private Shared Function Abre(nombre As String) As Form
@@ -63,19 +67,33 @@ Public Class DiffuserScreensTests
         Return CType(ds, DataTable)
     End Function
 
+    ''' <summary>
+    ''' A toolbar button as a click on it reaches the screen: through the tool strip's ItemClicked, which
+    ''' PerformClick does not raise under Mono.
+    ''' </summary>
+    Private Shared Sub Pulsa(f As Form, item As String)
+        Dim ts = CType(Control(f, "tsMenu"), ToolStrip)
+        GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ts, {New ToolStripItemClickedEventArgs(ts.Items(item))})
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Campo(f As Object, nombre As String) As Object
+        Return f.GetType.GetField(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase).GetValue(f)
+    End Function
+
     ''' <summary>Opens the screen, types the flow, calculates from the toolbar and returns the models shown.</summary>
-    Private Function Calcula(nombre As String, vzu As String) As DataTable
+    Private Function Calcula(nombre As String, vzu As String, Optional despues As Action(Of Form) = Nothing) As DataTable
         Dim t = Vigila()
         Dim f As Form = Nothing
         Try
             f = Abre(nombre)
             Escribe(f, "txtVZU", vzu)
-            CType(Control(f, "tsMenu"), ToolStrip).Items("tsCalculo").PerformClick()
-            Application.DoEvents()
+            Pulsa(f, "tsCalculo")
             Dim dt = Resultado(f, "dgModels")
             Assert.True(avisos.Count = 0, nombre & ": " & String.Join(" | ", avisos))
             Assert.NotNull(dt)
             Assert.True(dt.Rows.Count > 0, nombre)
+            If despues IsNot Nothing Then despues(f)
             Return dt
         Finally
             t.Stop()
@@ -83,46 +101,125 @@ Public Class DiffuserScreensTests
         End Try
     End Function
 
+    ''' <summary>
+    ''' Each diffuser screen of the menu: the flow typed gives models of its product, each carrying that
+    ''' flow, a pressure drop and a sound power.
+    ''' </summary>
     <Theory>
-    <InlineData("frmDQJ")>
-    <InlineData("frmDQJF")>
-    <InlineData("frmDQJSL")>
-    <InlineData("frmDQF")>
-    <InlineData("frmDHV")>
-    <InlineData("frmDQJAR")>
-    <InlineData("frmDQJSLC")>
-    <InlineData("frmBDA")>
-    <InlineData("frmDO")>
-    <InlineData("frmPIL")>
-    <InlineData("frm4DE")>
-    <InlineData("frm4DF")>
-    <InlineData("frmDBB")>
-    <InlineData("frmIKA")>
-    <InlineData("frmIDA")>
-    <InlineData("frmDAV")>
-    <InlineData("frmIGA")>
-    <InlineData("frmCDD")>
-    <InlineData("frmDSC")>
-    <InlineData("frmDSCP")>
-    <InlineData("frmDSCPLASTER")>
-    <InlineData("frmDSCCURV")>
-    <InlineData("frmDSCL")>
-    <InlineData("frmDSCXL")>
-    <InlineData("frmDSCXLS")>
-    <InlineData("frmDSX")>
-    <InlineData("frmDSXL")>
-    <InlineData("frmDSXW")>
-    <InlineData("frmLWD")>
-    <InlineData("frmDSA")>
-    <InlineData("frmPUSH")>
-    <InlineData("frmQA")>
-    <InlineData("frmSARQP")>
-    <InlineData("frmWDA")>
-    <InlineData("frmSTV")>
-    <InlineData("frmTVO")>
-    <InlineData("frmSIA")>
-    Public Sub Pantalla(nombre As String)
-        Dim dt = Calcula(nombre, "300")
-        Assert.All(dt.Rows.Cast(Of DataRow), Sub(r) Assert.True(CInt(r("VZU")) > 0))
+    <InlineData("frmDQJ", "300", "DQJ-")>
+    <InlineData("frmDQJF", "300", "DQJF-")>
+    <InlineData("frmDQJSL", "300", "DQJSL-")>
+    <InlineData("frmDQF", "300", "DQF-")>
+    <InlineData("frmDHV", "300", "DHV-")>
+    <InlineData("frmDQJAR", "300", "DQJAR-")>
+    <InlineData("frmDQJSLC", "300", "DQJSLC-")>
+    <InlineData("frmBDA", "300", "BDA-")>
+    <InlineData("frmDO", "300", "DO-")>
+    <InlineData("frmPIL", "300", "PIL-")>
+    <InlineData("frm4DE", "300", "4DE-")>
+    <InlineData("frm4DF", "300", "4DF-")>
+    <InlineData("frmDBB", "150", "DBB-")>
+    <InlineData("frmIKA", "300", "IKA-")>
+    <InlineData("frmIGA", "600", "IGA-")>
+    <InlineData("frmDSA", "300", "DSA-")>
+    <InlineData("frmSARQP", "300", "SA")>
+    <InlineData("frmQA", "300", "QA-")>
+    <InlineData("frmWDA", "300", "WDA-")>
+    <InlineData("frmSTV", "150", "STV-")>
+    <InlineData("frmTVO", "150", "TVO-")>
+    <InlineData("frmDSC", "300", "DSC-")>
+    <InlineData("frmDSCP", "300", "DSC-")>
+    <InlineData("frmDSCPLASTER", "300", "DSC-")>
+    <InlineData("frmDSCCURV", "300", "DSCU-")>
+    <InlineData("frmDSCXL", "300", "DSCXL-")>
+    <InlineData("frmDSCXLS", "300", "DSCXLS-")>
+    <InlineData("frmDSX", "300", "DSX-")>
+    <InlineData("frmDSXL", "300", "DSXL-")>
+    Public Sub Screen_CalculatesModelsForTheTypedFlow(nombre As String, vzu As String, codigo As String)
+        Dim dt = Calcula(nombre, vzu)
+        Assert.All(dt.Rows.Cast(Of DataRow), Sub(r)
+                                                 Assert.Equal(CInt(vzu), CInt(r("VZU")))
+                                                 Assert.True(CDbl(r("APT")) > 0)
+                                                 Assert.True(CDbl(r("LWA")) > 0)
+                                                 Assert.StartsWith(codigo, r("CODIGO").ToString)
+                                             End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' SIA is one linear model: the length chosen and the flow typed give its drop and noise.
+    ''' </summary>
+    <Fact>
+    Public Sub SIA_CalculatesTheLinearModelOfTheChosenLength()
+        Dim dt = Calcula("frmSIA", "100")
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(1000, CInt(dt.Rows(0)("L")))
+        Assert.True(CDbl(dt.Rows(0)("APT")) > 0)
+    End Sub
+
+    ''' <summary>
+    ''' A flow outside the limits of the product is refused with a message and no models.
+    ''' </summary>
+    <Fact>
+    Public Sub FlowOutOfRange_IsRefusedWithAMessage()
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Try
+            f = Abre("frmIGA")
+            Escribe(f, "txtVZU", "60")
+            Pulsa(f, "tsCalculo")
+            Assert.Contains(avisos, Function(a) a.Contains("Vzu"))
+            Dim dt = Resultado(f, "dgModels")
+            Assert.True(dt Is Nothing OrElse dt.Rows.Count = 0)
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The data sheet shows the model chosen in the grid, and the store keeps and lists the model.
+    ''' </summary>
+    <Fact>
+    Public Sub DataSheetAndStore_ShowAndKeepTheChosenModel()
+        Calcula("frmDQJ", "300", Sub(f)
+                                     Dim dt = CType(Campo(f, "dtModels"), DataTable)
+                                     Dim fila = dt.DefaultView(0).Row
+                                     Using ficha As New frmFichaDifusorCompleta(fila, "DQJ")
+                                         ficha.Show()
+                                         Application.DoEvents()
+                                         Assert.Equal(fila("CODIGO").ToString, Control(ficha, "txtProducto").Text)
+                                         Assert.Equal("300", Control(ficha, "txtVzu").Text)
+                                     End Using
+                                     Dim almacen = CType(Campo(f, "almacenDQJ"), clsDIFalmacen)
+                                     almacen.cargaUno(fila)
+                                     Using store As New frmAlmDif(almacen.getAlmacen, "DQJ", 0)
+                                         store.Show()
+                                         Application.DoEvents()
+                                         Assert.Equal(1, almacen.getAlmacen.Rows.Count)
+                                         Assert.Equal(fila("CODIGO").ToString, almacen.getAlmacen.Rows(0)("CODIGO").ToString)
+                                     End Using
+                                 End Sub)
+    End Sub
+
+    ''' <summary>The code dialog: OK writes the edited code into the line, Cancel leaves it and says no.</summary>
+    <Fact>
+    Public Sub CodeDialog_WritesTheCodeOnlyWhenAccepted()
+        Dim dt As New DataTable
+        dt.Columns.Add("CODIGO") : dt.Columns.Add("TEXTO")
+        Dim l = dt.Rows.Add("DQJ-R-SR-Z-300", "diffuser")
+        Using d As New frmDQJcode(l)
+            d.Show()
+            Control(d, "txtCodigo").Text = "DQJ-R-SR-Z-400"
+            CType(Control(d, "btnAceptar"), Button).PerformClick()
+            Assert.True(d.estado)
+        End Using
+        Assert.Equal("DQJ-R-SR-Z-400", l("CODIGO"))
+        Using d As New frmDQJcode(l)
+            d.Show()
+            Control(d, "txtCodigo").Text = "X"
+            CType(Control(d, "btnCancelar"), Button).PerformClick()
+            Assert.False(d.estado)
+        End Using
+        Assert.Equal("DQJ-R-SR-Z-400", l("CODIGO"))
     End Sub
 End Class

@@ -6,6 +6,7 @@ Namespace Difusores
     ''' </summary>
     Function Descripcion(codigo As String) As String
     ReadOnly Property Alturas(tipo As String) As String()
+    ReadOnly Property Longitudes(tipo As String) As String()
   End Interface
 
 End Namespace

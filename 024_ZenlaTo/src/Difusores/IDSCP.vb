@@ -1,7 +1,7 @@
 Namespace Difusores
 
   Public Interface IDSCP
-    Inherits IDifusores
+    Inherits IDSC
     ''' <summary>
     ''' Adds only Radio; Descripcion is inherited from IDifusores, not shadowed here.
     ''' </summary>

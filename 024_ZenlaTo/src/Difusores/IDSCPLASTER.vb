@@ -1,7 +1,7 @@
 Namespace Difusores
 
   Public Interface IDSCPLASTER
-    Inherits IDifusores
+    Inherits IDSC
   End Interface
 
 End Namespace

@@ -372,7 +372,7 @@ Public Class clsDBB
         End Get
     End Property
 
-    Public ReadOnly Property Longitudes(tipo As String) As String()
+    Public ReadOnly Property Longitudes(tipo As String) As String() Implements IDBB.Longitudes
         Get
             If tipo = "A" Then
                 Return New String() {"0", "325", "425", "525", "625", "825", "1025", "1225"}

@@ -9,6 +9,7 @@ Namespace Difusores
 ''' </summary>
 Public Class clsDSC
     Inherits clsBaseDif
+    Implements IDSC
 
     Protected dscService As DSCservices
     Protected dtPatron As DataTable
@@ -131,7 +132,7 @@ Public Class clsDSC
     ''' <summary>
     ''' As clsDSCCURV: 20 to 600 m³/h per metre, never below 10. Also stored in VZULim.
     ''' </summary>
-    Public ReadOnly Property VZULimDsc(L As Integer) As Integer()
+    Public ReadOnly Property VZULimDsc(L As Integer) As Integer() Implements IDSC.VZULimDsc
         Get
             Dim Vzu1 As Integer = Round(((20 * L) / 1000))
             Dim Vzu2 As Integer = Round(((600 * L) / 1000))

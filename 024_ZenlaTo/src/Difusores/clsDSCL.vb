@@ -173,7 +173,7 @@ Public Class clsDSCL : Inherits clsBaseDif : Implements IDSCL
         End If
     End Function
 
-    Public ReadOnly Property VZULimDSCL(L As Integer) As Integer()
+    Public ReadOnly Property VZULimDSCL(L As Integer) As Integer() Implements IDSCL.VZULimDSCL
         Get
             ' The minimum is 80 per metre but never below 10, and the maximum is 300 per metre.
             ' For example, L=100 gives {10, 30} and L=1000 gives {80, 300}.

@@ -295,7 +295,7 @@ Public Class clsDSX
         End If
         Return retorno
     End Function
-    Public ReadOnly Property VZULimDsx(ByVal L As Integer) As Integer()
+    Public ReadOnly Property VZULimDsx(ByVal L As Integer) As Integer() Implements IDSX.VZULimDsx
         Get
             ' Also stores the result in VZULim. With L=1000 this gives {25, 1200}.
             Dim retorno As Integer() = {L * 25 / 1000, L * 1200 / 1000}
