@@ -295,7 +295,8 @@ Public Class frmProyectoDoc
                 limpiadoc()
                 fi = New FileInfo(preco.elFilenuevo)
                 lblArchivo.Text = fi.Name
-                lblFecha.Text = Format(fi.LastWriteTime, "dd-MM-yy")
+                ' The culture's short date, which graba reads back with CDate.
+                lblFecha.Text = Format(fi.LastWriteTime, "d")
                 ' This is the length in bytes; graba reads it back with CInt, which overflows at
                 ' 2,147,483,648 bytes or more.
                 lblTam.Text = fi.Length

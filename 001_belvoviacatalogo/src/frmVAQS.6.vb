@@ -71,13 +71,13 @@ Partial Public Class frmVAQS
 
     Public Sub IniMotores()
         Try
+            ' The motors are those of the VAQS catalogue (iModel.MotoresNew), the first one selected.
+            ' Its selection change rebuilds the shutter list.
             Dim listado As New List(Of belvovia.controles.comun.cmbItems)
-            listado.Add(New comun.cmbItems("A098", ""))
-            listado.Add(New comun.cmbItems("A099", ""))
-            listado.Add(New comun.cmbItems("A100", ""))
-            listado.Add(New comun.cmbItems("A101", ""))
-            ' A098 is the default motor. Its selection change rebuilds the shutter list.
-            IniCombo(Me.cmbMotor, listado, "A098")
+            For Each Item As ZenvaLio.Reguladores.Motores.DTOs.MotoresVAQSDTO In iModel.MotoresNew.Motores
+                listado.Add(New comun.cmbItems(Item.Id, ""))
+            Next
+            IniCombo(Me.cmbMotor, listado, listado.First.ID)
         Catch Ex As Exception
             objError.MsgAnexo = "VAQS"
             objError.Excepcion = Ex
@@ -137,9 +137,9 @@ Partial Public Class frmVAQS
         Try
             Dim listado As New List(Of belvovia.controles.comun.cmbItems)
             listado.Add(New comun.cmbItems("NA", ""))
-            ' Only motors A100 and A101 add the NO and NC shutter positions. Every other motor
-            ' offers NA alone.
-            If cmbMotor.SelectedValue = "A100" Or cmbMotor.SelectedValue = "A101" Then
+            ' Only the motors found in this text add the NO and NC shutter positions, as on frmVARS.
+            ' Every other motor offers NA alone.
+            If "A068,A069,A072,A073,A119,A121,A128,A129,A130,A131,A132,A148,A149,A156,A157".Contains(cmbMotor.SelectedValue) Then
                 listado.Add(New comun.cmbItems("NO", ""))
                 listado.Add(New comun.cmbItems("NC", ""))
             End If

@@ -3,9 +3,11 @@
 // followed by "|server|port|user|pass" when a proxy is set. The real updater downloads the
 // update feed and new files; this one reads the feed from IDABelvovia.txt beside it (the format
 // clsActualiza reads: a "[CDV]" line followed by the current version, "[MSG-xx]" lines followed
-// by the news in language xx) and tells whether the running version is the current one.
+// by the news in language xx) and tells whether the running version is the current one; without
+// that file it compares with the version of the program file named in its argument.
 using System;
 using System.Collections.Generic;
+using System.Diagnostics;
 using System.IO;
 using System.Windows.Forms;
 
@@ -24,15 +26,14 @@ namespace BelvoviaLuft.Update
             }
             string idioma = campos[0].Trim().ToUpperInvariant();
             string titulo = campos[1];
-            Version actual = new Version(campos[3].Trim());
+            // The version may carry build metadata after "+" (e.g. "1.0.0.0+abc123").
+            Version actual = new Version(campos[3].Split('+')[0].Trim());
 
+            // Without a feed beside the updater, the version on offer is that of the program file
+            // it was handed.
             string feed = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "IDABelvovia.txt");
-            if (!File.Exists(feed))
-            {
-                MessageBox.Show("No update information (" + feed + ").", titulo);
-                return 1;
-            }
-            Dictionary<string, List<string>> secciones = LeeFeed(File.ReadAllLines(feed));
+            Dictionary<string, List<string>> secciones = LeeFeed(File.Exists(feed) ? File.ReadAllLines(feed)
+                : new[] { "[CDV]", FileVersionInfo.GetVersionInfo(campos[2]).FileVersion });
             List<string> cdv;
             if (!secciones.TryGetValue("[CDV]", out cdv) || cdv.Count == 0)
             {

@@ -11,6 +11,10 @@ Public Class RegulatorScreensTests
 
     Private Shared contenedor As frmContainer
     Private ReadOnly avisos As New List(Of String)
+    ''' <summary>The answer given to the questions the screen asks (frmAvisoNw).</summary>
+    Private respuesta As DialogResult = DialogResult.OK
+    ''' <summary>The screen that the project window reopens as a dialog, read and closed by Vigila.</summary>
+    Private reabierta As String
 
     Private Shared Function Principal() As frmContainer
         If contenedor Is Nothing OrElse contenedor.IsDisposed Then
@@ -32,9 +36,19 @@ Public Class RegulatorScreensTests
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                    If f.Modal AndAlso f.Visible Then
-                                       avisos.Add(f.GetType.Name & ": " & Textos(f))
-                                       f.DialogResult = DialogResult.OK
-                                       f.Close()
+                                       If reabierta IsNot Nothing AndAlso f.GetType.Name = reabierta Then
+                                           ' A screen that the project window reopens as a dialog: what it shows is read, then it closes.
+                                           avisos.Add(f.GetType.Name & ": VZU=" & Control(f, "txtVzu").Text & " filas=" & Resultado(f).Rows.Count)
+                                           f.Close()
+                                       ElseIf TypeOf f Is frmProyectoLinea Then
+                                           avisos.Add(f.GetType.Name)
+                                           CType(Control(f, "btnAceptar"), Button).PerformClick()
+                                       Else
+                                           avisos.Add(f.GetType.Name & ": " & Textos(f))
+                                           ' The regulator without actuator (A000) asks to confirm its set range: the user accepts.
+                                           f.DialogResult = If(TypeOf f Is frmReglerREG, DialogResult.Yes, respuesta)
+                                           f.Close()
+                                       End If
                                    End If
                                Next
                            End Sub
@@ -97,10 +111,7 @@ Public Class RegulatorScreensTests
         Dim t = Vigila()
         Dim f As Form = Nothing
         Try
-            f = Abre(nombre)
-            Escribe(f, "txtVzu", vzu)
-            Escribe(f, "txtApt", apt)
-            If toolbar Then Llama(f, "Calcula") Else Pulsa(f, "tsCalculo")
+            f = Calculada(nombre, vzu, apt, toolbar)
             If aviso Is Nothing Then
                 Assert.True(avisos.Count = 0, nombre & ": " & String.Join(" | ", avisos))
             Else
@@ -118,6 +129,15 @@ Public Class RegulatorScreensTests
             t.Stop()
             If f IsNot Nothing Then f.Dispose()
         End Try
+    End Function
+
+    ''' <summary>Opens the screen from the main window, types flow and pressure and calculates.</summary>
+    Private Shared Function Calculada(nombre As String, vzu As String, apt As String, Optional toolbar As Boolean = False) As Form
+        Dim f = Abre(nombre)
+        Escribe(f, "txtVzu", vzu)
+        Escribe(f, "txtApt", apt)
+        If toolbar Then Llama(f, "Calcula") Else Pulsa(f, "tsCalculo")
+        Return f
     End Function
 
     <Fact>
@@ -170,6 +190,157 @@ Public Class RegulatorScreensTests
     <Fact>
     Public Sub VRAantiguo_CalculaDesdeLaPantalla()
         Calcula("frmVRAPPSSSS", "600", "100")
+    End Sub
+
+    <Fact>
+    Public Sub VAQS_CalculaDesdeLaPantalla()
+        ' The flow limits come from the motors of the VAQS catalogue and the B x H sizes.
+        Calcula("frmVAQS", "600", "100")
+    End Sub
+
+    <Fact>
+    Public Sub VMPQ_CalculaDesdeLaPantalla()
+        Calcula("frmVMPQ", "600", "100")
+    End Sub
+
+    <Fact>
+    Public Sub VAS_CalculaDesdeLaPantalla()
+        Calcula("frmVAS", "600", "100")
+    End Sub
+
+    <Fact>
+    Public Sub PIANOantiguo_CalculaDesdeLaPantalla()
+        Calcula("frmPIANO", "600", "100")
+    End Sub
+
+    <Fact>
+    Public Sub MBM_CalculaDesdeLaPantalla()
+        Calcula("frmMBM", "400", "300", toolbar:=True)
+    End Sub
+
+    ''' <summary>
+    ''' The data sheet (tsFicha) of the model chosen in the grid: frmFichaREGnew shows its code and
+    ''' its flow.
+    ''' </summary>
+    <Fact>
+    Public Sub VARS_FichaMuestraElModeloElegido()
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Try
+            f = Calculada("frmVARS", "600", "100")
+            Dim codigo = CStr(Resultado(f).Rows(0)("CODIGO"))
+            Pulsa(f, "tsFicha")
+            Dim ficha = Application.OpenForms.OfType(Of frmFichaREGnew).Single
+            Assert.Equal(codigo, Control(ficha, "txtProducto").Text)
+            Assert.Equal("600", Control(ficha, "txtVZU").Text)
+            ficha.Dispose()
+            Assert.DoesNotContain(avisos, Function(a) a.StartsWith("frmAvisoNw"))
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A double click on a model stores it (after the question); the store (tsAlmacen) lists it in
+    ''' frmAlmacenREG and prints it through the report viewer.
+    ''' </summary>
+    <Fact>
+    Public Sub VARS_AlmacenGuardaElModeloYLoImprime()
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Try
+            f = Calculada("frmVARS", "600", "100")
+            respuesta = DialogResult.Yes
+            Dim dg = CType(Control(f, "dgSeleccion"), DataGridView)
+            GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+                Invoke(dg, {New DataGridViewCellMouseEventArgs(1, 0, 1, 1, New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))})
+            Application.DoEvents()
+            respuesta = DialogResult.OK
+            Pulsa(f, "tsAlmacen")
+            Dim almacen = Application.OpenForms.OfType(Of frmAlmacenREG).Single
+            Assert.Equal("VARS", almacen.miProducto)
+            Assert.Equal(1, CType(Control(almacen, "dgModels"), DataGridView).Rows.Count)
+
+            avisos.Clear()
+            Pulsa(almacen, "tsImprimir")
+            Dim informe = Application.OpenForms.OfType(Of frmReportViewer).SingleOrDefault
+            Assert.NotNull(informe)
+            informe.Dispose()
+            Assert.Empty(avisos)
+            almacen.Dispose()
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The result handed on to the silencer screens (tsSD, answer "RS"): frmRSNM opens with the
+    ''' regulator's flow and size.
+    ''' </summary>
+    <Fact>
+    Public Sub VARS_PasaElResultadoAlSilenciador()
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Try
+            f = Calculada("frmVARS", "600", "100")
+            Dim nw = CInt(Resultado(f).Rows(0)("NW"))
+            respuesta = DialogResult.Yes
+            Pulsa(f, "tsSD")
+            Dim sd = Application.OpenForms.OfType(Of frmRSNM).Single
+            Assert.Equal("600", Control(sd, "txtVzu").Text)
+            Assert.Equal(nw.ToString("#,##0"), Control(sd, "cmbNW").Text)
+            sd.Dispose()
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The model saved as a line of the open project (tsProyecto, frmProyectoLinea), and the line
+    ''' reopened from the project window (frmProyecto, Detail): the screen comes back with the flow
+    ''' typed and calculates again.
+    ''' </summary>
+    <Fact>
+    Public Sub VARS_LineaDeProyectoSeGuardaYSeReabre()
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Dim pro As New clsProyecto(belvovia.controles.superFrm.disco)
+        Dim id As Integer = 0
+        Try
+            f = Calculada("frmVARS", "600", "100")
+            pro.FichaCab(0, New Date(2026, 3, 1), "Regulators " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
+                         "", "", "", "", "", "", "", "", "", "", "", "", "", "")
+            id = CInt(pro.setCabecera(0))
+            frmContainer.ProActID = id
+            Dim codigo = CStr(Resultado(f).Rows(0)("CODIGO"))
+            Pulsa(f, "tsProyecto")
+            Dim lineas = New clsLineas(belvovia.controles.superFrm.disco).lineasProyecto(id)
+            Assert.Equal(1, lineas.Rows.Count)
+            Assert.Equal("VARS", CStr(lineas.Rows(0)("Grupo")))
+            Assert.Equal(codigo, CStr(lineas.Rows(0)("Articulo")))
+            f.Dispose() : f = Nothing
+
+            avisos.Clear()
+            reabierta = "frmVARS"
+            Dim proyecto As New frmProyecto With {.MdiParent = Principal()}
+            proyecto.Show()
+            Application.DoEvents()
+            CType(Control(proyecto, "dglINEAS"), DataGrid).CurrentRowIndex = 0
+            Dim tb = CType(Control(proyecto, "tbLineas"), ToolBar)
+            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+                Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(0))})
+            Application.DoEvents()
+            proyecto.Dispose()
+            Assert.Contains(avisos, Function(a) a.StartsWith("frmVARS: VZU=600 filas=") AndAlso Not a.EndsWith("filas=0"))
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+            If id > 0 Then pro.delProyecto(id)
+            frmContainer.ProActID = 0
+        End Try
     End Sub
 
 End Class

@@ -118,4 +118,26 @@ Public Class ShellTests
         Dim lineas As DataTable = New clsLineas(disco).lineasProyecto(nuevo)
         Assert.Equal({"DQJ 400", "VRA 200"}, lineas.AsEnumerable.Select(Function(r) r("Articulo").ToString).OrderBy(Function(s) s).ToArray)
     End Sub
+
+    ''' <summary>
+    ''' The project's documents (frmProyectoDoc through clsDocumento): a file attached with the
+    ''' date that the window shows is listed for its project and goes with the project.
+    ''' </summary>
+    <Fact>
+    Public Sub Project_Document_IsListedForItsProject_AndDeletedWithIt()
+        Dim disco As String = CopiaDB()
+        Dim id As Integer = NuevoProyecto(disco, "Nave Este")
+        Dim docs As New clsDocumento(disco)
+        docs.FichaDoc(0, id, "ficha.txt", "Ficha", "Ficha técnica", 0, 18, "\FileStore\", CDate(Format(New Date(2026, 3, 14), "d")))
+        docs.setDocumento(0)
+
+        Dim lista As DataTable = docs.DocumentoProyecto(id)
+        Assert.Single(lista.Rows)
+        Assert.Equal("ficha.txt", lista.Rows(0)("Nombre").ToString)
+        Assert.Equal(New Date(2026, 3, 14), CDate(lista.Rows(0)("Fecha")))
+
+        Dim pro As New clsProyecto(disco)
+        pro.delProyecto(id)
+        Assert.Empty(docs.DocumentoProyecto(id).Rows)
+    End Sub
 End Class
