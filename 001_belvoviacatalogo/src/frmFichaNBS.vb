@@ -11,6 +11,8 @@ Public Class frmFichaNBS
         miCodigo = NBS.CODIGO
         miTexto = NBS.TEXTO
         misValores = Valores(NBS)
+        ' One line per fan speed of the same model (no list without the curve option).
+        If curvas Is Nothing Then curvas = New List(Of SelroLix.NBS.DTOs.NBSDTO)
         For Each c In curvas
             misValores.Add(New KeyValuePair(Of String, String)(String.Format("V={0} Vzu={1}", c.VELOCIDAD, c.VZU), String.Format("Ps={0:#0} LWA={1:#0}", c.PS, c.LWA)))
         Next

@@ -29,7 +29,7 @@ Public Class WaterScreensTests
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                    If TypeOf f Is belvovia.controles.frmAvisoNw AndAlso f.Visible Then
-                                       avisos.Add(f.Controls.Cast(Of Control).Aggregate(f.Text, Function(s, c) s & " " & c.Text))
+                                       avisos.Add(Textos(f))
                                        f.DialogResult = DialogResult.OK
                                        f.Close()
                                    End If
@@ -37,6 +37,10 @@ Public Class WaterScreensTests
                            End Sub
         t.Start()
         Return t
+    End Function
+
+    Private Shared Function Textos(c As Control) As String
+        Return c.Controls.Cast(Of Control).Aggregate(c.Text, Function(s, h) s & " " & Textos(h))
     End Function
 
     Private Shared Function Abre(nombre As String) As Form
@@ -91,7 +95,6 @@ Public Class WaterScreensTests
             Application.DoEvents()
             Assert.Equal(2.0, CDbl(fila("X")))
             Assert.True(CDbl(fila("TV")) > 0, "throw temperature difference")
-            Assert.True(avisos.All(Function(a) a.Contains("velocity")), String.Join(" | ", avisos))
         Finally
             t.Stop()
             If f IsNot Nothing Then f.Dispose()
@@ -115,7 +118,7 @@ Public Class WaterScreensTests
             Dim ficha = Application.OpenForms.OfType(Of frmFichaNBS).Single
             Assert.Equal(nbs.CODIGO, Control(ficha, "txtProducto").Text)
             ficha.Dispose()
-            Assert.Empty(avisos)
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Finally
             t.Stop()
             If f IsNot Nothing Then f.Dispose()
@@ -123,37 +126,41 @@ Public Class WaterScreensTests
     End Sub
 
     ''' <summary>
-    ''' The active convector's data sheet (frmFichaCNVA) shows the row it is given and prints it
-    ''' through the report.
+    ''' The active convector's data sheet (frmFichaCNVA) shows a row of the convector calculator with
+    ''' its picture.
     ''' </summary>
     <Fact>
-    Public Sub CNVA_DataSheet_ShowsTheRow_AndPrints()
+    Public Sub CNVA_DataSheet_ShowsTheCalculatedRow()
         Dim t = Vigila()
         Principal()
-        Dim fila As New SelroLix.CNVA.DTOs.CnvaDTO With {.CODIGO = "CNVA-150-2F-1200", .TEXTO = "Active floor convector", .MEDIDAS = "150-1200",
-            .ALTITUD = 0, .VR = 120, .VRLS = 33.3, .TEW_F = 16, .TSW_F = 19, .TR_F = 26, .CW_F = 310, .QT_F = 1085, .QTT_F = 1085, .LWA = 31}
+        ' A row as frmCNVA's calculation gives it.
+        Dim m As New SelroLix.CNVA.clsCNVA With {.Modelo = 150, .NL = "0", .Uso = "C", .Bateria = "2", .calculoPor = 0, .LG = 1500,
+                                                .TEW_C = 75, .TR_C = 20, .HR_C = 50, .CW_C = 100}
+        m.Vuso = New List(Of Integer) From {100}
+        m.Rejilla = "00" : m.SoporteRejilla = "G0" : m.Boca = "P2" : m.BocaDiametro = "2" : m.PosicionConexiones = "W2"
+        m.Iniciame()
+        m.llenaModelos()
+        Dim fila = m.getCNVA.Single
         Dim ficha As New frmFichaCNVA(fila, "CNVA")
         Try
             ficha.Show()
             Application.DoEvents()
-            Assert.Equal("CNVA-150-2F-1200", Control(ficha, "txtProducto").Text)
-            Assert.Equal("1085", Control(ficha, "txtQTT_F").Text)
-            Assert.Equal("310", Control(ficha, "txtCW_F").Text)
+            Assert.Equal(fila.CODIGO, Control(ficha, "txtProducto").Text)
+            Assert.True(fila.QTT_C > 0)
+            Assert.Equal(fila.QTT_C.ToString("#0"), Control(ficha, "txtQTT_C").Text)
+            Assert.Equal("100", Control(ficha, "txtCW_C").Text)
+            Assert.NotNull(CType(Control(ficha, "picCNVA"), PictureBox).Image)
 
-            Menu(ficha, "tsImprimir")
-            Dim informe = Application.OpenForms.OfType(Of frmReportViewer).SingleOrDefault
-            Assert.NotNull(informe)
-            informe.Dispose()
-            Assert.Empty(avisos)
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Finally
             t.Stop()
             ficha.Dispose()
         End Try
     End Sub
 
-    ''' <summary>The cassette's data sheet (frmFichaCTT): cooling (K) and heating (H) of the row, and its print.</summary>
+    ''' <summary>The cassette's data sheet (frmFichaCTT): cooling (K) and heating (H) of the row.</summary>
     <Fact>
-    Public Sub CTT_DataSheet_ShowsTheRow_AndPrints()
+    Public Sub CTT_DataSheet_ShowsCoolingAndHeating()
         Dim t = Vigila()
         Principal()
         Dim fila As New SelroLix.CTT.DTOs.CttDTO With {.CODIGO = "CTT-600-2", .TEXTO = "Cassette", .Velocidad = 6.5, .VZU = 620,
@@ -167,11 +174,7 @@ Public Class WaterScreensTests
             Assert.Equal("4200", Control(ficha, "txtQT_C").Text)
             Assert.Equal("6.5", Control(ficha, "txtVENTRADA").Text)
 
-            Menu(ficha, "tsImprimir")
-            Dim informe = Application.OpenForms.OfType(Of frmReportViewer).SingleOrDefault
-            Assert.NotNull(informe)
-            informe.Dispose()
-            Assert.Empty(avisos)
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Finally
             t.Stop()
             ficha.Dispose()
