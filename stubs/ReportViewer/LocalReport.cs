@@ -165,7 +165,7 @@ namespace Microsoft.Reporting.WinForms
             lines.Add("");
             foreach (var parameter in _parameters)
             {
-                lines.Add(parameter.Name + ": " + string.Join(", ", parameter.Values));
+                lines.Add(parameter.Name + ": " + string.Join(", ", parameter.Values.Select(Shown)));
             }
             foreach (var source in DataSources)
             {
@@ -174,10 +174,17 @@ namespace Microsoft.Reporting.WinForms
                 foreach (var row in Rows(source.Value))
                 {
                     lines.Add(string.Join("; ", row.Where(c => c.Value != null && c.Value.ToString() != "")
-                                                   .Select(c => c.Key + "=" + c.Value)));
+                                                   .Select(c => c.Key + "=" + Shown(c.Value))));
                 }
             }
             return lines;
+        }
+
+        /// <summary>A value as the report text shows it; a long one (an encoded picture) only by its length.</summary>
+        private static string Shown(object value)
+        {
+            string text = value == null ? "" : value.ToString();
+            return text.Length > 200 ? "(" + text.Length + " characters)" : text;
         }
 
         private static IEnumerable<KeyValuePair<string, object>[]> Rows(object value)
