@@ -186,10 +186,12 @@ Public Class superFrm
             For Each h As Control In frm.Controls
 
                 If TypeOf h Is SplitterPanel Or TypeOf h Is TabControl Or TypeOf h Is Panel Or TypeOf h Is TabPage Or TypeOf h Is GroupBox Then
-                    ' A container keeps a Tag only if it already has one; the new value is looked
-                    ' up by its Name, not by the old Tag.
+                    ' A container with a Tag (the caption of its button in the panel switcher)
+                    ' takes the text looked up by its Name, not by the old Tag; with no text for
+                    ' it, it keeps its Tag, as the other controls keep theirs.
                     If h.Tag <> "" Then
-                        h.Tag = IdiomaObj(h.Name, tablaOBJ).Trim()
+                        Dim texto As String = IdiomaObj(h.Name, tablaOBJ).Trim()
+                        If texto <> "" Then h.Tag = texto
                     End If
                     revisaIdioma(h, tablaOBJ)
                 End If

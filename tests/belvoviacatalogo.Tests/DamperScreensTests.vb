@@ -1,0 +1,207 @@
+Imports System.Reflection
+Imports belvovia.catalogo
+Imports Unity
+Imports Xunit
+
+''' <summary>
+''' The damper, valve, silencer, Audix and clapeta screens, driven through their own handlers as
+''' the menu opens them: inputs typed into the boxes, the toolbar's calculate item clicked, a row
+''' read back from the results grid. The main window is started once through the Unity container,
+''' so the screens find the database, the language and the texts that the start loads.
+''' </summary>
+Public Class DamperScreensTests
+    Implements IDisposable
+
+    Private Shared contenedor As Form
+    Private ReadOnly abiertos As New List(Of Form)
+
+    Public Sub New()
+        If contenedor Is Nothing OrElse contenedor.IsDisposed Then
+            Dim c As New Unity.UnityContainer
+            BelvoviaApplication.ConfigureServices(c)
+            contenedor = CType(c.Resolve(Of IfrmContainer)("frmContainer"), Form)
+            contenedor.Show()
+            Application.DoEvents()
+        End If
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In abiertos
+            If Not f.IsDisposed Then f.Dispose()
+        Next
+    End Sub
+
+    ''' <summary>A screen shown as an MDI child of the main window, as cargaFrm and fSD show it.</summary>
+    Private Function Abre(f As Form) As Form
+        f.MdiParent = contenedor
+        f.Show()
+        Application.DoEvents()
+        abiertos.Add(f)
+        Return f
+    End Function
+
+    Private Shared Function Ctl(f As Form, nombre As String) As Control
+        Dim c = f.Controls.Find(nombre, True)
+        Assert.NotEmpty(c)
+        Return c(0)
+    End Function
+
+    Private Shared Sub Pon(f As Form, nombre As String, valor As String)
+        Dim c = Ctl(f, nombre)
+        If TypeOf c Is ComboBox Then
+            Dim cb = CType(c, ComboBox)
+            cb.SelectedIndex = Enumerable.Range(0, cb.Items.Count).First(Function(i) cb.GetItemText(cb.Items(i)) = valor)
+        Else
+            c.Text = valor
+        End If
+    End Sub
+
+    ''' <summary>A toolbar item clicked: the ToolStrip raises ItemClicked, which the screens handle.</summary>
+    Private Shared Sub Pulsa(f As Form, item As String)
+        Dim ts = CType(Ctl(f, "tsMenu"), ToolStrip)
+        Dim it = ts.Items.Cast(Of ToolStripItem).First(Function(i) i.Name = item)
+        GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ts, {New ToolStripItemClickedEventArgs(it)})
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Filas(f As Form, grid As String) As List(Of DataGridViewRow)
+        Return CType(Ctl(f, grid), DataGridView).Rows.Cast(Of DataGridViewRow).ToList
+    End Function
+
+    Private Shared Function Celda(r As DataGridViewRow, columna As String) As String
+        Return Convert.ToString(r.Cells(columna).Value)
+    End Function
+
+    Private Shared Function Campo(Of T)(o As Object, nombre As String) As T
+        Dim fi = o.GetType.GetField(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        Return CType(fi.GetValue(o), T)
+    End Function
+
+    <Fact>
+    Public Sub FireDamperBKAEN_FlowAndWidth_GivePressureDropAndNoisePerHeight()
+        Dim f = Abre(New frmBKAEN)
+        Pon(f, "txtVzu", "1200")
+        Pon(f, "cmbB", "300")
+        Pulsa(f, "tsCalculo")
+        Dim r = Filas(f, "dgSeleccion")
+        Assert.Equal({"200", "300"}, r.Select(Function(x) Celda(x, "H")).ToArray)
+        ' 1200 m³/h through 0.06 m² is 5.6 m/s.
+        Assert.Equal("5.6", Celda(r(0), "VS"))
+        Assert.Equal("38", Celda(r(0), "AP"))
+        Assert.True(CInt(Celda(r(0), "LWAstr")) > CInt(Celda(r(1), "LWAstr")))
+    End Sub
+
+    <Fact>
+    Public Sub RoundDamperBSKRPR_TableOfAllModels_OpensTheNWTableForTheChosenLength()
+        Dim f = Abre(New frmBSKRPR)
+        Pon(f, "txtVzu", "600")
+        Pulsa(f, "tsCalculo")
+        Assert.NotEmpty(Filas(f, "dgSeleccion"))
+        Pulsa(f, "tsInfo")
+        Dim tabla = Application.OpenForms.OfType(Of frmDatosBKR).Single
+        abiertos.Add(tabla)
+        Dim datos = Campo(Of DataTable)(tabla, "dtDatos")
+        Assert.True(datos.Rows.Count >= 4)
+        Assert.All(datos.Rows.Cast(Of DataRow), Sub(x) Assert.Equal(580, CInt(x("L"))))
+    End Sub
+
+    <Fact>
+    Public Sub DamperCodeDialog_EditedCode_IsDescribedAndWrittenBackOnOK()
+        Dim f = Abre(New frmBSKRPREU)
+        Pon(f, "txtVzu", "600")
+        Pulsa(f, "tsCalculo")
+        Dim fila = Campo(Of DataTable)(f, "dtModels").Rows(0)
+        Dim d As New frmBSKRPREUcode(fila)
+        abiertos.Add(d)
+        d.Show()
+        Application.DoEvents()
+        Dim codigo = fila("CODIGO").ToString.Replace("BSKRPREU-S-", "BSKRPREU-F-")
+        Pon(d, "xCode", codigo)
+        Assert.Contains("Flange", Ctl(d, "xDescripcion").Text)
+        CType(Ctl(d, "btnOK"), Button).PerformClick()
+        Assert.True(d.estado)
+        Assert.Equal(codigo, fila("CODIGO"))
+        Assert.Contains("Flange", fila("TEXTO").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub CombinedPlantRSRRC_DamperAndSilencer_AreCalculatedForTheDuct()
+        Dim f = Abre(New frmRSRRC)
+        CType(Ctl(f, "cmbModelosBK"), ComboBox).SelectedIndex = 1
+        CType(Ctl(f, "btnBK"), Button).PerformClick()
+        Assert.True(CInt(Ctl(f, "txtApt_BK").Text) > 0)
+        Pon(f, "cmbModelosRS", "RS-RR")
+        Pon(f, "txtL_RS", "1000")
+        CType(Ctl(f, "btnRS"), Button).PerformClick()
+        Assert.True(CInt(Ctl(f, "txtApt_RS").Text) > 0)
+        Assert.True(CInt(Ctl(f, "txtLwa_RS").Text) > 0)
+    End Sub
+
+    <Fact>
+    Public Sub ExtractValveSVAFF_Flow_GivesOneRowPerSizeWithFallingPressureDrop()
+        Dim f = Abre(New frmSVAFF)
+        Pon(f, "txtVZU", "150")
+        Pulsa(f, "tsCalculo")
+        Dim r = Filas(f, "dgModels")
+        Assert.Equal({"100", "125", "160", "200"}, r.Select(Function(x) Celda(x, "NW")).ToArray)
+        Dim apt = r.Select(Function(x) CInt(Celda(x, "APT"))).ToArray
+        Assert.Equal(apt.OrderByDescending(Function(x) x).ToArray, apt)
+    End Sub
+
+    <Fact>
+    Public Sub SplitterSilencerMWSK_FlowForOneSize_GivesCellsLengthsAndAttenuation()
+        Dim f = Abre(New frmMWSK(True))
+        Pon(f, "txtB", "600")
+        Pon(f, "txtH", "500")
+        Pon(f, "txtVzu", "3000")
+        Pulsa(f, "tsCalculo")
+        Dim r = Filas(f, "dgModels").First(Function(x) Celda(x, "NUMCELDAS") = "3" AndAlso Celda(x, "LONGITUD") = "1200")
+        Assert.Equal("5.6", Celda(r, "VS"))
+        Assert.Equal("30", Celda(r, "APT"))
+        Assert.Equal("14", Celda(r, "F250"))
+    End Sub
+
+    <Fact>
+    Public Sub RoundSilencerRSNM_FlowForOneSize_GivesRowsWithExecutionAndCode()
+        Dim f = Abre(New frmRSNM(True))
+        Pon(f, "cmbNW", "315")
+        Pon(f, "txtVzu", "2000")
+        Pulsa(f, "tsCalculo")
+        Dim r = Filas(f, "dgModels")
+        Assert.Equal(4, r.Count)
+        Assert.All(r, Sub(x) Assert.Equal("N", Celda(x, "MODELO")))
+        Assert.Equal("7.2", Celda(r(0), "VS"))
+        Dim linea = Campo(Of DataTable)(f, "dtModels").Select("LONGITUD = 1200 AND PARED = 50").Single
+        Assert.Equal("RS-N-0315-1200-50-SV-KA0", linea("CODIGO"))
+    End Sub
+
+    <Fact>
+    Public Sub PlenumAUDIX_Flow_GivesSizesAndTheCodeDialogDescribesTheDiffuser()
+        Dim f = Abre(New frmAUDIX)
+        Pon(f, "txtVzu", "200")
+        Pulsa(f, "tsCalculo")
+        Dim r = Filas(f, "dgModelsAUDIX")
+        Assert.Equal("ADSXW-1", Celda(r(0), "CODIGO_GRID"))
+        Assert.Equal("124", Celda(r(0), "APTZU"))
+        ' The code dialog shows the panel and the text of the line's diffuser family.
+        Dim dto = Campo(Of List(Of TorraTec.Audix.DTOs.AudixDTO))(f, "_Audix")(0)
+        Dim d As New frmAUDIXcode(dto)
+        abiertos.Add(d)
+        d.Show()
+        Application.DoEvents()
+        Assert.True(Ctl(d, "pnCodeADSXW").Visible)
+        Assert.StartsWith("ADSXW", dto.CODIGO_DIFUSOR)
+        Assert.NotEqual("", Ctl(d, "xDescripcionDif").Text)
+    End Sub
+
+    <Fact>
+    Public Sub ButterflyDamperHK_Flow_GivesOneRowPerSize()
+        Dim f = Abre(New frmHK)
+        Pon(f, "txtVZU", "1500")
+        Pulsa(f, "tsCalculo")
+        Dim r = Filas(f, "dgModels")
+        Assert.Equal(4, r.Count)
+        Assert.Equal("HK-P", Celda(r(0), "TIPO"))
+        Assert.Equal("6.6", Celda(r(0), "VSTIRN"))
+    End Sub
+End Class
