@@ -774,6 +774,63 @@ Partial Class frmCULTRASL
         Me.txtAltitud.Name = "txtAltitud"
         Me.txtAltitud.Location = New System.Drawing.Point(118, 238)
         Me.txtAltitud.Size = New System.Drawing.Size(90, 21)
+        ' The values that the form's code reads before it sets them: the boxes' numbers (iniValues,
+        ' limits), the unit lists, the panel tags (button bar) and the split of the screen.
+        Me.spcGrande.Orientation = System.Windows.Forms.Orientation.Horizontal
+        Me.spcGrande.IsSplitterFixed = True
+        Me.spcGrande.Size = New System.Drawing.Size(989, 577)
+        Me.spcGrande.SplitterDistance = 314
+        Me.spnInicio.Tag = "Datos Iniciales"
+        Me.txtVr.Text = "0"
+        Me.txtCW_C.Text = "0"
+        Me.txtCW_F.Text = "0"
+        Me.txtHR_C.Text = "0"
+        Me.txtHR_F.Text = "0"
+        Me.txtTR_C.Text = "0"
+        Me.txtTR_F.Text = "0"
+        Me.txtTSW_C.Text = "0"
+        Me.txtTSW_F.Text = "0"
+        Me.txtTEW_C.Text = "0"
+        Me.txtTEW_F.Text = "0"
+        Me.txtTPR_C.Text = "0"
+        Me.txtTPR_F.Text = "0"
+        Me.txtHRP_C.Text = "0"
+        Me.txtHRP_F.Text = "0"
+        Me.txtAltitud.Text = "0"
+        ' Numeric boxes: numbers only (their limits are checked), decimals where the code writes them.
+        Me.txtVr.conTexto = False
+        Me.txtVr.conDecimal = True
+        Me.txtCW_C.conTexto = False
+        Me.txtCW_C.conDecimal = True
+        Me.txtCW_F.conTexto = False
+        Me.txtCW_F.conDecimal = True
+        Me.txtHR_C.conTexto = False
+        Me.txtHR_C.conDecimal = True
+        Me.txtHR_F.conTexto = False
+        Me.txtHR_F.conDecimal = True
+        Me.txtTR_C.conTexto = False
+        Me.txtTR_C.conDecimal = True
+        Me.txtTR_F.conTexto = False
+        Me.txtTR_F.conDecimal = True
+        Me.txtTSW_C.conTexto = False
+        Me.txtTSW_C.conDecimal = True
+        Me.txtTSW_F.conTexto = False
+        Me.txtTSW_F.conDecimal = True
+        Me.txtTEW_C.conTexto = False
+        Me.txtTEW_C.conDecimal = True
+        Me.txtTEW_F.conTexto = False
+        Me.txtTEW_F.conDecimal = True
+        Me.txtTPR_C.conTexto = False
+        Me.txtTPR_C.conDecimal = True
+        Me.txtTPR_F.conTexto = False
+        Me.txtTPR_F.conDecimal = True
+        Me.txtVpr.conTexto = False
+        Me.txtVpr.conDecimal = True
+        Me.txtHRP_C.conTexto = False
+        Me.txtHRP_C.conDecimal = True
+        Me.txtHRP_F.conTexto = False
+        Me.txtHRP_F.conDecimal = True
+        Me.txtAltitud.conTexto = False
         InitializeComponentPart3()
         InitializeComponentPart4()
 

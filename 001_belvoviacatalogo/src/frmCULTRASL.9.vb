@@ -37,7 +37,8 @@ Partial Public Class frmCULTRASL
     Private Sub fichaRevisada()
         Try
             limitesForm()
-            For Each c As mCaja In {txtAltitud, txtTEW_F, txtTSW_F, txtTR_F, txtHR_F, txtTEW_C, txtTSW_C, txtTR_C, txtHR_C}
+            ' The calculator gives no altitude limit (ICULTRASLService), so the altitude box is not checked.
+            For Each c As mCaja In {txtTEW_F, txtTSW_F, txtTR_F, txtHR_F, txtTEW_C, txtTSW_C, txtTR_C, txtHR_C}
                 If c.Enabled AndAlso Not c.LimitesMira(0, 0, False) Then
                     c.Focus()
                     Throw New Exception(SacaError("5201", superFrm.textosTB) & " " & c.Name.Substring(3) & vbCrLf & vbCrLf & c.limiteText)

@@ -1107,6 +1107,64 @@ Partial Class frmDisa
         Me.pnLpa.ResumeLayout(False)
         Me.spnImg.ResumeLayout(False)
         Me.pnLG.ResumeLayout(False)
+        ' The values that the form's code reads before it sets them: the unit and comparator lists
+        ' (lstV, lstL, lstD), the primary-air choices (OPCIONES "CZU <z> CAB <a>", "---" for none),
+        ' the panel tags (button bar) and the split of the screen.
+        Me.spcGrande.Orientation = System.Windows.Forms.Orientation.Horizontal
+        Me.spcGrande.IsSplitterFixed = True
+        Me.spcGrande.Size = New System.Drawing.Size(989, 577)
+        Me.spcGrande.SplitterDistance = 314
+        Me.tsMenu.Dock = System.Windows.Forms.DockStyle.None
+        Me.tsMenu.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.tsMenu.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
+        Me.tsMenu.Location = New System.Drawing.Point(622, 1)
+        Me.spnInicio.Tag = "Datos Iniciales"
+        Me.spnResultado.Tag = "Resultado"
+        Me.spnImg.Tag = "Imagenes"
+        Me.lstV.Items.AddRange(New Object() {"m³/h", "l/s"})
+        Me.lstL.Items.AddRange(New Object() {"=", "<", ">"})
+        Me.lstD.Items.AddRange(New Object() {"=", "<", ">"})
+        Me.cmbPAz.Items.AddRange(New Object() {"---", "PA"})
+        Me.cmbPAa.Items.AddRange(New Object() {"---", "PA"})
+        Me.txtLpa.Text = "0"
+        Me.txtLsu.Text = "0"
+        Me.txtX.Text = "0"
+        Me.txtY.Text = "0"
+        Me.txtLG.Text = "0"
+        ' Numeric boxes: numbers only (their limits are checked), decimals where the code writes them.
+        Me.txtHR_f.conTexto = False
+        Me.txtHR_f.conDecimal = True
+        Me.txtT2_C.conTexto = False
+        Me.txtT2_C.conDecimal = True
+        Me.txtT2_F.conTexto = False
+        Me.txtT2_F.conDecimal = True
+        Me.txtV.conTexto = False
+        Me.txtV.conDecimal = True
+        Me.txtPs.conTexto = False
+        Me.txtPs.conDecimal = True
+        Me.txtTw_C.conTexto = False
+        Me.txtTw_C.conDecimal = True
+        Me.txtVw_C.conTexto = False
+        Me.txtT1_C.conTexto = False
+        Me.txtT1_C.conDecimal = True
+        Me.txtTw_F.conTexto = False
+        Me.txtTw_F.conDecimal = True
+        Me.txtVw_F.conTexto = False
+        Me.txtT1_F.conTexto = False
+        Me.txtT1_F.conDecimal = True
+        Me.txtATw_C.conTexto = False
+        Me.txtATw_C.conDecimal = True
+        Me.txtATw_F.conTexto = False
+        Me.txtATw_F.conDecimal = True
+        Me.txtLpa.conTexto = False
+        Me.txtLpa.conDecimal = True
+        Me.txtLsu.conTexto = False
+        Me.txtLsu.conDecimal = True
+        Me.txtY.conTexto = False
+        Me.txtY.conDecimal = True
+        Me.txtX.conTexto = False
+        Me.txtX.conDecimal = True
+        Me.txtLG.conTexto = False
         Me.ClientSize = New System.Drawing.Size(989, 612)
         Me.Name = "frmDisa"
         Me.ResumeLayout(False)

@@ -88,6 +88,9 @@ Public Class WaterScreensTests
             Assert.Equal(fila("QT_K").ToString, Control(f, "txtQT_Kr").Text)
             Assert.Equal((CDbl(fila("VZU")) / 3.6).ToString("#0.0"), Control(f, "txtVLSr").Text)
 
+            ' The user opens the vena panel from the button bar first.
+            CType(Control(f, "Botonera"), belvovia.controles.miVector).BontonClick(Control(f, "spnVena").Tag)
+            Application.DoEvents()
             Control(f, "txtXuno").Text = "2"
             Control(f, "txtYuno").Text = "1.5"
             Control(f, "txtLSUuno").Text = "1"
@@ -178,6 +181,104 @@ Public Class WaterScreensTests
         Finally
             t.Stop()
             ficha.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Opens a screen as the menu does, types the given values, calculates and gives the grid; no
+    ''' message may show on the way.
+    ''' </summary>
+    Private Function Calcula(nombre As String, rejilla As String, ParamArray tecleado() As String) As DataGridView
+        Dim f = Abre(nombre)
+        For Each v In tecleado
+            Control(f, v.Split("="c)(0)).Text = v.Split("="c)(1)
+        Next
+        Menu(f, "tsCalculo")
+        Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        Return CType(Control(f, rejilla), DataGridView)
+    End Function
+
+    ''' <summary>
+    ''' The active convector, which the container builds (frmCNVA through Unity): its rebuilt layout
+    ''' gives the boxes, lists and limits that loading and calculating read.
+    ''' </summary>
+    <Fact>
+    Public Sub CNVA_FromTheContainer_CalculatesWithItsDefaults()
+        Dim t = Vigila()
+        Dim dg As DataGridView = Nothing
+        Try
+            dg = Calcula("frmCNVA", "dgModels")
+            Assert.True(dg.Rows.Count > 0)
+            Assert.True(CType(dg.Rows(0).DataBoundItem, SelroLix.CNVA.DTOs.CnvaDTO).QTT_C > 0)
+        Finally
+            t.Stop()
+            If dg IsNot Nothing Then dg.FindForm.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>The passive convector starts with no water flow: the user types one.</summary>
+    <Fact>
+    Public Sub CNV_CalculatesWithATypedWaterFlow()
+        Dim t = Vigila()
+        Dim dg As DataGridView = Nothing
+        Try
+            dg = Calcula("frmCNV", "dgModels", "txtVW_C=13")
+            Assert.True(dg.Rows.Count > 0)
+        Finally
+            t.Stop()
+            If dg IsNot Nothing Then dg.FindForm.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>The fan coil with its default airflow (500 m³/h) and pressure on the first size.</summary>
+    <Fact>
+    Public Sub AQS_CalculatesWithItsDefaults()
+        Dim t = Vigila()
+        Dim dg As DataGridView = Nothing
+        Try
+            dg = Calcula("frmAQS", "dgModels")
+            Assert.True(dg.Rows.Count > 0)
+        Finally
+            t.Stop()
+            If dg IsNot Nothing Then dg.FindForm.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>The cassettes (CTT and the slim CULTRASL), each with its rebuilt layout's defaults.</summary>
+    <Fact>
+    Public Sub Cassettes_CalculateWithTheirDefaults()
+        Dim t = Vigila()
+        Dim dg As DataGridView = Nothing
+        Try
+            For Each pantalla In {"frmCTT", "frmCULTRASL"}
+                dg = Calcula(pantalla, "dgModels")
+                Assert.True(dg.Rows.Count > 0, pantalla)
+                dg.FindForm.Dispose()
+                dg = Nothing
+            Next
+        Finally
+            t.Stop()
+            If dg IsNot Nothing Then dg.FindForm.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The induction units (frmDisa, rebuilt layout): the models of the default family in its grid.
+    ''' Loading gives no message; calculating may give the high outlet velocity notice.
+    ''' </summary>
+    <Fact>
+    Public Sub DISA_CalculatesWithItsDefaults()
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Try
+            f = Abre("frmDisa")
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Menu(f, "tsCalculo")
+            Dim dt = CType(CType(Control(f, "dgSeleccion"), DataGrid).DataSource, DataTable)
+            Assert.True(dt.Rows.Count > 0)
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
         End Try
     End Sub
 End Class

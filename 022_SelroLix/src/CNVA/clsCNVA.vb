@@ -111,7 +111,7 @@ Public Class clsCNVA
     Public Property RegHidraulica As String = "" Implements ICNVA.RegHidraulica
 
     Private Function filas(modelo As String, nl As String, Optional bateria As String = Nothing) As DataRow()
-        Dim f As String = String.Format("MODELO = '{0}' AND NL = '{1}'", modelo.Replace("'", "''"), If(nl, "0").Replace("'", "''"))
+        Dim f As String = String.Format("MODELO = '{0}' AND NL = '{1}'", If(modelo, "").Replace("'", "''"), If(nl, "0").Replace("'", "''"))
         If bateria IsNot Nothing Then f &= String.Format(" AND BATERIA = '{0}'", bateria.Replace("'", "''"))
         Return Modelos.Select(f, "LONGITUD")
     End Function
