@@ -153,7 +153,6 @@ Partial Public Class frmZMD
         Me.btnZMD100.Name = "btnZMD100"
         Me.btnZMD100.Size = New System.Drawing.Size(110, 20)
         Me.btnZMD100.Text = "ZMD 100"
-        Me.btnZMD100.Checked = True
         Me.btnZMD100E.Location = New System.Drawing.Point(5, 27)
         Me.btnZMD100E.Name = "btnZMD100E"
         Me.btnZMD100E.Size = New System.Drawing.Size(110, 20)
@@ -175,7 +174,6 @@ Partial Public Class frmZMD
         Me.btnMaximo.Size = New System.Drawing.Size(110, 20)
         Me.btnMaximo.Text = "Max."
         Me.btnMaximo.Tag = "REGMAX.GIF"
-        Me.btnMaximo.Checked = True
         Me.btnMinimo.Location = New System.Drawing.Point(5, 47)
         Me.btnMinimo.Name = "btnMinimo"
         Me.btnMinimo.Size = New System.Drawing.Size(110, 20)
@@ -193,7 +191,6 @@ Partial Public Class frmZMD
         Me.btnB.Name = "btnB"
         Me.btnB.Size = New System.Drawing.Size(110, 20)
         Me.btnB.Text = "B"
-        Me.btnB.Checked = True
         Me.btnW.Location = New System.Drawing.Point(5, 47)
         Me.btnW.Name = "btnW"
         Me.btnW.Size = New System.Drawing.Size(110, 20)
@@ -210,7 +207,6 @@ Partial Public Class frmZMD
         Me.btnTecho.Name = "btnTecho"
         Me.btnTecho.Size = New System.Drawing.Size(110, 20)
         Me.btnTecho.Text = "Ceiling"
-        Me.btnTecho.Checked = True
         Me.btnVena.Location = New System.Drawing.Point(5, 47)
         Me.btnVena.Name = "btnVena"
         Me.btnVena.Size = New System.Drawing.Size(110, 20)
@@ -228,7 +224,6 @@ Partial Public Class frmZMD
         Me.btnIsotermo.Name = "btnIsotermo"
         Me.btnIsotermo.Size = New System.Drawing.Size(110, 20)
         Me.btnIsotermo.Text = "Isothermal"
-        Me.btnIsotermo.Checked = True
         Me.btnFrio.Location = New System.Drawing.Point(5, 27)
         Me.btnFrio.Name = "btnFrio"
         Me.btnFrio.Size = New System.Drawing.Size(110, 20)

@@ -135,6 +135,13 @@ Public Class DiffuserScreensTests
     <InlineData("frmDSCXLS", "300", "DSCXLS-")>
     <InlineData("frmDSX", "300", "DSX-")>
     <InlineData("frmDSXL", "300", "DSXL-")>
+    <InlineData("frmIDA", "300", "IDA-")>
+    <InlineData("frmDAV", "300", "DAV-")>
+    <InlineData("frmCDD", "300", "CDD-")>
+    <InlineData("frmPUSH", "300", "PUSH-")>
+    <InlineData("frmDSCL", "300", "DSCL-")>
+    <InlineData("frmDSXW", "300", "DSXW-")>
+    <InlineData("frmLWD", "300", "LWD-")>
     Public Sub Screen_CalculatesModelsForTheTypedFlow(nombre As String, vzu As String, codigo As String)
         Dim dt = Calcula(nombre, vzu)
         Assert.All(dt.Rows.Cast(Of DataRow), Sub(r)
@@ -153,6 +160,7 @@ Public Class DiffuserScreensTests
         Dim dt = Calcula("frmSIA", "100")
         Assert.Equal(1, dt.Rows.Count)
         Assert.Equal(1000, CInt(dt.Rows(0)("L")))
+        Assert.Equal("SIA-Z-01000", dt.Rows(0)("CODIGO").ToString)
         Assert.True(CDbl(dt.Rows(0)("APT")) > 0)
     End Sub
 

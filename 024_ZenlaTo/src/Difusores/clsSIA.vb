@@ -20,6 +20,8 @@ Public Class clsSIA : Inherits clsBaseDif
 
         If lineaValidaLineal(linACT) Then
             ' Only lines that pass the limit check are stored and counted.
+            linACT("CODIGO") = CreaCodigo(linACT)
+            linACT("TEXTO") = Descripcion(linACT("CODIGO"))
             dtModelos.Rows.Add(linACT)
             miConteo += 1
         End If
@@ -97,6 +99,19 @@ Public Class clsSIA : Inherits clsBaseDif
             la("X") = calGen.miRedondeo((la("TV") / K("f201")) ^ (1 / K("f202")), 1)
         End If
     End Sub
+    ''' <summary>
+    ''' Type and air from the form's code, then the length of the line, e.g. "SIA-Z-01000".
+    ''' </summary>
+    Protected Overrides Function CreaCodigo(l As DataRow) As String
+        Dim s() As String = _xCodigo.Split("-"c)
+        Return String.Format("{0}-{1}-{2}", s(0), s(1), CStr(l("L")).PadLeft(5, "0"c))
+    End Function
+
+    Public Overrides Function Descripcion(codigo As String) As String
+        Dim r() As String = codigo.Split("-"c)
+        Return String.Format("{0} | {1} | {2}", busTexto("TIPO", r(0)), busTexto("AIRE", r(1)), busTexto("LONGITUD", "--").Replace("[L]", Integer.Parse(r(2)).ToString))
+    End Function
+
     Function buscaCoe(linACT As DataRow) As DataRow
         '1 Buscamos el coificiete
         Dim linCoe As DataRow()
