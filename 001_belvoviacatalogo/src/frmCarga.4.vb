@@ -127,6 +127,20 @@ Partial Public Class frmCarga
 #End Region
 
 #Region " CALCULO "
+    ''' <summary>
+    ''' Mono draws no text in a label not at least two pixels higher than its font (the result
+    ''' labels are 14 px high for a 16 px font), so such labels grow to that height.
+    ''' </summary>
+    Private Sub frmCarga_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Dim pendientes As New Stack(Of Control)({Me})
+        While pendientes.Count > 0
+            For Each c As Control In pendientes.Pop.Controls
+                If TypeOf c Is Label AndAlso Not c.AutoSize AndAlso c.Height < c.Font.Height + 2 Then c.Height = c.Font.Height + 2
+                pendientes.Push(c)
+            Next
+        End While
+    End Sub
+
     Private Shared Function Num(t As String) As Double
         Return If(IsNumeric(t), CDbl(t), 0)
     End Function
@@ -180,7 +194,7 @@ Partial Public Class frmCarga
             calc.TempInterior = Num(tx_h_temp.Text)
             calc.Personas = CInt(Num(tx_p_numero.Text))
             calc.Actividad = If(rb_p_aalta.Checked, 2, If(rb_p_amedia.Checked, 1, 0))
-            calc.LucesPotencia = If(chk_h_luceS.Checked, Num(tx_h_lucesP.Text), 0)
+            calc.LucesPotencia = Num(tx_h_lucesP.Text)
             calc.LucesUso = Num(tx_h_lucesU.Text)
             calc.CargaInternaAdicional = Num(tx_h_cia.Text)
             calc.SuperiorClimatizado = chk_h_superiorK.Checked

@@ -281,4 +281,126 @@ Public Class WaterScreensTests
             If f IsNot Nothing Then f.Dispose()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The room-load screen (menu 3400, a window of its own): a room typed on its tabs, a second
+    ''' outer wall set with the compass, computed through its toolbar; the result tab shows each
+    ''' load and their total, and the copy and print buttons take the result panel.
+    ''' </summary>
+    <Fact>
+    Public Sub Carga_ComputesTheRoomsLoad_CopiesAndPrintsIt()
+        Dim t = Vigila()
+        ' The print dialog is closed as the user cancels it.
+        Dim dialogos As New List(Of String)
+        Dim cierra As New Timer With {.Interval = 100}
+        AddHandler cierra.Tick, Sub()
+                                    For Each d In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso x.Modal).ToList
+                                        dialogos.Add(d.GetType.Name)
+                                        d.DialogResult = DialogResult.Cancel
+                                    Next
+                                End Sub
+        Dim f As frmCarga = Nothing
+        Try
+            Principal().cargaFrm("frmCarga")
+            Application.DoEvents()
+            f = Application.OpenForms.OfType(Of frmCarga).Single
+            Dim boton = Sub(nombre As String)
+                            Dim strip = CType(Control(f, "tsmenu"), ToolStrip)
+                            GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.Instance Or BindingFlags.NonPublic).
+                                Invoke(strip, {New ToolStripItemClickedEventArgs(strip.Items(nombre))})
+                            Application.DoEvents()
+                        End Sub
+            Control(f, "tx_h_largo").Text = "6"
+            Control(f, "tx_p_numero").Text = "3"
+            boton("btnCalcula")
+            Dim unaPared = CInt(Control(f, "txtParedesExt_R").Text)
+
+            ' On the compass tab, wall 2 becomes an outer wall; north on the first corner turns walls 1
+            ' and 2 to their sides.
+            CType(Control(f, "mTab"), TabControl).SelectedTab = CType(Control(f, "TabOrientaG"), TabPage)
+            Application.DoEvents()
+            CType(Control(f, "btnP2inter"), Button).PerformClick()
+            CType(Control(f, "btn00"), Button).PerformClick()
+            Assert.Equal(2, CType(Control(f, "cmb_p1_orientacion"), ComboBox).SelectedIndex)
+            Assert.Equal(4, CType(Control(f, "cmb_p2_orientacion"), ComboBox).SelectedIndex)
+            Assert.Equal("Innenwand", Control(f, "btnP3inter").Text)
+            boton("btnCalcula")
+
+            Dim valor = Function(c As String) CInt(Control(f, c).Text)
+            Assert.True(valor("txtParedesExt_R") > unaPared, "a second outer wall adds its load")
+            Assert.Equal(valor("txtPersonas_r") + valor("txtIluminacion_r") + valor("txtCargasInt_r") + valor("txtParedesInt_R"), valor("txtCargasInteriores_r"))
+            Assert.Equal(valor("txtCargasInteriores_r") + valor("txtCargasExteriores_r"), valor("txtTotal_R"))
+            Assert.Same(Control(f, "TabResultado"), CType(Control(f, "mTab"), TabControl).SelectedTab)
+            ' Mono draws a label's text only where it fits in its height.
+            Assert.True(Control(f, "txtTotal_R").Height >= Control(f, "txtTotal_R").Font.Height + 2)
+
+            Dim panel = Control(f, "pnResultado")
+            ' Mono gives no image back from the clipboard, but tells that one is there.
+            Clipboard.Clear()
+            Assert.False(Clipboard.ContainsImage())
+            boton("btnPorta")
+            Assert.True(Clipboard.ContainsImage())
+
+            cierra.Start()
+            boton("btnPrint")
+            Assert.NotEmpty(dialogos)
+            Dim impreso = CType(GetType(belvovia.controles.frmBaseA).GetField("cuadroImagebis", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), Bitmap)
+            Assert.Equal(panel.Size, impreso.Size)
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        Finally
+            t.Stop()
+            cierra.Stop()
+            If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Duct units NBS: a double-click on a calculated row, confirmed, keeps it in the store; the
+    ''' store button opens the store window, whose print hands the kept rows to the report viewer.
+    ''' </summary>
+    <Fact>
+    Public Sub NBS_KeepsARowInTheStore_AndPrintsTheStore()
+        ' The question that the double-click asks is answered Yes.
+        Dim si As New Timer With {.Interval = 100}
+        AddHandler si.Tick, Sub()
+                                For Each a In Application.OpenForms.OfType(Of belvovia.controles.frmAvisoNw).Where(Function(x) x.Visible).ToList
+                                    a.DialogResult = DialogResult.Yes
+                                Next
+                            End Sub
+        Dim f As Form = Nothing
+        Dim almacen As Form = Nothing
+        Try
+            ' The store's maps, as the program's start configures them.
+            AutoMapper.Mapper.Reset()
+            AutoMapper.Mapper.Initialize(Sub(cfg) WaterMaps.Add(cfg))
+            f = Abre("frmNBS")
+            Menu(f, "tsCalculo")
+            Dim dg = CType(Control(f, "dgModelsNBS"), DataGridView)
+            Dim fila = CType(dg.Rows(0).DataBoundItem, SelroLix.NBS.DTOs.NBSDTO)
+            dg.CurrentCell = dg.Rows(0).Cells(dg.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index)
+            si.Start()
+            GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+                Invoke(dg, {New DataGridViewCellMouseEventArgs(dg.CurrentCell.ColumnIndex, 0, 1, 1, New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))})
+            si.Stop()
+
+            Menu(f, "tsAlmacen")
+            almacen = Application.OpenForms.OfType(Of frmAlmacenNBS).Single
+            Dim guardados = CType(CType(Control(almacen, "dgModels"), DataGridView).DataSource, IEnumerable).Cast(Of BELVOVIA.Reports.Catalogo.DTO.Lw.Nbs.ListadoNbsDTO).ToList
+            Assert.Equal(fila.CODIGO, guardados.Single.CODIGO)
+
+            Dim t = Vigila()
+            Menu(almacen, "tsImprimir")
+            t.Stop()
+            Dim informe = Application.OpenForms.OfType(Of frmReportViewer).Single
+            Dim datos = informe.ReportViewer.LocalReport.DataSources.Single
+            Assert.Equal("dsNBS", datos.Name)
+            Assert.Equal(fila.CODIGO, CType(datos.Value, IEnumerable).Cast(Of BELVOVIA.Reports.Catalogo.DTO.Lw.Nbs.ListadoNbsDTO).Single.CODIGO)
+            informe.Dispose()
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        Finally
+            si.Stop()
+            If almacen IsNot Nothing Then almacen.Dispose()
+            If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
 End Class

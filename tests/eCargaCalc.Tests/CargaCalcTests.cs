@@ -13,11 +13,11 @@ namespace eCargaCalc.Tests
             var c = new clsCargaCalc();
             c.resetea();
             c.Largo = 6; c.Ancho = 4; c.Alto = 3; c.Zona = 2; c.CentroCiudad = false; c.TempInterior = 26;
-            c.Personas = 3; c.Actividad = 1; c.LucesPotencia = 12; c.LucesUso = 100;
+            c.Personas = 3; c.Actividad = 1; c.LucesPotencia = 72; c.LucesUso = 4;
             c.Paredes[0] = new clsCargaCalc.Pared { Orientacion = "West", VentanaB = 2, VentanaH = 1.5, VentanaUnidades = 2 };
             c.calcula();
 
-            // People 3 × 150 W and lighting 24 m² × 12 W/m².
+            // People 3 × 150 W and lighting 4 lights × 72 W.
             Assert.Equal(450, c.PersonasCarga);
             Assert.Equal(288, c.Iluminacion);
             // West wall: 18 m² minus 6 m² of glass, U 0.5, ΔTeq 11 K → 66 W.

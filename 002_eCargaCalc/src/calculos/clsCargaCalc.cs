@@ -58,7 +58,7 @@ namespace eCargaCalc.calculos
         public int Personas;
         /// <summary>Activity of the people: 0 low, 1 medium, 2 high.</summary>
         public int Actividad;
-        /// <summary>Lighting in W/m² and the share of it switched on, in %.</summary>
+        /// <summary>Lighting: connected load of one light in W and the number of lights.</summary>
         public double LucesPotencia, LucesUso;
         /// <summary>Other internal loads (equipment) in W.</summary>
         public double CargaInternaAdicional;
@@ -129,7 +129,7 @@ namespace eCargaCalc.calculos
             Largo = 5; Ancho = 4; Alto = 3;
             Zona = Convert.ToInt32(Zonas.Rows[0]["ZONA"]);
             Tipo = 2; CentroCiudad = true; TempInterior = 26;
-            Personas = 2; Actividad = 0; LucesPotencia = 10; LucesUso = 100; CargaInternaAdicional = 0;
+            Personas = 2; Actividad = 0; LucesPotencia = 60; LucesUso = 4; CargaInternaAdicional = 0;
             SuperiorClimatizado = true; InferiorClimatizado = true; LateralesClimatizado = false;
             MuroExterior = 0; TechoExterior = 0; SueloExterior = 0; Cristal = 0;
             Paredes = new[]
@@ -200,7 +200,7 @@ namespace eCargaCalc.calculos
             if (filasPersonas.Length == 0) throw new ArgumentException("PersonasCalor: " + Actividad);
             var fila = filasPersonas.OrderBy(r => Math.Abs(Convert.ToDouble(r["TI"]) - TempInterior)).First();
             double personas = Personas * Convert.ToDouble(fila["Q"]);
-            double iluminacion = LucesPotencia * area * LucesUso / 100.0;
+            double iluminacion = LucesPotencia * LucesUso;
 
             ParedesExteriores = Math.Round(paredesExt);
             ParedesInteriores = Math.Round(paredesInt);
