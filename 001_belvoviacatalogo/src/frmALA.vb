@@ -3,7 +3,7 @@ Option Compare Text
 ''' <summary>
 ''' ALA shutters (ALA, ALA-S, ALA-SO, ALAS-F; ZenlaTo.Obturadores): the RF screen (frmRF) with the
 ''' calculator of the model that the menu or the project line names. The coefficients are those
-''' of supply air ("Z").
+''' of supply air ("Z"); the store is the shutters' one.
 ''' </summary>
 Public Class frmALA
     Inherits frmRF
@@ -27,6 +27,7 @@ Public Class frmALA
             Case Else : modelos = New ZenlaTo.Obturadores.clsALA
         End Select
         modelos.OPC = "Z"
+        almacenRF = New clsOBTalmacen(idioma)
     End Sub
     Protected Overrides Function nuevoAlmacen(xalmacen As DataTable, bloqueo As Integer) As Form
         Return New frmAlmacenOBT(xalmacen, producto, bloqueo)

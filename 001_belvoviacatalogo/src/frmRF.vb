@@ -60,7 +60,8 @@ Public Class frmRF
     Protected miXml As New calculo.clsXml
     'Objeto datos
     Protected cosas As New cosas.clsCosas
-    Protected almacenRF As New clsREJalmacen(idioma)
+    ' The grilles' store; the shutter screens (frmALA, frmUK) put the shutters' one here.
+    Protected almacenRF As Object = New clsREJalmacen(idioma)
     Protected modProyecto As New clsProyecto(disco)
     Protected modLineas As New clsLineas(disco)
     ' The calculator and product name; frmFDW, frmFGHV, frmALA and frmUK put their own here.
@@ -71,6 +72,7 @@ Public Class frmRF
     Dim miModelo As String = ""
     Dim miL As Integer = 0
     Dim miH As Integer = 0
+    Dim miB As Integer = 0
     'nuevas variables de entrada
     Dim Pos1 As String = ""
     Dim Pos2 As String = ""
@@ -610,6 +612,7 @@ Public Class frmRF
             ' The size loaded by lanzame is used for one calculation only and then cleared.
             modelos.L = miL : miL = 0
             modelos.H = miH : miH = 0
+            modelos.B = miB : miB = 0
 
             'pasamos las dimensiones y carac ambientales siempre
             modelos.VSTIRN = txtVstirn.Text
@@ -672,13 +675,13 @@ Public Class frmRF
     Public Sub miAlmacen()
         'Revisa si esta en un proyecto y busca si esta abierto
         Dim formu As Form
-        ' Outside a project the store opens as an MDI child, and an already open "RF" store is
+        ' Outside a project the store opens as an MDI child, and an already open store of the product is
         ' brought forward instead of opening a second one. Inside a project it opens modally.
         If Proyecto = 0 Then 'si se abre como excel
             For Each formu In Me.MdiParent.MdiChildren
-                If TypeOf (formu) Is frmAlmacenREJ Then
-                    If CType(formu, frmAlmacenREJ).miProducto = producto Then
-                        Dim form1 As frmAlmacenREJ = CType(formu, frmAlmacenREJ)
+                If TypeOf (formu) Is frmAlmacenREJ OrElse TypeOf (formu) Is frmAlmacenOBT Then
+                    If CObj(formu).miProducto = producto Then
+                        Dim form1 As Form = formu
                         form1.Show()
                         form1.Focus()
                         form1.WindowState = FormWindowState.Normal
@@ -833,7 +836,9 @@ Public Class frmRF
         'si viene lanzado desde proyecto hay que poner condiciones cambiadas
         If llamado.Name = "frmProyecto" Then
             miModelo = laLinea("TIPO").ToString
-            miL = CInt(laLinea("L").ToString)
+            ' A shutter line has its width in B and no L.
+            miL = Val(laLinea("L").ToString)
+            miB = Val(laLinea("B").ToString)
             miH = CInt(laLinea("H").ToString)
             ' Each assignment fires txt_TextChanged and can disable the boxes that follow, so the
             ' order Vzu, Lwa, Apt, Vstirn decides which stored values are put back. CInt rounds to

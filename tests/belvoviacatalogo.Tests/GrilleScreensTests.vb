@@ -12,6 +12,8 @@ Public Class GrilleScreensTests
 
     Private Shared contenedor As frmContainer
     Private ReadOnly avisos As New List(Of String)
+    ''' <summary>The screen that the project window reopens as a dialog, read and closed by Vigila.</summary>
+    Private reabierta As String
 
     Private Shared Function Principal() As frmContainer
         If contenedor Is Nothing OrElse contenedor.IsDisposed Then
@@ -32,6 +34,11 @@ Public Class GrilleScreensTests
                                    If TypeOf f Is belvovia.controles.frmAvisoNw AndAlso f.Visible Then
                                        avisos.Add(Textos(f))
                                        f.DialogResult = DialogResult.OK
+                                       f.Close()
+                                   ElseIf TypeOf f Is frmProyectoLinea AndAlso f.Visible Then
+                                       CType(Control(f, "btnAceptar"), Button).PerformClick()
+                                   ElseIf f.Modal AndAlso f.Visible AndAlso f.GetType.Name = reabierta Then
+                                       avisos.Add(reabierta & ": VZU=" & Control(f, "txtVzu").Text & " filas=" & Resultado(f, "dgSeleccion").Rows.Count)
                                        f.Close()
                                    End If
                                Next
@@ -219,6 +226,59 @@ Public Class GrilleScreensTests
         Finally
             t.Stop()
             If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A shutter line (frmALA from the menu, the RF-generation screen) saved to the open project
+    ''' with the toolbar's line button, and reopened from the project window: the screen comes
+    ''' back with the flow and calculates the line's size again.
+    ''' </summary>
+    <Fact>
+    Public Sub ALA_ProjectLineIsSavedAndReopened()
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Dim pro As clsProyecto = Nothing
+        Dim id As Integer = 0
+        Try
+            ' The data folder (disco) is known once the main window has started.
+            Principal().fALA(New ToolStripMenuItem With {.Name = "frmALA,ALA"}, EventArgs.Empty)
+            Application.DoEvents()
+            f = Principal().MdiChildren.Last(Function(m) TypeOf m Is frmALA)
+            Escribe(f, "txtVzu", "400")
+            Llama(f, "Calcula")
+            pro = New clsProyecto(belvovia.controles.superFrm.disco)
+            pro.FichaCab(0, New Date(2026, 3, 1), "Shutters " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
+                         "", "", "", "", "", "", "", "", "", "", "", "", "", "")
+            id = CInt(pro.setCabecera(0))
+            frmContainer.ProActID = id
+            Dim tb = CType(Control(f, "tbTecnico"), ToolBar)
+            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+                Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(9))})
+            Application.DoEvents()
+            Dim lineas = New clsLineas(belvovia.controles.superFrm.disco).lineasProyecto(id)
+            Assert.Equal(1, lineas.Rows.Count)
+            Assert.Equal("ALA", CStr(lineas.Rows(0)("Grupo")))
+            Assert.Equal("ALA", CStr(lineas.Rows(0)("Articulo")))
+            f.Dispose() : f = Nothing
+
+            avisos.Clear()
+            reabierta = "frmALA"
+            Dim proyecto As New frmProyecto With {.MdiParent = Principal()}
+            proyecto.Show()
+            Application.DoEvents()
+            CType(Control(proyecto, "dglINEAS"), DataGrid).CurrentRowIndex = 0
+            Dim tl = CType(Control(proyecto, "tbLineas"), ToolBar)
+            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+                Invoke(tl, {New ToolBarButtonClickEventArgs(tl.Buttons(0))})
+            Application.DoEvents()
+            proyecto.Dispose()
+            Assert.Contains(avisos, Function(a) a.StartsWith("frmALA: VZU=400 filas=1") AndAlso Not a.EndsWith("filas=0"))
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+            If id > 0 Then pro.delProyecto(id)
+            frmContainer.ProActID = 0
         End Try
     End Sub
 End Class

@@ -380,6 +380,15 @@ Namespace KWB
 
         End Sub
 
+        ' The code is the one the screen builds (NuevoCodigo), as for COMBIDSC.
+        Protected Overrides Function creaCodigo(l As DataRow) As String
+            Return _xCodigo
+        End Function
+
+        Protected Overrides Function sacaTexto(l As DataRow) As String
+            Return String.Format("{0} | {1}", busTexto("TIPO").Replace("[MODELO]", "KWB"), busTexto("NW", CStr(l("NW"))))
+        End Function
+
         Private Function IKWB_Descripcion(codigo As String) As String Implements IKWB.Descripcion
             Return MyBase.Descripcion(codigo)
         End Function
