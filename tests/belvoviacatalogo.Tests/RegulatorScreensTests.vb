@@ -307,10 +307,12 @@ Public Class RegulatorScreensTests
     Public Sub VARS_LineaDeProyectoSeGuardaYSeReabre()
         Dim t = Vigila()
         Dim f As Form = Nothing
-        Dim pro As New clsProyecto(belvovia.controles.superFrm.disco)
+        Dim pro As clsProyecto = Nothing
         Dim id As Integer = 0
         Try
             f = Calculada("frmVARS", "600", "100")
+            ' The main window, opened with the screen, chooses the database (disco).
+            pro = New clsProyecto(belvovia.controles.superFrm.disco)
             pro.FichaCab(0, New Date(2026, 3, 1), "Regulators " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
                          "", "", "", "", "", "", "", "", "", "", "", "", "", "")
             id = CInt(pro.setCabecera(0))
