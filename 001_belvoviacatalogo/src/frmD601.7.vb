@@ -24,12 +24,18 @@ Partial Public Class frmD601
     Public Sub lanzame(ByVal lin As DataRow)
         Try
             If llamado.Name = "frmProyecto" Then
-                ' The saved row carries the code fields under the combos' names (cmbGama: GAMA ...).
-                For Each c As DataColumn In lin.Table.Columns
-                    Dim cmb = TryCast(Me.Controls.Find("cmb" & c.ColumnName, True).FirstOrDefault, controles.FlatComboBox)
-                    If cmb IsNot Nothing AndAlso Not IsDBNull(lin(c)) Then cmb.SelectedValue = lin(c).ToString
+                ' The saved row's code (CODIGO) holds the code fields in D601CodigoDTO's order, as
+                ' CodigoOnOld writes them; each combo is named after its field and takes the value
+                ' where it offers it (the code gives the outlet as an index, the combo a diameter).
+                Dim campos = GetType(D601CodigoDTO).GetProperties().Where(Function(p) p.PropertyType Is GetType(String)).ToList
+                Dim valores() As String = lin("CODIGO").ToString.Split("-"c)
+                For i As Integer = 0 To Math.Min(campos.Count, valores.Length) - 1
+                    Dim valor As String = valores(i)
+                    Dim cmb = TryCast(Me.Controls.Find("cmb" & campos(i).Name, True).FirstOrDefault, controles.FlatComboBox)
+                    If cmb IsNot Nothing AndAlso cmb.Items.OfType(Of controles.comun.cmbItems).Any(Function(o) o.ID = valor) Then cmb.SelectedValue = valor
                 Next
                 If lin.Table.Columns.Contains("ALTITUD") Then txtAltitud.Text = lin("ALTITUD").ToString
+                If lin.Table.Columns.Contains("PS") Then txtPs.Text = lin("PS").ToString
                 BringToFront()
                 calcula()
             End If

@@ -1,5 +1,7 @@
 ' Rebuilt layout: the first part(s) of this form's InitializeComponent were missing; this creates
 ' the controls that the form's code uses and places those that the remaining parts do not place.
+' Each pair of option buttons stands in the panel that its declarations name (pnPosConex, pnTubos,
+' pnRanuras), so that each pair is one choice.
 Imports System.Windows.Forms
 Imports belvovia.controles
 
@@ -505,9 +507,9 @@ Partial Class frmDisa
         Me.lblPosicion.Location = New System.Drawing.Point(506, 142)
         Me.lblPosicion.Size = New System.Drawing.Size(110, 21)
         Me.lblPosicion.Text = "Posicion"
-        Me.pnDatos.Controls.Add(Me.btnH)
+        Me.pnPosConex.Controls.Add(Me.btnH)
         Me.btnH.Name = "btnH"
-        Me.btnH.Location = New System.Drawing.Point(506, 166)
+        Me.btnH.Location = New System.Drawing.Point(6, 6)
         Me.btnH.Size = New System.Drawing.Size(90, 21)
         Me.btnH.Text = "H"
         Me.pnDatos.Controls.Add(Me.cmbConAire)
@@ -528,9 +530,9 @@ Partial Class frmDisa
         Me.lblConAgua.Location = New System.Drawing.Point(598, 214)
         Me.lblConAgua.Size = New System.Drawing.Size(110, 21)
         Me.lblConAgua.Text = "ConAgua"
-        Me.pnDatos.Controls.Add(Me.btnT4)
+        Me.pnTubos.Controls.Add(Me.btnT4)
         Me.btnT4.Name = "btnT4"
-        Me.btnT4.Location = New System.Drawing.Point(506, 238)
+        Me.btnT4.Location = New System.Drawing.Point(6, 30)
         Me.btnT4.Size = New System.Drawing.Size(90, 21)
         Me.btnT4.Text = "T4"
         Me.pnDatos.Controls.Add(Me.lblTubos)
@@ -564,14 +566,14 @@ Partial Class frmDisa
         Me.cmbDiametroConex.Name = "cmbDiametroConex"
         Me.cmbDiametroConex.Location = New System.Drawing.Point(756, 134)
         Me.cmbDiametroConex.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.btnR1)
+        Me.pnRanuras.Controls.Add(Me.btnR1)
         Me.btnR1.Name = "btnR1"
-        Me.btnR1.Location = New System.Drawing.Point(756, 158)
+        Me.btnR1.Location = New System.Drawing.Point(6, 6)
         Me.btnR1.Size = New System.Drawing.Size(90, 21)
         Me.btnR1.Text = "R1"
-        Me.pnDatos.Controls.Add(Me.btnR2)
+        Me.pnRanuras.Controls.Add(Me.btnR2)
         Me.btnR2.Name = "btnR2"
-        Me.btnR2.Location = New System.Drawing.Point(756, 182)
+        Me.btnR2.Location = New System.Drawing.Point(6, 30)
         Me.btnR2.Size = New System.Drawing.Size(90, 21)
         Me.btnR2.Text = "R2"
         Me.pnDatos.Controls.Add(Me.lstD)
@@ -961,9 +963,9 @@ Partial Class frmDisa
         Me.lblV.Location = New System.Drawing.Point(190, 46)
         Me.lblV.Size = New System.Drawing.Size(110, 21)
         Me.lblV.Text = "V"
-        Me.pnCalculo.Controls.Add(Me.btnV)
+        Me.pnPosConex.Controls.Add(Me.btnV)
         Me.btnV.Name = "btnV"
-        Me.btnV.Location = New System.Drawing.Point(302, 46)
+        Me.btnV.Location = New System.Drawing.Point(6, 30)
         Me.btnV.Size = New System.Drawing.Size(90, 21)
         Me.btnV.Text = "V"
         Me.pnCalculo.Controls.Add(Me.txtT2_C)
@@ -979,9 +981,9 @@ Partial Class frmDisa
         Me.txtT2_F.Name = "txtT2_F"
         Me.txtT2_F.Location = New System.Drawing.Point(210, 110)
         Me.txtT2_F.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.btnT2)
+        Me.pnTubos.Controls.Add(Me.btnT2)
         Me.btnT2.Name = "btnT2"
-        Me.btnT2.Location = New System.Drawing.Point(302, 110)
+        Me.btnT2.Location = New System.Drawing.Point(6, 6)
         Me.btnT2.Size = New System.Drawing.Size(90, 21)
         Me.btnT2.Text = "T2"
         Me.pnCalculo.Controls.Add(Me.txtPs)

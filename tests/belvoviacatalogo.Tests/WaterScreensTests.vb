@@ -403,4 +403,82 @@ Public Class WaterScreensTests
             If f IsNot Nothing Then f.Dispose()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The induction units (frmDisa, frmD601): a calculated row saved to an open project as a line
+    ''' (frmProyectoLinea accepted), then reopened from the project window's line grid, which builds
+    ''' the screen from the line and shows it as a dialog: it comes back with the line's pressure and
+    ''' calculates its model again.
+    ''' </summary>
+    <Fact>
+    Public Sub InductionUnits_LineSavedToTheProject_Reopens()
+        Dim t = Vigila()
+        Principal()
+        Dim pro As New clsProyecto(belvovia.controles.superFrm.disco)
+        Dim reabierta As String = Nothing
+        Dim vista As New List(Of String)
+        ' The project line dialog is accepted; the reopened screen is read and closed once its own
+        ' messages are gone.
+        Dim dialogos As New Timer With {.Interval = 100}
+        AddHandler dialogos.Tick, Sub()
+                                      For Each d In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList
+                                          If TypeOf d Is frmProyectoLinea Then
+                                              CType(Control(d, "btnAceptar"), Button).PerformClick()
+                                          ElseIf d.GetType.Name = reabierta AndAlso Not Application.OpenForms.OfType(Of belvovia.controles.frmAvisoNw).Any(Function(a) a.Visible) Then
+                                              vista.Add(Control(d, "txtPs").Text & " filas=" & Filas(d))
+                                              d.Close()
+                                          End If
+                                      Next
+                                  End Sub
+        dialogos.Start()
+        Try
+            For Each pantalla In {"frmDisa", "frmD601"}
+                Dim id As Integer = 0
+                Dim f As Form = Nothing
+                Try
+                    f = Abre(pantalla)
+                    Control(f, "txtPs").Text = "80"
+                    Menu(f, "tsCalculo")
+                    Assert.True(Filas(f) > 0, pantalla)
+                    pro.FichaCab(0, New Date(2026, 3, 1), "Water " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
+                                 "", "", "", "", "", "", "", "", "", "", "", "", "", "")
+                    id = CInt(pro.setCabecera(0))
+                    frmContainer.ProActID = id
+                    Menu(f, "tsProyecto")
+                    Dim lineas = New clsLineas(belvovia.controles.superFrm.disco).lineasProyecto(id)
+                    Assert.Equal(1, lineas.Rows.Count)
+                    f.Dispose() : f = Nothing
+
+                    vista.Clear()
+                    reabierta = pantalla
+                    Dim proyecto As New frmProyecto With {.MdiParent = Principal()}
+                    proyecto.Show()
+                    Application.DoEvents()
+                    CType(Control(proyecto, "dglINEAS"), DataGrid).CurrentRowIndex = 0
+                    Dim tb = CType(Control(proyecto, "tbLineas"), ToolBar)
+                    GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+                        Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(0))})
+                    Application.DoEvents()
+                    proyecto.Dispose()
+                    Assert.Equal("80 filas=1", Assert.Single(vista))
+                Finally
+                    If f IsNot Nothing Then f.Dispose()
+                    If id > 0 Then pro.delProyecto(id)
+                    frmContainer.ProActID = 0
+                End Try
+            Next
+            ' The one message on the way is the notice of a high outlet velocity (8801) that calculating may give.
+            Assert.All(avisos, Sub(a) Assert.Contains("outlet velocity is high", a))
+        Finally
+            t.Stop()
+            dialogos.Stop()
+        End Try
+    End Sub
+
+    '''<summary>The rows of the screen's result grid (frmDisa: a DataGrid; frmD601: a DataGridView).</summary>
+    Private Shared Function Filas(f As Form) As Integer
+        Dim c = f.Controls.Find(If(f.GetType.Name = "frmDisa", "dgSeleccion", "dgD601"), True)(0)
+        Dim ds = If(TypeOf c Is DataGrid, CType(c, DataGrid).DataSource, CType(c, DataGridView).DataSource)
+        Return If(ds Is Nothing, 0, CType(ds, DataTable).Rows.Count)
+    End Function
 End Class
