@@ -137,12 +137,28 @@ Public Class frmFichaRejillaOctAK
     End Class
 End Class
 
-''' <summary>Data sheet of an RF grille line (frmRF).</summary>
+''' <summary>
+''' Data sheet of an RF-generation line (frmRF, frmFDW, frmFGHV, frmALA, frmUK): the line carries no
+''' code or text, so the sheet takes them from its store's creaCd, as the project line does.
+''' </summary>
 Public Class frmFichaREJ
     Inherits frmFichaRejillaOctAK
 
     Public Sub New(ByVal l As DataRow, ByVal familia As String)
         MyBase.New(l, familia)
+        If l.Table.Columns.Contains("CODIGO") Then Exit Sub
+        Dim cd As String()
+        Select Case familia
+            Case "ALA", "ALA-S", "ALA-SO", "ALAS-F", "UK", "UK-U" : cd = New clsOBTalmacen(belvovia.controles.superFrm.idioma).creaCd(l)
+            Case Else : cd = New clsREJalmacen(belvovia.controles.superFrm.idioma).creaCd(l)
+        End Select
+        Dim t As DataTable = l.Table.Clone
+        t.Columns.Add("CODIGO", GetType(String))
+        t.Columns.Add("TEXTO", GetType(String))
+        t.ImportRow(l)
+        miReg = t.Rows(0)
+        miReg("CODIGO") = cd(0)
+        miReg("TEXTO") = cd(1)
     End Sub
 End Class
 

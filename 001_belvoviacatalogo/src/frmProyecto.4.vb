@@ -224,6 +224,8 @@ Partial Public Class frmProyecto
             frmAJ = New frmPA(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
           Case "KG"
             frmAJ = New frmKG(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
+          Case "KGRR"
+            frmAJ = New frmKGRR(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
           Case "DBBRR", "DBB-RR" 'DBB-RR 05/11/2020
             frmAJ = New frmDBBRR(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
           Case "FD", "FW", "FG-D-M", "FG-W-M"

@@ -171,7 +171,7 @@ Partial Public Class frmWGA
 
                     cmbTipo.SelectedValue = l("xTipo")
                     cmbEjecucion.SelectedValue = l("xEjecucion")
-                    cmbToberas.SelectedValue = l("xTobera")
+                    cmbToberas.SelectedValue = l("xConfiguracion")
 
 
                     cmbL.SelectedValue = l("L")

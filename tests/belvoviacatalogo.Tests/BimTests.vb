@@ -5,18 +5,64 @@ Imports belvovia.controles
 Imports Unity
 Imports Xunit
 
+''' <summary>
+''' The BIM mode: the program started by a BIM host with a product code, a language and the file
+''' that receives the export (the globals of Program that frmContainer reads), opening the one
+''' screen of that code and exporting its calculated model.
+''' </summary>
 Public Class BimTests
+
     Private ReadOnly avisos As New List(Of String)
 
+    ''' <summary>
+    ''' Sets the BIM globals as Program.Main sets them from the host's command line.
+    ''' </summary>
+    Private Shared Sub Arranque(codigo As String, idioma As String, servidor As Object)
+        Dim programa = GetType(frmContainer).Assembly.GetType("belvovia.catalogo.Program")
+        programa.GetField("xForm").SetValue(Nothing, codigo)
+        programa.GetField("xIdioma").SetValue(Nothing, idioma)
+        programa.GetField("Server").SetValue(Nothing, servidor)
+    End Sub
+
+    ''' <summary>
+    ''' Leaves the program as a plain start finds it: no BIM globals and no BIM mode, so the other
+    ''' test classes see the normal screens.
+    ''' </summary>
+    Private Shared Sub Restablece()
+        Arranque("", "", Nothing)
+        superFrm.withBIM = False : superFrm.withBIMLinear = False : superFrm.withBIMTrimble = False
+    End Sub
+
+    ''' <summary>
+    ''' The main window as BelvoviaApplication starts it; its Load reads the BIM globals.
+    ''' </summary>
+    Private Shared Function Principal() As frmContainer
+        Dim c As New Unity.UnityContainer
+        BelvoviaApplication.ConfigureServices(c)
+        Dim p = CType(c.Resolve(Of IfrmContainer)("frmContainer"), frmContainer)
+        p.Show()
+        Application.DoEvents()
+        Return p
+    End Function
+
+    ''' <summary>
+    ''' Answers every dialog that opens while a screen works, as the user accepting it would: the
+    ''' accepting button is pressed (the regulator's OK, the code dialog's OK), any other message
+    ''' box is closed. What it showed is kept in avisos.
+    ''' </summary>
     Private Function Vigila() As Timer
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                    If f.Modal AndAlso f.Visible Then
                                        avisos.Add(f.GetType.Name & ": " & Textos(f))
-                                       Dim si = Botones(f).FirstOrDefault(Function(b) b.DialogResult = DialogResult.Yes)
-                                       f.DialogResult = If(si Is Nothing, DialogResult.OK, DialogResult.Yes)
-                                       f.Close()
+                                       Dim acepta = Botones(f).FirstOrDefault(Function(b) b.DialogResult = DialogResult.Yes OrElse b.Text = "OK")
+                                       If acepta IsNot Nothing Then
+                                           GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(acepta, {EventArgs.Empty})
+                                       Else
+                                           f.DialogResult = DialogResult.OK
+                                       End If
+                                       If f.Visible Then f.Close()
                                    End If
                                Next
                            End Sub
@@ -25,82 +71,114 @@ Public Class BimTests
     End Function
 
     Private Shared Function Textos(c As Control) As String
-        Dim s As String = c.Text
-        For Each h As Control In c.Controls
-            s &= " " & Textos(h)
-        Next
-        Return s.Trim
+        Return c.Controls.Cast(Of Control).Aggregate(c.Text, Function(s, h) s & " " & Textos(h)).Trim
     End Function
 
     Private Shared Function Botones(c As Control) As IEnumerable(Of Button)
         Return c.Controls.OfType(Of Button).Concat(c.Controls.Cast(Of Control).SelectMany(Function(h) Botones(h)))
     End Function
 
-    Private Shared Sub Global_(nombre As String, valor As Object)
-        GetType(frmContainer).Assembly.GetType("belvovia.catalogo.Program").GetField(nombre).SetValue(Nothing, valor)
-    End Sub
+    Private Shared Function Control(f As Form, nombre As String) As Control
+        Dim c = f.Controls.Find(nombre, True)
+        Assert.True(c.Length > 0, f.Name & "." & nombre)
+        Return c(0)
+    End Function
 
+    ''' <summary>As a click on the toolbar item does: the strip raises ItemClicked, which the screen handles.</summary>
     Private Shared Sub Pulsa(f As Form, item As String)
-        Dim menu = CType(f.Controls.Find("tsMenu", True)(0), ToolStrip)
+        Dim menu = CType(Control(f, "tsMenu"), ToolStrip)
         GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.Instance Or BindingFlags.NonPublic).
             Invoke(menu, {New ToolStripItemClickedEventArgs(menu.Items(item))})
         Application.DoEvents()
     End Sub
 
+    ''' <summary>
+    ''' Every code that a host may name opens its screen: most are "frm" and the code, six are
+    ''' named otherwise.
+    ''' </summary>
     <Fact>
-    Public Sub Probe()
-        Dim log As New Text.StringBuilder
-        Dim salida = Path.Combine(Path.GetTempPath(), "bimprobe.bim")
-        Global_("xForm", "VARS") : Global_("xIdioma", "EN") : Global_("Server", salida)
-        Dim c As New Unity.UnityContainer
-        BelvoviaApplication.ConfigureServices(c)
-        Dim p = CType(c.Resolve(Of IfrmContainer)("frmContainer"), frmContainer)
+    Public Sub frmLinearBIM_OpensTheScreenOfEachCode()
+        Dim otros As New Dictionary(Of String, String) From {
+            {"DSCPL", "frmDSCPLASTER"}, {"VRAR", "frmVRARnew"}, {"VRAQ", "frmVRAQnew"},
+            {"PIANO", "frmPIANONew"}, {"MWKS", "frmMWSK"}, {"CSL", "frmCULTRASL"}}
+        Dim codigos = ("BKAEN BKPEN BSKRPR BSKRPREU SVAFF SVAFS DQJ DO DQF DHV DQJSL DQJSLC DQJAR DQJF COMBIDQJ PIL COMBIPIL " &
+                       "BDA MINOPAB SARQP DSC DSCL DSCPL DSCXL DSCXLS DSX DSXL DSXW COMBIDSC MINODSX PUSH QA 4DF 4DE DBB IKA " &
+                       "IDA DAV IGA CDD DSA MINODSA TVO STV WDA VPEX VQEX VREX VLV VMPR VMPQ VRAR VRAQ VARS VAQS PIANO VAS " &
+                       "MAKS MWKS RSNM AUDIX KG KGRR IBQ IBR AL BSG PA LK DBBRR WGA LWD HK JK FKF FKU FKW CNVA CNV AQS CTT " &
+                       "NBS CSL D601").Split(" "c)
         Dim t = Vigila()
-        p.Show()
-        Application.DoEvents()
-        For Each code In Environment.GetEnvironmentVariable("BIMCODES").Split(","c)
-            Try
-                avisos.Clear()
+        Dim p As frmContainer = Nothing
+        Dim abiertas As New List(Of String)
+        ' The file that would receive an export: nothing is exported here.
+        Dim servidor = Path.Combine(Path.GetTempPath(), "bim-linear.xml")
+        Try
+            Arranque(codigos(0), "EN", servidor)
+            p = Principal()
+            For Each codigo In codigos
                 For Each m In p.MdiChildren : m.Dispose() : Next
-                Global_("xForm", code)
-                superFrm.withBIMLinear = True
+                Arranque(codigo, "EN", servidor)
                 p.frmLinearBIM()
                 Application.DoEvents()
-                Dim f = p.MdiChildren.Last
-                log.AppendLine("== " & code & " -> " & f.GetType.Name & " BIMvisible=" & CType(f.Controls.Find("tsMenu", True)(0), ToolStrip).Items("tsBIM").Visible & " avisos=" & String.Join(" | ", avisos))
-                avisos.Clear()
-                For Each n In {"txtVzu", "txtVZU", "txtV", "txtVab"}
-                    Dim cc = f.Controls.Find(n, True) : If cc.Length > 0 Then cc(0).Text = If(Environment.GetEnvironmentVariable("BIMV"), "300")
-                Next
-                For Each n In {"txtApt", "txtAPT"}
-                    Dim cc = f.Controls.Find(n, True) : If cc.Length > 0 Then cc(0).Text = "100"
-                Next
-                Application.DoEvents()
-                Pulsa(f, "tsCalculo")
-                log.AppendLine("  calc avisos=" & String.Join(" | ", avisos)) : avisos.Clear()
-                Dim grids = f.Controls.Find("dgSeleccion", True).Concat(f.Controls.Find("dgModels", True)).Concat(f.Controls.Find("dgD601", True)).OfType(Of DataGridView).ToList
-                For Each g In f.Controls.OfType(Of Control).SelectMany(Function(x) x.Controls.OfType(Of Control)) : Next
-                Dim dg = grids.FirstOrDefault(Function(x) x.Rows.Count > 0)
-                If dg Is Nothing Then log.AppendLine("  no rows") : Continue For
-                log.AppendLine("  grid " & dg.Name & " rows=" & dg.Rows.Count)
-                superFrm.withBIMLinear = False
-                For i = 0 To Math.Min(dg.Rows.Count, 4) - 1
-                    If i >= dg.Rows.Count Then log.AppendLine("  rows now " & dg.Rows.Count) : Exit For
-                    If File.Exists(salida) Then File.Delete(salida)
-                    dg.CurrentCell = dg.Rows(i).Cells(dg.Columns.Cast(Of DataGridViewColumn).First(Function(col) col.Visible).Index)
-                    Application.DoEvents()
-                    Pulsa(f, "tsBIM")
-                    log.AppendLine("  row " & i & " export=" & If(File.Exists(salida), New FileInfo(salida).Length.ToString, "NONE") & " avisos=" & String.Join(" | ", avisos))
-                    avisos.Clear()
-                Next
-            Catch ex As Exception
-                log.AppendLine("  EXC " & ex.ToString)
-            End Try
-            File.WriteAllText("/tmp/bimprobe/log.txt", log.ToString)
-        Next
-        t.Stop()
-        superFrm.withBIMLinear = False : superFrm.withBIM = False
-        For Each m In p.MdiChildren : m.Dispose() : Next
-        p.Dispose()
+                Dim esperada = If(otros.ContainsKey(codigo), otros(codigo), "frm" & codigo)
+                abiertas.Add(codigo & "=" & String.Join("+", p.MdiChildren.Select(Function(m) m.GetType.Name)))
+                Assert.True(p.MdiChildren.Length = 1 AndAlso p.MdiChildren(0).GetType.Name = esperada, abiertas.Last)
+            Next
+        Finally
+            t.Stop()
+            If p IsNot Nothing Then
+                For Each m In p.MdiChildren : m.Dispose() : Next
+                p.Dispose()
+            End If
+            Restablece()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The host's start for VARS: the BIM mode read from the globals, the screen opened alone with
+    ''' its BIM button; flow and pressure typed, calculate, the first model's BIM button. The export
+    ''' of that model reaches the file that Server names.
+    ''' </summary>
+    <Fact>
+    Public Sub Export_OfTheCalculatedModel_ReachesTheFileThatServerNames()
+        Dim salida = Path.Combine(Path.GetTempPath(), "bim" & Guid.NewGuid.ToString("N") & ".xml")
+        Dim t = Vigila()
+        Dim p As frmContainer = Nothing
+        Try
+            Restablece()
+            p = Principal()
+            Arranque("VARS", "EN", salida)
+            p.revisaBIM()
+            Assert.True(superFrm.withBIMLinear)
+            p.frmLinearBIM()
+            Application.DoEvents()
+            Dim f = Assert.Single(p.MdiChildren.Where(Function(m) Not TypeOf m Is frmDirectorio))
+            Assert.IsType(Of frmVARS)(f)
+            Dim menu = CType(Control(f, "tsMenu"), ToolStrip)
+            Assert.True(menu.Items("tsBIM").Visible)
+            Assert.False(menu.Items("tsProyecto").Visible)
+
+            Control(f, "txtVzu").Text = "600"
+            Control(f, "txtApt").Text = "100"
+            Application.DoEvents()
+            Pulsa(f, "tsCalculo")
+            Dim dg = CType(Control(f, "dgSeleccion"), DataGridView)
+            Assert.True(dg.Rows.Count > 0, String.Join(" | ", avisos))
+            Dim codigo = CStr(CType(dg.Rows(0).DataBoundItem, DataRowView)("CODIGO"))
+
+            ' In the linear mode OutBIM also ends the program (Application.Exit), which would stop
+            ' the message handling of the tests that run after this one: the hand-over is tested
+            ' without that end.
+            superFrm.withBIMLinear = False
+            Pulsa(f, "tsBIM")
+            Assert.True(File.Exists(salida), String.Join(" | ", avisos))
+            Dim export = Xml.Linq.XDocument.Load(salida).Root
+            Assert.Equal(codigo, export.Element("orderCode").Value)
+            Assert.Equal("600", export.Descendants("attribute").First(Function(a) a.Element("name").Value = "airFlow").Element("value").Value)
+        Finally
+            t.Stop()
+            If p IsNot Nothing Then p.Dispose()
+            Restablece()
+            If File.Exists(salida) Then File.Delete(salida)
+        End Try
     End Sub
 End Class

@@ -230,4 +230,78 @@ Public Class DiffuserScreensTests
         End Using
         Assert.Equal("DQJ-R-SR-Z-400", l("CODIGO"))
     End Sub
+
+    ''' <summary>
+    ''' ZMD (the screen with the old tool bar): the flow typed gives the model with its drop and
+    ''' noise; the model saved as a line of the open project comes back, calculated again, when the
+    ''' project window reopens the line.
+    ''' </summary>
+    <Fact>
+    Public Sub ZMD_CalculatesAndItsProjectLineIsReopened()
+        Dim reabierta As String = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each m As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If Not (m.Modal AndAlso m.Visible) Then Continue For
+                                   If TypeOf m Is frmZMD Then
+                                       reabierta = Control(m, "txtVzu").Text & " " & Resultado(m, "dgSeleccion").Rows.Count
+                                       m.Close()
+                                   ElseIf TypeOf m Is frmProyectoLinea Then
+                                       CType(Control(m, "btnAceptar"), Button).PerformClick()
+                                   Else
+                                       avisos.Add(Textos(m))
+                                       m.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Dim f As Form = Nothing
+        Dim pro As clsProyecto = Nothing
+        Dim id As Integer = 0
+        Try
+            f = Abre("frmZMD")
+            Dim barra = CType(Control(f, "tbTecnico"), ToolBar)
+            Dim boton = Sub(i As Integer)
+                            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+                                Invoke(barra, {New ToolBarButtonClickEventArgs(barra.Buttons(i))})
+                            Application.DoEvents()
+                        End Sub
+            Escribe(f, "txtVzu", "300")
+            boton(2)
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Dim dt = Resultado(f, "dgSeleccion")
+            Assert.Equal(1, dt.Rows.Count)
+            Assert.Equal("ZMD-100", dt.Rows(0)("TIPO").ToString)
+            Assert.True(CDbl(dt.Rows(0)("APT")) > 0)
+            Assert.True(CDbl(dt.Rows(0)("LWA")) > 0)
+
+            pro = New clsProyecto(belvovia.controles.superFrm.disco)
+            pro.FichaCab(0, New Date(2026, 3, 1), "ZMD " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
+                         "", "", "", "", "", "", "", "", "", "", "", "", "", "")
+            id = CInt(pro.setCabecera(0))
+            frmContainer.ProActID = id
+            boton(9)
+            Dim lineas = New clsLineas(belvovia.controles.superFrm.disco).lineasProyecto(id)
+            Assert.Equal(1, lineas.Rows.Count)
+            Assert.Equal("ZMD", CStr(lineas.Rows(0)("Grupo")))
+            f.Dispose() : f = Nothing
+
+            Dim proyecto As New frmProyecto With {.MdiParent = Principal()}
+            proyecto.Show()
+            Application.DoEvents()
+            CType(Control(proyecto, "dglINEAS"), DataGrid).CurrentRowIndex = 0
+            Dim tb = CType(Control(proyecto, "tbLineas"), ToolBar)
+            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+                Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(0))})
+            Application.DoEvents()
+            proyecto.Dispose()
+            Assert.Equal("300 1", reabierta)
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+            If id > 0 Then pro.delProyecto(id)
+            frmContainer.ProActID = 0
+        End Try
+    End Sub
 End Class

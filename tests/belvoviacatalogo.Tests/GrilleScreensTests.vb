@@ -38,8 +38,12 @@ Public Class GrilleScreensTests
                                    ElseIf TypeOf f Is frmProyectoLinea AndAlso f.Visible Then
                                        CType(Control(f, "btnAceptar"), Button).PerformClick()
                                    ElseIf f.Modal AndAlso f.Visible AndAlso f.GetType.Name = reabierta Then
-                                       avisos.Add(reabierta & ": VZU=" & Control(f, "txtVzu").Text & " filas=" & Resultado(f, "dgSeleccion").Rows.Count)
+                                       Dim grid = If(f.Controls.Find("dgSeleccion", True).Length > 0, "dgSeleccion", "dgModels")
+                                       Dim dt = Resultado(f, grid)
+                                       avisos.Add(reabierta & ": VZU=" & Control(f, "txtVzu").Text & " filas=" & If(dt Is Nothing, 0, dt.Rows.Count))
                                        f.Close()
+                                   ElseIf f.Modal AndAlso f.Visible AndAlso f.GetType.Name.EndsWith("code") Then
+                                       CType(Control(f, "btnAceptar"), Button).PerformClick()
                                    End If
                                Next
                            End Sub
@@ -229,6 +233,30 @@ Public Class GrilleScreensTests
         End Try
     End Sub
 
+    ''' <summary>The RF-generation data sheet: the line carries no code, the sheet shows the one its store makes.</summary>
+    <Fact>
+    Public Sub RFGeneration_DataSheetShowsTheCodeOfTheLine()
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Try
+            f = Abre("frmRF")
+            Escribe(f, "txtVzu", "300")
+            Llama(f, "Calcula")
+            Dim tb = CType(Control(f, "tbTecnico"), ToolBar)
+            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+                Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(10))})
+            Application.DoEvents()
+            Dim ficha = Application.OpenForms.OfType(Of frmFichaREJ).Single
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Assert.Equal("RF", Control(ficha, "txtCodigo").Text)
+            Assert.Contains("H= ", Control(ficha, "txtTexto").Text)
+            ficha.Dispose()
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Close() : f.Dispose()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' A shutter line (frmALA from the menu, the RF-generation screen) saved to the open project
     ''' with the toolbar's line button, and reopened from the project window: the screen comes
@@ -274,6 +302,50 @@ Public Class GrilleScreensTests
             Application.DoEvents()
             proyecto.Dispose()
             Assert.Contains(avisos, Function(a) a.StartsWith("frmALA: VZU=400 filas=1") AndAlso Not a.EndsWith("filas=0"))
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+            If id > 0 Then pro.delProyecto(id)
+            frmContainer.ProActID = 0
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A WGA line saved to the open project and reopened: the nozzle combo comes back from the
+    ''' line's configuration, so the screen calculates the line again with its flow.
+    ''' </summary>
+    <Fact>
+    Public Sub WGA_ProjectLineIsSavedAndReopened()
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Dim pro As clsProyecto = Nothing
+        Dim id As Integer = 0
+        Try
+            f = Abre("frmWGA")
+            Escribe(f, "txtVZU", "300")
+            Pulsa(f, "tsCalculo")
+            pro = New clsProyecto(belvovia.controles.superFrm.disco)
+            pro.FichaCab(0, New Date(2026, 3, 1), "Grilles " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
+                         "", "", "", "", "", "", "", "", "", "", "", "", "", "")
+            id = CInt(pro.setCabecera(0))
+            frmContainer.ProActID = id
+            Pulsa(f, "tsProyecto")
+            Dim lineas = New clsLineas(belvovia.controles.superFrm.disco).lineasProyecto(id)
+            Assert.Equal("WGA", CStr(lineas.Rows.Cast(Of DataRow).Single()("Grupo")))
+            f.Close() : f.Dispose() : f = Nothing
+
+            avisos.Clear()
+            reabierta = "frmWGA"
+            Dim proyecto As New frmProyecto With {.MdiParent = Principal()}
+            proyecto.Show()
+            Application.DoEvents()
+            CType(Control(proyecto, "dglINEAS"), DataGrid).CurrentRowIndex = 0
+            Dim tl = CType(Control(proyecto, "tbLineas"), ToolBar)
+            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+                Invoke(tl, {New ToolBarButtonClickEventArgs(tl.Buttons(0))})
+            Application.DoEvents()
+            proyecto.Close() : proyecto.Dispose()
+            Assert.Contains("frmWGA: VZU=300 filas=1", avisos)
         Finally
             t.Stop()
             If f IsNot Nothing Then f.Dispose()
