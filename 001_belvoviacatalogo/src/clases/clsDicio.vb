@@ -93,7 +93,8 @@ Public Class clsDicio
     ''' "V".
     ''' </summary>
     Public Function trDifusoresLin(ByVal linea As DataRow) As DataRow
-        If linea.Table.Columns.Contains("TECHO") Then linea("TECHO") = trTex(linea("TECHO"))
+        ' A store row whose calculator has no TECHO (a valve's) holds an empty cell there.
+        If linea.Table.Columns.Contains("TECHO") Then linea("TECHO") = trTex(linea("TECHO").ToString)
         If linea("TIPO") = "DQJ-SL" Then
             If linea("LAMAS") < 3 Then
                 linea("LAMAS") = "H"
