@@ -69,21 +69,24 @@ Partial Public Class frmFichaDifusorCompleta
     ''' <summary>
     ''' Draws the air jet of the model (throw, velocity, temperature drops) into picVena: the slot
     ''' picture for the linear families, the diffuser picture for the others. A family or row the
-    ''' picture service cannot draw leaves the picture empty.
+    ''' picture service cannot draw leaves the picture empty. The services write their labels at
+    ''' fixed points of a canvas about 1000 pixels wide, so they draw at 2.5 times the box's size and
+    ''' the box shrinks the picture to fit.
     ''' </summary>
     Private Sub pintaVena()
         Try
             picVena.Image = Nothing
+            Dim lienzo As New Size(picVena.Width * 5 \ 2, picVena.Height * 5 \ 2)
             Dim dto As Difusor_DTO = varios.GetItem(Of Difusor_DTO)(miDif)
             If dto Is Nothing Then Exit Sub
             Dim bytes As Byte()
             If Lineales.Contains(miFam) Then
-                Dim vena As New SlotDiffusersAirThrowService With {.picSize = picVena.Size, .ImgTitle = txtProducto.Text}
+                Dim vena As New SlotDiffusersAirThrowService With {.picSize = lienzo, .ImgTitle = txtProducto.Text}
                 vena.DifusserDto = dto
                 vena.creaBMP()
                 bytes = vena.MiImageBytes
             Else
-                Dim vena As New DifusserAirThrowService With {.KeyFamily = miFam, .picSize = picVena.Size, .ImgTitle = txtProducto.Text}
+                Dim vena As New DifusserAirThrowService With {.KeyFamily = miFam, .picSize = lienzo, .ImgTitle = txtProducto.Text}
                 vena.DifusserDto = dto
                 vena.creaBMP()
                 bytes = vena.MiImageBytes

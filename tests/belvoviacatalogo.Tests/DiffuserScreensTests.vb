@@ -304,4 +304,36 @@ Public Class DiffuserScreensTests
             frmContainer.ProActID = 0
         End Try
     End Sub
+
+    ''' <summary>
+    ''' ZMD's data sheet: the model calculated from flow, throw and cooling drop carries its code,
+    ''' and the sheet draws its air jet from those values.
+    ''' </summary>
+    <Fact>
+    Public Sub ZMD_DataSheetShowsTheCodeAndDrawsTheAirJet()
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Try
+            f = Abre("frmZMD")
+            Escribe(f, "txtVzu", "300")
+            Escribe(f, "txtX", "2")
+            Escribe(f, "txtAtoK", "6")
+            Dim barra = CType(Control(f, "tbTecnico"), ToolBar)
+            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+                Invoke(barra, {New ToolBarButtonClickEventArgs(barra.Buttons(2))})
+            Application.DoEvents()
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Dim fila = Resultado(f, "dgSeleccion").Rows(0)
+            Assert.Equal("ZMD-100", fila("CODIGO").ToString)
+            Using ficha As New frmFichaDifusorCompleta(fila, "ZMD")
+                ficha.Show()
+                Application.DoEvents()
+                Assert.Equal("ZMD-100", Control(ficha, "txtProducto").Text)
+                Assert.NotNull(CType(Control(ficha, "picVena"), PictureBox).Image)
+            End Using
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
 End Class

@@ -91,7 +91,7 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
         {
             string MyReturn = "";
             if (DifusserAirThrow == null)
-                MyReturn = "No se han proporcionado valores. ";
+                return "No se han proporcionado valores. ";
             //Controles
             if (!"Techo".Contains(DifusserAirThrow.Ubicacion))
                 MyReturn += "Ubicacion <> Techo";
@@ -945,6 +945,7 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
                     };
                     return RevisaDatos(Response);
                 case "IKA":
+                case "ZMD":
                     Response = new DifusserAirThrowDataDTO
                     {
                         Producto = $"Difusor",
@@ -1039,6 +1040,7 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
                 case "PIL":
                 case "IGA":
                 case "IKA":
+                case "ZMD":
                 case "DAV":
                 case "COMBIDQJ":
                 case "COMBIPIL":

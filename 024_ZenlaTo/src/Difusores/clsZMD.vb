@@ -65,11 +65,19 @@ Public Class clsZMD : Inherits clsBaseDif
         ' known, and later steps may feed earlier ones. Four passes let chained values settle; a
         ' field only changes while it is still zero.
         For x As Integer = 1 To 4 : calculoZMD(la, k) : Next x
+        la("CODIGO") = CreaCodigo(la)
 
         ' The row joins dtModelos, and is counted, only when every figure is within limits.
         If lineaValidaLineal(la) Then dtModelos.Rows.Add(la) : miConteo += 1
 
     End Sub
+
+    ''' <summary>
+    ''' The ZMD code is its model, as the store and the project line write it (clsDIFalmacen.creaCd).
+    ''' </summary>
+    Protected Overrides Function CreaCodigo(l As DataRow) As String
+        Return l("TIPO").ToString.Trim
+    End Function
 
     Public Function nuevalinea(ByRef dtModelos As DataTable) As DataRow
 
