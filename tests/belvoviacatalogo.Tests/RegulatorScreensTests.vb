@@ -299,6 +299,34 @@ Public Class RegulatorScreensTests
     End Sub
 
     ''' <summary>
+    ''' The same hand-on from the toolbar screen MBEP (button 6, answer "RS"): frmRSNM reads the
+    ''' regulator row's code to choose its noise bands, opens with its flow and size, and shows no error.
+    ''' </summary>
+    <Fact>
+    Public Sub MBEP_PasaElResultadoAlSilenciador()
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Try
+            f = Calculada("frmMBEP", "400", "300", toolbar:=True)
+            Dim nw = CInt(Resultado(f).Rows(0)("D"))
+            respuesta = DialogResult.Yes
+            Dim tb = CType(Control(f, "tbTecnico"), ToolBar)
+            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+                Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(6))})
+            Application.DoEvents()
+            Dim sd = Application.OpenForms.OfType(Of frmRSNM).Single
+            Assert.Equal("400", Control(sd, "txtVzu").Text)
+            Assert.Equal(nw.ToString("#,##0"), Control(sd, "cmbNW").Text)
+            sd.Dispose()
+            ' The one question asked (RS or MW), and no error.
+            Assert.True(avisos.Count = 1, String.Join(" | ", avisos))
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The model saved as a line of the open project (tsProyecto, frmProyectoLinea), and the line
     ''' reopened from the project window (frmProyecto, Detail): the screen comes back with the flow
     ''' typed and calculates again.

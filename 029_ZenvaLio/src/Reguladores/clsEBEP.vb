@@ -255,6 +255,7 @@ Public Class clsEBEP
                 .Add("PG", GetType(String))
                 .Add("MOTOR", GetType(String))
                 .Add("MOTORTEXTO", GetType(String))
+                .Add("CODIGO", GetType(String))
 
             End With
             .AcceptChanges()
@@ -428,6 +429,8 @@ Public Class clsEBEP
                 End If
             End If
             ' Inserta la línea
+            ' The code is model and size, as clsMBM gives it.
+            actModelo.Item("CODIGO") = $"{actModelo.Item("MODELO").ToString.Trim}-{actModelo.Item("D").ToString.Trim}"
             If regFlujo IsNot Nothing Then
                 dtModelos.Rows.Add(actModelo)
                 miConteo += 1

@@ -251,6 +251,7 @@ Public Class clsMBEP
         dc.Add("PRECIO", GetType(Double))
         dc.Add("PG", GetType(String))
         dc.Add("MOTOR", GetType(String))
+        dc.Add("CODIGO", GetType(String))
 
         dtModelos.AcceptChanges()
 
@@ -366,6 +367,8 @@ Public Class clsMBEP
                 If filaRegl("LWAab") > miLwaAB Then Exit Sub
             End If
 
+            ' The code is model and size, as clsMBM gives it.
+            filaRegl("CODIGO") = $"{filaRegl("MODELO").ToString.Trim}-{filaRegl("D").ToString.Trim}"
             If filaFlujo IsNot Nothing Then dtModelos.Rows.Add(filaRegl)
             miConteo += 1
         End If
