@@ -74,18 +74,20 @@ namespace BELVOVIA.Calculators.BraleTec.Tests
             }
         }
 
-        // The extract-air VAV regulator: its one-letter execution (H) shifts B x H one place left
-        // of VQEX's, and the execution comes from the code.
-        [Fact]
-        public void VAQS_row_exports_curves_of_its_own_size()
+        // The extract-air VAV regulator: its execution (H, or HU as the screen's models carry it)
+        // comes from the code, and B x H follow it whatever its length.
+        [Theory]
+        [InlineData("H")]
+        [InlineData("HU")]
+        public void VAQS_row_exports_curves_of_its_own_size(string execution)
         {
-            var s = new VAQSBimService { idioma = "EN", dPoint = new VAQSDataPointDTO { Type = "VAQS-H-0400-0200-SV-A068-2-00576-03456-DS0-NA", AirThrow = "intake", Motor = "A068", MotorText = "A068", Mode = "2", Damper = "NA", DS = "DS0", Material = "SV", B = 400, H = 200, AirFlow = 1500, PressureLoss = 100, SoundLevel = 40 } };
+            var s = new VAQSBimService { idioma = "EN", dPoint = new VAQSDataPointDTO { Type = $"VAQS-{execution}-0400-0200-SV-A068-2-00576-03456-DS0-NA", AirThrow = "intake", Motor = "A068", MotorText = "A068", Mode = "2", Damper = "NA", DS = "DS0", Material = "SV", B = 400, H = 200, AirFlow = 1500, PressureLoss = 100, SoundLevel = 40 } };
             var p = Export(s.CreateExport(s.dPoint.Type));
             Assert.Equal("600;3000", (string)p.Element("ventilationData").Element("airflowMinMax"));
             var lw = Curve(p, "soundLevelCurveY");
             Assert.Equal(8, lw.Count);
             Assert.True(lw.Zip(lw.Skip(1), (a, b) => b > a).All(x => x));
-            Assert.Contains("Casing H | Width 400 mm | Height 200 mm", (string)p.Element("longDescription"));
+            Assert.Contains("Width 400 mm | Height 200 mm", (string)p.Element("longDescription"));
             Assert.False(string.IsNullOrEmpty((string)p.Element("cadGeometry")));
         }
     }

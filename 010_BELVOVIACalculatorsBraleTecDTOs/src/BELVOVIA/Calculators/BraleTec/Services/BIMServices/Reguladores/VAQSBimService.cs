@@ -232,9 +232,10 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
                                 }
                             };
                 exportVAQS.lineasBIM = _GEOLines;
-                // The limit key is the model and B-H of the order code (characters 0–3 and 6–15: the
-                // VAQS execution has one letter), so nwCod must be at least 16 characters long.
-                exportVAQS.dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type.Contains(nwCod.Substring(0, 4) + nwCod.Substring(6, 10)))));
+                // The limit key is the model and B-H of the order code (its parts 0, 2 and 3: the
+                // VAQS execution has one letter or two).
+                var d = nwCod.Split('-');
+                exportVAQS.dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type.Contains($"{d[0]}-{d[2]}-{d[3]}"))));
                 exportVAQS.longDescription = _longDescription;
                 if (withBIMTrimble)
                 {
