@@ -91,8 +91,8 @@ Partial Public Class frmProyecto
 
             Call Me.revisaIdioma(Me, Me.idiomaForm.getListadoDT)
 
-            Me.Text = miTitulo.Text & " " & Me.txtProyecto.Text
-
+            ' Set once: under Mono, changing the caption of this MDI child again when the lines are
+            ' reloaded after a line's screen closes throws inside Form.Text.
             Me.Text = miTitulo.Text
         Catch ex As Exception
             objError.MsgAnexo = "Configurador"

@@ -72,6 +72,10 @@ Public Class DamperScreensTests
         Return Convert.ToString(r.Cells(columna).Value)
     End Function
 
+    Private Shared Function Textos(c As Control) As String
+        Return c.Controls.Cast(Of Control).Aggregate(c.Text, Function(s, h) s & " " & Textos(h))
+    End Function
+
     Private Shared Function Campo(Of T)(o As Object, nombre As String) As T
         Dim fi = o.GetType.GetField(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
         Return CType(fi.GetValue(o), T)
@@ -203,5 +207,53 @@ Public Class DamperScreensTests
         Assert.Equal(4, r.Count)
         Assert.Equal("HK-P", Celda(r(0), "TIPO"))
         Assert.Equal("6.6", Celda(r(0), "VSTIRN"))
+    End Sub
+    ''' <summary>
+    ''' A MWSK model saved as a line of the open project (frmProyectoLinea accepted) is listed by the
+    ''' project window, which loads its lines and texts without an error.
+    ''' </summary>
+    <Fact>
+    Public Sub SplitterSilencerMWSK_ProjectLineIsSavedAndListedByTheProjectWindow()
+        Dim avisos As New List(Of String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each m As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If Not (m.Modal AndAlso m.Visible) Then Continue For
+                                   If TypeOf m Is frmProyectoLinea Then
+                                       CType(Ctl(m, "btnAceptar"), Button).PerformClick()
+                                   Else
+                                       avisos.Add(Textos(m))
+                                       m.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Dim pro As New clsProyecto(belvovia.controles.superFrm.disco)
+        Dim id As Integer = 0
+        Try
+            Dim f = Abre(New frmMWSK(True))
+            Pon(f, "txtB", "600")
+            Pon(f, "txtH", "500")
+            Pon(f, "txtVzu", "3000")
+            Pulsa(f, "tsCalculo")
+            pro.FichaCab(0, New Date(2026, 3, 1), "MWSK " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
+                         "", "", "", "", "", "", "", "", "", "", "", "", "", "")
+            id = CInt(pro.setCabecera(0))
+            frmContainer.ProActID = id
+            Pulsa(f, "tsProyecto")
+            f.Dispose()
+
+            Dim proyecto As New frmProyecto With {.MdiParent = contenedor}
+            abiertos.Add(proyecto)
+            proyecto.Show()
+            Application.DoEvents()
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Dim lineas = Campo(Of DataTable)(proyecto, "dtLin")
+            Assert.Equal("MWS", lineas.Rows.Cast(Of DataRow).Single()("Grupo").ToString)
+        Finally
+            t.Stop()
+            If id > 0 Then pro.delProyecto(id)
+            frmContainer.ProActID = 0
+        End Try
     End Sub
 End Class
