@@ -74,9 +74,56 @@ Partial Public Class frmLK
         End Try
     End Sub
 
-    ''' <summary>No BIM export is defined for LK; the user is told so.</summary>
     Private Sub shootLK(ByVal l As DataRow)
-        MsgBox("Not available BIM data for this product")
+
+        Try
+
+            ' Export is abandoned when codeRefresh returns False.
+            If Not codeRefresh(l, _nwCode) Then
+                Exit Sub
+            End If
+
+            Dim product = New LKDataPointDTO() With {
+                    .Type = l("CODIGO"),
+                    .Model = l("TIPO"),
+                    .L = l("L"),
+                    .H = l("H"),
+                    .AirThrow = If(l("AIRE") = "Z", "intake", "outtake"),
+                    .CeilingInfluence = l("TECHO"),
+                    .AirFlow = l("VZU"),
+                    .PressureLoss = l("APT"),
+                    .SoundLevel = l("LWA")
+                        }
+
+            Dim service = New LKBimService() With {.withBIMTrimble = superFrm.withBIMTrimble, .idioma = superFrm.idioma, .dPoint = product}
+
+            ' Export needs both geometry lines and limits.
+            If Not service.HasGEOLines Or service.HasLimits = False Then
+                MsgBox("Not available BIM data for this product")
+                Exit Sub
+            End If
+
+            Try
+                Dim BIMData = service.CreateExport(service.dPoint.Type)
+                ServicioGlobal.saveBIMtest(service.dPoint.Type, BIMData, rutaTemp)
+                ServicioGlobal.OutBIM(BIMData, superFrm.withBIMLinear)
+            Catch ex As Exception
+                ' Errors whose message mentions BIM are data faults; any other failure is treated
+                ' as a communication problem.
+                If ex.Message.Contains("BIM") Then
+                    MsgBox("Data BIM problems for this product")
+                Else
+                    MsgBox("Net PIPE Communication problems")
+                End If
+            End Try
+
+        Catch ex As clsError
+            msgError(ex)
+        Catch ex As Exception
+            objError.MsgAnexo = "Configurador"
+            objError.Excepcion = ex
+            msgError(objError)
+        End Try
     End Sub
 
     Protected Sub actDatos(ByVal dgw As miDGW, ByVal tabla As DataTable)

@@ -34,6 +34,8 @@ namespace BELVOVIA.Calculators.BraleTec.Tests
             yield return new object[] { "plenum regulator", (Func<string>)(() => { var s = new PIANOBimService { idioma = "EN", dPoint = new PIANODataPointDTO { Type = "PIANO-K-20-SV-Z-A068-2-0600-0600-NA-DS0-H0", Model = "K", AirThrow = "intake", NW = 20, Material = "SV", Motor = "A068", MotorText = "A068", Mode = "2", DS = "DS0", HeatingRegister = "H0", DamperPosition = "NA", AirFlow = 600, PressureLoss = 100, SoundLevel = 30 } }; return s.CreateExport(s.dPoint.Type); }), "Plenum box" };
             // The QA screen's code: its execution, size and material texts must exist for the description.
             yield return new object[] { "diffuser", (Func<string>)(() => { var s = new QABimService { idioma = "EN", dPoint = new QADataPointDTO { Type = "QA-K-0250-1000-SV-0000-GD0-DV0", AirThrow = "intake", NW = 250, L = 1000, AirFlow = 500, PressureLoss = 20, SoundLevel = 30 } }; return s.CreateExport(s.dPoint.Type); }), "QA diffuser | Execution K | NW = 250 mm | Length 1000 mm | Galvanised steel" };
+            // The DQJ screen's row: its damper, air jet and ceiling go to the calculator with each air flow.
+            yield return new object[] { "square diffuser", (Func<string>)(() => { var s = new DQJBimService { idioma = "EN", dPoint = new DQJDataPointDTO { Type = "DQJ-Q-SR-Z-400-SB-9010-000-PS-L9010-A-SM-A0", NW = 400, AirThrow = "intake", OpenDamper = "100", AirJet = "B", CeilingInfluence = "SI", AirFlow = 400, PressureLoss = 17, SoundLevel = 27 } }; return s.CreateExport(s.dPoint.Type); }), "Square ceiling diffuser | Execution Q" };
         }
 
         [Theory]

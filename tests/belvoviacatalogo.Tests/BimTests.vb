@@ -134,34 +134,37 @@ Public Class BimTests
     End Sub
 
     ''' <summary>
-    ''' The host's start for VARS: the BIM mode read from the globals, the screen opened alone with
-    ''' its BIM button; flow and pressure typed, calculate, the first model's BIM button. The export
-    ''' of that model reaches the file that Server names.
+    ''' The host's start for a product: the BIM mode read from the globals, the screen opened alone
+    ''' with its BIM button; the flow (and pressure) typed, calculate, the first model's BIM button
+    ''' (LK asks for its code first). The export of that model reaches the file that Server names.
     ''' </summary>
-    <Fact>
-    Public Sub Export_OfTheCalculatedModel_ReachesTheFileThatServerNames()
+    <Theory>
+    <InlineData("VARS", GetType(frmVARS), "txtVzu=600;txtApt=100", "dgSeleccion", "600")>
+    <InlineData("LK", GetType(frmLK), "txtVZU=300", "dgModels", "300")>
+    Public Sub Export_OfTheCalculatedModel_ReachesTheFileThatServerNames(codigoHost As String, pantalla As Type, entradas As String, rejilla As String, caudal As String)
         Dim salida = Path.Combine(Path.GetTempPath(), "bim" & Guid.NewGuid.ToString("N") & ".xml")
         Dim t = Vigila()
         Dim p As frmContainer = Nothing
         Try
             Restablece()
             p = Principal()
-            Arranque("VARS", "EN", salida)
+            Arranque(codigoHost, "EN", salida)
             p.revisaBIM()
             Assert.True(superFrm.withBIMLinear)
             p.frmLinearBIM()
             Application.DoEvents()
             Dim f = Assert.Single(p.MdiChildren.Where(Function(m) Not TypeOf m Is frmDirectorio))
-            Assert.IsType(Of frmVARS)(f)
+            Assert.IsType(pantalla, f)
             Dim menu = CType(Control(f, "tsMenu"), ToolStrip)
             Assert.True(menu.Items("tsBIM").Visible)
             Assert.False(menu.Items("tsProyecto").Visible)
 
-            Control(f, "txtVzu").Text = "600"
-            Control(f, "txtApt").Text = "100"
+            For Each entrada In entradas.Split(";"c)
+                Control(f, entrada.Split("="c)(0)).Text = entrada.Split("="c)(1)
+            Next
             Application.DoEvents()
             Pulsa(f, "tsCalculo")
-            Dim dg = CType(Control(f, "dgSeleccion"), DataGridView)
+            Dim dg = CType(Control(f, rejilla), DataGridView)
             Assert.True(dg.Rows.Count > 0, String.Join(" | ", avisos))
             Dim codigo = CStr(CType(dg.Rows(0).DataBoundItem, DataRowView)("CODIGO"))
 
@@ -173,7 +176,7 @@ Public Class BimTests
             Assert.True(File.Exists(salida), String.Join(" | ", avisos))
             Dim export = Xml.Linq.XDocument.Load(salida).Root
             Assert.Equal(codigo, export.Element("orderCode").Value)
-            Assert.Equal("600", export.Descendants("attribute").First(Function(a) a.Element("name").Value = "airFlow").Element("value").Value)
+            Assert.Equal(caudal, export.Descendants("attribute").First(Function(a) a.Element("name").Value = "airFlow").Element("value").Value)
         Finally
             t.Stop()
             If p IsNot Nothing Then p.Dispose()

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DO air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DO calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DOBimService : BimService<DOLimitDTO, DOCalculationDTO, AirUnitsDTO, DODataArrayDTO, DOlimitsDTO, DOVariableGeoDTO, DOParameterDTO, DOParametersDTO>, IDOBimService
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private DODataPointDTO _dPoint;
         private string _newCode;
         private DOParameterDTO _Parameter;
+        private IDO _DO;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the DO calculator gives
+        /// at each air flow, with the row's damper.
         /// </summary>
         public override DODataArrayDTO CreateOutComes(IEnumerable<DOCalculationDTO> Calculations)
         {
@@ -84,20 +87,45 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DOOutcomeDTO
+                _DO = new clsDO();
+                _DO.Idioma = _idioma;
+                _DO.TIPO = item.Model;
+                _DO.NW = int.Parse(item.NW);
+                _DO.Aire = item.Air;
+                _DO.Compuerta = _dPoint.OpenDamper;
+                _DO.VZU = item.AirFlow;
+                _DO.LWA = 0;
+                _DO.APT = 0;
+                _DO.X = 0;
+                _DO.Y = 0;
+                _DO.Vmax = 0;
+                _DO.Atok = 0;
+                _DO.Xkr = 0;
+                _DO.I = 0;
+                _DO.Tv = 0;
+                _DO.NuevoCodigo = _newCode;
+                _DO.misModelos();
+                foreach (var diffuser in _DO.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DOOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the row's model, air direction and size (TYP "DO-Z-160"). Any
+        /// failure, such as a code without limits or parameters, is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +142,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new DOAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == $"DO-{(_dPoint.AirThrow == "intake" ? "Z" : "A")}-{_dPoint.NW}"))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DOVariableGeoDTO { name = name, value = value })
                 };
 

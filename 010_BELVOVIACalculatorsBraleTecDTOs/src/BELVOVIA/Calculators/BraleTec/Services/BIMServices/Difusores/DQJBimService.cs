@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DQJ air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DQJ calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DQJBimService : BimService<DQJLimitDTO, DQJCalculationDTO, AirUnitsDTO, DQJDataArrayDTO, DQJlimitsDTO, VariableGeoDTO, DQJParameterDTO, DQJParametersDTO>, IDQJBimService
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private DQJDataPointDTO _dPoint;
         private string _newCode;
         private DQJParameterDTO _Parameter;
+        private IDQJ _DQJ;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the DQJ calculator gives
+        /// at each air flow, with the screen's settings of the row (damper, air jet, ceiling).
         /// </summary>
         public override DQJDataArrayDTO CreateOutComes(IEnumerable<DQJCalculationDTO> Calculations)
         {
@@ -84,13 +87,43 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DQJOutcomeDTO
+                _DQJ = new clsDQJ();
+                _DQJ.Idioma = _idioma;
+                _DQJ.TIPO = item.Model;
+                _DQJ.NW = int.Parse(item.NW);
+                _DQJ.NWx = 0;
+                _DQJ.Compuerta = _dPoint.OpenDamper;
+                _DQJ.Aire = item.Air;
+                _DQJ.Lama = _dPoint.AirJet;
+                _DQJ.Techo = _dPoint.CeilingInfluence;
+                _DQJ.VZU = item.AirFlow;
+                _DQJ.LWA = 0;
+                _DQJ.APT = 0;
+                _DQJ.X = 0;
+                _DQJ.Y = 0;
+                _DQJ.Vmax = 0;
+                _DQJ.Atoh = 0;
+                _DQJ.Atok = 0;
+                _DQJ.Xkr = 0;
+                _DQJ.Yh = 0;
+                _DQJ.I = 0;
+                _DQJ.Tv = 0;
+                _DQJ.NuevoCodigo = _newCode;
+                _DQJ.misModelos();
+                foreach (var diffuser in _DQJ.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DQJOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
@@ -115,6 +148,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     },
                     lineasBIM = _GEOLines,
                     dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DQJVariableGeoDTO { name = name, value = value })
                 };
 

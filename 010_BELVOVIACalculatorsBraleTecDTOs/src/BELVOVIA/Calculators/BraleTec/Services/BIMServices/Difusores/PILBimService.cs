@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a PIL air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the PIL calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class PILBimService : BimService<PILLimitDTO, PILCalculationDTO, AirUnitsDTO, PILDataArrayDTO, PILlimitsDTO, PILVariableGeoDTO, PILParameterDTO, PILParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private PILDataPointDTO _dPoint;
         private string _newCode;
         private PILParameterDTO _Parameter;
+        private IPIL _PIL;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the PIL calculator gives
+        /// at each air flow, with the row's damper.
         /// </summary>
         public override PILDataArrayDTO CreateOutComes(IEnumerable<PILCalculationDTO> Calculations)
         {
@@ -84,20 +87,48 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new PILOutcomeDTO
+                _PIL = new clsPIL();
+                _PIL.Idioma = _idioma;
+                // Model is the type and the flow pattern, "PIL-N".
+                _PIL.TIPO = item.Model.Split('-')[0];
+                _PIL.Caudal = item.Model.Split('-')[1];
+                _PIL.NW = int.Parse(item.NW);
+                _PIL.NWx = 0;
+                _PIL.Compuerta = _dPoint.OpenDamper;
+                _PIL.Aire = item.Air;
+                _PIL.VZU = item.AirFlow;
+                _PIL.LWA = 0;
+                _PIL.APT = 0;
+                _PIL.X = 0;
+                _PIL.Vmax = 0;
+                _PIL.Atok = 0;
+                _PIL.Xkr = 0;
+                _PIL.I = 0;
+                _PIL.Tv = 0;
+                _PIL.NuevoCodigo = _newCode;
+                _PIL.misModelos();
+                foreach (var diffuser in _PIL.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new PILOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the row's flow pattern (the code's second part), air direction
+        /// and size (TYP "PIL-N-Z-160"). Any failure, such as a code without limits or parameters,
+        /// is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +145,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new PILAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == $"PIL-{nwCod.Split('-')[1]}-{(_dPoint.AirThrow == "intake" ? "Z" : "A")}-{_dPoint.NW}"))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new PILVariableGeoDTO { name = name, value = value })
                 };
 
