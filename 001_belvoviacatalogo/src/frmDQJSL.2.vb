@@ -15,8 +15,8 @@ Partial Public Class frmDQJSL
     Protected idiomaForm As datos.Aplicacion.Grupos.clsIdiomas
     Protected cosas As New catalogo.cosas.clsCosas
     Protected almacenDQJSL As New clsDIFalmacen(superFrm.idioma)
-    Protected iModel As IDQJSL = New clsDQJSL
-    Protected cuadros As List(Of ZenlaTo.DifusoresComun.objCuadroFn) = iModel.cuadroFn("DQJ-SL")
+    Protected iModel As IDifusores = NuevoModelo()
+    Protected cuadros As List(Of ZenlaTo.DifusoresComun.objCuadroFn) = iModel.cuadroFn(Cuadro)
     Protected allTxt As New List(Of mCaja)
     Private dtModels As New DataTable
     Private miNW As Integer = 0
@@ -36,7 +36,7 @@ Partial Public Class frmDQJSL
     Private datosIni As DataRow
     Private llamado As Form
     Private kTabControles() As String = {"cmbAire", "txtVZU", "txtLWA", "txtAPT"}
-    Protected rm As New Resources.ResourceManager("belvovia.catalogo.resDQJSL", My.Application.GetType().Assembly)
+    Protected rm As New Resources.ResourceManager("belvovia.catalogo.res" & Producto, My.Application.GetType().Assembly)
     Private misFiltros() As String = {"TIPO", "NW"}
     Private _idioma As String = superFrm.idioma
 
@@ -57,6 +57,56 @@ Partial Public Class frmDQJSL
         MyBase.New()
         InitializeComponent()
     End Sub
+
+    ''' <summary>
+    ''' The product's code: it names the screen's texts, images, help page, data sheet, limits,
+    ''' store and project line. The screens built on this one (frmBDA, frmDHV, ...) give their own,
+    ''' with their calculator, the functions of its boxes and what their third combo means.
+    ''' </summary>
+    Protected Overridable ReadOnly Property Producto As String
+        Get
+            Return "DQJSL"
+        End Get
+    End Property
+
+    ''' <summary>The box-function table (cuadroFn) of the product.</summary>
+    Protected Overridable ReadOnly Property Cuadro As String
+        Get
+            Return "DQJ-SL"
+        End Get
+    End Property
+
+    Protected Overridable Function NuevoModelo() As IDifusores
+        Return New clsDQJSL()
+    End Function
+
+    ''' <summary>The third combo (here the air stream) handed to the calculator.</summary>
+    Protected Overridable Sub pasaVena()
+        iModel.Vena = cmbVena.SelectedValue
+    End Sub
+
+    ''' <summary>The third combo taken back from a project line.</summary>
+    Protected Overridable Sub leeVena(ByVal l As DataRow)
+        cmbVena.SelectedValue = l("xVenaAire")
+    End Sub
+
+    ''' <summary>
+    ''' The BIM data point of the product with what only it carries; shootDQJSL adds the code, air,
+    ''' flow, pressure drop and sound power that every one carries. The row's LAMAS holds the air
+    ''' stream (the calculator copies the pattern's VENA there).
+    ''' </summary>
+    Protected Overridable Function PuntoBIM(ByVal l As DataRow) As Object
+        Dim myDif As New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.DQJSLDataPointDTO()
+        myDif.NW = l("NW")
+        myDif.OpenDamper = l("COMPUERTA")
+        myDif.AirJet = l("LAMAS")
+        myDif.Accesory = l("SK_CODIGO")
+        Return myDif
+    End Function
+
+    Protected Overridable Function ServicioBIM() As Object
+        Return New BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores.DQJSLBimService
+    End Function
 
     Private Sub GrabarLinea(ByVal Lin As DataRow)
         Try
@@ -83,7 +133,7 @@ Partial Public Class frmDQJSL
                 ' when an existing line is edited. A new line starts at 0.
                 dblPrecio = IIf(CBool(linProyecto), CDbl(precio), 0)
 
-                Dim fichaLin As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, codigo, Texto, Observa, Unidades, dblPrecio, False, "DQJSL", Lin)
+                Dim fichaLin As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, codigo, Texto, Observa, Unidades, dblPrecio, False, Producto, Lin)
                 fichaLin.ShowDialog()
 
                 If fichaLin.estado Then
@@ -142,7 +192,7 @@ Partial Public Class frmDQJSL
             ' work blocks the UI thread.
             Refresh()
             fichaRevisada()
-            iModel = New clsDQJSL()
+            iModel = NuevoModelo()
             iModel.Idioma = _idioma
             iModel.TIPO = cmbTipo.SelectedValue
             ' miNW, miNwCode, _SK and _SKTexto are one-shot inputs. Each is handed to the model
@@ -153,7 +203,7 @@ Partial Public Class frmDQJSL
             iModel.NWx = 0
             iModel.Compuerta = cmbCompuerta.SelectedValue
             iModel.Aire = cmbAire.SelectedValue
-            iModel.Vena = cmbVena.SelectedValue
+            pasaVena()
             iModel.VZU = txtVZU.Text
             iModel.LWA = txtLWA.Text
             iModel.APT = txtAPT.Text
@@ -198,21 +248,17 @@ Partial Public Class frmDQJSL
         End Try
     End Sub
 
-    Private Sub shootDQJSL(l As DataRow)
+    Protected Overridable Sub shootDQJSL(l As DataRow)
         Try
             If Not codeRefresh(l, _nwCode) Then Exit Sub
 
-            Dim myDif As New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.DQJSLDataPointDTO()
+            Dim myDif As Object = PuntoBIM(l)
             myDif.Type = l("CODIGO")
-            myDif.NW = l("NW")
             myDif.AirThrow = If(l("AIRE") = "Z", "intake", "outtake")
-            myDif.OpenDamper = l("COMPUERTA")
-            myDif.AirJet = l("VENA")
             myDif.AirFlow = l("VZU")
             myDif.PressureLoss = l("APT")
             myDif.SoundLevel = l("LWA")
-            myDif.Accesory = l("SK_CODIGO")
-            Dim DQJSLService As New BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores.DQJSLBimService
+            Dim DQJSLService As Object = ServicioBIM()
             DQJSLService.withBIMTrimble = superFrm.withBIMTrimble
             DQJSLService.idioma = superFrm.idioma
             DQJSLService.dPoint = myDif
@@ -517,7 +563,7 @@ Partial Public Class frmDQJSL
         ' window is brought forward instead of opening a second one.
         If (Proyecto = 0) Then
             For Each k As System.Windows.Forms.Form In Me.MdiParent.MdiChildren
-                If TypeOf k Is frmAlmDif AndAlso (CType(k, frmAlmDif).miProducto = "DQJSL") Then
+                If TypeOf k Is frmAlmDif AndAlso (CType(k, frmAlmDif).miProducto = Producto) Then
                     Dim alm As frmAlmDif = CType(k, frmAlmDif)
                     alm.Show()
                     alm.Focus()
@@ -527,14 +573,14 @@ Partial Public Class frmDQJSL
             Next
             Dim dt As DataTable = Me.almacenDQJSL.getAlmacen()
 
-            Dim frmDIFU As New frmAlmDif(dt, "DQJSL", 0)
+            Dim frmDIFU As New frmAlmDif(dt, Producto, 0)
             frmDIFU.MdiParent = Me.ParentForm
             frmDIFU.Show()
             frmDIFU.Focus()
         Else
             Dim dt As DataTable = Me.almacenDQJSL.getAlmacen()
 
-            Dim frmDIFU2 As New frmAlmDif(dt, "DQJSL", 9)
+            Dim frmDIFU2 As New frmAlmDif(dt, Producto, 9)
             frmDIFU2.ShowDialog()
             frmDIFU2.Focus()
         End If
@@ -605,7 +651,7 @@ Partial Public Class frmDQJSL
                 cmbTipo.SelectedValue = l("xTipo")
                 cmbAire.SelectedValue = l("AIRE")
                 cmbCompuerta.SelectedValue = l("COMPUERTA")
-                cmbVena.SelectedValue = l("xVenaAire")
+                leeVena(l)
                 ' Each assignment fires txt_TextChanged, which can lock later boxes. Values
                 ' already filled therefore decide which of the following boxes are skipped.
                 If txtVZU.Enabled Then txtVZU.Text = Format(CInt(l("VZU").ToString), "#,##0")
@@ -669,6 +715,32 @@ Partial Public Class frmDQJSL
 
     End Sub
 
+    ''' <summary>
+    ''' The lookup of frmBaseA searches the runtime type's own fields only, so in the screens built
+    ''' on this one (frmBDA, ...) it would not find this screen's boxes: they are looked up here.
+    ''' saCam and Tabulame do the same with this lookup.
+    ''' </summary>
+    Protected Shadows Function FormCtrlByName(nombre As String) As Control
+        Dim campo As Reflection.FieldInfo = GetType(frmDQJSL).GetField("_" & nombre, Reflection.BindingFlags.IgnoreCase Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return If(campo Is Nothing, Nothing, CType(campo.GetValue(Me), Control))
+    End Function
+
+    Protected Shadows Sub saCam(campos() As String, si As Boolean)
+        For Each campo In campos
+            FormCtrlByName(campo).Visible = si
+            FormCtrlByName(campo).Enabled = si
+        Next
+    End Sub
+
+    Public Shadows Sub Tabulame(ByVal OrdenTabControles() As String)
+        For I = 0 To OrdenTabControles.Length - 1
+            Try
+                If OrdenTabControles(I) <> "" Then FormCtrlByName(OrdenTabControles(I)).TabIndex = I + 1
+            Catch
+            End Try
+        Next
+    End Sub
+
     Sub chargeTxtList()
         ' Only direct children of pnCalculo are collected, and they are appended, so calling this
         ' twice adds duplicates.
@@ -695,7 +767,7 @@ Partial Public Class frmDQJSL
         Return False
     End Function
 
-    Function codigoOn() As String
+    Overridable Function codigoOn() As String
         Try
             ' Nine dash-joined parts: type, air, size, material, varnish, blade colour, air stream,
             ' mounting and cover. Extract air has unpainted blades.

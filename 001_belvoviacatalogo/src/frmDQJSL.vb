@@ -37,13 +37,13 @@ Partial Public Class frmDQJSL
             ' Linear wins when both BIM flags are set. With neither set, an empty type hides BIM.
             tsMenuBIMCheck(If(superFrm.withBIMLinear, "Linear", If(superFrm.withBIMTrimble, "Trimble", "")))
 
-            Name = "frmDQJSL"
+            Name = "frm" & Producto
 
             chargeTxtList()
-            iModel = New clsDQJSL()
+            iModel = NuevoModelo()
             iModel.Idioma = _idioma
             ' Tables are kept in CUADRO order.
-            cuadros = iModel.cuadroFn("DQJ-SL").OrderBy(Function(o) o.CUADRO).ToList
+            cuadros = iModel.cuadroFn(Cuadro).OrderBy(Function(o) o.CUADRO).ToList
 
             spcGrande.Panel2MinSize = 240
             ' idiomaForm must exist before CargarIdiomas and resetForm, since the combo fillers
@@ -56,8 +56,8 @@ Partial Public Class frmDQJSL
             Botonera.VB_Load()
             Tabulame(kTabControles)
             resetForm()
-            picDQJSL.Image = CType(rm.GetObject("DQJSL"), Image)
-            Navegar(String.Format("{0}HELP\{1}.mht", superFrm.rutaGaleria, "DQJSL"))
+            picDQJSL.Image = CType(rm.GetObject(Producto), Image)
+            Navegar(String.Format("{0}HELP\{1}.mht", superFrm.rutaGaleria, Producto))
 
             ' Start-up data is applied once and then deleted, so it is not replayed on a later
             ' load.
@@ -184,7 +184,7 @@ Partial Public Class frmDQJSL
     Public Sub IniCmbTipo()
         Try
             Dim dt As New List(Of cmbItems)
-            dt.Add(New cmbItems("DQJSL", ""))
+            dt.Add(New cmbItems(Producto, ""))
 
 
             IniCombo(cmbTipo, dt, "")
@@ -212,7 +212,7 @@ Partial Public Class frmDQJSL
         End Try
     End Sub
 
-    Public Sub IniCmbVena()
+    Public Overridable Sub IniCmbVena()
         Try
             Dim dt As New List(Of cmbItems)
             ' Aqui poner las opciones en el combo
@@ -230,7 +230,7 @@ Partial Public Class frmDQJSL
         End Try
     End Sub
 
-    Public Sub IniCmbCompuerta()
+    Public Overridable Sub IniCmbCompuerta()
         Try
             Dim dt As New List(Of cmbItems)
             ' Aqui poner las opciones en el combo
@@ -373,7 +373,7 @@ Partial Public Class frmDQJSL
                     ' Stock opens only when it holds rows.
                     If almacenDQJSL.getAlmacen.Rows.Count > 0 Then miAlmacen()
                 Case "tsDocumentos"
-                    Dim Documentos As New frmDocumentos("DQJSL")
+                    Dim Documentos As New frmDocumentos(Producto)
                     Documentos.Show()
                 Case "tsSalir"
                     Me.Close()
@@ -397,7 +397,7 @@ Partial Public Class frmDQJSL
                 o.Add(CType(ctl, mCaja))
             End If
         Next
-        Dim miFormulario As New frmLimitesNew(o, "DQJSL", "Z")
+        Dim miFormulario As New frmLimitesNew(o, Producto, "Z")
         ' Shares this form's MDI container rather than opening as a free window.
         miFormulario.MdiParent = Me.ParentForm
         miFormulario.Show()
@@ -430,7 +430,7 @@ Partial Public Class frmDQJSL
                 Exit Sub
             End If
 
-            Dim frm As Control = New frmFichaDifusorCompleta(l, "DQJSL")
+            Dim frm As Control = New frmFichaDifusorCompleta(l, Producto)
             frm.Show()
             frm.BringToFront()
             frm.Focus()
