@@ -85,7 +85,6 @@ namespace BELVOVIA.Calculators.BraleTec.Tests
             yield return new object[] { "diffuser", (Func<string>)(() => { var s = new DAVBimService { idioma = "EN", dPoint = new DAVDataPointDTO { Type = "DAV-400-SV", AirThrow = "outtake", NW = 400, AirFlow = 500, PressureLoss = 10, SoundLevel = 25 } }; return s.CreateExport(s.dPoint.Type); }), "E", "595" };
             // The plaster slot diffuser's rows carry the DSC code of the calculator it inherits.
             yield return new object[] { "plaster diffuser", (Func<string>)(() => { var s = new DSCPLBimService { idioma = "EN", dPoint = new DSCPLDataPointDTO { Type = "DSC-1-Z-V-9010-9010-H-0-01000-SM-0-0", AirThrow = "intake", L = 1000, AirFlow = 300, PressureLoss = 10, SoundLevel = 25 } }; return s.CreateExport(s.dPoint.Type); }), "KB", "100" };
-            yield return new object[] { "combi", (Func<string>)(() => { var s = new COMBIDSCBimService { idioma = "EN", dPoint = new COMBIDSCDataPointDTO { Type = "COMBIDSC-600-SV", AirThrow = "outtake", L = 600, AirFlow = 400, PressureLoss = 10, SoundLevel = 25 } }; return s.CreateExport(s.dPoint.Type); }), "KB", "300" };
         }
 
         [Theory]

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaToC.Combi;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Combis
 {
     /// <summary>
     /// Builds the BIM export of a COMBIDSC combined diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the COMBIDSC calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class COMBIDSCBimService : BimService<COMBIDSCLimitDTO, COMBIDSCCalculationDTO, AirUnitsDTO, COMBIDSCDataArrayDTO, COMBIDSCLimitsDTO, COMBIDSCVariableGeoDTO, COMBIDSCParameterDTO, COMBIDSCParametersDTO>, ICOMBIDSCBimService
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Combis
         private COMBIDSCDataPointDTO _dPoint;
         private string _newCode;
         private COMBIDSCParameterDTO _Parameter;
+        private ICombiDSC _COMBIDSC;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,9 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Combis
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the COMBIDSC calculator
+        /// gives at each air flow, supply or extract as the row's air, with the row's length,
+        /// blades, temperature and outlet position.
         /// </summary>
         public override COMBIDSCDataArrayDTO CreateOutComes(IEnumerable<COMBIDSCCalculationDTO> Calculations)
         {
@@ -82,22 +86,55 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Combis
                     new COMBIDSCSettingDTO { name = "100", OutComes = new List<COMBIDSCOutcomeDTO>() }
                 }
             };
+            var aire = _dPoint.AirThrow == "intake" ? "Z" : "A";
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new COMBIDSCOutcomeDTO
+                _COMBIDSC = new clsCOMBIDSC();
+                _COMBIDSC.Idioma = _idioma;
+                _COMBIDSC.TIPO = item.Model;
+                _COMBIDSC.Aire = aire;
+                _COMBIDSC.Ranuras = _newCode.Split('-')[1];
+                _COMBIDSC.Largo = _dPoint.L;
+                _COMBIDSC.PosicionLamas = _dPoint.Blade;
+                _COMBIDSC.Temperatura = _dPoint.Temperature;
+                _COMBIDSC.SAKBoca = _dPoint.SlotPosition;
+                _COMBIDSC.VZU = aire == "Z" ? item.AirFlow : 0;
+                _COMBIDSC.VAB = aire == "A" ? item.AirFlow : 0;
+                _COMBIDSC.LWA = 0;
+                _COMBIDSC.APTzu = 0;
+                _COMBIDSC.APTab = 0;
+                _COMBIDSC.X = 0;
+                _COMBIDSC.Y = 0;
+                _COMBIDSC.Vmax = 0;
+                _COMBIDSC.Atk = 0;
+                _COMBIDSC.Xkr = 0;
+                _COMBIDSC.Ath = 0;
+                _COMBIDSC.I = 0;
+                _COMBIDSC.Tv = 0;
+                _COMBIDSC.NuevoCodigo = _newCode;
+                _COMBIDSC.misModelos();
+                foreach (var calc in _COMBIDSC.getCOMBIDSC)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = calc.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new COMBIDSCOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = aire == "Z" ? calc.APTzu : calc.APTab,
+                        SoundLevel = calc.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the code's slots (TYP "COMBIDSC-2") and the row's air, per metre
+        /// of slot: the row's length scales them. Any failure, such as a code without limits or
+        /// parameters, is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +151,13 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Combis
                         new COMBIDSCAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == nwCod.Substring(0, 10) && x.AIRTHROW == (_dPoint.AirThrow == "intake" ? "Z" : "A")).Select(x => new COMBIDSCLimitDTO
+                    {
+                        Type = x.Type,
+                        Min = Math.Round(double.Parse(x.Min) * _dPoint.L / 1000).ToString(),
+                        Max = Math.Round(double.Parse(x.Max) * _dPoint.L / 1000).ToString()
+                    }))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new COMBIDSCVariableGeoDTO { name = name, value = value })
                 };
 

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaToC.Combi;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Combis
 {
     /// <summary>
     /// Builds the BIM export of a COMBIPIL combined diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the COMBIPIL calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class COMBIPILBimService : BimService<COMBIPILLimitDTO, COMBIPILCalculationDTO, AirUnitsDTO, COMBIPILDataArrayDTO, COMBIPILlimitsDTO, COMBIPILVariableGeoDTO, COMBIPILParameterDTO, COMBIPILParametersDTO>, ICOMBIPILBimService
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Combis
         private COMBIPILDataPointDTO _dPoint;
         private string _newCode;
         private COMBIPILParameterDTO _Parameter;
+        private ICombiPIL _COMBIPIL;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,9 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Combis
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the COMBIPIL calculator
+        /// gives at each air flow, supply or extract as the row's air, with the row's faceplate and
+        /// plenum damper and seal.
         /// </summary>
         public override COMBIPILDataArrayDTO CreateOutComes(IEnumerable<COMBIPILCalculationDTO> Calculations)
         {
@@ -82,22 +86,51 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Combis
                     new COMBIPILSettingDTO { name = "100", OutComes = new List<COMBIPILOutcomeDTO>() }
                 }
             };
+            var aire = _dPoint.AirThrow == "intake" ? "Z" : "A";
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new COMBIPILOutcomeDTO
+                _COMBIPIL = new clsCOMBIPIL();
+                _COMBIPIL.Idioma = _idioma;
+                _COMBIPIL.TIPO = item.Model;
+                _COMBIPIL.NW = int.Parse(item.NW);
+                _COMBIPIL.NWx = 0;
+                _COMBIPIL.Aire = aire;
+                _COMBIPIL.VZU = aire == "Z" ? item.AirFlow : 0;
+                _COMBIPIL.VAB = aire == "A" ? item.AirFlow : 0;
+                _COMBIPIL.APTzu = 0;
+                _COMBIPIL.APTab = 0;
+                _COMBIPIL.LWA = 0;
+                _COMBIPIL.X = 0;
+                _COMBIPIL.Vmax = 0;
+                _COMBIPIL.Atk = 0;
+                _COMBIPIL.Xkr = 0;
+                _COMBIPIL.I = 0;
+                _COMBIPIL.Tv = 0;
+                _COMBIPIL.Placa = _dPoint.FaceplateColor;
+                _COMBIPIL.SAKCompuerta = _dPoint.SAKCDamper;
+                _COMBIPIL.SAKJunta = _dPoint.SAKCRubber;
+                _COMBIPIL.misModelos();
+                foreach (var calc in _COMBIPIL.getCOMBIPIL)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = calc.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new COMBIPILOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = aire == "Z" ? calc.APTzu : calc.APTab,
+                        SoundLevel = calc.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the code's size (TYP "COMBIPIL-400") and the row's air. Any
+        /// failure, such as a code without limits or parameters, is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +147,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Combis
                         new COMBIPILAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == nwCod.Substring(0, 12) && x.AIRTHROW == (_dPoint.AirThrow == "intake" ? "Z" : "A")))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new COMBIPILVariableGeoDTO { name = name, value = value })
                 };
 

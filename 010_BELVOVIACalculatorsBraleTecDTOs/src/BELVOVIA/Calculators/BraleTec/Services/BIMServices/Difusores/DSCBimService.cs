@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DSC air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DSC calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DSCBimService : BimService<DSCLimitDTO, DSCCalculationDTO, AirUnitsDTO, DSCDataArrayDTO, DSClimitsDTO, DSCVariableGeoDTO, DSCParameterDTO, DSCParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private DSCDataPointDTO _dPoint;
         private string _newCode;
         private DSCParameterDTO _Parameter;
+        private IDSC _DSC;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,9 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the DSC calculator gives
+        /// at each air flow. The data point carries no slots, blades or length: they are read from
+        /// the code (DSC-slots-air-...-blades-...-length-...).
         /// </summary>
         public override DSCDataArrayDTO CreateOutComes(IEnumerable<DSCCalculationDTO> Calculations)
         {
@@ -82,22 +86,54 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     new DSCSettingDTO { name = "100", OutComes = new List<DSCOutcomeDTO>() }
                 }
             };
+            var code = _newCode.Split('-');
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DSCOutcomeDTO
+                _DSC = new clsDSC();
+                _DSC.Idioma = _idioma;
+                _DSC.TIPO = item.Model;
+                _DSC.Largo = int.Parse(code[8]);
+                _DSC.Aire = item.Air;
+                _DSC.Lama = code[6];
+                _DSC.Ranura = int.Parse(code[1]);
+                // The screen's damper when the row names none: open.
+                _DSC.Compuerta = _dPoint.OpenDamper ?? "100";
+                _DSC.Temperatura = _dPoint.Temperature;
+                _DSC.VZU = item.AirFlow;
+                _DSC.LWA = 0;
+                _DSC.APT = 0;
+                _DSC.X = 0;
+                _DSC.Y = 0;
+                _DSC.Vmax = 0;
+                _DSC.Atok = 0;
+                _DSC.Xkr = 0;
+                _DSC.Atoh = 0;
+                _DSC.I = 0;
+                _DSC.Tv = 0;
+                _DSC.NuevoCodigo = _newCode;
+                _DSC.misModelos();
+                foreach (var diffuser in _DSC.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DSCOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the code's slots and air direction (TYP "DSC-1-Z"), per metre of
+        /// slot: the row's length scales them. Any failure, such as a code without limits or
+        /// parameters, is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +150,13 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new DSCAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == nwCod.Substring(0, 7)).Select(x => new DSCLimitDTO
+                    {
+                        Type = x.Type,
+                        Min = Math.Round(double.Parse(x.Min) * int.Parse(nwCod.Split('-')[8]) / 1000).ToString(),
+                        Max = Math.Round(double.Parse(x.Max) * int.Parse(nwCod.Split('-')[8]) / 1000).ToString()
+                    }))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DSCVariableGeoDTO { name = name, value = value })
                 };
 
