@@ -398,6 +398,9 @@ Partial Public Class frmCOMBIDSC
                 Me.txtL.Text = l("L").ToString
                 Me.cmbBocaPosicion.SelectedValue = l("SAKCOMPUERTA")
                 Me.cmbTemperatura.SelectedValue = l("TEMPERATURA")
+                ' The line's flows go back into their boxes, so the line is calculated again with them.
+                If Me.txtVZU.Enabled Then Me.txtVZU.Text = Format(CInt(l("VZU").ToString), "#0")
+                If Me.txtVAB.Enabled Then Me.txtVAB.Text = Format(CInt(l("VAB").ToString), "#0")
                 miRa = l("RANURAS")
                 If Me.txtLWAZU.Enabled Then
                     Me.txtLWAZU.Text = Format(CInt(l("LWA").ToString), "#0")

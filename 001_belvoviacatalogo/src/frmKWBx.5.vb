@@ -19,6 +19,9 @@ Partial Public Class frmKWBx
                 txtL.Text = l("L").ToString
                 cmbBocaPosicion.SelectedValue = l("SAKCOMPUERTA")
                 cmbTemperatura.SelectedValue = l("TEMPERATURA")
+                ' The line's flows go back into their boxes, so the line is calculated again with them.
+                If txtVZU.Enabled Then txtVZU.Text = Format(CInt(l("VZU").ToString), "#0")
+                If txtVAB.Enabled Then txtVAB.Text = Format(CInt(l("VAB").ToString), "#0")
 
                 miRa = l("RANURAS")
 

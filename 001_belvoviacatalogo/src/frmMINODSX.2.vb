@@ -20,12 +20,12 @@ Partial Public Class frmMINODSX
             tsMenuBIMCheck(If(superFrm.withBIMLinear, "Linear", If(superFrm.withBIMTrimble, "Trimble", "")))
 
             chargeTxtList()
-            iModel = New clsMINODSX
+            iModel = nuevoModelo()
             iModel.Idioma = _idioma
 
 
             ' iModel must exist before cuadroFN is called, and its Idioma must already be set.
-            cuadros = iModel.cuadroFN("MINODSX")
+            cuadros = iModel.cuadroFN(producto)
             spcGrande.Panel2MinSize = 240
 
 
@@ -41,8 +41,8 @@ Partial Public Class frmMINODSX
             Botonera.VB_Load()
             Tabulame(kTabControles)
             resetForm()
-            picMINODSX.Image = CType(rm.GetObject("MINODSX"), Bitmap)
-            Navegar(belvovia.controles.superFrm.rutaGaleria & "HELP\MINODSX.mht")
+            picMINODSX.Image = CType(rm.GetObject(producto), Bitmap)
+            Navegar(belvovia.controles.superFrm.rutaGaleria & "HELP\" & producto & ".mht")
             ' Initial data, when supplied, is applied only after the form has been reset, so its
             ' values are not overwritten by the defaults.
             If datosIni IsNot Nothing Then
@@ -151,8 +151,8 @@ Partial Public Class frmMINODSX
     Public Sub IniCmbTipo()
         Try
             Dim cmbItm As New List(Of cmbItems)
-            cmbItm.Add(New cmbItems("MINODSX", ""))
-            IniCombo(cmbTipo, cmbItm, "MINODSX")
+            cmbItm.Add(New cmbItems(producto, ""))
+            IniCombo(cmbTipo, cmbItm, producto)
         Catch ex As Exception
             objError.MsgAnexo = "MINO"
             objError.Excepcion = ex
@@ -205,7 +205,7 @@ Partial Public Class frmMINODSX
             msgError(objError)
         End Try
     End Sub
-    Public Sub InicmbDireccion(vena As String)
+    Public Overridable Sub InicmbDireccion(vena As String)
         Try
             Dim cmbItm As New List(Of cmbItems)
             ' Wall mounting offers only LI, and ceiling mounting offers only LII.
@@ -343,7 +343,7 @@ Partial Public Class frmMINODSX
                         miAlmacen()
                     End If
                 Case "tsDocumentos"
-                    Dim X As Form = New frmDocumentos("MINODSX")
+                    Dim X As Form = New frmDocumentos(producto)
                     X.Show()
                 Case "tsSalir"
                     Me.Close()
@@ -370,7 +370,7 @@ Partial Public Class frmMINODSX
                 lstTxt.Add(DirectCast(ctl, mCaja))
             End If
         Next
-        Dim info As Form = New frmLimitesNew(lstTxt, "MINODSX", cmbTipo.SelectedValue)
+        Dim info As Form = New frmLimitesNew(lstTxt, producto, cmbTipo.SelectedValue)
         ' The limits window is opened as a sibling MDI child, not as a child of this form.
         info.MdiParent = Me.ParentForm
         info.Show()

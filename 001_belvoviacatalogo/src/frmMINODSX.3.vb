@@ -127,7 +127,7 @@ Partial Public Class frmMINODSX
         If Proyecto = 0 Then
             For Each f As Form In Me.MdiParent.MdiChildren
                 If TypeOf f Is frmAlmMino Then
-                    If CType(f, frmAlmMino).miProducto = "MINODSX" Then
+                    If CType(f, frmAlmMino).miProducto = producto Then
                         Dim ff As frmAlmMino = f
                         ff.Show()
                         ff.Focus()
@@ -136,12 +136,12 @@ Partial Public Class frmMINODSX
                     End If
                 End If
             Next
-            Dim newfrm As New frmAlmMino(almacenMINODSX.getAlmacen, "MINODSX", 0)
+            Dim newfrm As New frmAlmMino(almacenMINODSX.getAlmacen, producto, 0)
             newfrm.MdiParent = ParentForm
             newfrm.Show()
             newfrm.Focus()
         Else
-            Dim newfrm As New frmAlmMino(almacenMINODSX.getAlmacen, "MINODSX", 9)
+            Dim newfrm As New frmAlmMino(almacenMINODSX.getAlmacen, producto, 9)
             newfrm.ShowDialog()
             newfrm.Focus()
         End If
@@ -223,17 +223,22 @@ Partial Public Class frmMINODSX
                 If txtXKR.Enabled Then txtXKR.Text = Format(CDbl(l("XKR").ToString), "#0.0")
                 If txtI.Enabled Then txtI.Text = Format(CDbl(l("I").ToString), "#0.0")
                 If txtTV.Enabled Then txtTV.Text = Format(CDbl(l("TV").ToString), "#0.00")
-                cmbColorLama.SelectedValue = l("ColorLamas")
-                cmbPlaca.SelectedValue = l("Placa")
-                cmbDireccion.SelectedValue = l("DireccionVena")
-                cmbConexion.SelectedValue = l("Conexion")
-                cmbAccesorios.SelectedValue = l("Accesorios")
-                cmbFijacion.SelectedValue = l("Fijacion")
+                lanzaOpciones(l)
                 BringToFront()
                 Calcula()
             End If
         Catch
         End Try
+    End Sub
+
+    ''' <summary>The options of the product from the project line (frmMINOPAB has its own).</summary>
+    Protected Overridable Sub lanzaOpciones(l As DataRow)
+        cmbColorLama.SelectedValue = l("ColorLamas")
+        cmbPlaca.SelectedValue = l("Placa")
+        cmbDireccion.SelectedValue = l("DireccionVena")
+        cmbConexion.SelectedValue = l("Conexion")
+        cmbAccesorios.SelectedValue = l("Accesorios")
+        cmbFijacion.SelectedValue = l("Fijacion")
     End Sub
 #Region "TextChanged"
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles _
@@ -252,6 +257,12 @@ Partial Public Class frmMINODSX
     ''' FUNCION list is non-zero or already locked. For example, if X lists VZU,VMAX with VZU=500,
     ''' VMAX=3 and X=0, X is locked.
     ''' </summary>
+    ''' <summary>The boxes by name among this screen's fields, so frmMINOPAB, its subclass, finds them too.</summary>
+    Protected Shadows Function FormCtrlByName(nombre As String) As Control
+        Dim campo As Reflection.FieldInfo = GetType(frmMINODSX).GetField("_" & nombre, Reflection.BindingFlags.IgnoreCase Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return If(campo Is Nothing, Nothing, CType(campo.GetValue(Me), Control))
+    End Function
+
     Public Sub lockCajas()
         Try
             For Each cuadroEstado As objCuadroFn In cuadros

@@ -18,7 +18,7 @@ Partial Public Class frmMINODSX
 
             fichaRevisada()
 
-            iModel = New ZenlaToC.Mino.clsMINODSX
+            iModel = nuevoModelo()
             iModel.Idioma = _idioma
             With iModel
                 .TIPO = cmbTipo.SelectedValue
@@ -33,12 +33,7 @@ Partial Public Class frmMINODSX
                 .Xkr = txtXKR.Text
                 .I = txtI.Text
                 .Tv = txtTV.Text
-                .ColorLamas = cmbColorLama.SelectedValue
-                .Placa = cmbPlaca.SelectedValue
-                .DireccionVena = cmbDireccion.SelectedValue
-                .Conexion = cmbConexion.SelectedValue
-                .Accesorios = cmbAccesorios.SelectedValue
-                .Fijacion = cmbFijacion.SelectedValue
+                opciones()
                 .misModelos()
                 dtModels = .getModelos
             End With
@@ -52,6 +47,23 @@ Partial Public Class frmMINODSX
             objError.Excepcion = ex
             msgError(objError)
         End Try
+    End Sub
+
+    ''' <summary>The calculator of the product (frmMINOPAB gives its own).</summary>
+    Protected Overridable Function nuevoModelo() As ZenlaToC.Mino.IMino
+        Return New ZenlaToC.Mino.clsMINODSX
+    End Function
+
+    ''' <summary>The options of the product that its calculator takes (frmMINOPAB has its own).</summary>
+    Protected Overridable Sub opciones()
+        With CType(iModel, ZenlaToC.Mino.IMinoDSX)
+            .ColorLamas = cmbColorLama.SelectedValue
+            .Placa = cmbPlaca.SelectedValue
+            .DireccionVena = cmbDireccion.SelectedValue
+            .Conexion = cmbConexion.SelectedValue
+            .Accesorios = cmbAccesorios.SelectedValue
+            .Fijacion = cmbFijacion.SelectedValue
+        End With
     End Sub
 
     Protected Sub actDatos(dgw As miDGW, tabla As DataTable)
@@ -114,7 +126,7 @@ Partial Public Class frmMINODSX
 
     Private Sub InformaMINODSX()
         Try
-            Dim ficha As New frmFichaMINO(dtModels.DefaultView(dgModels.CurrentRow.Index).Row, "MINODSX")
+            Dim ficha As New frmFichaMINO(dtModels.DefaultView(dgModels.CurrentRow.Index).Row, producto)
             ficha.Show()
             ficha.BringToFront()
             ficha.Focus()
@@ -151,7 +163,7 @@ Partial Public Class frmMINODSX
 
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
                 Dim preci As Double = IIf(linProyecto <> 0, precio, 0)
-                Dim frm As New frmProyectoLinea(Pos1, Pos2, Lin("CODIGO"), Lin("TEXTO"), Observa, Unidades, preci, False, "MINODSX", Lin)
+                Dim frm As New frmProyectoLinea(Pos1, Pos2, Lin("CODIGO"), Lin("TEXTO"), Observa, Unidades, preci, False, producto, Lin)
                 frm.ShowDialog()
                 If frm.estado Then
                     If linProyecto <> 0 Then
@@ -162,7 +174,7 @@ Partial Public Class frmMINODSX
                             linProyecto = 0
                         End If
                     End If
-                    modLineas.FichaLin(linProyecto, frmContainer.ProActID, frm.txtPos1.Text, frm.txtPos2.Text, frm.txtArticulo.Text, frm.txtDescripcion.Text, frm.txtUnidades.Text, frm.txtPrecio.Text, "MINODSX",
+                    modLineas.FichaLin(linProyecto, frmContainer.ProActID, frm.txtPos1.Text, frm.txtPos2.Text, frm.txtArticulo.Text, frm.txtDescripcion.Text, frm.txtUnidades.Text, frm.txtPrecio.Text, producto,
                          frm.txtObservaciones.Text, "", filaXML(Lin), "", frm.comercialXML)
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)

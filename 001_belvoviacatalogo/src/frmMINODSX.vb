@@ -9,9 +9,11 @@ Partial Public Class frmMINODSX
     Protected idiomaForm As datos.Aplicacion.Grupos.clsIdiomas
     Protected cosas As New cosas.clsCosas
 
-    Protected almacenMINODSX As New ClsMinoDsxAlmacen(controles.superFrm.idioma)
+    ' The product of the screen; frmMINOPAB puts its own here, with its store and calculator.
+    Protected producto As String = "MINODSX"
+    Protected almacenMINODSX As ClsMinoAlmacen = New ClsMinoDsxAlmacen(controles.superFrm.idioma)
 
-    Protected iModel As ZenlaToC.Mino.IMinoDSX = New ZenlaToC.Mino.clsMINODSX
+    Protected iModel As ZenlaToC.Mino.IMino = New ZenlaToC.Mino.clsMINODSX
     ''' <summary>
     ''' Field initializers run in declaration order, so iModel must stay declared above this line or
     ''' cuadroFN would be called on Nothing.

@@ -1,68 +1,65 @@
-' Written after frmMINODSX: the same mino screen for MINOPAB (plate, frame, connection,
-' accessories), with the calculator ZenlaToC.Mino.clsMINOPAB.
-Imports ZenlaToC.comun.DTOs
-Partial Public Class frmMINOPAB
-    Inherits controles.frmBaseA
+Option Compare Text
+Imports belvovia.controles.comun
 
-
-
-    '---------------------------------------------------------------
-    ' Variables
-    Protected idiomaForm As datos.Aplicacion.Grupos.clsIdiomas
-    Protected cosas As New cosas.clsCosas
-
-    Protected almacenMINOPAB As New ClsMinoPabAlmacen(controles.superFrm.idioma)
-
-    Protected iModel As ZenlaToC.Mino.IMinoPAB = New ZenlaToC.Mino.clsMINOPAB
-    ''' <summary>
-    ''' Field initializers run in declaration order, so iModel must stay declared above this line or
-    ''' cuadroFN would be called on Nothing.
-    ''' </summary>
-    Protected cuadros As List(Of objCuadroFn) = iModel.cuadroFN("MINOPAB")
-    Protected allTxt As New List(Of controles.mCaja)
-
-    Private dtModels As New DataTable
-    Protected modProyecto As New clsProyecto(disco)
-    Protected modLineas As New clsLineas(disco)
-    Private Pos1 As String = ""
-    Private Pos2 As String = ""
-    Private Observa As String = ""
-    Private Proyecto As Integer = 0
-    Private linProyecto As Integer = 0
-    Private Unidades As Integer = 0
-    Private precio As Integer = 0
-
-    Private datosIni As DataRow
-    Private llamado As Form
-    Private miRa As Integer = 0
-
-    Private kTabControles As String() = {"cmbNW", "txtVZU", "txtLwa", "txtAPT"}
-    Protected rm As System.Resources.ResourceManager = New System.Resources.ResourceManager("belvovia.catalogo.resMINO", My.Application.GetType.Assembly)
-
-    Private misFiltros As String() = {"TIPO", "NW"}
-    ''' <summary>
-    ''' Copies the inherited idioma once, while the form is built; later changes to it are not seen
-    ''' here.
-    ''' </summary>
-    Private _idioma As String = idioma
-
-
-    Public Sub New(datosIni As DataRow, formu As Form, Optional Proyecto As Integer = 0, Optional linProyecto As Integer = 0, Optional Unidades As Integer = 0, Optional Precio As Integer = 0, Optional Pos1 As String = "", Optional Pos2 As String = "", Optional Observa As String = "")
-        ' Me.New() must stay first: it builds the controls and runs the field initializers before
-        ' the passed values overwrite those defaults.
-        Me.New()
-        Me.datosIni = datosIni
-        Me.llamado = formu
-        Me.Proyecto = Proyecto
-        Me.linProyecto = linProyecto
-        Me.Unidades = Unidades
-        Me.precio = Precio
-        Me.Pos1 = Pos1
-        Me.Pos2 = Pos2
-        Me.Observa = Observa
-    End Sub
+''' <summary>
+''' The MINOPAB mino screen (plate, frame, connection, accessories): frmMINODSX with the
+''' calculator ZenlaToC.Mino.clsMINOPAB and its store. The frame combo stands where frmMINODSX
+''' has the direction combo.
+''' </summary>
+Public Class frmMINOPAB
+    Inherits frmMINODSX
 
     Public Sub New()
-        InitializeComponent()
+        MyBase.New()
+        Inicia()
+    End Sub
+
+    Public Sub New(datosIni As DataRow, formu As Form, Optional Proyecto As Integer = 0, Optional linProyecto As Integer = 0, Optional Unidades As Integer = 0, Optional Precio As Integer = 0, Optional Pos1 As String = "", Optional Pos2 As String = "", Optional Observa As String = "")
+        MyBase.New(datosIni, formu, Proyecto, linProyecto, Unidades, Precio, Pos1, Pos2, Observa)
+        Inicia()
+    End Sub
+
+    Private Sub Inicia()
+        Name = "frmMINOPAB"
+        producto = "MINOPAB"
+        almacenMINODSX = New ClsMinoPabAlmacen(controles.superFrm.idioma)
+        iModel = nuevoModelo()
+        cmbDireccion.Name = "cmbMarco"
+        lblDireccion.Name = "lblMarco"
+    End Sub
+
+    Protected Overrides Function nuevoModelo() As ZenlaToC.Mino.IMino
+        Return New ZenlaToC.Mino.clsMINOPAB
+    End Function
+
+    ''' <summary>The frame, whatever the mounting.</summary>
+    Public Overrides Sub InicmbDireccion(vena As String)
+        Try
+            Dim cmbItm As New List(Of cmbItems)
+            cmbItm.Add(New cmbItems("M0", ""))
+            cmbItm.Add(New cmbItems("M1", ""))
+            IniCombo(cmbDireccion, cmbItm, "M0")
+
+        Catch ex As Exception
+            objError.MsgAnexo = "MINO"
+            objError.Excepcion = ex
+            msgError(objError)
+        End Try
+    End Sub
+
+    Protected Overrides Sub opciones()
+        With CType(iModel, ZenlaToC.Mino.IMinoPAB)
+            .Placa = cmbPlaca.SelectedValue
+            .Marco = cmbDireccion.SelectedValue
+            .Conexion = cmbConexion.SelectedValue
+            .Accesorios = cmbAccesorios.SelectedValue
+        End With
+    End Sub
+
+    Protected Overrides Sub lanzaOpciones(l As DataRow)
+        cmbPlaca.SelectedValue = l("Placa")
+        cmbDireccion.SelectedValue = l("Marco")
+        cmbConexion.SelectedValue = l("Conexion")
+        cmbAccesorios.SelectedValue = l("Accesorios")
     End Sub
 End Class

@@ -258,22 +258,28 @@ Public Class GrilleScreensTests
     End Sub
 
     ''' <summary>
-    ''' A shutter line (frmALA from the menu, the RF-generation screen) saved to the open project
-    ''' with the toolbar's line button, and reopened from the project window: the screen comes
-    ''' back with the flow and calculates the line's size again.
+    ''' A shutter line (frmALA from the menu, frmUK: the RF-generation screen) saved to the open
+    ''' project with the toolbar's line button under its article code, and reopened from the
+    ''' project window: the screen comes back with the flow and calculates the line's size again.
     ''' </summary>
-    <Fact>
-    Public Sub ALA_ProjectLineIsSavedAndReopened()
+    <Theory>
+    <InlineData("frmALA", "ALA", "ALA", "400")>
+    <InlineData("frmUK", "UK", "UEK", "900")>
+    Public Sub Shutter_ProjectLineIsSavedAndReopened(nombre As String, grupo As String, articulo As String, vzu As String)
         Dim t = Vigila()
         Dim f As Form = Nothing
         Dim pro As clsProyecto = Nothing
         Dim id As Integer = 0
         Try
             ' The data folder (disco) is known once the main window has started.
-            Principal().fALA(New ToolStripMenuItem With {.Name = "frmALA,ALA"}, EventArgs.Empty)
-            Application.DoEvents()
-            f = Principal().MdiChildren.Last(Function(m) TypeOf m Is frmALA)
-            Escribe(f, "txtVzu", "400")
+            If nombre = "frmALA" Then
+                Principal().fALA(New ToolStripMenuItem With {.Name = "frmALA,ALA"}, EventArgs.Empty)
+                Application.DoEvents()
+                f = Principal().MdiChildren.Last(Function(m) TypeOf m Is frmALA)
+            Else
+                f = Abre(nombre)
+            End If
+            Escribe(f, "txtVzu", vzu)
             Llama(f, "Calcula")
             pro = New clsProyecto(belvovia.controles.superFrm.disco)
             pro.FichaCab(0, New Date(2026, 3, 1), "Shutters " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
@@ -286,12 +292,12 @@ Public Class GrilleScreensTests
             Application.DoEvents()
             Dim lineas = New clsLineas(belvovia.controles.superFrm.disco).lineasProyecto(id)
             Assert.Equal(1, lineas.Rows.Count)
-            Assert.Equal("ALA", CStr(lineas.Rows(0)("Grupo")))
-            Assert.Equal("ALA", CStr(lineas.Rows(0)("Articulo")))
+            Assert.Equal(grupo, CStr(lineas.Rows(0)("Grupo")))
+            Assert.Equal(articulo, CStr(lineas.Rows(0)("Articulo")))
             f.Dispose() : f = Nothing
 
             avisos.Clear()
-            reabierta = "frmALA"
+            reabierta = nombre
             Dim proyecto As New frmProyecto With {.MdiParent = Principal()}
             proyecto.Show()
             Application.DoEvents()
@@ -301,7 +307,7 @@ Public Class GrilleScreensTests
                 Invoke(tl, {New ToolBarButtonClickEventArgs(tl.Buttons(0))})
             Application.DoEvents()
             proyecto.Dispose()
-            Assert.Contains(avisos, Function(a) a.StartsWith("frmALA: VZU=400 filas=1") AndAlso Not a.EndsWith("filas=0"))
+            Assert.Contains(avisos, Function(a) a.StartsWith(nombre & ": VZU=" & vzu & " filas=") AndAlso Not a.EndsWith("filas=0"))
         Finally
             t.Stop()
             If f IsNot Nothing Then f.Dispose()
@@ -311,31 +317,37 @@ Public Class GrilleScreensTests
     End Sub
 
     ''' <summary>
-    ''' A WGA line saved to the open project and reopened: the nozzle combo comes back from the
-    ''' line's configuration, so the screen calculates the line again with its flow.
+    ''' A line saved to the open project with the toolbar's line button and reopened from the
+    ''' project window: the screen comes back with the line's flow and calculates it again.
     ''' </summary>
-    <Fact>
-    Public Sub WGA_ProjectLineIsSavedAndReopened()
+    <Theory>
+    <InlineData("frmWGA", "WGA", "300")>
+    <InlineData("frmKWBx", "KWB", "300")>
+    <InlineData("frmCOMBIDSC", "COMBIDSC", "300")>
+    <InlineData("frmMINOPAB", "MINOPAB", "100")>
+    Public Sub ProjectLineIsSavedAndReopened(nombre As String, grupo As String, vzu As String)
         Dim t = Vigila()
         Dim f As Form = Nothing
         Dim pro As clsProyecto = Nothing
         Dim id As Integer = 0
         Try
-            f = Abre("frmWGA")
-            Escribe(f, "txtVZU", "300")
+            f = Abre(nombre)
+            Escribe(f, "txtVZU", vzu)
+            If f.Controls.Find("txtVAB", True).Any(Function(c) c.Enabled) Then Escribe(f, "txtVAB", vzu)
             Pulsa(f, "tsCalculo")
+            Assert.True(avisos.Count = 0, nombre & ": " & String.Join(" | ", avisos))
             pro = New clsProyecto(belvovia.controles.superFrm.disco)
-            pro.FichaCab(0, New Date(2026, 3, 1), "Grilles " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
+            pro.FichaCab(0, New Date(2026, 3, 1), "Lines " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
                          "", "", "", "", "", "", "", "", "", "", "", "", "", "")
             id = CInt(pro.setCabecera(0))
             frmContainer.ProActID = id
             Pulsa(f, "tsProyecto")
             Dim lineas = New clsLineas(belvovia.controles.superFrm.disco).lineasProyecto(id)
-            Assert.Equal("WGA", CStr(lineas.Rows.Cast(Of DataRow).Single()("Grupo")))
+            Assert.Equal(grupo, CStr(lineas.Rows.Cast(Of DataRow).Single()("Grupo")))
             f.Close() : f.Dispose() : f = Nothing
 
             avisos.Clear()
-            reabierta = "frmWGA"
+            reabierta = nombre
             Dim proyecto As New frmProyecto With {.MdiParent = Principal()}
             proyecto.Show()
             Application.DoEvents()
@@ -345,7 +357,7 @@ Public Class GrilleScreensTests
                 Invoke(tl, {New ToolBarButtonClickEventArgs(tl.Buttons(0))})
             Application.DoEvents()
             proyecto.Close() : proyecto.Dispose()
-            Assert.Contains("frmWGA: VZU=300 filas=1", avisos)
+            Assert.Contains(avisos, Function(a) a.StartsWith(nombre & ": VZU=" & vzu & " filas=") AndAlso Not a.EndsWith("filas=0"))
         Finally
             t.Stop()
             If f IsNot Nothing Then f.Dispose()

@@ -149,6 +149,10 @@ Namespace KWB
 
             linea("MODELO") = ""
             linea("NW") = 0
+            ' The length, slots and blade position handed in by the form go with the line, so it reopens with them.
+            linea("L") = miLargo
+            linea("RANURAS") = miRanuras
+            linea("LAMAS") = miPosicionLamas
             ' An empty air code defaults to "Z", so the combined branch is reached only for other
             ' explicit codes.
             linea("AIRE") = If(miAire = "", "Z", miAire)

@@ -1,4 +1,0 @@
-Partial Class frmMINOPAB
-    Inherits belvovia.controles.frmBaseA
-
-End Class
