@@ -29,10 +29,23 @@ Partial Public Class frmAUDIXcode
             pnCodeADSC.Visible = _familiaDif = "ADSC"
             pnCodeADSX.Visible = _familiaDif = "ADSX"
             pnCodeADSXW.Visible = _familiaDif = "ADSXW"
+            ' The designer leaves the diffuser panels scattered over the Audix one; the shown panel
+            ' goes under the diffuser code, beside the Audix panel.
+            For Each pn In {pnCodeADSA, pnCodeADSC, pnCodeADSX, pnCodeADSXW}
+                pn.Location = New Point(xCodeDif.Left, pnCodeAudix.Top)
+            Next
             _codigoOld = _product.CODIGO
             _codigoOldDif = _product.CODIGO_DIFUSOR
             xCodeAudix.Text = _product.CODIGO
             xCodeDif.Text = _product.CODIGO_DIFUSOR
+            empieza(combosAudix, _product.CODIGO)
+            empieza(combosDif, _product.CODIGO_DIFUSOR)
+            ' Handlers go on only after every combo is filled; from then on a changed choice
+            ' rebuilds the code that OK hands back.
+            For Each c In combosAudix.Concat(combosDif)
+                AddHandler c.SelectedValueChanged, AddressOf cmb_SelectedIndexChanged
+            Next
+            cmb_SelectedIndexChanged(Nothing, Nothing)
         Catch ex As clsError
             msgError(ex)
         Catch ex As Exception
@@ -40,6 +53,51 @@ Partial Public Class frmAUDIXcode
             objError.Excepcion = ex
             msgError(objError)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The boxes of the Audix code, in the order of its segments.
+    ''' </summary>
+    Private Function combosAudix() As FlatComboBox()
+        Return {cmbTIPO, cmbAISLAMIENTOCLASE, cmbDIFUSOR, cmbAIRE, cmblALTURA, cmbLARGO, cmbFIJACION,
+                cmbMATERIAL, cmbCOMPUERTA, cmbJUNTA, cmbEXTENSION, cmbMONTAJE, cmbTAPA}
+    End Function
+
+    ''' <summary>
+    ''' The boxes of the diffuser code of the line's family, in the order of its segments.
+    ''' </summary>
+    Private Function combosDif() As FlatComboBox()
+        Select Case _familiaDif
+            Case "ADSA" : Return {cmbTIPOADSA, cmbEJECUCIONADSA, cmbAIREADSA, cmbLONGITUDADSA, cmbALTURAADSA,
+                                  cmbLINEAADSA, cmbMATERIALADSA, cmbPINTURAADSA, cmbCOLORBOQUILLAADSA, cmbFIJACIONADSA}
+            Case "ADSC" : Return {cmbTIPOADSC, cmbEJECUCIONADSC, cmbAIREADSC, cmbMARCOPERFILADSC, cmbMARCOSUPADSC,
+                                  cmbLAMACOLORADSC, cmbLAMAPOSADSC, cmbLINEAADSC, cmbLARGOADSC, cmbFIJACIONADSC}
+            Case "ADSX" : Return {cmbTIPOADSX, cmbEJECUCIONADSX, cmbAIREADSX, cmbMARCOPERFILADSX, cmbMARCOSUPADSX,
+                                  cmbLAMACOLORADSX, cmbLAMAPOSADSX, cmbLINEAADSX, cmbLARGOADSX, cmbFIJACIONADSX}
+            Case "ADSXW" : Return {cmbTIPOADSXW, cmbEJECUCIONADSXW, cmbAIREADSXW, cmbMARCOPERFILADSXW, cmbMARCOSUPADSXW,
+                                   cmbLAMACOLORADSXW, cmbLAMAPOSADSXW, cmbLINEAADSXW, cmbLARGOADSXW, cmbFIJACIONADSXW}
+        End Select
+        Return {}
+    End Function
+
+    ''' <summary>
+    ''' Each box gets a one-item list with its segment of the saved code, as frmD601code does for
+    ''' the parts it never changes.
+    ''' </summary>
+    Private Sub empieza(combos As FlatComboBox(), codigo As String)
+        Dim segmentos As String() = codigo.Trim.Split("-"c)
+        For i As Integer = 0 To combos.Length - 1
+            IniCombo(combos(i), New List(Of comun.cmbItems) From {New comun.cmbItems(segmentos(i), "")}, "")
+        Next
+    End Sub
+
+    Private Function codigoOn(combos As FlatComboBox()) As String
+        Return String.Join("-", combos.Select(Function(c) Convert.ToString(c.SelectedValue)))
+    End Function
+
+    Private Sub cmb_SelectedIndexChanged(sender As Object, e As EventArgs)
+        xCodeAudix.Text = codigoOn(combosAudix)
+        If combosDif.Length > 0 Then xCodeDif.Text = codigoOn(combosDif)
     End Sub
 
     Private Sub frmAUDIXcode_Shown(sender As Object, e As EventArgs) Handles Me.Shown

@@ -21,6 +21,13 @@ Public Class frmDatosBKQ
     Dim VSlim() As Double
     Dim LWAlim() As Integer
 
+    ''' <summary>
+    ''' The columns that the grid pivots by: one row per value of ejeFila, one column per value of
+    ''' ejeColumna. Width B by height H here; frmDatosBKR pivots round dampers by NW and L.
+    ''' </summary>
+    Protected Overridable ReadOnly Property ejeFila As String = "B"
+    Protected Overridable ReadOnly Property ejeColumna As String = "H"
+
 #Region " Windows Form Designer generated code "
 
     ''' <summary>
@@ -195,7 +202,7 @@ Public Class frmDatosBKQ
             ' Rows are sorted by ascending width. Grid_Click maps the clicked row through
             ' DefaultView, so this sorted view must stay the one the grid shows.
             Me.dgAlmacen.DataSource = Me.dtTraDatos
-            Me.dtTraDatos.DefaultView.Sort = "B ASC"
+            Me.dtTraDatos.DefaultView.Sort = ejeFila & " ASC"
             Me.dgAlmacen.DataSource.DefaultView.AllowNew = False
             Me.dgAlmacen.DataSource.DefaultView.AllowDelete = False
             Me.dgAlmacen.DataSource.DefaultView.AllowEdit = False
@@ -256,7 +263,7 @@ Public Class frmDatosBKQ
         Dim cm As CurrencyManager = CType(Me.BindingContext(dgAlmacen.DataSource, dgAlmacen.DataMember), CurrencyManager)
         ' Draws the B values in white over the row header, whose background is the dark header
         ' colour set in actGrid. The loop stops at the bottom edge or at the last row.
-        e.Graphics.DrawString("B * H", dgAlmacen.Font, New SolidBrush(Color.White), 10, 4)
+        e.Graphics.DrawString(ejeFila & " * " & ejeColumna, dgAlmacen.Font, New SolidBrush(Color.White), 10, 4)
         Do Until y_pos >= (dgAlmacen.Height - rowHeight) OrElse currentRow >= cm.Count
             e.Graphics.DrawString(CStr(dgAlmacen.Item(currentRow, 0)), dgAlmacen.Font, New SolidBrush(Color.White), 12, y_pos)
 
@@ -293,7 +300,7 @@ Public Class frmDatosBKQ
 
         Try
             'buscas en la prefdams la linea b,h 
-            Dim miLinea() As DataRow = dtDatos.Select("B = " & b & " AND H=" & h)
+            Dim miLinea() As DataRow = dtDatos.Select(ejeFila & " = " & b & " AND " & ejeColumna & "=" & h)
 
             'crear controles
             If miLinea.Length > 0 Then
@@ -335,7 +342,7 @@ Public Class frmDatosBKQ
 
 
                 lblProducto.Text = miLinea(0)!MODELO.ToString & Space(10) & ControlChars.NewLine
-                lblProducto.Text &= "B(" & miLinea(0)!B.ToString.Trim & "mm) X H(" & miLinea(0)!H.ToString.Trim & "mm)"
+                lblProducto.Text &= ejeFila & "(" & miLinea(0)(ejeFila).ToString.Trim & "mm) X " & ejeColumna & "(" & miLinea(0)(ejeColumna).ToString.Trim & "mm)"
 
                 ' Octave-band levels are rounded to whole dB, e.g. 42.6 shows 43.
                 txt63res1.Text = Format(CDbl(miLinea(0)!F63str.ToString), "#0")
@@ -399,7 +406,7 @@ Public Class frmDatosBKQ
 
     Public Function SacaColor(ByVal b As Integer, ByVal h As Integer) As Integer
         Try
-            Dim miLinea() As DataRow = dtDatos.Select("B = " & b & " AND H=" & h)
+            Dim miLinea() As DataRow = dtDatos.Select(ejeFila & " = " & b & " AND " & ejeColumna & "=" & h)
             If miLinea.Length > 0 Then
                 Return miLinea(0)!COLOR
             Else
@@ -604,26 +611,26 @@ Public Class frmDatosBKQ
             ' Pivot into one output row per width B and one String column per height H, each cell
             ' holding the chosen quantity. Columns are added in order of first appearance in B,H
             ' order, so a height that the first width lacks lands after that width's heights.
-            dtDatos.DefaultView.Sort = "B,H asc"
+            dtDatos.DefaultView.Sort = ejeFila & "," & ejeColumna & " asc"
 
             Me.dtTraDatos = New DataTable()
             Me.dtTraDatos.TableName = valor
             'creamos las columnas
-            dtTraDatos.Columns.Add("B", GetType(Integer))
+            dtTraDatos.Columns.Add(ejeFila, GetType(Integer))
 
             For a = 0 To Me.dtDatos.DefaultView.Count - 1
-                If Not dtTraDatos.Columns.Contains(dtDatos.DefaultView.Item(a)!H) Then dtTraDatos.Columns.Add(dtDatos.DefaultView.Item(a)!H.ToString.Trim, GetType(String))
+                If Not dtTraDatos.Columns.Contains(dtDatos.DefaultView.Item(a)(ejeColumna)) Then dtTraDatos.Columns.Add(dtDatos.DefaultView.Item(a)(ejeColumna).ToString.Trim, GetType(String))
             Next
             dtTraDatos.AcceptChanges()
             ' Rows are read unsorted; actGrid sorts them by B. A duplicate B,H pair overwrites the
             ' earlier cell.
             For Each miLineaO In dtDatos.Rows
-                misLineas = Me.dtTraDatos.Select("B = " & miLineaO!B)
+                misLineas = Me.dtTraDatos.Select(ejeFila & " = " & miLineaO(ejeFila))
                 If misLineas.Length > 0 Then
                     Me.miraLimites(misLineas(0), valor, miLineaO)
                 Else
                     miLinea = dtTraDatos.NewRow
-                    miLinea!B = miLineaO!B.ToString.Trim
+                    miLinea(ejeFila) = miLineaO(ejeFila).ToString.Trim
                     Me.miraLimites(miLinea, valor, miLineaO)
                     dtTraDatos.Rows.Add(miLinea)
                 End If
@@ -643,33 +650,33 @@ Public Class frmDatosBKQ
         ' and then parsed back. Any other valor keeps the raw value.
         Try
             '1 - ponemos el valor de la fila de preformancia
-            miLinea(x.Item("H").ToString.Trim) = x.Item(valor).ToString.Trim
+            miLinea(x.Item(ejeColumna).ToString.Trim) = x.Item(valor).ToString.Trim
             '2 - miramos que sea mayor que el minimo  y menor que máximo. 
             '2.1 - si es menor lo substituimos por "<MINIMO"
             Select Case valor
                 Case "VZU"
-                    If CInt(miLinea(x.Item("H").ToString.Trim)) < CInt(Me.VZUlim(1).ToString.Trim) Then
-                        miLinea(x.Item("H").ToString.Trim) = "<" & Me.VZUlim(1).ToString.Trim
-                    ElseIf CInt(miLinea(x.Item("H").ToString.Trim)) > CInt(Me.VZUlim(2).ToString.Trim) Then
-                        miLinea(x.Item("H").ToString.Trim) = ">" & Me.VZUlim(2).ToString.Trim
+                    If CInt(miLinea(x.Item(ejeColumna).ToString.Trim)) < CInt(Me.VZUlim(1).ToString.Trim) Then
+                        miLinea(x.Item(ejeColumna).ToString.Trim) = "<" & Me.VZUlim(1).ToString.Trim
+                    ElseIf CInt(miLinea(x.Item(ejeColumna).ToString.Trim)) > CInt(Me.VZUlim(2).ToString.Trim) Then
+                        miLinea(x.Item(ejeColumna).ToString.Trim) = ">" & Me.VZUlim(2).ToString.Trim
                     End If
                 Case "VS"
-                    If CDbl(miLinea(x.Item("H").ToString.Trim)) < CDbl(Me.VSlim(1).ToString.Trim) Then
-                        miLinea(x.Item("H").ToString.Trim) = "<" & Me.VSlim(1).ToString.Trim
-                    ElseIf CDbl(miLinea(x.Item("H").ToString.Trim)) > CDbl(Me.VSlim(2).ToString.Trim) Then
-                        miLinea(x.Item("H").ToString.Trim) = ">" & Me.VSlim(2).ToString.Trim
+                    If CDbl(miLinea(x.Item(ejeColumna).ToString.Trim)) < CDbl(Me.VSlim(1).ToString.Trim) Then
+                        miLinea(x.Item(ejeColumna).ToString.Trim) = "<" & Me.VSlim(1).ToString.Trim
+                    ElseIf CDbl(miLinea(x.Item(ejeColumna).ToString.Trim)) > CDbl(Me.VSlim(2).ToString.Trim) Then
+                        miLinea(x.Item(ejeColumna).ToString.Trim) = ">" & Me.VSlim(2).ToString.Trim
                     End If
                 Case "AP"
-                    If CInt(miLinea(x.Item("H").ToString.Trim)) < CInt(Me.APlim(1).ToString.Trim) Then
-                        miLinea(x.Item("H").ToString.Trim) = "<" & Me.APlim(1).ToString.Trim
-                    ElseIf CInt(miLinea(x.Item("H").ToString.Trim)) > CInt(Me.APlim(2).ToString.Trim) Then
-                        miLinea(x.Item("H").ToString.Trim) = ">" & Me.APlim(2).ToString.Trim
+                    If CInt(miLinea(x.Item(ejeColumna).ToString.Trim)) < CInt(Me.APlim(1).ToString.Trim) Then
+                        miLinea(x.Item(ejeColumna).ToString.Trim) = "<" & Me.APlim(1).ToString.Trim
+                    ElseIf CInt(miLinea(x.Item(ejeColumna).ToString.Trim)) > CInt(Me.APlim(2).ToString.Trim) Then
+                        miLinea(x.Item(ejeColumna).ToString.Trim) = ">" & Me.APlim(2).ToString.Trim
                     End If
                 Case "LWAstr"
-                    If CInt(miLinea(x.Item("H").ToString.Trim)) < CInt(Me.LWAlim(1).ToString.Trim) Then
-                        miLinea(x.Item("H").ToString.Trim) = "<" & Me.LWAlim(1).ToString.Trim
-                    ElseIf CInt(miLinea(x.Item("H").ToString.Trim)) > CInt(Me.LWAlim(2).ToString.Trim) Then
-                        miLinea(x.Item("H").ToString.Trim) = ">" & Me.LWAlim(2).ToString.Trim
+                    If CInt(miLinea(x.Item(ejeColumna).ToString.Trim)) < CInt(Me.LWAlim(1).ToString.Trim) Then
+                        miLinea(x.Item(ejeColumna).ToString.Trim) = "<" & Me.LWAlim(1).ToString.Trim
+                    ElseIf CInt(miLinea(x.Item(ejeColumna).ToString.Trim)) > CInt(Me.LWAlim(2).ToString.Trim) Then
+                        miLinea(x.Item(ejeColumna).ToString.Trim) = ">" & Me.LWAlim(2).ToString.Trim
                     End If
             End Select
         Catch ex As datos.Excepcion.clsError
