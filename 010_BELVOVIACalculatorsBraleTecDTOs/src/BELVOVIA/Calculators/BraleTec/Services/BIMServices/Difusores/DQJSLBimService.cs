@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DQJSL air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DQJSL calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DQJSLBimService : BimService<DQJSLLimitDTO, DQJSLCalculationDTO, AirUnitsDTO, DQJSLDataArrayDTO, DQJSLlimitsDTO, DQJSLVariableGeoDTO, DQJSLParameterDTO, DQJSLParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private DQJSLDataPointDTO _dPoint;
         private string _newCode;
         private DQJSLParameterDTO _Parameter;
+        private IDQJSL _DQJSL;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the DQJSL calculator gives
+        /// at each air flow, with the row's damper and air stream.
         /// </summary>
         public override DQJSLDataArrayDTO CreateOutComes(IEnumerable<DQJSLCalculationDTO> Calculations)
         {
@@ -84,13 +87,41 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DQJSLOutcomeDTO
+                _DQJSL = new clsDQJSL();
+                _DQJSL.Idioma = _idioma;
+                _DQJSL.TIPO = item.Model;
+                _DQJSL.NW = int.Parse(item.NW);
+                _DQJSL.NWx = 0;
+                _DQJSL.Compuerta = _dPoint.OpenDamper;
+                _DQJSL.Aire = item.Air;
+                _DQJSL.Vena = _dPoint.AirJet;
+                _DQJSL.VZU = item.AirFlow;
+                _DQJSL.LWA = 0;
+                _DQJSL.APT = 0;
+                _DQJSL.X = 0;
+                _DQJSL.Vmax = 0;
+                _DQJSL.Atoh = 0;
+                _DQJSL.Atok = 0;
+                _DQJSL.Xkr = 0;
+                _DQJSL.Yh = 0;
+                _DQJSL.I = 0;
+                _DQJSL.Tv = 0;
+                _DQJSL.NuevoCodigo = _newCode;
+                _DQJSL.misModelos();
+                foreach (var diffuser in _DQJSL.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DQJSLOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
@@ -115,6 +146,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     },
                     lineasBIM = _GEOLines,
                     dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DQJSLVariableGeoDTO { name = name, value = value })
                 };
 
