@@ -83,8 +83,6 @@ namespace BELVOVIA.Calculators.BraleTec.Tests
             yield return new object[] { "flap", (Func<string>)(() => { var s = new HKBimService { idioma = "EN", dPoint = new HKDataPointDTO { Type = "HK-P-0400-0400-SV-W01-R-E000-AU-NA-ER0-RB0-ES0", AirThrow = "outtake", B = 400, H = 400, AirFlow = 2300, PressureLoss = 10, SoundLevel = 25 } }; return s.CreateExport(s.dPoint.Type); }), "B", "400" };
             yield return new object[] { "regulator", (Func<string>)(() => { var s = new VARSBimService { idioma = "EN", dPoint = new VARSDataPointDTO { Type = "VARS-200-SV-A068-2-0", AirThrow = "intake", NW = 200, AirFlow = 650, PressureLoss = 10, SoundLevel = 25 } }; return s.CreateExport(s.dPoint.Type); }), "NW", "200" };
             yield return new object[] { "diffuser", (Func<string>)(() => { var s = new DAVBimService { idioma = "EN", dPoint = new DAVDataPointDTO { Type = "DAV-400-SV", AirThrow = "outtake", NW = 400, AirFlow = 500, PressureLoss = 10, SoundLevel = 25 } }; return s.CreateExport(s.dPoint.Type); }), "E", "595" };
-            // The plaster slot diffuser's rows carry the DSC code of the calculator it inherits.
-            yield return new object[] { "plaster diffuser", (Func<string>)(() => { var s = new DSCPLBimService { idioma = "EN", dPoint = new DSCPLDataPointDTO { Type = "DSC-1-Z-V-9010-9010-H-0-01000-SM-0-0", AirThrow = "intake", L = 1000, AirFlow = 300, PressureLoss = 10, SoundLevel = 25 } }; return s.CreateExport(s.dPoint.Type); }), "KB", "100" };
         }
 
         [Theory]

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DSCL air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DSCL calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DSCLBimService : BimService<DSCLLimitDTO, DSCLCalculationDTO, AirUnitsDTO, DSCLDataArrayDTO, DSCLlimitsDTO, DSCLVariableGeoDTO, DSCLParameterDTO, DSCLParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private DSCLDataPointDTO _dPoint;
         private string _newCode;
         private DSCLParameterDTO _Parameter;
+        private IDSCL _DSCL;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,9 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the DSCL calculator gives
+        /// at each air flow, with the row's length, air and blades, the damper open; one slot, and the plenum
+        /// that the screen keeps in BIM mode (its message 992).
         /// </summary>
         public override DSCLDataArrayDTO CreateOutComes(IEnumerable<DSCLCalculationDTO> Calculations)
         {
@@ -82,22 +86,56 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     new DSCLSettingDTO { name = "100", OutComes = new List<DSCLOutcomeDTO>() }
                 }
             };
+            var aire = _dPoint.AirThrow == "intake" ? "Z" : "A";
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DSCLOutcomeDTO
+                _DSCL = new clsDSCL();
+                _DSCL.Idioma = _idioma;
+                _DSCL.TIPO = "DSCL";
+                _DSCL.Largo = _dPoint.L;
+                _DSCL.Aire = aire;
+                _DSCL.Lama = _dPoint.Blade;
+                _DSCL.Ranura = 1;
+                _DSCL.Sak = "SI";
+                // The screen's damper, open: the row's OpenDamper carries its DS column (0), not
+                // its damper.
+                _DSCL.Compuerta = "100";
+                _DSCL.VZU = item.AirFlow;
+                _DSCL.LWA = 0;
+                _DSCL.APT = 0;
+                _DSCL.X = 0;
+                _DSCL.Y = 0;
+                _DSCL.Vmax = 0;
+                _DSCL.Atok = 0;
+                _DSCL.Xkr = 0;
+                _DSCL.Atoh = 0;
+                _DSCL.Yh = 0;
+                _DSCL.I = 0;
+                _DSCL.Tv = 0;
+                _DSCL.NuevoCodigo = _newCode;
+                _DSCL.misModelos();
+                foreach (var diffuser in _DSCL.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DSCLOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the row's air (TYP "DSCL-1-Z"), per metre of slot: the row's
+        /// length scales them. Any failure, such as a code without limits or parameters, is
+        /// reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +152,13 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new DSCLAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == "DSCL-1-" + (_dPoint.AirThrow == "intake" ? "Z" : "A")).Select(x => new DSCLLimitDTO
+                    {
+                        Type = x.Type,
+                        Min = Math.Round(double.Parse(x.Min) * _dPoint.L / 1000).ToString(),
+                        Max = Math.Round(double.Parse(x.Max) * _dPoint.L / 1000).ToString()
+                    }))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DSCLVariableGeoDTO { name = name, value = value })
                 };
 

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DSCPL air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DSCPL calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DSCPLBimService : BimService<DSCPLLimitDTO, DSCPLCalculationDTO, AirUnitsDTO, DSCPLDataArrayDTO, DSCPLlimitsDTO, DSCPLVariableGeoDTO, DSCPLParameterDTO, DSCPLParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private DSCPLDataPointDTO _dPoint;
         private string _newCode;
         private DSCPLParameterDTO _Parameter;
+        private IDSCPLASTER _DSCPL;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,10 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the plaster DSC
+        /// calculator gives at each air flow. The row carries only its DSC code: slots, air, blades
+        /// and length are read from it (DSC-slots-air-...-blades-...-length-...); the damper is the
+        /// screen's, open.
         /// </summary>
         public override DSCPLDataArrayDTO CreateOutComes(IEnumerable<DSCPLCalculationDTO> Calculations)
         {
@@ -82,22 +87,54 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     new DSCPLSettingDTO { name = "100", OutComes = new List<DSCPLOutcomeDTO>() }
                 }
             };
+            var code = _newCode.Split('-');
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DSCPLOutcomeDTO
+                _DSCPL = new clsDSCPLASTER();
+                _DSCPL.Idioma = _idioma;
+                _DSCPL.TIPO = "DSCPL";
+                _DSCPL.Largo = int.Parse(code[8]);
+                _DSCPL.Aire = code[2];
+                _DSCPL.Lama = code[6];
+                _DSCPL.Ranura = int.Parse(code[1]);
+                _DSCPL.Compuerta = _dPoint.OpenDamper ?? "100";
+                _DSCPL.Temperatura = _dPoint.Temperature;
+                _DSCPL.VZU = item.AirFlow;
+                _DSCPL.LWA = 0;
+                _DSCPL.APT = 0;
+                _DSCPL.X = 0;
+                _DSCPL.Y = 0;
+                _DSCPL.Vmax = 0;
+                _DSCPL.Atok = 0;
+                _DSCPL.Xkr = 0;
+                _DSCPL.Atoh = 0;
+                _DSCPL.Yh = 0;
+                _DSCPL.I = 0;
+                _DSCPL.Tv = 0;
+                _DSCPL.NuevoCodigo = _newCode;
+                _DSCPL.misModelos();
+                foreach (var diffuser in _DSCPL.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DSCPLOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the code's slots and air (TYP "DSC-1-Z"), per metre of slot:
+        /// the code's length scales them. Any failure, such as a code without limits or parameters,
+        /// is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +151,13 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new DSCPLAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == nwCod.Substring(0, 7)).Select(x => new DSCPLLimitDTO
+                    {
+                        Type = x.Type,
+                        Min = Math.Round(double.Parse(x.Min) * int.Parse(nwCod.Split('-')[8]) / 1000).ToString(),
+                        Max = Math.Round(double.Parse(x.Max) * int.Parse(nwCod.Split('-')[8]) / 1000).ToString()
+                    }))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DSCPLVariableGeoDTO { name = name, value = value })
                 };
 

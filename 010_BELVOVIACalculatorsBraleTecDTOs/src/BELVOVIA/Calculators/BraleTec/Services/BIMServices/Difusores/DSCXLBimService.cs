@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DSCXL air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DSCXL calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DSCXLBimService : BimService<DSCXLLimitDTO, DSCXLCalculationDTO, AirUnitsDTO, DSCXLDataArrayDTO, DSCXLlimitsDTO, DSCXLVariableGeoDTO, DSCXLParameterDTO, DSCXLParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private DSCXLDataPointDTO _dPoint;
         private string _newCode;
         private DSCXLParameterDTO _Parameter;
+        private IDSCXL _DSCXL;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,9 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the DSCXL calculator gives
+        /// at each air flow, with the row's length, air and blades, the damper open; one slot, and the plenum
+        /// that the screen keeps in BIM mode (its message 992).
         /// </summary>
         public override DSCXLDataArrayDTO CreateOutComes(IEnumerable<DSCXLCalculationDTO> Calculations)
         {
@@ -82,22 +86,56 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     new DSCXLSettingDTO { name = "100", OutComes = new List<DSCXLOutcomeDTO>() }
                 }
             };
+            var aire = _dPoint.AirThrow == "intake" ? "Z" : "A";
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DSCXLOutcomeDTO
+                _DSCXL = new clsDSCXL();
+                _DSCXL.Idioma = _idioma;
+                _DSCXL.TIPO = "DSCXL";
+                _DSCXL.Largo = _dPoint.L;
+                _DSCXL.Aire = aire;
+                _DSCXL.Lama = _dPoint.Blade;
+                _DSCXL.Ranura = 1;
+                _DSCXL.Sak = "SI";
+                // The screen's damper, open: the row's OpenDamper carries its DS column (0), not
+                // its damper.
+                _DSCXL.Compuerta = "100";
+                _DSCXL.VZU = item.AirFlow;
+                _DSCXL.LWA = 0;
+                _DSCXL.APT = 0;
+                _DSCXL.X = 0;
+                _DSCXL.Y = 0;
+                _DSCXL.Vmax = 0;
+                _DSCXL.Atok = 0;
+                _DSCXL.Xkr = 0;
+                _DSCXL.Atoh = 0;
+                _DSCXL.Yh = 0;
+                _DSCXL.I = 0;
+                _DSCXL.Tv = 0;
+                _DSCXL.NuevoCodigo = _newCode;
+                _DSCXL.misModelos();
+                foreach (var diffuser in _DSCXL.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DSCXLOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the row's air (TYP "DSCXL-1-Z"), per metre of slot: the row's
+        /// length scales them. Any failure, such as a code without limits or parameters, is
+        /// reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +152,13 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new DSCXLAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == "DSCXL-1-" + (_dPoint.AirThrow == "intake" ? "Z" : "A")).Select(x => new DSCXLLimitDTO
+                    {
+                        Type = x.Type,
+                        Min = Math.Round(double.Parse(x.Min) * _dPoint.L / 1000).ToString(),
+                        Max = Math.Round(double.Parse(x.Max) * _dPoint.L / 1000).ToString()
+                    }))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DSCXLVariableGeoDTO { name = name, value = value })
                 };
 

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DSCXLS air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DSCXLS calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DSCXLSBimService : BimService<DSCXLSLimitDTO, DSCXLSCalculationDTO, AirUnitsDTO, DSCXLSDataArrayDTO, DSCXLSlimitsDTO, DSCXLSVariableGeoDTO, DSCXLSParameterDTO, DSCXLSParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private DSCXLSDataPointDTO _dPoint;
         private string _newCode;
         private DSCXLSParameterDTO _Parameter;
+        private IDSCXL _DSCXLS;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,9 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the DSCXLS calculator gives
+        /// at each air flow, with the row's length, air and blades, the damper open; one slot, and the plenum
+        /// that the screen keeps in BIM mode (its message 992).
         /// </summary>
         public override DSCXLSDataArrayDTO CreateOutComes(IEnumerable<DSCXLSCalculationDTO> Calculations)
         {
@@ -82,22 +86,56 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     new DSCXLSSettingDTO { name = "100", OutComes = new List<DSCXLSOutcomeDTO>() }
                 }
             };
+            var aire = _dPoint.AirThrow == "intake" ? "Z" : "A";
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DSCXLSOutcomeDTO
+                _DSCXLS = new clsDSCXLS();
+                _DSCXLS.Idioma = _idioma;
+                _DSCXLS.TIPO = "DSCXLS";
+                _DSCXLS.Largo = _dPoint.L;
+                _DSCXLS.Aire = aire;
+                _DSCXLS.Lama = _dPoint.Blade;
+                _DSCXLS.Ranura = 1;
+                _DSCXLS.Sak = "SI";
+                // The screen's damper, open: the row's OpenDamper carries its DS column (0), not
+                // its damper.
+                _DSCXLS.Compuerta = "100";
+                _DSCXLS.VZU = item.AirFlow;
+                _DSCXLS.LWA = 0;
+                _DSCXLS.APT = 0;
+                _DSCXLS.X = 0;
+                _DSCXLS.Y = 0;
+                _DSCXLS.Vmax = 0;
+                _DSCXLS.Atok = 0;
+                _DSCXLS.Xkr = 0;
+                _DSCXLS.Atoh = 0;
+                _DSCXLS.Yh = 0;
+                _DSCXLS.I = 0;
+                _DSCXLS.Tv = 0;
+                _DSCXLS.NuevoCodigo = _newCode;
+                _DSCXLS.misModelos();
+                foreach (var diffuser in _DSCXLS.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DSCXLSOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the row's air (TYP "DSCXLS-1-Z"), per metre of slot: the row's
+        /// length scales them. Any failure, such as a code without limits or parameters, is
+        /// reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +152,13 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new DSCXLSAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == "DSCXLS-1-" + (_dPoint.AirThrow == "intake" ? "Z" : "A")).Select(x => new DSCXLSLimitDTO
+                    {
+                        Type = x.Type,
+                        Min = Math.Round(double.Parse(x.Min) * _dPoint.L / 1000).ToString(),
+                        Max = Math.Round(double.Parse(x.Max) * _dPoint.L / 1000).ToString()
+                    }))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DSCXLSVariableGeoDTO { name = name, value = value })
                 };
 

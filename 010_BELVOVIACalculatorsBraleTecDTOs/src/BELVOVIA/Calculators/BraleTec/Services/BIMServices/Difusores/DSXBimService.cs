@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DSX air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DSX calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DSXBimService : BimService<DSXLimitDTO, DSXCalculationDTO, AirUnitsDTO, DSXDataArrayDTO, DSXlimitsDTO, DSXVariableGeoDTO, DSXParameterDTO, DSXParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private DSXDataPointDTO _dPoint;
         private string _newCode;
         private DSXParameterDTO _Parameter;
+        private IDSX _DSX;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,9 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the DSX calculator gives
+        /// at each air flow. The row carries only its code: slots, air, blades and length are read
+        /// from it (DSX-slots-air-...-blades-...-length-...); the damper is the screen's, open.
         /// </summary>
         public override DSXDataArrayDTO CreateOutComes(IEnumerable<DSXCalculationDTO> Calculations)
         {
@@ -82,22 +86,53 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     new DSXSettingDTO { name = "100", OutComes = new List<DSXOutcomeDTO>() }
                 }
             };
+            var code = _newCode.Split('-');
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DSXOutcomeDTO
+                _DSX = new clsDSX();
+                _DSX.Idioma = _idioma;
+                _DSX.TIPO = "DSX";
+                _DSX.Largo = int.Parse(code[8]);
+                _DSX.Aire = item.Air;
+                _DSX.Lama = code[6];
+                _DSX.Ranura = int.Parse(code[1]);
+                _DSX.Compuerta = _dPoint.OpenDamper ?? "100";
+                _DSX.VZU = item.AirFlow;
+                _DSX.LWA = 0;
+                _DSX.APT = 0;
+                _DSX.X = 0;
+                _DSX.Y = 0;
+                _DSX.Vmax = 0;
+                _DSX.Atok = 0;
+                _DSX.Xkr = 0;
+                _DSX.Atoh = 0;
+                _DSX.Yh = 0;
+                _DSX.I = 0;
+                _DSX.Tv = 0;
+                _DSX.NuevoCodigo = _newCode;
+                _DSX.misModelos();
+                foreach (var diffuser in _DSX.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DSXOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the code's slots and air (TYP "DSX-1-Z"), per metre of slot
+        /// row: the code's length scales them. Any failure, such as a code without limits or
+        /// parameters, is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +149,13 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new DSXAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == nwCod.Substring(0, 7)).Select(x => new DSXLimitDTO
+                    {
+                        Type = x.Type,
+                        Min = Math.Round(double.Parse(x.Min) * int.Parse(nwCod.Split('-')[8]) / 1000).ToString(),
+                        Max = Math.Round(double.Parse(x.Max) * int.Parse(nwCod.Split('-')[8]) / 1000).ToString()
+                    }))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DSXVariableGeoDTO { name = name, value = value })
                 };
 

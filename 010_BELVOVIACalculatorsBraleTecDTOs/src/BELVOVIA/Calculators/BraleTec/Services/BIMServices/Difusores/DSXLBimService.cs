@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DSXL air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DSXL calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DSXLBimService : BimService<DSXLLimitDTO, DSXLCalculationDTO, AirUnitsDTO, DSXLDataArrayDTO, DSXLlimitsDTO, DSXLVariableGeoDTO, DSXLParameterDTO, DSXLParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private DSXLDataPointDTO _dPoint;
         private string _newCode;
         private DSXLParameterDTO _Parameter;
+        private IDSX _DSXL;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,9 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the DSXL calculator gives
+        /// at each air flow. The row carries only its code: slots, air, blades and length are read
+        /// from it (DSXL-slots-air-...-blades-...-length-...); the damper is the screen's, open.
         /// </summary>
         public override DSXLDataArrayDTO CreateOutComes(IEnumerable<DSXLCalculationDTO> Calculations)
         {
@@ -82,22 +86,53 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     new DSXLSettingDTO { name = "100", OutComes = new List<DSXLOutcomeDTO>() }
                 }
             };
+            var code = _newCode.Split('-');
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DSXLOutcomeDTO
+                _DSXL = new clsDSXL();
+                _DSXL.Idioma = _idioma;
+                _DSXL.TIPO = "DSXL";
+                _DSXL.Largo = int.Parse(code[8]);
+                _DSXL.Aire = item.Air;
+                _DSXL.Lama = code[6];
+                _DSXL.Ranura = int.Parse(code[1]);
+                _DSXL.Compuerta = _dPoint.OpenDamper ?? "100";
+                _DSXL.VZU = item.AirFlow;
+                _DSXL.LWA = 0;
+                _DSXL.APT = 0;
+                _DSXL.X = 0;
+                _DSXL.Y = 0;
+                _DSXL.Vmax = 0;
+                _DSXL.Atok = 0;
+                _DSXL.Xkr = 0;
+                _DSXL.Atoh = 0;
+                _DSXL.Yh = 0;
+                _DSXL.I = 0;
+                _DSXL.Tv = 0;
+                _DSXL.NuevoCodigo = _newCode;
+                _DSXL.misModelos();
+                foreach (var diffuser in _DSXL.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DSXLOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the code's slots and air (TYP "DSXL-1-Z"), per metre of slot
+        /// row: the code's length scales them. Any failure, such as a code without limits or
+        /// parameters, is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +149,13 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new DSXLAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == nwCod.Substring(0, 8)).Select(x => new DSXLLimitDTO
+                    {
+                        Type = x.Type,
+                        Min = Math.Round(double.Parse(x.Min) * int.Parse(nwCod.Split('-')[8]) / 1000).ToString(),
+                        Max = Math.Round(double.Parse(x.Max) * int.Parse(nwCod.Split('-')[8]) / 1000).ToString()
+                    }))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DSXLVariableGeoDTO { name = name, value = value })
                 };
 

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DSXW air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DSXW calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DSXWBimService : BimService<DSXWLimitDTO, DSXWCalculationDTO, AirUnitsDTO, DSXWDataArrayDTO, DSXWlimitsDTO, DSXWVariableGeoDTO, DSXWParameterDTO, DSXWParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private DSXWDataPointDTO _dPoint;
         private string _newCode;
         private DSXWParameterDTO _Parameter;
+        private IDSXW _DSXW;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the DSXW calculator gives
+        /// at each air flow, with the row's length and air and the code's slots, the damper open.
         /// </summary>
         public override DSXWDataArrayDTO CreateOutComes(IEnumerable<DSXWCalculationDTO> Calculations)
         {
@@ -82,22 +85,54 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     new DSXWSettingDTO { name = "100", OutComes = new List<DSXWOutcomeDTO>() }
                 }
             };
+            var code = _newCode.Split('-');
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DSXWOutcomeDTO
+                _DSXW = new clsDSXW();
+                _DSXW.Idioma = _idioma;
+                _DSXW.TIPO = "DSXW";
+                _DSXW.L = _dPoint.L;
+                _DSXW.Aire = item.Air;
+                _DSXW.Ranura = int.Parse(code[1]);
+                // The screen's damper, open: the row's OpenDamper carries its DS column (0), not
+                // its damper.
+                _DSXW.Compuerta = "100";
+                _DSXW.VZU = item.AirFlow;
+                _DSXW.LWA = 0;
+                _DSXW.APT = 0;
+                _DSXW.X = 0;
+                _DSXW.Y = 0;
+                _DSXW.Vmax = 0;
+                _DSXW.Atok = 0;
+                _DSXW.Xkr = 0;
+                _DSXW.Atoh = 0;
+                _DSXW.Yh = 0;
+                _DSXW.I = 0;
+                _DSXW.Tv = 0;
+                _DSXW.NuevoCodigo = _newCode;
+                _DSXW.misModelos();
+                foreach (var diffuser in _DSXW.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DSXWOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the row's air (TYP "DSXW-1-Z"), per metre of each slot: the
+        /// row's length and the code's slots scale them. Any failure, such as a code without limits
+        /// or parameters, is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +149,13 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new DSXWAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == "DSXW-1-" + nwCod.Split('-')[2]).Select(x => new DSXWLimitDTO
+                    {
+                        Type = x.Type,
+                        Min = Math.Round(double.Parse(x.Min) * _dPoint.L * int.Parse(nwCod.Split('-')[1]) / 1000).ToString(),
+                        Max = Math.Round(double.Parse(x.Max) * _dPoint.L * int.Parse(nwCod.Split('-')[1]) / 1000).ToString()
+                    }))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DSXWVariableGeoDTO { name = name, value = value })
                 };
 
