@@ -292,6 +292,10 @@ Partial Class frmCTT
         Me.spcGrande.Name = "spcGrande"
         Me.spcGrande.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnTitulo.Controls.Add(Me.tsMenu)
+        Me.pnTitulo.Size = New System.Drawing.Size(989, 32)
+        Me.pnTitulo.Controls.SetChildIndex(Me.tsMenu, 0)
+        Me.pnTotal.Location = New System.Drawing.Point(0, 35)
+        Me.pnTotal.Size = New System.Drawing.Size(989, 577)
         Me.tsMenu.Dock = System.Windows.Forms.DockStyle.Right
         Me.spcGrande.Panel1.Controls.Add(Me.spnInicio)
         Me.spnInicio.Name = "spnInicio"

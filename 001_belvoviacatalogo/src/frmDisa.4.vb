@@ -313,6 +313,8 @@ Partial Public Class frmDisa
                             InformaDISA()
                         End If
                     End If
+                Case Is = "tsAlmacen"
+                    If almacenDISA.getAlmacen.Rows.Count > 0 Then miAlmacen()
                 Case Is = "tsDocumentos"
                     Dim Docu As New frmDocumentos("DISA")
                     Docu.Show()

@@ -336,8 +336,13 @@ Partial Public Class frmDisa
                 Case 1
 
                 Case 2
-
-
+                    ' A double click offers to keep the row in the store, as on the other screens.
+                    Dim aviso = New frmAvisoNw(SacaError("5206", superFrm.textosTB), "", 1, 1, Nothing)
+                    aviso.ShowDialog()
+                    If aviso.DialogResult = DialogResult.Yes Then
+                        almacenDISA.cargaUno(dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row)
+                    End If
+                    aviso.Dispose()
             End Select
 
 

@@ -83,6 +83,21 @@ Public Class superFrm
     ''' two types. Matching is by substring, so "CheckedListBox" also toggles plain ListBox
     ''' controls.
     ''' </summary>
+    ''' <summary>
+    ''' Under Mono a label no taller than its font's line shows no text at all (Windows shows it
+    ''' clipped): once every Load handler has run, such labels grow one pixel past the line.
+    ''' </summary>
+    Protected Overrides Sub OnLoad(e As EventArgs)
+        MyBase.OnLoad(e)
+        muestraEtiquetas(Me)
+    End Sub
+    Private Shared Sub muestraEtiquetas(c As Control)
+        For Each h As Control In c.Controls
+            If TypeOf h Is Label AndAlso Not h.AutoSize AndAlso h.Height <= h.Font.Height Then h.Height = h.Font.Height + 1
+            muestraEtiquetas(h)
+        Next
+    End Sub
+
     Protected Sub revisarControl(frm As Control, activo As Boolean, Optional tipos As String = "")
         For Each h As Control In frm.Controls
 

@@ -266,18 +266,42 @@ Public Class WaterScreensTests
     ''' The induction units (frmDisa, rebuilt layout): the models of the default family in its grid.
     ''' Loading gives no message; calculating may give the high outlet velocity notice.
     ''' </summary>
+    ''' <summary>
+    ''' The induction unit with its defaults; a double click on the result grid keeps the row in the
+    ''' store (its question answered Yes), and the toolbar's store button opens the store with it.
+    ''' </summary>
     <Fact>
-    Public Sub DISA_CalculatesWithItsDefaults()
+    Public Sub DISA_Calculates_KeepsARowInTheStore()
+        Dim si As New Timer With {.Interval = 100}
+        AddHandler si.Tick, Sub()
+                                For Each a In Application.OpenForms.OfType(Of belvovia.controles.frmAvisoNw).Where(Function(x) x.Visible).ToList
+                                    a.DialogResult = DialogResult.Yes
+                                Next
+                            End Sub
         Dim t = Vigila()
         Dim f As Form = Nothing
+        Dim almacen As Form = Nothing
         Try
             f = Abre("frmDisa")
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
             Menu(f, "tsCalculo")
-            Dim dt = CType(CType(Control(f, "dgSeleccion"), DataGrid).DataSource, DataTable)
+            Dim dg = CType(Control(f, "dgSeleccion"), DataGrid)
+            Dim dt = CType(dg.DataSource, DataTable)
             Assert.True(dt.Rows.Count > 0)
+            t.Stop()
+            si.Start()
+            GetType(DataGrid).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).
+                Invoke(dg, {New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0)})
+            si.Stop()
+
+            Menu(f, "tsAlmacen")
+            almacen = Application.OpenForms.OfType(Of frmAlmacenDISA).Single
+            Dim guardados = CType(CType(Control(almacen, "dgAlmacen"), DataGrid).DataSource, DataTable)
+            Assert.Equal(dt.DefaultView(dg.CurrentRowIndex)("MODELO").ToString, Assert.Single(guardados.Rows.Cast(Of DataRow))("MODELO").ToString)
         Finally
             t.Stop()
+            si.Stop()
+            If almacen IsNot Nothing Then almacen.Dispose()
             If f IsNot Nothing Then f.Dispose()
         End Try
     End Sub

@@ -70,6 +70,25 @@ Public Class Ventanas
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A label no taller than its font's line (Mono then draws no text) grows one pixel past the
+    ''' line when its window loads; a taller one keeps its height.
+    ''' </summary>
+    <Fact>
+    Public Sub LasEtiquetasBajasCrecenHastaLaLineaDeSuLetra()
+        Using frm As New frmBaseA
+            Dim baja As New Label With {.AutoSize = False, .Text = "12.3", .Size = New Size(60, 10)}
+            Dim alta As New Label With {.AutoSize = False, .Text = "kW", .Size = New Size(60, 30)}
+            Dim pn As New Panel
+            pn.Controls.AddRange({baja, alta})
+            Control(frm, "pnTotal").Controls.Add(pn)
+            frm.Show()
+            Application.DoEvents()
+            Assert.Equal(baja.Font.Height + 1, baja.Height)
+            Assert.Equal(30, alta.Height)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub LaVentanaCapturaUnCuadroParaImprimirlo()
         Using frm As New frmBaseA
