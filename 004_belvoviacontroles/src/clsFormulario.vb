@@ -79,11 +79,6 @@ Public Class superFrm
         End Try
     End Sub
     ''' <summary>
-    ''' tipos is matched against each control's type name, e.g. "TextBox,Button" toggles only those
-    ''' two types. Matching is by substring, so "CheckedListBox" also toggles plain ListBox
-    ''' controls.
-    ''' </summary>
-    ''' <summary>
     ''' Under Mono a label no taller than its font's line shows no text at all (Windows shows it
     ''' clipped): once every Load handler has run, such labels grow one pixel past the line.
     ''' </summary>
@@ -98,6 +93,11 @@ Public Class superFrm
         Next
     End Sub
 
+    ''' <summary>
+    ''' tipos is matched against each control's type name, e.g. "TextBox,Button" toggles only those
+    ''' two types. Matching is by substring, so "CheckedListBox" also toggles plain ListBox
+    ''' controls.
+    ''' </summary>
     Protected Sub revisarControl(frm As Control, activo As Boolean, Optional tipos As String = "")
         For Each h As Control In frm.Controls
 
