@@ -303,6 +303,12 @@ Partial Public Class frmDQJ
             txtVMAX.limiteMinimo = iModel.VmaxLim(0)
             txtVMAX.limiteMaximo = iModel.VmaxLim(1)
 
+            txtATK.limiteMinimo = iModel.AtkLim(0)
+            txtATK.limiteMaximo = iModel.AtkLim(1)
+
+            txtXKR.limiteMinimo = iModel.XkrLim(0)
+            txtXKR.limiteMaximo = iModel.XkrLim(1)
+
             txtATH.limiteMinimo = iModel.AthLim(0)
             txtATH.limiteMaximo = iModel.AthLim(1)
 

@@ -165,6 +165,41 @@ Public Class DiffuserScreensTests
     End Sub
 
     ''' <summary>
+    ''' DQJSL's BIM button: the model chosen, its code confirmed, reaches the file that the BIM host
+    ''' named, with its code and flow.
+    ''' </summary>
+    <Fact>
+    Public Sub DQJSL_BimExportsTheChosenModel()
+        Dim salida = IO.Path.Combine(IO.Path.GetTempPath(), "bim" & Guid.NewGuid.ToString("N") & ".xml")
+        Dim programa = GetType(frmContainer).Assembly.GetType("belvovia.catalogo.Program")
+        programa.GetField("Server").SetValue(Nothing, salida)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each m As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If TypeOf m Is frmDifCode AndAlso m.Visible Then
+                                       CType(Control(m, "btnAceptar"), Button).PerformClick()
+                                   ElseIf m.Modal AndAlso m.Visible Then
+                                       avisos.Add(Textos(m)) : m.Close()
+                                   End If
+                               Next
+                           End Sub
+        Try
+            Calcula("frmDQJSL", "300", Sub(f)
+                                           t.Start()
+                                           Pulsa(f, "tsBIM")
+                                       End Sub)
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Dim export = Xml.Linq.XDocument.Load(salida).Root
+            Assert.StartsWith("DQJSL-", export.Element("orderCode").Value)
+            Assert.Equal("300", export.Descendants("attribute").First(Function(a) a.Element("name").Value = "airFlow").Element("value").Value)
+        Finally
+            t.Stop()
+            programa.GetField("Server").SetValue(Nothing, Nothing)
+            If IO.File.Exists(salida) Then IO.File.Delete(salida)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A flow outside the limits of the product is refused with a message and no models.
     ''' </summary>
     <Fact>
@@ -181,6 +216,26 @@ Public Class DiffuserScreensTests
         Finally
             t.Stop()
             If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The limits window (Info) shows the calculator's ranges of the screen's boxes, ΔTk and Xkr
+    ''' included.
+    ''' </summary>
+    <Fact>
+    Public Sub Limits_ShowTheCalculatorsRanges()
+        Dim f As Form = Abre("frmDQJ")
+        Try
+            Pulsa(f, "tsInfo")
+            Dim modelo = CType(Campo(f, "iModel"), ZenlaTo.Difusores.IDQJ)
+            Using limites = Principal().MdiChildren.OfType(Of frmLimitesNew).Last
+                Assert.Equal(Format(modelo.AtkLim(1), "#0.00"), Control(limites, "txtAtkMax").Text)
+                Assert.Equal(Format(modelo.XkrLim(0), "#0.00"), Control(limites, "txtXkrMin").Text)
+                Assert.NotEqual(Format(0, "#0.00"), Control(limites, "txtAtkMax").Text)
+            End Using
+        Finally
+            f.Dispose()
         End Try
     End Sub
 
