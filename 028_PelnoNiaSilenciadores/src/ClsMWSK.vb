@@ -17,8 +17,11 @@ Public Class ClsMWSK
 
     Public Sub New()
         MyBase.New()
-        ' Rows are created by ClsMAKS; the execution reaches each one as the column default.
-        MyBase.getModelos.Columns.Add("MODELO", GetType(String)).DefaultValue = ""
+        ' Rows are created by ClsMAKS; the execution, the aero cells, the lacquer and the frame
+        ' reach each one as the column defaults.
+        For Each columna In {"MODELO", "AERO", "BARNIZ", "MARCO"}
+            MyBase.getModelos.Columns.Add(columna, GetType(String)).DefaultValue = ""
+        Next
     End Sub
 
     ''' <summary>
@@ -54,6 +57,7 @@ Public Class ClsMWSK
     Public WriteOnly Property CeldaAero As Boolean Implements iClsMWSK.CeldaAero
         Set(value As Boolean)
             miAero = value
+            MyBase.getModelos.Columns("AERO").DefaultValue = If(value, "A", "")
         End Set
     End Property
     Public WriteOnly Property salto As Integer Implements iClsMWSK.salto
@@ -82,6 +86,7 @@ Public Class ClsMWSK
         End Get
         Set(value As String)
             _Barniz = value
+            MyBase.getModelos.Columns("BARNIZ").DefaultValue = If(value, "")
         End Set
     End Property
     ''' <summary>
@@ -93,6 +98,7 @@ Public Class ClsMWSK
         End Get
         Set(value As String)
             Perfil = value
+            MyBase.getModelos.Columns("MARCO").DefaultValue = If(value, "")
         End Set
     End Property
     Public Property NBScode As String Implements iClsMWSK.NBScode
@@ -128,6 +134,8 @@ Public Class ClsMWSK
                     .APT = l("APT"), .LWA = l("LWA"), .VC = l("VC"), .VS = l("VS"), .VZU = l("VZU"), .DBA = l("DBA"),
                     .F63 = l("F63"), .F125 = l("F125"), .F250 = l("F250"), .F500 = l("F500"),
                     .F1000 = l("F1000"), .F2000 = l("F2000"), .F4000 = l("F4000"), .F8000 = l("F8000"),
+                    .F63str = l("F63str"), .F125str = l("F125str"), .F250str = l("F250str"), .F500str = l("F500str"), .F1000str = l("F1000str"),
+                    .F2000str = l("F2000str"), .F4000str = l("F4000str"), .F8000str = l("F8000str"), .DBstr = l("DbStr"), .DBAstr = l("DbaStr"),
                     .PESO = l("PESO"), .PRECIO = l("PRECIO"), .PG = l("PG"), .ORIGEN = If(miOrigen, ""),
                     .DBApo = l("DBApo"), .MATERIAL = l("MATERIAL"), .BARNIZ = _Barniz, .MARCO = l("PERFIL"),
                     .CODIGO = l("CODIGO"), .TEXTO = l("TEXTO"), .DC_TEXTO = l("DC_TEXTO"), .DLLVERSION = l("DLLVERSION")})

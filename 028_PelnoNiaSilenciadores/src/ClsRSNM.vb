@@ -120,7 +120,10 @@ Public Class ClsRSNM
                     .ORIGEN = l("ORIGEN").ToString, .PESO = l("PESO"), .PRECIO = l("PRECIO"), .PG = l("PG").ToString,
                     .F63 = l("F63"), .F125 = l("F125"), .F250 = l("F250"), .F500 = l("F500"),
                     .F1000 = l("F1000"), .F2000 = l("F2000"), .F4000 = l("F4000"), .F8000 = l("F8000"),
+                    .F63str = l("F63str"), .F125str = l("F125str"), .F250str = l("F250str"), .F500str = l("F500str"), .F1000str = l("F1000str"),
+                    .F2000str = l("F2000str"), .F4000str = l("F4000str"), .F8000str = l("F8000str"),
                     .MATERIAL = _Material, .BARNIZ = _Barniz, .CONEXION = _Conexion,
+                    .CODIGO = l("CODIGO").ToString, .TEXTO = l("TEXTO").ToString, .DC_TEXTO = l("DC_TEXTO").ToString,
                     .DLLVERSION = Me.GetType().Assembly.GetName().Version.ToString()})
             Next
             Return lista
@@ -151,14 +154,15 @@ Public Class ClsRSNM
     Private Sub llenaModelosRS() Implements IClsRSNM.llenaModelos
         llenaModelos()
         ' clsRS keeps the type in MODELO while it calculates; the finished rows get the execution
-        ' there, as frmRSNM reads it, and their code and text, e.g. RS-N-0315-1200-50-SV-KA0.
+        ' there, as frmRSNM reads it, and their code and text, e.g. RS-N-0315-1200-50-0-SV-0000-KA0
+        ' (nine parts, as the BIM service's geometry names read them).
         Dim textos As DataTable = New Datos.ClsDatosXML("").sacaTextos("RS", _lengua)
         If textos.Rows.Count = 0 Then textos = New Datos.ClsDatosXML("").sacaTextos("RS", "EN")
         For Each l As DataRow In getModelos.Rows
             l("TIPO") = miTipo : l("MODELO") = miEjecucion : l("TAMCELDA") = l("K")
             l("MATERIAL") = _Material : l("BARNIZ") = _Barniz : l("CONEXION") = _Conexion
-            l("CODIGO") = String.Format("{0}-{1}-{2}-{3}-{4}-{5}-{6}", miTipo, miEjecucion, l("DIAMETRO").ToString.PadLeft(4, "0"c),
-                                        l("LONGITUD").ToString.PadLeft(4, "0"c), l("PARED"), _Material, _Conexion)
+            l("CODIGO") = String.Format("{0}-{1}-{2}-{3}-{4}-{5}-{6}-{7}-{8}", miTipo, miEjecucion, l("DIAMETRO").ToString.PadLeft(4, "0"c),
+                                        l("LONGITUD").ToString.PadLeft(4, "0"c), l("PARED"), l("K"), _Material, _Barniz, _Conexion)
             l("TEXTO") = String.Format("{0} | {1} | {2} | {3} | {4} | {5} | {6}", buscaTexto(textos, "TIPO", miTipo),
                                        buscaTexto(textos, "EJECUCION", miEjecucion), buscaTexto(textos, "NW").Replace("[NW]", l("DIAMETRO")),
                                        buscaTexto(textos, "L").Replace("[L]", l("LONGITUD")), buscaTexto(textos, "PARED").Replace("[S]", l("PARED")),

@@ -115,7 +115,7 @@ Public Class SilenciadoresTests
         Assert.True(CInt(l("F500")) > 0 AndAlso CInt(l("LWA")) > 0)
         ' The row as frmRSNM shows and stores it: execution in MODELO, code and text.
         Assert.Equal("N", l("MODELO"))
-        Assert.Equal("RS-N-0315-1200-50-SV-KA0", l("CODIGO"))
+        Assert.Equal("RS-N-0315-1200-50-0-SV-0000-KA0", l("CODIGO"))
         Assert.StartsWith("Round silencer RS | Execution N | NW = 315 mm", CStr(l("TEXTO")))
         Dim d = m.GetRS.Single()
         Assert.Equal("N", d.MODELO)

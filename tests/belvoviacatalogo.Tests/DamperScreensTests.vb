@@ -107,6 +107,9 @@ Public Class DamperScreensTests
         Dim datos = Campo(Of DataTable)(tabla, "dtDatos")
         Assert.True(datos.Rows.Count >= 4)
         Assert.All(datos.Rows.Cast(Of DataRow), Sub(x) Assert.Equal(580, CInt(x("L"))))
+        ' The grid pivots by NW (rows) and L (columns): NW 160 under L 580 holds its flow.
+        Dim tabla2 = Campo(Of DataTable)(tabla, "dtTraDatos")
+        Assert.Equal("600", tabla2.Select("NW = 160")(0)("580").ToString)
     End Sub
 
     <Fact>
@@ -152,6 +155,48 @@ Public Class DamperScreensTests
         Assert.Equal(apt.OrderByDescending(Function(x) x).ToArray, apt)
     End Sub
 
+    ''' <summary>
+    ''' A SVAFF row kept in the store (double-click, accepted) is listed by the store window that
+    ''' the toolbar opens, and its print hands the kept row to the report.
+    ''' </summary>
+    <Fact>
+    Public Sub ExtractValveSVAFF_RowKeptInTheStore_IsListedAndPrinted()
+        Dim avisos As New List(Of String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each m As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If Not (m.Modal AndAlso m.Visible) Then Continue For
+                                   If TypeOf m Is belvovia.controles.frmAvisoNw AndAlso avisos.Count = 0 Then
+                                       ' The question "keep the model?" is answered yes.
+                                       avisos.Add("?") : m.DialogResult = DialogResult.Yes
+                                   Else
+                                       avisos.Add(Textos(m)) : m.Close()
+                                   End If
+                               Next
+                           End Sub
+        Dim f = Abre(New frmSVAFF)
+        Pon(f, "txtVZU", "150")
+        Pulsa(f, "tsCalculo")
+        Dim dg = CType(Ctl(f, "dgModels"), DataGridView)
+        dg.CurrentCell = dg.Rows(1).Cells(dg.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index)
+        t.Start()
+        Try
+            GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+                Invoke(dg, {New DataGridViewCellMouseEventArgs(dg.CurrentCell.ColumnIndex, 1, 1, 1, New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))})
+            Pulsa(f, "tsAlmacen")
+            Dim almacen = contenedor.MdiChildren.OfType(Of frmAlmDif).Single
+            abiertos.Add(almacen)
+            Assert.Equal("125", Celda(Filas(almacen, "dgModels").Single, "NW"))
+            Pulsa(almacen, "tsImprimir")
+            Dim informe = Application.OpenForms.OfType(Of frmReportViewer).Single
+            abiertos.Add(informe)
+            Assert.Single(CType(informe.ReportViewer.LocalReport.DataSources.Single.Value, IEnumerable).Cast(Of Object))
+            Assert.Equal({"?"}, avisos)
+        Finally
+            t.Stop()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SplitterSilencerMWSK_FlowForOneSize_GivesCellsLengthsAndAttenuation()
         Dim f = Abre(New frmMWSK(True))
@@ -176,7 +221,7 @@ Public Class DamperScreensTests
         Assert.All(r, Sub(x) Assert.Equal("N", Celda(x, "MODELO")))
         Assert.Equal("7.2", Celda(r(0), "VS"))
         Dim linea = Campo(Of DataTable)(f, "dtModels").Select("LONGITUD = 1200 AND PARED = 50").Single
-        Assert.Equal("RS-N-0315-1200-50-SV-KA0", linea("CODIGO"))
+        Assert.Equal("RS-N-0315-1200-50-0-SV-0000-KA0", linea("CODIGO"))
     End Sub
 
     <Fact>
@@ -210,17 +255,25 @@ Public Class DamperScreensTests
     End Sub
     ''' <summary>
     ''' A MWSK model saved as a line of the open project (frmProyectoLinea accepted) is listed by the
-    ''' project window, which loads its lines and texts without an error.
+    ''' project window, which loads its lines and texts without an error, and reopens it in frmMWSK.
     ''' </summary>
     <Fact>
-    Public Sub SplitterSilencerMWSK_ProjectLineIsSavedAndListedByTheProjectWindow()
+    Public Sub SplitterSilencerMWSK_ProjectLineIsSavedListedAndReopenedByTheProjectWindow()
         Dim avisos As New List(Of String)
+        Dim espera As Integer = 0
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each m As Form In Application.OpenForms.Cast(Of Form).ToList
                                    If Not (m.Modal AndAlso m.Visible) Then Continue For
                                    If TypeOf m Is frmProyectoLinea Then
                                        CType(Ctl(m, "btnAceptar"), Button).PerformClick()
+                                   ElseIf TypeOf m Is frmMWSK Then
+                                       ' The line reopened by the project window: once it has calculated (within 5 s), its
+                                       ' inputs and models are read, then it closes.
+                                       espera += 1
+                                       If Filas(m, "dgModels").Count = 0 AndAlso espera < 50 Then Continue For
+                                       avisos.Add("frmMWSK: B=" & Ctl(m, "txtB").Text & " filas=" & Filas(m, "dgModels").Count)
+                                       m.Close()
                                    Else
                                        avisos.Add(Textos(m))
                                        m.Close()
@@ -250,10 +303,39 @@ Public Class DamperScreensTests
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
             Dim lineas = Campo(Of DataTable)(proyecto, "dtLin")
             Assert.Equal("MWS", lineas.Rows.Cast(Of DataRow).Single()("Grupo").ToString)
+            ' The line's Detail button reopens frmMWSK with the saved inputs, calculated again.
+            CType(Ctl(proyecto, "dglINEAS"), DataGrid).CurrentRowIndex = 0
+            Dim tb = CType(Ctl(proyecto, "tbLineas"), ToolBar)
+            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+                Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(0))})
+            Application.DoEvents()
+            Assert.NotEmpty(avisos)
+            Assert.All(avisos, Sub(a) Assert.Matches("^frmMWSK: B=600 filas=[1-9]", a))
         Finally
             t.Stop()
             If id > 0 Then pro.delProyecto(id)
             frmContainer.ProActID = 0
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub AudixCodeDialog_ShowsEachSegmentInItsBoxAndHandsTheCodeBackOnOK()
+        Dim f = Abre(New frmAUDIX)
+        Pon(f, "txtVzu", "200")
+        Pulsa(f, "tsCalculo")
+        Dim dto = Campo(Of List(Of TorraTec.Audix.DTOs.AudixDTO))(f, "_Audix")(0)
+        Dim codigo = dto.CODIGO, codigoDif = dto.CODIGO_DIFUSOR
+        Dim d As New frmAUDIXcode(dto)
+        abiertos.Add(d)
+        d.Show()
+        Application.DoEvents()
+        Assert.Equal(codigo.Split("-"c)(4), CType(Ctl(d, "cmblALTURA"), ComboBox).SelectedValue)
+        Assert.Equal(codigoDif.Split("-"c)(8), CType(Ctl(d, "cmbLARGOADSXW"), ComboBox).SelectedValue)
+        ' OK hands back the code rebuilt from the boxes.
+        dto.CODIGO = "" : dto.CODIGO_DIFUSOR = ""
+        CType(Ctl(d, "btnOK"), Button).PerformClick()
+        Assert.True(d.estado)
+        Assert.Equal(codigo, dto.CODIGO)
+        Assert.Equal(codigoDif, dto.CODIGO_DIFUSOR)
     End Sub
 End Class
