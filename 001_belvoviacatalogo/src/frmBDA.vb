@@ -39,6 +39,9 @@ Public Class frmBDA
             ' This product has no third option.
             lblVena.Visible = False
             cmbVena.Visible = False
+            ' With no pattern to choose, the throw fields and images are those of every pattern but "V".
+            checkVar()
+            checkPic()
         Catch ex As Exception
             objError.MsgAnexo = "DQJ"
             objError.Excepcion = ex

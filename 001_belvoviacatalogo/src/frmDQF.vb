@@ -42,7 +42,6 @@ Public Class frmDQF
             dt.Add(New cmbItems("Q", "Q"))
 
             IniCombo(cmbVena, dt, "R")
-            lblVena.Text = "Ausf."
 
         Catch ex As Exception
             objError.MsgAnexo = "DQJ"

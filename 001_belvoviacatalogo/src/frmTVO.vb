@@ -5,11 +5,11 @@ Imports belvovia.controles.comun
 
 ''' <summary>
 ''' The TVO diffuser (clsTVO): the third combo is n; no damper.
-''' The DQJSL screen (frmDQJSL) with this product's calculator, texts, images and code: flow,
-''' limits, store, data sheet, project line and BIM work as there.
+''' The STV screen (frmSTV) with this product's calculator, texts, images and BIM data; the code,
+''' the damper and the passing of the third option are those of STV.
 ''' </summary>
 Public Class frmTVO
-    Inherits frmDQJSL
+    Inherits frmSTV
 
     Public Sub New()
         MyBase.New()
@@ -22,12 +22,6 @@ Public Class frmTVO
     Protected Overrides ReadOnly Property Producto As String
         Get
             Return "TVO"
-        End Get
-    End Property
-
-    Protected Overrides ReadOnly Property Cuadro As String
-        Get
-            Return "DQJ"
         End Get
     End Property
 
@@ -51,28 +45,6 @@ Public Class frmTVO
             msgError(objError)
         End Try
     End Sub
-
-    Public Overrides Sub IniCmbCompuerta()
-        MyBase.IniCmbCompuerta()
-        ' The damper is not an option of this product.
-        lblCompuerta.Visible = False
-        cmbCompuerta.Visible = False
-    End Sub
-
-    Protected Overrides Sub pasaVena()
-        iModel.Separa = CDbl(cmbVena.SelectedValue)
-    End Sub
-
-    Protected Overrides Sub leeVena(ByVal l As DataRow)
-        cmbVena.SelectedValue = l("SEPARA").ToString
-    End Sub
-
-    Overrides Function codigoOn() As String
-        Try
-            ' The parts of the code in the order of the calculator's CreaCodigo and Descripcion.
-            Return String.Format("{0}-{1}-{2}-{3}-{4}-{5}", cmbTipo.SelectedValue, cmbAire.SelectedValue, "000", "SB", "SM", "0")
-        Catch ex As Exception : Return Nothing : End Try
-    End Function
 
     Protected Overrides Function PuntoBIM(ByVal l As DataRow) As Object
         Return New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.TVODataPointDTO()
