@@ -35,6 +35,7 @@ Partial Public Class frmFKF
             Me.Text = miTitulo.Text
             btnFKF.Text = miTipo
             picFKF.Image = CType(rm.GetObject(miTipo), Drawing.Bitmap)
+            difusor = New DifusorFiltro(Me, Function() LineaActiva, AddressOf muestraDifusor)
             resetForm()
             If datosIni IsNot Nothing Then
                 txtVZU.Text = datosIni("VZU").ToString
@@ -157,7 +158,8 @@ Partial Public Class frmFKF
             lActiva.TEXTO_FILTRO = lblFILtexto.Text
             rVzu.Text = LineaActiva("VZU").ToString
             rApt.Text = LineaActiva("APT").ToString
-            totales()
+            difusor.Oculta()
+            muestraDifusor()
         Catch ex As Exception
             objError.MsgAnexo = miTipo
             objError.Excepcion = ex
@@ -175,6 +177,7 @@ Partial Public Class frmFKF
             lbl.Text = ""
         Next
         lblEsquema.Text = "NW = "
+        difusor.Oculta()
     End Sub
 
     Private Sub totales()

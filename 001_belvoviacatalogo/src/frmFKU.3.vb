@@ -34,6 +34,7 @@ Partial Public Class frmFKU
             Me.Text = miTitulo.Text
             btnFKU.Text = miTipo
             picFKU.Image = CType(rm.GetObject(miTipo), Drawing.Bitmap)
+            difusor = New DifusorFiltro(Me, Function() LineaActiva, AddressOf muestraDifusor)
             resetForm()
             If datosIni IsNot Nothing Then
                 txtVZU.Text = datosIni("VZU").ToString
@@ -156,7 +157,8 @@ Partial Public Class frmFKU
             lActiva.TEXTO_FILTRO = lblFILtexto.Text
             rVzu.Text = LineaActiva("VZU").ToString
             rApt.Text = LineaActiva("APT").ToString
-            totales()
+            difusor.Oculta()
+            muestraDifusor()
         Catch ex As Exception
             objError.MsgAnexo = miTipo
             objError.Excepcion = ex
@@ -174,6 +176,7 @@ Partial Public Class frmFKU
             lbl.Text = ""
         Next
         lblEsquema.Text = "NW = "
+        difusor.Oculta()
     End Sub
 
     Private Sub totales()

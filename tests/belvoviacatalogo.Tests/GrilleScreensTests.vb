@@ -365,4 +365,41 @@ Public Class GrilleScreensTests
             frmContainer.ProActID = 0
         End Try
     End Sub
+
+    ''' <summary>
+    ''' A filter unit with a diffuser: the diffuser button hands over from PIL to DQJ, which is worked
+    ''' out for the unit's size and flow; the DQJ chosen puts its code and pressure drop into the
+    ''' unit's row and total.
+    ''' </summary>
+    <Fact>
+    Public Sub FilterBox_DiffuserChosenForTheUnitCarriesItsCodeAndPressureDrop()
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Try
+            f = Abre("frmFKF")
+            Escribe(f, "txtVZU", "600")
+            CType(Control(f, "btnCalculoFil"), Button).PerformClick()
+            Application.DoEvents()
+            Dim g = CType(Control(f, "dgModels"), DataGridView)
+            g.CurrentCell = g.Rows(g.Rows.Count - 1).Cells(0)
+            Dim unidad = CType(g.DataSource, DataTable).DefaultView(g.CurrentRow.Index).Row
+            CType(Control(f, "btnFPIL"), Button).PerformClick()
+            CType(Control(f, "btnFPIL"), Button).PerformClick()
+            Dim d = CType(Control(f, "dgDQJ"), DataGridView)
+            Assert.True(d.Rows.Count > 0)
+            Assert.All(CType(d.DataSource, DataTable).Rows.Cast(Of DataRow), Sub(r) Assert.True(CInt(r("NW")) <= CInt(unidad("NW"))))
+            d.CurrentCell = d.Rows(0).Cells(0)
+            Application.DoEvents()
+            Dim dif = CType(d.DataSource, DataTable).DefaultView(0).Row
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Assert.StartsWith("DQJ-Q-", unidad("CODIGO_DIFUSOR").ToString)
+            Assert.Equal(dif("CODIGO").ToString, Control(f, "lblFDQJcode").Text)
+            Assert.True(CDbl(dif("APT")) > 0)
+            Assert.Equal(CDbl(dif("APT")), CDbl(unidad("APTDIFUSOR")))
+            Assert.Equal(CDbl(unidad("APT")) + CDbl(dif("APT")), CDbl(Control(f, "rAptTotal").Text))
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
 End Class

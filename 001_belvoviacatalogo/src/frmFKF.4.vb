@@ -1,0 +1,16 @@
+Option Compare Text
+
+''' <summary>
+''' The diffuser of the unit (modFiltroDifusor.DifusorFiltro): the chosen diffuser reaches the
+''' active line, the data sheet and the totals.
+''' </summary>
+Partial Public Class frmFKF
+
+    Private difusor As DifusorFiltro
+
+    Private Sub muestraDifusor()
+        PasaDifusor(LineaActiva, lActiva)
+        difusor.Muestra()
+        totales()
+    End Sub
+End Class
