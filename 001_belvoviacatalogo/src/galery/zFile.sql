@@ -1988,3 +1988,7 @@ INSERT OR IGNORE INTO tbl_Idiomas VALUES ('ES', 'frmSPB', 'miTitulo', 'SPB', NUL
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('ES', 'frmAlmacenAgua', 'miTitulo', 'Almacén', NULL);
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('EN', 'TEXTO', 'tSD', 'Silencers', NULL);
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('ES', 'TEXTO', 'tSD', 'Silenciadores', NULL);
+INSERT OR IGNORE INTO tbl_Idiomas VALUES ('EN', 'TEXTO', 'tAUDIX', 'Audix', NULL);
+INSERT OR IGNORE INTO tbl_Idiomas VALUES ('ES', 'TEXTO', 'tAUDIX', 'Audix', NULL);
+INSERT OR IGNORE INTO tbl_Idiomas VALUES ('EN', 'TEXTO', 'tCULTRASL', 'CULTRASL', NULL);
+INSERT OR IGNORE INTO tbl_Idiomas VALUES ('ES', 'TEXTO', 'tCULTRASL', 'CULTRASL', NULL);
