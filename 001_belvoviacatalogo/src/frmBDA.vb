@@ -65,7 +65,7 @@ Public Class frmBDA
     End Function
 
     Protected Overrides Function PuntoBIM(ByVal l As DataRow) As Object
-        Return New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.BDADataPointDTO()
+        Return New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.BDADataPointDTO() With {.NW = l("NW"), .OpenDamper = l("COMPUERTA"), .Accesory = l("SK_CODIGO")}
     End Function
 
     Protected Overrides Function ServicioBIM() As Object

@@ -67,7 +67,7 @@ Public Class frmDHV
     End Function
 
     Protected Overrides Function PuntoBIM(ByVal l As DataRow) As Object
-        Return New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.DHVDataPointDTO()
+        Return New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.DHVDataPointDTO() With {.NW = l("NW"), .OpenDamper = l("COMPUERTA"), .SAK = l("SAK"), .Accesory = l("SK_CODIGO")}
     End Function
 
     Protected Overrides Function ServicioBIM() As Object

@@ -66,7 +66,7 @@ Public Class frmDQF
     End Function
 
     Protected Overrides Function PuntoBIM(ByVal l As DataRow) As Object
-        Return New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.DQFDataPointDTO()
+        Return New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.DQFDataPointDTO() With {.NW = l("NW"), .OpenDamper = l("COMPUERTA"), .SAK = l("SAK"), .Accesory = l("SK_CODIGO")}
     End Function
 
     Protected Overrides Function ServicioBIM() As Object

@@ -49,7 +49,7 @@ Public Class frmDQJAR
     End Function
 
     Protected Overrides Function PuntoBIM(ByVal l As DataRow) As Object
-        Return New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.DQJARDataPointDTO()
+        Return New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.DQJARDataPointDTO() With {.NW = l("NW"), .AirJet = l("LAMAS"), .Accesory = l("SK_CODIGO")}
     End Function
 
     Protected Overrides Function ServicioBIM() As Object

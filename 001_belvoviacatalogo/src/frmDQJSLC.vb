@@ -47,7 +47,7 @@ Public Class frmDQJSLC
     End Function
 
     Protected Overrides Function PuntoBIM(ByVal l As DataRow) As Object
-        Return New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.DQJSLCDataPointDTO()
+        Return New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.DQJSLCDataPointDTO() With {.NW = l("NW"), .OpenDamper = l("COMPUERTA"), .AirJet = l("LAMAS"), .Accesory = l("SK_CODIGO")}
     End Function
 
     Protected Overrides Function ServicioBIM() As Object

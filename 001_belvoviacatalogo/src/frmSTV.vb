@@ -75,7 +75,7 @@ Public Class frmSTV
     End Function
 
     Protected Overrides Function PuntoBIM(ByVal l As DataRow) As Object
-        Return New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.STVDataPointDTO()
+        Return New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.STVDataPointDTO() With {.NW = l("NW"), .Gap = l("SEPARA")}
     End Function
 
     Protected Overrides Function ServicioBIM() As Object

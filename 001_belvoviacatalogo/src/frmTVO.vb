@@ -47,7 +47,7 @@ Public Class frmTVO
     End Sub
 
     Protected Overrides Function PuntoBIM(ByVal l As DataRow) As Object
-        Return New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.TVODataPointDTO()
+        Return New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.TVODataPointDTO() With {.NW = l("NW"), .Gap = l("SEPARA")}
     End Function
 
     Protected Overrides Function ServicioBIM() As Object

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a BDA air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, its
+    /// pressure loss and sound level, the BDA calculator's curves over the model's limits, its
     /// size and its geometry.
     /// </summary>
     public class BDABimService : BimService<BDALimitDTO, BDACalculationDTO, AirUnitsDTO, BDADataArrayDTO, BDAlimitsDTO, BDAVariableGeoDTO, XParameterDTO, XParametersDTO>, IBDABimService
@@ -29,6 +30,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private string _idioma;
         private BDADataPointDTO _dPoint;
         private string _newCode;
+        private IDifusores _BDA;
         #endregion
 
         #region Propiedades
@@ -65,7 +67,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the BDA calculator gives
+        /// at each air flow, with the row's size and damper.
         /// </summary>
         public override BDADataArrayDTO CreateOutComes(IEnumerable<BDACalculationDTO> Calculations)
         {
@@ -81,13 +84,39 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new BDAOutcomeDTO
+                _BDA = new clsBDA();
+                _BDA.Idioma = _idioma;
+                _BDA.TIPO = item.Model;
+                _BDA.NW = _dPoint.NW;
+                _BDA.Compuerta = _dPoint.OpenDamper;
+                _BDA.NWx = 0;
+                _BDA.VZU = item.AirFlow;
+                _BDA.LWA = 0;
+                _BDA.APT = 0;
+                _BDA.X = 0;
+                _BDA.Vmax = 0;
+                _BDA.Atoh = 0;
+                _BDA.Atok = 0;
+                _BDA.Xkr = 0;
+                _BDA.Yh = 0;
+                _BDA.I = 0;
+                _BDA.Tv = 0;
+                _BDA.NuevoCodigo = _newCode;
+                _BDA.misModelos();
+                foreach (var diffuser in _BDA.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new BDAOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
@@ -112,6 +141,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     },
                     lineasBIM = _GEOLines,
                     dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = new List<BDAVariableGeoDTO> { new BDAVariableGeoDTO { name = "NW", value = _dPoint.NW.ToString() } }
                 };
 

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DHV air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DHV calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DHVBimService : BimService<DHVLimitDTO, DHVCalculationDTO, AirUnitsDTO, DHVDataArrayDTO, DHVlimitsDTO, DHVVariableGeoDTO, DHVParameterDTO, DHVParametersDTO>, IDHVBimService
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private DHVDataPointDTO _dPoint;
         private string _newCode;
         private DHVParameterDTO _Parameter;
+        private IDHV _DHV;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the DHV calculator gives
+        /// at each air flow, with the row's damper and plenum (SAK).
         /// </summary>
         public override DHVDataArrayDTO CreateOutComes(IEnumerable<DHVCalculationDTO> Calculations)
         {
@@ -84,13 +87,41 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DHVOutcomeDTO
+                _DHV = new clsDHV();
+                _DHV.Idioma = _idioma;
+                _DHV.TIPO = item.Type.Split('-')[0];
+                _DHV.NW = int.Parse(item.NW);
+                _DHV.Compuerta = _dPoint.OpenDamper;
+                _DHV.Aire = item.Air;
+                _DHV.Sak = _dPoint.SAK;
+                _DHV.NWx = 0;
+                _DHV.VZU = item.AirFlow;
+                _DHV.LWA = 0;
+                _DHV.APT = 0;
+                _DHV.X = 0;
+                _DHV.Vmax = 0;
+                _DHV.Atoh = 0;
+                _DHV.Atok = 0;
+                _DHV.Xkr = 0;
+                _DHV.Yh = 0;
+                _DHV.I = 0;
+                _DHV.Tv = 0;
+                _DHV.NuevoCodigo = _newCode;
+                _DHV.misModelos();
+                foreach (var diffuser in _DHV.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DHVOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
@@ -115,6 +146,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     },
                     lineasBIM = _GEOLines,
                     dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DHVVariableGeoDTO { name = name, value = value })
                 };
 

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DQF air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DQF calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DQFBimService : BimService<DQFLimitDTO, DQFCalculationDTO, AirUnitsDTO, DQFDataArrayDTO, DQFlimitsDTO, DQFVariableGeoDTO, DQFParameterDTO, DQFParametersDTO>, IDQFBimService
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private DQFDataPointDTO _dPoint;
         private string _newCode;
         private DQFParameterDTO _Parameter;
+        private IDQF _DQF;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the DQF calculator gives
+        /// at each air flow, with the row's damper.
         /// </summary>
         public override DQFDataArrayDTO CreateOutComes(IEnumerable<DQFCalculationDTO> Calculations)
         {
@@ -84,13 +87,40 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DQFOutcomeDTO
+                _DQF = new clsDQF();
+                _DQF.Idioma = _idioma;
+                _DQF.TIPO = item.Type.Split('-')[0];
+                _DQF.NW = int.Parse(item.NW);
+                _DQF.Compuerta = _dPoint.OpenDamper;
+                _DQF.Aire = item.Air;
+                _DQF.NWx = 0;
+                _DQF.VZU = item.AirFlow;
+                _DQF.LWA = 0;
+                _DQF.APT = 0;
+                _DQF.X = 0;
+                _DQF.Vmax = 0;
+                _DQF.Atoh = 0;
+                _DQF.Atok = 0;
+                _DQF.Xkr = 0;
+                _DQF.Yh = 0;
+                _DQF.I = 0;
+                _DQF.Tv = 0;
+                _DQF.NuevoCodigo = _newCode;
+                _DQF.misModelos();
+                foreach (var diffuser in _DQF.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DQFOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
@@ -115,6 +145,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     },
                     lineasBIM = _GEOLines,
                     dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DQFVariableGeoDTO { name = name, value = value })
                 };
 

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DQJAR air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DQJAR calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DQJARBimService : BimService<DQJARLimitDTO, DQJARCalculationDTO, AirUnitsDTO, DQJARDataArrayDTO, DQJARlimitsDTO, DQJARVariableGeoDTO, DQJARParameterDTO, DQJARParametersDTO>, IDQJARBimService
@@ -29,6 +30,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private string _idioma;
         private DQJARDataPointDTO _dPoint;
         private string _newCode;
+        private IDQJAR _DQJAR;
         private DQJARParameterDTO _Parameter;
         #endregion
 
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the DQJAR calculator gives
+        /// at each air flow, with the row's size, air and air stream.
         /// </summary>
         public override DQJARDataArrayDTO CreateOutComes(IEnumerable<DQJARCalculationDTO> Calculations)
         {
@@ -84,13 +87,40 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DQJAROutcomeDTO
+                _DQJAR = new clsDQJAR();
+                _DQJAR.Idioma = _idioma;
+                _DQJAR.TIPO = item.Type.Split('-')[0];
+                _DQJAR.NW = _dPoint.NW;
+                _DQJAR.Aire = item.Type.Split('-')[1];
+                _DQJAR.Vena = _dPoint.AirJet;
+                _DQJAR.NWx = 0;
+                _DQJAR.VZU = item.AirFlow;
+                _DQJAR.LWA = 0;
+                _DQJAR.APT = 0;
+                _DQJAR.X = 0;
+                _DQJAR.Vmax = 0;
+                _DQJAR.Atoh = 0;
+                _DQJAR.Atok = 0;
+                _DQJAR.Xkr = 0;
+                _DQJAR.Yh = 0;
+                _DQJAR.I = 0;
+                _DQJAR.Tv = 0;
+                _DQJAR.NuevoCodigo = _newCode;
+                _DQJAR.misModelos();
+                foreach (var diffuser in _DQJAR.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DQJAROutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
@@ -115,6 +145,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     },
                     lineasBIM = _GEOLines,
                     dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DQJARVariableGeoDTO { name = name, value = value })
                 };
 

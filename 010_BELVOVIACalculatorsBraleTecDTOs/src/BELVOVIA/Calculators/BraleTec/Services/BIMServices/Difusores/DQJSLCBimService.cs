@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DQJSLC air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DQJSLC calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DQJSLCBimService : BimService<DQJSLCLimitDTO, DQJSLCCalculationDTO, AirUnitsDTO, DQJSLCDataArrayDTO, DQJSLClimitsDTO, DQJSLCVariableGeoDTO, DQJSLCParameterDTO, DQJSLCParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private DQJSLCDataPointDTO _dPoint;
         private string _newCode;
         private DQJSLCParameterDTO _Parameter;
+        private IDQJSLC _DQJSLC;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the DQJSLC calculator gives
+        /// at each air flow, with the row's damper and air stream; the model table holds a plenum and a non-plenum row of each size, so one model per flow.
         /// </summary>
         public override DQJSLCDataArrayDTO CreateOutComes(IEnumerable<DQJSLCCalculationDTO> Calculations)
         {
@@ -84,13 +87,42 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DQJSLCOutcomeDTO
+                _DQJSLC = new clsDQJSLC();
+                _DQJSLC.Idioma = _idioma;
+                _DQJSLC.TIPO = item.Model;
+                _DQJSLC.NW = int.Parse(item.NW);
+                _DQJSLC.Compuerta = _dPoint.OpenDamper;
+                _DQJSLC.Aire = item.Air;
+                _DQJSLC.Vena = _dPoint.AirJet;
+                _DQJSLC.Sak = "SI";
+                _DQJSLC.NWx = 0;
+                _DQJSLC.VZU = item.AirFlow;
+                _DQJSLC.LWA = 0;
+                _DQJSLC.APT = 0;
+                _DQJSLC.X = 0;
+                _DQJSLC.Vmax = 0;
+                _DQJSLC.Atoh = 0;
+                _DQJSLC.Atok = 0;
+                _DQJSLC.Xkr = 0;
+                _DQJSLC.Yh = 0;
+                _DQJSLC.I = 0;
+                _DQJSLC.Tv = 0;
+                _DQJSLC.NuevoCodigo = _newCode;
+                _DQJSLC.misModelos();
+                foreach (var diffuser in _DQJSLC.getDifusores.Take(1))
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DQJSLCOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
@@ -115,6 +147,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     },
                     lineasBIM = _GEOLines,
                     dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DQJSLCVariableGeoDTO { name = name, value = value })
                 };
 

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a STV air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the STV calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class STVBimService : BimService<STVLimitDTO, STVCalculationDTO, AirUnitsDTO, STVDataArrayDTO, STVlimitsDTO, STVVariableGeoDTO, STVParameterDTO, STVParametersDTO>
@@ -29,6 +30,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private string _idioma;
         private STVDataPointDTO _dPoint;
         private string _newCode;
+        private ISTV _STV;
         private STVParameterDTO _Parameter;
         #endregion
 
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the STV calculator gives
+        /// at each air flow, with the row's size, air and gap.
         /// </summary>
         public override STVDataArrayDTO CreateOutComes(IEnumerable<STVCalculationDTO> Calculations)
         {
@@ -84,13 +87,40 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new STVOutcomeDTO
+                _STV = new clsSTV();
+                _STV.Idioma = _idioma;
+                _STV.TIPO = item.Model;
+                _STV.NW = _dPoint.NW;
+                _STV.Aire = item.Type.Split('-')[1];
+                _STV.Separa = _dPoint.Gap;
+                _STV.NWx = 0;
+                _STV.VZU = item.AirFlow;
+                _STV.LWA = 0;
+                _STV.APT = 0;
+                _STV.X = 0;
+                _STV.Vmax = 0;
+                _STV.Atoh = 0;
+                _STV.Atok = 0;
+                _STV.Xkr = 0;
+                _STV.Yh = 0;
+                _STV.I = 0;
+                _STV.Tv = 0;
+                _STV.NuevoCodigo = _newCode;
+                _STV.misModelos();
+                foreach (var diffuser in _STV.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new STVOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
@@ -115,6 +145,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     },
                     lineasBIM = _GEOLines,
                     dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new STVVariableGeoDTO { name = name, value = value })
                 };
 

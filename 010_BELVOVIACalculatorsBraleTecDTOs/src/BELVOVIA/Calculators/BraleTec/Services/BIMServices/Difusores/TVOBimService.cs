@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a TVO air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the TVO calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class TVOBimService : BimService<TVOLimitDTO, TVOCalculationDTO, AirUnitsDTO, TVODataArrayDTO, TVOlimitsDTO, TVOVariableGeoDTO, TVOParameterDTO, TVOParametersDTO>
@@ -29,6 +30,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private string _idioma;
         private TVODataPointDTO _dPoint;
         private string _newCode;
+        private ITVO _TVO;
         private TVOParameterDTO _Parameter;
         #endregion
 
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the TVO calculator gives
+        /// at each air flow, with the row's size, air and number of rings (Gap).
         /// </summary>
         public override TVODataArrayDTO CreateOutComes(IEnumerable<TVOCalculationDTO> Calculations)
         {
@@ -84,13 +87,40 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new TVOOutcomeDTO
+                _TVO = new clsTVO();
+                _TVO.Idioma = _idioma;
+                _TVO.TIPO = item.Type.Split('-')[0];
+                _TVO.NW = _dPoint.NW;
+                _TVO.Aire = item.Type.Split('-')[1];
+                _TVO.Separa = _dPoint.Gap;
+                _TVO.NWx = 0;
+                _TVO.VZU = item.AirFlow;
+                _TVO.LWA = 0;
+                _TVO.APT = 0;
+                _TVO.X = 0;
+                _TVO.Vmax = 0;
+                _TVO.Atoh = 0;
+                _TVO.Atok = 0;
+                _TVO.Xkr = 0;
+                _TVO.Yh = 0;
+                _TVO.I = 0;
+                _TVO.Tv = 0;
+                _TVO.NuevoCodigo = _newCode;
+                _TVO.misModelos();
+                foreach (var diffuser in _TVO.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new TVOOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
@@ -115,6 +145,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     },
                     lineasBIM = _GEOLines,
                     dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new TVOVariableGeoDTO { name = name, value = value })
                 };
 
