@@ -25,6 +25,7 @@ Module modFiltroDifusor
             Case Else
                 iModel = New clsDAV
                 iModel.TIPO = "DAV-Q"
+                iModel.Temperatura = "F"
                 iModel.NuevoCodigo = "DAV-Q-Z-000-SB-9010-000-VM-B0"
         End Select
         iModel.Idioma = idioma
@@ -109,6 +110,7 @@ Public Class DifusorFiltro
         Dim i As Integer = Array.IndexOf(familias, CType(sender, Button).Name.Substring(4))
         If unidad()("CODIGO_DIFUSOR") <> "" Then
             PonDifusor(unidad(), Nothing)
+            CType(Ctl("dg" & familias(i)), DataGridView).CurrentCell = Nothing
             cambia()
             Exit Sub
         End If

@@ -367,12 +367,14 @@ Public Class GrilleScreensTests
     End Sub
 
     ''' <summary>
-    ''' A filter unit with a diffuser: the diffuser button hands over from PIL to DQJ, which is worked
-    ''' out for the unit's size and flow; the DQJ chosen puts its code and pressure drop into the
-    ''' unit's row and total.
+    ''' A filter unit with a diffuser: the diffuser button hands over from PIL to DQJ (and on to DAV,
+    ''' which needs its own regime), each worked out for the unit's size and flow; the diffuser
+    ''' chosen puts its code and pressure drop into the unit's row and total.
     ''' </summary>
-    <Fact>
-    Public Sub FilterBox_DiffuserChosenForTheUnitCarriesItsCodeAndPressureDrop()
+    <Theory>
+    <InlineData("DQJ", "btnFPIL btnFPIL")>
+    <InlineData("DAV", "btnFPIL btnFPIL btnFDQJ")>
+    Public Sub FilterBox_DiffuserChosenForTheUnitCarriesItsCodeAndPressureDrop(familia As String, botones As String)
         Dim t = Vigila()
         Dim f As Form = Nothing
         Try
@@ -383,17 +385,16 @@ Public Class GrilleScreensTests
             Dim g = CType(Control(f, "dgModels"), DataGridView)
             g.CurrentCell = g.Rows(g.Rows.Count - 1).Cells(0)
             Dim unidad = CType(g.DataSource, DataTable).DefaultView(g.CurrentRow.Index).Row
-            CType(Control(f, "btnFPIL"), Button).PerformClick()
-            CType(Control(f, "btnFPIL"), Button).PerformClick()
-            Dim d = CType(Control(f, "dgDQJ"), DataGridView)
+            For Each b In botones.Split(" "c) : CType(Control(f, b), Button).PerformClick() : Next
+            Dim d = CType(Control(f, "dg" & familia), DataGridView)
             Assert.True(d.Rows.Count > 0)
             Assert.All(CType(d.DataSource, DataTable).Rows.Cast(Of DataRow), Sub(r) Assert.True(CInt(r("NW")) <= CInt(unidad("NW"))))
             d.CurrentCell = d.Rows(0).Cells(0)
             Application.DoEvents()
             Dim dif = CType(d.DataSource, DataTable).DefaultView(0).Row
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
-            Assert.StartsWith("DQJ-Q-", unidad("CODIGO_DIFUSOR").ToString)
-            Assert.Equal(dif("CODIGO").ToString, Control(f, "lblFDQJcode").Text)
+            Assert.StartsWith(familia & "-Q-", unidad("CODIGO_DIFUSOR").ToString)
+            Assert.Equal(dif("CODIGO").ToString, Control(f, $"lblF{familia}code").Text)
             Assert.True(CDbl(dif("APT")) > 0)
             Assert.Equal(CDbl(dif("APT")), CDbl(unidad("APTDIFUSOR")))
             Assert.Equal(CDbl(unidad("APT")) + CDbl(dif("APT")), CDbl(Control(f, "rAptTotal").Text))
