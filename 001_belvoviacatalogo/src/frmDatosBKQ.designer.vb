@@ -56,7 +56,7 @@ Partial Class frmDatosBKQ
     Friend WithEvents pnArti As System.Windows.Forms.Panel
     Friend WithEvents lbLGrid As System.Windows.Forms.Label
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
-    Friend WithEvents dgAlmacen As System.Windows.Forms.DataGrid
+    Friend WithEvents dgAlmacen As DataGridPintado
     Friend WithEvents lblMensaje As System.Windows.Forms.Label
     Friend WithEvents pnImprimir As System.Windows.Forms.Panel
     Friend WithEvents btnVZU As System.Windows.Forms.Button
@@ -144,7 +144,7 @@ Partial Class frmDatosBKQ
         Me.picBelvovia = New System.Windows.Forms.PictureBox()
         Me.lbLGrid = New System.Windows.Forms.Label()
         Me.Panel2 = New System.Windows.Forms.Panel()
-        Me.dgAlmacen = New System.Windows.Forms.DataGrid()
+        Me.dgAlmacen = New DataGridPintado()
         Me.lblMensaje = New System.Windows.Forms.Label()
         Me.lblCumple = New System.Windows.Forms.TextBox()
         Me.lblDentroLim = New System.Windows.Forms.TextBox()

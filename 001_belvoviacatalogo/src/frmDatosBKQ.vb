@@ -688,4 +688,17 @@ Public Class frmDatosBKQ
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Mono's DataGrid paints itself without raising Paint, so dg_Paint drew no row header values
+    ''' there. This grid raises its own Paint once it has painted, on either runtime.
+    ''' </summary>
+    Friend Class DataGridPintado
+        Inherits DataGrid
+        Public Shadows Event Paint As PaintEventHandler
+        Protected Overrides Sub OnPaint(pe As PaintEventArgs)
+            MyBase.OnPaint(pe)
+            RaiseEvent Paint(Me, pe)
+        End Sub
+    End Class
+
 End Class

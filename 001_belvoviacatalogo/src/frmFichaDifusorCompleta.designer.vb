@@ -374,7 +374,7 @@ Partial Class frmFichaDifusorCompleta
         Me.txt8000st.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(254, Byte), Integer))
         Me.txt8000st.Location = New System.Drawing.Point(266, 19)
         Me.txt8000st.Name = "txt8000st"
-        Me.txt8000st.Size = New System.Drawing.Size(34, 17)
+        Me.txt8000st.Size = New System.Drawing.Size(34, 15)
         Me.txt8000st.TabIndex = 564
         Me.txt8000st.Tag = ""
         Me.txt8000st.Text = "0"
@@ -388,7 +388,7 @@ Partial Class frmFichaDifusorCompleta
         Me.txt4000st.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(254, Byte), Integer))
         Me.txt4000st.Location = New System.Drawing.Point(233, 19)
         Me.txt4000st.Name = "txt4000st"
-        Me.txt4000st.Size = New System.Drawing.Size(34, 17)
+        Me.txt4000st.Size = New System.Drawing.Size(34, 15)
         Me.txt4000st.TabIndex = 563
         Me.txt4000st.Tag = ""
         Me.txt4000st.Text = "0"
@@ -402,7 +402,7 @@ Partial Class frmFichaDifusorCompleta
         Me.txt2000st.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(254, Byte), Integer))
         Me.txt2000st.Location = New System.Drawing.Point(200, 19)
         Me.txt2000st.Name = "txt2000st"
-        Me.txt2000st.Size = New System.Drawing.Size(34, 17)
+        Me.txt2000st.Size = New System.Drawing.Size(34, 15)
         Me.txt2000st.TabIndex = 562
         Me.txt2000st.Tag = ""
         Me.txt2000st.Text = "0"
@@ -416,7 +416,7 @@ Partial Class frmFichaDifusorCompleta
         Me.txt1000st.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(254, Byte), Integer))
         Me.txt1000st.Location = New System.Drawing.Point(167, 19)
         Me.txt1000st.Name = "txt1000st"
-        Me.txt1000st.Size = New System.Drawing.Size(34, 17)
+        Me.txt1000st.Size = New System.Drawing.Size(34, 15)
         Me.txt1000st.TabIndex = 561
         Me.txt1000st.Tag = ""
         Me.txt1000st.Text = "0"
@@ -430,7 +430,7 @@ Partial Class frmFichaDifusorCompleta
         Me.txt500st.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(254, Byte), Integer))
         Me.txt500st.Location = New System.Drawing.Point(134, 19)
         Me.txt500st.Name = "txt500st"
-        Me.txt500st.Size = New System.Drawing.Size(34, 17)
+        Me.txt500st.Size = New System.Drawing.Size(34, 15)
         Me.txt500st.TabIndex = 560
         Me.txt500st.Tag = ""
         Me.txt500st.Text = "0"
@@ -444,7 +444,7 @@ Partial Class frmFichaDifusorCompleta
         Me.txt250st.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(254, Byte), Integer))
         Me.txt250st.Location = New System.Drawing.Point(101, 19)
         Me.txt250st.Name = "txt250st"
-        Me.txt250st.Size = New System.Drawing.Size(34, 17)
+        Me.txt250st.Size = New System.Drawing.Size(34, 15)
         Me.txt250st.TabIndex = 558
         Me.txt250st.Tag = ""
         Me.txt250st.Text = "0"
@@ -458,7 +458,7 @@ Partial Class frmFichaDifusorCompleta
         Me.txt125st.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(254, Byte), Integer))
         Me.txt125st.Location = New System.Drawing.Point(68, 19)
         Me.txt125st.Name = "txt125st"
-        Me.txt125st.Size = New System.Drawing.Size(34, 17)
+        Me.txt125st.Size = New System.Drawing.Size(34, 15)
         Me.txt125st.TabIndex = 557
         Me.txt125st.Tag = ""
         Me.txt125st.Text = "0"
@@ -472,7 +472,7 @@ Partial Class frmFichaDifusorCompleta
         Me.txt63st.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(254, Byte), Integer))
         Me.txt63st.Location = New System.Drawing.Point(35, 19)
         Me.txt63st.Name = "txt63st"
-        Me.txt63st.Size = New System.Drawing.Size(34, 17)
+        Me.txt63st.Size = New System.Drawing.Size(34, 15)
         Me.txt63st.TabIndex = 559
         Me.txt63st.Tag = ""
         Me.txt63st.Text = "0"

@@ -338,4 +338,26 @@ Public Class DamperScreensTests
         Assert.Equal(codigo, dto.CODIGO)
         Assert.Equal(codigoDif, dto.CODIGO_DIFUSOR)
     End Sub
+
+    ''' <summary>
+    ''' The all-models table paints each row's NW over its row header once the grid has painted:
+    ''' light text on the dark header of the second row.
+    ''' </summary>
+    <Fact>
+    Public Sub RoundDamperBSKRPR_TableOfAllModels_PaintsTheNWOfEachRowInItsHeader()
+        Dim f = Abre(New frmBSKRPR)
+        Pon(f, "txtVzu", "600")
+        Pulsa(f, "tsCalculo")
+        Pulsa(f, "tsInfo")
+        Dim tabla = Application.OpenForms.OfType(Of frmDatosBKR).Single
+        abiertos.Add(tabla)
+        Dim dg = CType(Ctl(tabla, "dgAlmacen"), DataGrid)
+        Dim fila = dg.GetCellBounds(1, 0)
+        Using bmp As New Bitmap(dg.Width, dg.Height)
+            dg.DrawToBitmap(bmp, New Rectangle(0, 0, dg.Width, dg.Height))
+            Dim claros = From x In Enumerable.Range(0, fila.X - 1), y In Enumerable.Range(fila.Top + 1, fila.Height - 1)
+                         Where bmp.GetPixel(x, y).GetBrightness > 0.7
+            Assert.NotEmpty(claros)
+        End Using
+    End Sub
 End Class
