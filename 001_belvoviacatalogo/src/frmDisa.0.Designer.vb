@@ -1,7 +1,9 @@
 ' Rebuilt layout: the first part(s) of this form's InitializeComponent were missing; this creates
 ' the controls that the form's code uses and places those that the remaining parts do not place.
 ' Each pair of option buttons stands in the panel that its declarations name (pnPosConex, pnTubos,
-' pnRanuras), so that each pair is one choice.
+' pnRanuras), so that each pair is one choice. The input page is laid out as frmD601's: the pictures,
+' then the data, calculation and option panels side by side; the distances and levels of the
+' velocity (spnVel, which the code treats as a page of the button bar) have their own page.
 Imports System.Windows.Forms
 Imports belvovia.controles
 
@@ -215,75 +217,70 @@ Partial Class frmDisa
         Me.SuspendLayout()
         Me.spnInicio.Controls.Add(Me.picDISA)
         Me.picDISA.Name = "picDISA"
-        Me.picDISA.Location = New System.Drawing.Point(6, 22)
+        Me.picDISA.Location = New System.Drawing.Point(3, 3)
         Me.picDISA.Size = New System.Drawing.Size(200, 140)
         Me.spnInicio.Controls.Add(Me.pnOpciones)
         Me.pnOpciones.Name = "pnOpciones"
-        Me.pnOpciones.Location = New System.Drawing.Point(4, 4)
-        Me.pnOpciones.Size = New System.Drawing.Size(262, 102)
+        Me.pnOpciones.Location = New System.Drawing.Point(743, 3)
+        Me.pnOpciones.Size = New System.Drawing.Size(236, 282)
         Me.pnOpciones.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.pnPA)
+        Me.pnOpciones.Controls.Add(Me.pnPA)
         Me.pnPA.Name = "pnPA"
-        Me.pnPA.Location = New System.Drawing.Point(270, 4)
-        Me.pnPA.Size = New System.Drawing.Size(262, 102)
+        Me.pnPA.Location = New System.Drawing.Point(2, 210)
+        Me.pnPA.Size = New System.Drawing.Size(232, 50)
         Me.pnPA.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.pnDifusor)
+        Me.pnOpciones.Controls.Add(Me.pnDifusor)
         Me.pnDifusor.Name = "pnDifusor"
-        Me.pnDifusor.Location = New System.Drawing.Point(536, 4)
-        Me.pnDifusor.Size = New System.Drawing.Size(262, 102)
+        Me.pnDifusor.Location = New System.Drawing.Point(2, 158)
+        Me.pnDifusor.Size = New System.Drawing.Size(232, 50)
         Me.pnDifusor.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.pnPosConex)
+        Me.pnOpciones.Controls.Add(Me.pnPosConex)
         Me.pnPosConex.Name = "pnPosConex"
-        Me.pnPosConex.Location = New System.Drawing.Point(802, 4)
-        Me.pnPosConex.Size = New System.Drawing.Size(262, 102)
+        Me.pnPosConex.Location = New System.Drawing.Point(2, 84)
+        Me.pnPosConex.Size = New System.Drawing.Size(232, 72)
         Me.pnPosConex.AutoScroll = True
         Me.spnInicio.Controls.Add(Me.pnDatos)
         Me.pnDatos.Name = "pnDatos"
-        Me.pnDatos.Location = New System.Drawing.Point(1068, 4)
-        Me.pnDatos.Size = New System.Drawing.Size(1762, 270)
+        Me.pnDatos.Location = New System.Drawing.Point(209, 3)
+        Me.pnDatos.Size = New System.Drawing.Size(290, 282)
         Me.pnDatos.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.pnTubos)
+        Me.pnDatos.Controls.Add(Me.pnTubos)
         Me.pnTubos.Name = "pnTubos"
-        Me.pnTubos.Location = New System.Drawing.Point(2834, 4)
-        Me.pnTubos.Size = New System.Drawing.Size(262, 102)
+        Me.pnTubos.Location = New System.Drawing.Point(188, 127)
+        Me.pnTubos.Size = New System.Drawing.Size(100, 24)
         Me.pnTubos.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.pnRanuras)
+        Me.pnDatos.Controls.Add(Me.pnRanuras)
         Me.pnRanuras.Name = "pnRanuras"
-        Me.pnRanuras.Location = New System.Drawing.Point(3100, 4)
-        Me.pnRanuras.Size = New System.Drawing.Size(262, 102)
+        Me.pnRanuras.Location = New System.Drawing.Point(188, 43)
+        Me.pnRanuras.Size = New System.Drawing.Size(100, 24)
         Me.pnRanuras.AutoScroll = True
         Me.spnInicio.Controls.Add(Me.picDibu)
         Me.picDibu.Name = "picDibu"
-        Me.picDibu.Location = New System.Drawing.Point(6, 336)
+        Me.picDibu.Location = New System.Drawing.Point(3, 145)
         Me.picDibu.Size = New System.Drawing.Size(200, 140)
         Me.spnInicio.Controls.Add(Me.pnCalculo)
         Me.pnCalculo.Name = "pnCalculo"
-        Me.pnCalculo.Location = New System.Drawing.Point(3366, 4)
-        Me.pnCalculo.Size = New System.Drawing.Size(512, 270)
+        Me.pnCalculo.Location = New System.Drawing.Point(501, 3)
+        Me.pnCalculo.Size = New System.Drawing.Size(240, 282)
         Me.pnCalculo.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.spnVel)
-        Me.spnVel.Name = "spnVel"
-        Me.spnVel.Location = New System.Drawing.Point(3882, 4)
-        Me.spnVel.Size = New System.Drawing.Size(262, 102)
-        Me.spnVel.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.pnVmax)
+        Me.spnVel.Controls.Add(Me.pnVmax)
         Me.pnVmax.Name = "pnVmax"
-        Me.pnVmax.Location = New System.Drawing.Point(4148, 4)
-        Me.pnVmax.Size = New System.Drawing.Size(262, 102)
+        Me.pnVmax.Location = New System.Drawing.Point(4, 3)
+        Me.pnVmax.Size = New System.Drawing.Size(330, 282)
         Me.pnVmax.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.pnLpa)
+        Me.pnVmax.Controls.Add(Me.pnLpa)
         Me.pnLpa.Name = "pnLpa"
-        Me.pnLpa.Location = New System.Drawing.Point(4414, 4)
-        Me.pnLpa.Size = New System.Drawing.Size(262, 102)
+        Me.pnLpa.Location = New System.Drawing.Point(30, 102)
+        Me.pnLpa.Size = New System.Drawing.Size(290, 26)
         Me.pnLpa.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.picCuarto)
+        Me.spnVel.Controls.Add(Me.picCuarto)
         Me.picCuarto.Name = "picCuarto"
-        Me.picCuarto.Location = New System.Drawing.Point(256, 94)
-        Me.picCuarto.Size = New System.Drawing.Size(200, 140)
-        Me.spnInicio.Controls.Add(Me.pnLG)
+        Me.picCuarto.Location = New System.Drawing.Point(350, 2)
+        Me.picCuarto.Size = New System.Drawing.Size(560, 280)
+        Me.pnOpciones.Controls.Add(Me.pnLG)
         Me.pnLG.Name = "pnLG"
-        Me.pnLG.Location = New System.Drawing.Point(4680, 4)
-        Me.pnLG.Size = New System.Drawing.Size(262, 102)
+        Me.pnLG.Location = New System.Drawing.Point(2, 54)
+        Me.pnLG.Size = New System.Drawing.Size(232, 28)
         Me.pnLG.AutoScroll = True
         Me.pnTitulo.Controls.Add(Me.tsMenu)
         Me.pnTitulo.Size = New System.Drawing.Size(989, 32)
@@ -346,8 +343,8 @@ Partial Class frmDisa
         Me.tsFicha.Image = My.Resources.Resources._24ficha
         Me.spcGrande.Panel1.Controls.Add(Me.Botonera)
         Me.Botonera.Name = "Botonera"
-        Me.Botonera.Location = New System.Drawing.Point(6, 22)
-        Me.Botonera.Size = New System.Drawing.Size(90, 21)
+        Me.Botonera.Location = New System.Drawing.Point(4, 2)
+        Me.Botonera.Size = New System.Drawing.Size(627, 24)
         Me.spcGrande.Panel1.Controls.Add(Me.spnResultado)
         Me.spnResultado.Name = "spnResultado"
         Me.spnResultado.Location = New System.Drawing.Point(4, 22)
@@ -358,18 +355,23 @@ Partial Class frmDisa
         Me.spnInicio.Location = New System.Drawing.Point(4, 22)
         Me.spnInicio.Size = New System.Drawing.Size(980, 290)
         Me.spnInicio.AutoScroll = True
+        Me.spcGrande.Panel1.Controls.Add(Me.spnVel)
+        Me.spnVel.Name = "spnVel"
+        Me.spnVel.Location = New System.Drawing.Point(4, 22)
+        Me.spnVel.Size = New System.Drawing.Size(980, 290)
+        Me.spnVel.AutoScroll = True
         Me.spcGrande.Panel1.Controls.Add(Me.spnImg)
         Me.spnImg.Name = "spnImg"
         Me.spnImg.Location = New System.Drawing.Point(4, 22)
         Me.spnImg.Size = New System.Drawing.Size(980, 290)
         Me.spnResultado.Controls.Add(Me.pnRes1)
         Me.pnRes1.Name = "pnRes1"
-        Me.pnRes1.Location = New System.Drawing.Point(4, 4)
-        Me.pnRes1.Size = New System.Drawing.Size(512, 270)
+        Me.pnRes1.Location = New System.Drawing.Point(4, 3)
+        Me.pnRes1.Size = New System.Drawing.Size(471, 281)
         Me.spnResultado.Controls.Add(Me.pnRes2)
         Me.pnRes2.Name = "pnRes2"
-        Me.pnRes2.Location = New System.Drawing.Point(520, 4)
-        Me.pnRes2.Size = New System.Drawing.Size(262, 102)
+        Me.pnRes2.Location = New System.Drawing.Point(477, 3)
+        Me.pnRes2.Size = New System.Drawing.Size(500, 281)
         Me.pnTotal.Controls.Add(Me.spcGrande)
         Me.spcGrande.Name = "spcGrande"
         Me.spcGrande.Dock = System.Windows.Forms.DockStyle.Fill
@@ -379,740 +381,740 @@ Partial Class frmDisa
         Me.spnImg.Controls.Add(Me.visorHtml)
         Me.visorHtml.Name = "visorHtml"
         Me.visorHtml.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.pnDatos.Controls.Add(Me.Label3)
+        Me.pnCalculo.Controls.Add(Me.Label3)
         Me.Label3.Name = "Label3"
-        Me.Label3.Location = New System.Drawing.Point(6, 22)
-        Me.Label3.Size = New System.Drawing.Size(90, 21)
+        Me.Label3.Location = New System.Drawing.Point(138, 232)
+        Me.Label3.Size = New System.Drawing.Size(42, 18)
         Me.Label3.Text = "Label3"
-        Me.pnDatos.Controls.Add(Me.Label8)
+        Me.pnCalculo.Controls.Add(Me.Label8)
         Me.Label8.Name = "Label8"
-        Me.Label8.Location = New System.Drawing.Point(6, 46)
-        Me.Label8.Size = New System.Drawing.Size(90, 21)
+        Me.Label8.Location = New System.Drawing.Point(138, 254)
+        Me.Label8.Size = New System.Drawing.Size(42, 18)
         Me.Label8.Text = "Label8"
-        Me.pnDatos.Controls.Add(Me.lblPR)
+        Me.pnCalculo.Controls.Add(Me.lblPR)
         Me.lblPR.Name = "lblPR"
-        Me.lblPR.Location = New System.Drawing.Point(6, 70)
-        Me.lblPR.Size = New System.Drawing.Size(110, 21)
+        Me.lblPR.Location = New System.Drawing.Point(8, 254)
+        Me.lblPR.Size = New System.Drawing.Size(74, 18)
         Me.lblPR.Text = "PR"
-        Me.pnDatos.Controls.Add(Me.lblHR)
+        Me.pnCalculo.Controls.Add(Me.lblHR)
         Me.lblHR.Name = "lblHR"
-        Me.lblHR.Location = New System.Drawing.Point(6, 94)
-        Me.lblHR.Size = New System.Drawing.Size(110, 21)
+        Me.lblHR.Location = New System.Drawing.Point(8, 232)
+        Me.lblHR.Size = New System.Drawing.Size(74, 18)
         Me.lblHR.Text = "HR"
-        Me.pnDatos.Controls.Add(Me.Label7)
+        Me.pnCalculo.Controls.Add(Me.Label7)
         Me.Label7.Name = "Label7"
-        Me.Label7.Location = New System.Drawing.Point(6, 118)
-        Me.Label7.Size = New System.Drawing.Size(90, 21)
+        Me.Label7.Location = New System.Drawing.Point(192, 142)
+        Me.Label7.Size = New System.Drawing.Size(42, 18)
         Me.Label7.Text = "Label7"
-        Me.pnDatos.Controls.Add(Me.rbV)
+        Me.pnCalculo.Controls.Add(Me.rbV)
         Me.rbV.Name = "rbV"
-        Me.rbV.Location = New System.Drawing.Point(6, 142)
-        Me.rbV.Size = New System.Drawing.Size(90, 21)
+        Me.rbV.Location = New System.Drawing.Point(8, 10)
+        Me.rbV.Size = New System.Drawing.Size(18, 18)
         Me.rbV.Text = "V"
-        Me.pnDatos.Controls.Add(Me.rbPs)
+        Me.pnCalculo.Controls.Add(Me.rbPs)
         Me.rbPs.Name = "rbPs"
-        Me.rbPs.Location = New System.Drawing.Point(6, 166)
-        Me.rbPs.Size = New System.Drawing.Size(90, 21)
+        Me.rbPs.Location = New System.Drawing.Point(8, 34)
+        Me.rbPs.Size = New System.Drawing.Size(18, 18)
         Me.rbPs.Text = "Ps"
-        Me.pnDatos.Controls.Add(Me.Label13)
+        Me.pnCalculo.Controls.Add(Me.Label13)
         Me.Label13.Name = "Label13"
-        Me.Label13.Location = New System.Drawing.Point(6, 190)
-        Me.Label13.Size = New System.Drawing.Size(90, 21)
+        Me.Label13.Location = New System.Drawing.Point(172, 34)
+        Me.Label13.Size = New System.Drawing.Size(60, 18)
         Me.Label13.Text = "Label13"
-        Me.pnDatos.Controls.Add(Me.Label4)
+        Me.pnCalculo.Controls.Add(Me.Label4)
         Me.Label4.Name = "Label4"
-        Me.Label4.Location = New System.Drawing.Point(6, 214)
-        Me.Label4.Size = New System.Drawing.Size(90, 21)
+        Me.Label4.Location = New System.Drawing.Point(192, 164)
+        Me.Label4.Size = New System.Drawing.Size(42, 18)
         Me.Label4.Text = "Label4"
-        Me.pnDatos.Controls.Add(Me.Label6)
+        Me.pnCalculo.Controls.Add(Me.Label6)
         Me.Label6.Name = "Label6"
-        Me.Label6.Location = New System.Drawing.Point(6, 238)
-        Me.Label6.Size = New System.Drawing.Size(90, 21)
+        Me.Label6.Location = New System.Drawing.Point(192, 186)
+        Me.Label6.Size = New System.Drawing.Size(42, 18)
         Me.Label6.Text = "Label6"
-        Me.pnDatos.Controls.Add(Me.Label11)
+        Me.pnCalculo.Controls.Add(Me.Label11)
         Me.Label11.Name = "Label11"
-        Me.Label11.Location = New System.Drawing.Point(256, 22)
-        Me.Label11.Size = New System.Drawing.Size(90, 21)
+        Me.Label11.Location = New System.Drawing.Point(192, 120)
+        Me.Label11.Size = New System.Drawing.Size(42, 18)
         Me.Label11.Text = "Label11"
-        Me.pnDatos.Controls.Add(Me.lblCalor)
+        Me.pnCalculo.Controls.Add(Me.lblCalor)
         Me.lblCalor.Name = "lblCalor"
-        Me.lblCalor.Location = New System.Drawing.Point(256, 46)
-        Me.lblCalor.Size = New System.Drawing.Size(110, 21)
+        Me.lblCalor.Location = New System.Drawing.Point(138, 102)
+        Me.lblCalor.Size = New System.Drawing.Size(52, 14)
         Me.lblCalor.Text = "Calor"
-        Me.pnDatos.Controls.Add(Me.lblFrio)
+        Me.pnCalculo.Controls.Add(Me.lblFrio)
         Me.lblFrio.Name = "lblFrio"
-        Me.lblFrio.Location = New System.Drawing.Point(256, 70)
-        Me.lblFrio.Size = New System.Drawing.Size(110, 21)
+        Me.lblFrio.Location = New System.Drawing.Point(84, 102)
+        Me.lblFrio.Size = New System.Drawing.Size(52, 14)
         Me.lblFrio.Text = "Frio"
-        Me.pnDatos.Controls.Add(Me.LblCalor01)
+        Me.pnRes1.Controls.Add(Me.LblCalor01)
         Me.LblCalor01.Name = "LblCalor01"
-        Me.LblCalor01.Location = New System.Drawing.Point(256, 94)
-        Me.LblCalor01.Size = New System.Drawing.Size(90, 21)
+        Me.LblCalor01.Location = New System.Drawing.Point(290, 4)
+        Me.LblCalor01.Size = New System.Drawing.Size(70, 15)
         Me.LblCalor01.Text = "LblCalor01"
-        Me.pnDatos.Controls.Add(Me.lblFrio01)
+        Me.pnRes1.Controls.Add(Me.lblFrio01)
         Me.lblFrio01.Name = "lblFrio01"
-        Me.lblFrio01.Location = New System.Drawing.Point(256, 118)
-        Me.lblFrio01.Size = New System.Drawing.Size(110, 21)
+        Me.lblFrio01.Location = New System.Drawing.Point(215, 4)
+        Me.lblFrio01.Size = New System.Drawing.Size(70, 15)
         Me.lblFrio01.Text = "Frio01"
-        Me.pnDatos.Controls.Add(Me.lblPosCarcasa)
+        Me.pnOpciones.Controls.Add(Me.lblPosCarcasa)
         Me.lblPosCarcasa.Name = "lblPosCarcasa"
-        Me.lblPosCarcasa.Location = New System.Drawing.Point(256, 142)
-        Me.lblPosCarcasa.Size = New System.Drawing.Size(110, 21)
+        Me.lblPosCarcasa.Location = New System.Drawing.Point(8, 8)
+        Me.lblPosCarcasa.Size = New System.Drawing.Size(130, 18)
         Me.lblPosCarcasa.Text = "PosCarcasa"
-        Me.pnDatos.Controls.Add(Me.cmbPosCarcasa)
+        Me.pnOpciones.Controls.Add(Me.cmbPosCarcasa)
         Me.cmbPosCarcasa.Name = "cmbPosCarcasa"
-        Me.cmbPosCarcasa.Location = New System.Drawing.Point(368, 142)
-        Me.cmbPosCarcasa.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.cmbRemate)
+        Me.cmbPosCarcasa.Location = New System.Drawing.Point(140, 6)
+        Me.cmbPosCarcasa.Size = New System.Drawing.Size(88, 22)
+        Me.pnOpciones.Controls.Add(Me.cmbRemate)
         Me.cmbRemate.Name = "cmbRemate"
-        Me.cmbRemate.Location = New System.Drawing.Point(256, 166)
-        Me.cmbRemate.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblRemate)
+        Me.cmbRemate.Location = New System.Drawing.Point(140, 30)
+        Me.cmbRemate.Size = New System.Drawing.Size(88, 22)
+        Me.pnOpciones.Controls.Add(Me.lblRemate)
         Me.lblRemate.Name = "lblRemate"
-        Me.lblRemate.Location = New System.Drawing.Point(348, 166)
-        Me.lblRemate.Size = New System.Drawing.Size(110, 21)
+        Me.lblRemate.Location = New System.Drawing.Point(8, 32)
+        Me.lblRemate.Size = New System.Drawing.Size(130, 18)
         Me.lblRemate.Text = "Remate"
-        Me.pnDatos.Controls.Add(Me.chkCAB)
+        Me.pnPA.Controls.Add(Me.chkCAB)
         Me.chkCAB.Name = "chkCAB"
-        Me.chkCAB.Location = New System.Drawing.Point(256, 190)
-        Me.chkCAB.Size = New System.Drawing.Size(90, 21)
+        Me.chkCAB.Location = New System.Drawing.Point(66, 27)
+        Me.chkCAB.Size = New System.Drawing.Size(50, 18)
         Me.chkCAB.Text = "CAB"
-        Me.pnDatos.Controls.Add(Me.chkCZU)
+        Me.pnPA.Controls.Add(Me.chkCZU)
         Me.chkCZU.Name = "chkCZU"
-        Me.chkCZU.Location = New System.Drawing.Point(256, 214)
-        Me.chkCZU.Size = New System.Drawing.Size(90, 21)
+        Me.chkCZU.Location = New System.Drawing.Point(66, 3)
+        Me.chkCZU.Size = New System.Drawing.Size(50, 18)
         Me.chkCZU.Text = "CZU"
-        Me.pnDatos.Controls.Add(Me.lblRejilla)
+        Me.pnPA.Controls.Add(Me.lblRejilla)
         Me.lblRejilla.Name = "lblRejilla"
-        Me.lblRejilla.Location = New System.Drawing.Point(256, 238)
-        Me.lblRejilla.Size = New System.Drawing.Size(110, 21)
+        Me.lblRejilla.Location = New System.Drawing.Point(6, 4)
+        Me.lblRejilla.Size = New System.Drawing.Size(60, 18)
         Me.lblRejilla.Text = "Rejilla"
-        Me.pnDatos.Controls.Add(Me.lblPAa)
+        Me.pnPA.Controls.Add(Me.lblPAa)
         Me.lblPAa.Name = "lblPAa"
-        Me.lblPAa.Location = New System.Drawing.Point(506, 22)
-        Me.lblPAa.Size = New System.Drawing.Size(110, 21)
+        Me.lblPAa.Location = New System.Drawing.Point(118, 28)
+        Me.lblPAa.Size = New System.Drawing.Size(40, 18)
         Me.lblPAa.Text = "PAa"
-        Me.pnDatos.Controls.Add(Me.cmbPAa)
+        Me.pnPA.Controls.Add(Me.cmbPAa)
         Me.cmbPAa.Name = "cmbPAa"
-        Me.cmbPAa.Location = New System.Drawing.Point(618, 22)
-        Me.cmbPAa.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblPAz)
+        Me.cmbPAa.Location = New System.Drawing.Point(160, 26)
+        Me.cmbPAa.Size = New System.Drawing.Size(66, 22)
+        Me.pnPA.Controls.Add(Me.lblPAz)
         Me.lblPAz.Name = "lblPAz"
-        Me.lblPAz.Location = New System.Drawing.Point(506, 46)
-        Me.lblPAz.Size = New System.Drawing.Size(110, 21)
+        Me.lblPAz.Location = New System.Drawing.Point(118, 4)
+        Me.lblPAz.Size = New System.Drawing.Size(40, 18)
         Me.lblPAz.Text = "PAz"
-        Me.pnDatos.Controls.Add(Me.cmbPAz)
+        Me.pnPA.Controls.Add(Me.cmbPAz)
         Me.cmbPAz.Name = "cmbPAz"
-        Me.cmbPAz.Location = New System.Drawing.Point(618, 46)
-        Me.cmbPAz.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblDifusorB)
+        Me.cmbPAz.Location = New System.Drawing.Point(160, 2)
+        Me.cmbPAz.Size = New System.Drawing.Size(66, 22)
+        Me.pnDifusor.Controls.Add(Me.lblDifusorB)
         Me.lblDifusorB.Name = "lblDifusorB"
-        Me.lblDifusorB.Location = New System.Drawing.Point(506, 70)
-        Me.lblDifusorB.Size = New System.Drawing.Size(110, 21)
+        Me.lblDifusorB.Location = New System.Drawing.Point(6, 4)
+        Me.lblDifusorB.Size = New System.Drawing.Size(130, 18)
         Me.lblDifusorB.Text = "DifusorB"
-        Me.pnDatos.Controls.Add(Me.cmbLama)
+        Me.pnDifusor.Controls.Add(Me.cmbLama)
         Me.cmbLama.Name = "cmbLama"
-        Me.cmbLama.Location = New System.Drawing.Point(506, 94)
-        Me.cmbLama.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblLama)
+        Me.cmbLama.Location = New System.Drawing.Point(138, 26)
+        Me.cmbLama.Size = New System.Drawing.Size(88, 22)
+        Me.pnDifusor.Controls.Add(Me.lblLama)
         Me.lblLama.Name = "lblLama"
-        Me.lblLama.Location = New System.Drawing.Point(598, 94)
-        Me.lblLama.Size = New System.Drawing.Size(110, 21)
+        Me.lblLama.Location = New System.Drawing.Point(6, 28)
+        Me.lblLama.Size = New System.Drawing.Size(130, 18)
         Me.lblLama.Text = "Lama"
-        Me.pnDatos.Controls.Add(Me.cmbDifusor)
+        Me.pnDifusor.Controls.Add(Me.cmbDifusor)
         Me.cmbDifusor.Name = "cmbDifusor"
-        Me.cmbDifusor.Location = New System.Drawing.Point(506, 118)
-        Me.cmbDifusor.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblDifusor)
+        Me.cmbDifusor.Location = New System.Drawing.Point(138, 2)
+        Me.cmbDifusor.Size = New System.Drawing.Size(88, 22)
+        Me.pnDifusor.Controls.Add(Me.lblDifusor)
         Me.lblDifusor.Name = "lblDifusor"
-        Me.lblDifusor.Location = New System.Drawing.Point(598, 118)
-        Me.lblDifusor.Size = New System.Drawing.Size(110, 21)
+        Me.lblDifusor.Location = New System.Drawing.Point(6, 4)
+        Me.lblDifusor.Size = New System.Drawing.Size(130, 18)
         Me.lblDifusor.Text = "Difusor"
-        Me.pnDatos.Controls.Add(Me.lblPosicion)
+        Me.pnPosConex.Controls.Add(Me.lblPosicion)
         Me.lblPosicion.Name = "lblPosicion"
-        Me.lblPosicion.Location = New System.Drawing.Point(506, 142)
-        Me.lblPosicion.Size = New System.Drawing.Size(110, 21)
+        Me.lblPosicion.Location = New System.Drawing.Point(6, 4)
+        Me.lblPosicion.Size = New System.Drawing.Size(90, 18)
         Me.lblPosicion.Text = "Posicion"
         Me.pnPosConex.Controls.Add(Me.btnH)
         Me.btnH.Name = "btnH"
-        Me.btnH.Location = New System.Drawing.Point(6, 6)
-        Me.btnH.Size = New System.Drawing.Size(90, 21)
+        Me.btnH.Location = New System.Drawing.Point(98, 3)
+        Me.btnH.Size = New System.Drawing.Size(60, 18)
         Me.btnH.Text = "H"
-        Me.pnDatos.Controls.Add(Me.cmbConAire)
+        Me.pnPosConex.Controls.Add(Me.cmbConAire)
         Me.cmbConAire.Name = "cmbConAire"
-        Me.cmbConAire.Location = New System.Drawing.Point(506, 190)
-        Me.cmbConAire.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblConAire)
+        Me.cmbConAire.Location = New System.Drawing.Point(138, 24)
+        Me.cmbConAire.Size = New System.Drawing.Size(88, 22)
+        Me.pnPosConex.Controls.Add(Me.lblConAire)
         Me.lblConAire.Name = "lblConAire"
-        Me.lblConAire.Location = New System.Drawing.Point(598, 190)
-        Me.lblConAire.Size = New System.Drawing.Size(110, 21)
+        Me.lblConAire.Location = New System.Drawing.Point(6, 26)
+        Me.lblConAire.Size = New System.Drawing.Size(130, 18)
         Me.lblConAire.Text = "ConAire"
-        Me.pnDatos.Controls.Add(Me.cmbConAgua)
+        Me.pnPosConex.Controls.Add(Me.cmbConAgua)
         Me.cmbConAgua.Name = "cmbConAgua"
-        Me.cmbConAgua.Location = New System.Drawing.Point(506, 214)
-        Me.cmbConAgua.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblConAgua)
+        Me.cmbConAgua.Location = New System.Drawing.Point(138, 48)
+        Me.cmbConAgua.Size = New System.Drawing.Size(88, 22)
+        Me.pnPosConex.Controls.Add(Me.lblConAgua)
         Me.lblConAgua.Name = "lblConAgua"
-        Me.lblConAgua.Location = New System.Drawing.Point(598, 214)
-        Me.lblConAgua.Size = New System.Drawing.Size(110, 21)
+        Me.lblConAgua.Location = New System.Drawing.Point(6, 50)
+        Me.lblConAgua.Size = New System.Drawing.Size(130, 18)
         Me.lblConAgua.Text = "ConAgua"
         Me.pnTubos.Controls.Add(Me.btnT4)
         Me.btnT4.Name = "btnT4"
-        Me.btnT4.Location = New System.Drawing.Point(6, 30)
-        Me.btnT4.Size = New System.Drawing.Size(90, 21)
+        Me.btnT4.Location = New System.Drawing.Point(50, 3)
+        Me.btnT4.Size = New System.Drawing.Size(46, 18)
         Me.btnT4.Text = "T4"
         Me.pnDatos.Controls.Add(Me.lblTubos)
         Me.lblTubos.Name = "lblTubos"
-        Me.lblTubos.Location = New System.Drawing.Point(756, 22)
-        Me.lblTubos.Size = New System.Drawing.Size(110, 21)
+        Me.lblTubos.Location = New System.Drawing.Point(10, 131)
+        Me.lblTubos.Size = New System.Drawing.Size(170, 18)
         Me.lblTubos.Text = "Tubos"
         Me.pnDatos.Controls.Add(Me.lblUso)
         Me.lblUso.Name = "lblUso"
-        Me.lblUso.Location = New System.Drawing.Point(756, 46)
-        Me.lblUso.Size = New System.Drawing.Size(110, 21)
+        Me.lblUso.Location = New System.Drawing.Point(10, 159)
+        Me.lblUso.Size = New System.Drawing.Size(96, 18)
         Me.lblUso.Text = "Uso"
         Me.pnDatos.Controls.Add(Me.cmbUso)
         Me.cmbUso.Name = "cmbUso"
-        Me.cmbUso.Location = New System.Drawing.Point(868, 46)
-        Me.cmbUso.Size = New System.Drawing.Size(90, 21)
+        Me.cmbUso.Location = New System.Drawing.Point(108, 157)
+        Me.cmbUso.Size = New System.Drawing.Size(175, 22)
         Me.pnDatos.Controls.Add(Me.txtL)
         Me.txtL.Name = "txtL"
-        Me.txtL.Location = New System.Drawing.Point(756, 70)
-        Me.txtL.Size = New System.Drawing.Size(90, 21)
+        Me.txtL.Location = New System.Drawing.Point(190, 185)
+        Me.txtL.Size = New System.Drawing.Size(58, 20)
         Me.pnDatos.Controls.Add(Me.lstL)
         Me.lstL.Name = "lstL"
-        Me.lstL.Location = New System.Drawing.Point(848, 70)
-        Me.lstL.Size = New System.Drawing.Size(90, 60)
+        Me.lstL.Location = New System.Drawing.Point(158, 186)
+        Me.lstL.Size = New System.Drawing.Size(30, 18)
         Me.pnDatos.Controls.Add(Me.lblL)
         Me.lblL.Name = "lblL"
-        Me.lblL.Location = New System.Drawing.Point(940, 70)
-        Me.lblL.Size = New System.Drawing.Size(110, 21)
+        Me.lblL.Location = New System.Drawing.Point(10, 187)
+        Me.lblL.Size = New System.Drawing.Size(146, 18)
         Me.lblL.Text = "L"
         Me.pnDatos.Controls.Add(Me.cmbDiametroConex)
         Me.cmbDiametroConex.Name = "cmbDiametroConex"
-        Me.cmbDiametroConex.Location = New System.Drawing.Point(756, 134)
-        Me.cmbDiametroConex.Size = New System.Drawing.Size(90, 21)
+        Me.cmbDiametroConex.Location = New System.Drawing.Point(190, 213)
+        Me.cmbDiametroConex.Size = New System.Drawing.Size(58, 22)
         Me.pnRanuras.Controls.Add(Me.btnR1)
         Me.btnR1.Name = "btnR1"
-        Me.btnR1.Location = New System.Drawing.Point(6, 6)
-        Me.btnR1.Size = New System.Drawing.Size(90, 21)
+        Me.btnR1.Location = New System.Drawing.Point(2, 3)
+        Me.btnR1.Size = New System.Drawing.Size(46, 18)
         Me.btnR1.Text = "R1"
         Me.pnRanuras.Controls.Add(Me.btnR2)
         Me.btnR2.Name = "btnR2"
-        Me.btnR2.Location = New System.Drawing.Point(6, 30)
-        Me.btnR2.Size = New System.Drawing.Size(90, 21)
+        Me.btnR2.Location = New System.Drawing.Point(50, 3)
+        Me.btnR2.Size = New System.Drawing.Size(46, 18)
         Me.btnR2.Text = "R2"
         Me.pnDatos.Controls.Add(Me.lstD)
         Me.lstD.Name = "lstD"
-        Me.lstD.Location = New System.Drawing.Point(756, 206)
-        Me.lstD.Size = New System.Drawing.Size(90, 60)
+        Me.lstD.Location = New System.Drawing.Point(158, 214)
+        Me.lstD.Size = New System.Drawing.Size(30, 18)
         Me.pnDatos.Controls.Add(Me.lblD)
         Me.lblD.Name = "lblD"
-        Me.lblD.Location = New System.Drawing.Point(848, 206)
-        Me.lblD.Size = New System.Drawing.Size(110, 21)
+        Me.lblD.Location = New System.Drawing.Point(10, 215)
+        Me.lblD.Size = New System.Drawing.Size(146, 18)
         Me.lblD.Text = "D"
         Me.pnDatos.Controls.Add(Me.lblAirC)
         Me.lblAirC.Name = "lblAirC"
-        Me.lblAirC.Location = New System.Drawing.Point(756, 270)
-        Me.lblAirC.Size = New System.Drawing.Size(110, 21)
+        Me.lblAirC.Location = New System.Drawing.Point(10, 103)
+        Me.lblAirC.Size = New System.Drawing.Size(170, 18)
         Me.lblAirC.Text = "AirC"
         Me.pnDatos.Controls.Add(Me.cmbConexiones)
         Me.cmbConexiones.Name = "cmbConexiones"
-        Me.cmbConexiones.Location = New System.Drawing.Point(756, 294)
-        Me.cmbConexiones.Size = New System.Drawing.Size(90, 21)
+        Me.cmbConexiones.Location = New System.Drawing.Point(190, 101)
+        Me.cmbConexiones.Size = New System.Drawing.Size(93, 22)
         Me.pnDatos.Controls.Add(Me.lblToberas)
         Me.lblToberas.Name = "lblToberas"
-        Me.lblToberas.Location = New System.Drawing.Point(756, 318)
-        Me.lblToberas.Size = New System.Drawing.Size(110, 21)
+        Me.lblToberas.Location = New System.Drawing.Point(10, 75)
+        Me.lblToberas.Size = New System.Drawing.Size(170, 18)
         Me.lblToberas.Text = "Toberas"
         Me.pnDatos.Controls.Add(Me.cmbToberas)
         Me.cmbToberas.Name = "cmbToberas"
-        Me.cmbToberas.Location = New System.Drawing.Point(868, 318)
-        Me.cmbToberas.Size = New System.Drawing.Size(90, 21)
+        Me.cmbToberas.Location = New System.Drawing.Point(190, 73)
+        Me.cmbToberas.Size = New System.Drawing.Size(93, 22)
         Me.pnDatos.Controls.Add(Me.lblModelo)
         Me.lblModelo.Name = "lblModelo"
-        Me.lblModelo.Location = New System.Drawing.Point(1006, 22)
-        Me.lblModelo.Size = New System.Drawing.Size(110, 21)
+        Me.lblModelo.Location = New System.Drawing.Point(10, 19)
+        Me.lblModelo.Size = New System.Drawing.Size(170, 18)
         Me.lblModelo.Text = "Modelo"
         Me.pnDatos.Controls.Add(Me.cmbModelo)
         Me.cmbModelo.Name = "cmbModelo"
-        Me.cmbModelo.Location = New System.Drawing.Point(1118, 22)
-        Me.cmbModelo.Size = New System.Drawing.Size(90, 21)
+        Me.cmbModelo.Location = New System.Drawing.Point(190, 17)
+        Me.cmbModelo.Size = New System.Drawing.Size(93, 22)
         Me.pnDatos.Controls.Add(Me.lblRanuras)
         Me.lblRanuras.Name = "lblRanuras"
-        Me.lblRanuras.Location = New System.Drawing.Point(1006, 46)
-        Me.lblRanuras.Size = New System.Drawing.Size(110, 21)
+        Me.lblRanuras.Location = New System.Drawing.Point(10, 47)
+        Me.lblRanuras.Size = New System.Drawing.Size(170, 18)
         Me.lblRanuras.Text = "Ranuras"
         Me.pnDatos.Controls.Add(Me.Label10)
         Me.Label10.Name = "Label10"
-        Me.Label10.Location = New System.Drawing.Point(1006, 70)
-        Me.Label10.Size = New System.Drawing.Size(90, 21)
+        Me.Label10.Location = New System.Drawing.Point(250, 187)
+        Me.Label10.Size = New System.Drawing.Size(36, 18)
         Me.Label10.Text = "Label10"
         Me.pnDatos.Controls.Add(Me.Label5)
         Me.Label5.Name = "Label5"
-        Me.Label5.Location = New System.Drawing.Point(1006, 94)
-        Me.Label5.Size = New System.Drawing.Size(90, 21)
+        Me.Label5.Location = New System.Drawing.Point(250, 215)
+        Me.Label5.Size = New System.Drawing.Size(36, 18)
         Me.Label5.Text = "Label5"
-        Me.pnDatos.Controls.Add(Me.lblAT)
+        Me.pnCalculo.Controls.Add(Me.lblAT)
         Me.lblAT.Name = "lblAT"
-        Me.lblAT.Location = New System.Drawing.Point(1006, 118)
-        Me.lblAT.Size = New System.Drawing.Size(110, 21)
+        Me.lblAT.Location = New System.Drawing.Point(8, 208)
+        Me.lblAT.Size = New System.Drawing.Size(74, 18)
         Me.lblAT.Text = "AT"
-        Me.pnDatos.Controls.Add(Me.Label17)
+        Me.pnCalculo.Controls.Add(Me.Label17)
         Me.Label17.Name = "Label17"
-        Me.Label17.Location = New System.Drawing.Point(1006, 142)
-        Me.Label17.Size = New System.Drawing.Size(90, 21)
+        Me.Label17.Location = New System.Drawing.Point(192, 208)
+        Me.Label17.Size = New System.Drawing.Size(42, 18)
         Me.Label17.Text = "Label17"
-        Me.pnDatos.Controls.Add(Me.lblCalculo)
+        Me.pnCalculo.Controls.Add(Me.lblCalculo)
         Me.lblCalculo.Name = "lblCalculo"
-        Me.lblCalculo.Location = New System.Drawing.Point(1006, 166)
-        Me.lblCalculo.Size = New System.Drawing.Size(110, 21)
+        Me.lblCalculo.Location = New System.Drawing.Point(8, 58)
+        Me.lblCalculo.Size = New System.Drawing.Size(224, 16)
         Me.lblCalculo.Text = "Calculo"
-        Me.pnDatos.Controls.Add(Me.cmbCalculo)
+        Me.pnCalculo.Controls.Add(Me.cmbCalculo)
         Me.cmbCalculo.Name = "cmbCalculo"
-        Me.cmbCalculo.Location = New System.Drawing.Point(1118, 166)
-        Me.cmbCalculo.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label16)
+        Me.cmbCalculo.Location = New System.Drawing.Point(8, 74)
+        Me.cmbCalculo.Size = New System.Drawing.Size(224, 22)
+        Me.pnRes1.Controls.Add(Me.Label16)
         Me.Label16.Name = "Label16"
-        Me.Label16.Location = New System.Drawing.Point(1006, 190)
-        Me.Label16.Size = New System.Drawing.Size(90, 21)
+        Me.Label16.Location = New System.Drawing.Point(365, 112)
+        Me.Label16.Size = New System.Drawing.Size(50, 15)
         Me.Label16.Text = "Label16"
-        Me.pnDatos.Controls.Add(Me.Label1)
+        Me.pnRes1.Controls.Add(Me.Label1)
         Me.Label1.Name = "Label1"
-        Me.Label1.Location = New System.Drawing.Point(1006, 214)
-        Me.Label1.Size = New System.Drawing.Size(90, 21)
+        Me.Label1.Location = New System.Drawing.Point(365, 24)
+        Me.Label1.Size = New System.Drawing.Size(50, 15)
         Me.Label1.Text = "Label1"
-        Me.pnDatos.Controls.Add(Me.Label19)
+        Me.pnRes1.Controls.Add(Me.Label19)
         Me.Label19.Name = "Label19"
-        Me.Label19.Location = New System.Drawing.Point(1006, 238)
-        Me.Label19.Size = New System.Drawing.Size(90, 21)
+        Me.Label19.Location = New System.Drawing.Point(365, 156)
+        Me.Label19.Size = New System.Drawing.Size(50, 15)
         Me.Label19.Text = "Label19"
-        Me.pnDatos.Controls.Add(Me.Label18)
+        Me.pnRes1.Controls.Add(Me.Label18)
         Me.Label18.Name = "Label18"
-        Me.Label18.Location = New System.Drawing.Point(1256, 22)
-        Me.Label18.Size = New System.Drawing.Size(90, 21)
+        Me.Label18.Location = New System.Drawing.Point(365, 134)
+        Me.Label18.Size = New System.Drawing.Size(50, 15)
         Me.Label18.Text = "Label18"
-        Me.pnDatos.Controls.Add(Me.Label15)
+        Me.pnRes1.Controls.Add(Me.Label15)
         Me.Label15.Name = "Label15"
-        Me.Label15.Location = New System.Drawing.Point(1256, 46)
-        Me.Label15.Size = New System.Drawing.Size(90, 21)
+        Me.Label15.Location = New System.Drawing.Point(365, 90)
+        Me.Label15.Size = New System.Drawing.Size(50, 15)
         Me.Label15.Text = "Label15"
-        Me.pnDatos.Controls.Add(Me.Label12)
+        Me.pnRes1.Controls.Add(Me.Label12)
         Me.Label12.Name = "Label12"
-        Me.Label12.Location = New System.Drawing.Point(1256, 70)
-        Me.Label12.Size = New System.Drawing.Size(90, 21)
+        Me.Label12.Location = New System.Drawing.Point(365, 46)
+        Me.Label12.Size = New System.Drawing.Size(50, 15)
         Me.Label12.Text = "Label12"
-        Me.pnDatos.Controls.Add(Me.Label14)
+        Me.pnRes1.Controls.Add(Me.Label14)
         Me.Label14.Name = "Label14"
-        Me.Label14.Location = New System.Drawing.Point(1256, 94)
-        Me.Label14.Size = New System.Drawing.Size(90, 21)
+        Me.Label14.Location = New System.Drawing.Point(365, 68)
+        Me.Label14.Size = New System.Drawing.Size(50, 15)
         Me.Label14.Text = "Label14"
-        Me.pnDatos.Controls.Add(Me.lblAtenuacion)
+        Me.pnRes2.Controls.Add(Me.lblAtenuacion)
         Me.lblAtenuacion.Name = "lblAtenuacion"
-        Me.lblAtenuacion.Location = New System.Drawing.Point(1256, 118)
-        Me.lblAtenuacion.Size = New System.Drawing.Size(110, 21)
+        Me.lblAtenuacion.Location = New System.Drawing.Point(10, 160)
+        Me.lblAtenuacion.Size = New System.Drawing.Size(480, 30)
         Me.lblAtenuacion.Text = "Atenuacion"
-        Me.pnDatos.Controls.Add(Me.lblCalor02)
+        Me.pnRes2.Controls.Add(Me.lblCalor02)
         Me.lblCalor02.Name = "lblCalor02"
-        Me.lblCalor02.Location = New System.Drawing.Point(1256, 142)
-        Me.lblCalor02.Size = New System.Drawing.Size(110, 21)
+        Me.lblCalor02.Location = New System.Drawing.Point(290, 4)
+        Me.lblCalor02.Size = New System.Drawing.Size(70, 15)
         Me.lblCalor02.Text = "Calor02"
-        Me.pnDatos.Controls.Add(Me.lblFrio02)
+        Me.pnRes2.Controls.Add(Me.lblFrio02)
         Me.lblFrio02.Name = "lblFrio02"
-        Me.lblFrio02.Location = New System.Drawing.Point(1256, 166)
-        Me.lblFrio02.Size = New System.Drawing.Size(110, 21)
+        Me.lblFrio02.Location = New System.Drawing.Point(215, 4)
+        Me.lblFrio02.Size = New System.Drawing.Size(70, 15)
         Me.lblFrio02.Text = "Frio02"
-        Me.pnDatos.Controls.Add(Me.lblPSo)
+        Me.pnRes2.Controls.Add(Me.lblPSo)
         Me.lblPSo.Name = "lblPSo"
-        Me.lblPSo.Location = New System.Drawing.Point(1256, 190)
-        Me.lblPSo.Size = New System.Drawing.Size(110, 21)
+        Me.lblPSo.Location = New System.Drawing.Point(10, 90)
+        Me.lblPSo.Size = New System.Drawing.Size(200, 15)
         Me.lblPSo.Text = "PSo"
-        Me.pnDatos.Controls.Add(Me.Label33)
+        Me.pnRes2.Controls.Add(Me.Label33)
         Me.Label33.Name = "Label33"
-        Me.Label33.Location = New System.Drawing.Point(1256, 214)
-        Me.Label33.Size = New System.Drawing.Size(90, 21)
+        Me.Label33.Location = New System.Drawing.Point(290, 24)
+        Me.Label33.Size = New System.Drawing.Size(50, 15)
         Me.Label33.Text = "Label33"
-        Me.pnDatos.Controls.Add(Me.Label34)
+        Me.pnRes2.Controls.Add(Me.Label34)
         Me.Label34.Name = "Label34"
-        Me.Label34.Location = New System.Drawing.Point(1256, 238)
-        Me.Label34.Size = New System.Drawing.Size(90, 21)
+        Me.Label34.Location = New System.Drawing.Point(290, 46)
+        Me.Label34.Size = New System.Drawing.Size(50, 15)
         Me.Label34.Text = "Label34"
-        Me.pnDatos.Controls.Add(Me.Label35)
+        Me.pnRes2.Controls.Add(Me.Label35)
         Me.Label35.Name = "Label35"
-        Me.Label35.Location = New System.Drawing.Point(1506, 22)
-        Me.Label35.Size = New System.Drawing.Size(90, 21)
+        Me.Label35.Location = New System.Drawing.Point(290, 68)
+        Me.Label35.Size = New System.Drawing.Size(50, 15)
         Me.Label35.Text = "Label35"
-        Me.pnDatos.Controls.Add(Me.Label36)
+        Me.pnRes2.Controls.Add(Me.Label36)
         Me.Label36.Name = "Label36"
-        Me.Label36.Location = New System.Drawing.Point(1506, 46)
-        Me.Label36.Size = New System.Drawing.Size(90, 21)
+        Me.Label36.Location = New System.Drawing.Point(290, 90)
+        Me.Label36.Size = New System.Drawing.Size(50, 15)
         Me.Label36.Text = "Label36"
-        Me.pnDatos.Controls.Add(Me.Label38)
+        Me.pnRes2.Controls.Add(Me.Label38)
         Me.Label38.Name = "Label38"
-        Me.Label38.Location = New System.Drawing.Point(1506, 70)
-        Me.Label38.Size = New System.Drawing.Size(90, 21)
+        Me.Label38.Location = New System.Drawing.Point(290, 112)
+        Me.Label38.Size = New System.Drawing.Size(50, 15)
         Me.Label38.Text = "Label38"
-        Me.pnDatos.Controls.Add(Me.Label39)
+        Me.pnRes2.Controls.Add(Me.Label39)
         Me.Label39.Name = "Label39"
-        Me.Label39.Location = New System.Drawing.Point(1506, 94)
-        Me.Label39.Size = New System.Drawing.Size(90, 21)
+        Me.Label39.Location = New System.Drawing.Point(290, 134)
+        Me.Label39.Size = New System.Drawing.Size(50, 15)
         Me.Label39.Text = "Label39"
-        Me.pnDatos.Controls.Add(Me.lblL1)
+        Me.pnVmax.Controls.Add(Me.lblL1)
         Me.lblL1.Name = "lblL1"
-        Me.lblL1.Location = New System.Drawing.Point(1506, 118)
-        Me.lblL1.Size = New System.Drawing.Size(110, 21)
+        Me.lblL1.Location = New System.Drawing.Point(36, 106)
+        Me.lblL1.Size = New System.Drawing.Size(280, 18)
         Me.lblL1.Text = "L1"
-        Me.pnDatos.Controls.Add(Me.lblSu)
+        Me.pnVmax.Controls.Add(Me.lblSu)
         Me.lblSu.Name = "lblSu"
-        Me.lblSu.Location = New System.Drawing.Point(1506, 142)
-        Me.lblSu.Size = New System.Drawing.Size(110, 21)
+        Me.lblSu.Location = New System.Drawing.Point(36, 80)
+        Me.lblSu.Size = New System.Drawing.Size(100, 18)
         Me.lblSu.Text = "Su"
-        Me.pnDatos.Controls.Add(Me.chkValvulas)
+        Me.pnOpciones.Controls.Add(Me.chkValvulas)
         Me.chkValvulas.Name = "chkValvulas"
-        Me.chkValvulas.Location = New System.Drawing.Point(1506, 166)
-        Me.chkValvulas.Size = New System.Drawing.Size(90, 21)
+        Me.chkValvulas.Location = New System.Drawing.Point(8, 262)
+        Me.chkValvulas.Size = New System.Drawing.Size(108, 18)
         Me.chkValvulas.Text = "Valvulas"
-        Me.pnDatos.Controls.Add(Me.chkBandeja)
+        Me.pnOpciones.Controls.Add(Me.chkBandeja)
         Me.chkBandeja.Name = "chkBandeja"
-        Me.chkBandeja.Location = New System.Drawing.Point(1506, 190)
-        Me.chkBandeja.Size = New System.Drawing.Size(90, 21)
+        Me.chkBandeja.Location = New System.Drawing.Point(120, 262)
+        Me.chkBandeja.Size = New System.Drawing.Size(108, 18)
         Me.chkBandeja.Text = "Bandeja"
-        Me.pnRes1.Controls.Add(Me.txtPR_f)
+        Me.pnCalculo.Controls.Add(Me.txtPR_f)
         Me.txtPR_f.Name = "txtPR_f"
-        Me.txtPR_f.Location = New System.Drawing.Point(6, 22)
-        Me.txtPR_f.Size = New System.Drawing.Size(90, 21)
+        Me.txtPR_f.Location = New System.Drawing.Point(84, 254)
+        Me.txtPR_f.Size = New System.Drawing.Size(52, 18)
         Me.txtPR_f.Text = "PR_f"
         Me.pnRes1.Controls.Add(Me.txtCA_C)
         Me.txtCA_C.Name = "txtCA_C"
-        Me.txtCA_C.Location = New System.Drawing.Point(6, 46)
-        Me.txtCA_C.Size = New System.Drawing.Size(90, 21)
+        Me.txtCA_C.Location = New System.Drawing.Point(290, 24)
+        Me.txtCA_C.Size = New System.Drawing.Size(70, 15)
         Me.txtCA_C.Text = "CA_C"
         Me.pnRes1.Controls.Add(Me.lblCA)
         Me.lblCA.Name = "lblCA"
-        Me.lblCA.Location = New System.Drawing.Point(98, 46)
-        Me.lblCA.Size = New System.Drawing.Size(110, 21)
+        Me.lblCA.Location = New System.Drawing.Point(10, 24)
+        Me.lblCA.Size = New System.Drawing.Size(200, 15)
         Me.lblCA.Text = "CA"
         Me.pnRes1.Controls.Add(Me.txtCA_F)
         Me.txtCA_F.Name = "txtCA_F"
-        Me.txtCA_F.Location = New System.Drawing.Point(210, 46)
-        Me.txtCA_F.Size = New System.Drawing.Size(90, 21)
+        Me.txtCA_F.Location = New System.Drawing.Point(215, 24)
+        Me.txtCA_F.Size = New System.Drawing.Size(70, 15)
         Me.txtCA_F.Text = "CA_F"
         Me.pnRes1.Controls.Add(Me.txtTEA_C)
         Me.txtTEA_C.Name = "txtTEA_C"
-        Me.txtTEA_C.Location = New System.Drawing.Point(6, 70)
-        Me.txtTEA_C.Size = New System.Drawing.Size(90, 21)
+        Me.txtTEA_C.Location = New System.Drawing.Point(290, 46)
+        Me.txtTEA_C.Size = New System.Drawing.Size(70, 15)
         Me.txtTEA_C.Text = "TEA_C"
         Me.pnRes1.Controls.Add(Me.lblTEA)
         Me.lblTEA.Name = "lblTEA"
-        Me.lblTEA.Location = New System.Drawing.Point(98, 70)
-        Me.lblTEA.Size = New System.Drawing.Size(110, 21)
+        Me.lblTEA.Location = New System.Drawing.Point(10, 46)
+        Me.lblTEA.Size = New System.Drawing.Size(200, 15)
         Me.lblTEA.Text = "TEA"
         Me.pnRes1.Controls.Add(Me.txtTEA_F)
         Me.txtTEA_F.Name = "txtTEA_F"
-        Me.txtTEA_F.Location = New System.Drawing.Point(210, 70)
-        Me.txtTEA_F.Size = New System.Drawing.Size(90, 21)
+        Me.txtTEA_F.Location = New System.Drawing.Point(215, 46)
+        Me.txtTEA_F.Size = New System.Drawing.Size(70, 15)
         Me.txtTEA_F.Text = "TEA_F"
         Me.pnRes1.Controls.Add(Me.txtTAP_C)
         Me.txtTAP_C.Name = "txtTAP_C"
-        Me.txtTAP_C.Location = New System.Drawing.Point(6, 94)
-        Me.txtTAP_C.Size = New System.Drawing.Size(90, 21)
+        Me.txtTAP_C.Location = New System.Drawing.Point(290, 68)
+        Me.txtTAP_C.Size = New System.Drawing.Size(70, 15)
         Me.txtTAP_C.Text = "TAP_C"
         Me.pnRes1.Controls.Add(Me.lblTAP)
         Me.lblTAP.Name = "lblTAP"
-        Me.lblTAP.Location = New System.Drawing.Point(98, 94)
-        Me.lblTAP.Size = New System.Drawing.Size(110, 21)
+        Me.lblTAP.Location = New System.Drawing.Point(10, 68)
+        Me.lblTAP.Size = New System.Drawing.Size(200, 15)
         Me.lblTAP.Text = "TAP"
         Me.pnRes1.Controls.Add(Me.txtTAP_F)
         Me.txtTAP_F.Name = "txtTAP_F"
-        Me.txtTAP_F.Location = New System.Drawing.Point(210, 94)
-        Me.txtTAP_F.Size = New System.Drawing.Size(90, 21)
+        Me.txtTAP_F.Location = New System.Drawing.Point(215, 68)
+        Me.txtTAP_F.Size = New System.Drawing.Size(70, 15)
         Me.txtTAP_F.Text = "TAP_F"
         Me.pnRes1.Controls.Add(Me.txtTAA_C)
         Me.txtTAA_C.Name = "txtTAA_C"
-        Me.txtTAA_C.Location = New System.Drawing.Point(6, 118)
-        Me.txtTAA_C.Size = New System.Drawing.Size(90, 21)
+        Me.txtTAA_C.Location = New System.Drawing.Point(290, 90)
+        Me.txtTAA_C.Size = New System.Drawing.Size(70, 15)
         Me.txtTAA_C.Text = "TAA_C"
         Me.pnRes1.Controls.Add(Me.lblTAA)
         Me.lblTAA.Name = "lblTAA"
-        Me.lblTAA.Location = New System.Drawing.Point(98, 118)
-        Me.lblTAA.Size = New System.Drawing.Size(110, 21)
+        Me.lblTAA.Location = New System.Drawing.Point(10, 90)
+        Me.lblTAA.Size = New System.Drawing.Size(200, 15)
         Me.lblTAA.Text = "TAA"
         Me.pnRes1.Controls.Add(Me.txtTAA_F)
         Me.txtTAA_F.Name = "txtTAA_F"
-        Me.txtTAA_F.Location = New System.Drawing.Point(210, 118)
-        Me.txtTAA_F.Size = New System.Drawing.Size(90, 21)
+        Me.txtTAA_F.Location = New System.Drawing.Point(215, 90)
+        Me.txtTAA_F.Size = New System.Drawing.Size(70, 15)
         Me.txtTAA_F.Text = "TAA_F"
-        Me.pnRes1.Controls.Add(Me.lblCAPmh)
+        Me.pnRes2.Controls.Add(Me.lblCAPmh)
         Me.lblCAPmh.Name = "lblCAPmh"
-        Me.lblCAPmh.Location = New System.Drawing.Point(6, 142)
-        Me.lblCAPmh.Size = New System.Drawing.Size(110, 21)
+        Me.lblCAPmh.Location = New System.Drawing.Point(10, 24)
+        Me.lblCAPmh.Size = New System.Drawing.Size(200, 15)
         Me.lblCAPmh.Text = "CAPmh"
-        Me.pnRes1.Controls.Add(Me.txtCAPmh)
+        Me.pnRes2.Controls.Add(Me.txtCAPmh)
         Me.txtCAPmh.Name = "txtCAPmh"
-        Me.txtCAPmh.Location = New System.Drawing.Point(118, 142)
-        Me.txtCAPmh.Size = New System.Drawing.Size(90, 21)
+        Me.txtCAPmh.Location = New System.Drawing.Point(215, 24)
+        Me.txtCAPmh.Size = New System.Drawing.Size(70, 15)
         Me.txtCAPmh.Text = "CAPmh"
-        Me.pnRes1.Controls.Add(Me.lblPEP)
+        Me.pnRes2.Controls.Add(Me.lblPEP)
         Me.lblPEP.Name = "lblPEP"
-        Me.lblPEP.Location = New System.Drawing.Point(6, 166)
-        Me.lblPEP.Size = New System.Drawing.Size(110, 21)
+        Me.lblPEP.Location = New System.Drawing.Point(10, 68)
+        Me.lblPEP.Size = New System.Drawing.Size(200, 15)
         Me.lblPEP.Text = "PEP"
-        Me.pnRes1.Controls.Add(Me.txtPEP)
+        Me.pnRes2.Controls.Add(Me.txtPEP)
         Me.txtPEP.Name = "txtPEP"
-        Me.txtPEP.Location = New System.Drawing.Point(118, 166)
-        Me.txtPEP.Size = New System.Drawing.Size(90, 21)
+        Me.txtPEP.Location = New System.Drawing.Point(215, 68)
+        Me.txtPEP.Size = New System.Drawing.Size(70, 15)
         Me.txtPEP.Text = "PEP"
-        Me.pnRes1.Controls.Add(Me.lblCAPls)
+        Me.pnRes2.Controls.Add(Me.lblCAPls)
         Me.lblCAPls.Name = "lblCAPls"
-        Me.lblCAPls.Location = New System.Drawing.Point(6, 190)
-        Me.lblCAPls.Size = New System.Drawing.Size(110, 21)
+        Me.lblCAPls.Location = New System.Drawing.Point(10, 46)
+        Me.lblCAPls.Size = New System.Drawing.Size(200, 15)
         Me.lblCAPls.Text = "CAPls"
-        Me.pnRes1.Controls.Add(Me.txtCAPls)
+        Me.pnRes2.Controls.Add(Me.txtCAPls)
         Me.txtCAPls.Name = "txtCAPls"
-        Me.txtCAPls.Location = New System.Drawing.Point(118, 190)
-        Me.txtCAPls.Size = New System.Drawing.Size(90, 21)
+        Me.txtCAPls.Location = New System.Drawing.Point(215, 46)
+        Me.txtCAPls.Size = New System.Drawing.Size(70, 15)
         Me.txtCAPls.Text = "CAPls"
         Me.pnRes1.Controls.Add(Me.txtSTA_C)
         Me.txtSTA_C.Name = "txtSTA_C"
-        Me.txtSTA_C.Location = New System.Drawing.Point(6, 214)
-        Me.txtSTA_C.Size = New System.Drawing.Size(90, 21)
+        Me.txtSTA_C.Location = New System.Drawing.Point(290, 112)
+        Me.txtSTA_C.Size = New System.Drawing.Size(70, 15)
         Me.txtSTA_C.Text = "STA_C"
         Me.pnRes1.Controls.Add(Me.lblSTA)
         Me.lblSTA.Name = "lblSTA"
-        Me.lblSTA.Location = New System.Drawing.Point(98, 214)
-        Me.lblSTA.Size = New System.Drawing.Size(110, 21)
+        Me.lblSTA.Location = New System.Drawing.Point(10, 112)
+        Me.lblSTA.Size = New System.Drawing.Size(200, 15)
         Me.lblSTA.Text = "STA"
         Me.pnRes1.Controls.Add(Me.txtSTA_F)
         Me.txtSTA_F.Name = "txtSTA_F"
-        Me.txtSTA_F.Location = New System.Drawing.Point(210, 214)
-        Me.txtSTA_F.Size = New System.Drawing.Size(90, 21)
+        Me.txtSTA_F.Location = New System.Drawing.Point(215, 112)
+        Me.txtSTA_F.Size = New System.Drawing.Size(70, 15)
         Me.txtSTA_F.Text = "STA_F"
         Me.pnRes1.Controls.Add(Me.txtPCA_C)
         Me.txtPCA_C.Name = "txtPCA_C"
-        Me.txtPCA_C.Location = New System.Drawing.Point(6, 238)
-        Me.txtPCA_C.Size = New System.Drawing.Size(90, 21)
+        Me.txtPCA_C.Location = New System.Drawing.Point(290, 134)
+        Me.txtPCA_C.Size = New System.Drawing.Size(70, 15)
         Me.txtPCA_C.Text = "PCA_C"
         Me.pnRes1.Controls.Add(Me.lblPCA)
         Me.lblPCA.Name = "lblPCA"
-        Me.lblPCA.Location = New System.Drawing.Point(98, 238)
-        Me.lblPCA.Size = New System.Drawing.Size(110, 21)
+        Me.lblPCA.Location = New System.Drawing.Point(10, 134)
+        Me.lblPCA.Size = New System.Drawing.Size(200, 15)
         Me.lblPCA.Text = "PCA"
         Me.pnRes1.Controls.Add(Me.txtPCA_F)
         Me.txtPCA_F.Name = "txtPCA_F"
-        Me.txtPCA_F.Location = New System.Drawing.Point(210, 238)
-        Me.txtPCA_F.Size = New System.Drawing.Size(90, 21)
+        Me.txtPCA_F.Location = New System.Drawing.Point(215, 134)
+        Me.txtPCA_F.Size = New System.Drawing.Size(70, 15)
         Me.txtPCA_F.Text = "PCA_F"
         Me.pnRes1.Controls.Add(Me.txtPLAg_C)
         Me.txtPLAg_C.Name = "txtPLAg_C"
-        Me.txtPLAg_C.Location = New System.Drawing.Point(256, 22)
-        Me.txtPLAg_C.Size = New System.Drawing.Size(90, 21)
+        Me.txtPLAg_C.Location = New System.Drawing.Point(290, 178)
+        Me.txtPLAg_C.Size = New System.Drawing.Size(70, 15)
         Me.txtPLAg_C.Text = "PLAg_C"
         Me.pnRes1.Controls.Add(Me.lblPLAg)
         Me.lblPLAg.Name = "lblPLAg"
-        Me.lblPLAg.Location = New System.Drawing.Point(348, 22)
-        Me.lblPLAg.Size = New System.Drawing.Size(110, 21)
+        Me.lblPLAg.Location = New System.Drawing.Point(10, 178)
+        Me.lblPLAg.Size = New System.Drawing.Size(200, 15)
         Me.lblPLAg.Text = "PLAg"
         Me.pnRes1.Controls.Add(Me.txtPLAg_F)
         Me.txtPLAg_F.Name = "txtPLAg_F"
-        Me.txtPLAg_F.Location = New System.Drawing.Point(460, 22)
-        Me.txtPLAg_F.Size = New System.Drawing.Size(90, 21)
+        Me.txtPLAg_F.Location = New System.Drawing.Point(215, 178)
+        Me.txtPLAg_F.Size = New System.Drawing.Size(70, 15)
         Me.txtPLAg_F.Text = "PLAg_F"
         Me.pnRes1.Controls.Add(Me.txtPLA_C)
         Me.txtPLA_C.Name = "txtPLA_C"
-        Me.txtPLA_C.Location = New System.Drawing.Point(256, 46)
-        Me.txtPLA_C.Size = New System.Drawing.Size(90, 21)
+        Me.txtPLA_C.Location = New System.Drawing.Point(290, 156)
+        Me.txtPLA_C.Size = New System.Drawing.Size(70, 15)
         Me.txtPLA_C.Text = "PLA_C"
         Me.pnRes1.Controls.Add(Me.lblPLA)
         Me.lblPLA.Name = "lblPLA"
-        Me.lblPLA.Location = New System.Drawing.Point(348, 46)
-        Me.lblPLA.Size = New System.Drawing.Size(110, 21)
+        Me.lblPLA.Location = New System.Drawing.Point(10, 156)
+        Me.lblPLA.Size = New System.Drawing.Size(200, 15)
         Me.lblPLA.Text = "PLA"
         Me.pnRes1.Controls.Add(Me.txtPLA_F)
         Me.txtPLA_F.Name = "txtPLA_F"
-        Me.txtPLA_F.Location = New System.Drawing.Point(460, 46)
-        Me.txtPLA_F.Size = New System.Drawing.Size(90, 21)
+        Me.txtPLA_F.Location = New System.Drawing.Point(215, 156)
+        Me.txtPLA_F.Size = New System.Drawing.Size(70, 15)
         Me.txtPLA_F.Text = "PLA_F"
         Me.pnRes1.Controls.Add(Me.txtPT_C)
         Me.txtPT_C.Name = "txtPT_C"
-        Me.txtPT_C.Location = New System.Drawing.Point(256, 70)
-        Me.txtPT_C.Size = New System.Drawing.Size(90, 21)
+        Me.txtPT_C.Location = New System.Drawing.Point(290, 200)
+        Me.txtPT_C.Size = New System.Drawing.Size(70, 15)
         Me.txtPT_C.Text = "PT_C"
         Me.pnRes1.Controls.Add(Me.lblPT)
         Me.lblPT.Name = "lblPT"
-        Me.lblPT.Location = New System.Drawing.Point(348, 70)
-        Me.lblPT.Size = New System.Drawing.Size(110, 21)
+        Me.lblPT.Location = New System.Drawing.Point(10, 200)
+        Me.lblPT.Size = New System.Drawing.Size(200, 15)
         Me.lblPT.Text = "PT"
         Me.pnRes1.Controls.Add(Me.txtPT_F)
         Me.txtPT_F.Name = "txtPT_F"
-        Me.txtPT_F.Location = New System.Drawing.Point(460, 70)
-        Me.txtPT_F.Size = New System.Drawing.Size(90, 21)
+        Me.txtPT_F.Location = New System.Drawing.Point(215, 200)
+        Me.txtPT_F.Size = New System.Drawing.Size(70, 15)
         Me.txtPT_F.Text = "PT_F"
-        Me.pnRes1.Controls.Add(Me.txtLWA)
+        Me.pnRes2.Controls.Add(Me.txtLWA)
         Me.txtLWA.Name = "txtLWA"
-        Me.txtLWA.Location = New System.Drawing.Point(256, 94)
-        Me.txtLWA.Size = New System.Drawing.Size(90, 21)
+        Me.txtLWA.Location = New System.Drawing.Point(215, 90)
+        Me.txtLWA.Size = New System.Drawing.Size(70, 15)
         Me.txtLWA.Text = "LWA"
-        Me.pnRes1.Controls.Add(Me.txtLpa_U)
+        Me.pnLpa.Controls.Add(Me.txtLpa_U)
         Me.txtLpa_U.Name = "txtLpa_U"
-        Me.txtLpa_U.Location = New System.Drawing.Point(256, 118)
-        Me.txtLpa_U.Size = New System.Drawing.Size(90, 21)
+        Me.txtLpa_U.Location = New System.Drawing.Point(166, 4)
+        Me.txtLpa_U.Size = New System.Drawing.Size(40, 18)
         Me.txtLpa_U.Text = "Lpa_U"
-        Me.pnRes1.Controls.Add(Me.txtL2_U)
+        Me.pnVmax.Controls.Add(Me.txtL2_U)
         Me.txtL2_U.Name = "txtL2_U"
-        Me.txtL2_U.Location = New System.Drawing.Point(256, 142)
-        Me.txtL2_U.Size = New System.Drawing.Size(90, 21)
+        Me.txtL2_U.Location = New System.Drawing.Point(196, 80)
+        Me.txtL2_U.Size = New System.Drawing.Size(40, 18)
         Me.txtL2_U.Text = "L2_U"
-        Me.pnRes1.Controls.Add(Me.txtY_U)
+        Me.pnVmax.Controls.Add(Me.txtY_U)
         Me.txtY_U.Name = "txtY_U"
-        Me.txtY_U.Location = New System.Drawing.Point(256, 166)
-        Me.txtY_U.Size = New System.Drawing.Size(90, 21)
+        Me.txtY_U.Location = New System.Drawing.Point(196, 56)
+        Me.txtY_U.Size = New System.Drawing.Size(40, 18)
         Me.txtY_U.Text = "Y_U"
-        Me.pnRes1.Controls.Add(Me.txtX_U)
+        Me.pnVmax.Controls.Add(Me.txtX_U)
         Me.txtX_U.Name = "txtX_U"
-        Me.txtX_U.Location = New System.Drawing.Point(256, 190)
-        Me.txtX_U.Size = New System.Drawing.Size(90, 21)
+        Me.txtX_U.Location = New System.Drawing.Point(196, 32)
+        Me.txtX_U.Size = New System.Drawing.Size(40, 18)
         Me.txtX_U.Text = "X_U"
         Me.pnCalculo.Controls.Add(Me.txtHR_f)
         Me.txtHR_f.Name = "txtHR_f"
-        Me.txtHR_f.Location = New System.Drawing.Point(6, 22)
-        Me.txtHR_f.Size = New System.Drawing.Size(90, 21)
+        Me.txtHR_f.Location = New System.Drawing.Point(84, 230)
+        Me.txtHR_f.Size = New System.Drawing.Size(52, 21)
         Me.pnCalculo.Controls.Add(Me.lstV)
         Me.lstV.Name = "lstV"
-        Me.lstV.Location = New System.Drawing.Point(6, 46)
-        Me.lstV.Size = New System.Drawing.Size(90, 60)
+        Me.lstV.Location = New System.Drawing.Point(172, 9)
+        Me.lstV.Size = New System.Drawing.Size(60, 18)
         Me.pnCalculo.Controls.Add(Me.txtV)
         Me.txtV.Name = "txtV"
-        Me.txtV.Location = New System.Drawing.Point(98, 46)
-        Me.txtV.Size = New System.Drawing.Size(90, 21)
+        Me.txtV.Location = New System.Drawing.Point(118, 8)
+        Me.txtV.Size = New System.Drawing.Size(52, 21)
         Me.pnCalculo.Controls.Add(Me.lblV)
         Me.lblV.Name = "lblV"
-        Me.lblV.Location = New System.Drawing.Point(190, 46)
-        Me.lblV.Size = New System.Drawing.Size(110, 21)
+        Me.lblV.Location = New System.Drawing.Point(28, 10)
+        Me.lblV.Size = New System.Drawing.Size(88, 18)
         Me.lblV.Text = "V"
         Me.pnPosConex.Controls.Add(Me.btnV)
         Me.btnV.Name = "btnV"
-        Me.btnV.Location = New System.Drawing.Point(6, 30)
-        Me.btnV.Size = New System.Drawing.Size(90, 21)
+        Me.btnV.Location = New System.Drawing.Point(160, 3)
+        Me.btnV.Size = New System.Drawing.Size(60, 18)
         Me.btnV.Text = "V"
         Me.pnCalculo.Controls.Add(Me.txtT2_C)
         Me.txtT2_C.Name = "txtT2_C"
-        Me.txtT2_C.Location = New System.Drawing.Point(6, 110)
-        Me.txtT2_C.Size = New System.Drawing.Size(90, 21)
+        Me.txtT2_C.Location = New System.Drawing.Point(138, 140)
+        Me.txtT2_C.Size = New System.Drawing.Size(52, 21)
         Me.pnCalculo.Controls.Add(Me.lblT2)
         Me.lblT2.Name = "lblT2"
-        Me.lblT2.Location = New System.Drawing.Point(98, 110)
-        Me.lblT2.Size = New System.Drawing.Size(110, 21)
+        Me.lblT2.Location = New System.Drawing.Point(8, 142)
+        Me.lblT2.Size = New System.Drawing.Size(74, 18)
         Me.lblT2.Text = "T2"
         Me.pnCalculo.Controls.Add(Me.txtT2_F)
         Me.txtT2_F.Name = "txtT2_F"
-        Me.txtT2_F.Location = New System.Drawing.Point(210, 110)
-        Me.txtT2_F.Size = New System.Drawing.Size(90, 21)
+        Me.txtT2_F.Location = New System.Drawing.Point(84, 140)
+        Me.txtT2_F.Size = New System.Drawing.Size(52, 21)
         Me.pnTubos.Controls.Add(Me.btnT2)
         Me.btnT2.Name = "btnT2"
-        Me.btnT2.Location = New System.Drawing.Point(6, 6)
-        Me.btnT2.Size = New System.Drawing.Size(90, 21)
+        Me.btnT2.Location = New System.Drawing.Point(2, 3)
+        Me.btnT2.Size = New System.Drawing.Size(46, 18)
         Me.btnT2.Text = "T2"
         Me.pnCalculo.Controls.Add(Me.txtPs)
         Me.txtPs.Name = "txtPs"
-        Me.txtPs.Location = New System.Drawing.Point(6, 134)
-        Me.txtPs.Size = New System.Drawing.Size(90, 21)
+        Me.txtPs.Location = New System.Drawing.Point(118, 32)
+        Me.txtPs.Size = New System.Drawing.Size(52, 21)
         Me.pnCalculo.Controls.Add(Me.lblPs)
         Me.lblPs.Name = "lblPs"
-        Me.lblPs.Location = New System.Drawing.Point(98, 134)
-        Me.lblPs.Size = New System.Drawing.Size(110, 21)
+        Me.lblPs.Location = New System.Drawing.Point(28, 34)
+        Me.lblPs.Size = New System.Drawing.Size(88, 18)
         Me.lblPs.Text = "Ps"
         Me.pnCalculo.Controls.Add(Me.txtTw_C)
         Me.txtTw_C.Name = "txtTw_C"
-        Me.txtTw_C.Location = New System.Drawing.Point(6, 158)
-        Me.txtTw_C.Size = New System.Drawing.Size(90, 21)
+        Me.txtTw_C.Location = New System.Drawing.Point(138, 162)
+        Me.txtTw_C.Size = New System.Drawing.Size(52, 21)
         Me.pnCalculo.Controls.Add(Me.lblTw)
         Me.lblTw.Name = "lblTw"
-        Me.lblTw.Location = New System.Drawing.Point(98, 158)
-        Me.lblTw.Size = New System.Drawing.Size(110, 21)
+        Me.lblTw.Location = New System.Drawing.Point(8, 164)
+        Me.lblTw.Size = New System.Drawing.Size(74, 18)
         Me.lblTw.Text = "Tw"
         Me.pnCalculo.Controls.Add(Me.txtTw_F)
         Me.txtTw_F.Name = "txtTw_F"
-        Me.txtTw_F.Location = New System.Drawing.Point(210, 158)
-        Me.txtTw_F.Size = New System.Drawing.Size(90, 21)
+        Me.txtTw_F.Location = New System.Drawing.Point(84, 162)
+        Me.txtTw_F.Size = New System.Drawing.Size(52, 21)
         Me.pnCalculo.Controls.Add(Me.txtVw_C)
         Me.txtVw_C.Name = "txtVw_C"
-        Me.txtVw_C.Location = New System.Drawing.Point(6, 182)
-        Me.txtVw_C.Size = New System.Drawing.Size(90, 21)
+        Me.txtVw_C.Location = New System.Drawing.Point(138, 184)
+        Me.txtVw_C.Size = New System.Drawing.Size(52, 21)
         Me.pnCalculo.Controls.Add(Me.lblVw)
         Me.lblVw.Name = "lblVw"
-        Me.lblVw.Location = New System.Drawing.Point(98, 182)
-        Me.lblVw.Size = New System.Drawing.Size(110, 21)
+        Me.lblVw.Location = New System.Drawing.Point(8, 186)
+        Me.lblVw.Size = New System.Drawing.Size(74, 18)
         Me.lblVw.Text = "Vw"
         Me.pnCalculo.Controls.Add(Me.txtVw_F)
         Me.txtVw_F.Name = "txtVw_F"
-        Me.txtVw_F.Location = New System.Drawing.Point(210, 182)
-        Me.txtVw_F.Size = New System.Drawing.Size(90, 21)
+        Me.txtVw_F.Location = New System.Drawing.Point(84, 184)
+        Me.txtVw_F.Size = New System.Drawing.Size(52, 21)
         Me.pnCalculo.Controls.Add(Me.txtT1_C)
         Me.txtT1_C.Name = "txtT1_C"
-        Me.txtT1_C.Location = New System.Drawing.Point(6, 206)
-        Me.txtT1_C.Size = New System.Drawing.Size(90, 21)
+        Me.txtT1_C.Location = New System.Drawing.Point(138, 118)
+        Me.txtT1_C.Size = New System.Drawing.Size(52, 21)
         Me.pnCalculo.Controls.Add(Me.lblT1)
         Me.lblT1.Name = "lblT1"
-        Me.lblT1.Location = New System.Drawing.Point(98, 206)
-        Me.lblT1.Size = New System.Drawing.Size(110, 21)
+        Me.lblT1.Location = New System.Drawing.Point(8, 120)
+        Me.lblT1.Size = New System.Drawing.Size(74, 18)
         Me.lblT1.Text = "T1"
         Me.pnCalculo.Controls.Add(Me.txtT1_F)
         Me.txtT1_F.Name = "txtT1_F"
-        Me.txtT1_F.Location = New System.Drawing.Point(210, 206)
-        Me.txtT1_F.Size = New System.Drawing.Size(90, 21)
+        Me.txtT1_F.Location = New System.Drawing.Point(84, 118)
+        Me.txtT1_F.Size = New System.Drawing.Size(52, 21)
         Me.pnCalculo.Controls.Add(Me.txtATw_C)
         Me.txtATw_C.Name = "txtATw_C"
-        Me.txtATw_C.Location = New System.Drawing.Point(6, 230)
-        Me.txtATw_C.Size = New System.Drawing.Size(90, 21)
+        Me.txtATw_C.Location = New System.Drawing.Point(138, 206)
+        Me.txtATw_C.Size = New System.Drawing.Size(52, 21)
         Me.pnCalculo.Controls.Add(Me.txtATw_F)
         Me.txtATw_F.Name = "txtATw_F"
-        Me.txtATw_F.Location = New System.Drawing.Point(98, 230)
-        Me.txtATw_F.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.txtLpa)
+        Me.txtATw_F.Location = New System.Drawing.Point(84, 206)
+        Me.txtATw_F.Size = New System.Drawing.Size(52, 21)
+        Me.pnLpa.Controls.Add(Me.txtLpa)
         Me.txtLpa.Name = "txtLpa"
-        Me.txtLpa.Location = New System.Drawing.Point(6, 254)
-        Me.txtLpa.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblLpa)
+        Me.txtLpa.Location = New System.Drawing.Point(110, 2)
+        Me.txtLpa.Size = New System.Drawing.Size(52, 21)
+        Me.pnLpa.Controls.Add(Me.lblLpa)
         Me.lblLpa.Name = "lblLpa"
-        Me.lblLpa.Location = New System.Drawing.Point(98, 254)
-        Me.lblLpa.Size = New System.Drawing.Size(110, 21)
+        Me.lblLpa.Location = New System.Drawing.Point(6, 4)
+        Me.lblLpa.Size = New System.Drawing.Size(100, 18)
         Me.lblLpa.Text = "Lpa"
-        Me.pnCalculo.Controls.Add(Me.txtLsu)
+        Me.pnVmax.Controls.Add(Me.txtLsu)
         Me.txtLsu.Name = "txtLsu"
-        Me.txtLsu.Location = New System.Drawing.Point(6, 278)
-        Me.txtLsu.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.txtY)
+        Me.txtLsu.Location = New System.Drawing.Point(140, 78)
+        Me.txtLsu.Size = New System.Drawing.Size(52, 21)
+        Me.pnVmax.Controls.Add(Me.txtY)
         Me.txtY.Name = "txtY"
-        Me.txtY.Location = New System.Drawing.Point(256, 22)
-        Me.txtY.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblY)
+        Me.txtY.Location = New System.Drawing.Point(140, 54)
+        Me.txtY.Size = New System.Drawing.Size(52, 21)
+        Me.pnVmax.Controls.Add(Me.lblY)
         Me.lblY.Name = "lblY"
-        Me.lblY.Location = New System.Drawing.Point(348, 22)
-        Me.lblY.Size = New System.Drawing.Size(110, 21)
+        Me.lblY.Location = New System.Drawing.Point(36, 56)
+        Me.lblY.Size = New System.Drawing.Size(100, 18)
         Me.lblY.Text = "Y"
-        Me.pnCalculo.Controls.Add(Me.txtX)
+        Me.pnVmax.Controls.Add(Me.txtX)
         Me.txtX.Name = "txtX"
-        Me.txtX.Location = New System.Drawing.Point(256, 46)
-        Me.txtX.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblX)
+        Me.txtX.Location = New System.Drawing.Point(140, 30)
+        Me.txtX.Size = New System.Drawing.Size(52, 21)
+        Me.pnVmax.Controls.Add(Me.lblX)
         Me.lblX.Name = "lblX"
-        Me.lblX.Location = New System.Drawing.Point(348, 46)
-        Me.lblX.Size = New System.Drawing.Size(110, 21)
+        Me.lblX.Location = New System.Drawing.Point(36, 32)
+        Me.lblX.Size = New System.Drawing.Size(100, 18)
         Me.lblX.Text = "X"
-        Me.pnCalculo.Controls.Add(Me.lblLG)
+        Me.pnLG.Controls.Add(Me.lblLG)
         Me.lblLG.Name = "lblLG"
-        Me.lblLG.Location = New System.Drawing.Point(256, 70)
-        Me.lblLG.Size = New System.Drawing.Size(110, 21)
+        Me.lblLG.Location = New System.Drawing.Point(6, 4)
+        Me.lblLG.Size = New System.Drawing.Size(132, 18)
         Me.lblLG.Text = "LG"
-        Me.pnCalculo.Controls.Add(Me.lblLG_u)
+        Me.pnLG.Controls.Add(Me.lblLG_u)
         Me.lblLG_u.Name = "lblLG_u"
-        Me.lblLG_u.Location = New System.Drawing.Point(368, 70)
-        Me.lblLG_u.Size = New System.Drawing.Size(110, 21)
+        Me.lblLG_u.Location = New System.Drawing.Point(192, 4)
+        Me.lblLG_u.Size = New System.Drawing.Size(36, 18)
         Me.lblLG_u.Text = "LG_u"
-        Me.pnCalculo.Controls.Add(Me.txtLG)
+        Me.pnLG.Controls.Add(Me.txtLG)
         Me.txtLG.Name = "txtLG"
-        Me.txtLG.Location = New System.Drawing.Point(480, 70)
-        Me.txtLG.Size = New System.Drawing.Size(90, 21)
+        Me.txtLG.Location = New System.Drawing.Point(138, 2)
+        Me.txtLG.Size = New System.Drawing.Size(52, 21)
         CType(Me.picDISA, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.spcGrande, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.dgSeleccion, System.ComponentModel.ISupportInitialize).EndInit()
@@ -1150,6 +1152,7 @@ Partial Class frmDisa
         Me.spnInicio.Tag = "Datos Iniciales"
         Me.spnResultado.Tag = "Resultado"
         Me.spnImg.Tag = "Imagenes"
+        Me.spnVel.Tag = "Velocidad"
         Me.lstV.Items.AddRange(New Object() {"m³/h", "l/s"})
         Me.lstL.Items.AddRange(New Object() {"=", "<", ">"})
         Me.lstD.Items.AddRange(New Object() {"=", "<", ">"})

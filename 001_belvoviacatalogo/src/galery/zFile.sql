@@ -887,6 +887,14 @@ INSERT INTO tbl_Idiomas VALUES ('ES', 'frmDisa', 'pnVmax', 'Velocidad máxima', 
 INSERT INTO tbl_Idiomas VALUES ('ES', 'frmDisa', 'U01', 'Refrigeración', NULL);
 INSERT INTO tbl_Idiomas VALUES ('ES', 'frmDisa', 'U02', 'Calefacción', NULL);
 INSERT INTO tbl_Idiomas VALUES ('ES', 'frmDisa', 'U03', 'Aire y refrigeración', NULL);
+INSERT INTO tbl_Idiomas VALUES ('EN', 'frmCNVA', 'miTitulo', 'CNVA', NULL);
+INSERT INTO tbl_Idiomas VALUES ('EN', 'frmDisa', 'miTitulo', 'Disa', NULL);
+INSERT INTO tbl_Idiomas VALUES ('EN', 'frmCTT', 'miTitulo', 'CTT', NULL);
+INSERT INTO tbl_Idiomas VALUES ('EN', 'frmCULTRASL', 'miTitulo', 'CULTRASL', NULL);
+INSERT INTO tbl_Idiomas VALUES ('ES', 'frmCNVA', 'miTitulo', 'CNVA', NULL);
+INSERT INTO tbl_Idiomas VALUES ('ES', 'frmDisa', 'miTitulo', 'Disa', NULL);
+INSERT INTO tbl_Idiomas VALUES ('ES', 'frmCTT', 'miTitulo', 'CTT', NULL);
+INSERT INTO tbl_Idiomas VALUES ('ES', 'frmCULTRASL', 'miTitulo', 'CULTRASL', NULL);
 INSERT INTO tbl_Idiomas VALUES ('ES', 'frmDO', 'btnAbierta', 'Abierta', NULL);
 INSERT INTO tbl_Idiomas VALUES ('ES', 'frmDO', 'btnCerrada', 'Cerrada', NULL);
 INSERT INTO tbl_Idiomas VALUES ('ES', 'frmDO', 'btnImpulsion', 'Impulsión', NULL);
