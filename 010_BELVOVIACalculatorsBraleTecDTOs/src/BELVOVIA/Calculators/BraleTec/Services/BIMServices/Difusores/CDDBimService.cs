@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a CDD air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the CDD calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class CDDBimService : BimService<CDDLimitDTO, CDDCalculationDTO, AirUnitsDTO, CDDDataArrayDTO, CDDlimitsDTO, CDDVariableGeoDTO, CDDParameterDTO, CDDParametersDTO>, ICDDBimService
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private CDDDataPointDTO _dPoint;
         private string _newCode;
         private CDDParameterDTO _Parameter;
+        private ICDD _CDD;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,9 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the CDD calculator gives at
+        /// each air flow for the row's flow range and drill pattern and the code's size and air, the
+        /// damper open.
         /// </summary>
         public override CDDDataArrayDTO CreateOutComes(IEnumerable<CDDCalculationDTO> Calculations)
         {
@@ -82,22 +86,50 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     new CDDSettingDTO { name = "100", OutComes = new List<CDDOutcomeDTO>() }
                 }
             };
+            var code = _newCode.Split('-');
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new CDDOutcomeDTO
+                _CDD = new clsCDD();
+                _CDD.Idioma = _idioma;
+                _CDD.TIPO = code[0];
+                _CDD.Caudal = _dPoint.AirVolume;
+                _CDD.Montaje = _dPoint.DrillPattern;
+                _CDD.Aire = item.Air;
+                _CDD.NW = int.Parse(code[5]);
+                // The screen's damper, open: the row's OpenDamper carries its DS column, not its damper.
+                _CDD.Compuerta = "100";
+                _CDD.VZU = item.AirFlow;
+                _CDD.LWA = 0;
+                _CDD.APT = 0;
+                _CDD.X = 0;
+                _CDD.Vmax = 0;
+                _CDD.Atok = 0;
+                _CDD.Xkr = 0;
+                _CDD.I = 0;
+                _CDD.Tv = 0;
+                _CDD.NuevoCodigo = _newCode;
+                _CDD.misModelos();
+                foreach (var diffuser in _CDD.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new CDDOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the code's size and air (TYP "CDD-600-Z"). Any failure, such as a
+        /// code without limits or parameters, is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +146,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new CDDAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == "CDD-" + nwCod.Split('-')[5] + "-" + nwCod.Split('-')[4]))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new CDDVariableGeoDTO { name = name, value = value })
                 };
 

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DBB air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DBB calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DBBBimService : BimService<DBBLimitDTO, DBBCalculationDTO, AirUnitsDTO, DBBDataArrayDTO, DBBlimitsDTO, VariableGeoDTO, DBBParameterDTO, DBBParametersDTO>, IDBBBimService
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private DBBDataPointDTO _dPoint;
         private string _newCode;
         private DBBParameterDTO _Parameter;
+        private IDBB _DBB;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the DBB calculator gives at
+        /// each air flow for the code's execution and the row's size, sides, damper and ceiling.
         /// </summary>
         public override DBBDataArrayDTO CreateOutComes(IEnumerable<DBBCalculationDTO> Calculations)
         {
@@ -84,20 +87,52 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DBBOutcomeDTO
+                _DBB = new clsDBB();
+                _DBB.Idioma = _idioma;
+                _DBB.TIPO = item.Model;
+                _DBB.Aire = "Z";
+                _DBB.Cara = _dPoint.Sides;
+                _DBB.L = _dPoint.L;
+                _DBB.Lx = 0;
+                _DBB.B = _dPoint.H;
+                _DBB.Bx = 0;
+                _DBB.Compuerta = _dPoint.OpenDamper;
+                _DBB.Techo = _dPoint.CeilingInfluence;
+                _DBB.VZU = item.AirFlow;
+                _DBB.LWA = 0;
+                _DBB.APT = 0;
+                _DBB.X = 0;
+                _DBB.Y = 0;
+                _DBB.Vmax = 0;
+                _DBB.Vmaxs = 0;
+                _DBB.Vmaxm = 0;
+                _DBB.Atok = 0;
+                _DBB.Xkr = 0;
+                _DBB.I = 0;
+                _DBB.Tv = 0;
+                _DBB.NuevoCodigo = _newCode;
+                _DBB.misModelos();
+                foreach (var diffuser in _DBB.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DBBOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the code's execution, sides and length (TYP "DBB-A-Z1-00600"). Any
+        /// failure, such as a code without limits or parameters, is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +149,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new DBBAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == nwCod.Substring(0, 14)))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DBBVariableGeoDTO { name = name, value = value })
                 };
 

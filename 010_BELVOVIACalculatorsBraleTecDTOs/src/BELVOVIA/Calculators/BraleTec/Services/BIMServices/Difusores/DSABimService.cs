@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DSA air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DSA calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DSABimService : BimService<DSALimitDTO, DSACalculationDTO, AirUnitsDTO, DSADataArrayDTO, DSALimitsDTO, DSAVariableGeoDTO, DSAParameterDTO, DSAParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private DSADataPointDTO _dPoint;
         private string _newCode;
         private DSAParameterDTO _Parameter;
+        private IDSA _DSA;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the DSA calculator gives
+        /// at each air flow for the row's slots, the damper open.
         /// </summary>
         public override DSADataArrayDTO CreateOutComes(IEnumerable<DSACalculationDTO> Calculations)
         {
@@ -84,20 +87,48 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DSAOutcomeDTO
+                _DSA = new clsDSA();
+                _DSA.Idioma = _idioma;
+                _DSA.TIPO = item.Model;
+                _DSA.Ranura = _dPoint.Slots;
+                // The screen's damper, open: the row's OpenDamper carries its DS column, not its
+                // damper.
+                _DSA.Compuerta = "100";
+                // The screen's temperature when it opens.
+                _DSA.Temperatura = "I";
+                _DSA.VZU = item.AirFlow;
+                _DSA.LWA = 0;
+                _DSA.APT = 0;
+                _DSA.Y = 0;
+                _DSA.Vmax = 0;
+                _DSA.Atoh = 0;
+                _DSA.Yh = 0;
+                _DSA.I = 0;
+                _DSA.Tv = 0;
+                _DSA.NuevoCodigo = _newCode;
+                _DSA.misModelos();
+                foreach (var diffuser in _DSA.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DSAOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the code's execution and the row's slots at the calculator's
+        /// length of 1000 mm (TYP "DSA-F0-01000-2"). Any failure, such as a code without limits or
+        /// parameters, is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +145,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new DSAAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == nwCod.Substring(0, 6) + "-01000-" + _dPoint.Slots))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DSAVariableGeoDTO { name = name, value = value })
                 };
 

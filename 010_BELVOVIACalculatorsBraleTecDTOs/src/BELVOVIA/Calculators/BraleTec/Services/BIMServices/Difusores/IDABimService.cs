@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a IDA air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the IDA calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class IDABimService : BimService<IDALimitDTO, IDACalculationDTO, AirUnitsDTO, IDADataArrayDTO, IDAlimitsDTO, IDAVariableGeoDTO, IDAParameterDTO, IDAParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private IDADataPointDTO _dPoint;
         private string _newCode;
         private IDAParameterDTO _Parameter;
+        private IIDA _IDA;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the IDA calculator gives at
+        /// each air flow for the code's execution and air, the row's temperature, the damper open.
         /// </summary>
         public override IDADataArrayDTO CreateOutComes(IEnumerable<IDACalculationDTO> Calculations)
         {
@@ -82,22 +85,55 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     new IDASettingDTO { name = "100", OutComes = new List<IDAOutcomeDTO>() }
                 }
             };
+            var code = _newCode.Split('-');
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new IDAOutcomeDTO
+                _IDA = new clsIDA();
+                _IDA.Idioma = _idioma;
+                _IDA.TIPO = code[0] + "-" + code[1];
+                _IDA.NW = int.Parse(item.NW);
+                _IDA.NWx = 0;
+                _IDA.Aire = item.Air;
+                // The screen's damper, open: the row's OpenDamper carries its DS column, not its damper.
+                _IDA.Compuerta = "100";
+                _IDA.Temperatura = _dPoint.Temperature;
+                // The screen's ceiling: none for vertical supply (ZV).
+                _IDA.Techo = code[2] == "ZV" ? "NO" : "SI";
+                _IDA.VZU = item.AirFlow;
+                _IDA.LWA = 0;
+                _IDA.APT = 0;
+                _IDA.X = 0;
+                _IDA.Vmax = 0;
+                _IDA.Atoh = 0;
+                _IDA.Atok = 0;
+                _IDA.Xkr = 0;
+                _IDA.Yh = 0;
+                _IDA.I = 0;
+                _IDA.Tv = 0;
+                _IDA.NuevoCodigo = _newCode;
+                _IDA.misModelos();
+                foreach (var diffuser in _IDA.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new IDAOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the code's size and air (TYP "IDA-160-Z"; extract when the code's
+        /// air is AA). Any failure, such as a code without limits or parameters, is reported as a "BIM"
+        /// exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +150,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new IDAAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == "IDA-" + nwCod.Split('-')[3] + (nwCod.Split('-')[2] == "AA" ? "-A" : "-Z")))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new IDAVariableGeoDTO { name = name, value = value })
                 };
 

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a IKA air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the IKA calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class IKABimService : BimService<IKALimitDTO, IKACalculationDTO, AirUnitsDTO, IKADataArrayDTO, IKAlimitsDTO, IKAVariableGeoDTO, IKAParameterDTO, IKAParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private IKADataPointDTO _dPoint;
         private string _newCode;
         private IKAParameterDTO _Parameter;
+        private IIKA _IKA;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the IKA calculator gives at
+        /// each air flow for the row's spigot and temperature, the damper open.
         /// </summary>
         public override IKADataArrayDTO CreateOutComes(IEnumerable<IKACalculationDTO> Calculations)
         {
@@ -84,19 +87,48 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new IKAOutcomeDTO
+                _IKA = new clsIKA();
+                _IKA.Idioma = _idioma;
+                _IKA.TIPO = item.Model;
+                _IKA.NW = int.Parse(item.NW);
+                _IKA.NWx = 0;
+                _IKA.Sak = _dPoint.SAK;
+                // The screen's damper, open: the row's OpenDamper carries its DS column, not its damper.
+                _IKA.Compuerta = "100";
+                _IKA.Temperatura = _dPoint.Temperature;
+                // The screen's ceiling for the temperature: with ceiling when cooling (F).
+                _IKA.Techo = "F".Contains(_dPoint.Temperature) ? "SI" : "NO";
+                _IKA.VZU = item.AirFlow;
+                _IKA.LWA = 0;
+                _IKA.APT = 0;
+                _IKA.X = 0;
+                _IKA.Vmax = 0;
+                _IKA.Atoh = 0;
+                _IKA.Yh = 0;
+                _IKA.I = 0;
+                _IKA.Tv = 0;
+                _IKA.NuevoCodigo = _newCode;
+                _IKA.misModelos();
+                foreach (var diffuser in _IKA.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new IKAOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
+        /// The limits are those of the code's size (TYP "IKA-160"). Any failure, such as a code without
         /// limits or parameters, is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
@@ -114,7 +146,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new IKAAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == nwCod.Substring(0, 7)))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new IKAVariableGeoDTO { name = name, value = value })
                 };
 

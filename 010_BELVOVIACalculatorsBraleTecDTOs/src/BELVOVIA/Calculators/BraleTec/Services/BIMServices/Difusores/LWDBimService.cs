@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a LWD air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the LWD calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class LWDBimService : BimService<LWDLimitDTO, LWDCalculationDTO, AirUnitsDTO, LWDDataArrayDTO, LWDlimitsDTO, LWDVariableGeoDTO, LWDParameterDTO, LWDParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private LWDDataPointDTO _dPoint;
         private string _newCode;
         private LWDParameterDTO _Parameter;
+        private ILWD _LWD;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the LWD calculator gives at
+        /// each air flow for the row's length, height, ceiling, spigot and air jet, the damper open.
         /// </summary>
         public override LWDDataArrayDTO CreateOutComes(IEnumerable<LWDCalculationDTO> Calculations)
         {
@@ -84,20 +87,48 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new LWDOutcomeDTO
+                _LWD = new clsLWD();
+                _LWD.Idioma = _idioma;
+                _LWD.TIPO = "LWD";
+                _LWD.L = _dPoint.L;
+                _LWD.H = _dPoint.H;
+                // The screen's damper, open: the row's OpenDamper carries its DS column, not its damper.
+                _LWD.Compuerta = "100";
+                _LWD.Vena = _dPoint.AirJet;
+                _LWD.Techo = _dPoint.CeilingInfluence;
+                _LWD.Sak = _dPoint.Spigot;
+                _LWD.VZU = item.AirFlow;
+                _LWD.LWA = 0;
+                _LWD.APT = 0;
+                _LWD.X = 0;
+                _LWD.Vmax = 0;
+                _LWD.Atok = 0;
+                _LWD.Xkr = 0;
+                _LWD.I = 0;
+                _LWD.Tv = 0;
+                _LWD.NuevoCodigo = _newCode;
+                _LWD.misModelos();
+                foreach (var diffuser in _LWD.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new LWDOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the row's length and height (TYP "LWD-0600-0100"). Any failure, such
+        /// as a code without limits or parameters, is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +145,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new LWDAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == $"LWD-{_dPoint.L:0000}-{_dPoint.H:0000}"))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new LWDVariableGeoDTO { name = name, value = value })
                 };
 

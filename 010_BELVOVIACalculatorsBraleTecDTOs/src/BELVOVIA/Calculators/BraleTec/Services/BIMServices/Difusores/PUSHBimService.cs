@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a PUSH air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the PUSH calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class PUSHBimService : BimService<PUSHLimitDTO, PUSHCalculationDTO, AirUnitsDTO, PUSHDataArrayDTO, PUSHlimitsDTO, PUSHVariableGeoDTO, PUSHParameterDTO, PUSHParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private PUSHDataPointDTO _dPoint;
         private string _newCode;
         private PUSHParameterDTO _Parameter;
+        private IPUSH _PUSH;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the PUSH calculator gives at
+        /// each air flow for the code's execution and the row's air jet, angle and damper.
         /// </summary>
         public override PUSHDataArrayDTO CreateOutComes(IEnumerable<PUSHCalculationDTO> Calculations)
         {
@@ -82,21 +85,49 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     new PUSHSettingDTO { name = "100", OutComes = new List<PUSHOutcomeDTO>() }
                 }
             };
+            var code = _newCode.Split('-');
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new PUSHOutcomeDTO
+                _PUSH = new clsPUSH();
+                _PUSH.Idioma = _idioma;
+                _PUSH.TIPO = code[0] + "-" + code[1];
+                _PUSH.NW = int.Parse(item.NW);
+                _PUSH.Aire = "Z";
+                _PUSH.Lama = _dPoint.AirJet;
+                _PUSH.Compuerta = _dPoint.AirVolumeRegulation;
+                _PUSH.DV = _dPoint.AirThrowAngle;
+                _PUSH.VZU = item.AirFlow;
+                _PUSH.LWA = 0;
+                _PUSH.APT = 0;
+                _PUSH.X = 0;
+                _PUSH.Vmax = 0;
+                _PUSH.Atok = 0;
+                _PUSH.Atoh = 0;
+                _PUSH.Yh = 0;
+                _PUSH.I = 0;
+                _PUSH.Tv = 0;
+                _PUSH.NuevoCodigo = _newCode;
+                _PUSH.misModelos();
+                foreach (var diffuser in _PUSH.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new PUSHOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
+        /// The limits are those of the code's size (TYP "PUSH-160"). Any failure, such as a code without
         /// limits or parameters, is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
@@ -114,7 +145,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new PUSHAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == "PUSH-" + nwCod.Split('-')[2]))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new PUSHVariableGeoDTO { name = name, value = value })
                 };
 

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a WDA air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the WDA calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class WDABimService : BimService<WDALimitDTO, WDACalculationDTO, AirUnitsDTO, WDADataArrayDTO, WDAlimitsDTO, WDAVariableGeoDTO, WDAParameterDTO, WDAParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private WDADataPointDTO _dPoint;
         private string _newCode;
         private WDAParameterDTO _Parameter;
+        private IWDA _WDA;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the WDA calculator gives at
+        /// each air flow for the row's size, disc, reduction and damper.
         /// </summary>
         public override WDADataArrayDTO CreateOutComes(IEnumerable<WDACalculationDTO> Calculations)
         {
@@ -82,21 +85,52 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     new WDASettingDTO { name = "100", OutComes = new List<WDAOutcomeDTO>() }
                 }
             };
+            var code = _newCode.Split('-');
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new WDAOutcomeDTO
+                _WDA = new newWDA();
+                _WDA.Idioma = _idioma;
+                _WDA.TIPO = code[0] + "-" + code[1];
+                _WDA.NW = _dPoint.NW;
+                // The screen's temperature and mounting when it opens.
+                _WDA.Temperatura = "F";
+                _WDA.Montaje = "";
+                _WDA.DS = _dPoint.Disc;
+                _WDA.RS = _dPoint.Reduction == "RS" ? "SI" : "NO";
+                _WDA.Compuerta = _dPoint.OpenDamper;
+                _WDA.VZU = item.AirFlow;
+                _WDA.LWA = 0;
+                _WDA.APT = 0;
+                _WDA.X = 0;
+                _WDA.Y = 0;
+                _WDA.Vmax = 0;
+                _WDA.Atoh = 0;
+                _WDA.Atok = 0;
+                _WDA.Yh = 0;
+                _WDA.I = 0;
+                _WDA.Tv = 0;
+                _WDA.NuevoCodigo = _newCode;
+                _WDA.misModelos();
+                foreach (var diffuser in _WDA.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new WDAOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
+        /// The limits are those of the row's size (TYP "WDA-250"). Any failure, such as a code without
         /// limits or parameters, is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
@@ -114,7 +148,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new WDAAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == "WDA-" + _dPoint.NW))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new WDAVariableGeoDTO { name = name, value = value })
                 };
 

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a 4DE air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the 4DE calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class _4DEBimService : BimService<_4DELimitDTO, _4DECalculationDTO, AirUnitsDTO, _4DEDataArrayDTO, _4DELimitsDTO, _4DEVariableGeoDTO, _4DEParameterDTO, _4DEParametersDTO>, I4DEBimService
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private _4DEDataPointDTO _dPoint;
         private string _newCode;
         private _4DEParameterDTO _Parameter;
+        private I4DE _4DE;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the 4DE calculator gives at
+        /// each air flow for the row's air, air jet and slide, the damper open.
         /// </summary>
         public override _4DEDataArrayDTO CreateOutComes(IEnumerable<_4DECalculationDTO> Calculations)
         {
@@ -84,20 +87,50 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new _4DEOutcomeDTO
+                _4DE = new cls4DE();
+                _4DE.Idioma = _idioma;
+                _4DE.TIPO = item.Model;
+                _4DE.NW = int.Parse(item.NW);
+                _4DE.Aire = item.Air;
+                _4DE.Lama = item.Air == "A" ? "" : _dPoint.AirJet;
+                // The screen's damper, open: the row's OpenDamper carries its DS column, not its damper.
+                _4DE.Compuerta = "100";
+                _4DE.OPC = _dPoint.SSK == "SN" ? "SAK" : "SSK";
+                _4DE.VZU = item.AirFlow;
+                _4DE.LWA = 0;
+                _4DE.APT = 0;
+                _4DE.X = 0;
+                _4DE.Y = 0;
+                _4DE.Vmax = 0;
+                _4DE.Atoh = 0;
+                _4DE.Atok = 0;
+                _4DE.Xkr = 0;
+                _4DE.Yh = 0;
+                _4DE.I = 0;
+                _4DE.Tv = 0;
+                _4DE.NuevoCodigo = _newCode;
+                _4DE.misModelos();
+                foreach (var diffuser in _4DE.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new _4DEOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the code's air and size (TYP "4DE-Z-250"). Any failure, such as a
+        /// code without limits or parameters, is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +147,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new _4DEAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == nwCod.Substring(0, 9)))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new _4DEVariableGeoDTO { name = name, value = value })
                 };
 

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a 4DF air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the 4DF calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class _4DFBimService : BimService<_4DFLimitDTO, _4DFCalculationDTO, AirUnitsDTO, _4DFDataArrayDTO, _4DFLimitsDTO, _4DFVariableGeoDTO, _4DFParameterDTO, _4DFParametersDTO>, I4DFBimService
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private _4DFDataPointDTO _dPoint;
         private string _newCode;
         private _4DFParameterDTO _Parameter;
+        private I4DF _4DF;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the 4DF calculator gives at
+        /// each air flow for the row's air, the damper open.
         /// </summary>
         public override _4DFDataArrayDTO CreateOutComes(IEnumerable<_4DFCalculationDTO> Calculations)
         {
@@ -84,20 +87,48 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new _4DFOutcomeDTO
+                _4DF = new cls4DF();
+                _4DF.Idioma = _idioma;
+                _4DF.TIPO = item.Model;
+                _4DF.NW = int.Parse(item.NW);
+                _4DF.Aire = item.Air;
+                // The screen's damper, open: the row's OpenDamper carries its DS column, not its damper.
+                _4DF.Compuerta = "100";
+                _4DF.VZU = item.AirFlow;
+                _4DF.LWA = 0;
+                _4DF.APT = 0;
+                _4DF.X = 0;
+                _4DF.Y = 0;
+                _4DF.Vmax = 0;
+                _4DF.Atoh = 0;
+                _4DF.Atok = 0;
+                _4DF.Xkr = 0;
+                _4DF.Yh = 0;
+                _4DF.I = 0;
+                _4DF.Tv = 0;
+                _4DF.NuevoCodigo = _newCode;
+                _4DF.misModelos();
+                foreach (var diffuser in _4DF.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new _4DFOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
-        /// limits or parameters, is reported as a "BIM" exception.
+        /// The limits are those of the code's air and size (TYP "4DF-Z-250"). Any failure, such as a
+        /// code without limits or parameters, is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
         {
@@ -114,7 +145,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new _4DFAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == nwCod.Substring(0, 9)))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new _4DFVariableGeoDTO { name = name, value = value })
                 };
 
