@@ -298,7 +298,7 @@ Partial Public Class frmDAV
             myDatapoint.NW = l("NW")
             ' AIRE "Z" maps to intake; any other value maps to outtake.
             myDatapoint.AirThrow = If(l("AIRE") = "Z", "intake", "outtake")
-            myDatapoint.OpenDamper = l("DS")
+            myDatapoint.OpenDamper = l("COMPUERTA")
             myDatapoint.AirFlow = l("VZU")
             myDatapoint.PressureLoss = l("APT")
             myDatapoint.SoundLevel = l("LWA")

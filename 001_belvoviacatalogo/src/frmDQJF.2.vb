@@ -338,7 +338,7 @@ Partial Public Class frmDQJF
             myDif.NW = l("NW")
             ' Air direction "Z" maps to "intake", and any other value maps to "outtake".
             myDif.AirThrow = If(l("AIRE") = "Z", "intake", "outtake")
-            myDif.OpenDamper = l("DS")
+            myDif.OpenDamper = l("COMPUERTA")
             myDif.AirJet = l("LAMAS")
 
             myDif.CeilingInfluence = l("TECHO")

@@ -502,7 +502,7 @@ Public Class frmSARQP
                     MsgBox("For BIM data you must imput B and L") : Exit Sub
                 End If
 
-                Dim dp As New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.SARPDataPointDTO With {.Type = l("CODIGO"), .NW = l("xNW"), .AirThrow = "intake", .Difusers = l("xDifusores"), .L = l("xLargo"), .B = l("xAncho")}
+                Dim dp As New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.SARPDataPointDTO With {.Type = l("CODIGO"), .NW = l("xNW"), .AirThrow = "intake", .Difusers = l("xDifusores"), .L = l("xLargo"), .B = l("xAncho"), .AirFlow = l("VZU"), .PressureLoss = l("APT"), .SoundLevel = l("LWA")}
 
                 Dim bimS As New BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores.SARPBimService With {.withBIMTrimble = superFrm.withBIMTrimble, .idioma = superFrm.idioma, .dPoint = dp}
 
@@ -531,7 +531,7 @@ Public Class frmSARQP
 
             Else
 
-                Dim dp As New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.SARQDataPointDTO With {.Type = l("CODIGO"), .NW = l("xNW"), .AirThrow = "intake"}
+                Dim dp As New BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs.SARQDataPointDTO With {.Type = l("CODIGO"), .NW = l("xNW"), .AirThrow = "intake", .AirFlow = l("VZU"), .PressureLoss = l("APT"), .SoundLevel = l("LWA")}
 
                 Dim bimS As New BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores.SARQBimService With {.withBIMTrimble = superFrm.withBIMTrimble, .idioma = superFrm.idioma, .dPoint = dp}
 

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DAV air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DAV calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DAVBimService : BimService<DAVLimitDTO, DAVCalculationDTO, AirUnitsDTO, DAVDataArrayDTO, DAVlimitsDTO, DAVVariableGeoDTO, DAVParameterDTO, DAVParametersDTO>, IDAVBimService
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private DAVDataPointDTO _dPoint;
         private string _newCode;
         private DAVParameterDTO _Parameter;
+        private clsDAV _DAV;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,10 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the DAV calculator gives
+        /// at each air flow, with the row's damper. The code (DAV-Q-Z-160-...) gives the type and
+        /// execution, the air and the size. Pressure loss and sound level do not depend on the
+        /// temperature regime, so the isothermal one is used.
         /// </summary>
         public override DAVDataArrayDTO CreateOutComes(IEnumerable<DAVCalculationDTO> Calculations)
         {
@@ -84,13 +89,43 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DAVOutcomeDTO
+                var parts = item.Type.Split('-');
+                _DAV = new clsDAV();
+                _DAV.Idioma = _idioma;
+                _DAV.TIPO = parts[0] + "-" + parts[1];
+                _DAV.NW = int.Parse(parts[3]);
+                _DAV.NWx = 0;
+                _DAV.Aire = parts[2];
+                _DAV.Compuerta = _dPoint.OpenDamper;
+                _DAV.Temperatura = "I";
+                _DAV.VZU = item.AirFlow;
+                _DAV.LWA = 0;
+                _DAV.APT = 0;
+                _DAV.X = 0;
+                _DAV.Vmax = 0;
+                _DAV.Atoh = 0;
+                _DAV.Atok = 0;
+                _DAV.Yh = 0;
+                _DAV.EH = 0;
+                _DAV.Xa = 0;
+                _DAV.I = 0;
+                _DAV.Tv = 0;
+                _DAV.NuevoCodigo = _newCode;
+                _DAV.misModelos();
+                foreach (var diffuser in _DAV.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DAVOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
@@ -115,6 +150,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     },
                     lineasBIM = _GEOLines,
                     dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DAVVariableGeoDTO { name = name, value = value })
                 };
 

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a DQJF air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the DQJF calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class DQJFBimService : BimService<DQJFLimitDTO, DQJFCalculationDTO, AirUnitsDTO, DQJFDataArrayDTO, DQJFlimitsDTO, DQJFVariableGeoDTO, DQJFParameterDTO, DQJFParametersDTO>, IDQJFBimService
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private DQJFDataPointDTO _dPoint;
         private string _newCode;
         private DQJFParameterDTO _Parameter;
+        private IDQJF _DQJF;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the DQJF calculator gives
+        /// at each air flow, with the screen's settings of the row (damper, air jet, ceiling).
         /// </summary>
         public override DQJFDataArrayDTO CreateOutComes(IEnumerable<DQJFCalculationDTO> Calculations)
         {
@@ -84,13 +87,41 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new DQJFOutcomeDTO
+                _DQJF = new clsDQJF();
+                _DQJF.Idioma = _idioma;
+                _DQJF.NW = int.Parse(item.NW);
+                _DQJF.NWx = 0;
+                _DQJF.Compuerta = _dPoint.OpenDamper;
+                _DQJF.Aire = item.Air;
+                _DQJF.Lama = _dPoint.AirJet;
+                _DQJF.Vena = _dPoint.AirJet;
+                _DQJF.Techo = _dPoint.CeilingInfluence;
+                _DQJF.VZU = item.AirFlow;
+                _DQJF.LWA = 0;
+                _DQJF.APT = 0;
+                _DQJF.X = 0;
+                _DQJF.Y = 0;
+                _DQJF.Vmax = 0;
+                _DQJF.Atoh = 0;
+                _DQJF.Yh = 0;
+                _DQJF.I = 0;
+                _DQJF.Tv = 0;
+                _DQJF.NuevoCodigo = _newCode;
+                _DQJF.misModelos();
+                foreach (var diffuser in _DQJF.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new DQJFOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
@@ -115,6 +146,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                     },
                     lineasBIM = _GEOLines,
                     dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new DQJFVariableGeoDTO { name = name, value = value })
                 };
 

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a SARQ air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, and its
+    /// pressure loss and sound level, the SARQP calculator's curves over the model's limits, and its
     /// geometry.
     /// </summary>
     public class SARQBimService : BimService<SARQPLimitDTO, SARQCalculationDTO, AirUnitsDTO, SARQPDataArrayDTO, SARQPlimitsDTO, VariableGeoDTO, SARQParameterDTO, SARQParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private SARQDataPointDTO _dPoint;
         private string _newCode;
         private SARQParameterDTO _Parameter;
+        private ISARQP _SARQ;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the SARQP calculator
+        /// gives at each air flow, for one diffuser of the row's size.
         /// </summary>
         public override SARQPDataArrayDTO CreateOutComes(IEnumerable<SARQCalculationDTO> Calculations)
         {
@@ -84,13 +87,36 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new SARQPOutcomeDTO
+                _SARQ = new clsSARQP();
+                _SARQ.Idioma = _idioma;
+                _SARQ.TIPO = item.Model;
+                _SARQ.NW = _dPoint.NW;
+                _SARQ.Aire = "Z";
+                _SARQ.Ranura = 0;
+                _SARQ.VZU = item.AirFlow;
+                _SARQ.LWA = 0;
+                _SARQ.APT = 0;
+                _SARQ.X = 0;
+                _SARQ.Y = 0;
+                _SARQ.Vmax = 0;
+                _SARQ.I = 0;
+                _SARQ.Tv = 0;
+                _SARQ.NuevoCodigo = _newCode;
+                _SARQ.misModelos();
+                foreach (var diffuser in _SARQ.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new SARQPOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
@@ -114,7 +140,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new SARQPAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type))))
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    longDescription = _longDescription
                 };
 
                 if (withBIMTrimble)
