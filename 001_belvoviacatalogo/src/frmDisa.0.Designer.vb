@@ -385,12 +385,12 @@ Partial Class frmDisa
         Me.Label3.Name = "Label3"
         Me.Label3.Location = New System.Drawing.Point(138, 232)
         Me.Label3.Size = New System.Drawing.Size(42, 18)
-        Me.Label3.Text = "Label3"
+        Me.Label3.Text = "%"
         Me.pnCalculo.Controls.Add(Me.Label8)
         Me.Label8.Name = "Label8"
         Me.Label8.Location = New System.Drawing.Point(138, 254)
         Me.Label8.Size = New System.Drawing.Size(42, 18)
-        Me.Label8.Text = "Label8"
+        Me.Label8.Text = "ºC"
         Me.pnCalculo.Controls.Add(Me.lblPR)
         Me.lblPR.Name = "lblPR"
         Me.lblPR.Location = New System.Drawing.Point(8, 254)
@@ -405,7 +405,7 @@ Partial Class frmDisa
         Me.Label7.Name = "Label7"
         Me.Label7.Location = New System.Drawing.Point(192, 142)
         Me.Label7.Size = New System.Drawing.Size(42, 18)
-        Me.Label7.Text = "Label7"
+        Me.Label7.Text = "ºC"
         Me.pnCalculo.Controls.Add(Me.rbV)
         Me.rbV.Name = "rbV"
         Me.rbV.Location = New System.Drawing.Point(8, 10)
@@ -420,22 +420,22 @@ Partial Class frmDisa
         Me.Label13.Name = "Label13"
         Me.Label13.Location = New System.Drawing.Point(172, 34)
         Me.Label13.Size = New System.Drawing.Size(60, 18)
-        Me.Label13.Text = "Label13"
+        Me.Label13.Text = "Pa"
         Me.pnCalculo.Controls.Add(Me.Label4)
         Me.Label4.Name = "Label4"
         Me.Label4.Location = New System.Drawing.Point(192, 164)
         Me.Label4.Size = New System.Drawing.Size(42, 18)
-        Me.Label4.Text = "Label4"
+        Me.Label4.Text = "ºC"
         Me.pnCalculo.Controls.Add(Me.Label6)
         Me.Label6.Name = "Label6"
         Me.Label6.Location = New System.Drawing.Point(192, 186)
         Me.Label6.Size = New System.Drawing.Size(42, 18)
-        Me.Label6.Text = "Label6"
+        Me.Label6.Text = "l/h"
         Me.pnCalculo.Controls.Add(Me.Label11)
         Me.Label11.Name = "Label11"
         Me.Label11.Location = New System.Drawing.Point(192, 120)
         Me.Label11.Size = New System.Drawing.Size(42, 18)
-        Me.Label11.Text = "Label11"
+        Me.Label11.Text = "ºC"
         Me.pnCalculo.Controls.Add(Me.lblCalor)
         Me.lblCalor.Name = "lblCalor"
         Me.lblCalor.Location = New System.Drawing.Point(138, 102)
@@ -649,12 +649,12 @@ Partial Class frmDisa
         Me.Label10.Name = "Label10"
         Me.Label10.Location = New System.Drawing.Point(250, 187)
         Me.Label10.Size = New System.Drawing.Size(36, 18)
-        Me.Label10.Text = "Label10"
+        Me.Label10.Text = "mm"
         Me.pnDatos.Controls.Add(Me.Label5)
         Me.Label5.Name = "Label5"
         Me.Label5.Location = New System.Drawing.Point(250, 215)
         Me.Label5.Size = New System.Drawing.Size(36, 18)
-        Me.Label5.Text = "Label5"
+        Me.Label5.Text = "mm"
         Me.pnCalculo.Controls.Add(Me.lblAT)
         Me.lblAT.Name = "lblAT"
         Me.lblAT.Location = New System.Drawing.Point(8, 208)
@@ -664,7 +664,7 @@ Partial Class frmDisa
         Me.Label17.Name = "Label17"
         Me.Label17.Location = New System.Drawing.Point(192, 208)
         Me.Label17.Size = New System.Drawing.Size(42, 18)
-        Me.Label17.Text = "Label17"
+        Me.Label17.Text = "K"
         Me.pnCalculo.Controls.Add(Me.lblCalculo)
         Me.lblCalculo.Name = "lblCalculo"
         Me.lblCalculo.Location = New System.Drawing.Point(8, 58)
@@ -678,37 +678,37 @@ Partial Class frmDisa
         Me.Label16.Name = "Label16"
         Me.Label16.Location = New System.Drawing.Point(365, 112)
         Me.Label16.Size = New System.Drawing.Size(50, 15)
-        Me.Label16.Text = "Label16"
+        Me.Label16.Text = "K"
         Me.pnRes1.Controls.Add(Me.Label1)
         Me.Label1.Name = "Label1"
         Me.Label1.Location = New System.Drawing.Point(365, 24)
         Me.Label1.Size = New System.Drawing.Size(50, 15)
-        Me.Label1.Text = "Label1"
+        Me.Label1.Text = "l/h"
         Me.pnRes1.Controls.Add(Me.Label19)
         Me.Label19.Name = "Label19"
         Me.Label19.Location = New System.Drawing.Point(365, 156)
         Me.Label19.Size = New System.Drawing.Size(50, 15)
-        Me.Label19.Text = "Label19"
+        Me.Label19.Text = "W"
         Me.pnRes1.Controls.Add(Me.Label18)
         Me.Label18.Name = "Label18"
         Me.Label18.Location = New System.Drawing.Point(365, 134)
         Me.Label18.Size = New System.Drawing.Size(50, 15)
-        Me.Label18.Text = "Label18"
+        Me.Label18.Text = "kPa"
         Me.pnRes1.Controls.Add(Me.Label15)
         Me.Label15.Name = "Label15"
         Me.Label15.Location = New System.Drawing.Point(365, 90)
         Me.Label15.Size = New System.Drawing.Size(50, 15)
-        Me.Label15.Text = "Label15"
+        Me.Label15.Text = "ºC"
         Me.pnRes1.Controls.Add(Me.Label12)
         Me.Label12.Name = "Label12"
         Me.Label12.Location = New System.Drawing.Point(365, 46)
         Me.Label12.Size = New System.Drawing.Size(50, 15)
-        Me.Label12.Text = "Label12"
+        Me.Label12.Text = "ºC"
         Me.pnRes1.Controls.Add(Me.Label14)
         Me.Label14.Name = "Label14"
         Me.Label14.Location = New System.Drawing.Point(365, 68)
         Me.Label14.Size = New System.Drawing.Size(50, 15)
-        Me.Label14.Text = "Label14"
+        Me.Label14.Text = "ºC"
         Me.pnRes2.Controls.Add(Me.lblAtenuacion)
         Me.lblAtenuacion.Name = "lblAtenuacion"
         Me.lblAtenuacion.Location = New System.Drawing.Point(10, 160)
@@ -733,32 +733,32 @@ Partial Class frmDisa
         Me.Label33.Name = "Label33"
         Me.Label33.Location = New System.Drawing.Point(290, 24)
         Me.Label33.Size = New System.Drawing.Size(50, 15)
-        Me.Label33.Text = "Label33"
+        Me.Label33.Text = "m³/h"
         Me.pnRes2.Controls.Add(Me.Label34)
         Me.Label34.Name = "Label34"
         Me.Label34.Location = New System.Drawing.Point(290, 46)
         Me.Label34.Size = New System.Drawing.Size(50, 15)
-        Me.Label34.Text = "Label34"
+        Me.Label34.Text = "l/s"
         Me.pnRes2.Controls.Add(Me.Label35)
         Me.Label35.Name = "Label35"
         Me.Label35.Location = New System.Drawing.Point(290, 68)
         Me.Label35.Size = New System.Drawing.Size(50, 15)
-        Me.Label35.Text = "Label35"
+        Me.Label35.Text = "Pa"
         Me.pnRes2.Controls.Add(Me.Label36)
         Me.Label36.Name = "Label36"
         Me.Label36.Location = New System.Drawing.Point(290, 90)
         Me.Label36.Size = New System.Drawing.Size(50, 15)
-        Me.Label36.Text = "Label36"
-        Me.pnRes2.Controls.Add(Me.Label38)
+        Me.Label36.Text = "dB(A)"
+        Me.pnRes1.Controls.Add(Me.Label38)
         Me.Label38.Name = "Label38"
-        Me.Label38.Location = New System.Drawing.Point(290, 112)
+        Me.Label38.Location = New System.Drawing.Point(365, 178)
         Me.Label38.Size = New System.Drawing.Size(50, 15)
-        Me.Label38.Text = "Label38"
-        Me.pnRes2.Controls.Add(Me.Label39)
+        Me.Label38.Text = "W"
+        Me.pnRes1.Controls.Add(Me.Label39)
         Me.Label39.Name = "Label39"
-        Me.Label39.Location = New System.Drawing.Point(290, 134)
+        Me.Label39.Location = New System.Drawing.Point(365, 200)
         Me.Label39.Size = New System.Drawing.Size(50, 15)
-        Me.Label39.Text = "Label39"
+        Me.Label39.Text = "W"
         Me.pnVmax.Controls.Add(Me.lblL1)
         Me.lblL1.Name = "lblL1"
         Me.lblL1.Location = New System.Drawing.Point(36, 106)
@@ -958,22 +958,22 @@ Partial Class frmDisa
         Me.txtLpa_U.Name = "txtLpa_U"
         Me.txtLpa_U.Location = New System.Drawing.Point(166, 4)
         Me.txtLpa_U.Size = New System.Drawing.Size(40, 18)
-        Me.txtLpa_U.Text = "Lpa_U"
+        Me.txtLpa_U.Text = "m"
         Me.pnVmax.Controls.Add(Me.txtL2_U)
         Me.txtL2_U.Name = "txtL2_U"
         Me.txtL2_U.Location = New System.Drawing.Point(196, 80)
         Me.txtL2_U.Size = New System.Drawing.Size(40, 18)
-        Me.txtL2_U.Text = "L2_U"
+        Me.txtL2_U.Text = "m"
         Me.pnVmax.Controls.Add(Me.txtY_U)
         Me.txtY_U.Name = "txtY_U"
         Me.txtY_U.Location = New System.Drawing.Point(196, 56)
         Me.txtY_U.Size = New System.Drawing.Size(40, 18)
-        Me.txtY_U.Text = "Y_U"
+        Me.txtY_U.Text = "m"
         Me.pnVmax.Controls.Add(Me.txtX_U)
         Me.txtX_U.Name = "txtX_U"
         Me.txtX_U.Location = New System.Drawing.Point(196, 32)
         Me.txtX_U.Size = New System.Drawing.Size(40, 18)
-        Me.txtX_U.Text = "X_U"
+        Me.txtX_U.Text = "m"
         Me.pnCalculo.Controls.Add(Me.txtHR_f)
         Me.txtHR_f.Name = "txtHR_f"
         Me.txtHR_f.Location = New System.Drawing.Point(84, 230)
@@ -1110,7 +1110,7 @@ Partial Class frmDisa
         Me.lblLG_u.Name = "lblLG_u"
         Me.lblLG_u.Location = New System.Drawing.Point(192, 4)
         Me.lblLG_u.Size = New System.Drawing.Size(36, 18)
-        Me.lblLG_u.Text = "LG_u"
+        Me.lblLG_u.Text = "mm"
         Me.pnLG.Controls.Add(Me.txtLG)
         Me.txtLG.Name = "txtLG"
         Me.txtLG.Location = New System.Drawing.Point(138, 2)
