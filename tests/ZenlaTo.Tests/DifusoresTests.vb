@@ -166,4 +166,43 @@ Public Class DifusoresTests
         r = Fila(Calcula(dsa, "DSA-F0-1000-1-0-SB-9010-0-0-0-0", 300), "RANURAS = 3")
         Assert.Equal(30, r("APT")) : Assert.Equal(30, r("LWA"))
     End Sub
+
+    ''' <summary>The IKA screen's buttons send SAK NO, AK or DV, each with its own damper list.</summary>
+    <Theory>
+    <InlineData("NO", "0")>
+    <InlineData("AK", "0")>
+    <InlineData("DV", "33")>
+    Public Sub IKA_CadaSakDeLaPantallaDaModelos(sak As String, compuerta As String)
+        Dim m As New clsIKA
+        m.TIPO = "IKA" : m.Sak = sak : m.Temperatura = "F" : m.Techo = "SI"
+        m.Idioma = "ES" : m.Compuerta = compuerta : m.VZU = 400 : m.X = 3
+        m.NuevoCodigo = "IKA-000-9010-BS0-DV0-GD0-E000"
+        m.misModelos()
+        Dim r = Fila(m.getModelos, "NW = 250")
+        Assert.InRange(CInt(r("APT")), 20, 100) : Assert.InRange(CInt(r("LWA")), 25, 45)
+        Assert.InRange(CDbl(r("VMAX")), 0.1, 0.5)
+    End Sub
+
+    <Fact>
+    Public Sub IGA_ImpulsionDaModelosConCaidaRuidoYAlcance()
+        Dim m As New clsIGA
+        m.TIPO = "IGA" : m.Temperatura = "F" : m.Techo = "NO" : m.Atok = 6
+        Dim r = Fila(Calcula(m, "IGA-000-Z-9010-DV1-GD0-E083", 2000, 3), "NW = 500")
+        Assert.InRange(CInt(r("APT")), 10, 60) : Assert.InRange(CInt(r("LWA")), 20, 45)
+        Assert.InRange(CDbl(r("VMAX")), 0.1, 1) : Assert.InRange(CDbl(r("XKR")), 1, 10)
+    End Sub
+
+    ''' <summary>WDA 400 finds one coefficient row for each damper opening the screen offers.</summary>
+    <Theory>
+    <InlineData("50")>
+    <InlineData("75")>
+    <InlineData("100")>
+    Public Sub WDA_400_CadaCompuertaDaSuModelo(compuerta As String)
+        Dim m As New newWDA
+        m.TIPO = "WDA-N" : m.NW = 400 : m.Temperatura = "F" : m.Montaje = "" : m.DS = "0" : m.RS = "NO"
+        m.Idioma = "ES" : m.Compuerta = compuerta : m.VZU = 800
+        m.NuevoCodigo = "WDA-N-400-S0-9010-DS0-R0-B0-BN-DV1-E000-AA-0000"
+        m.misModelos()
+        Assert.Contains(compuerta & " %", CStr(Fila(m.getModelos, "NW = 400")("DC_TEXTO")))
+    End Sub
 End Class

@@ -15,12 +15,13 @@ using System.IO;
 using System.Linq;
 using System.Text;
 using System.Xml.Serialization;
+using ZenlaTo.Difusores;
 
 namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
 {
     /// <summary>
     /// Builds the BIM export of a IGA air diffuser from the calculated row in dPoint: its air flow,
-    /// pressure loss and sound level, the curves through that row over the model's limits, the
+    /// pressure loss and sound level, the IGA calculator's curves over the model's limits, the
     /// geometry variables of its parameter row and its geometry.
     /// </summary>
     public class IGABimService : BimService<IGALimitDTO, IGACalculationDTO, AirUnitsDTO, IGADataArrayDTO, IGAlimitsDTO, IGAVariableGeoDTO, IGAParameterDTO, IGAParametersDTO>
@@ -30,6 +31,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         private IGADataPointDTO _dPoint;
         private string _newCode;
         private IGAParameterDTO _Parameter;
+        private IIGA _IGA;
         #endregion
 
         #region Propiedades
@@ -68,7 +70,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
         }
 
         /// <summary>
-        /// One setting, "100", with the pressure loss and sound level at each air flow.
+        /// One setting, "100", with the pressure loss and sound level that the IGA calculator gives at
+        /// each air flow for the limit's size and air, in the screen's opening mode (isothermal, no ceiling).
         /// </summary>
         public override IGADataArrayDTO CreateOutComes(IEnumerable<IGACalculationDTO> Calculations)
         {
@@ -84,19 +87,47 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             };
             foreach (var item in Calculations)
             {
-                dataArray.Settings[0].OutComes.Add(new IGAOutcomeDTO
+                _IGA = new clsIGA();
+                _IGA.Idioma = _idioma;
+                _IGA.TIPO = item.Model;
+                _IGA.NW = int.Parse(item.NW);
+                _IGA.Aire = item.Air;
+                // The screen's mode and ceiling when it opens; the data point carries neither.
+                _IGA.Temperatura = "I";
+                _IGA.Techo = "NO";
+                _IGA.VZU = item.AirFlow;
+                _IGA.LWA = 0;
+                _IGA.APT = 0;
+                _IGA.X = 0;
+                _IGA.Vmax = 0;
+                _IGA.Atok = 0;
+                _IGA.Xkr = 0;
+                _IGA.Atoh = 0;
+                _IGA.Yh = 0;
+                _IGA.I = 0;
+                _IGA.Tv = 0;
+                _IGA.NuevoCodigo = _newCode;
+                _IGA.misModelos();
+                foreach (var diffuser in _IGA.getDifusores)
                 {
-                    Type = item.Type,
-                    AirFlow = item.AirFlow,
-                    PressureLoss = DataPointCurves.PressureLoss(_dPoint, item.AirFlow),
-                    SoundLevel = DataPointCurves.SoundLevel(_dPoint, item.AirFlow)
-                });
+                    if (string.IsNullOrEmpty(_longDescription))
+                    {
+                        _longDescription = diffuser.TEXTO;
+                    }
+                    dataArray.Settings[0].OutComes.Add(new IGAOutcomeDTO
+                    {
+                        Type = item.Type,
+                        AirFlow = item.AirFlow,
+                        PressureLoss = diffuser.APT,
+                        SoundLevel = diffuser.LWA
+                    });
+                }
             }
             return dataArray;
         }
 
         /// <summary>
-        /// The limits are those whose TYP starts the code. Any failure, such as a code without
+        /// The limits are those of the code's size and air (TYP "IGA-500-Z"). Any failure, such as a code without
         /// limits or parameters, is reported as a "BIM" exception.
         /// </summary>
         public override string CreateExport(string nwCod)
@@ -114,7 +145,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                         new IGAAttributeDTO { name = "soundLevel", value = _dPoint.SoundLevel.ToString(), unit = "25002" }
                     },
                     lineasBIM = _GEOLines,
-                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => nwCod.StartsWith(x.Type)))),
+                    dataArray = CreateOutComes(CreateCalculators(GetBySpecLimit(x => x.Type == nwCod.Substring(0, 9)))),
+                    longDescription = _longDescription,
                     cadGeometryVariables = DataPointCurves.Variables(_Parameter, (name, value) => new IGAVariableGeoDTO { name = name, value = value })
                 };
 
