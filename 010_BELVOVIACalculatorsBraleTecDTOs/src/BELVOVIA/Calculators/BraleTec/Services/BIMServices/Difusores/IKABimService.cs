@@ -92,7 +92,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                 _IKA.TIPO = item.Model;
                 _IKA.NW = int.Parse(item.NW);
                 _IKA.NWx = 0;
-                _IKA.Sak = _dPoint.SAK;
+                // Plain IKA's row carries an empty SAK; the screen's button for it sends NO.
+                _IKA.Sak = string.IsNullOrEmpty(_dPoint.SAK) ? "NO" : _dPoint.SAK;
                 // The screen's damper, open: the row's OpenDamper carries its DS column, not its damper.
                 _IKA.Compuerta = "100";
                 _IKA.Temperatura = _dPoint.Temperature;

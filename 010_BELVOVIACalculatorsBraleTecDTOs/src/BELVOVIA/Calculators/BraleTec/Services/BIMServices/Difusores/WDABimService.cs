@@ -97,7 +97,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                 _WDA.Montaje = "";
                 _WDA.DS = _dPoint.Disc;
                 _WDA.RS = _dPoint.Reduction == "RS" ? "SI" : "NO";
-                _WDA.Compuerta = _dPoint.OpenDamper;
+                // The row leaves the damper empty when it is 0.
+                _WDA.Compuerta = string.IsNullOrEmpty(_dPoint.OpenDamper) ? "0" : _dPoint.OpenDamper;
                 _WDA.VZU = item.AirFlow;
                 _WDA.LWA = 0;
                 _WDA.APT = 0;
