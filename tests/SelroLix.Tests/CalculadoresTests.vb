@@ -32,9 +32,9 @@ Public Class CalculadoresTests
         Assert.Equal(6, filas.Count) ' 3 lengths x 2 speeds
         Dim r = filas.Single(Function(x) x.LONGITUD = "1500" AndAlso x.VUSO = 100)
         Assert.Equal(225, r.VR)
-        Assert.InRange(r.QT_C, 1200, 2500)          ' W, 75 °C water into a 20 °C room
+        Assert.InRange(r.QT_C, 1.2, 2.5)            ' kW, 75 °C water into a 20 °C room
         Assert.True(r.TSW_C < r.TEW_C)
-        Assert.InRange(r.QS_F, 300, 900)            ' W sensible, 16 °C water, 26 °C room
+        Assert.InRange(r.QS_F, 0.3, 0.9)            ' kW sensible, 16 °C water, 26 °C room
         Assert.True(r.QT_F >= r.QS_F)
         Assert.True(r.TSW_F > r.TEW_F)
         Assert.InRange(r.LWA, 25, 50)
@@ -52,8 +52,8 @@ Public Class CalculadoresTests
         m.llenaModelos()
         Dim r = m.getCNVA.Single
         Assert.Equal("1500", r.LONGITUD)
-        ' The water flow carries exactly the power at the requested 10 K drop.
-        Assert.InRange(r.QT_C - 1.163 * r.CW_C * 10, -15, 15)
+        ' The water flow carries exactly the power (kW) at the requested 10 K drop (1.163 W per l/h and K).
+        Assert.InRange(r.QT_C * 1000 - 1.163 * r.CW_C * 10, -15, 15)
     End Sub
 
     <Fact>
@@ -88,9 +88,9 @@ Public Class CalculadoresTests
         Dim r = m.GetAquarisList.Single
         Assert.Equal(700, r.VZU)
         Assert.InRange(r.PS, 50, 150)                ' Pa left on the 10 V curve at 700 m³/h
-        Assert.InRange(r.QT_K, 3000, 8000)
+        Assert.InRange(r.QT_K, 3, 8)
         Assert.True(r.QS_K < r.QT_K)
-        Assert.InRange(r.QT_H, 4000, 9000)
+        Assert.InRange(r.QT_H, 4, 9)
         Assert.True(r.TW2_H < 45 AndAlso r.TW2_K > 7)
         Assert.True(r.LWAd > r.LWAa AndAlso r.LWAa > r.LWAr)
 
@@ -132,8 +132,8 @@ Public Class CalculadoresTests
         Assert.Equal(4, filas.Count)
         Dim r = filas.Single(Function(x) x.Gama = 6 AndAlso x.VZUtpc = 100)
         Assert.Equal(700, r.VZU)
-        Assert.InRange(r.QT_K, 2500, 6000)
-        Assert.InRange(r.QT_H, 2000, 6000)
+        Assert.InRange(r.QT_K, 2.5, 6)
+        Assert.InRange(r.QT_H, 2, 6)
         Assert.True(r.QTT_K > r.QT_K)                ' cool primary air adds to cooling
         Assert.InRange(r.LWA, 40, 65)
         Assert.Contains("tamaño 600x600", r.TEXTO)
@@ -151,7 +151,7 @@ Public Class CalculadoresTests
         Assert.Equal(500, r.VZU)
         Assert.InRange(r.VOLTIOS, 1, 10)
         Assert.Equal(12, r.TW2_K, 1)
-        Assert.InRange(r.QT_K - 1.163 * r.VW_K * 5, -15, 15)
+        Assert.InRange(r.QT_K * 1000 - 1.163 * r.VW_K * 5, -15, 15)
         Assert.True(r.QT_H > 0 AndAlso r.VW_H > 0)
         Assert.InRange(r.LWA, 30, 60)
     End Sub
@@ -167,8 +167,8 @@ Public Class CalculadoresTests
         m.llenaModelos()
         Dim r = m.GetNBSList.Single
         Assert.Equal(m.PsMedio("NBS-100", 0, "R2", "C5", 5), r.PS)
-        Assert.InRange(r.QT_K, 2000, 6000)
-        Assert.InRange(r.QT_H, 2000, 7000)
+        Assert.InRange(r.QT_K, 2, 6)
+        Assert.InRange(r.QT_H, 2, 7)
         Assert.True(r.LWA > 0)
         m.LimitesVzuPs("NBS-100", 0, "R2", "C5", 5)
         Assert.InRange(r.VZU, m.VzuLim(0), m.VzuLim(1))

@@ -11,7 +11,7 @@ namespace SelteTra.Tests
     {
         private static XElement Export(string xml) => XDocument.Parse(xml.TrimStart('\uFEFF')).Root;
 
-        // The row frmAQS hands over for a size-2 fan coil (cooling _K into _F, heating _H into _C).
+        // The row frmAQS hands over for a size-2 fan coil (cooling _K into _F, heating _H into _C; capacities in kW, exported in W).
         [Fact]
         public void AQS_row_becomes_product_with_heating_cooling_air_and_geometry()
         {
@@ -22,7 +22,7 @@ namespace SelteTra.Tests
                 dPoint = new AQSDataPointDTO
                 {
                     Type = "AQS-EC-2-H-V-D-V2-V2-A-D-B-N-M-F1", CODIGO = "AQS-EC-2-H-V-D-V2-V2-A-D-B-N-M-F1", TEXTO = "Fan coil AQS size 2",
-                    VR = 480, LWA = 38, CW_F = 410, QTT_F = 2350, APW_F = 18.5, CW_C = 205, QTT_C = 2900, APW_C = 6.2
+                    VR = 480, LWA = 38, CW_F = 410, QTT_F = 2.35, APW_F = 18.5, CW_C = 205, QTT_C = 2.9, APW_C = 6.2
                 }
             };
             Assert.True(bim.HasGEOLines());

@@ -290,10 +290,10 @@ Public Class AquarisService
         Dim paw As Double = Math.Round(tT.Pb0 + tT.Pn1 * vw + tT.Pc1 * vw ^ 2, 1)
         If calor Then
             d.TW1_H = tw1 : d.TW2_H = Math.Round(tw2, 1) : d.TR_H = tr : d.HR_H = CInt(hr) : d.VW_H = CInt(Math.Round(vw))
-            d.QT_H = Math.Round(qt) : d.QS_H = Math.Round(qs) : d.PAW_H = paw : d.TL2_H = Math.Round(tl2, 1) : d.HR2_H = CInt(hr2)
+            d.QT_H = Math.Round(qt / 1000, 2) : d.QS_H = Math.Round(qs / 1000, 2) : d.PAW_H = paw : d.TL2_H = Math.Round(tl2, 1) : d.HR2_H = CInt(hr2)
         Else
             d.TW1_K = tw1 : d.TW2_K = Math.Round(tw2, 1) : d.TR_K = tr : d.HR_K = CInt(hr) : d.VW_K = CInt(Math.Round(vw))
-            d.QT_K = Math.Round(qt) : d.QS_K = Math.Round(qs) : d.PAW_K = paw : d.TL2_K = Math.Round(tl2, 1) : d.HR2_K = CInt(hr2)
+            d.QT_K = Math.Round(qt / 1000, 2) : d.QS_K = Math.Round(qs / 1000, 2) : d.PAW_K = paw : d.TL2_K = Math.Round(tl2, 1) : d.HR2_K = CInt(hr2)
         End If
         Return True
     End Function

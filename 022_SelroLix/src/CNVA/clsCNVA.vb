@@ -229,9 +229,9 @@ Public Class clsCNVA
             Dim q As Double = clsBateriaAgua.Resuelve(Function(c) ua * (TEW_C - TR_C) / (1 + ua / (2 * clsBateriaAgua.CeAgua * c)), TEW_C, tw2, vw, porCaudal, True)
             If q <= 0 Then Return Nothing
             d.TEW_C = TEW_C : d.TSW_C = Math.Round(tw2, 1) : d.TR_C = TR_C : d.HRE_C = CInt(HR_C)
-            d.CW_C = CInt(Math.Round(vw)) : d.QT_C = Math.Round(q) : d.QS_C = d.QT_C
-            d.QTP_C = Math.Round(-clsBateriaAgua.PotenciaAire(vpri, TPR_C, TR_C))
-            d.QTT_C = d.QT_C + d.QTP_C
+            d.CW_C = CInt(Math.Round(vw)) : d.QT_C = Math.Round(q / 1000, 2) : d.QS_C = d.QT_C
+            d.QTP_C = Math.Round(-clsBateriaAgua.PotenciaAire(vpri, TPR_C, TR_C) / 1000, 2)
+            d.QTT_C = Math.Round(d.QT_C + d.QTP_C, 2)
             d.APW_C = Math.Round(CDbl(k("KVH")) * (vw / CDbl(k("CWH"))) ^ 1.8, 1)
             Dim tsa, hrs As Double
             clsBateriaAgua.AireSalida(TR_C, HR_C, q, q, v, Altitud, False, tsa, hrs)
@@ -253,9 +253,9 @@ Public Class clsCNVA
             If qt <= 0 Then Return Nothing
             Dim qsf As Double = ua * (tr - TEW_F) / (1 + ua / (2 * clsBateriaAgua.CeAgua * vw))
             d.TEW_F = TEW_F : d.TSW_F = Math.Round(tw2, 1) : d.TR_F = TR_F : d.HRE_F = CInt(HR_F)
-            d.CW_F = CInt(Math.Round(vw)) : d.QT_F = Math.Round(qt) : d.QS_F = Math.Round(qsf)
-            d.QTP_F = Math.Round(clsBateriaAgua.PotenciaAire(vpri, TPR_F, TR_F))
-            d.QTT_F = d.QT_F + d.QTP_F
+            d.CW_F = CInt(Math.Round(vw)) : d.QT_F = Math.Round(qt / 1000, 2) : d.QS_F = Math.Round(qsf / 1000, 2)
+            d.QTP_F = Math.Round(clsBateriaAgua.PotenciaAire(vpri, TPR_F, TR_F) / 1000, 2)
+            d.QTT_F = Math.Round(d.QT_F + d.QTP_F, 2)
             d.APW_F = Math.Round(CDbl(k("KVK")) * (vw / CDbl(k("CWK"))) ^ 1.8, 1)
             Dim tsa, hrs As Double
             clsBateriaAgua.AireSalida(TR_F, HR_F, qsf, qt, v, Altitud, True, tsa, hrs)

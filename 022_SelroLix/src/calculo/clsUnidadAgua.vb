@@ -3,7 +3,7 @@ Namespace calculo
 ''' Parte común de las unidades de agua con ventilador cuyas filas de resultado usan los mismos
 ''' nombres (CttDTO, CULTRASLDTO, NBSDTO): condiciones de agua y aire, batería de frío (_K) y de
 ''' calor (_H) por regresión, aire primario (VP, TP_, HRP_) y espectro. Las filas se escriben por
-''' nombre, por eso d es Object.
+''' nombre, por eso d es Object. Sus potencias van en kW, como las muestran las pantallas.
 ''' </summary>
 Public Class clsUnidadAgua
     Public Tw1_K, Tw2_K, Tr_K, Tw1_H, Tw2_H, Tr_H As Double
@@ -31,10 +31,10 @@ Public Class clsUnidadAgua
         Dim paw As Double = Math.Round(perdida(tT, vw), 1)
         If calor Then
             d.TW1_H = tw1 : d.TW2_H = Math.Round(tw2, 1) : d.TR_H = tr : d.HR_H = CInt(hr) : d.VW_H = CInt(Math.Round(vw))
-            d.QT_H = Math.Round(qt) : d.QS_H = Math.Round(qs) : d.PAW_H = paw : d.TL2_H = Math.Round(tl2, 1) : d.HR2_H = CInt(hr2)
+            d.QT_H = Math.Round(qt / 1000, 2) : d.QS_H = Math.Round(qs / 1000, 2) : d.PAW_H = paw : d.TL2_H = Math.Round(tl2, 1) : d.HR2_H = CInt(hr2)
         Else
             d.TW1_K = tw1 : d.TW2_K = Math.Round(tw2, 1) : d.TR_K = tr : d.HR_K = CInt(hr) : d.VW_K = CInt(Math.Round(vw))
-            d.QT_K = Math.Round(qt) : d.QS_K = Math.Round(qs) : d.PAW_K = paw : d.TL2_K = Math.Round(tl2, 1) : d.HR2_K = CInt(hr2)
+            d.QT_K = Math.Round(qt / 1000, 2) : d.QS_K = Math.Round(qs / 1000, 2) : d.PAW_K = paw : d.TL2_K = Math.Round(tl2, 1) : d.HR2_K = CInt(hr2)
         End If
         Return True
     End Function
@@ -46,10 +46,10 @@ Public Class clsUnidadAgua
     Public Sub AirePrimario(d As Object, vp As Double, tp_K As Double, hrp_K As Double, tp_H As Double, hrp_H As Double)
         d.VP = CInt(Math.Round(vp)) : d.VPls = Math.Round(vp / 3.6, 1)
         d.TP_K = tp_K : d.HRP_K = hrp_K : d.TP_H = tp_H : d.HRP_H = hrp_H
-        d.QTP_K = If(d.QT_K > 0, Math.Round(clsBateriaAgua.PotenciaAire(vp, tp_K, Tr_K)), 0)
-        d.QTP_H = If(d.QT_H > 0, Math.Round(-clsBateriaAgua.PotenciaAire(vp, tp_H, Tr_H)), 0)
-        d.QTT_K = d.QT_K + d.QTP_K
-        d.QTT_H = d.QT_H + d.QTP_H
+        d.QTP_K = If(d.QT_K > 0, Math.Round(clsBateriaAgua.PotenciaAire(vp, tp_K, Tr_K) / 1000, 2), 0)
+        d.QTP_H = If(d.QT_H > 0, Math.Round(-clsBateriaAgua.PotenciaAire(vp, tp_H, Tr_H) / 1000, 2), 0)
+        d.QTT_K = Math.Round(d.QT_K + d.QTP_K, 2)
+        d.QTT_H = Math.Round(d.QT_H + d.QTP_H, 2)
     End Sub
 
     ''' <summary>Pone el espectro (8 bandas) y su nivel ponderado A.</summary>

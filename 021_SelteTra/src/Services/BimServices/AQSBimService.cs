@@ -55,8 +55,8 @@ namespace SelteTra.Services.BimServices
                     {
                         Attribute<AQSAttributeDTO>("airFlow", _dPoint.VR, "15001"),
                         Attribute<AQSAttributeDTO>("soundLevel", _dPoint.LWA, "25002"),
-                        Attribute<AQSAttributeDTO>("heatingOutput", _dPoint.QTT_C, "W"),
-                        Attribute<AQSAttributeDTO>("coolingOutput", _dPoint.QTT_F, "W")
+                        Attribute<AQSAttributeDTO>("heatingOutput", Watts(_dPoint.QTT_C), "W"),
+                        Attribute<AQSAttributeDTO>("coolingOutput", Watts(_dPoint.QTT_F), "W")
                     },
                     ventilationData = new AQSVentilationDataDTO
                     {
@@ -67,14 +67,14 @@ namespace SelteTra.Services.BimServices
                     heatingData = new AQSHeatingDataDTO
                     {
                         units = new WaterUnitsDTO(),
-                        thermalOutput = Text(_dPoint.QTT_C),
+                        thermalOutput = Text(Watts(_dPoint.QTT_C)),
                         massFlow = Text(_dPoint.CW_C),
                         pressureLoss = Text(_dPoint.APW_C)
                     },
                     coolingData = new AQSCoolingDataDTO
                     {
                         units = new WaterUnitsDTO(),
-                        thermalOutput = Text(_dPoint.QTT_F),
+                        thermalOutput = Text(Watts(_dPoint.QTT_F)),
                         massFlow = Text(_dPoint.CW_F),
                         pressureLoss = Text(_dPoint.APW_F)
                     },

@@ -77,6 +77,14 @@ namespace SelteTra.Services.BimServices
             return new Z { name = name, value = Text(value), unit = unit };
         }
 
+        /// <summary>
+        /// A capacity that the CNVA, AQS, CTT, CSL and NBS rows hold in kW, as the W of the export.
+        /// </summary>
+        protected static double Watts(double kW)
+        {
+            return Math.Round(kW * 1000);
+        }
+
         protected static string Text(double value)
         {
             return value.ToString(CultureInfo.InvariantCulture);

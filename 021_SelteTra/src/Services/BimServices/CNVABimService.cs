@@ -55,8 +55,8 @@ namespace SelteTra.Services.BimServices
                     {
                         Attribute<CNVAAttributeDTO>("airFlow", _dPoint.VR, "15001"),
                         Attribute<CNVAAttributeDTO>("soundLevel", _dPoint.LWA, "25002"),
-                        Attribute<CNVAAttributeDTO>("heatingOutput", _dPoint.QTT_C, "W"),
-                        Attribute<CNVAAttributeDTO>("coolingOutput", _dPoint.QTT_F, "W")
+                        Attribute<CNVAAttributeDTO>("heatingOutput", Watts(_dPoint.QTT_C), "W"),
+                        Attribute<CNVAAttributeDTO>("coolingOutput", Watts(_dPoint.QTT_F), "W")
                     },
                     ventilationData = new CNVAVentilationDataDTO
                     {
@@ -67,14 +67,14 @@ namespace SelteTra.Services.BimServices
                     heatingData = new CNVAHeatingDataDTO
                     {
                         units = new WaterUnitsDTO(),
-                        thermalOutput = Text(_dPoint.QTT_C),
+                        thermalOutput = Text(Watts(_dPoint.QTT_C)),
                         massFlow = Text(_dPoint.CW_C),
                         pressureLoss = Text(_dPoint.APW_C)
                     },
                     coolingData = new CNVACoolingDataDTO
                     {
                         units = new WaterUnitsDTO(),
-                        thermalOutput = Text(_dPoint.QTT_F),
+                        thermalOutput = Text(Watts(_dPoint.QTT_F)),
                         massFlow = Text(_dPoint.CW_F),
                         pressureLoss = Text(_dPoint.APW_F)
                     },

@@ -55,8 +55,8 @@ namespace SelteTra.Services.BimServices
                     {
                         Attribute<CSLAttributeDTO>("airFlow", _dPoint.VR, "15001"),
                         Attribute<CSLAttributeDTO>("soundLevel", _dPoint.LWA, "25002"),
-                        Attribute<CSLAttributeDTO>("heatingOutput", _dPoint.QTT_C, "W"),
-                        Attribute<CSLAttributeDTO>("coolingOutput", _dPoint.QTT_F, "W")
+                        Attribute<CSLAttributeDTO>("heatingOutput", Watts(_dPoint.QTT_C), "W"),
+                        Attribute<CSLAttributeDTO>("coolingOutput", Watts(_dPoint.QTT_F), "W")
                     },
                     ventilationData = new CSLVentilationDataDTO
                     {
@@ -67,14 +67,14 @@ namespace SelteTra.Services.BimServices
                     heatingData = new CSLHeatingDataDTO
                     {
                         units = new WaterUnitsDTO(),
-                        thermalOutput = Text(_dPoint.QTT_C),
+                        thermalOutput = Text(Watts(_dPoint.QTT_C)),
                         massFlow = Text(_dPoint.CW_C),
                         pressureLoss = Text(_dPoint.APW_C)
                     },
                     coolingData = new CSLCoolingDataDTO
                     {
                         units = new WaterUnitsDTO(),
-                        thermalOutput = Text(_dPoint.QTT_F),
+                        thermalOutput = Text(Watts(_dPoint.QTT_F)),
                         massFlow = Text(_dPoint.CW_F),
                         pressureLoss = Text(_dPoint.APW_F)
                     },

@@ -55,8 +55,8 @@ namespace SelteTra.Services.BimServices
                     {
                         Attribute<CTTAttributeDTO>("airFlow", _dPoint.VR, "15001"),
                         Attribute<CTTAttributeDTO>("soundLevel", _dPoint.LWA, "25002"),
-                        Attribute<CTTAttributeDTO>("heatingOutput", _dPoint.QTT_C, "W"),
-                        Attribute<CTTAttributeDTO>("coolingOutput", _dPoint.QTT_F, "W")
+                        Attribute<CTTAttributeDTO>("heatingOutput", Watts(_dPoint.QTT_C), "W"),
+                        Attribute<CTTAttributeDTO>("coolingOutput", Watts(_dPoint.QTT_F), "W")
                     },
                     ventilationData = new CTTVentilationDataDTO
                     {
@@ -67,14 +67,14 @@ namespace SelteTra.Services.BimServices
                     heatingData = new CTTHeatingDataDTO
                     {
                         units = new WaterUnitsDTO(),
-                        thermalOutput = Text(_dPoint.QTT_C),
+                        thermalOutput = Text(Watts(_dPoint.QTT_C)),
                         massFlow = Text(_dPoint.CW_C),
                         pressureLoss = Text(_dPoint.APW_C)
                     },
                     coolingData = new CTTCoolingDataDTO
                     {
                         units = new WaterUnitsDTO(),
-                        thermalOutput = Text(_dPoint.QTT_F),
+                        thermalOutput = Text(Watts(_dPoint.QTT_F)),
                         massFlow = Text(_dPoint.CW_F),
                         pressureLoss = Text(_dPoint.APW_F)
                     },

@@ -55,8 +55,8 @@ namespace SelteTra.Services.BimServices
                     {
                         Attribute<NBSAttributeDTO>("airFlow", _dPoint.VR, "15001"),
                         Attribute<NBSAttributeDTO>("soundLevel", _dPoint.LWA, "25002"),
-                        Attribute<NBSAttributeDTO>("heatingOutput", _dPoint.QTT_C, "W"),
-                        Attribute<NBSAttributeDTO>("coolingOutput", _dPoint.QTT_F, "W")
+                        Attribute<NBSAttributeDTO>("heatingOutput", Watts(_dPoint.QTT_C), "W"),
+                        Attribute<NBSAttributeDTO>("coolingOutput", Watts(_dPoint.QTT_F), "W")
                     },
                     ventilationData = new NBSVentilationDataDTO
                     {
@@ -67,14 +67,14 @@ namespace SelteTra.Services.BimServices
                     heatingData = new NBSHeatingDataDTO
                     {
                         units = new WaterUnitsDTO(),
-                        thermalOutput = Text(_dPoint.QTT_C),
+                        thermalOutput = Text(Watts(_dPoint.QTT_C)),
                         massFlow = Text(_dPoint.CW_C),
                         pressureLoss = Text(_dPoint.APW_C)
                     },
                     coolingData = new NBSCoolingDataDTO
                     {
                         units = new WaterUnitsDTO(),
-                        thermalOutput = Text(_dPoint.QTT_F),
+                        thermalOutput = Text(Watts(_dPoint.QTT_F)),
                         massFlow = Text(_dPoint.CW_F),
                         pressureLoss = Text(_dPoint.APW_F)
                     },
