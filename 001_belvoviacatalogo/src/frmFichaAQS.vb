@@ -15,7 +15,7 @@ Public Class frmFichaAQS
         ' One line per fan speed of the same model, as calculated (no list without the curve option).
         If curvas Is Nothing Then curvas = New List(Of SelroLix.AQS.AquarisDTO)
         For Each c In curvas
-            misValores.Add(New KeyValuePair(Of String, String)(String.Format("V={0} Vzu={1}", c.VELOCIDAD, c.VZU), String.Format("QT_K={0:#0} QT_H={1:#0} LWA={2:#0}", c.QT_K, c.QT_H, c.LWA)))
+            misValores.Add(New KeyValuePair(Of String, String)(String.Format("V={0} Vzu={1}", c.VELOCIDAD, c.VZU), String.Format("QT_K={0:#0.00} QT_H={1:#0.00} LWA={2:#0}", c.QT_K, c.QT_H, c.LWA)))
         Next
     End Sub
 

@@ -150,7 +150,7 @@ Public Class WaterScreensTests
             Application.DoEvents()
             Assert.Equal(fila.CODIGO, Control(ficha, "txtProducto").Text)
             Assert.True(fila.QTT_C > 0)
-            Assert.Equal(fila.QTT_C.ToString("#0"), Control(ficha, "txtQTT_C").Text)
+            Assert.Equal(fila.QTT_C.ToString("#0.00"), Control(ficha, "txtQTT_C").Text)
             Assert.Equal("100", Control(ficha, "txtCW_C").Text)
             Assert.NotNull(CType(Control(ficha, "picCNVA"), PictureBox).Image)
 
@@ -167,14 +167,14 @@ Public Class WaterScreensTests
         Dim t = Vigila()
         Principal()
         Dim fila As New SelroLix.CTT.DTOs.CttDTO With {.CODIGO = "CTT-600-2", .TEXTO = "Cassette", .Velocidad = 6.5, .VZU = 620,
-            .QT_K = 3150, .VW_K = 540, .QT_H = 4200, .VW_H = 360}
+            .QT_K = 3.15, .VW_K = 540, .QT_H = 4.2, .VW_H = 360}
         Dim ficha As New frmFichaCTT(fila, "CTT")
         Try
             ficha.Show()
             Application.DoEvents()
             Assert.Equal("CTT-600-2", Control(ficha, "txtProducto").Text)
-            Assert.Equal("3150", Control(ficha, "txtQT_F").Text)
-            Assert.Equal("4200", Control(ficha, "txtQT_C").Text)
+            Assert.Equal("3.15", Control(ficha, "txtQT_F").Text)
+            Assert.Equal("4.20", Control(ficha, "txtQT_C").Text)
             Assert.Equal("6.5", Control(ficha, "txtVENTRADA").Text)
 
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
