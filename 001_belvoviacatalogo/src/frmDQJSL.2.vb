@@ -648,7 +648,7 @@ Partial Public Class frmDQJSL
                 miNW = l("NW").ToString
                 _SK = l("SK_CODIGO").ToString
                 _SKTexto = l("SK_TEXTO").ToString
-                cmbTipo.SelectedValue = l("xTipo")
+                cmbTipo.SelectedValue = l("TIPO")
                 cmbAire.SelectedValue = l("AIRE")
                 cmbCompuerta.SelectedValue = l("COMPUERTA")
                 leeVena(l)

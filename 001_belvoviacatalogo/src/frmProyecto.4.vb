@@ -142,7 +142,7 @@ Partial Public Class frmProyecto
             frmAJ = New frmDQJSL(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
           Case "DQJSLC"
             frmAJ = New frmDQJSLC(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
-          Case "DQJA", "DQJR"
+          Case "DQJA", "DQJR", "DQJAR"
             frmAJ = New frmDQJAR(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
 
           Case "DSC"

@@ -141,6 +141,8 @@ Public Class frmRF
             Me.revisaIdioma(Me, idiomaForm.getListadoDT())
             Me.revisaTT(Me, idiomaForm.getListadoDT)
 
+            ' The title names the product of the screen (RF, or the product of a screen built on it).
+            Me.miTitulo.Text = Me.miTitulo.Text.Replace("[T]", producto)
             ' This is set after the language pass so the window title shows the translated title.
             Me.Text = miTitulo.Text
 

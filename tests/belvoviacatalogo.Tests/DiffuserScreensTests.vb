@@ -391,4 +391,68 @@ Public Class DiffuserScreensTests
             If f IsNot Nothing Then f.Dispose()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' A line of the DQJSL screen or of a screen built on it (DQJAR with its own group, SIA whose
+    ''' rows carry no code parts, TVO through STV), saved to the open project with the toolbar's
+    ''' line button and reopened from the project window through its group: the screen comes back
+    ''' with the line's flow and calculates it again.
+    ''' </summary>
+    <Theory>
+    <InlineData("frmDQJSL", "DQJSL", "300")>
+    <InlineData("frmDQJAR", "DQJAR", "300")>
+    <InlineData("frmTVO", "TVO", "150")>
+    <InlineData("frmSIA", "SIA", "100")>
+    Public Sub DQJSLFamily_ProjectLineIsSavedAndReopened(nombre As String, grupo As String, vzu As String)
+        Dim reabierta As String = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each m As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If Not m.Visible Then Continue For
+                                   If TypeOf m Is belvovia.controles.frmAvisoNw Then
+                                       avisos.Add(Textos(m)) : m.DialogResult = DialogResult.OK : m.Close()
+                                   ElseIf TypeOf m Is frmProyectoLinea OrElse TypeOf m Is frmDQJSLcode Then
+                                       CType(Control(m, "btnAceptar"), Button).PerformClick()
+                                   ElseIf m.Modal AndAlso m.GetType.Name = nombre Then
+                                       reabierta = Control(m, "txtVZU").Text & If(Resultado(m, "dgModels")?.Rows.Count > 0, " calculated", " empty")
+                                       m.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Dim f As Form = Nothing
+        Dim pro As clsProyecto = Nothing
+        Dim id As Integer = 0
+        Try
+            f = Abre(nombre)
+            Escribe(f, "txtVZU", vzu)
+            Pulsa(f, "tsCalculo")
+            pro = New clsProyecto(belvovia.controles.superFrm.disco)
+            pro.FichaCab(0, New Date(2026, 3, 1), "DQJSL " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
+                         "", "", "", "", "", "", "", "", "", "", "", "", "", "")
+            id = CInt(pro.setCabecera(0))
+            frmContainer.ProActID = id
+            Pulsa(f, "tsProyecto")
+            Dim lineas = New clsLineas(belvovia.controles.superFrm.disco).lineasProyecto(id)
+            Assert.Equal(grupo, CStr(lineas.Rows.Cast(Of DataRow).Single()("Grupo")))
+            f.Dispose() : f = Nothing
+
+            Dim proyecto As New frmProyecto With {.MdiParent = Principal()}
+            proyecto.Show()
+            Application.DoEvents()
+            CType(Control(proyecto, "dglINEAS"), DataGrid).CurrentRowIndex = 0
+            Dim tb = CType(Control(proyecto, "tbLineas"), ToolBar)
+            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+                Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(0))})
+            Application.DoEvents()
+            proyecto.Close() : proyecto.Dispose()
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Assert.Equal(vzu & " calculated", reabierta)
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+            If id > 0 Then pro.delProyecto(id)
+            frmContainer.ProActID = 0
+        End Try
+    End Sub
 End Class
