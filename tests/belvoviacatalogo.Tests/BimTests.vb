@@ -1,8 +1,6 @@
 Imports System.IO
-Imports System.Reflection
 Imports belvovia.catalogo
 Imports belvovia.controles
-Imports Unity
 Imports Xunit
 
 ''' <summary>
@@ -11,8 +9,7 @@ Imports Xunit
 ''' screen of that code and exporting its calculated model.
 ''' </summary>
 Public Class BimTests
-
-    Private ReadOnly avisos As New List(Of String)
+    Inherits Pantallas
 
     ''' <summary>
     ''' Sets the BIM globals as Program.Main sets them from the host's command line.
@@ -31,65 +28,6 @@ Public Class BimTests
     Private Shared Sub Restablece()
         Arranque("", "", Nothing)
         superFrm.withBIM = False : superFrm.withBIMLinear = False : superFrm.withBIMTrimble = False
-    End Sub
-
-    ''' <summary>
-    ''' The main window as BelvoviaApplication starts it; its Load reads the BIM globals.
-    ''' </summary>
-    Private Shared Function Principal() As frmContainer
-        Dim c As New Unity.UnityContainer
-        BelvoviaApplication.ConfigureServices(c)
-        Dim p = CType(c.Resolve(Of IfrmContainer)("frmContainer"), frmContainer)
-        p.Show()
-        Application.DoEvents()
-        Return p
-    End Function
-
-    ''' <summary>
-    ''' Answers every dialog that opens while a screen works, as the user accepting it would: the
-    ''' accepting button is pressed (the regulator's OK, the code dialog's OK), any other message
-    ''' box is closed. What it showed is kept in avisos.
-    ''' </summary>
-    Private Function Vigila() As Timer
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                   If f.Modal AndAlso f.Visible Then
-                                       avisos.Add(f.GetType.Name & ": " & Textos(f))
-                                       Dim acepta = Botones(f).FirstOrDefault(Function(b) b.DialogResult = DialogResult.Yes OrElse b.Text = "OK")
-                                       If acepta IsNot Nothing Then
-                                           GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(acepta, {EventArgs.Empty})
-                                       Else
-                                           f.DialogResult = DialogResult.OK
-                                       End If
-                                       If f.Visible Then f.Close()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
-
-    Private Shared Function Textos(c As Control) As String
-        Return c.Controls.Cast(Of Control).Aggregate(c.Text, Function(s, h) s & " " & Textos(h)).Trim
-    End Function
-
-    Private Shared Function Botones(c As Control) As IEnumerable(Of Button)
-        Return c.Controls.OfType(Of Button).Concat(c.Controls.Cast(Of Control).SelectMany(Function(h) Botones(h)))
-    End Function
-
-    Private Shared Function Control(f As Form, nombre As String) As Control
-        Dim c = f.Controls.Find(nombre, True)
-        Assert.True(c.Length > 0, f.Name & "." & nombre)
-        Return c(0)
-    End Function
-
-    ''' <summary>As a click on the toolbar item does: the strip raises ItemClicked, which the screen handles.</summary>
-    Private Shared Sub Pulsa(f As Form, item As String)
-        Dim menu = CType(Control(f, "tsMenu"), ToolStrip)
-        GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.Instance Or BindingFlags.NonPublic).
-            Invoke(menu, {New ToolStripItemClickedEventArgs(menu.Items(item))})
-        Application.DoEvents()
     End Sub
 
     ''' <summary>
@@ -113,7 +51,7 @@ Public Class BimTests
         Dim servidor = Path.Combine(Path.GetTempPath(), "bim-linear.xml")
         Try
             Arranque(codigos(0), "EN", servidor)
-            p = Principal()
+            p = NuevaPrincipal()
             For Each codigo In codigos
                 For Each m In p.MdiChildren : m.Dispose() : Next
                 Arranque(codigo, "EN", servidor)
@@ -147,7 +85,7 @@ Public Class BimTests
         Dim p As frmContainer = Nothing
         Try
             Restablece()
-            p = Principal()
+            p = NuevaPrincipal()
             Arranque(codigoHost, "EN", salida)
             p.revisaBIM()
             Assert.True(superFrm.withBIMLinear)
@@ -160,9 +98,8 @@ Public Class BimTests
             Assert.False(menu.Items("tsProyecto").Visible)
 
             For Each entrada In entradas.Split(";"c)
-                Control(f, entrada.Split("="c)(0)).Text = entrada.Split("="c)(1)
+                Escribe(f, entrada.Split("="c)(0), entrada.Split("="c)(1))
             Next
-            Application.DoEvents()
             Pulsa(f, "tsCalculo")
             Dim dg = CType(Control(f, rejilla), DataGridView)
             Assert.True(dg.Rows.Count > 0, String.Join(" | ", avisos))

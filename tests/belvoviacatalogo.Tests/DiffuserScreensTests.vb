@@ -1,6 +1,4 @@
-Imports System.Reflection
 Imports belvovia.catalogo
-Imports Unity
 Imports Xunit
 
 ''' <summary>
@@ -8,78 +6,7 @@ Imports Xunit
 ''' through their own handlers: a flow typed, calculate, the models read from the grid.
 ''' </summary>
 Public Class DiffuserScreensTests
-
-    Private Shared contenedor As frmContainer
-    Private ReadOnly avisos As New List(Of String)
-
-    Private Shared Function Principal() As frmContainer
-        If contenedor Is Nothing OrElse contenedor.IsDisposed Then
-            Dim c As New Unity.UnityContainer
-            BelvoviaApplication.ConfigureServices(c)
-            contenedor = CType(c.Resolve(Of IfrmContainer)("frmContainer"), frmContainer)
-            contenedor.Show()
-            Application.DoEvents()
-        End If
-        Return contenedor
-    End Function
-
-    ''' <summary>Reads and closes every message box that opens while a screen works.</summary>
-    Private Function Vigila() As Timer
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                   If TypeOf f Is belvovia.controles.frmAvisoNw AndAlso f.Visible Then
-                                       avisos.Add(Textos(f))
-                                       f.DialogResult = DialogResult.OK
-                                       f.Close()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
-
-    Private Shared Function Textos(c As Control) As String
-        Return c.Controls.Cast(Of Control).Aggregate(c.Text, Function(s, x) s & " " & Textos(x))
-    End Function
-
-    Private Shared Function Abre(nombre As String) As Form
-        Dim p = Principal()
-        p.cargaFrm(nombre, p)
-        Application.DoEvents()
-        Return p.MdiChildren.Last(Function(m) m.GetType.Name = nombre)
-    End Function
-
-    Private Shared Function Control(f As Form, nombre As String) As Control
-        Dim c = f.Controls.Find(nombre, True)
-        Assert.True(c.Length > 0, nombre)
-        Return c(0)
-    End Function
-
-    Private Shared Sub Escribe(f As Form, nombre As String, valor As String)
-        Control(f, nombre).Text = valor
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Function Resultado(f As Form, grid As String) As DataTable
-        Dim ds As Object = CType(Control(f, grid), Object).DataSource
-        If TypeOf ds Is DataView Then Return CType(ds, DataView).ToTable
-        Return CType(ds, DataTable)
-    End Function
-
-    ''' <summary>
-    ''' A toolbar button as a click on it reaches the screen: through the tool strip's ItemClicked, which
-    ''' PerformClick does not raise under Mono.
-    ''' </summary>
-    Private Shared Sub Pulsa(f As Form, item As String)
-        Dim ts = CType(Control(f, "tsMenu"), ToolStrip)
-        GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ts, {New ToolStripItemClickedEventArgs(ts.Items(item))})
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Function Campo(f As Object, nombre As String) As Object
-        Return f.GetType.GetField(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase).GetValue(f)
-    End Function
+    Inherits Pantallas
 
     ''' <summary>Opens the screen, types the flow, calculates from the toolbar and returns the models shown.</summary>
     Private Function Calcula(nombre As String, vzu As String, Optional despues As Action(Of Form) = Nothing) As DataTable
@@ -173,27 +100,13 @@ Public Class DiffuserScreensTests
         Dim salida = IO.Path.Combine(IO.Path.GetTempPath(), "bim" & Guid.NewGuid.ToString("N") & ".xml")
         Dim programa = GetType(frmContainer).Assembly.GetType("belvovia.catalogo.Program")
         programa.GetField("Server").SetValue(Nothing, salida)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each m As Form In Application.OpenForms.Cast(Of Form).ToList
-                                   If TypeOf m Is frmDifCode AndAlso m.Visible Then
-                                       CType(Control(m, "btnAceptar"), Button).PerformClick()
-                                   ElseIf m.Modal AndAlso m.Visible Then
-                                       avisos.Add(Textos(m)) : m.Close()
-                                   End If
-                               Next
-                           End Sub
         Try
-            Calcula("frmDQJSL", "300", Sub(f)
-                                           t.Start()
-                                           Pulsa(f, "tsBIM")
-                                       End Sub)
+            Calcula("frmDQJSL", "300", Sub(f) Pulsa(f, "tsBIM"))
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
             Dim export = Xml.Linq.XDocument.Load(salida).Root
             Assert.StartsWith("DQJSL-", export.Element("orderCode").Value)
             Assert.Equal("300", export.Descendants("attribute").First(Function(a) a.Element("name").Value = "airFlow").Element("value").Value)
         Finally
-            t.Stop()
             programa.GetField("Server").SetValue(Nothing, Nothing)
             If IO.File.Exists(salida) Then IO.File.Delete(salida)
         End Try
@@ -228,7 +141,7 @@ Public Class DiffuserScreensTests
         Dim f As Form = Abre("frmDQJ")
         Try
             Pulsa(f, "tsInfo")
-            Dim modelo = CType(Campo(f, "iModel"), ZenlaTo.Difusores.IDQJ)
+            Dim modelo = Campo(Of ZenlaTo.Difusores.IDQJ)(f, "iModel")
             Using limites = Principal().MdiChildren.OfType(Of frmLimitesNew).Last
                 Assert.Equal(Format(modelo.AtkLim(1), "#0.00"), Control(limites, "txtAtkMax").Text)
                 Assert.Equal(Format(modelo.XkrLim(0), "#0.00"), Control(limites, "txtXkrMin").Text)
@@ -245,7 +158,7 @@ Public Class DiffuserScreensTests
     <Fact>
     Public Sub DataSheetAndStore_ShowAndKeepTheChosenModel()
         Calcula("frmDQJ", "300", Sub(f)
-                                     Dim dt = CType(Campo(f, "dtModels"), DataTable)
+                                     Dim dt = Campo(Of DataTable)(f, "dtModels")
                                      Dim fila = dt.DefaultView(0).Row
                                      Using ficha As New frmFichaDifusorCompleta(fila, "DQJ")
                                          ficha.Show()
@@ -253,7 +166,7 @@ Public Class DiffuserScreensTests
                                          Assert.Equal(fila("CODIGO").ToString, Control(ficha, "txtProducto").Text)
                                          Assert.Equal("300", Control(ficha, "txtVzu").Text)
                                      End Using
-                                     Dim almacen = CType(Campo(f, "almacenDQJ"), clsDIFalmacen)
+                                     Dim almacen = Campo(Of clsDIFalmacen)(f, "almacenDQJ")
                                      almacen.cargaUno(fila)
                                      Using store As New frmAlmDif(almacen.getAlmacen, "DQJ", 0)
                                          store.Show()
@@ -267,23 +180,7 @@ Public Class DiffuserScreensTests
     ''' <summary>The code dialog: OK writes the edited code into the line, Cancel leaves it and says no.</summary>
     <Fact>
     Public Sub CodeDialog_WritesTheCodeOnlyWhenAccepted()
-        Dim dt As New DataTable
-        dt.Columns.Add("CODIGO") : dt.Columns.Add("TEXTO")
-        Dim l = dt.Rows.Add("DQJ-R-SR-Z-300", "diffuser")
-        Using d As New frmDQJcode(l)
-            d.Show()
-            Control(d, "txtCodigo").Text = "DQJ-R-SR-Z-400"
-            CType(Control(d, "btnAceptar"), Button).PerformClick()
-            Assert.True(d.estado)
-        End Using
-        Assert.Equal("DQJ-R-SR-Z-400", l("CODIGO"))
-        Using d As New frmDQJcode(l)
-            d.Show()
-            Control(d, "txtCodigo").Text = "X"
-            CType(Control(d, "btnCancelar"), Button).PerformClick()
-            Assert.False(d.estado)
-        End Using
-        Assert.Equal("DQJ-R-SR-Z-400", l("CODIGO"))
+        CodigoSoloAlAceptar(Function(l) New frmDQJcode(l), "DQJ-R-SR-Z-300", "DQJ-R-SR-Z-400", "diffuser")
     End Sub
 
     ''' <summary>
@@ -293,36 +190,13 @@ Public Class DiffuserScreensTests
     ''' </summary>
     <Fact>
     Public Sub ZMD_CalculatesAndItsProjectLineIsReopened()
-        Dim reabierta As String = Nothing
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each m As Form In Application.OpenForms.Cast(Of Form).ToList
-                                   If Not (m.Modal AndAlso m.Visible) Then Continue For
-                                   If TypeOf m Is frmZMD Then
-                                       reabierta = Control(m, "txtVzu").Text & " " & Resultado(m, "dgSeleccion").Rows.Count
-                                       m.Close()
-                                   ElseIf TypeOf m Is frmProyectoLinea Then
-                                       CType(Control(m, "btnAceptar"), Button).PerformClick()
-                                   Else
-                                       avisos.Add(Textos(m))
-                                       m.Close()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
+        Dim t = Vigila()
         Dim f As Form = Nothing
-        Dim pro As clsProyecto = Nothing
         Dim id As Integer = 0
         Try
             f = Abre("frmZMD")
-            Dim barra = CType(Control(f, "tbTecnico"), ToolBar)
-            Dim boton = Sub(i As Integer)
-                            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
-                                Invoke(barra, {New ToolBarButtonClickEventArgs(barra.Buttons(i))})
-                            Application.DoEvents()
-                        End Sub
             Escribe(f, "txtVzu", "300")
-            boton(2)
+            Boton(f, "tbTecnico", 2)
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
             Dim dt = Resultado(f, "dgSeleccion")
             Assert.Equal(1, dt.Rows.Count)
@@ -330,33 +204,20 @@ Public Class DiffuserScreensTests
             Assert.True(CDbl(dt.Rows(0)("APT")) > 0)
             Assert.True(CDbl(dt.Rows(0)("LWA")) > 0)
 
-            pro = New clsProyecto(belvovia.controles.superFrm.disco)
-            pro.FichaCab(0, New Date(2026, 3, 1), "ZMD " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
-                         "", "", "", "", "", "", "", "", "", "", "", "", "", "")
-            id = CInt(pro.setCabecera(0))
-            frmContainer.ProActID = id
-            boton(9)
-            Dim lineas = New clsLineas(belvovia.controles.superFrm.disco).lineasProyecto(id)
+            id = NuevoProyecto("ZMD")
+            Boton(f, "tbTecnico", 9)
+            Dim lineas = LineasProyecto(id)
             Assert.Equal(1, lineas.Rows.Count)
             Assert.Equal("ZMD", CStr(lineas.Rows(0)("Grupo")))
             f.Dispose() : f = Nothing
 
-            Dim proyecto As New frmProyecto With {.MdiParent = Principal()}
-            proyecto.Show()
-            Application.DoEvents()
-            CType(Control(proyecto, "dglINEAS"), DataGrid).CurrentRowIndex = 0
-            Dim tb = CType(Control(proyecto, "tbLineas"), ToolBar)
-            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
-                Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(0))})
-            Application.DoEvents()
-            proyecto.Dispose()
-            Assert.Equal("300 1", reabierta)
+            Dim vista = Reabre("frmZMD", Function(m) Control(m, "txtVzu").Text & " " & Resultado(m, "dgSeleccion").Rows.Count)
+            Assert.Equal("300 1", Assert.Single(vista))
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Finally
             t.Stop()
             If f IsNot Nothing Then f.Dispose()
-            If id > 0 Then pro.delProyecto(id)
-            frmContainer.ProActID = 0
+            BorraProyecto(id)
         End Try
     End Sub
 
@@ -373,10 +234,7 @@ Public Class DiffuserScreensTests
             Escribe(f, "txtVzu", "300")
             Escribe(f, "txtX", "2")
             Escribe(f, "txtAtoK", "6")
-            Dim barra = CType(Control(f, "tbTecnico"), ToolBar)
-            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
-                Invoke(barra, {New ToolBarButtonClickEventArgs(barra.Buttons(2))})
-            Application.DoEvents()
+            Boton(f, "tbTecnico", 2)
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
             Dim fila = Resultado(f, "dgSeleccion").Rows(0)
             Assert.Equal("ZMD-100", fila("CODIGO").ToString)
@@ -404,55 +262,8 @@ Public Class DiffuserScreensTests
     <InlineData("frmTVO", "TVO", "150")>
     <InlineData("frmSIA", "SIA", "100")>
     Public Sub DQJSLFamily_ProjectLineIsSavedAndReopened(nombre As String, grupo As String, vzu As String)
-        Dim reabierta As String = Nothing
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each m As Form In Application.OpenForms.Cast(Of Form).ToList
-                                   If Not m.Visible Then Continue For
-                                   If TypeOf m Is belvovia.controles.frmAvisoNw Then
-                                       avisos.Add(Textos(m)) : m.DialogResult = DialogResult.OK : m.Close()
-                                   ElseIf TypeOf m Is frmProyectoLinea OrElse TypeOf m Is frmDQJSLcode Then
-                                       CType(Control(m, "btnAceptar"), Button).PerformClick()
-                                   ElseIf m.Modal AndAlso m.GetType.Name = nombre Then
-                                       reabierta = Control(m, "txtVZU").Text & If(Resultado(m, "dgModels")?.Rows.Count > 0, " calculated", " empty")
-                                       m.Close()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Dim f As Form = Nothing
-        Dim pro As clsProyecto = Nothing
-        Dim id As Integer = 0
-        Try
-            f = Abre(nombre)
-            Escribe(f, "txtVZU", vzu)
-            Pulsa(f, "tsCalculo")
-            pro = New clsProyecto(belvovia.controles.superFrm.disco)
-            pro.FichaCab(0, New Date(2026, 3, 1), "DQJSL " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
-                         "", "", "", "", "", "", "", "", "", "", "", "", "", "")
-            id = CInt(pro.setCabecera(0))
-            frmContainer.ProActID = id
-            Pulsa(f, "tsProyecto")
-            Dim lineas = New clsLineas(belvovia.controles.superFrm.disco).lineasProyecto(id)
-            Assert.Equal(grupo, CStr(lineas.Rows.Cast(Of DataRow).Single()("Grupo")))
-            f.Dispose() : f = Nothing
-
-            Dim proyecto As New frmProyecto With {.MdiParent = Principal()}
-            proyecto.Show()
-            Application.DoEvents()
-            CType(Control(proyecto, "dglINEAS"), DataGrid).CurrentRowIndex = 0
-            Dim tb = CType(Control(proyecto, "tbLineas"), ToolBar)
-            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
-                Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(0))})
-            Application.DoEvents()
-            proyecto.Close() : proyecto.Dispose()
-            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
-            Assert.Equal(vzu & " calculated", reabierta)
-        Finally
-            t.Stop()
-            If f IsNot Nothing Then f.Dispose()
-            If id > 0 Then pro.delProyecto(id)
-            frmContainer.ProActID = 0
-        End Try
+        Dim vista = LineaReabierta(nombre, grupo, vzu, Function(m) Control(m, "txtVZU").Text & If(Resultado(m, "dgModels")?.Rows.Count > 0, " calculated", " empty"))
+        Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        Assert.Equal(vzu & " calculated", Assert.Single(vista))
     End Sub
 End Class

@@ -1,6 +1,4 @@
-Imports System.Reflection
 Imports belvovia.catalogo
-Imports Unity
 Imports Xunit
 
 ''' <summary>
@@ -9,92 +7,7 @@ Imports Xunit
 ''' from the grid.
 ''' </summary>
 Public Class GrilleScreensTests
-
-    Private Shared contenedor As frmContainer
-    Private ReadOnly avisos As New List(Of String)
-    ''' <summary>The screen that the project window reopens as a dialog, read and closed by Vigila.</summary>
-    Private reabierta As String
-
-    Private Shared Function Principal() As frmContainer
-        If contenedor Is Nothing OrElse contenedor.IsDisposed Then
-            Dim c As New Unity.UnityContainer
-            BelvoviaApplication.ConfigureServices(c)
-            contenedor = CType(c.Resolve(Of IfrmContainer)("frmContainer"), frmContainer)
-            contenedor.Show()
-            Application.DoEvents()
-        End If
-        Return contenedor
-    End Function
-
-    ''' <summary>Reads and closes every message box that opens while a screen works.</summary>
-    Private Function Vigila() As Timer
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                   If TypeOf f Is belvovia.controles.frmAvisoNw AndAlso f.Visible Then
-                                       avisos.Add(Textos(f))
-                                       f.DialogResult = DialogResult.OK
-                                       f.Close()
-                                   ElseIf TypeOf f Is frmProyectoLinea AndAlso f.Visible Then
-                                       CType(Control(f, "btnAceptar"), Button).PerformClick()
-                                   ElseIf f.Modal AndAlso f.Visible AndAlso f.GetType.Name = reabierta Then
-                                       Dim grid = If(f.Controls.Find("dgSeleccion", True).Length > 0, "dgSeleccion", "dgModels")
-                                       Dim dt = Resultado(f, grid)
-                                       avisos.Add(reabierta & ": VZU=" & Control(f, "txtVzu").Text & " filas=" & If(dt Is Nothing, 0, dt.Rows.Count))
-                                       f.Close()
-                                   ElseIf f.Modal AndAlso f.Visible AndAlso f.GetType.Name.EndsWith("code") Then
-                                       CType(Control(f, "btnAceptar"), Button).PerformClick()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
-
-    Private Shared Function Textos(c As Control) As String
-        Return c.Controls.Cast(Of Control).Aggregate(c.Text, Function(s, h) s & " " & Textos(h))
-    End Function
-
-    Private Shared Function Abre(nombre As String) As Form
-        Dim p = Principal()
-        p.cargaFrm(nombre, p)
-        Application.DoEvents()
-        Return p.MdiChildren.Last(Function(m) m.GetType.Name = nombre)
-    End Function
-
-    Private Shared Function Control(f As Form, nombre As String) As Control
-        Dim c = f.Controls.Find(nombre, True)
-        Assert.True(c.Length > 0, nombre)
-        Return c(0)
-    End Function
-
-    Private Shared Sub Escribe(f As Form, nombre As String, valor As String)
-        Control(f, nombre).Text = valor
-        Application.DoEvents()
-    End Sub
-
-    ''' <summary>A click on a toolbar button: under Mono PerformClick does not raise the bar's ItemClicked.</summary>
-    Private Shared Sub Pulsa(f As Form, item As String)
-        Dim ts = CType(Control(f, "tsMenu"), ToolStrip)
-        GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ts, {New ToolStripItemClickedEventArgs(ts.Items(item))})
-        Application.DoEvents()
-    End Sub
-
-    ''' <summary>Calls a method of the screen, also one that a base screen (frmRF) declares as Private.</summary>
-    Private Shared Sub Llama(f As Form, metodo As String)
-        Dim t As Type = f.GetType
-        While t.GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.DeclaredOnly) Is Nothing
-            t = t.BaseType
-        End While
-        t.GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.DeclaredOnly).Invoke(f, Nothing)
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Function Resultado(f As Form, grid As String) As DataTable
-        Dim ds As Object = CType(Control(f, grid), Object).DataSource
-        If TypeOf ds Is DataView Then Return CType(ds, DataView).ToTable
-        Return CType(ds, DataTable)
-    End Function
+    Inherits Pantallas
 
     ''' <summary>Opens the screen, types the flow, calculates and returns the models shown.</summary>
     Private Function Calcula(nombre As String, caja As String, vzu As String, grid As String, toolbar As Boolean, Optional otraCaja As String = Nothing) As DataTable
@@ -155,23 +68,7 @@ Public Class GrilleScreensTests
     ''' <summary>The code dialog: OK writes the edited code into the line, Cancel leaves it and says no.</summary>
     <Fact>
     Public Sub CodeDialog_WritesTheCodeOnlyWhenAccepted()
-        Dim dt As New DataTable
-        dt.Columns.Add("CODIGO") : dt.Columns.Add("TEXTO")
-        Dim l = dt.Rows.Add("KG-Q-08", "grille")
-        Using d As New frmKGcode(l)
-            d.Show()
-            Control(d, "txtCodigo").Text = "KG-Q-15"
-            CType(Control(d, "btnAceptar"), Button).PerformClick()
-            Assert.True(d.estado)
-        End Using
-        Assert.Equal("KG-Q-15", l("CODIGO"))
-        Using d As New frmKGcode(l)
-            d.Show()
-            Control(d, "txtCodigo").Text = "X"
-            CType(Control(d, "btnCancelar"), Button).PerformClick()
-            Assert.False(d.estado)
-        End Using
-        Assert.Equal("KG-Q-15", l("CODIGO"))
+        CodigoSoloAlAceptar(Function(l) New frmKGcode(l), "KG-Q-08", "KG-Q-15", "grille")
     End Sub
 
     ''' <summary>
@@ -225,7 +122,7 @@ Public Class GrilleScreensTests
             ' 200 l/h warmed by 3 K: 200 / 3600 * 4186 * 3 = 698 W; air at 26 ºC and 50 % has its dew point at 14.8 ºC.
             Assert.Equal("698", Control(f, "rQk_f").Text)
             Assert.Equal(14.8, CDbl(Control(f, "rPr_f").Text), 1)
-            Dim almacen = CType(f.GetType.GetField("almacenSPB", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), clsSPBalmacen)
+            Dim almacen = Campo(Of clsSPBalmacen)(f, "almacenSPB")
             Assert.Equal("SPB-1200-600", almacen.getAlmacen.Rows(0)("CODIGO").ToString)
         Finally
             t.Stop()
@@ -242,10 +139,7 @@ Public Class GrilleScreensTests
             f = Abre("frmRF")
             Escribe(f, "txtVzu", "300")
             Llama(f, "Calcula")
-            Dim tb = CType(Control(f, "tbTecnico"), ToolBar)
-            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
-                Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(10))})
-            Application.DoEvents()
+            Boton(f, "tbTecnico", 10)
             Dim ficha = Application.OpenForms.OfType(Of frmFichaREJ).Single
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
             Assert.Equal("RF", Control(ficha, "txtCodigo").Text)
@@ -268,7 +162,6 @@ Public Class GrilleScreensTests
     Public Sub Shutter_ProjectLineIsSavedAndReopened(nombre As String, grupo As String, articulo As String, vzu As String)
         Dim t = Vigila()
         Dim f As Form = Nothing
-        Dim pro As clsProyecto = Nothing
         Dim id As Integer = 0
         Try
             ' The data folder (disco) is known once the main window has started.
@@ -281,38 +174,20 @@ Public Class GrilleScreensTests
             End If
             Escribe(f, "txtVzu", vzu)
             Llama(f, "Calcula")
-            pro = New clsProyecto(belvovia.controles.superFrm.disco)
-            pro.FichaCab(0, New Date(2026, 3, 1), "Shutters " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
-                         "", "", "", "", "", "", "", "", "", "", "", "", "", "")
-            id = CInt(pro.setCabecera(0))
-            frmContainer.ProActID = id
-            Dim tb = CType(Control(f, "tbTecnico"), ToolBar)
-            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
-                Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(9))})
-            Application.DoEvents()
-            Dim lineas = New clsLineas(belvovia.controles.superFrm.disco).lineasProyecto(id)
+            id = NuevoProyecto("Shutters")
+            Boton(f, "tbTecnico", 9)
+            Dim lineas = LineasProyecto(id)
             Assert.Equal(1, lineas.Rows.Count)
             Assert.Equal(grupo, CStr(lineas.Rows(0)("Grupo")))
             Assert.Equal(articulo, CStr(lineas.Rows(0)("Articulo")))
             f.Dispose() : f = Nothing
 
-            avisos.Clear()
-            reabierta = nombre
-            Dim proyecto As New frmProyecto With {.MdiParent = Principal()}
-            proyecto.Show()
-            Application.DoEvents()
-            CType(Control(proyecto, "dglINEAS"), DataGrid).CurrentRowIndex = 0
-            Dim tl = CType(Control(proyecto, "tbLineas"), ToolBar)
-            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
-                Invoke(tl, {New ToolBarButtonClickEventArgs(tl.Buttons(0))})
-            Application.DoEvents()
-            proyecto.Dispose()
-            Assert.Contains(avisos, Function(a) a.StartsWith(nombre & ": VZU=" & vzu & " filas=") AndAlso Not a.EndsWith("filas=0"))
+            Dim vista = Reabre(nombre, AddressOf VzuYFilas)
+            Assert.Contains(vista, Function(a) a.StartsWith(nombre & ": VZU=" & vzu & " filas=") AndAlso Not a.EndsWith("filas=0"))
         Finally
             t.Stop()
             If f IsNot Nothing Then f.Dispose()
-            If id > 0 Then pro.delProyecto(id)
-            frmContainer.ProActID = 0
+            BorraProyecto(id)
         End Try
     End Sub
 
@@ -326,44 +201,8 @@ Public Class GrilleScreensTests
     <InlineData("frmCOMBIDSC", "COMBIDSC", "300")>
     <InlineData("frmMINOPAB", "MINOPAB", "100")>
     Public Sub ProjectLineIsSavedAndReopened(nombre As String, grupo As String, vzu As String)
-        Dim t = Vigila()
-        Dim f As Form = Nothing
-        Dim pro As clsProyecto = Nothing
-        Dim id As Integer = 0
-        Try
-            f = Abre(nombre)
-            Escribe(f, "txtVZU", vzu)
-            If f.Controls.Find("txtVAB", True).Any(Function(c) c.Enabled) Then Escribe(f, "txtVAB", vzu)
-            Pulsa(f, "tsCalculo")
-            Assert.True(avisos.Count = 0, nombre & ": " & String.Join(" | ", avisos))
-            pro = New clsProyecto(belvovia.controles.superFrm.disco)
-            pro.FichaCab(0, New Date(2026, 3, 1), "Lines " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
-                         "", "", "", "", "", "", "", "", "", "", "", "", "", "")
-            id = CInt(pro.setCabecera(0))
-            frmContainer.ProActID = id
-            Pulsa(f, "tsProyecto")
-            Dim lineas = New clsLineas(belvovia.controles.superFrm.disco).lineasProyecto(id)
-            Assert.Equal(grupo, CStr(lineas.Rows.Cast(Of DataRow).Single()("Grupo")))
-            f.Close() : f.Dispose() : f = Nothing
-
-            avisos.Clear()
-            reabierta = nombre
-            Dim proyecto As New frmProyecto With {.MdiParent = Principal()}
-            proyecto.Show()
-            Application.DoEvents()
-            CType(Control(proyecto, "dglINEAS"), DataGrid).CurrentRowIndex = 0
-            Dim tl = CType(Control(proyecto, "tbLineas"), ToolBar)
-            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
-                Invoke(tl, {New ToolBarButtonClickEventArgs(tl.Buttons(0))})
-            Application.DoEvents()
-            proyecto.Close() : proyecto.Dispose()
-            Assert.Contains(avisos, Function(a) a.StartsWith(nombre & ": VZU=" & vzu & " filas=") AndAlso Not a.EndsWith("filas=0"))
-        Finally
-            t.Stop()
-            If f IsNot Nothing Then f.Dispose()
-            If id > 0 Then pro.delProyecto(id)
-            frmContainer.ProActID = 0
-        End Try
+        Dim vista = LineaReabierta(nombre, grupo, vzu, AddressOf VzuYFilas)
+        Assert.Contains(vista, Function(a) a.StartsWith(nombre & ": VZU=" & vzu & " filas=") AndAlso Not a.EndsWith("filas=0"))
     End Sub
 
     ''' <summary>

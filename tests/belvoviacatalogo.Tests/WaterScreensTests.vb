@@ -1,6 +1,5 @@
 Imports System.Reflection
 Imports belvovia.catalogo
-Imports Unity
 Imports Xunit
 
 ''' <summary>
@@ -8,61 +7,7 @@ Imports Xunit
 ''' through their own handlers; and the convector and cassette data sheets that they open.
 ''' </summary>
 Public Class WaterScreensTests
-
-    Private Shared contenedor As frmContainer
-    Private ReadOnly avisos As New List(Of String)
-
-    Private Shared Function Principal() As frmContainer
-        If contenedor Is Nothing OrElse contenedor.IsDisposed Then
-            Dim c As New Unity.UnityContainer
-            BelvoviaApplication.ConfigureServices(c)
-            contenedor = CType(c.Resolve(Of IfrmContainer)("frmContainer"), frmContainer)
-            contenedor.Show()
-            Application.DoEvents()
-        End If
-        Return contenedor
-    End Function
-
-    ''' <summary>Reads and closes every message box that opens while a screen works.</summary>
-    Private Function Vigila() As Timer
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                   If TypeOf f Is belvovia.controles.frmAvisoNw AndAlso f.Visible Then
-                                       avisos.Add(Textos(f))
-                                       f.DialogResult = DialogResult.OK
-                                       f.Close()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
-
-    Private Shared Function Textos(c As Control) As String
-        Return c.Controls.Cast(Of Control).Aggregate(c.Text, Function(s, h) s & " " & Textos(h))
-    End Function
-
-    Private Shared Function Abre(nombre As String) As Form
-        Dim p = Principal()
-        p.cargaFrm(nombre, p)
-        Application.DoEvents()
-        Return p.MdiChildren.Last(Function(m) m.GetType.Name = nombre)
-    End Function
-
-    Private Shared Function Control(f As Form, nombre As String) As Control
-        Dim c = f.Controls.Find(nombre, True)
-        Assert.True(c.Length > 0, nombre)
-        Return c(0)
-    End Function
-
-    ''' <summary>As a click on the toolbar item does: the strip raises ItemClicked, which the screen handles.</summary>
-    Private Shared Sub Menu(f As Form, item As String)
-        Dim strip = CType(Control(f, "tsMenu"), ToolStrip)
-        GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.Instance Or BindingFlags.NonPublic).
-            Invoke(strip, {New ToolStripItemClickedEventArgs(strip.Items(item))})
-        Application.DoEvents()
-    End Sub
+    Inherits Pantallas
 
     ''' <summary>
     ''' Induction units D601: calculate with the screen's defaults, move to a row and read it in the
@@ -74,7 +19,7 @@ Public Class WaterScreensTests
         Dim f As Form = Nothing
         Try
             f = Abre("frmD601")
-            Menu(f, "tsCalculo")
+            Pulsa(f, "tsCalculo")
             Dim dg = CType(Control(f, "dgD601"), DataGridView)
             Dim dt = CType(dg.DataSource, DataTable)
             Assert.True(dt.Rows.Count > 0)
@@ -111,13 +56,13 @@ Public Class WaterScreensTests
         Dim f As Form = Nothing
         Try
             f = Abre("frmNBS")
-            Menu(f, "tsCalculo")
+            Pulsa(f, "tsCalculo")
             Dim dg = CType(Control(f, "dgModelsNBS"), DataGridView)
             Assert.True(dg.Rows.Count > 0)
             Dim nbs = CType(dg.Rows(0).DataBoundItem, SelroLix.NBS.DTOs.NBSDTO)
             Assert.True(nbs.VZU > 0)
 
-            Menu(f, "tsFicha")
+            Pulsa(f, "tsFicha")
             Dim ficha = Application.OpenForms.OfType(Of frmFichaNBS).Single
             Assert.Equal(nbs.CODIGO, Control(ficha, "txtProducto").Text)
             ficha.Dispose()
@@ -193,7 +138,7 @@ Public Class WaterScreensTests
         For Each v In tecleado
             Control(f, v.Split("="c)(0)).Text = v.Split("="c)(1)
         Next
-        Menu(f, "tsCalculo")
+        Pulsa(f, "tsCalculo")
         Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Return CType(Control(f, rejilla), DataGridView)
     End Function
@@ -272,35 +217,27 @@ Public Class WaterScreensTests
     ''' </summary>
     <Fact>
     Public Sub DISA_Calculates_KeepsARowInTheStore()
-        Dim si As New Timer With {.Interval = 100}
-        AddHandler si.Tick, Sub()
-                                For Each a In Application.OpenForms.OfType(Of belvovia.controles.frmAvisoNw).Where(Function(x) x.Visible).ToList
-                                    a.DialogResult = DialogResult.Yes
-                                Next
-                            End Sub
         Dim t = Vigila()
         Dim f As Form = Nothing
         Dim almacen As Form = Nothing
         Try
             f = Abre("frmDisa")
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
-            Menu(f, "tsCalculo")
+            Pulsa(f, "tsCalculo")
             Dim dg = CType(Control(f, "dgSeleccion"), DataGrid)
             Dim dt = CType(dg.DataSource, DataTable)
             Assert.True(dt.Rows.Count > 0)
-            t.Stop()
-            si.Start()
+            respuesta = DialogResult.Yes
             GetType(DataGrid).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).
                 Invoke(dg, {New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0)})
-            si.Stop()
+            respuesta = DialogResult.OK
 
-            Menu(f, "tsAlmacen")
+            Pulsa(f, "tsAlmacen")
             almacen = Application.OpenForms.OfType(Of frmAlmacenDISA).Single
             Dim guardados = CType(CType(Control(almacen, "dgAlmacen"), DataGrid).DataSource, DataTable)
             Assert.Equal(dt.DefaultView(dg.CurrentRowIndex)("MODELO").ToString, Assert.Single(guardados.Rows.Cast(Of DataRow))("MODELO").ToString)
         Finally
             t.Stop()
-            si.Stop()
             If almacen IsNot Nothing Then almacen.Dispose()
             If f IsNot Nothing Then f.Dispose()
         End Try
@@ -328,15 +265,9 @@ Public Class WaterScreensTests
             Principal().cargaFrm("frmCarga")
             Application.DoEvents()
             f = Application.OpenForms.OfType(Of frmCarga).Single
-            Dim boton = Sub(nombre As String)
-                            Dim strip = CType(Control(f, "tsmenu"), ToolStrip)
-                            GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.Instance Or BindingFlags.NonPublic).
-                                Invoke(strip, {New ToolStripItemClickedEventArgs(strip.Items(nombre))})
-                            Application.DoEvents()
-                        End Sub
             Control(f, "tx_h_largo").Text = "6"
             Control(f, "tx_p_numero").Text = "3"
-            boton("btnCalcula")
+            Pulsa(f, "btnCalcula")
             Dim unaPared = CInt(Control(f, "txtParedesExt_R").Text)
 
             ' On the compass tab, wall 2 becomes an outer wall; north on the first corner turns walls 1
@@ -348,7 +279,7 @@ Public Class WaterScreensTests
             Assert.Equal(2, CType(Control(f, "cmb_p1_orientacion"), ComboBox).SelectedIndex)
             Assert.Equal(4, CType(Control(f, "cmb_p2_orientacion"), ComboBox).SelectedIndex)
             Assert.Equal("Innenwand", Control(f, "btnP3inter").Text)
-            boton("btnCalcula")
+            Pulsa(f, "btnCalcula")
 
             Dim valor = Function(c As String) CInt(Control(f, c).Text)
             Assert.True(valor("txtParedesExt_R") > unaPared, "a second outer wall adds its load")
@@ -362,11 +293,11 @@ Public Class WaterScreensTests
             ' Mono gives no image back from the clipboard, but tells that one is there.
             Clipboard.Clear()
             Assert.False(Clipboard.ContainsImage())
-            boton("btnPorta")
+            Pulsa(f, "btnPorta")
             Assert.True(Clipboard.ContainsImage())
 
             cierra.Start()
-            boton("btnPrint")
+            Pulsa(f, "btnPrint")
             Assert.NotEmpty(dialogos)
             Dim impreso = CType(GetType(belvovia.controles.frmBaseA).GetField("cuadroImagebis", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), Bitmap)
             Assert.Equal(panel.Size, impreso.Size)
@@ -384,13 +315,7 @@ Public Class WaterScreensTests
     ''' </summary>
     <Fact>
     Public Sub NBS_KeepsARowInTheStore_AndPrintsTheStore()
-        ' The question that the double-click asks is answered Yes.
-        Dim si As New Timer With {.Interval = 100}
-        AddHandler si.Tick, Sub()
-                                For Each a In Application.OpenForms.OfType(Of belvovia.controles.frmAvisoNw).Where(Function(x) x.Visible).ToList
-                                    a.DialogResult = DialogResult.Yes
-                                Next
-                            End Sub
+        Dim t = Vigila()
         Dim f As Form = Nothing
         Dim almacen As Form = Nothing
         Try
@@ -398,23 +323,22 @@ Public Class WaterScreensTests
             AutoMapper.Mapper.Reset()
             AutoMapper.Mapper.Initialize(Sub(cfg) WaterMaps.Add(cfg))
             f = Abre("frmNBS")
-            Menu(f, "tsCalculo")
+            Pulsa(f, "tsCalculo")
             Dim dg = CType(Control(f, "dgModelsNBS"), DataGridView)
             Dim fila = CType(dg.Rows(0).DataBoundItem, SelroLix.NBS.DTOs.NBSDTO)
             dg.CurrentCell = dg.Rows(0).Cells(dg.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index)
-            si.Start()
-            GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).
-                Invoke(dg, {New DataGridViewCellMouseEventArgs(dg.CurrentCell.ColumnIndex, 0, 1, 1, New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))})
-            si.Stop()
+            ' The question that the double-click asks is answered Yes.
+            respuesta = DialogResult.Yes
+            DobleClic(dg, dg.CurrentCell.ColumnIndex, 0)
+            respuesta = DialogResult.OK
 
-            Menu(f, "tsAlmacen")
+            Pulsa(f, "tsAlmacen")
             almacen = Application.OpenForms.OfType(Of frmAlmacenNBS).Single
             Dim guardados = CType(CType(Control(almacen, "dgModels"), DataGridView).DataSource, IEnumerable).Cast(Of BELVOVIA.Reports.Catalogo.DTO.Lw.Nbs.ListadoNbsDTO).ToList
             Assert.Equal(fila.CODIGO, guardados.Single.CODIGO)
 
-            Dim t = Vigila()
-            Menu(almacen, "tsImprimir")
-            t.Stop()
+            avisos.Clear()
+            Pulsa(almacen, "tsImprimir")
             Dim informe = Application.OpenForms.OfType(Of frmReportViewer).Single
             Dim datos = informe.ReportViewer.LocalReport.DataSources.Single
             Assert.Equal("dsNBS", datos.Name)
@@ -422,7 +346,7 @@ Public Class WaterScreensTests
             informe.Dispose()
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Finally
-            si.Stop()
+            t.Stop()
             If almacen IsNot Nothing Then almacen.Dispose()
             If f IsNot Nothing Then f.Dispose()
         End Try
@@ -438,23 +362,6 @@ Public Class WaterScreensTests
     Public Sub InductionUnits_LineSavedToTheProject_Reopens()
         Dim t = Vigila()
         Principal()
-        Dim pro As New clsProyecto(belvovia.controles.superFrm.disco)
-        Dim reabierta As String = Nothing
-        Dim vista As New List(Of String)
-        ' The project line dialog is accepted; the reopened screen is read and closed once its own
-        ' messages are gone.
-        Dim dialogos As New Timer With {.Interval = 100}
-        AddHandler dialogos.Tick, Sub()
-                                      For Each d In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList
-                                          If TypeOf d Is frmProyectoLinea Then
-                                              CType(Control(d, "btnAceptar"), Button).PerformClick()
-                                          ElseIf d.GetType.Name = reabierta AndAlso Not Application.OpenForms.OfType(Of belvovia.controles.frmAvisoNw).Any(Function(a) a.Visible) Then
-                                              vista.Add(Control(d, "txtPs").Text & " filas=" & Filas(d))
-                                              d.Close()
-                                          End If
-                                      Next
-                                  End Sub
-        dialogos.Start()
         Try
             For Each pantalla In {"frmDisa", "frmD601"}
                 Dim id As Integer = 0
@@ -462,40 +369,25 @@ Public Class WaterScreensTests
                 Try
                     f = Abre(pantalla)
                     Control(f, "txtPs").Text = "80"
-                    Menu(f, "tsCalculo")
+                    Pulsa(f, "tsCalculo")
                     Assert.True(Filas(f) > 0, pantalla)
-                    pro.FichaCab(0, New Date(2026, 3, 1), "Water " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
-                                 "", "", "", "", "", "", "", "", "", "", "", "", "", "")
-                    id = CInt(pro.setCabecera(0))
-                    frmContainer.ProActID = id
-                    Menu(f, "tsProyecto")
-                    Dim lineas = New clsLineas(belvovia.controles.superFrm.disco).lineasProyecto(id)
-                    Assert.Equal(1, lineas.Rows.Count)
+                    id = NuevoProyecto("Water")
+                    Pulsa(f, "tsProyecto")
+                    Assert.Equal(1, LineasProyecto(id).Rows.Count)
                     f.Dispose() : f = Nothing
 
-                    vista.Clear()
-                    reabierta = pantalla
-                    Dim proyecto As New frmProyecto With {.MdiParent = Principal()}
-                    proyecto.Show()
-                    Application.DoEvents()
-                    CType(Control(proyecto, "dglINEAS"), DataGrid).CurrentRowIndex = 0
-                    Dim tb = CType(Control(proyecto, "tbLineas"), ToolBar)
-                    GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).
-                        Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(0))})
-                    Application.DoEvents()
-                    proyecto.Dispose()
+                    ' The reopened screen is read once its own messages are gone.
+                    Dim vista = Reabre(pantalla, Function(d) Control(d, "txtPs").Text & " filas=" & Filas(d))
                     Assert.Equal("80 filas=1", Assert.Single(vista))
                 Finally
                     If f IsNot Nothing Then f.Dispose()
-                    If id > 0 Then pro.delProyecto(id)
-                    frmContainer.ProActID = 0
+                    BorraProyecto(id)
                 End Try
             Next
             ' The one message on the way is the notice of a high outlet velocity (8801) that calculating may give.
             Assert.All(avisos, Sub(a) Assert.Contains("outlet velocity is high", a))
         Finally
             t.Stop()
-            dialogos.Stop()
         End Try
     End Sub
 
