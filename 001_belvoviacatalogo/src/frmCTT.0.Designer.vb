@@ -306,497 +306,398 @@ Partial Class frmCTT
         Me.spcGrande.Panel1.Controls.Add(Me.Botonera)
         Me.spcGrande.Panel1.Controls.Add(Me.spnResultado)
         Me.spnResultado.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.pnCalculo)
-        Me.pnCalculo.Name = "pnCalculo"
-        Me.pnCalculo.Location = New System.Drawing.Point(4, 4)
-        Me.pnCalculo.Size = New System.Drawing.Size(262, 270)
-        Me.pnCalculo.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.pnDatos)
-        Me.pnDatos.Name = "pnDatos"
-        Me.pnDatos.Location = New System.Drawing.Point(270, 4)
-        Me.pnDatos.Size = New System.Drawing.Size(1512, 270)
-        Me.pnDatos.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.pnVr)
-        Me.pnVr.Name = "pnVr"
-        Me.pnVr.Location = New System.Drawing.Point(1786, 4)
-        Me.pnVr.Size = New System.Drawing.Size(262, 102)
-        Me.pnVr.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.picCTT)
-        Me.spnInicio.Controls.Add(Me.pnOpciones)
-        Me.pnOpciones.Name = "pnOpciones"
-        Me.pnOpciones.Location = New System.Drawing.Point(2052, 4)
-        Me.pnOpciones.Size = New System.Drawing.Size(262, 102)
-        Me.pnOpciones.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.pnPrimario)
-        Me.pnPrimario.Name = "pnPrimario"
-        Me.pnPrimario.Location = New System.Drawing.Point(2318, 4)
-        Me.pnPrimario.Size = New System.Drawing.Size(262, 102)
-        Me.pnPrimario.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.MiPanelTitulo1)
-        Me.MiPanelTitulo1.Name = "MiPanelTitulo1"
-        Me.MiPanelTitulo1.Location = New System.Drawing.Point(2584, 4)
-        Me.MiPanelTitulo1.Size = New System.Drawing.Size(262, 102)
-        Me.MiPanelTitulo1.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.picE)
-        Me.picE.Name = "picE"
-        Me.picE.Location = New System.Drawing.Point(6, 312)
-        Me.picE.Size = New System.Drawing.Size(200, 140)
-        Me.spnInicio.Controls.Add(Me.picD)
-        Me.picD.Name = "picD"
-        Me.picD.Location = New System.Drawing.Point(6, 458)
-        Me.picD.Size = New System.Drawing.Size(200, 140)
-        Me.spnInicio.Controls.Add(Me.picJ)
-        Me.picJ.Name = "picJ"
-        Me.picJ.Location = New System.Drawing.Point(6, 604)
-        Me.picJ.Size = New System.Drawing.Size(200, 140)
-        Me.spnInicio.Controls.Add(Me.picP)
-        Me.picP.Name = "picP"
-        Me.picP.Location = New System.Drawing.Point(256, 22)
-        Me.picP.Size = New System.Drawing.Size(200, 140)
-        Me.spnInicio.Controls.Add(Me.pnRegulacion)
-        Me.pnRegulacion.Name = "pnRegulacion"
-        Me.pnRegulacion.Location = New System.Drawing.Point(2850, 4)
-        Me.pnRegulacion.Size = New System.Drawing.Size(262, 102)
-        Me.pnRegulacion.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.pnVmotor)
-        Me.pnVmotor.Name = "pnVmotor"
-        Me.pnVmotor.Location = New System.Drawing.Point(3116, 4)
-        Me.pnVmotor.Size = New System.Drawing.Size(262, 102)
-        Me.pnVmotor.AutoScroll = True
         Me.spcGrande.Panel2.Controls.Add(Me.dgModels)
         Me.dgModels.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.pnDatos.Controls.Add(Me.lblCalculo)
+        Me.spnInicio.Controls.Add(Me.picCTT)
+        Me.picCTT.Name = "picCTT"
+        Me.spnInicio.Controls.Add(Me.pnCalculo)
+        Me.pnCalculo.Name = "pnCalculo"
+        Me.pnCalculo.Location = New System.Drawing.Point(133, 3)
+        Me.pnCalculo.Size = New System.Drawing.Size(262, 296)
+        Me.spnInicio.Controls.Add(Me.pnDatos)
+        Me.pnDatos.Name = "pnDatos"
+        Me.pnDatos.Location = New System.Drawing.Point(398, 3)
+        Me.pnDatos.Size = New System.Drawing.Size(288, 296)
+        Me.spnInicio.Controls.Add(Me.pnOpciones)
+        Me.pnOpciones.Name = "pnOpciones"
+        Me.pnOpciones.Location = New System.Drawing.Point(689, 3)
+        Me.pnOpciones.Size = New System.Drawing.Size(288, 296)
+        Me.pnCalculo.Controls.Add(Me.lblFamilia)
+        Me.lblFamilia.Name = "lblFamilia"
+        Me.pnCalculo.Controls.Add(Me.cmbFamilia)
+        Me.cmbFamilia.Name = "cmbFamilia"
+        Me.pnCalculo.Controls.Add(Me.lblGama)
+        Me.lblGama.Name = "lblGama"
+        Me.lblGama.Location = New System.Drawing.Point(29, 31)
+        Me.lblGama.Size = New System.Drawing.Size(123, 22)
+        Me.lblGama.Text = "Gama"
+        Me.pnCalculo.Controls.Add(Me.cmbGama)
+        Me.cmbGama.Name = "cmbGama"
+        Me.cmbGama.Location = New System.Drawing.Point(152, 31)
+        Me.cmbGama.Size = New System.Drawing.Size(89, 22)
+        Me.pnCalculo.Controls.Add(Me.lblAlto)
+        Me.lblAlto.Name = "lblAlto"
+        Me.lblAlto.Location = New System.Drawing.Point(29, 54)
+        Me.lblAlto.Size = New System.Drawing.Size(123, 22)
+        Me.lblAlto.Text = "Alto"
+        Me.pnCalculo.Controls.Add(Me.cmbAltura)
+        Me.cmbAltura.Name = "cmbAltura"
+        Me.cmbAltura.Location = New System.Drawing.Point(152, 54)
+        Me.cmbAltura.Size = New System.Drawing.Size(89, 22)
+        Me.pnCalculo.Controls.Add(Me.lblCalculo)
         Me.lblCalculo.Name = "lblCalculo"
-        Me.lblCalculo.Location = New System.Drawing.Point(6, 22)
-        Me.lblCalculo.Size = New System.Drawing.Size(110, 21)
+        Me.lblCalculo.Location = New System.Drawing.Point(29, 76)
+        Me.lblCalculo.Size = New System.Drawing.Size(93, 22)
         Me.lblCalculo.Text = "Calculo"
-        Me.pnDatos.Controls.Add(Me.cmbCalculo)
+        Me.pnCalculo.Controls.Add(Me.cmbCalculo)
         Me.cmbCalculo.Name = "cmbCalculo"
-        Me.cmbCalculo.Location = New System.Drawing.Point(118, 22)
-        Me.cmbCalculo.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.LblCalor01)
-        Me.LblCalor01.Name = "LblCalor01"
-        Me.LblCalor01.Location = New System.Drawing.Point(6, 46)
-        Me.LblCalor01.Size = New System.Drawing.Size(90, 21)
-        Me.LblCalor01.Text = "LblCalor01"
+        Me.cmbCalculo.Location = New System.Drawing.Point(122, 76)
+        Me.cmbCalculo.Size = New System.Drawing.Size(119, 22)
+        Me.pnCalculo.Controls.Add(Me.lblBateria)
+        Me.lblBateria.Name = "lblBateria"
+        Me.lblBateria.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(89, Byte), Integer))
+        Me.pnCalculo.Controls.Add(Me.cmbUso)
+        Me.cmbUso.Name = "cmbUso"
+        Me.pnCalculo.Controls.Add(Me.lblPrimario)
+        Me.lblPrimario.Name = "lblPrimario"
+        Me.lblPrimario.Location = New System.Drawing.Point(39, 161)
+        Me.lblPrimario.Size = New System.Drawing.Size(203, 20)
+        Me.lblPrimario.Text = "Primario"
+        Me.pnCalculo.Controls.Add(Me.cmbBocasPos)
+        Me.cmbBocasPos.Name = "cmbBocasPos"
+        Me.pnCalculo.Controls.Add(Me.cmbBocasTipo)
+        Me.cmbBocasTipo.Name = "cmbBocasTipo"
+        Me.pnCalculo.Controls.Add(Me.pnVr)
+        Me.pnVr.Name = "pnVr"
+        Me.pnVr.Location = New System.Drawing.Point(35, 208)
+        Me.pnVr.Size = New System.Drawing.Size(210, 26)
+        Me.pnVr.Controls.Add(Me.txtVr)
+        Me.txtVr.Name = "txtVr"
+        Me.txtVr.Location = New System.Drawing.Point(4, 2)
+        Me.txtVr.Size = New System.Drawing.Size(100, 21)
+        Me.pnVr.Controls.Add(Me.cmbVrVar)
+        Me.cmbVrVar.Name = "cmbVrVar"
+        Me.cmbVrVar.Location = New System.Drawing.Point(106, 2)
+        Me.cmbVrVar.Size = New System.Drawing.Size(100, 21)
+        Me.pnCalculo.Controls.Add(Me.pnRegulacion)
+        Me.pnRegulacion.Name = "pnRegulacion"
+        Me.pnRegulacion.Location = New System.Drawing.Point(31, 236)
+        Me.pnRegulacion.Size = New System.Drawing.Size(230, 48)
+        Me.pnRegulacion.Controls.Add(Me.lblRpmU)
+        Me.lblRpmU.Name = "lblRpmU"
+        Me.lblRpmU.Location = New System.Drawing.Point(8, 2)
+        Me.lblRpmU.Size = New System.Drawing.Size(200, 18)
+        Me.lblRpmU.Text = "RpmU"
+        Me.pnRegulacion.Controls.Add(Me.pnVmotor)
+        Me.pnVmotor.Name = "pnVmotor"
+        Me.pnVmotor.Location = New System.Drawing.Point(0, 22)
+        Me.pnVmotor.Size = New System.Drawing.Size(230, 22)
+        Me.pnVmotor.Controls.Add(Me.btnRpm25u)
+        Me.btnRpm25u.Name = "btnRpm25u"
+        Me.btnRpm25u.Location = New System.Drawing.Point(6, 2)
+        Me.btnRpm25u.Size = New System.Drawing.Size(54, 18)
+        Me.btnRpm25u.Text = "25 %"
+        Me.pnVmotor.Controls.Add(Me.btnRpm50u)
+        Me.btnRpm50u.Name = "btnRpm50u"
+        Me.btnRpm50u.Location = New System.Drawing.Point(60, 2)
+        Me.btnRpm50u.Size = New System.Drawing.Size(54, 18)
+        Me.btnRpm50u.Text = "50 %"
+        Me.pnVmotor.Controls.Add(Me.btnRpm75u)
+        Me.btnRpm75u.Name = "btnRpm75u"
+        Me.btnRpm75u.Location = New System.Drawing.Point(114, 2)
+        Me.btnRpm75u.Size = New System.Drawing.Size(54, 18)
+        Me.btnRpm75u.Text = "75 %"
+        Me.pnVmotor.Controls.Add(Me.btnRpm100u)
+        Me.btnRpm100u.Name = "btnRpm100u"
+        Me.btnRpm100u.Location = New System.Drawing.Point(168, 2)
+        Me.btnRpm100u.Size = New System.Drawing.Size(62, 18)
+        Me.btnRpm100u.Text = "100 %"
         Me.pnDatos.Controls.Add(Me.lblFrio01)
         Me.lblFrio01.Name = "lblFrio01"
-        Me.lblFrio01.Location = New System.Drawing.Point(6, 70)
-        Me.lblFrio01.Size = New System.Drawing.Size(110, 21)
+        Me.lblFrio01.Location = New System.Drawing.Point(118, 6)
+        Me.lblFrio01.Size = New System.Drawing.Size(56, 16)
         Me.lblFrio01.Text = "Frio01"
-        Me.pnDatos.Controls.Add(Me.Label1)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Location = New System.Drawing.Point(6, 94)
-        Me.Label1.Size = New System.Drawing.Size(90, 21)
-        Me.Label1.Text = "Label1"
-        Me.pnDatos.Controls.Add(Me.Label6)
-        Me.Label6.Name = "Label6"
-        Me.Label6.Location = New System.Drawing.Point(6, 118)
-        Me.Label6.Size = New System.Drawing.Size(90, 21)
-        Me.Label6.Text = "Label6"
-        Me.pnDatos.Controls.Add(Me.Label4)
-        Me.Label4.Name = "Label4"
-        Me.Label4.Location = New System.Drawing.Point(6, 142)
-        Me.Label4.Size = New System.Drawing.Size(90, 21)
-        Me.Label4.Text = "Label4"
-        Me.pnDatos.Controls.Add(Me.Label2)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Location = New System.Drawing.Point(6, 166)
-        Me.Label2.Size = New System.Drawing.Size(90, 21)
-        Me.Label2.Text = "Label2"
+        Me.pnDatos.Controls.Add(Me.LblCalor01)
+        Me.LblCalor01.Name = "LblCalor01"
+        Me.LblCalor01.Location = New System.Drawing.Point(176, 6)
+        Me.LblCalor01.Size = New System.Drawing.Size(56, 16)
+        Me.LblCalor01.Text = "Calor01"
+        Me.pnDatos.Controls.Add(Me.lblTEW)
+        Me.lblTEW.Name = "lblTEW"
+        Me.lblTEW.Location = New System.Drawing.Point(6, 28)
+        Me.lblTEW.Size = New System.Drawing.Size(110, 18)
+        Me.pnDatos.Controls.Add(Me.txtTEW_F)
+        Me.txtTEW_F.Name = "txtTEW_F"
+        Me.txtTEW_F.Location = New System.Drawing.Point(118, 26)
+        Me.txtTEW_F.Size = New System.Drawing.Size(56, 21)
+        Me.pnDatos.Controls.Add(Me.txtTEW_C)
+        Me.txtTEW_C.Name = "txtTEW_C"
+        Me.txtTEW_C.Location = New System.Drawing.Point(176, 26)
+        Me.txtTEW_C.Size = New System.Drawing.Size(56, 21)
         Me.pnDatos.Controls.Add(Me.Label11)
         Me.Label11.Name = "Label11"
-        Me.Label11.Location = New System.Drawing.Point(6, 190)
-        Me.Label11.Size = New System.Drawing.Size(90, 21)
-        Me.Label11.Text = "Label11"
-        Me.pnDatos.Controls.Add(Me.lblBateria)
-        Me.pnDatos.Controls.Add(Me.cmbUso)
-        Me.pnDatos.Controls.Add(Me.lblFamilia)
-        Me.pnDatos.Controls.Add(Me.cmbFamilia)
-        Me.pnDatos.Controls.Add(Me.cmbGama)
-        Me.cmbGama.Name = "cmbGama"
-        Me.cmbGama.Location = New System.Drawing.Point(256, 46)
-        Me.cmbGama.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblGama)
-        Me.lblGama.Name = "lblGama"
-        Me.lblGama.Location = New System.Drawing.Point(348, 46)
-        Me.lblGama.Size = New System.Drawing.Size(110, 21)
-        Me.lblGama.Text = "Gama"
-        Me.pnDatos.Controls.Add(Me.cmbBocasTipo)
-        Me.pnDatos.Controls.Add(Me.Label8)
-        Me.Label8.Name = "Label8"
-        Me.Label8.Location = New System.Drawing.Point(256, 94)
-        Me.Label8.Size = New System.Drawing.Size(90, 21)
-        Me.Label8.Text = "Label8"
-        Me.pnDatos.Controls.Add(Me.lblCalor04)
-        Me.lblCalor04.Name = "lblCalor04"
-        Me.lblCalor04.Location = New System.Drawing.Point(256, 118)
-        Me.lblCalor04.Size = New System.Drawing.Size(110, 21)
-        Me.lblCalor04.Text = "Calor04"
-        Me.pnDatos.Controls.Add(Me.lblFrio04)
+        Me.Label11.Location = New System.Drawing.Point(234, 28)
+        Me.Label11.Size = New System.Drawing.Size(40, 18)
+        Me.Label11.Text = "ºC"
+        Me.pnDatos.Controls.Add(Me.lblTSW)
+        Me.lblTSW.Name = "lblTSW"
+        Me.lblTSW.Location = New System.Drawing.Point(6, 50)
+        Me.lblTSW.Size = New System.Drawing.Size(110, 18)
+        Me.pnDatos.Controls.Add(Me.txtTSW_F)
+        Me.txtTSW_F.Name = "txtTSW_F"
+        Me.txtTSW_F.Location = New System.Drawing.Point(118, 48)
+        Me.txtTSW_F.Size = New System.Drawing.Size(56, 21)
+        Me.pnDatos.Controls.Add(Me.txtTSW_C)
+        Me.txtTSW_C.Name = "txtTSW_C"
+        Me.txtTSW_C.Location = New System.Drawing.Point(176, 48)
+        Me.txtTSW_C.Size = New System.Drawing.Size(56, 21)
+        Me.pnDatos.Controls.Add(Me.Label2)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Location = New System.Drawing.Point(234, 50)
+        Me.Label2.Size = New System.Drawing.Size(40, 18)
+        Me.Label2.Text = "ºC"
+        Me.pnDatos.Controls.Add(Me.lblCW)
+        Me.lblCW.Name = "lblCW"
+        Me.lblCW.Location = New System.Drawing.Point(6, 72)
+        Me.lblCW.Size = New System.Drawing.Size(110, 18)
+        Me.pnDatos.Controls.Add(Me.txtCW_F)
+        Me.txtCW_F.Name = "txtCW_F"
+        Me.txtCW_F.Location = New System.Drawing.Point(118, 70)
+        Me.txtCW_F.Size = New System.Drawing.Size(56, 21)
+        Me.pnDatos.Controls.Add(Me.txtCW_C)
+        Me.txtCW_C.Name = "txtCW_C"
+        Me.txtCW_C.Location = New System.Drawing.Point(176, 70)
+        Me.txtCW_C.Size = New System.Drawing.Size(56, 21)
+        Me.pnDatos.Controls.Add(Me.Label1)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Location = New System.Drawing.Point(234, 72)
+        Me.Label1.Size = New System.Drawing.Size(40, 18)
+        Me.Label1.Text = "l/h"
+        Me.pnDatos.Controls.Add(Me.lblTr)
+        Me.lblTr.Name = "lblTr"
+        Me.lblTr.Location = New System.Drawing.Point(6, 94)
+        Me.lblTr.Size = New System.Drawing.Size(110, 18)
+        Me.pnDatos.Controls.Add(Me.txtTR_F)
+        Me.txtTR_F.Name = "txtTR_F"
+        Me.txtTR_F.Location = New System.Drawing.Point(118, 92)
+        Me.txtTR_F.Size = New System.Drawing.Size(56, 21)
+        Me.pnDatos.Controls.Add(Me.txtTR_C)
+        Me.txtTR_C.Name = "txtTR_C"
+        Me.txtTR_C.Location = New System.Drawing.Point(176, 92)
+        Me.txtTR_C.Size = New System.Drawing.Size(56, 21)
+        Me.pnDatos.Controls.Add(Me.Label4)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Location = New System.Drawing.Point(234, 94)
+        Me.Label4.Size = New System.Drawing.Size(40, 18)
+        Me.Label4.Text = "ºC"
+        Me.pnDatos.Controls.Add(Me.lblHR)
+        Me.lblHR.Name = "lblHR"
+        Me.lblHR.Location = New System.Drawing.Point(6, 116)
+        Me.lblHR.Size = New System.Drawing.Size(110, 18)
+        Me.pnDatos.Controls.Add(Me.txtHR_F)
+        Me.txtHR_F.Name = "txtHR_F"
+        Me.txtHR_F.Location = New System.Drawing.Point(118, 114)
+        Me.txtHR_F.Size = New System.Drawing.Size(56, 21)
+        Me.pnDatos.Controls.Add(Me.txtHR_C)
+        Me.txtHR_C.Name = "txtHR_C"
+        Me.txtHR_C.Location = New System.Drawing.Point(176, 114)
+        Me.txtHR_C.Size = New System.Drawing.Size(56, 21)
+        Me.pnDatos.Controls.Add(Me.Label6)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Location = New System.Drawing.Point(234, 116)
+        Me.Label6.Size = New System.Drawing.Size(40, 18)
+        Me.Label6.Text = "%"
+        Me.pnDatos.Controls.Add(Me.pnPrimario)
+        Me.pnPrimario.Name = "pnPrimario"
+        Me.pnPrimario.Location = New System.Drawing.Point(0, 136)
+        Me.pnPrimario.Size = New System.Drawing.Size(286, 92)
+        Me.pnPrimario.Controls.Add(Me.lblFrio04)
         Me.lblFrio04.Name = "lblFrio04"
-        Me.lblFrio04.Location = New System.Drawing.Point(256, 142)
-        Me.lblFrio04.Size = New System.Drawing.Size(110, 21)
+        Me.lblFrio04.Location = New System.Drawing.Point(118, 4)
+        Me.lblFrio04.Size = New System.Drawing.Size(56, 16)
         Me.lblFrio04.Text = "Frio04"
-        Me.pnDatos.Controls.Add(Me.Label7)
+        Me.pnPrimario.Controls.Add(Me.lblCalor04)
+        Me.lblCalor04.Name = "lblCalor04"
+        Me.lblCalor04.Location = New System.Drawing.Point(176, 4)
+        Me.lblCalor04.Size = New System.Drawing.Size(56, 16)
+        Me.lblCalor04.Text = "Calor04"
+        Me.pnPrimario.Controls.Add(Me.lblVpr)
+        Me.lblVpr.Name = "lblVpr"
+        Me.lblVpr.Location = New System.Drawing.Point(6, 24)
+        Me.lblVpr.Size = New System.Drawing.Size(110, 18)
+        Me.lblVpr.Text = "Vpr"
+        Me.pnPrimario.Controls.Add(Me.txtVpr)
+        Me.txtVpr.Name = "txtVpr"
+        Me.txtVpr.Location = New System.Drawing.Point(118, 22)
+        Me.txtVpr.Size = New System.Drawing.Size(56, 21)
+        Me.pnPrimario.Controls.Add(Me.lstVpr)
+        Me.lstVpr.Name = "lstVpr"
+        Me.lstVpr.Location = New System.Drawing.Point(176, 22)
+        Me.lstVpr.Size = New System.Drawing.Size(56, 21)
+        Me.pnPrimario.Controls.Add(Me.lblTpr)
+        Me.lblTpr.Name = "lblTpr"
+        Me.lblTpr.Location = New System.Drawing.Point(6, 46)
+        Me.lblTpr.Size = New System.Drawing.Size(110, 18)
+        Me.lblTpr.Text = "Tpr"
+        Me.pnPrimario.Controls.Add(Me.txtTPR_F)
+        Me.txtTPR_F.Name = "txtTPR_F"
+        Me.txtTPR_F.Location = New System.Drawing.Point(118, 44)
+        Me.txtTPR_F.Size = New System.Drawing.Size(56, 21)
+        Me.pnPrimario.Controls.Add(Me.txtTPR_C)
+        Me.txtTPR_C.Name = "txtTPR_C"
+        Me.txtTPR_C.Location = New System.Drawing.Point(176, 44)
+        Me.txtTPR_C.Size = New System.Drawing.Size(56, 21)
+        Me.pnPrimario.Controls.Add(Me.Label8)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Location = New System.Drawing.Point(236, 46)
+        Me.Label8.Size = New System.Drawing.Size(40, 18)
+        Me.Label8.Text = "ºC"
+        Me.pnPrimario.Controls.Add(Me.lblHRp)
+        Me.lblHRp.Name = "lblHRp"
+        Me.lblHRp.Location = New System.Drawing.Point(6, 68)
+        Me.lblHRp.Size = New System.Drawing.Size(110, 18)
+        Me.lblHRp.Text = "HRp"
+        Me.pnPrimario.Controls.Add(Me.txtHRP_F)
+        Me.txtHRP_F.Name = "txtHRP_F"
+        Me.txtHRP_F.Location = New System.Drawing.Point(118, 66)
+        Me.txtHRP_F.Size = New System.Drawing.Size(56, 21)
+        Me.pnPrimario.Controls.Add(Me.txtHRP_C)
+        Me.txtHRP_C.Name = "txtHRP_C"
+        Me.txtHRP_C.Location = New System.Drawing.Point(176, 66)
+        Me.txtHRP_C.Size = New System.Drawing.Size(56, 21)
+        Me.pnPrimario.Controls.Add(Me.Label7)
         Me.Label7.Name = "Label7"
-        Me.Label7.Location = New System.Drawing.Point(256, 166)
-        Me.Label7.Size = New System.Drawing.Size(90, 21)
-        Me.Label7.Text = "Label7"
+        Me.Label7.Location = New System.Drawing.Point(236, 68)
+        Me.Label7.Size = New System.Drawing.Size(40, 18)
+        Me.Label7.Text = "%"
+        Me.pnDatos.Controls.Add(Me.lblAltitud)
+        Me.lblAltitud.Name = "lblAltitud"
+        Me.lblAltitud.Location = New System.Drawing.Point(6, 234)
+        Me.lblAltitud.Size = New System.Drawing.Size(110, 18)
+        Me.lblAltitud.Text = "Altitud"
+        Me.pnDatos.Controls.Add(Me.txtAltitud)
+        Me.txtAltitud.Name = "txtAltitud"
+        Me.txtAltitud.Location = New System.Drawing.Point(118, 232)
+        Me.txtAltitud.Size = New System.Drawing.Size(114, 21)
         Me.pnDatos.Controls.Add(Me.Label3)
         Me.Label3.Name = "Label3"
-        Me.Label3.Location = New System.Drawing.Point(256, 190)
-        Me.Label3.Size = New System.Drawing.Size(90, 21)
-        Me.Label3.Text = "Label3"
-        Me.pnDatos.Controls.Add(Me.cmbBocasPos)
-        Me.pnDatos.Controls.Add(Me.cmbVrVar)
-        Me.cmbVrVar.Name = "cmbVrVar"
-        Me.cmbVrVar.Location = New System.Drawing.Point(256, 238)
-        Me.cmbVrVar.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.FlatComboBox1)
-        Me.FlatComboBox1.Name = "FlatComboBox1"
-        Me.FlatComboBox1.Location = New System.Drawing.Point(506, 22)
-        Me.FlatComboBox1.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label5)
-        Me.Label5.Name = "Label5"
-        Me.Label5.Location = New System.Drawing.Point(506, 46)
-        Me.Label5.Size = New System.Drawing.Size(90, 21)
-        Me.Label5.Text = "Label5"
-        Me.pnDatos.Controls.Add(Me.FlatComboBox2)
-        Me.FlatComboBox2.Name = "FlatComboBox2"
-        Me.FlatComboBox2.Location = New System.Drawing.Point(506, 70)
-        Me.FlatComboBox2.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label20)
-        Me.Label20.Name = "Label20"
-        Me.Label20.Location = New System.Drawing.Point(506, 94)
-        Me.Label20.Size = New System.Drawing.Size(90, 21)
-        Me.Label20.Text = "Label20"
-        Me.pnDatos.Controls.Add(Me.FlatComboBox3)
-        Me.FlatComboBox3.Name = "FlatComboBox3"
-        Me.FlatComboBox3.Location = New System.Drawing.Point(506, 118)
-        Me.FlatComboBox3.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label23)
-        Me.Label23.Name = "Label23"
-        Me.Label23.Location = New System.Drawing.Point(506, 142)
-        Me.Label23.Size = New System.Drawing.Size(90, 21)
-        Me.Label23.Text = "Label23"
-        Me.pnDatos.Controls.Add(Me.FlatComboBox4)
-        Me.FlatComboBox4.Name = "FlatComboBox4"
-        Me.FlatComboBox4.Location = New System.Drawing.Point(506, 166)
-        Me.FlatComboBox4.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label24)
-        Me.Label24.Name = "Label24"
-        Me.Label24.Location = New System.Drawing.Point(506, 190)
-        Me.Label24.Size = New System.Drawing.Size(90, 21)
-        Me.Label24.Text = "Label24"
-        Me.pnDatos.Controls.Add(Me.FlatComboBox5)
-        Me.FlatComboBox5.Name = "FlatComboBox5"
-        Me.FlatComboBox5.Location = New System.Drawing.Point(506, 214)
-        Me.FlatComboBox5.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label28)
-        Me.Label28.Name = "Label28"
-        Me.Label28.Location = New System.Drawing.Point(506, 238)
-        Me.Label28.Size = New System.Drawing.Size(90, 21)
-        Me.Label28.Text = "Label28"
-        Me.pnDatos.Controls.Add(Me.FlatComboBox6)
-        Me.FlatComboBox6.Name = "FlatComboBox6"
-        Me.FlatComboBox6.Location = New System.Drawing.Point(756, 22)
-        Me.FlatComboBox6.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label29)
-        Me.Label29.Name = "Label29"
-        Me.Label29.Location = New System.Drawing.Point(756, 46)
-        Me.Label29.Size = New System.Drawing.Size(90, 21)
-        Me.Label29.Text = "Label29"
-        Me.pnDatos.Controls.Add(Me.FlatComboBox7)
-        Me.FlatComboBox7.Name = "FlatComboBox7"
-        Me.FlatComboBox7.Location = New System.Drawing.Point(756, 70)
-        Me.FlatComboBox7.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label31)
-        Me.Label31.Name = "Label31"
-        Me.Label31.Location = New System.Drawing.Point(756, 94)
-        Me.Label31.Size = New System.Drawing.Size(90, 21)
-        Me.Label31.Text = "Label31"
-        Me.pnDatos.Controls.Add(Me.FlatComboBox8)
-        Me.FlatComboBox8.Name = "FlatComboBox8"
-        Me.FlatComboBox8.Location = New System.Drawing.Point(756, 118)
-        Me.FlatComboBox8.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label32)
-        Me.Label32.Name = "Label32"
-        Me.Label32.Location = New System.Drawing.Point(756, 142)
-        Me.Label32.Size = New System.Drawing.Size(90, 21)
-        Me.Label32.Text = "Label32"
-        Me.pnDatos.Controls.Add(Me.FlatComboBox9)
-        Me.FlatComboBox9.Name = "FlatComboBox9"
-        Me.FlatComboBox9.Location = New System.Drawing.Point(756, 166)
-        Me.FlatComboBox9.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label33)
-        Me.Label33.Name = "Label33"
-        Me.Label33.Location = New System.Drawing.Point(756, 190)
-        Me.Label33.Size = New System.Drawing.Size(90, 21)
-        Me.Label33.Text = "Label33"
-        Me.pnDatos.Controls.Add(Me.FlatComboBox10)
-        Me.FlatComboBox10.Name = "FlatComboBox10"
-        Me.FlatComboBox10.Location = New System.Drawing.Point(756, 214)
-        Me.FlatComboBox10.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label37)
-        Me.Label37.Name = "Label37"
-        Me.Label37.Location = New System.Drawing.Point(756, 238)
-        Me.Label37.Size = New System.Drawing.Size(90, 21)
-        Me.Label37.Text = "Label37"
-        Me.pnDatos.Controls.Add(Me.lblAlto)
-        Me.lblAlto.Name = "lblAlto"
-        Me.lblAlto.Location = New System.Drawing.Point(1006, 22)
-        Me.lblAlto.Size = New System.Drawing.Size(110, 21)
-        Me.lblAlto.Text = "Alto"
-        Me.pnDatos.Controls.Add(Me.cmbDifAbColor)
-        Me.cmbDifAbColor.Name = "cmbDifAbColor"
-        Me.cmbDifAbColor.Location = New System.Drawing.Point(1006, 46)
-        Me.cmbDifAbColor.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblDifAb)
-        Me.lblDifAb.Name = "lblDifAb"
-        Me.lblDifAb.Location = New System.Drawing.Point(1006, 70)
-        Me.lblDifAb.Size = New System.Drawing.Size(110, 21)
-        Me.lblDifAb.Text = "DifAb"
-        Me.pnDatos.Controls.Add(Me.cmbDifAb)
-        Me.cmbDifAb.Name = "cmbDifAb"
-        Me.cmbDifAb.Location = New System.Drawing.Point(1118, 70)
-        Me.cmbDifAb.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.cmbDifZu)
-        Me.cmbDifZu.Name = "cmbDifZu"
-        Me.cmbDifZu.Location = New System.Drawing.Point(1006, 94)
-        Me.cmbDifZu.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblDifZu)
+        Me.Label3.Location = New System.Drawing.Point(236, 234)
+        Me.Label3.Size = New System.Drawing.Size(40, 18)
+        Me.Label3.Text = "m"
+        Me.pnOpciones.Controls.Add(Me.lblDifZu)
         Me.lblDifZu.Name = "lblDifZu"
-        Me.lblDifZu.Location = New System.Drawing.Point(1098, 94)
-        Me.lblDifZu.Size = New System.Drawing.Size(110, 21)
+        Me.lblDifZu.Location = New System.Drawing.Point(6, 8)
+        Me.lblDifZu.Size = New System.Drawing.Size(124, 18)
         Me.lblDifZu.Text = "DifZu"
-        Me.pnDatos.Controls.Add(Me.cmbDifZuColor)
+        Me.pnOpciones.Controls.Add(Me.cmbDifZu)
+        Me.cmbDifZu.Name = "cmbDifZu"
+        Me.cmbDifZu.Location = New System.Drawing.Point(132, 6)
+        Me.cmbDifZu.Size = New System.Drawing.Size(75, 22)
+        Me.pnOpciones.Controls.Add(Me.cmbDifZuColor)
         Me.cmbDifZuColor.Name = "cmbDifZuColor"
-        Me.cmbDifZuColor.Location = New System.Drawing.Point(1006, 118)
-        Me.cmbDifZuColor.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.cmbMontaje)
-        Me.cmbMontaje.Name = "cmbMontaje"
-        Me.cmbMontaje.Location = New System.Drawing.Point(1006, 142)
-        Me.cmbMontaje.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblMontaje)
+        Me.cmbDifZuColor.Location = New System.Drawing.Point(209, 6)
+        Me.cmbDifZuColor.Size = New System.Drawing.Size(75, 22)
+        Me.pnOpciones.Controls.Add(Me.lblDifAb)
+        Me.lblDifAb.Name = "lblDifAb"
+        Me.lblDifAb.Location = New System.Drawing.Point(6, 30)
+        Me.lblDifAb.Size = New System.Drawing.Size(124, 18)
+        Me.lblDifAb.Text = "DifAb"
+        Me.pnOpciones.Controls.Add(Me.cmbDifAb)
+        Me.cmbDifAb.Name = "cmbDifAb"
+        Me.cmbDifAb.Location = New System.Drawing.Point(132, 28)
+        Me.cmbDifAb.Size = New System.Drawing.Size(75, 22)
+        Me.pnOpciones.Controls.Add(Me.cmbDifAbColor)
+        Me.cmbDifAbColor.Name = "cmbDifAbColor"
+        Me.cmbDifAbColor.Location = New System.Drawing.Point(209, 28)
+        Me.cmbDifAbColor.Size = New System.Drawing.Size(75, 22)
+        Me.pnOpciones.Controls.Add(Me.lblMontaje)
         Me.lblMontaje.Name = "lblMontaje"
-        Me.lblMontaje.Location = New System.Drawing.Point(1098, 142)
-        Me.lblMontaje.Size = New System.Drawing.Size(110, 21)
+        Me.lblMontaje.Location = New System.Drawing.Point(6, 52)
+        Me.lblMontaje.Size = New System.Drawing.Size(124, 18)
         Me.lblMontaje.Text = "Montaje"
-        Me.pnDatos.Controls.Add(Me.cmbPosicion)
-        Me.cmbPosicion.Name = "cmbPosicion"
-        Me.cmbPosicion.Location = New System.Drawing.Point(1006, 166)
-        Me.cmbPosicion.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblPosicion)
+        Me.pnOpciones.Controls.Add(Me.cmbMontaje)
+        Me.cmbMontaje.Name = "cmbMontaje"
+        Me.cmbMontaje.Location = New System.Drawing.Point(132, 50)
+        Me.cmbMontaje.Size = New System.Drawing.Size(152, 22)
+        Me.pnOpciones.Controls.Add(Me.lblPosicion)
         Me.lblPosicion.Name = "lblPosicion"
-        Me.lblPosicion.Location = New System.Drawing.Point(1098, 166)
-        Me.lblPosicion.Size = New System.Drawing.Size(110, 21)
+        Me.lblPosicion.Location = New System.Drawing.Point(6, 74)
+        Me.lblPosicion.Size = New System.Drawing.Size(124, 18)
         Me.lblPosicion.Text = "Posicion"
-        Me.pnDatos.Controls.Add(Me.cmbControl)
-        Me.cmbControl.Name = "cmbControl"
-        Me.cmbControl.Location = New System.Drawing.Point(1006, 190)
-        Me.cmbControl.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblControl)
+        Me.pnOpciones.Controls.Add(Me.cmbPosicion)
+        Me.cmbPosicion.Name = "cmbPosicion"
+        Me.cmbPosicion.Location = New System.Drawing.Point(132, 72)
+        Me.cmbPosicion.Size = New System.Drawing.Size(152, 22)
+        Me.pnOpciones.Controls.Add(Me.lblControl)
         Me.lblControl.Name = "lblControl"
-        Me.lblControl.Location = New System.Drawing.Point(1098, 190)
-        Me.lblControl.Size = New System.Drawing.Size(110, 21)
+        Me.lblControl.Location = New System.Drawing.Point(6, 96)
+        Me.lblControl.Size = New System.Drawing.Size(124, 18)
         Me.lblControl.Text = "Control"
-        Me.pnDatos.Controls.Add(Me.cmbCnxElectrica)
-        Me.cmbCnxElectrica.Name = "cmbCnxElectrica"
-        Me.cmbCnxElectrica.Location = New System.Drawing.Point(1006, 214)
-        Me.cmbCnxElectrica.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblCnxElectrica)
+        Me.pnOpciones.Controls.Add(Me.cmbControl)
+        Me.cmbControl.Name = "cmbControl"
+        Me.cmbControl.Location = New System.Drawing.Point(132, 94)
+        Me.cmbControl.Size = New System.Drawing.Size(152, 22)
+        Me.pnOpciones.Controls.Add(Me.lblCnxElectrica)
         Me.lblCnxElectrica.Name = "lblCnxElectrica"
-        Me.lblCnxElectrica.Location = New System.Drawing.Point(1098, 214)
-        Me.lblCnxElectrica.Size = New System.Drawing.Size(110, 21)
+        Me.lblCnxElectrica.Location = New System.Drawing.Point(6, 118)
+        Me.lblCnxElectrica.Size = New System.Drawing.Size(124, 18)
         Me.lblCnxElectrica.Text = "CnxElectrica"
-        Me.pnDatos.Controls.Add(Me.cmbFiltro)
-        Me.cmbFiltro.Name = "cmbFiltro"
-        Me.cmbFiltro.Location = New System.Drawing.Point(1006, 238)
-        Me.cmbFiltro.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblFiltro)
+        Me.pnOpciones.Controls.Add(Me.cmbCnxElectrica)
+        Me.cmbCnxElectrica.Name = "cmbCnxElectrica"
+        Me.cmbCnxElectrica.Location = New System.Drawing.Point(132, 116)
+        Me.cmbCnxElectrica.Size = New System.Drawing.Size(152, 22)
+        Me.pnOpciones.Controls.Add(Me.lblFiltro)
         Me.lblFiltro.Name = "lblFiltro"
-        Me.lblFiltro.Location = New System.Drawing.Point(1098, 238)
-        Me.lblFiltro.Size = New System.Drawing.Size(110, 21)
+        Me.lblFiltro.Location = New System.Drawing.Point(6, 140)
+        Me.lblFiltro.Size = New System.Drawing.Size(124, 18)
         Me.lblFiltro.Text = "Filtro"
-        Me.pnDatos.Controls.Add(Me.cmbBandeja)
-        Me.cmbBandeja.Name = "cmbBandeja"
-        Me.cmbBandeja.Location = New System.Drawing.Point(1256, 22)
-        Me.cmbBandeja.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblBandeja)
+        Me.pnOpciones.Controls.Add(Me.cmbFiltro)
+        Me.cmbFiltro.Name = "cmbFiltro"
+        Me.cmbFiltro.Location = New System.Drawing.Point(132, 138)
+        Me.cmbFiltro.Size = New System.Drawing.Size(152, 22)
+        Me.pnOpciones.Controls.Add(Me.lblBandeja)
         Me.lblBandeja.Name = "lblBandeja"
-        Me.lblBandeja.Location = New System.Drawing.Point(1348, 22)
-        Me.lblBandeja.Size = New System.Drawing.Size(110, 21)
+        Me.lblBandeja.Location = New System.Drawing.Point(6, 162)
+        Me.lblBandeja.Size = New System.Drawing.Size(124, 18)
         Me.lblBandeja.Text = "Bandeja"
-        Me.pnDatos.Controls.Add(Me.cmbPosCnxW)
-        Me.cmbPosCnxW.Name = "cmbPosCnxW"
-        Me.cmbPosCnxW.Location = New System.Drawing.Point(1256, 46)
-        Me.cmbPosCnxW.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblPosCnxW)
+        Me.pnOpciones.Controls.Add(Me.cmbBandeja)
+        Me.cmbBandeja.Name = "cmbBandeja"
+        Me.cmbBandeja.Location = New System.Drawing.Point(132, 160)
+        Me.cmbBandeja.Size = New System.Drawing.Size(152, 22)
+        Me.pnOpciones.Controls.Add(Me.lblPosCnxW)
         Me.lblPosCnxW.Name = "lblPosCnxW"
-        Me.lblPosCnxW.Location = New System.Drawing.Point(1348, 46)
-        Me.lblPosCnxW.Size = New System.Drawing.Size(110, 21)
+        Me.lblPosCnxW.Location = New System.Drawing.Point(6, 184)
+        Me.lblPosCnxW.Size = New System.Drawing.Size(124, 18)
         Me.lblPosCnxW.Text = "PosCnxW"
-        Me.pnDatos.Controls.Add(Me.cmbAltura)
-        Me.cmbAltura.Name = "cmbAltura"
-        Me.cmbAltura.Location = New System.Drawing.Point(1256, 70)
-        Me.cmbAltura.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblPrimario)
-        Me.lblPrimario.Name = "lblPrimario"
-        Me.lblPrimario.Location = New System.Drawing.Point(1256, 94)
-        Me.lblPrimario.Size = New System.Drawing.Size(110, 21)
-        Me.lblPrimario.Text = "Primario"
-        Me.pnDatos.Controls.Add(Me.lblRpmU)
-        Me.lblRpmU.Name = "lblRpmU"
-        Me.lblRpmU.Location = New System.Drawing.Point(1256, 118)
-        Me.lblRpmU.Size = New System.Drawing.Size(110, 21)
-        Me.lblRpmU.Text = "RpmU"
-        Me.pnDatos.Controls.Add(Me.btnRpm100u)
-        Me.btnRpm100u.Name = "btnRpm100u"
-        Me.btnRpm100u.Location = New System.Drawing.Point(1256, 142)
-        Me.btnRpm100u.Size = New System.Drawing.Size(90, 21)
-        Me.btnRpm100u.Text = "Rpm100u"
-        Me.pnDatos.Controls.Add(Me.btnRpm75u)
-        Me.btnRpm75u.Name = "btnRpm75u"
-        Me.btnRpm75u.Location = New System.Drawing.Point(1256, 166)
-        Me.btnRpm75u.Size = New System.Drawing.Size(90, 21)
-        Me.btnRpm75u.Text = "Rpm75u"
-        Me.pnDatos.Controls.Add(Me.btnRpm25u)
-        Me.btnRpm25u.Name = "btnRpm25u"
-        Me.btnRpm25u.Location = New System.Drawing.Point(1256, 190)
-        Me.btnRpm25u.Size = New System.Drawing.Size(90, 21)
-        Me.btnRpm25u.Text = "Rpm25u"
-        Me.pnDatos.Controls.Add(Me.btnRpm50u)
-        Me.btnRpm50u.Name = "btnRpm50u"
-        Me.btnRpm50u.Location = New System.Drawing.Point(1256, 214)
-        Me.btnRpm50u.Size = New System.Drawing.Size(90, 21)
-        Me.btnRpm50u.Text = "Rpm50u"
-        Me.pnDatos.Controls.Add(Me.lblCnxW)
+        Me.pnOpciones.Controls.Add(Me.cmbPosCnxW)
+        Me.cmbPosCnxW.Name = "cmbPosCnxW"
+        Me.cmbPosCnxW.Location = New System.Drawing.Point(132, 182)
+        Me.cmbPosCnxW.Size = New System.Drawing.Size(152, 22)
+        Me.pnOpciones.Controls.Add(Me.lblCnxW)
         Me.lblCnxW.Name = "lblCnxW"
-        Me.lblCnxW.Location = New System.Drawing.Point(1256, 238)
-        Me.lblCnxW.Size = New System.Drawing.Size(110, 21)
+        Me.lblCnxW.Location = New System.Drawing.Point(6, 206)
+        Me.lblCnxW.Size = New System.Drawing.Size(124, 18)
         Me.lblCnxW.Text = "CnxW"
-        Me.pnDatos.Controls.Add(Me.cmbCnxW)
+        Me.pnOpciones.Controls.Add(Me.cmbCnxW)
         Me.cmbCnxW.Name = "cmbCnxW"
-        Me.cmbCnxW.Location = New System.Drawing.Point(1368, 238)
-        Me.cmbCnxW.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblCW)
-        Me.lblCW.Name = "lblCW"
-        Me.lblCW.Location = New System.Drawing.Point(6, 22)
-        Me.lblCW.Size = New System.Drawing.Size(110, 21)
-        Me.lblCW.Text = "CW"
-        Me.pnCalculo.Controls.Add(Me.txtCW_C)
-        Me.txtCW_C.Name = "txtCW_C"
-        Me.txtCW_C.Location = New System.Drawing.Point(118, 22)
-        Me.txtCW_C.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.txtCW_F)
-        Me.txtCW_F.Name = "txtCW_F"
-        Me.txtCW_F.Location = New System.Drawing.Point(210, 22)
-        Me.txtCW_F.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblHR)
-        Me.lblHR.Name = "lblHR"
-        Me.lblHR.Location = New System.Drawing.Point(6, 46)
-        Me.lblHR.Size = New System.Drawing.Size(110, 21)
-        Me.lblHR.Text = "HR"
-        Me.pnCalculo.Controls.Add(Me.txtHR_C)
-        Me.txtHR_C.Name = "txtHR_C"
-        Me.txtHR_C.Location = New System.Drawing.Point(118, 46)
-        Me.txtHR_C.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.txtHR_F)
-        Me.txtHR_F.Name = "txtHR_F"
-        Me.txtHR_F.Location = New System.Drawing.Point(210, 46)
-        Me.txtHR_F.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblTr)
-        Me.lblTr.Name = "lblTr"
-        Me.lblTr.Location = New System.Drawing.Point(6, 70)
-        Me.lblTr.Size = New System.Drawing.Size(110, 21)
-        Me.lblTr.Text = "Tr"
-        Me.pnCalculo.Controls.Add(Me.txtTR_C)
-        Me.txtTR_C.Name = "txtTR_C"
-        Me.txtTR_C.Location = New System.Drawing.Point(118, 70)
-        Me.txtTR_C.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.txtTR_F)
-        Me.txtTR_F.Name = "txtTR_F"
-        Me.txtTR_F.Location = New System.Drawing.Point(210, 70)
-        Me.txtTR_F.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblTSW)
-        Me.lblTSW.Name = "lblTSW"
-        Me.lblTSW.Location = New System.Drawing.Point(6, 94)
-        Me.lblTSW.Size = New System.Drawing.Size(110, 21)
-        Me.lblTSW.Text = "TSW"
-        Me.pnCalculo.Controls.Add(Me.txtTSW_C)
-        Me.txtTSW_C.Name = "txtTSW_C"
-        Me.txtTSW_C.Location = New System.Drawing.Point(118, 94)
-        Me.txtTSW_C.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.txtTSW_F)
-        Me.txtTSW_F.Name = "txtTSW_F"
-        Me.txtTSW_F.Location = New System.Drawing.Point(210, 94)
-        Me.txtTSW_F.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblTEW)
-        Me.lblTEW.Name = "lblTEW"
-        Me.lblTEW.Location = New System.Drawing.Point(6, 118)
-        Me.lblTEW.Size = New System.Drawing.Size(110, 21)
-        Me.lblTEW.Text = "TEW"
-        Me.pnCalculo.Controls.Add(Me.txtTEW_C)
-        Me.txtTEW_C.Name = "txtTEW_C"
-        Me.txtTEW_C.Location = New System.Drawing.Point(118, 118)
-        Me.txtTEW_C.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.txtTEW_F)
-        Me.txtTEW_F.Name = "txtTEW_F"
-        Me.txtTEW_F.Location = New System.Drawing.Point(210, 118)
-        Me.txtTEW_F.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.txtVr)
-        Me.txtVr.Name = "txtVr"
-        Me.txtVr.Location = New System.Drawing.Point(6, 142)
-        Me.txtVr.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.txtTPR_C)
-        Me.txtTPR_C.Name = "txtTPR_C"
-        Me.txtTPR_C.Location = New System.Drawing.Point(6, 166)
-        Me.txtTPR_C.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblTpr)
-        Me.lblTpr.Name = "lblTpr"
-        Me.lblTpr.Location = New System.Drawing.Point(98, 166)
-        Me.lblTpr.Size = New System.Drawing.Size(110, 21)
-        Me.lblTpr.Text = "Tpr"
-        Me.pnCalculo.Controls.Add(Me.txtTPR_F)
-        Me.txtTPR_F.Name = "txtTPR_F"
-        Me.txtTPR_F.Location = New System.Drawing.Point(210, 166)
-        Me.txtTPR_F.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblVpr)
-        Me.lblVpr.Name = "lblVpr"
-        Me.lblVpr.Location = New System.Drawing.Point(6, 190)
-        Me.lblVpr.Size = New System.Drawing.Size(110, 21)
-        Me.lblVpr.Text = "Vpr"
-        Me.pnCalculo.Controls.Add(Me.txtVpr)
-        Me.txtVpr.Name = "txtVpr"
-        Me.txtVpr.Location = New System.Drawing.Point(118, 190)
-        Me.txtVpr.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lstVpr)
-        Me.lstVpr.Name = "lstVpr"
-        Me.lstVpr.Location = New System.Drawing.Point(210, 190)
-        Me.lstVpr.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.txtHRP_C)
-        Me.txtHRP_C.Name = "txtHRP_C"
-        Me.txtHRP_C.Location = New System.Drawing.Point(6, 214)
-        Me.txtHRP_C.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblHRp)
-        Me.lblHRp.Name = "lblHRp"
-        Me.lblHRp.Location = New System.Drawing.Point(98, 214)
-        Me.lblHRp.Size = New System.Drawing.Size(110, 21)
-        Me.lblHRp.Text = "HRp"
-        Me.pnCalculo.Controls.Add(Me.txtHRP_F)
-        Me.txtHRP_F.Name = "txtHRP_F"
-        Me.txtHRP_F.Location = New System.Drawing.Point(210, 214)
-        Me.txtHRP_F.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblAltitud)
-        Me.lblAltitud.Name = "lblAltitud"
-        Me.lblAltitud.Location = New System.Drawing.Point(6, 238)
-        Me.lblAltitud.Size = New System.Drawing.Size(110, 21)
-        Me.lblAltitud.Text = "Altitud"
-        Me.pnCalculo.Controls.Add(Me.txtAltitud)
-        Me.txtAltitud.Name = "txtAltitud"
-        Me.txtAltitud.Location = New System.Drawing.Point(118, 238)
-        Me.txtAltitud.Size = New System.Drawing.Size(90, 21)
+        Me.cmbCnxW.Location = New System.Drawing.Point(132, 204)
+        Me.cmbCnxW.Size = New System.Drawing.Size(152, 22)
+        Me.pnOpciones.Controls.Add(Me.picE)
+        Me.picE.Name = "picE"
+        Me.picE.Location = New System.Drawing.Point(6, 232)
+        Me.picE.Size = New System.Drawing.Size(66, 60)
+        Me.pnOpciones.Controls.Add(Me.picD)
+        Me.picD.Name = "picD"
+        Me.picD.Location = New System.Drawing.Point(76, 232)
+        Me.picD.Size = New System.Drawing.Size(66, 60)
+        Me.pnOpciones.Controls.Add(Me.picJ)
+        Me.picJ.Name = "picJ"
+        Me.picJ.Location = New System.Drawing.Point(146, 232)
+        Me.picJ.Size = New System.Drawing.Size(66, 60)
+        Me.pnOpciones.Controls.Add(Me.picP)
+        Me.picP.Name = "picP"
+        Me.picP.Location = New System.Drawing.Point(216, 232)
+        Me.picP.Size = New System.Drawing.Size(66, 60)
         ' The values that the form's code reads before it sets them: the boxes' numbers (iniValues,
         ' limits), the unit lists, the panel tags (button bar) and the split of the screen.
         Me.spcGrande.Orientation = System.Windows.Forms.Orientation.Horizontal

@@ -514,7 +514,7 @@ Partial Class frmCTT
         Me.lblQS.Size = New System.Drawing.Size(190, 15)
         Me.lblQS.TabIndex = 326
         Me.lblQS.Tag = "12"
-        Me.lblQS.Text = "Potencia Sensible CNVA"
+        Me.lblQS.Text = "Potencia Sensible CTT"
         Me.lblQS.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'lblHRSr
@@ -542,7 +542,7 @@ Partial Class frmCTT
         Me.lblQT.Size = New System.Drawing.Size(190, 15)
         Me.lblQT.TabIndex = 324
         Me.lblQT.Tag = "12"
-        Me.lblQT.Text = "Potencia lado aire CNVA"
+        Me.lblQT.Text = "Potencia lado aire CTT"
         Me.lblQT.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'txtTSAr_F

@@ -297,7 +297,7 @@ Partial Class frmCTT
         Me.pnPrimarioPar.Controls.Add(Me.Label42)
         Me.pnPrimarioPar.Controls.Add(Me.txtVPRr)
         Me.pnPrimarioPar.ForeColor = System.Drawing.Color.White
-        Me.pnPrimarioPar.Location = New System.Drawing.Point(40, 247)
+        Me.pnPrimarioPar.Location = New System.Drawing.Point(40, 228)
         Me.pnPrimarioPar.Name = "pnPrimarioPar"
         Me.pnPrimarioPar.Size = New System.Drawing.Size(436, 83)
         Me.pnPrimarioPar.TabIndex = 380
@@ -557,7 +557,7 @@ Partial Class frmCTT
         Me.txtHRr_C.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.txtHRr_C.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtHRr_C.ForeColor = System.Drawing.Color.FromArgb(CType(CType(204, Byte), Integer), CType(CType(20, Byte), Integer), CType(CType(92, Byte), Integer))
-        Me.txtHRr_C.Location = New System.Drawing.Point(354, 229)
+        Me.txtHRr_C.Location = New System.Drawing.Point(354, 209)
         Me.txtHRr_C.Name = "txtHRr_C"
         Me.txtHRr_C.Size = New System.Drawing.Size(70, 15)
         Me.txtHRr_C.TabIndex = 362
@@ -598,7 +598,7 @@ Partial Class frmCTT
         Me.lblHRr.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.lblHRr.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblHRr.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(89, Byte), Integer))
-        Me.lblHRr.Location = New System.Drawing.Point(45, 229)
+        Me.lblHRr.Location = New System.Drawing.Point(45, 209)
         Me.lblHRr.Name = "lblHRr"
         Me.lblHRr.Size = New System.Drawing.Size(212, 15)
         Me.lblHRr.TabIndex = 359
@@ -612,7 +612,7 @@ Partial Class frmCTT
         Me.txtHRr_F.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.txtHRr_F.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtHRr_F.ForeColor = System.Drawing.Color.FromArgb(CType(CType(20, Byte), Integer), CType(CType(143, Byte), Integer), CType(CType(204, Byte), Integer))
-        Me.txtHRr_F.Location = New System.Drawing.Point(271, 229)
+        Me.txtHRr_F.Location = New System.Drawing.Point(271, 209)
         Me.txtHRr_F.Name = "txtHRr_F"
         Me.txtHRr_F.Size = New System.Drawing.Size(70, 15)
         Me.txtHRr_F.TabIndex = 361
@@ -625,7 +625,7 @@ Partial Class frmCTT
         Me.Label22.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.Label22.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label22.ForeColor = System.Drawing.Color.DarkOrange
-        Me.Label22.Location = New System.Drawing.Point(428, 229)
+        Me.Label22.Location = New System.Drawing.Point(428, 209)
         Me.Label22.Name = "Label22"
         Me.Label22.Size = New System.Drawing.Size(33, 15)
         Me.Label22.TabIndex = 360
@@ -639,7 +639,7 @@ Partial Class frmCTT
         Me.lblCalor03.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.lblCalor03.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCalor03.ForeColor = System.Drawing.Color.White
-        Me.lblCalor03.Location = New System.Drawing.Point(350, 131)
+        Me.lblCalor03.Location = New System.Drawing.Point(350, 116)
         Me.lblCalor03.Name = "lblCalor03"
         Me.lblCalor03.Size = New System.Drawing.Size(104, 18)
         Me.lblCalor03.TabIndex = 358
@@ -653,7 +653,7 @@ Partial Class frmCTT
         Me.lblFrio03.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.lblFrio03.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblFrio03.ForeColor = System.Drawing.Color.White
-        Me.lblFrio03.Location = New System.Drawing.Point(246, 131)
+        Me.lblFrio03.Location = New System.Drawing.Point(246, 116)
         Me.lblFrio03.Name = "lblFrio03"
         Me.lblFrio03.Size = New System.Drawing.Size(104, 18)
         Me.lblFrio03.TabIndex = 357
@@ -667,7 +667,7 @@ Partial Class frmCTT
         Me.txtCWr_C.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.txtCWr_C.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtCWr_C.ForeColor = System.Drawing.Color.FromArgb(CType(CType(204, Byte), Integer), CType(CType(20, Byte), Integer), CType(CType(92, Byte), Integer))
-        Me.txtCWr_C.Location = New System.Drawing.Point(354, 192)
+        Me.txtCWr_C.Location = New System.Drawing.Point(354, 172)
         Me.txtCWr_C.Name = "txtCWr_C"
         Me.txtCWr_C.Size = New System.Drawing.Size(70, 15)
         Me.txtCWr_C.TabIndex = 356
@@ -680,7 +680,7 @@ Partial Class frmCTT
         Me.txtTRr_C.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.txtTRr_C.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtTRr_C.ForeColor = System.Drawing.Color.FromArgb(CType(CType(204, Byte), Integer), CType(CType(20, Byte), Integer), CType(CType(92, Byte), Integer))
-        Me.txtTRr_C.Location = New System.Drawing.Point(354, 210)
+        Me.txtTRr_C.Location = New System.Drawing.Point(354, 190)
         Me.txtTRr_C.Name = "txtTRr_C"
         Me.txtTRr_C.Size = New System.Drawing.Size(70, 15)
         Me.txtTRr_C.TabIndex = 355
@@ -693,7 +693,7 @@ Partial Class frmCTT
         Me.txtTEWr_C.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.txtTEWr_C.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtTEWr_C.ForeColor = System.Drawing.Color.FromArgb(CType(CType(204, Byte), Integer), CType(CType(20, Byte), Integer), CType(CType(92, Byte), Integer))
-        Me.txtTEWr_C.Location = New System.Drawing.Point(354, 155)
+        Me.txtTEWr_C.Location = New System.Drawing.Point(354, 135)
         Me.txtTEWr_C.Name = "txtTEWr_C"
         Me.txtTEWr_C.Size = New System.Drawing.Size(70, 15)
         Me.txtTEWr_C.TabIndex = 354
@@ -706,7 +706,7 @@ Partial Class frmCTT
         Me.txtTSWr_C.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.txtTSWr_C.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtTSWr_C.ForeColor = System.Drawing.Color.FromArgb(CType(CType(204, Byte), Integer), CType(CType(20, Byte), Integer), CType(CType(92, Byte), Integer))
-        Me.txtTSWr_C.Location = New System.Drawing.Point(354, 174)
+        Me.txtTSWr_C.Location = New System.Drawing.Point(354, 154)
         Me.txtTSWr_C.Name = "txtTSWr_C"
         Me.txtTSWr_C.Size = New System.Drawing.Size(70, 15)
         Me.txtTSWr_C.TabIndex = 353
@@ -719,7 +719,7 @@ Partial Class frmCTT
         Me.lblCWr.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.lblCWr.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCWr.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(89, Byte), Integer))
-        Me.lblCWr.Location = New System.Drawing.Point(45, 192)
+        Me.lblCWr.Location = New System.Drawing.Point(45, 172)
         Me.lblCWr.Name = "lblCWr"
         Me.lblCWr.Size = New System.Drawing.Size(212, 15)
         Me.lblCWr.TabIndex = 330
@@ -733,7 +733,7 @@ Partial Class frmCTT
         Me.lblTRr.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.lblTRr.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTRr.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(89, Byte), Integer))
-        Me.lblTRr.Location = New System.Drawing.Point(45, 210)
+        Me.lblTRr.Location = New System.Drawing.Point(45, 190)
         Me.lblTRr.Name = "lblTRr"
         Me.lblTRr.Size = New System.Drawing.Size(212, 15)
         Me.lblTRr.TabIndex = 329
@@ -747,7 +747,7 @@ Partial Class frmCTT
         Me.lblTEWR.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.lblTEWR.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTEWR.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(89, Byte), Integer))
-        Me.lblTEWR.Location = New System.Drawing.Point(45, 155)
+        Me.lblTEWR.Location = New System.Drawing.Point(45, 135)
         Me.lblTEWR.Name = "lblTEWR"
         Me.lblTEWR.Size = New System.Drawing.Size(212, 15)
         Me.lblTEWR.TabIndex = 328
@@ -761,7 +761,7 @@ Partial Class frmCTT
         Me.lblTSWr.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.lblTSWr.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTSWr.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(89, Byte), Integer))
-        Me.lblTSWr.Location = New System.Drawing.Point(45, 174)
+        Me.lblTSWr.Location = New System.Drawing.Point(45, 154)
         Me.lblTSWr.Name = "lblTSWr"
         Me.lblTSWr.Size = New System.Drawing.Size(212, 15)
         Me.lblTSWr.TabIndex = 325
@@ -789,7 +789,7 @@ Partial Class frmCTT
         Me.txtCWr_F.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.txtCWr_F.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtCWr_F.ForeColor = System.Drawing.Color.FromArgb(CType(CType(20, Byte), Integer), CType(CType(143, Byte), Integer), CType(CType(204, Byte), Integer))
-        Me.txtCWr_F.Location = New System.Drawing.Point(271, 192)
+        Me.txtCWr_F.Location = New System.Drawing.Point(271, 172)
         Me.txtCWr_F.Name = "txtCWr_F"
         Me.txtCWr_F.Size = New System.Drawing.Size(70, 15)
         Me.txtCWr_F.TabIndex = 349
@@ -802,7 +802,7 @@ Partial Class frmCTT
         Me.txtTRr_F.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.txtTRr_F.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtTRr_F.ForeColor = System.Drawing.Color.FromArgb(CType(CType(20, Byte), Integer), CType(CType(143, Byte), Integer), CType(CType(204, Byte), Integer))
-        Me.txtTRr_F.Location = New System.Drawing.Point(271, 210)
+        Me.txtTRr_F.Location = New System.Drawing.Point(271, 190)
         Me.txtTRr_F.Name = "txtTRr_F"
         Me.txtTRr_F.Size = New System.Drawing.Size(70, 15)
         Me.txtTRr_F.TabIndex = 348
@@ -815,7 +815,7 @@ Partial Class frmCTT
         Me.txtTEWr_F.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.txtTEWr_F.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtTEWr_F.ForeColor = System.Drawing.Color.FromArgb(CType(CType(20, Byte), Integer), CType(CType(143, Byte), Integer), CType(CType(204, Byte), Integer))
-        Me.txtTEWr_F.Location = New System.Drawing.Point(271, 155)
+        Me.txtTEWr_F.Location = New System.Drawing.Point(271, 135)
         Me.txtTEWr_F.Name = "txtTEWr_F"
         Me.txtTEWr_F.Size = New System.Drawing.Size(70, 15)
         Me.txtTEWr_F.TabIndex = 345
@@ -828,7 +828,7 @@ Partial Class frmCTT
         Me.txtTSWr_F.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.txtTSWr_F.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtTSWr_F.ForeColor = System.Drawing.Color.FromArgb(CType(CType(20, Byte), Integer), CType(CType(143, Byte), Integer), CType(CType(204, Byte), Integer))
-        Me.txtTSWr_F.Location = New System.Drawing.Point(271, 174)
+        Me.txtTSWr_F.Location = New System.Drawing.Point(271, 154)
         Me.txtTSWr_F.Name = "txtTSWr_F"
         Me.txtTSWr_F.Size = New System.Drawing.Size(70, 15)
         Me.txtTSWr_F.TabIndex = 344
@@ -867,7 +867,7 @@ Partial Class frmCTT
         Me.Label16.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.Label16.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label16.ForeColor = System.Drawing.Color.DarkOrange
-        Me.Label16.Location = New System.Drawing.Point(428, 210)
+        Me.Label16.Location = New System.Drawing.Point(428, 190)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(33, 15)
         Me.Label16.TabIndex = 340
@@ -881,7 +881,7 @@ Partial Class frmCTT
         Me.Label10.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.Label10.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.Color.DarkOrange
-        Me.Label10.Location = New System.Drawing.Point(428, 174)
+        Me.Label10.Location = New System.Drawing.Point(428, 154)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(33, 15)
         Me.Label10.TabIndex = 339
@@ -909,7 +909,7 @@ Partial Class frmCTT
         Me.Label18.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.Label18.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label18.ForeColor = System.Drawing.Color.DarkOrange
-        Me.Label18.Location = New System.Drawing.Point(428, 155)
+        Me.Label18.Location = New System.Drawing.Point(428, 135)
         Me.Label18.Name = "Label18"
         Me.Label18.Size = New System.Drawing.Size(33, 15)
         Me.Label18.TabIndex = 337
@@ -923,7 +923,7 @@ Partial Class frmCTT
         Me.Label15.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.Label15.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label15.ForeColor = System.Drawing.Color.DarkOrange
-        Me.Label15.Location = New System.Drawing.Point(428, 192)
+        Me.Label15.Location = New System.Drawing.Point(428, 172)
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(33, 15)
         Me.Label15.TabIndex = 334

@@ -302,482 +302,387 @@ Partial Class frmCULTRASL
         Me.spcGrande.Panel1.Controls.Add(Me.Botonera)
         Me.spcGrande.Panel1.Controls.Add(Me.spnResultado)
         Me.spnResultado.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.pnCalculo)
-        Me.pnCalculo.Name = "pnCalculo"
-        Me.pnCalculo.Location = New System.Drawing.Point(4, 4)
-        Me.pnCalculo.Size = New System.Drawing.Size(262, 270)
-        Me.pnCalculo.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.pnDatos)
-        Me.pnDatos.Name = "pnDatos"
-        Me.pnDatos.Location = New System.Drawing.Point(270, 4)
-        Me.pnDatos.Size = New System.Drawing.Size(1512, 270)
-        Me.pnDatos.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.pnVr)
-        Me.pnVr.Name = "pnVr"
-        Me.pnVr.Location = New System.Drawing.Point(1786, 4)
-        Me.pnVr.Size = New System.Drawing.Size(262, 102)
-        Me.pnVr.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.picCULTRASL)
-        Me.spnInicio.Controls.Add(Me.pnOpciones)
-        Me.pnOpciones.Name = "pnOpciones"
-        Me.pnOpciones.Location = New System.Drawing.Point(2052, 4)
-        Me.pnOpciones.Size = New System.Drawing.Size(262, 102)
-        Me.pnOpciones.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.pnPrimario)
-        Me.pnPrimario.Name = "pnPrimario"
-        Me.pnPrimario.Location = New System.Drawing.Point(2318, 4)
-        Me.pnPrimario.Size = New System.Drawing.Size(262, 102)
-        Me.pnPrimario.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.MiPanelTitulo1)
-        Me.MiPanelTitulo1.Name = "MiPanelTitulo1"
-        Me.MiPanelTitulo1.Location = New System.Drawing.Point(2584, 4)
-        Me.MiPanelTitulo1.Size = New System.Drawing.Size(262, 102)
-        Me.MiPanelTitulo1.AutoScroll = True
-        Me.spnInicio.Controls.Add(Me.picE)
-        Me.picE.Name = "picE"
-        Me.picE.Location = New System.Drawing.Point(6, 312)
-        Me.picE.Size = New System.Drawing.Size(200, 140)
-        Me.spnInicio.Controls.Add(Me.picD)
-        Me.picD.Name = "picD"
-        Me.picD.Location = New System.Drawing.Point(6, 458)
-        Me.picD.Size = New System.Drawing.Size(200, 140)
-        Me.spnInicio.Controls.Add(Me.picJ)
-        Me.picJ.Name = "picJ"
-        Me.picJ.Location = New System.Drawing.Point(6, 604)
-        Me.picJ.Size = New System.Drawing.Size(200, 140)
-        Me.spnInicio.Controls.Add(Me.picP)
-        Me.picP.Name = "picP"
-        Me.picP.Location = New System.Drawing.Point(256, 22)
-        Me.picP.Size = New System.Drawing.Size(200, 140)
         Me.spcGrande.Panel2.Controls.Add(Me.dgModels)
         Me.dgModels.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.pnDatos.Controls.Add(Me.lblCalculo)
+        Me.spnInicio.Controls.Add(Me.picCULTRASL)
+        Me.picCULTRASL.Name = "picCULTRASL"
+        Me.spnInicio.Controls.Add(Me.pnCalculo)
+        Me.pnCalculo.Name = "pnCalculo"
+        Me.pnCalculo.Location = New System.Drawing.Point(133, 3)
+        Me.pnCalculo.Size = New System.Drawing.Size(250, 296)
+        Me.spnInicio.Controls.Add(Me.pnDatos)
+        Me.pnDatos.Name = "pnDatos"
+        Me.pnDatos.Location = New System.Drawing.Point(386, 3)
+        Me.pnDatos.Size = New System.Drawing.Size(250, 296)
+        Me.spnInicio.Controls.Add(Me.pnOpciones)
+        Me.pnOpciones.Name = "pnOpciones"
+        Me.pnOpciones.Location = New System.Drawing.Point(639, 3)
+        Me.pnOpciones.Size = New System.Drawing.Size(338, 296)
+        Me.pnCalculo.Controls.Add(Me.lblGAMA)
+        Me.lblGAMA.Name = "lblGAMA"
+        Me.pnCalculo.Controls.Add(Me.cmbGAMA)
+        Me.cmbGAMA.Name = "cmbGAMA"
+        Me.pnCalculo.Controls.Add(Me.lblNW)
+        Me.lblNW.Name = "lblNW"
+        Me.pnCalculo.Controls.Add(Me.cmbNW)
+        Me.cmbNW.Name = "cmbNW"
+        Me.pnCalculo.Controls.Add(Me.lblInstalacion)
+        Me.lblInstalacion.Name = "lblInstalacion"
+        Me.lblInstalacion.Location = New System.Drawing.Point(29, 66)
+        Me.lblInstalacion.Size = New System.Drawing.Size(123, 22)
+        Me.lblInstalacion.Text = "Instalacion"
+        Me.pnCalculo.Controls.Add(Me.cmbInstalacion)
+        Me.cmbInstalacion.Name = "cmbInstalacion"
+        Me.cmbInstalacion.Location = New System.Drawing.Point(152, 66)
+        Me.cmbInstalacion.Size = New System.Drawing.Size(89, 22)
+        Me.pnCalculo.Controls.Add(Me.lblALTURA)
+        Me.lblALTURA.Name = "lblALTURA"
+        Me.lblALTURA.Location = New System.Drawing.Point(29, 91)
+        Me.lblALTURA.Size = New System.Drawing.Size(123, 22)
+        Me.lblALTURA.Text = "ALTURA"
+        Me.pnCalculo.Controls.Add(Me.cmbALTURA)
+        Me.cmbALTURA.Name = "cmbALTURA"
+        Me.cmbALTURA.Location = New System.Drawing.Point(152, 91)
+        Me.cmbALTURA.Size = New System.Drawing.Size(89, 22)
+        Me.pnCalculo.Controls.Add(Me.lblUso)
+        Me.lblUso.Name = "lblUso"
+        Me.lblUso.Location = New System.Drawing.Point(39, 128)
+        Me.lblUso.Size = New System.Drawing.Size(203, 20)
+        Me.lblUso.Text = "Uso"
+        Me.pnCalculo.Controls.Add(Me.cmbUso)
+        Me.cmbUso.Name = "cmbUso"
+        Me.pnCalculo.Controls.Add(Me.lblPrimario)
+        Me.lblPrimario.Name = "lblPrimario"
+        Me.lblPrimario.Location = New System.Drawing.Point(39, 183)
+        Me.lblPrimario.Size = New System.Drawing.Size(203, 20)
+        Me.lblPrimario.Text = "Primario"
+        Me.pnCalculo.Controls.Add(Me.cmbBOCAPOS)
+        Me.cmbBOCAPOS.Name = "cmbBOCAPOS"
+        Me.pnCalculo.Controls.Add(Me.cmbBOCADIM)
+        Me.cmbBOCADIM.Name = "cmbBOCADIM"
+        Me.pnCalculo.Controls.Add(Me.lblCalculo)
         Me.lblCalculo.Name = "lblCalculo"
-        Me.lblCalculo.Location = New System.Drawing.Point(6, 22)
-        Me.lblCalculo.Size = New System.Drawing.Size(110, 21)
+        Me.lblCalculo.Location = New System.Drawing.Point(29, 232)
+        Me.lblCalculo.Size = New System.Drawing.Size(93, 22)
         Me.lblCalculo.Text = "Calculo"
-        Me.pnDatos.Controls.Add(Me.cmbCalculo)
+        Me.pnCalculo.Controls.Add(Me.cmbCalculo)
         Me.cmbCalculo.Name = "cmbCalculo"
-        Me.cmbCalculo.Location = New System.Drawing.Point(118, 22)
-        Me.cmbCalculo.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.LblCalor01)
-        Me.LblCalor01.Name = "LblCalor01"
-        Me.LblCalor01.Location = New System.Drawing.Point(6, 46)
-        Me.LblCalor01.Size = New System.Drawing.Size(90, 21)
-        Me.LblCalor01.Text = "LblCalor01"
+        Me.cmbCalculo.Location = New System.Drawing.Point(122, 232)
+        Me.cmbCalculo.Size = New System.Drawing.Size(119, 22)
+        Me.pnCalculo.Controls.Add(Me.btnCurva)
+        Me.btnCurva.Name = "btnCurva"
+        Me.btnCurva.Location = New System.Drawing.Point(39, 258)
+        Me.btnCurva.Size = New System.Drawing.Size(203, 22)
         Me.pnDatos.Controls.Add(Me.lblFrio01)
         Me.lblFrio01.Name = "lblFrio01"
-        Me.lblFrio01.Location = New System.Drawing.Point(6, 70)
-        Me.lblFrio01.Size = New System.Drawing.Size(110, 21)
+        Me.lblFrio01.Location = New System.Drawing.Point(118, 6)
+        Me.lblFrio01.Size = New System.Drawing.Size(43, 16)
         Me.lblFrio01.Text = "Frio01"
-        Me.pnDatos.Controls.Add(Me.Label1)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Location = New System.Drawing.Point(6, 94)
-        Me.Label1.Size = New System.Drawing.Size(90, 21)
-        Me.Label1.Text = "Label1"
-        Me.pnDatos.Controls.Add(Me.Label6)
-        Me.Label6.Name = "Label6"
-        Me.Label6.Location = New System.Drawing.Point(6, 118)
-        Me.Label6.Size = New System.Drawing.Size(90, 21)
-        Me.Label6.Text = "Label6"
-        Me.pnDatos.Controls.Add(Me.Label4)
-        Me.Label4.Name = "Label4"
-        Me.Label4.Location = New System.Drawing.Point(6, 142)
-        Me.Label4.Size = New System.Drawing.Size(90, 21)
-        Me.Label4.Text = "Label4"
-        Me.pnDatos.Controls.Add(Me.Label2)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Location = New System.Drawing.Point(6, 166)
-        Me.Label2.Size = New System.Drawing.Size(90, 21)
-        Me.Label2.Text = "Label2"
+        Me.pnDatos.Controls.Add(Me.LblCalor01)
+        Me.LblCalor01.Name = "LblCalor01"
+        Me.LblCalor01.Location = New System.Drawing.Point(162, 6)
+        Me.LblCalor01.Size = New System.Drawing.Size(43, 16)
+        Me.LblCalor01.Text = "Calor01"
+        Me.pnDatos.Controls.Add(Me.lblTEW)
+        Me.lblTEW.Name = "lblTEW"
+        Me.lblTEW.Location = New System.Drawing.Point(6, 28)
+        Me.lblTEW.Size = New System.Drawing.Size(110, 18)
+        Me.pnDatos.Controls.Add(Me.txtTEW_F)
+        Me.txtTEW_F.Name = "txtTEW_F"
+        Me.txtTEW_F.Location = New System.Drawing.Point(118, 26)
+        Me.txtTEW_F.Size = New System.Drawing.Size(43, 21)
+        Me.pnDatos.Controls.Add(Me.txtTEW_C)
+        Me.txtTEW_C.Name = "txtTEW_C"
+        Me.txtTEW_C.Location = New System.Drawing.Point(162, 26)
+        Me.txtTEW_C.Size = New System.Drawing.Size(43, 21)
         Me.pnDatos.Controls.Add(Me.Label11)
         Me.Label11.Name = "Label11"
-        Me.Label11.Location = New System.Drawing.Point(6, 190)
-        Me.Label11.Size = New System.Drawing.Size(90, 21)
-        Me.Label11.Text = "Label11"
-        Me.pnDatos.Controls.Add(Me.cmbUso)
-        Me.pnDatos.Controls.Add(Me.lblUso)
-        Me.lblUso.Name = "lblUso"
-        Me.lblUso.Location = New System.Drawing.Point(98, 214)
-        Me.lblUso.Size = New System.Drawing.Size(110, 21)
-        Me.lblUso.Text = "Uso"
-        Me.pnDatos.Controls.Add(Me.lblGAMA)
-        Me.pnDatos.Controls.Add(Me.cmbGAMA)
-        Me.pnDatos.Controls.Add(Me.cmbNW)
-        Me.pnDatos.Controls.Add(Me.lblNW)
-        Me.pnDatos.Controls.Add(Me.cmbBOCADIM)
-        Me.pnDatos.Controls.Add(Me.Label8)
-        Me.pnDatos.Controls.Add(Me.lblCalor04)
-        Me.lblCalor04.Name = "lblCalor04"
-        Me.lblCalor04.Location = New System.Drawing.Point(256, 94)
-        Me.lblCalor04.Size = New System.Drawing.Size(110, 21)
-        Me.lblCalor04.Text = "Calor04"
-        Me.pnDatos.Controls.Add(Me.lblFrio04)
+        Me.Label11.Location = New System.Drawing.Point(206, 28)
+        Me.Label11.Size = New System.Drawing.Size(36, 18)
+        Me.Label11.Text = "ºC"
+        Me.pnDatos.Controls.Add(Me.lblTSW)
+        Me.lblTSW.Name = "lblTSW"
+        Me.lblTSW.Location = New System.Drawing.Point(6, 50)
+        Me.lblTSW.Size = New System.Drawing.Size(110, 18)
+        Me.pnDatos.Controls.Add(Me.txtTSW_F)
+        Me.txtTSW_F.Name = "txtTSW_F"
+        Me.txtTSW_F.Location = New System.Drawing.Point(118, 48)
+        Me.txtTSW_F.Size = New System.Drawing.Size(43, 21)
+        Me.pnDatos.Controls.Add(Me.txtTSW_C)
+        Me.txtTSW_C.Name = "txtTSW_C"
+        Me.txtTSW_C.Location = New System.Drawing.Point(162, 48)
+        Me.txtTSW_C.Size = New System.Drawing.Size(43, 21)
+        Me.pnDatos.Controls.Add(Me.Label2)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Location = New System.Drawing.Point(206, 50)
+        Me.Label2.Size = New System.Drawing.Size(36, 18)
+        Me.Label2.Text = "ºC"
+        Me.pnDatos.Controls.Add(Me.lblCW)
+        Me.lblCW.Name = "lblCW"
+        Me.lblCW.Location = New System.Drawing.Point(6, 72)
+        Me.lblCW.Size = New System.Drawing.Size(110, 18)
+        Me.pnDatos.Controls.Add(Me.txtCW_F)
+        Me.txtCW_F.Name = "txtCW_F"
+        Me.txtCW_F.Location = New System.Drawing.Point(118, 70)
+        Me.txtCW_F.Size = New System.Drawing.Size(43, 21)
+        Me.pnDatos.Controls.Add(Me.txtCW_C)
+        Me.txtCW_C.Name = "txtCW_C"
+        Me.txtCW_C.Location = New System.Drawing.Point(162, 70)
+        Me.txtCW_C.Size = New System.Drawing.Size(43, 21)
+        Me.pnDatos.Controls.Add(Me.Label1)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Location = New System.Drawing.Point(206, 72)
+        Me.Label1.Size = New System.Drawing.Size(36, 18)
+        Me.Label1.Text = "l/h"
+        Me.pnDatos.Controls.Add(Me.lblTr)
+        Me.lblTr.Name = "lblTr"
+        Me.lblTr.Location = New System.Drawing.Point(6, 94)
+        Me.lblTr.Size = New System.Drawing.Size(110, 18)
+        Me.pnDatos.Controls.Add(Me.txtTR_F)
+        Me.txtTR_F.Name = "txtTR_F"
+        Me.txtTR_F.Location = New System.Drawing.Point(118, 92)
+        Me.txtTR_F.Size = New System.Drawing.Size(43, 21)
+        Me.pnDatos.Controls.Add(Me.txtTR_C)
+        Me.txtTR_C.Name = "txtTR_C"
+        Me.txtTR_C.Location = New System.Drawing.Point(162, 92)
+        Me.txtTR_C.Size = New System.Drawing.Size(43, 21)
+        Me.pnDatos.Controls.Add(Me.Label4)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Location = New System.Drawing.Point(206, 94)
+        Me.Label4.Size = New System.Drawing.Size(36, 18)
+        Me.Label4.Text = "ºC"
+        Me.pnDatos.Controls.Add(Me.lblHR)
+        Me.lblHR.Name = "lblHR"
+        Me.lblHR.Location = New System.Drawing.Point(6, 116)
+        Me.lblHR.Size = New System.Drawing.Size(110, 18)
+        Me.pnDatos.Controls.Add(Me.txtHR_F)
+        Me.txtHR_F.Name = "txtHR_F"
+        Me.txtHR_F.Location = New System.Drawing.Point(118, 114)
+        Me.txtHR_F.Size = New System.Drawing.Size(43, 21)
+        Me.pnDatos.Controls.Add(Me.txtHR_C)
+        Me.txtHR_C.Name = "txtHR_C"
+        Me.txtHR_C.Location = New System.Drawing.Point(162, 114)
+        Me.txtHR_C.Size = New System.Drawing.Size(43, 21)
+        Me.pnDatos.Controls.Add(Me.Label6)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Location = New System.Drawing.Point(206, 116)
+        Me.Label6.Size = New System.Drawing.Size(36, 18)
+        Me.Label6.Text = "%"
+        Me.pnDatos.Controls.Add(Me.pnPrimario)
+        Me.pnPrimario.Name = "pnPrimario"
+        Me.pnPrimario.Location = New System.Drawing.Point(43, 136)
+        Me.pnPrimario.Size = New System.Drawing.Size(200, 92)
+        Me.pnPrimario.Controls.Add(Me.lblVpr)
+        Me.lblVpr.Name = "lblVpr"
+        Me.lblVpr.Location = New System.Drawing.Point(0, 11)
+        Me.lblVpr.Size = New System.Drawing.Size(88, 18)
+        Me.lblVpr.Text = "Vpr"
+        Me.pnPrimario.Controls.Add(Me.txtVpr)
+        Me.txtVpr.Name = "txtVpr"
+        Me.txtVpr.Location = New System.Drawing.Point(90, 9)
+        Me.pnPrimario.Controls.Add(Me.lstVpr)
+        Me.lstVpr.Name = "lstVpr"
+        Me.pnPrimario.Controls.Add(Me.lblFrio04)
         Me.lblFrio04.Name = "lblFrio04"
-        Me.lblFrio04.Location = New System.Drawing.Point(256, 118)
-        Me.lblFrio04.Size = New System.Drawing.Size(110, 21)
+        Me.lblFrio04.Location = New System.Drawing.Point(75, 31)
+        Me.lblFrio04.Size = New System.Drawing.Size(43, 16)
         Me.lblFrio04.Text = "Frio04"
-        Me.pnDatos.Controls.Add(Me.Label7)
+        Me.pnPrimario.Controls.Add(Me.lblCalor04)
+        Me.lblCalor04.Name = "lblCalor04"
+        Me.lblCalor04.Location = New System.Drawing.Point(119, 31)
+        Me.lblCalor04.Size = New System.Drawing.Size(43, 16)
+        Me.lblCalor04.Text = "Calor04"
+        Me.pnPrimario.Controls.Add(Me.lblTpr)
+        Me.lblTpr.Name = "lblTpr"
+        Me.lblTpr.Location = New System.Drawing.Point(0, 49)
+        Me.lblTpr.Size = New System.Drawing.Size(74, 18)
+        Me.lblTpr.Text = "Tpr"
+        Me.pnPrimario.Controls.Add(Me.txtTPR_F)
+        Me.txtTPR_F.Name = "txtTPR_F"
+        Me.txtTPR_F.Location = New System.Drawing.Point(75, 47)
+        Me.txtTPR_F.Size = New System.Drawing.Size(43, 21)
+        Me.pnPrimario.Controls.Add(Me.txtTPR_C)
+        Me.txtTPR_C.Name = "txtTPR_C"
+        Me.txtTPR_C.Location = New System.Drawing.Point(119, 47)
+        Me.txtTPR_C.Size = New System.Drawing.Size(43, 21)
+        Me.pnPrimario.Controls.Add(Me.Label8)
+        Me.Label8.Name = "Label8"
+        Me.pnPrimario.Controls.Add(Me.lblHRp)
+        Me.lblHRp.Name = "lblHRp"
+        Me.lblHRp.Location = New System.Drawing.Point(0, 71)
+        Me.lblHRp.Size = New System.Drawing.Size(74, 18)
+        Me.lblHRp.Text = "HRp"
+        Me.pnPrimario.Controls.Add(Me.txtHRP_F)
+        Me.txtHRP_F.Name = "txtHRP_F"
+        Me.txtHRP_F.Location = New System.Drawing.Point(75, 69)
+        Me.txtHRP_F.Size = New System.Drawing.Size(43, 21)
+        Me.pnPrimario.Controls.Add(Me.txtHRP_C)
+        Me.txtHRP_C.Name = "txtHRP_C"
+        Me.txtHRP_C.Location = New System.Drawing.Point(119, 69)
+        Me.txtHRP_C.Size = New System.Drawing.Size(43, 21)
+        Me.pnPrimario.Controls.Add(Me.Label7)
         Me.Label7.Name = "Label7"
-        Me.Label7.Location = New System.Drawing.Point(256, 142)
-        Me.Label7.Size = New System.Drawing.Size(90, 21)
-        Me.Label7.Text = "Label7"
+        Me.Label7.Location = New System.Drawing.Point(163, 71)
+        Me.Label7.Size = New System.Drawing.Size(29, 18)
+        Me.Label7.Text = "%"
+        Me.pnDatos.Controls.Add(Me.lblAltitud)
+        Me.lblAltitud.Name = "lblAltitud"
+        Me.lblAltitud.Location = New System.Drawing.Point(6, 234)
+        Me.lblAltitud.Size = New System.Drawing.Size(110, 18)
+        Me.lblAltitud.Text = "Altitud"
+        Me.pnDatos.Controls.Add(Me.txtAltitud)
+        Me.txtAltitud.Name = "txtAltitud"
+        Me.txtAltitud.Location = New System.Drawing.Point(118, 232)
+        Me.txtAltitud.Size = New System.Drawing.Size(87, 21)
         Me.pnDatos.Controls.Add(Me.Label3)
         Me.Label3.Name = "Label3"
-        Me.Label3.Location = New System.Drawing.Point(256, 166)
-        Me.Label3.Size = New System.Drawing.Size(90, 21)
-        Me.Label3.Text = "Label3"
-        Me.pnDatos.Controls.Add(Me.cmbBOCAPOS)
-        Me.pnDatos.Controls.Add(Me.cmbVrVar)
-        Me.cmbVrVar.Name = "cmbVrVar"
-        Me.cmbVrVar.Location = New System.Drawing.Point(256, 214)
-        Me.cmbVrVar.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.FlatComboBox1)
-        Me.FlatComboBox1.Name = "FlatComboBox1"
-        Me.FlatComboBox1.Location = New System.Drawing.Point(256, 238)
-        Me.FlatComboBox1.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label5)
-        Me.Label5.Name = "Label5"
-        Me.Label5.Location = New System.Drawing.Point(506, 22)
-        Me.Label5.Size = New System.Drawing.Size(90, 21)
-        Me.Label5.Text = "Label5"
-        Me.pnDatos.Controls.Add(Me.FlatComboBox2)
-        Me.FlatComboBox2.Name = "FlatComboBox2"
-        Me.FlatComboBox2.Location = New System.Drawing.Point(506, 46)
-        Me.FlatComboBox2.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label20)
-        Me.Label20.Name = "Label20"
-        Me.Label20.Location = New System.Drawing.Point(506, 70)
-        Me.Label20.Size = New System.Drawing.Size(90, 21)
-        Me.Label20.Text = "Label20"
-        Me.pnDatos.Controls.Add(Me.FlatComboBox3)
-        Me.FlatComboBox3.Name = "FlatComboBox3"
-        Me.FlatComboBox3.Location = New System.Drawing.Point(506, 94)
-        Me.FlatComboBox3.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label23)
-        Me.Label23.Name = "Label23"
-        Me.Label23.Location = New System.Drawing.Point(506, 118)
-        Me.Label23.Size = New System.Drawing.Size(90, 21)
-        Me.Label23.Text = "Label23"
-        Me.pnDatos.Controls.Add(Me.FlatComboBox4)
-        Me.FlatComboBox4.Name = "FlatComboBox4"
-        Me.FlatComboBox4.Location = New System.Drawing.Point(506, 142)
-        Me.FlatComboBox4.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label24)
-        Me.Label24.Name = "Label24"
-        Me.Label24.Location = New System.Drawing.Point(506, 166)
-        Me.Label24.Size = New System.Drawing.Size(90, 21)
-        Me.Label24.Text = "Label24"
-        Me.pnDatos.Controls.Add(Me.FlatComboBox5)
-        Me.FlatComboBox5.Name = "FlatComboBox5"
-        Me.FlatComboBox5.Location = New System.Drawing.Point(506, 190)
-        Me.FlatComboBox5.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label28)
-        Me.Label28.Name = "Label28"
-        Me.Label28.Location = New System.Drawing.Point(506, 214)
-        Me.Label28.Size = New System.Drawing.Size(90, 21)
-        Me.Label28.Text = "Label28"
-        Me.pnDatos.Controls.Add(Me.FlatComboBox6)
-        Me.FlatComboBox6.Name = "FlatComboBox6"
-        Me.FlatComboBox6.Location = New System.Drawing.Point(506, 238)
-        Me.FlatComboBox6.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label29)
-        Me.Label29.Name = "Label29"
-        Me.Label29.Location = New System.Drawing.Point(756, 22)
-        Me.Label29.Size = New System.Drawing.Size(90, 21)
-        Me.Label29.Text = "Label29"
-        Me.pnDatos.Controls.Add(Me.FlatComboBox7)
-        Me.FlatComboBox7.Name = "FlatComboBox7"
-        Me.FlatComboBox7.Location = New System.Drawing.Point(756, 46)
-        Me.FlatComboBox7.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label31)
-        Me.Label31.Name = "Label31"
-        Me.Label31.Location = New System.Drawing.Point(756, 70)
-        Me.Label31.Size = New System.Drawing.Size(90, 21)
-        Me.Label31.Text = "Label31"
-        Me.pnDatos.Controls.Add(Me.FlatComboBox8)
-        Me.FlatComboBox8.Name = "FlatComboBox8"
-        Me.FlatComboBox8.Location = New System.Drawing.Point(756, 94)
-        Me.FlatComboBox8.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label32)
-        Me.Label32.Name = "Label32"
-        Me.Label32.Location = New System.Drawing.Point(756, 118)
-        Me.Label32.Size = New System.Drawing.Size(90, 21)
-        Me.Label32.Text = "Label32"
-        Me.pnDatos.Controls.Add(Me.FlatComboBox9)
-        Me.FlatComboBox9.Name = "FlatComboBox9"
-        Me.FlatComboBox9.Location = New System.Drawing.Point(756, 142)
-        Me.FlatComboBox9.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label33)
-        Me.Label33.Name = "Label33"
-        Me.Label33.Location = New System.Drawing.Point(756, 166)
-        Me.Label33.Size = New System.Drawing.Size(90, 21)
-        Me.Label33.Text = "Label33"
-        Me.pnDatos.Controls.Add(Me.FlatComboBox10)
-        Me.FlatComboBox10.Name = "FlatComboBox10"
-        Me.FlatComboBox10.Location = New System.Drawing.Point(756, 190)
-        Me.FlatComboBox10.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.Label37)
-        Me.Label37.Name = "Label37"
-        Me.Label37.Location = New System.Drawing.Point(756, 214)
-        Me.Label37.Size = New System.Drawing.Size(90, 21)
-        Me.Label37.Text = "Label37"
-        Me.pnDatos.Controls.Add(Me.lblALTURA)
-        Me.lblALTURA.Name = "lblALTURA"
-        Me.lblALTURA.Location = New System.Drawing.Point(756, 238)
-        Me.lblALTURA.Size = New System.Drawing.Size(110, 21)
-        Me.lblALTURA.Text = "ALTURA"
-        Me.pnDatos.Controls.Add(Me.cmbALTURA)
-        Me.cmbALTURA.Name = "cmbALTURA"
-        Me.cmbALTURA.Location = New System.Drawing.Point(868, 238)
-        Me.cmbALTURA.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.cmbDIFABCOLOR)
-        Me.cmbDIFABCOLOR.Name = "cmbDIFABCOLOR"
-        Me.cmbDIFABCOLOR.Location = New System.Drawing.Point(1006, 22)
-        Me.cmbDIFABCOLOR.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblDIFAB)
-        Me.lblDIFAB.Name = "lblDIFAB"
-        Me.lblDIFAB.Location = New System.Drawing.Point(1006, 46)
-        Me.lblDIFAB.Size = New System.Drawing.Size(110, 21)
-        Me.lblDIFAB.Text = "DIFAB"
-        Me.pnDatos.Controls.Add(Me.cmbDIFAB)
-        Me.cmbDIFAB.Name = "cmbDIFAB"
-        Me.cmbDIFAB.Location = New System.Drawing.Point(1118, 46)
-        Me.cmbDIFAB.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.cmbDIFZU)
-        Me.cmbDIFZU.Name = "cmbDIFZU"
-        Me.cmbDIFZU.Location = New System.Drawing.Point(1006, 70)
-        Me.cmbDIFZU.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblDIFZU)
-        Me.lblDIFZU.Name = "lblDIFZU"
-        Me.lblDIFZU.Location = New System.Drawing.Point(1098, 70)
-        Me.lblDIFZU.Size = New System.Drawing.Size(110, 21)
-        Me.lblDIFZU.Text = "DIFZU"
-        Me.pnDatos.Controls.Add(Me.cmbDIFZUCOLOR)
-        Me.cmbDIFZUCOLOR.Name = "cmbDIFZUCOLOR"
-        Me.cmbDIFZUCOLOR.Location = New System.Drawing.Point(1006, 94)
-        Me.cmbDIFZUCOLOR.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.cmbMONTAJE)
-        Me.cmbMONTAJE.Name = "cmbMONTAJE"
-        Me.cmbMONTAJE.Location = New System.Drawing.Point(1006, 118)
-        Me.cmbMONTAJE.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblMONTAJE)
-        Me.lblMONTAJE.Name = "lblMONTAJE"
-        Me.lblMONTAJE.Location = New System.Drawing.Point(1098, 118)
-        Me.lblMONTAJE.Size = New System.Drawing.Size(110, 21)
-        Me.lblMONTAJE.Text = "MONTAJE"
-        Me.pnDatos.Controls.Add(Me.cmbCARCASACOLOR)
-        Me.cmbCARCASACOLOR.Name = "cmbCARCASACOLOR"
-        Me.cmbCARCASACOLOR.Location = New System.Drawing.Point(1006, 142)
-        Me.cmbCARCASACOLOR.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblCARCASACOLOR)
-        Me.lblCARCASACOLOR.Name = "lblCARCASACOLOR"
-        Me.lblCARCASACOLOR.Location = New System.Drawing.Point(1098, 142)
-        Me.lblCARCASACOLOR.Size = New System.Drawing.Size(110, 21)
-        Me.lblCARCASACOLOR.Text = "CARCASACOLOR"
-        Me.pnDatos.Controls.Add(Me.cmbCONTROL)
-        Me.cmbCONTROL.Name = "cmbCONTROL"
-        Me.cmbCONTROL.Location = New System.Drawing.Point(1006, 166)
-        Me.cmbCONTROL.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblCONTROL)
-        Me.lblCONTROL.Name = "lblCONTROL"
-        Me.lblCONTROL.Location = New System.Drawing.Point(1098, 166)
-        Me.lblCONTROL.Size = New System.Drawing.Size(110, 21)
-        Me.lblCONTROL.Text = "CONTROL"
-        Me.pnDatos.Controls.Add(Me.cmbCNXELEC)
-        Me.cmbCNXELEC.Name = "cmbCNXELEC"
-        Me.cmbCNXELEC.Location = New System.Drawing.Point(1006, 190)
-        Me.cmbCNXELEC.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblCNXELEC)
-        Me.lblCNXELEC.Name = "lblCNXELEC"
-        Me.lblCNXELEC.Location = New System.Drawing.Point(1098, 190)
-        Me.lblCNXELEC.Size = New System.Drawing.Size(110, 21)
-        Me.lblCNXELEC.Text = "CNXELEC"
-        Me.pnDatos.Controls.Add(Me.cmbBOMBA)
-        Me.cmbBOMBA.Name = "cmbBOMBA"
-        Me.cmbBOMBA.Location = New System.Drawing.Point(1006, 214)
-        Me.cmbBOMBA.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblBOMBA)
-        Me.lblBOMBA.Name = "lblBOMBA"
-        Me.lblBOMBA.Location = New System.Drawing.Point(1098, 214)
-        Me.lblBOMBA.Size = New System.Drawing.Size(110, 21)
-        Me.lblBOMBA.Text = "BOMBA"
-        Me.pnDatos.Controls.Add(Me.cmbEVACUACION)
-        Me.cmbEVACUACION.Name = "cmbEVACUACION"
-        Me.cmbEVACUACION.Location = New System.Drawing.Point(1006, 238)
-        Me.cmbEVACUACION.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblEVACUACION)
-        Me.lblEVACUACION.Name = "lblEVACUACION"
-        Me.lblEVACUACION.Location = New System.Drawing.Point(1098, 238)
-        Me.lblEVACUACION.Size = New System.Drawing.Size(110, 21)
-        Me.lblEVACUACION.Text = "EVACUACION"
-        Me.pnDatos.Controls.Add(Me.cmbCNXHIDRAPOS)
-        Me.cmbCNXHIDRAPOS.Name = "cmbCNXHIDRAPOS"
-        Me.cmbCNXHIDRAPOS.Location = New System.Drawing.Point(1256, 22)
-        Me.cmbCNXHIDRAPOS.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblCNXHIDRAPOS)
-        Me.lblCNXHIDRAPOS.Name = "lblCNXHIDRAPOS"
-        Me.lblCNXHIDRAPOS.Location = New System.Drawing.Point(1348, 22)
-        Me.lblCNXHIDRAPOS.Size = New System.Drawing.Size(110, 21)
-        Me.lblCNXHIDRAPOS.Text = "CNXHIDRAPOS"
-        Me.pnDatos.Controls.Add(Me.lblPrimario)
-        Me.lblPrimario.Name = "lblPrimario"
-        Me.lblPrimario.Location = New System.Drawing.Point(1256, 46)
-        Me.lblPrimario.Size = New System.Drawing.Size(110, 21)
-        Me.lblPrimario.Text = "Primario"
-        Me.pnDatos.Controls.Add(Me.lblCNXHIDRAREG)
-        Me.lblCNXHIDRAREG.Name = "lblCNXHIDRAREG"
-        Me.lblCNXHIDRAREG.Location = New System.Drawing.Point(1256, 70)
-        Me.lblCNXHIDRAREG.Size = New System.Drawing.Size(110, 21)
-        Me.lblCNXHIDRAREG.Text = "CNXHIDRAREG"
-        Me.pnDatos.Controls.Add(Me.cmbCNXHIDRAREG)
-        Me.cmbCNXHIDRAREG.Name = "cmbCNXHIDRAREG"
-        Me.cmbCNXHIDRAREG.Location = New System.Drawing.Point(1368, 70)
-        Me.cmbCNXHIDRAREG.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.cmbMARCO)
-        Me.cmbMARCO.Name = "cmbMARCO"
-        Me.cmbMARCO.Location = New System.Drawing.Point(1256, 94)
-        Me.cmbMARCO.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblMARCO)
-        Me.lblMARCO.Name = "lblMARCO"
-        Me.lblMARCO.Location = New System.Drawing.Point(1348, 94)
-        Me.lblMARCO.Size = New System.Drawing.Size(110, 21)
-        Me.lblMARCO.Text = "MARCO"
-        Me.pnDatos.Controls.Add(Me.cmbSUJECION)
-        Me.cmbSUJECION.Name = "cmbSUJECION"
-        Me.cmbSUJECION.Location = New System.Drawing.Point(1256, 118)
-        Me.cmbSUJECION.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblSUJECION)
-        Me.lblSUJECION.Name = "lblSUJECION"
-        Me.lblSUJECION.Location = New System.Drawing.Point(1348, 118)
-        Me.lblSUJECION.Size = New System.Drawing.Size(110, 21)
-        Me.lblSUJECION.Text = "SUJECION"
-        Me.pnDatos.Controls.Add(Me.cmbInstalacion)
-        Me.cmbInstalacion.Name = "cmbInstalacion"
-        Me.cmbInstalacion.Location = New System.Drawing.Point(1256, 142)
-        Me.cmbInstalacion.Size = New System.Drawing.Size(90, 21)
-        Me.pnDatos.Controls.Add(Me.lblInstalacion)
-        Me.lblInstalacion.Name = "lblInstalacion"
-        Me.lblInstalacion.Location = New System.Drawing.Point(1348, 142)
-        Me.lblInstalacion.Size = New System.Drawing.Size(110, 21)
-        Me.lblInstalacion.Text = "Instalacion"
-        Me.pnDatos.Controls.Add(Me.btnCurva)
-        Me.btnCurva.Name = "btnCurva"
-        Me.btnCurva.Location = New System.Drawing.Point(1256, 166)
-        Me.btnCurva.Size = New System.Drawing.Size(90, 21)
-        Me.btnCurva.Text = "Curva"
-        Me.pnCalculo.Controls.Add(Me.lblCW)
-        Me.lblCW.Name = "lblCW"
-        Me.lblCW.Location = New System.Drawing.Point(6, 22)
-        Me.lblCW.Size = New System.Drawing.Size(110, 21)
-        Me.lblCW.Text = "CW"
-        Me.pnCalculo.Controls.Add(Me.txtCW_C)
-        Me.txtCW_C.Name = "txtCW_C"
-        Me.txtCW_C.Location = New System.Drawing.Point(118, 22)
-        Me.txtCW_C.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.txtCW_F)
-        Me.txtCW_F.Name = "txtCW_F"
-        Me.txtCW_F.Location = New System.Drawing.Point(210, 22)
-        Me.txtCW_F.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblHR)
-        Me.lblHR.Name = "lblHR"
-        Me.lblHR.Location = New System.Drawing.Point(6, 46)
-        Me.lblHR.Size = New System.Drawing.Size(110, 21)
-        Me.lblHR.Text = "HR"
-        Me.pnCalculo.Controls.Add(Me.txtHR_C)
-        Me.txtHR_C.Name = "txtHR_C"
-        Me.txtHR_C.Location = New System.Drawing.Point(118, 46)
-        Me.txtHR_C.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.txtHR_F)
-        Me.txtHR_F.Name = "txtHR_F"
-        Me.txtHR_F.Location = New System.Drawing.Point(210, 46)
-        Me.txtHR_F.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblTr)
-        Me.lblTr.Name = "lblTr"
-        Me.lblTr.Location = New System.Drawing.Point(6, 70)
-        Me.lblTr.Size = New System.Drawing.Size(110, 21)
-        Me.lblTr.Text = "Tr"
-        Me.pnCalculo.Controls.Add(Me.txtTR_C)
-        Me.txtTR_C.Name = "txtTR_C"
-        Me.txtTR_C.Location = New System.Drawing.Point(118, 70)
-        Me.txtTR_C.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.txtTR_F)
-        Me.txtTR_F.Name = "txtTR_F"
-        Me.txtTR_F.Location = New System.Drawing.Point(210, 70)
-        Me.txtTR_F.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblTSW)
-        Me.lblTSW.Name = "lblTSW"
-        Me.lblTSW.Location = New System.Drawing.Point(6, 94)
-        Me.lblTSW.Size = New System.Drawing.Size(110, 21)
-        Me.lblTSW.Text = "TSW"
-        Me.pnCalculo.Controls.Add(Me.txtTSW_C)
-        Me.txtTSW_C.Name = "txtTSW_C"
-        Me.txtTSW_C.Location = New System.Drawing.Point(118, 94)
-        Me.txtTSW_C.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.txtTSW_F)
-        Me.txtTSW_F.Name = "txtTSW_F"
-        Me.txtTSW_F.Location = New System.Drawing.Point(210, 94)
-        Me.txtTSW_F.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblTEW)
-        Me.lblTEW.Name = "lblTEW"
-        Me.lblTEW.Location = New System.Drawing.Point(6, 118)
-        Me.lblTEW.Size = New System.Drawing.Size(110, 21)
-        Me.lblTEW.Text = "TEW"
-        Me.pnCalculo.Controls.Add(Me.txtTEW_C)
-        Me.txtTEW_C.Name = "txtTEW_C"
-        Me.txtTEW_C.Location = New System.Drawing.Point(118, 118)
-        Me.txtTEW_C.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.txtTEW_F)
-        Me.txtTEW_F.Name = "txtTEW_F"
-        Me.txtTEW_F.Location = New System.Drawing.Point(210, 118)
-        Me.txtTEW_F.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.txtVr)
+        Me.Label3.Location = New System.Drawing.Point(207, 234)
+        Me.Label3.Size = New System.Drawing.Size(36, 18)
+        Me.Label3.Text = "m"
+        Me.pnDatos.Controls.Add(Me.pnVr)
+        Me.pnVr.Name = "pnVr"
+        Me.pnVr.Location = New System.Drawing.Point(0, 256)
+        Me.pnVr.Size = New System.Drawing.Size(248, 26)
+        Me.pnVr.Controls.Add(Me.txtVr)
         Me.txtVr.Name = "txtVr"
-        Me.txtVr.Location = New System.Drawing.Point(6, 142)
-        Me.txtVr.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.txtTPR_C)
-        Me.txtTPR_C.Name = "txtTPR_C"
-        Me.txtTPR_C.Location = New System.Drawing.Point(6, 166)
-        Me.txtTPR_C.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblTpr)
-        Me.lblTpr.Name = "lblTpr"
-        Me.lblTpr.Location = New System.Drawing.Point(98, 166)
-        Me.lblTpr.Size = New System.Drawing.Size(110, 21)
-        Me.lblTpr.Text = "Tpr"
-        Me.pnCalculo.Controls.Add(Me.txtTPR_F)
-        Me.txtTPR_F.Name = "txtTPR_F"
-        Me.txtTPR_F.Location = New System.Drawing.Point(210, 166)
-        Me.txtTPR_F.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblVpr)
-        Me.lblVpr.Name = "lblVpr"
-        Me.lblVpr.Location = New System.Drawing.Point(6, 190)
-        Me.lblVpr.Size = New System.Drawing.Size(110, 21)
-        Me.lblVpr.Text = "Vpr"
-        Me.pnCalculo.Controls.Add(Me.txtVpr)
-        Me.txtVpr.Location = New System.Drawing.Point(118, 190)
-        Me.pnCalculo.Controls.Add(Me.lstVpr)
-        Me.pnCalculo.Controls.Add(Me.txtHRP_C)
-        Me.txtHRP_C.Name = "txtHRP_C"
-        Me.txtHRP_C.Location = New System.Drawing.Point(6, 214)
-        Me.txtHRP_C.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblHRp)
-        Me.lblHRp.Name = "lblHRp"
-        Me.lblHRp.Location = New System.Drawing.Point(98, 214)
-        Me.lblHRp.Size = New System.Drawing.Size(110, 21)
-        Me.lblHRp.Text = "HRp"
-        Me.pnCalculo.Controls.Add(Me.txtHRP_F)
-        Me.txtHRP_F.Name = "txtHRP_F"
-        Me.txtHRP_F.Location = New System.Drawing.Point(210, 214)
-        Me.txtHRP_F.Size = New System.Drawing.Size(90, 21)
-        Me.pnCalculo.Controls.Add(Me.lblAltitud)
-        Me.lblAltitud.Name = "lblAltitud"
-        Me.lblAltitud.Location = New System.Drawing.Point(6, 238)
-        Me.lblAltitud.Size = New System.Drawing.Size(110, 21)
-        Me.lblAltitud.Text = "Altitud"
-        Me.pnCalculo.Controls.Add(Me.txtAltitud)
-        Me.txtAltitud.Name = "txtAltitud"
-        Me.txtAltitud.Location = New System.Drawing.Point(118, 238)
-        Me.txtAltitud.Size = New System.Drawing.Size(90, 21)
+        Me.txtVr.Location = New System.Drawing.Point(118, 2)
+        Me.txtVr.Size = New System.Drawing.Size(43, 21)
+        Me.pnVr.Controls.Add(Me.cmbVrVar)
+        Me.cmbVrVar.Name = "cmbVrVar"
+        Me.cmbVrVar.Location = New System.Drawing.Point(162, 2)
+        Me.cmbVrVar.Size = New System.Drawing.Size(80, 21)
+        Me.pnOpciones.Controls.Add(Me.lblDIFZU)
+        Me.lblDIFZU.Name = "lblDIFZU"
+        Me.lblDIFZU.Location = New System.Drawing.Point(6, 8)
+        Me.lblDIFZU.Size = New System.Drawing.Size(150, 18)
+        Me.lblDIFZU.Text = "DIFZU"
+        Me.pnOpciones.Controls.Add(Me.cmbDIFZU)
+        Me.cmbDIFZU.Name = "cmbDIFZU"
+        Me.cmbDIFZU.Location = New System.Drawing.Point(158, 6)
+        Me.cmbDIFZU.Size = New System.Drawing.Size(85, 22)
+        Me.pnOpciones.Controls.Add(Me.cmbDIFZUCOLOR)
+        Me.cmbDIFZUCOLOR.Name = "cmbDIFZUCOLOR"
+        Me.cmbDIFZUCOLOR.Location = New System.Drawing.Point(245, 6)
+        Me.cmbDIFZUCOLOR.Size = New System.Drawing.Size(85, 22)
+        Me.pnOpciones.Controls.Add(Me.lblDIFAB)
+        Me.lblDIFAB.Name = "lblDIFAB"
+        Me.lblDIFAB.Location = New System.Drawing.Point(6, 30)
+        Me.lblDIFAB.Size = New System.Drawing.Size(150, 18)
+        Me.lblDIFAB.Text = "DIFAB"
+        Me.pnOpciones.Controls.Add(Me.cmbDIFAB)
+        Me.cmbDIFAB.Name = "cmbDIFAB"
+        Me.cmbDIFAB.Location = New System.Drawing.Point(158, 28)
+        Me.cmbDIFAB.Size = New System.Drawing.Size(85, 22)
+        Me.pnOpciones.Controls.Add(Me.cmbDIFABCOLOR)
+        Me.cmbDIFABCOLOR.Name = "cmbDIFABCOLOR"
+        Me.cmbDIFABCOLOR.Location = New System.Drawing.Point(245, 28)
+        Me.cmbDIFABCOLOR.Size = New System.Drawing.Size(85, 22)
+        Me.pnOpciones.Controls.Add(Me.lblMONTAJE)
+        Me.lblMONTAJE.Name = "lblMONTAJE"
+        Me.lblMONTAJE.Location = New System.Drawing.Point(6, 52)
+        Me.lblMONTAJE.Size = New System.Drawing.Size(150, 18)
+        Me.lblMONTAJE.Text = "MONTAJE"
+        Me.pnOpciones.Controls.Add(Me.cmbMONTAJE)
+        Me.cmbMONTAJE.Name = "cmbMONTAJE"
+        Me.cmbMONTAJE.Location = New System.Drawing.Point(158, 50)
+        Me.cmbMONTAJE.Size = New System.Drawing.Size(85, 22)
+        Me.pnOpciones.Controls.Add(Me.lblCARCASACOLOR)
+        Me.lblCARCASACOLOR.Name = "lblCARCASACOLOR"
+        Me.lblCARCASACOLOR.Location = New System.Drawing.Point(6, 74)
+        Me.lblCARCASACOLOR.Size = New System.Drawing.Size(150, 18)
+        Me.lblCARCASACOLOR.Text = "CARCASACOLOR"
+        Me.pnOpciones.Controls.Add(Me.cmbCARCASACOLOR)
+        Me.cmbCARCASACOLOR.Name = "cmbCARCASACOLOR"
+        Me.cmbCARCASACOLOR.Location = New System.Drawing.Point(158, 72)
+        Me.cmbCARCASACOLOR.Size = New System.Drawing.Size(85, 22)
+        Me.pnOpciones.Controls.Add(Me.lblCONTROL)
+        Me.lblCONTROL.Name = "lblCONTROL"
+        Me.lblCONTROL.Location = New System.Drawing.Point(6, 96)
+        Me.lblCONTROL.Size = New System.Drawing.Size(150, 18)
+        Me.lblCONTROL.Text = "CONTROL"
+        Me.pnOpciones.Controls.Add(Me.cmbCONTROL)
+        Me.cmbCONTROL.Name = "cmbCONTROL"
+        Me.cmbCONTROL.Location = New System.Drawing.Point(158, 94)
+        Me.cmbCONTROL.Size = New System.Drawing.Size(85, 22)
+        Me.pnOpciones.Controls.Add(Me.lblCNXELEC)
+        Me.lblCNXELEC.Name = "lblCNXELEC"
+        Me.lblCNXELEC.Location = New System.Drawing.Point(6, 118)
+        Me.lblCNXELEC.Size = New System.Drawing.Size(150, 18)
+        Me.lblCNXELEC.Text = "CNXELEC"
+        Me.pnOpciones.Controls.Add(Me.cmbCNXELEC)
+        Me.cmbCNXELEC.Name = "cmbCNXELEC"
+        Me.cmbCNXELEC.Location = New System.Drawing.Point(158, 116)
+        Me.cmbCNXELEC.Size = New System.Drawing.Size(85, 22)
+        Me.pnOpciones.Controls.Add(Me.lblBOMBA)
+        Me.lblBOMBA.Name = "lblBOMBA"
+        Me.lblBOMBA.Location = New System.Drawing.Point(6, 140)
+        Me.lblBOMBA.Size = New System.Drawing.Size(150, 18)
+        Me.lblBOMBA.Text = "BOMBA"
+        Me.pnOpciones.Controls.Add(Me.cmbBOMBA)
+        Me.cmbBOMBA.Name = "cmbBOMBA"
+        Me.cmbBOMBA.Location = New System.Drawing.Point(158, 138)
+        Me.cmbBOMBA.Size = New System.Drawing.Size(85, 22)
+        Me.pnOpciones.Controls.Add(Me.lblEVACUACION)
+        Me.lblEVACUACION.Name = "lblEVACUACION"
+        Me.lblEVACUACION.Location = New System.Drawing.Point(6, 162)
+        Me.lblEVACUACION.Size = New System.Drawing.Size(150, 18)
+        Me.lblEVACUACION.Text = "EVACUACION"
+        Me.pnOpciones.Controls.Add(Me.cmbEVACUACION)
+        Me.cmbEVACUACION.Name = "cmbEVACUACION"
+        Me.cmbEVACUACION.Location = New System.Drawing.Point(158, 160)
+        Me.cmbEVACUACION.Size = New System.Drawing.Size(85, 22)
+        Me.pnOpciones.Controls.Add(Me.lblCNXHIDRAPOS)
+        Me.lblCNXHIDRAPOS.Name = "lblCNXHIDRAPOS"
+        Me.lblCNXHIDRAPOS.Location = New System.Drawing.Point(6, 184)
+        Me.lblCNXHIDRAPOS.Size = New System.Drawing.Size(150, 18)
+        Me.lblCNXHIDRAPOS.Text = "CNXHIDRAPOS"
+        Me.pnOpciones.Controls.Add(Me.cmbCNXHIDRAPOS)
+        Me.cmbCNXHIDRAPOS.Name = "cmbCNXHIDRAPOS"
+        Me.cmbCNXHIDRAPOS.Location = New System.Drawing.Point(158, 182)
+        Me.cmbCNXHIDRAPOS.Size = New System.Drawing.Size(85, 22)
+        Me.pnOpciones.Controls.Add(Me.lblCNXHIDRAREG)
+        Me.lblCNXHIDRAREG.Name = "lblCNXHIDRAREG"
+        Me.lblCNXHIDRAREG.Location = New System.Drawing.Point(6, 206)
+        Me.lblCNXHIDRAREG.Size = New System.Drawing.Size(150, 18)
+        Me.lblCNXHIDRAREG.Text = "CNXHIDRAREG"
+        Me.pnOpciones.Controls.Add(Me.cmbCNXHIDRAREG)
+        Me.cmbCNXHIDRAREG.Name = "cmbCNXHIDRAREG"
+        Me.cmbCNXHIDRAREG.Location = New System.Drawing.Point(158, 204)
+        Me.cmbCNXHIDRAREG.Size = New System.Drawing.Size(85, 22)
+        Me.pnOpciones.Controls.Add(Me.lblMARCO)
+        Me.lblMARCO.Name = "lblMARCO"
+        Me.lblMARCO.Location = New System.Drawing.Point(6, 228)
+        Me.lblMARCO.Size = New System.Drawing.Size(150, 18)
+        Me.lblMARCO.Text = "MARCO"
+        Me.pnOpciones.Controls.Add(Me.cmbMARCO)
+        Me.cmbMARCO.Name = "cmbMARCO"
+        Me.cmbMARCO.Location = New System.Drawing.Point(158, 226)
+        Me.cmbMARCO.Size = New System.Drawing.Size(85, 22)
+        Me.pnOpciones.Controls.Add(Me.lblSUJECION)
+        Me.lblSUJECION.Name = "lblSUJECION"
+        Me.lblSUJECION.Location = New System.Drawing.Point(6, 250)
+        Me.lblSUJECION.Size = New System.Drawing.Size(150, 18)
+        Me.lblSUJECION.Text = "SUJECION"
+        Me.pnOpciones.Controls.Add(Me.cmbSUJECION)
+        Me.cmbSUJECION.Name = "cmbSUJECION"
+        Me.cmbSUJECION.Location = New System.Drawing.Point(158, 248)
+        Me.cmbSUJECION.Size = New System.Drawing.Size(85, 22)
+        Me.pnOpciones.Controls.Add(Me.picE)
+        Me.picE.Name = "picE"
+        Me.picE.Location = New System.Drawing.Point(250, 52)
+        Me.picE.Size = New System.Drawing.Size(80, 52)
+        Me.pnOpciones.Controls.Add(Me.picD)
+        Me.picD.Name = "picD"
+        Me.picD.Location = New System.Drawing.Point(250, 108)
+        Me.picD.Size = New System.Drawing.Size(80, 52)
+        Me.pnOpciones.Controls.Add(Me.picJ)
+        Me.picJ.Name = "picJ"
+        Me.picJ.Location = New System.Drawing.Point(250, 164)
+        Me.picJ.Size = New System.Drawing.Size(80, 52)
+        Me.pnOpciones.Controls.Add(Me.picP)
+        Me.picP.Name = "picP"
+        Me.picP.Location = New System.Drawing.Point(250, 220)
+        Me.picP.Size = New System.Drawing.Size(80, 52)
         ' The values that the form's code reads before it sets them: the boxes' numbers (iniValues,
         ' limits), the unit lists, the panel tags (button bar) and the split of the screen.
         Me.spcGrande.Orientation = System.Windows.Forms.Orientation.Horizontal

@@ -44,9 +44,9 @@ Partial Class frmCULTRASL
 		Me.lblDbaMsj.FlatStyle = System.Windows.Forms.FlatStyle.Popup
 		Me.lblDbaMsj.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblDbaMsj.ForeColor = System.Drawing.Color.Black
-		Me.lblDbaMsj.Location = New System.Drawing.Point(130, 83)
+		Me.lblDbaMsj.Location = New System.Drawing.Point(45, 83)
 		Me.lblDbaMsj.Name = "lblDbaMsj"
-		Me.lblDbaMsj.Size = New System.Drawing.Size(322, 15)
+		Me.lblDbaMsj.Size = New System.Drawing.Size(430, 15)
 		Me.lblDbaMsj.TabIndex = 576
 		Me.lblDbaMsj.Tag = "12"
 		Me.lblDbaMsj.Text = "LWA calculado con frecuencias centrales de 125 Hz a 8000 Hz"
