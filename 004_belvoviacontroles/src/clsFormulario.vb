@@ -81,7 +81,7 @@ Public Class superFrm
     ''' <summary>
     ''' Under Mono a label whose inside is no taller than its font's line shows no text at all
     ''' (Windows shows it clipped): once every Load handler has run, such labels grow until their
-    ''' inside is one pixel past the line.
+    ''' inside is one pixel past the line. Thinner ones (colour bars) are no text line and stay.
     ''' </summary>
     Protected Overrides Sub OnLoad(e As EventArgs)
         MyBase.OnLoad(e)
@@ -89,7 +89,7 @@ Public Class superFrm
     End Sub
     Private Shared Sub muestraEtiquetas(c As Control)
         For Each h As Control In c.Controls
-            If TypeOf h Is Label AndAlso Not h.AutoSize AndAlso h.ClientSize.Height <= h.Font.Height Then h.Height += h.Font.Height + 1 - h.ClientSize.Height
+            If TypeOf h Is Label AndAlso Not h.AutoSize AndAlso h.ClientSize.Height > h.Font.Height \ 2 AndAlso h.ClientSize.Height <= h.Font.Height Then h.Height += h.Font.Height + 1 - h.ClientSize.Height
             muestraEtiquetas(h)
         Next
     End Sub

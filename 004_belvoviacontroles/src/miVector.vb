@@ -71,6 +71,9 @@ Public Class miVector
             ultimoBoton.Left = posultBoton
             ultimoBoton.ForeColor = Color.White
             ultimoBoton.Font = New Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+            ' Mono draws a button's caption only inside the button less 4 pixels a side, and not at all
+            ' where its line is higher than that, so the button is at least its line plus 8 pixels high.
+            ultimoBoton.Height = Math.Max(ultimoBoton.Height, TextRenderer.MeasureText(ultimoBoton.Text, ultimoBoton.Font).Height + 8)
             ' Measured text width plus 18 pixels of padding; for example, 60-pixel text gives a
             ' 78-pixel button.
             anchobot = calcularUnBoton(ultimoBoton) + 18

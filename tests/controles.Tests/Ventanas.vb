@@ -72,20 +72,48 @@ Public Class Ventanas
 
     ''' <summary>
     ''' A label no taller than its font's line (Mono then draws no text) grows one pixel past the
-    ''' line when its window loads; a taller one keeps its height.
+    ''' line when its window loads; a taller one and a thin colour bar keep their heights.
     ''' </summary>
     <Fact>
     Public Sub LasEtiquetasBajasCrecenHastaLaLineaDeSuLetra()
         Using frm As New frmBaseA
             Dim baja As New Label With {.AutoSize = False, .Text = "12.3", .Size = New Size(60, 10)}
             Dim alta As New Label With {.AutoSize = False, .Text = "kW", .Size = New Size(60, 30)}
+            Dim barra As New Label With {.AutoSize = False, .Size = New Size(60, 5)}
             Dim pn As New Panel
-            pn.Controls.AddRange({baja, alta})
+            pn.Controls.AddRange({baja, alta, barra})
             Control(frm, "pnTotal").Controls.Add(pn)
             frm.Show()
             Application.DoEvents()
             Assert.Equal(baja.Font.Height + 1, baja.Height)
             Assert.Equal(30, alta.Height)
+            Assert.Equal(5, barra.Height)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The panel-switch bar gives each tagged panel a button that draws the panel's caption
+    ''' (white on its colour; Mono draws none on a button lower than its line plus 8 pixels).
+    ''' </summary>
+    <Fact>
+    Public Sub LaBotoneraDibujaElTituloDeCadaPanel()
+        Using frm As New Form
+            Dim bar As New miVector
+            frm.Controls.AddRange({New Panel With {.Tag = "Initial data", .BackColor = Color.FromArgb(0, 159, 89)}, bar})
+            frm.Show()
+            bar.VB_Load()
+            Dim boton As Button = bar(0)
+            Assert.Equal("Initial data", boton.Text)
+            Using foto As New Bitmap(boton.Width, boton.Height)
+                boton.DrawToBitmap(foto, New Rectangle(Point.Empty, foto.Size))
+                Dim letra As Integer = 0
+                For x As Integer = 4 To foto.Width - 5
+                    For y As Integer = 4 To foto.Height - 5
+                        If foto.GetPixel(x, y).R > 200 Then letra += 1
+                    Next
+                Next
+                Assert.True(letra > 50, letra.ToString())
+            End Using
         End Using
     End Sub
 
