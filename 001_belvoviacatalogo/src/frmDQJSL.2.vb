@@ -715,32 +715,6 @@ Partial Public Class frmDQJSL
 
     End Sub
 
-    ''' <summary>
-    ''' The lookup of frmBaseA searches the runtime type's own fields only, so in the screens built
-    ''' on this one (frmBDA, ...) it would not find this screen's boxes: they are looked up here.
-    ''' saCam and Tabulame do the same with this lookup.
-    ''' </summary>
-    Protected Shadows Function FormCtrlByName(nombre As String) As Control
-        Dim campo As Reflection.FieldInfo = GetType(frmDQJSL).GetField("_" & nombre, Reflection.BindingFlags.IgnoreCase Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Return If(campo Is Nothing, Nothing, CType(campo.GetValue(Me), Control))
-    End Function
-
-    Protected Shadows Sub saCam(campos() As String, si As Boolean)
-        For Each campo In campos
-            FormCtrlByName(campo).Visible = si
-            FormCtrlByName(campo).Enabled = si
-        Next
-    End Sub
-
-    Public Shadows Sub Tabulame(ByVal OrdenTabControles() As String)
-        For I = 0 To OrdenTabControles.Length - 1
-            Try
-                If OrdenTabControles(I) <> "" Then FormCtrlByName(OrdenTabControles(I)).TabIndex = I + 1
-            Catch
-            End Try
-        Next
-    End Sub
-
     Sub chargeTxtList()
         ' Only direct children of pnCalculo are collected, and they are appended, so calling this
         ' twice adds duplicates.

@@ -257,12 +257,6 @@ Partial Public Class frmMINODSX
     ''' FUNCION list is non-zero or already locked. For example, if X lists VZU,VMAX with VZU=500,
     ''' VMAX=3 and X=0, X is locked.
     ''' </summary>
-    ''' <summary>The boxes by name among this screen's fields, so frmMINOPAB, its subclass, finds them too.</summary>
-    Protected Shadows Function FormCtrlByName(nombre As String) As Control
-        Dim campo As Reflection.FieldInfo = GetType(frmMINODSX).GetField("_" & nombre, Reflection.BindingFlags.IgnoreCase Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Return If(campo Is Nothing, Nothing, CType(campo.GetValue(Me), Control))
-    End Function
-
     Public Sub lockCajas()
         Try
             For Each cuadroEstado As objCuadroFn In cuadros

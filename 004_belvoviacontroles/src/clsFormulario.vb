@@ -458,9 +458,14 @@ Public Class superFrm
     End Function
 
     Protected Function FormCtrlByName(nombre As String) As System.Windows.Forms.Control
-        ' Searches only fields declared on the runtime type, by name with a leading underscore and
-        ' ignoring case; controls declared in a base class are not found.
-        Dim campo As Reflection.FieldInfo = Me.GetType().GetField("_" & nombre, Reflection.BindingFlags.IgnoreCase Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        ' Searches the fields of the runtime type and then of its bases (a screen built on another
+        ' screen holds its controls in the base), by name with a leading underscore and ignoring case.
+        Dim tipo As Type = Me.GetType()
+        Dim campo As Reflection.FieldInfo = Nothing
+        Do While campo Is Nothing AndAlso tipo IsNot Nothing
+            campo = tipo.GetField("_" & nombre, Reflection.BindingFlags.IgnoreCase Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            tipo = tipo.BaseType
+        Loop
         If campo Is Nothing Then
             Return Nothing
         Else
