@@ -28,6 +28,10 @@ Public Class clsWDAcurva
         End Try
     End Function
 
+    Function sacaNWs() As DataTable
+        Return dt.DefaultView.ToTable(True, "NW")
+    End Function
+
     Function sacaMz(ByVal NW As Integer, ByVal DR As Integer) As Double
         Return CType(buscaWDA(NW, DR)("MZ"), Double)
     End Function
@@ -56,7 +60,7 @@ Public Class clsWDAcurva
     ''' Unlike the lookups above, any failure here returns Nothing, so callers must check the
     ''' result.
     ''' </summary>
-    Function unaWDA(ByVal NW As Integer, ByVal Vzu As Integer, ByVal Xx As Double, ByVal Yy As Double, ByVal DR As Integer, ByVal modo As String) As DataRow
+    Function unaWDA(ByVal NW As Integer, ByVal Vzu As Integer, ByVal Xx As Double, ByVal Yy As Double, ByVal DR As Integer, ByVal modo As String, Optional ByVal At As Double = 0) As DataRow
 
         Try
             Dim miDif As New ZenlaTo.Difusores.clsWDA
@@ -66,6 +70,10 @@ Public Class clsWDAcurva
             miDif.DS = CStr(DR)
             miDif.RS = "NO"
             miDif.VZU = Vzu
+            miDif.X = Xx
+            miDif.Y = Yy
+            miDif.Montaje = ""
+            If modo = "C" Then miDif.Atoh = At Else miDif.Atok = At
             miDif.misModelos()
             Return miDif.getModelos.Rows(0)
         Catch ex As Exception

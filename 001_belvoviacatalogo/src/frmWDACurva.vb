@@ -3,10 +3,11 @@ Option Compare Text
 Imports belvovia.controles
 
 ''' <summary>
-''' Curve tool of the swirl diffuser WDA: for a size and deflector position it shows the outlet
-''' factor, the jet angle and the flow range, and for a flow the throw x and the drop y of the jet
-''' (cooling with ΔtK or heating with ΔtH). Opened from the Tools menu it stands alone; opened from
-''' the WDA form with a model row it returns its values with OK (DialogResult Yes).
+''' Curve tool of the swirl diffuser WDA: for a size of the curve table and a deflector position it
+''' shows the outlet factor, the jet angle and the flow range, and for a flow, a throw x or a drop y
+''' and ΔtK (cooling) or ΔtH (heating) what the WDA calculator computes: x, y and vmax. Opened
+''' from the Tools menu it stands alone; opened from the WDA form with a model row it returns its
+''' values with OK (DialogResult Yes).
 ''' </summary>
 Public Class frmWDACurva
     Inherits Form
@@ -19,10 +20,12 @@ Public Class frmWDACurva
     Public laX As String = "0"
     Public laY As String = "0"
 
-    Friend WithEvents txtNW As TextBox
+    Friend WithEvents txtNW As ComboBox
     Friend WithEvents txtVzu As TextBox
     Friend WithEvents txtAtk As TextBox
     Friend WithEvents txtAth As TextBox
+    Friend WithEvents txtX As TextBox
+    Friend WithEvents txtY As TextBox
     Friend WithEvents chkDS0 As RadioButton
     Friend WithEvents chkDS1 As RadioButton
     Friend WithEvents chkDS2 As RadioButton
@@ -41,9 +44,14 @@ Public Class frmWDACurva
         Me.FormBorderStyle = FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.StartPosition = FormStartPosition.CenterParent
-        Me.ClientSize = New Size(430, 330)
+        Me.ClientSize = New Size(430, 390)
 
-        txtNW = Caja("txtNW", 120, 12, "250")
+        curva = New clsWDAcurva
+        txtNW = New ComboBox With {.Name = "txtNW", .Location = New Point(120, 12), .Size = New Size(80, 22), .DropDownStyle = ComboBoxStyle.DropDownList}
+        For Each f As DataRow In curva.sacaNWs.Rows
+            txtNW.Items.Add(f("NW").ToString)
+        Next
+        txtNW.Text = "250"
         chkDS0 = Opcion("chkDS0", "DS0", 120, 42, True)
         chkDS1 = Opcion("chkDS1", "DS1", 190, 42, False)
         chkDS2 = Opcion("chkDS2", "DS2", 260, 42, False)
@@ -55,14 +63,16 @@ Public Class frmWDACurva
         grupo.Controls.AddRange(New Control() {chkIsotermo, chkFrio, chkCalor})
         txtAtk = Caja("txtAtk", 120, 132, "0")
         txtAth = Caja("txtAth", 120, 162, "0")
-        lblResultado = New Label With {.Name = "lblResultado", .Location = New Point(12, 192), .Size = New Size(406, 90)}
-        btnCalcular = New Button With {.Name = "btnCalcular", .Text = "Calc.", .Location = New Point(181, 292), .Size = New Size(75, 28)}
-        btnAceptar = New Button With {.Name = "btnAceptar", .Text = "OK", .Location = New Point(262, 292), .Size = New Size(75, 28)}
-        btnCancelar = New Button With {.Name = "btnCancelar", .Text = "Cancel", .Location = New Point(343, 292), .Size = New Size(75, 28)}
+        txtX = Caja("txtX", 120, 192, "0")
+        txtY = Caja("txtY", 120, 222, "0")
+        lblResultado = New Label With {.Name = "lblResultado", .Location = New Point(12, 252), .Size = New Size(406, 90)}
+        btnCalcular = New Button With {.Name = "btnCalcular", .Text = "Calc.", .Location = New Point(181, 352), .Size = New Size(75, 28)}
+        btnAceptar = New Button With {.Name = "btnAceptar", .Text = "OK", .Location = New Point(262, 352), .Size = New Size(75, 28)}
+        btnCancelar = New Button With {.Name = "btnCancelar", .Text = "Cancel", .Location = New Point(343, 352), .Size = New Size(75, 28)}
         Me.Controls.AddRange(New Control() {Etiqueta("NW", 15), Etiqueta("DS", 45), Etiqueta("Vzu [m³/h]", 75), Etiqueta("", 105), Etiqueta("ΔtK [K]", 135), Etiqueta("ΔtH [K]", 165),
-                                           txtNW, chkDS0, chkDS1, chkDS2, txtVzu, grupo, txtAtk, txtAth, lblResultado, btnCalcular, btnAceptar, btnCancelar})
+                                           Etiqueta("x [m]", 195), Etiqueta("y [m]", 225),
+                                           txtNW, chkDS0, chkDS1, chkDS2, txtVzu, grupo, txtAtk, txtAth, txtX, txtY, lblResultado, btnCalcular, btnAceptar, btnCancelar})
         Me.CancelButton = btnCancelar
-        curva = New clsWDAcurva
     End Sub
 
     ''' <summary>
@@ -103,7 +113,7 @@ Public Class frmWDACurva
 
     ''' <summary>
     ''' Reads the curve row of the size and deflector, checks the flow against its range and, with a
-    ''' flow, calculates the model in the chosen mode for its throw and drop.
+    ''' flow, calculates the model in the chosen mode from x, y and the mode's ΔtK or ΔtH.
     ''' </summary>
     Public Sub Calcula()
         Dim nw As Integer = CInt(Val(txtNW.Text))
@@ -117,13 +127,14 @@ Public Class frmWDACurva
                 texto &= vbCrLf & String.Format("Vzu {0} m³/h: {1} - {2} m³/h", vzu, rango(0), rango(1))
             Else
                 Dim modo As String = If(chkFrio.Checked, "F", If(chkCalor.Checked, "C", "I"))
-                Dim fila As DataRow = curva.unaWDA(nw, vzu, 0, 0, DR(), modo)
+                Dim at As Double = Val(If(modo = "F", txtAtk.Text, If(modo = "C", txtAth.Text, "0")))
+                Dim fila As DataRow = curva.unaWDA(nw, vzu, Val(txtX.Text), Val(txtY.Text), DR(), modo, at)
                 If fila Is Nothing Then
                     texto &= vbCrLf & "-"
                 Else
                     laX = CDbl(fila.Item("X")).ToString("#0.00")
                     laY = CDbl(fila.Item("Y")).ToString("#0.00")
-                    texto &= vbCrLf & String.Format("x = {0} m   y = {1} m   Δpt = {2} Pa   Lwa = {3} dB(A)", laX, laY, fila.Item("APT"), fila.Item("LWA"))
+                    texto &= vbCrLf & String.Format("x = {0} m   y = {1} m   vmax = {2:0.00} m/s   Δpt = {3} Pa   Lwa = {4} dB(A)", laX, laY, fila.Item("VMAX"), fila.Item("APT"), fila.Item("LWA"))
                 End If
             End If
         End If

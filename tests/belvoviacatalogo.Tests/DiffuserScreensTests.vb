@@ -266,4 +266,32 @@ Public Class DiffuserScreensTests
         Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Assert.Equal(vzu & " calculated", Assert.Single(vista))
     End Sub
+
+    ''' <summary>
+    ''' The WDA curve window (menu 3300) offers the sizes of its curve table only, and hands the flow,
+    ''' x, y and the mode's ΔtK or ΔtH to the WDA calculator: cooling gives the drop for a throw and
+    ''' the throw for a drop, isothermal and heating the vmax at the throw.
+    ''' </summary>
+    <Theory>
+    <InlineData("chkIsotermo", "400", "3", "0", "0", "3.00", "0.00", "vmax = 0.30")>
+    <InlineData("chkIsotermo", "600", "3", "0", "0", "3.00", "0.00", "vmax = 0.45")>
+    <InlineData("chkFrio", "400", "3", "0", "6", "3.00", "1.00", "vmax = 0.30")>
+    <InlineData("chkFrio", "400", "3", "0", "8", "3.00", "1.33", "vmax = 0.30")>
+    <InlineData("chkFrio", "400", "0", "2", "6", "4.25", "2.00", "vmax = 0.21")>
+    <InlineData("chkCalor", "400", "3", "0", "8", "3.00", "0.00", "vmax = 0.30")>
+    <InlineData("chkCalor", "400", "2", "0", "8", "2.00", "0.00", "vmax = 0.45")>
+    Public Sub WDACurve_HandsItsInputsToTheCalculator(modo As String, vzu As String, x As String, y As String, at As String, laX As String, laY As String, vmax As String)
+        Dim f = CType(Abre("frmWDACurva"), frmWDACurva)
+        Try
+            Assert.Equal({"125", "160", "200", "250"}, CType(Control(f, "txtNW"), ComboBox).Items.Cast(Of String))
+            Escribe(f, "txtVzu", vzu) : Escribe(f, "txtX", x) : Escribe(f, "txtY", y)
+            Escribe(f, "txtAtk", at) : Escribe(f, "txtAth", at)
+            CType(Control(f, modo), RadioButton).Checked = True
+            Llama(f, "Calcula")
+            Assert.Equal({laX, laY}, {f.laX, f.laY})
+            Assert.Contains(vmax, Control(f, "lblResultado").Text)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
 End Class
