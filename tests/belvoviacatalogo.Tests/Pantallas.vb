@@ -35,6 +35,7 @@ Public MustInherit Class Pantallas
     ''' and loaded (its Load places the databases, reads the language and the BIM globals).
     ''' </summary>
     Protected Shared Function NuevaPrincipal() As frmContainer
+        ShellTests.PonBaseEnviada()
         Dim c As New Unity.UnityContainer
         BelvoviaApplication.ConfigureServices(c)
         Dim p = CType(c.Resolve(Of IfrmContainer)("frmContainer"), frmContainer)

@@ -35,6 +35,16 @@ Public Class ShellTests
         Return origen
     End Function
 
+    ''' <summary>
+    ''' The test host is not the program's folder: the shipped database is placed in the data folder
+    ''' as the program's first start does from galery.
+    ''' </summary>
+    Friend Shared Sub PonBaseEnviada()
+        Dim datos As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "belvovia-luft")
+        Directory.CreateDirectory(datos)
+        If Not File.Exists(Path.Combine(datos, "zFile.skc")) Then File.Copy(BaseEnviada(), Path.Combine(datos, "zFile.skc"))
+    End Sub
+
     Private Shared Function NuevoProyecto(disco As String, nombre As String) As Integer
         Dim pro As New clsProyecto(disco)
         pro.FichaCab(0, New Date(2026, 3, 1), nombre, "obs", "M1", "Acme Clima", "Calle 1", "28001", "Madrid", "Madrid", "ES", "Spain",
@@ -51,11 +61,7 @@ Public Class ShellTests
 
     <Fact>
     Public Sub Start_ContainerResolvesTheMainWindow_AndItLoads()
-        ' The test host is not the program's folder: the shipped database is placed in the data
-        ' folder as the program's first start does from galery.
-        Dim datos As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "belvovia-luft")
-        Directory.CreateDirectory(datos)
-        If Not File.Exists(Path.Combine(datos, "zFile.skc")) Then File.Copy(BaseEnviada(), Path.Combine(datos, "zFile.skc"))
+        PonBaseEnviada()
         Dim c As New Unity.UnityContainer
         BelvoviaApplication.ConfigureServices(c)
         Dim f As Form = CType(c.Resolve(Of IfrmContainer)("frmContainer"), Form)
