@@ -72,6 +72,43 @@ Public Class ShellTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Every flag of the language window chooses a language that the shipped database holds with
+    ''' the English text keys (menu, messages, each screen's controls) and that the product tree
+    ''' (clsMenu) lists with the English groups.
+    ''' </summary>
+    <Fact>
+    Public Sub Language_EveryFlagOfTheLanguageWindow_HasTheEnglishTextKeysAndProductTree()
+        Dim bd As New belvovia.datos.BD.clsDatos(CopiaDB())
+        Dim claves = Function(idioma As String) bd.SQL_Consultar("SELECT parte, obj FROM tbl_Idiomas WHERE idioma = ?", "T", False, , New Object() {idioma}) _
+                         .Tables(0).AsEnumerable.Select(Function(r) r("parte").ToString & "|" & r("obj").ToString).OrderBy(Function(s) s, StringComparer.Ordinal).ToArray
+        Dim antes As String = belvovia.controles.superFrm.idioma
+        Dim idiomas As New List(Of String)
+        Try
+            ' A flag's choice closes the window, so each flag is pressed in a window of its own.
+            Dim banderas As List(Of String)
+            Using f As New frmIdioma
+                banderas = f.Controls.Find("pnTotal", False)(0).Controls.OfType(Of belvovia.controles.miBoton).Select(Function(b) b.Name).ToList
+            End Using
+            For Each nombre In banderas
+                Using f As New frmIdioma
+                    Dim b As Control = f.Controls.Find(nombre, True)(0)
+                    b.GetType.GetMethod("picBoton_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(b, {Nothing, EventArgs.Empty})
+                    idiomas.Add(belvovia.controles.superFrm.idioma)
+                End Using
+            Next
+        Finally
+            belvovia.controles.superFrm.idioma = antes
+        End Try
+        Assert.Equal(8, idiomas.Distinct.Count)
+        Dim ingles = claves("EN")
+        Dim grupos As Integer = New clsMenu("EN").listaGrupos.Rows.Count
+        For Each idioma In idiomas
+            Assert.True(ingles.SequenceEqual(claves(idioma)), idioma)
+            Assert.Equal(grupos, New clsMenu(idioma).listaGrupos.Rows.Count)
+        Next
+    End Sub
+
     <Fact>
     Public Sub Project_RoundTrip_HeaderAndLinesAreStoredReadAndDeleted()
         Dim disco As String = CopiaDB()
