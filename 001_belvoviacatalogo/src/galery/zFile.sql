@@ -28,8 +28,9 @@ CREATE TABLE tbl_Configuracion (
 );
 INSERT INTO tbl_Configuracion VALUES ('0000000000', 1, 20150101, 20150101, '', 'EN', '', 0, 0, '', '', '', '', '', '', '', 0, '', '', '', '');
 
--- Texts: idioma (EN, ES), parte ("menu", "TEXTO" for messages, or a form's Name), obj (message
--- code or control name), texto ("[*]" marks a line break) and ttip (tooltip).
+-- Texts: idioma (EN, ES; DE FR IT HU NL PL in the last section), parte ("menu", "TEXTO" for
+-- messages, or a form's Name), obj (message code or control name), texto ("[*]" marks a line
+-- break) and ttip (tooltip).
 CREATE TABLE tbl_Idiomas (
   idioma TEXT COLLATE NOCASE NOT NULL,
   parte TEXT COLLATE NOCASE NOT NULL,
