@@ -183,7 +183,7 @@ Partial Public Class frmDSCPLASTER
                             linProyecto = 0
                         End If
                     End If
-                    modLineas.FichaLin(linProyecto, frmContainer.ProActID, f0200.txtPos1.Text, f0200.txtPos2.Text, f0200.txtArticulo.Text, f0200.txtDescripcion.Text, f0200.txtUnidades.Text, f0200.txtPrecio.Text, "DSCU", f0200.txtObservaciones.Text, "", filaXML(Lin), "", f0200.comercialXML)
+                    modLineas.FichaLin(linProyecto, frmContainer.ProActID, f0200.txtPos1.Text, f0200.txtPos2.Text, f0200.txtArticulo.Text, f0200.txtDescripcion.Text, f0200.txtUnidades.Text, f0200.txtPrecio.Text, "DSCPL", f0200.txtObservaciones.Text, "", filaXML(Lin), "", f0200.comercialXML)
 
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)

@@ -147,7 +147,7 @@ Partial Public Class frmKGRR : Inherits controles.frmBaseA
                 cmbCompuerta.SelectedValue = l.Item("COMPUERTA")
                 cmbTecho.SelectedValue = l.Item("TECHO")
                 cmbTemperatura.SelectedValue = l.Item("TEMPERATURA")
-                cmbVena.SelectedValue = l.Item("xVena")
+                cmbVena.SelectedValue = l.Item("xVenaAire")
                 ' Locked boxes are not overwritten by saved values, because their values come from
                 ' the other inputs.
                 If txtVk.Visible Then txtVk.Text = Format(CDbl(l.Item("vk").ToString), "#0.0")

@@ -145,7 +145,7 @@ Partial Public Class frmLWD
                 cmbPlaca.SelectedValue = l.Item("xPlaca")
                 cmbCompuerta.SelectedValue = l.Item("COMPUERTA")
                 cmbTecho.SelectedValue = l.Item("TECHO")
-                cmbVena.SelectedValue = l.Item("VENA")
+                cmbVena.SelectedValue = l.Item("LAMAS")
                 cmbBocaPosicion.SelectedValue = l.Item("SAK")
                 miH = CInt(l.Item("H"))
                 miL = CInt(l.Item("L"))

@@ -119,7 +119,7 @@ Partial Public Class frmProyecto
             ' frmCompuerta.
             If articulo.Contains("BKAEN") Then
               frmAJ = New frmBKAEN(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
-            ElseIf articulo.Contains("BKAPE") Then
+            ElseIf articulo.Contains("BKPEN") Then
               frmAJ = New frmBKPEN(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
             ElseIf articulo.Contains("BSKRPREU") Then
               frmAJ = New frmBSKRPREU(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
@@ -246,7 +246,7 @@ Partial Public Class frmProyecto
             frmAJ = New frmHK(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
           Case "JK-LP", "JK-LU"
             frmAJ = New frmJK(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
-          Case "SARP"
+          Case "SAR", "SAQ", "SARP"
             frmAJ = New frmSARQP(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)
           Case "SIA"
             frmAJ = New frmSIA(tecnicoLinea, Me, idProyecto, idMaster, unidades, precio, pos1, pos2, observaciones)

@@ -200,6 +200,16 @@ Public Class GrilleScreensTests
     <InlineData("frmKWBx", "KWB", "300")>
     <InlineData("frmCOMBIDSC", "COMBIDSC", "300")>
     <InlineData("frmMINOPAB", "MINOPAB", "100")>
+    <InlineData("frmDSC", "DSC", "300")>
+    <InlineData("frmDSCP", "DSCP", "300")>
+    <InlineData("frmDSCPLASTER", "DSCPL", "300")>
+    <InlineData("frmDSX", "DSX", "300")>
+    <InlineData("frmDSXL", "DSXL", "300")>
+    <InlineData("frmSARQP", "SAR", "300")>
+    <InlineData("frmDBB", "DBB", "150")>
+    <InlineData("frmBKPEN", "BK", "600")>
+    <InlineData("frmKGRR", "KGRR", "300")>
+    <InlineData("frmLWD", "LWD", "300")>
     Public Sub ProjectLineIsSavedAndReopened(nombre As String, grupo As String, vzu As String)
         Dim vista = LineaReabierta(nombre, grupo, vzu, AddressOf VzuYFilas)
         Assert.Contains(vista, Function(a) a.StartsWith(nombre & ": VZU=" & vzu & " filas=") AndAlso Not a.EndsWith("filas=0"))
