@@ -1090,14 +1090,14 @@ Public Class frmHK
 
         'Trabajando con una tabla filtrada
         If l.Table.Columns.Contains("xTipo") Then
-          cmbEjecucion.SelectedItem = l("xEjecucion")
+          cmbEjecucion.SelectedValue = l("xEjecucion")
 
         ElseIf l.Item("TIPO").ToString = "HKP 180" Or l.Item("TIPO").ToString = "HKP 200" Then
-          cmbEjecucion.SelectedItem = "P"
+          cmbEjecucion.SelectedValue = "P"
         ElseIf l.Item("TIPO").ToString = "HKP 180" Or l.Item("TIPO").ToString = "HKP 200" Then
-          cmbEjecucion.SelectedItem = "U"
+          cmbEjecucion.SelectedValue = "U"
         ElseIf l.Item("TIPO").ToString = "HKU 180-K" Then
-          cmbEjecucion.SelectedItem = "U"
+          cmbEjecucion.SelectedValue = "U"
         End If
 
         cmbB.Text = l.Item("B").ToString

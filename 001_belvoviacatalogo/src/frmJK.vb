@@ -1025,12 +1025,12 @@ fin:
                 ' the execution is taken from TIPO: exactly "JK-LP 180" gives LP, anything else
                 ' gives LU.
                 If l.Table.Columns.Contains("xTipo") Then
-                    cmbEjecucion.SelectedItem = l.Item("xEjecucion")
+                    cmbEjecucion.SelectedValue = l.Item("xEjecucion")
                 Else
                     If l.Item("TIPO").ToString = "JK-LP 180" Then
-                        cmbEjecucion.SelectedItem = "LP"
+                        cmbEjecucion.SelectedValue = "LP"
                     Else
-                        cmbEjecucion.SelectedItem = "LU"
+                        cmbEjecucion.SelectedValue = "LU"
                     End If
                 End If
 

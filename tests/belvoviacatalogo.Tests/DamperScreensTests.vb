@@ -168,6 +168,23 @@ Public Class DamperScreensTests
         Assert.NotEqual("", Control(d, "xDescripcionDif").Text)
     End Sub
 
+    ''' <summary>
+    ''' A flap damper line of another execution than the first, saved to the open project and
+    ''' reopened from the project window: its screen comes back with that execution, the flow and
+    ''' the models of that execution.
+    ''' </summary>
+    <Theory>
+    <InlineData("frmHK", "HK-U", "U", "900")>
+    <InlineData("frmJK", "JK-LU", "LU", "900")>
+    Public Sub FlapDamper_ProjectLineReopensWithItsExecution(nombre As String, grupo As String, ejecucion As String, vzu As String)
+        Dim vista = LineaReabierta(nombre, grupo, vzu,
+                                   Function(m) CStr(CType(Control(m, "cmbEjecucion"), ComboBox).SelectedValue) & " " & VzuYFilas(m) & " " & Filas(m, "dgModels").FirstOrDefault?.Cells("TIPO").Value.ToString,
+                                   Sub(f) CType(Control(f, "cmbEjecucion"), ComboBox).SelectedValue = ejecucion)
+        ' The code dialog that saving opens is accepted; no message shows.
+        Assert.DoesNotContain(avisos, Function(a) a.StartsWith("frmAvisoNw"))
+        Assert.Matches("^" & ejecucion & " " & nombre & ": VZU=" & vzu & " filas=[1-9][0-9]* " & grupo, Assert.Single(vista))
+    End Sub
+
     <Fact>
     Public Sub ButterflyDamperHK_Flow_GivesOneRowPerSize()
         Dim f = Abre(New frmHK)

@@ -235,14 +235,15 @@ Public MustInherit Class Pantallas
     ''' A line's round trip from a screen of the menu: the flow typed (also as extract flow where the
     ''' screen asks for one), calculated, saved into a new project with the toolbar's line button
     ''' under its group, and reopened from the project window: gives what lee read from the screen
-    ''' that came back.
+    ''' that came back. elige sets the screen's other inputs before the flow is typed.
     ''' </summary>
-    Protected Function LineaReabierta(nombre As String, grupo As String, vzu As String, lee As Func(Of Form, String)) As List(Of String)
+    Protected Function LineaReabierta(nombre As String, grupo As String, vzu As String, lee As Func(Of Form, String), Optional elige As Action(Of Form) = Nothing) As List(Of String)
         Dim t = Vigila()
         Dim f As Form = Nothing
         Dim id As Integer = 0
         Try
             f = Abre(nombre)
+            If elige IsNot Nothing Then elige(f)
             Escribe(f, "txtVZU", vzu)
             If f.Controls.Find("txtVAB", True).Any(Function(c) c.Enabled) Then Escribe(f, "txtVAB", vzu)
             Pulsa(f, "tsCalculo")
