@@ -164,7 +164,7 @@ Partial Public Class frmPIANO
                 lstNW.SelectedIndex = 0
 
                 '4) Motor
-                cmbMotor.SelectedItem = l.Item("MOTOR").ToString
+                cmbMotor.SelectedValue = CInt(l.Item("MOTOR"))
 
                 '5) Flujo
                 If l.Item("AIRE").ToString = "Z" Then

@@ -183,27 +183,35 @@ Public Class RegulatorScreensTests
     ''' <summary>
     ''' The model saved as a line of the open project (tsProyecto, frmProyectoLinea), and the line
     ''' reopened from the project window (frmProyecto, Detail): the screen comes back with the flow
-    ''' typed and calculates again.
+    ''' typed and the actuator chosen, and calculates again.
     ''' </summary>
-    <Fact>
-    Public Sub VARS_LineaDeProyectoSeGuardaYSeReabre()
+    <Theory>
+    <InlineData("frmVARS", "VARS")>
+    <InlineData("frmPIANO", "PIANO")>
+    Public Sub LineaDeProyectoSeGuardaYSeReabre(nombre As String, grupo As String)
         Dim t = Vigila()
         Dim f As Form = Nothing
         Dim id As Integer = 0
         Try
-            f = Calculada("frmVARS", "600", "100")
+            f = Abre(nombre)
+            Dim motor = CType(Control(f, "cmbMotor"), ComboBox)
+            motor.SelectedIndex = 1
+            Escribe(f, "txtVzu", "600")
+            Escribe(f, "txtApt", "100")
+            Pulsa(f, "tsCalculo")
             ' The main window, opened with the screen, chooses the database (disco).
             id = NuevoProyecto("Regulators")
             Dim codigo = CStr(Resultado(f, "dgSeleccion").Rows(0)("CODIGO"))
             Pulsa(f, "tsProyecto")
             Dim lineas = LineasProyecto(id)
             Assert.Equal(1, lineas.Rows.Count)
-            Assert.Equal("VARS", CStr(lineas.Rows(0)("Grupo")))
+            Assert.Equal(grupo, CStr(lineas.Rows(0)("Grupo")))
             Assert.Equal(codigo, CStr(lineas.Rows(0)("Articulo")))
+            Dim actuador = motor.Text
             f.Dispose() : f = Nothing
 
-            Dim vista = Reabre("frmVARS", AddressOf VzuYFilas)
-            Assert.Contains(vista, Function(a) a.StartsWith("frmVARS: VZU=600 filas=") AndAlso Not a.EndsWith("filas=0"))
+            Dim vista = Reabre(nombre, Function(m) VzuYFilas(m) & " " & Control(m, "cmbMotor").Text)
+            Assert.Contains(vista, Function(a) a.StartsWith(nombre & ": VZU=600 filas=") AndAlso Not a.Contains("filas=0") AndAlso a.EndsWith(" " & actuador))
         Finally
             t.Stop()
             If f IsNot Nothing Then f.Dispose()
