@@ -40,6 +40,28 @@ Public Class RejillasObturadoresTests
         Assert.Equal(0, bajo.getModelos.Rows.Count)
     End Sub
 
+    ''' <summary>
+    ''' The type that a project line hands back is the renamed one the rows carry: the calculation
+    ''' gives the sizes of that type again, under the same name.
+    ''' </summary>
+    <Theory>
+    <InlineData("FG-D-M")>
+    <InlineData("FG-W-M")>
+    <InlineData("FG-D-L")>
+    <InlineData("FG-W-L")>
+    Public Sub FireGrille_RenamedTypeGivesItsOwnModels(tipo As String)
+        Dim t As DataTable
+        If tipo.EndsWith("M") Then
+            Dim m As New ZenlaTo.REJILLAS.clsFDW
+            m.TIPO = tipo : m.VZU = 600 : m.misModelos() : t = m.getModelos
+        Else
+            Dim m As New ZenlaTo.REJILLAS.clsFGHV
+            m.TIPO = tipo : m.VZU = 600 : m.misModelos() : t = m.getModelos
+        End If
+        Assert.NotEmpty(t.Rows)
+        Assert.All(t.Rows.Cast(Of DataRow), Sub(r) Assert.Equal(tipo, r("TIPO").ToString))
+    End Sub
+
     <Fact>
     Public Sub DBBRR()
         Dim m As New ZenlaTo.REJILLAS.clsDBBRR

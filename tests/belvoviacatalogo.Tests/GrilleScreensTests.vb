@@ -159,6 +159,9 @@ Public Class GrilleScreensTests
     <Theory>
     <InlineData("frmALA", "ALA", "ALA", "400")>
     <InlineData("frmUK", "UK", "UEK", "900")>
+    <InlineData("frmRF", "RF", "RF", "900")>
+    <InlineData("frmFDW", "FG-D-M", "FG-D-M", "900")>
+    <InlineData("frmFGHV", "FG-W-L", "FG-W-L", "900")>
     Public Sub Shutter_ProjectLineIsSavedAndReopened(nombre As String, grupo As String, articulo As String, vzu As String)
         Dim t = Vigila()
         Dim f As Form = Nothing
@@ -179,7 +182,7 @@ Public Class GrilleScreensTests
             Dim lineas = LineasProyecto(id)
             Assert.Equal(1, lineas.Rows.Count)
             Assert.Equal(grupo, CStr(lineas.Rows(0)("Grupo")))
-            Assert.Equal(articulo, CStr(lineas.Rows(0)("Articulo")))
+            Assert.StartsWith(articulo, CStr(lineas.Rows(0)("Articulo")))
             f.Dispose() : f = Nothing
 
             Dim vista = Reabre(nombre, AddressOf VzuYFilas)

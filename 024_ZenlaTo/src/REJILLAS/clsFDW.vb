@@ -22,6 +22,9 @@ Public Class clsFDW
         miConteo = 0
     End Sub
     Sub misModelos()
+        ' A project line hands back the type as renamed (FG-D-M); sizes and coefficients are
+        ' read by the plain type.
+        If miTIPO.StartsWith("FG-") Then miTIPO = If(miTIPO = "FG-D-M", "FD", "FW")
         creaPatron()
         llenaTIPOs()
 

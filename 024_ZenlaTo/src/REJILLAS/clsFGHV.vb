@@ -22,6 +22,9 @@ Public Class clsFGHV
         miConteo = 0
     End Sub
     Sub misModelos()
+        ' A project line hands back the type as renamed (FG-D-L); sizes and coefficients are
+        ' read by the plain type.
+        If miTIPO.StartsWith("FG-") Then miTIPO = If(miTIPO = "FG-D-L", "FGH", "FGV")
         creaPatron()
         llenaTIPOs()
 
