@@ -516,9 +516,9 @@ Partial Public Class frmDQJ
 
     Function codigoOn() As String
         Try
-            ' This builds 13 dash-joined fields. Air "Z" gives
-            ' "...-Z-310-SB-9010-000-PS-L9010-A-SM-A0"; any other air value gives "P0-0000-C" in
-            ' those three places.
+            ' This builds 13 dash-joined fields. Air "Z" with air jet B gives
+            ' "...-Z-310-SB-9010-000-PS-L9010-B-SM-A0"; any other air value gives "P0-0000" in
+            ' two of those places, and its jet C.
             Return String.Format("{0}-{1}-{2}-{3}-{4}-{5}-{6}-{7}-{8}-{9}-{10}-{11}-{12}",
                       cmbTipo.SelectedValue,    'construir un string para compara no solo con el codigoBase
                       cmbEjecucion.SelectedValue,
@@ -530,7 +530,7 @@ Partial Public Class frmDQJ
                       "000",
                       If(cmbAire.SelectedValue.Equals("Z"), "PS", "P0"),
                       If(cmbAire.SelectedValue.Equals("Z"), "L9010", "0000"),
-                      If(cmbAire.SelectedValue.Equals("Z"), "A", "C"),
+                      cmbVena.SelectedValue,
                       "SM",
                       "A0")
         Catch ex As Exception : Return Nothing : End Try

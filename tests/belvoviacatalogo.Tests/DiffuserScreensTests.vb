@@ -266,4 +266,17 @@ Public Class DiffuserScreensTests
         Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Assert.Equal(vzu & " calculated", Assert.Single(vista))
     End Sub
+    ''' <summary>
+    ''' A DQJ line of a supply air jet: its code carries the jet chosen, and the project window
+    ''' reopens the line with that jet and calculates it again.
+    ''' </summary>
+    <Theory>
+    <InlineData("A")>
+    <InlineData("B")>
+    Public Sub DQJ_ProjectLineKeepsItsAirJet(vena As String)
+        Dim vista = LineaReabierta("frmDQJ", "DQJ-Q-SR", "300",
+                                   Function(m) CStr(CType(Control(m, "cmbVena"), ComboBox).SelectedValue) & " " & Resultado(m, "dgModels")?.Rows(0)("CODIGO").ToString,
+                                   Sub(f) CType(Control(f, "cmbVena"), ComboBox).SelectedValue = vena)
+        Assert.Matches("^" & vena & " DQJ-.*-" & vena & "-SM-A0$", Assert.Single(vista))
+    End Sub
 End Class
