@@ -26,7 +26,7 @@ Partial Public Class frmAQS
                 cmbPosCnxW.SelectedValue = l.Item("POSCNXHIDRA")
                 cmbFiltros.SelectedValue = l.Item("FILTRO")
                 txtAltitud.Text = l.Item("ALTITUD").ToString
-                txtVolt.Text = Format(CInt(l.Item("VELOCIDAD").ToString), "#0.#")
+                txtVolt.Text = Format(CDbl(l.Item("VELOCIDAD").ToString), "#0.#")
                 txtVzu.Text = Format(CInt(l.Item("VZU").ToString), "#0.#")
                 cmbEntra.SelectedValue = "VZUV"
                 cmbPosCnxW.SelectedValue = l.Item("POSCNXHIDRA")

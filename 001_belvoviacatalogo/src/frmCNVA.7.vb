@@ -179,6 +179,9 @@ Partial Public Class frmCNVA
                 txtTSW_C.Text = lin.Item("TSW_C").ToString
                 txtTR_C.Text = lin.Item("TR_C").ToString
                 txtHR_C.Text = lin.Item("HRE_C").ToString
+                cmbCalculo.SelectedValue = lin.Item("CALCULOPOR").ToString
+                txtCW_F.Text = lin.Item("CW_F").ToString
+                txtCW_C.Text = lin.Item("CW_C").ToString
                 cmbRemate.SelectedValue = lin.Item("EJECUCION")
                 cmbRejSop.SelectedValue = lin.Item("SOPORTEREJILLA")
                 cmbRej.SelectedValue = lin.Item("REJILLA")

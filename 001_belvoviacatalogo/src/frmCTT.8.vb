@@ -25,11 +25,10 @@ Partial Public Class frmCTT
                 cmbUso.SelectedValue = l("USO").ToString
                 txtAltitud.Text = l("ALTITUD").ToString
 
-                ' The selector is set to "tpc" before txtVr is filled because the value loaded is
-                ' the VZUtpc column, not VZU.
-                cmbVrVar.SelectedValue = "tpc"
-                ' CInt rounds half to even, so a stored "120.5" shows as "120".
-                txtVr.Text = Format(CInt(l("VZUtpc").ToString), "#0")
+                ' The selector is set to "vmh" before txtVr is filled because the value loaded is
+                ' the VZU column (m³/h), not the rounded percentage VZUtpc.
+                cmbVrVar.SelectedValue = "vmh"
+                txtVr.Text = Format(CInt(l("VZU").ToString), "#0")
 
                 cmbCalculo.SelectedValue = l("CALCULOPOR")
 

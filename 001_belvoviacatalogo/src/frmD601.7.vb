@@ -34,6 +34,18 @@ Partial Public Class frmD601
                     Dim cmb = TryCast(Me.Controls.Find("cmb" & campos(i).Name, True).FirstOrDefault, controles.FlatComboBox)
                     If cmb IsNot Nothing AndAlso cmb.Items.OfType(Of controles.comun.cmbItems).Any(Function(o) o.ID = valor) Then cmb.SelectedValue = valor
                 Next
+                ' The use, then the cooling (_K) and heating (_H) inputs it covers: primary air,
+                ' room and water inlet temperatures and the water flow, as frmDisa loads them.
+                cmbUso.SelectedValue = lin("USO").ToString
+                txtHR_F.Text = lin("HR").ToString
+                If cmbUso.SelectedValue <> "C" Then
+                    txtTPR_F.Text = lin("TP_K").ToString : txtTEA_F.Text = lin("TR_K").ToString
+                    txtTEW_F.Text = lin("TW1_K").ToString : txtCW_F.Text = lin("VW_K").ToString
+                End If
+                If cmbUso.SelectedValue <> "R" Then
+                    txtTPR_C.Text = lin("TP_H").ToString : txtTEA_C.Text = lin("TR_H").ToString
+                    txtTEW_C.Text = lin("TW1_H").ToString : txtCW_C.Text = lin("VW_H").ToString
+                End If
                 If lin.Table.Columns.Contains("ALTITUD") Then txtAltitud.Text = lin("ALTITUD").ToString
                 If lin.Table.Columns.Contains("PS") Then txtPs.Text = lin("PS").ToString
                 BringToFront()

@@ -260,7 +260,7 @@ Partial Public Class frmNBS
                 cmbUso.SelectedValue = l("USO").ToString()
                 cmbFiltros.SelectedValue = l("FILTRO")
                 txtAltitud.Text = l("ALTITUD").ToString
-                cmbVelocidad.SelectedValue = CInt(l("VELOCIDAD"))
+                cmbVelocidad.SelectedValue = l("VELOCIDAD").ToString
 
                 ' VZU goes through CInt, so "#0.#" never shows a decimal here, for example 850
                 ' displays as "850".

@@ -391,6 +391,47 @@ Public Class WaterScreensTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A water unit calculated with a value other than the screen's default (water flow, fan
+    ''' voltage, fan speed, air flow), saved to the open project and reopened from the project
+    ''' window: the screen comes back with that value.
+    ''' </summary>
+    <Theory>
+    <InlineData("frmCNVA", "txtCW_C=150")>
+    <InlineData("frmD601", "txtCW_F=200")>
+    <InlineData("frmAQS", "cmbEntra=VZUV;txtVolt=9.5")>
+    <InlineData("frmNBS", "cmbVelocidad=2")>
+    <InlineData("frmCTT", "txtVr=650")>
+    Public Sub WaterUnit_LineReopensWithItsValues(pantalla As String, valores As String)
+        Dim t = Vigila()
+        Dim id As Integer = 0
+        Dim f As Form = Nothing
+        Dim lee = Function(m As Form) String.Join(";", valores.Split(";"c).Select(Function(v)
+                                                                                      Dim c = Control(m, v.Split("="c)(0))
+                                                                                      Return c.Name & "=" & If(TypeOf c Is ComboBox, CStr(CType(c, ComboBox).SelectedValue), c.Text)
+                                                                                  End Function))
+        Try
+            f = Abre(pantalla)
+            For Each v In valores.Split(";"c)
+                Dim c = Control(f, v.Split("="c)(0))
+                If TypeOf c Is ComboBox Then CType(c, ComboBox).SelectedValue = v.Split("="c)(1) Else c.Text = v.Split("="c)(1)
+                Application.DoEvents()
+            Next
+            Pulsa(f, "tsCalculo")
+            id = NuevoProyecto("Water")
+            Pulsa(f, "tsProyecto")
+            Assert.Equal(1, LineasProyecto(id).Rows.Count)
+            f.Dispose() : f = Nothing
+
+            Assert.Equal(valores, Assert.Single(Reabre(pantalla, lee)))
+            Assert.DoesNotContain(avisos, Function(a) a.StartsWith("frmAvisoNw") AndAlso Not a.Contains("outlet velocity is high"))
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+            BorraProyecto(id)
+        End Try
+    End Sub
+
     '''<summary>The rows of the screen's result grid (frmDisa: a DataGrid; frmD601: a DataGridView).</summary>
     Private Shared Function Filas(f As Form) As Integer
         Dim c = f.Controls.Find(If(f.GetType.Name = "frmDisa", "dgSeleccion", "dgD601"), True)(0)
