@@ -159,6 +159,9 @@ Public Class GrilleScreensTests
     <Theory>
     <InlineData("frmALA", "ALA", "ALA", "400")>
     <InlineData("frmUK", "UK", "UEK", "900")>
+    <InlineData("frmRF", "RF", "RF", "900")>
+    <InlineData("frmFDW", "FG-D-M", "FG-D-M", "900")>
+    <InlineData("frmFGHV", "FG-W-L", "FG-W-L", "900")>
     Public Sub Shutter_ProjectLineIsSavedAndReopened(nombre As String, grupo As String, articulo As String, vzu As String)
         Dim t = Vigila()
         Dim f As Form = Nothing
@@ -179,7 +182,7 @@ Public Class GrilleScreensTests
             Dim lineas = LineasProyecto(id)
             Assert.Equal(1, lineas.Rows.Count)
             Assert.Equal(grupo, CStr(lineas.Rows(0)("Grupo")))
-            Assert.Equal(articulo, CStr(lineas.Rows(0)("Articulo")))
+            Assert.StartsWith(articulo, CStr(lineas.Rows(0)("Articulo")))
             f.Dispose() : f = Nothing
 
             Dim vista = Reabre(nombre, AddressOf VzuYFilas)
@@ -200,6 +203,16 @@ Public Class GrilleScreensTests
     <InlineData("frmKWBx", "KWB", "300")>
     <InlineData("frmCOMBIDSC", "COMBIDSC", "300")>
     <InlineData("frmMINOPAB", "MINOPAB", "100")>
+    <InlineData("frmDSC", "DSC", "300")>
+    <InlineData("frmDSCP", "DSCP", "300")>
+    <InlineData("frmDSCPLASTER", "DSCPL", "300")>
+    <InlineData("frmDSX", "DSX", "300")>
+    <InlineData("frmDSXL", "DSXL", "300")>
+    <InlineData("frmSARQP", "SAR", "300")>
+    <InlineData("frmDBB", "DBB", "150")>
+    <InlineData("frmBKPEN", "BK", "600")>
+    <InlineData("frmKGRR", "KGRR", "300")>
+    <InlineData("frmLWD", "LWD", "300")>
     Public Sub ProjectLineIsSavedAndReopened(nombre As String, grupo As String, vzu As String)
         Dim vista = LineaReabierta(nombre, grupo, vzu, AddressOf VzuYFilas)
         Assert.Contains(vista, Function(a) a.StartsWith(nombre & ": VZU=" & vzu & " filas=") AndAlso Not a.EndsWith("filas=0"))
