@@ -27,7 +27,7 @@ Partial Public Class frmAlmDif
             ' There is no Case Else, so a family not listed here leaves the grid with no columns
             ' after the Clear above, and reCol still runs on that empty set.
             Select Case miProducto
-                Case "DQJ"
+                Case "DQJ", "DQJF"
                     ' Each miCol instance is not kept; only what its constructor does with df
                     ' matters here. The first argument stays the same across families while the
                     ' second, the header, can differ for it: X appears as X, x+y, x-y or x.
@@ -70,9 +70,20 @@ Partial Public Class frmAlmDif
                     With New miCol(df, "YH", "Yh", 30, False, alin.centro, "m", True) : End With
                     With New miCol(df, "I", "I", 30, False, alin.centro, "", True) : End With
                     With New miCol(df, "TV", "TV", 35, False, alin.centro, "", True) : End With
+                ' SIA's lines carry their length L in place of NW.
+                Case "SIA"
+                    With New miCol(df, "TIPO", "MOD", 50, False, alin.izquierda, "", True) : End With
+                    With New miCol(df, "L", "L", 30, False, alin.izquierda, "", True) : End With
+                    With New miCol(df, "VZU", "Vzu", 45, False, alin.centro, "m³/h", True) : End With
+                    With New miCol(df, "LWA", "Lwa", 35, False, alin.centro, "dB(A)", True) : End With
+                    With New miCol(df, "APT", "Δpt", 35, False, alin.centro, "Pa", True) : End With
+                    With New miCol(df, "X", "x+y", 35, False, alin.centro, "m", True) : End With
+                    With New miCol(df, "VMAX", "Vmax", 35, False, alin.centro, "m/s", True) : End With
+                    With New miCol(df, "I", "I", 30, False, alin.centro, "", True) : End With
+                    With New miCol(df, "TV", "TV", 35, False, alin.centro, "", True) : End With
                 ' DSC, DSCPL and DSCU share this layout, differing only in the OPCIONES column
                 ' below.
-                Case "DSC", "DSCPL", "DSCU"
+                Case "DSC", "DSCPL", "DSCU", "DSCL", "DSCXL", "DSCXLS"
                     With New miCol(df, "TIPO", "MOD", 50, False, alin.izquierda, "", True) : End With
                     With New miCol(df, "L", "L", 30, False, alin.izquierda, "", True) : End With
                     With New miCol(df, "AIRE", "Z/A", 50, False, alin.izquierda, "", True) : End With
@@ -270,7 +281,7 @@ Partial Public Class frmAlmDif
                     With New miCol(df, "YH", "Yh", 30, False, alin.centro, "m", True) : End With
                     With New miCol(df, "I", "I", 30, False, alin.centro, "", True) : End With
                     With New miCol(df, "TV", "TV", 35, False, alin.centro, "", True) : End With
-                Case "IDA"
+                Case "IDA", "IGA"
                     With New miCol(df, "TIPO", "MOD", 50, False, alin.izquierda, "", True) : End With
                     With New miCol(df, "NW", "NW", 30, False, alin.izquierda, "", True) : End With
                     With New miCol(df, "SAK", "", 50, False, alin.izquierda, "", True) : End With

@@ -26,7 +26,7 @@ Partial Public Class frmAlmDif
     Private Sub BorraLinea()
         Try
             If dgModels.CurrentRow.Index >= 0 Then
-                Dim f As New belvovia.controles.frmAvisoNw(SacaError("104", belvovia.controles.superFrm.textosTB) + dtAlmacen.DefaultView(dgModels.CurrentRow.Index).Row("LINEA").ToString, "Borrar", 1, 1, Nothing)
+                Dim f As New belvovia.controles.frmAvisoNw(SacaError("104", belvovia.controles.superFrm.textosTB) + dtAlmacen.DefaultView(dgModels.CurrentRow.Index).Row("ID").ToString, "Borrar", 1, 1, Nothing)
                 f.ShowDialog()
                 If f.DialogResult = Windows.Forms.DialogResult.Yes Then
                     ' The grid row index is used as the DefaultView index, so both must keep the

@@ -63,7 +63,7 @@ Partial Public Class frmAlmDif
                         AL.Add(campo)
                         campo = New Object() {"campo6", "COMPUERTA", "DK(%)", 550, 5150, 2}
                         AL.Add(campo)
-                    Case "DQJ"
+                    Case "DQJ", "DQJF"
                         campo = New Object() {"campo1", "TIPO", "MOD", 1000, 800, 1}
                         AL.Add(campo)
                         campo = New Object() {"campo2", "NW", "NW", 400, 1700, 2}
@@ -87,7 +87,7 @@ Partial Public Class frmAlmDif
                         AL.Add(campo)
                         campo = New Object() {"campo6", "LAMAS", "LM", 400, 5750, 2}
                         AL.Add(campo)
-                    Case "DSC", "DSCPL", "DSCU"
+                    Case "DSC", "DSCPL", "DSCU", "DSCL", "DSCXL", "DSCXLS"
                         campo = New Object() {"campo1", "TIPO", "MOD", 1000, 800, 1}
                         AL.Add(campo)
                         campo = New Object() {"campo2", "L", "L", 600, 1800, 2}
@@ -143,7 +143,7 @@ Partial Public Class frmAlmDif
                         AL.Add(campo)
                         campo = New Object() {"campo5", "COMPUERTA", "DK(%)", 600, 5500, 2}
                         AL.Add(campo)
-                    Case "IDA"
+                    Case "IDA", "IGA"
                         campo = New Object() {"campo1", "TIPO", "MOD", 1000, 800, 1}
                         AL.Add(campo)
                         campo = New Object() {"campo2", "NW", "NW", 400, 1800, 2}
@@ -200,6 +200,11 @@ Partial Public Class frmAlmDif
                         campo = New Object() {"campo4", "COMPUERTA", "DK(º)", 1000, 2800, 2}
                         AL.Add(campo)
                         campo = New Object() {"campo7", "DV", "DV(%)", 1000, 3900, 2}
+                        AL.Add(campo)
+                    Case "SIA"
+                        campo = New Object() {"campo1", "TIPO", "MOD", 1000, 800, 1}
+                        AL.Add(campo)
+                        campo = New Object() {"campo2", "L", "L", 600, 1800, 2}
                         AL.Add(campo)
                     Case "SARQP"
                         campo = New Object() {"campo1", "TIPO", "MOD", 1000, 800, 1}

@@ -132,16 +132,12 @@ Public Class frmAlmacenAQS
                 Dim dialogo As New frmAvisoNw(SacaError("104", superFrm.textosTB) & CType(dgModels.CurrentRow.DataBoundItem, BELVOVIA.Reports.Catalogo.DTO.Lw.Aqs.ListadoAqsDTO).ID, "Borrar", 1, 1, Nothing)
                 dialogo.ShowDialog()
                 If dialogo.DialogResult = Windows.Forms.DialogResult.Yes Then
-                    ' MultiSelect is False and FullRowSelect is on, so this loop removes at most
-                    ' one row.
-                    For Each row As DataGridViewRow In dgModels.SelectedRows
-                        dgModels.Rows.RemoveAt(row.Index)
-                    Next
+                    ' The line named in the question is the one removed from the list; the grid follows it.
+                    Almacen.Remove(CType(dgModels.CurrentRow.DataBoundItem, BELVOVIA.Reports.Catalogo.DTO.Lw.Aqs.ListadoAqsDTO))
                 End If
                 dialogo.Dispose()
             End If
-            ' Reaching zero depends on the row removal flowing back into Almacen through the
-            ' binding made in actDatos. When the list is empty, the Closed handler skips its
+            ' When the list is empty, the Closed handler skips its
             ' prompt.
             If Almacen.Count = 0 Then
                 Me.Close()

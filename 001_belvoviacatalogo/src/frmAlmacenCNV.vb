@@ -124,11 +124,8 @@ Public Class frmAlmacenCNV
                 Dim avs As New belvovia.controles.frmAvisoNw(SacaError("104", superFrm.textosTB) & DirectCast(dgModels.CurrentRow.DataBoundItem, ListadoCnvDTO).ID, "Borrar", 1, 1)
                 avs.ShowDialog()
                 If avs.DialogResult = Windows.Forms.DialogResult.Yes Then
-                    ' The grid allows only one selected row. Because the grid is bound to Almacen,
-                    ' removing the grid row also removes the item from the list.
-                    For Each row As DataGridViewRow In dgModels.SelectedRows
-                        dgModels.Rows.RemoveAt(row.Index)
-                    Next
+                    ' The line named in the question is the one removed from the list; the grid follows it.
+                    Almacen.Remove(CType(dgModels.CurrentRow.DataBoundItem, ListadoCnvDTO))
                 End If
                 avs.Dispose()
             End If

@@ -201,8 +201,7 @@ Public Class frmAlmacenREG
                 ' Equals compares case-sensitively, unlike Select Case under Option Compare Text,
                 ' so here the product code must match exactly.
                 If miProducto.Equals("VRAPPS") Then
-                    col = New miCol(df, "FORMA", "", 35, False, alin.centro, "", True)
-                    col = New miCol(df, "D", "NW", 40, False)
+                    col = New miCol(df, "NW", "NW", 40, False)
                 ElseIf miProducto.Equals("VAQS") Then
                     col = New miCol(df, "B", "B.", 25, False, , "", True)
                     col = New miCol(df, "H", "H.", 25, False)
@@ -322,7 +321,7 @@ Public Class frmAlmacenREG
             If dgModels.CurrentRow.[Index] >= 0 Then
                 ' The grid shows the DefaultView order, which is sorted by ID, so the line text is
                 ' read through DefaultView at the grid's row index.
-                Dim frm As New frmAvisoNw(SacaError("104", textosTB) + dtAlmacen.DefaultView(dgModels.CurrentRow.[Index]).Row("LINEA").ToString(), "Borrar", 1, 1)
+                Dim frm As New frmAvisoNw(SacaError("104", textosTB) + dtAlmacen.DefaultView(dgModels.CurrentRow.[Index]).Row("ID").ToString(), "Borrar", 1, 1)
                 frm.ShowDialog()
                 If frm.DialogResult = Windows.Forms.DialogResult.Yes Then
                     dtAlmacen.Rows(dgModels.CurrentRow.[Index]).Delete()
@@ -387,8 +386,7 @@ Public Class frmAlmacenREG
                         valores.Add(New Object() {"campo4", "NW", "NW", 1000, 2300, 2})
                         valores.Add(New Object() {"campo5", "AREA", "S", 1000, 3400, 3})
                     Case "VRAPPS"
-                        valores.Add(New Object() {"campo2", "FORMA", "", 300, 1400, 2})
-                        valores.Add(New Object() {"campo4", "D", "NW", 1000, 2300, 2})
+                        valores.Add(New Object() {"campo4", "NW", "NW", 1000, 2300, 2})
                     Case "VMPROQ"
                         'Variable Motor Protector Quadrado
                         valores.Add(New Object() {"campo3", "B", "B", 600, 1800, 3})

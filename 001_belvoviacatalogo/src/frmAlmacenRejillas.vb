@@ -247,9 +247,9 @@ Public Class frmAlmacenRejillas
             ' With no current row, CurrentRow is Nothing and the error goes to the general handler
             ' below.
             If dgModels.CurrentRow.Index >= 0 Then
-                ' The confirmation text is message "104" followed by the LINEA value of the
+                ' The confirmation text is message "104" followed by the ID value of the
                 ' selected row.
-                Dim frmVentana As New frmAvisoNw(SacaError("104", superFrm.textosTB) & dtAlmacen.DefaultView(dgModels.CurrentRow.Index).Row.Item("LINEA").ToString, "Borrar", 1, 1, Nothing)
+                Dim frmVentana As New frmAvisoNw(SacaError("104", superFrm.textosTB) & dtAlmacen.DefaultView(dgModels.CurrentRow.Index).Row.Item("ID").ToString, "Borrar", 1, 1, Nothing)
                 frmVentana.ShowDialog()
                 If frmVentana.DialogResult = System.Windows.Forms.DialogResult.Yes Then
                     ' AcceptChanges removes the deleted row from Rows at once. Without it, the row
