@@ -308,9 +308,11 @@ Public Class frmAlmCOMBI
             Case "MINODSA"
                 Return SacaError("tDSA", superFrm.textosTB)
             Case "MINODSX"
-                Return SacaError("tDSX", superFrm.textosTB)
+                Return SacaError("tMINODSX", superFrm.textosTB)
             Case "MINOPAB"
                 Return SacaError("tBDN", superFrm.textosTB)
+            Case "COMBIDQJ", "COMBIDSC", "COMBIPIL", "KWB"
+                Return SacaError("t" & miPro, superFrm.textosTB)
             Case Else
                 Return ""
         End Select

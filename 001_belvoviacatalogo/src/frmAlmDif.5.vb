@@ -76,8 +76,12 @@ Partial Public Class frmAlmDif
                 Return SacaError("tDBB", superFrm.textosTB)
             Case "DSA"
                 Return SacaError("tDSA", superFrm.textosTB)
-            Case "DSC", "DSCP", "DSCU", "DSCPL", "DSCL", "DSCXL", "DSCXLS", "DSX", "DSXL", "DSXW", "LWD"
+            Case "DSC", "DSCP", "DSCU", "DSCPL", "DSCL", "DSCXL", "DSCXLS"
+                Return SacaError("tDSC", superFrm.textosTB)
+            Case "DSX", "DSXL", "DSXW"
                 Return SacaError("tDSX", superFrm.textosTB)
+            Case "LWD"
+                Return SacaError("tLWD", superFrm.textosTB)
             Case "PUSH"
                 Return SacaError("tQLL", superFrm.textosTB)
             Case "SARQP", "SIA"

@@ -301,7 +301,7 @@ Public Class frmAlmMino
             Case "MINODSA"
                 Return SacaError("tDSA", superFrm.textosTB)
             Case "MINODSX"
-                Return SacaError("tDSX", superFrm.textosTB)
+                Return SacaError("tMINODSX", superFrm.textosTB)
             Case "MINOPAB"
                 Return SacaError("tBDN", superFrm.textosTB)
             Case Else

@@ -96,7 +96,7 @@ Public Class frmAlmSPB
                 Dim c7 As New miCol(dgAlmacen, "Tsw_F", "  Tw2", 25, , , "[ºC]", True)
                 Dim c8 As New miCol(dgAlmacen, "Vw_F", "  Vw", 25, , , "[l/h]", True)
                 Dim c9 As New miCol(dgAlmacen, "Qk_f", "  Qk", 25, , , "[W]", True)
-                Dim c10 As New miCol(dgAlmacen, "Apw_F", "  Vw", 25, , , "[kPa]", True)
+                Dim c10 As New miCol(dgAlmacen, "Apw_F", "  Δpw", 25, , , "[kPa]", True)
                 Dim c11 As New miCol(dgAlmacen, "HR_F", "  Rf", 25, , , "[%]", True)
 
             End With

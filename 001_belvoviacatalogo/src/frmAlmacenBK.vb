@@ -110,7 +110,7 @@ Public Class frmAlmacenBK
         ' Contains checks whether _modelo occurs as a substring of the "@"-joined list. These
         ' branches must stay in step with the ones in Imprime so the report columns match the
         ' grid.
-        If _modelo.Equals("BSKRPR") Then
+        If _modelo.Equals("BSKRPR") OrElse _modelo.Equals("BSKRPREU") Then
             'pulgadas 
             If Not "BKAEN@BKPEN".Contains(_modelo) Then
                 Dim colNW As New controles.miCol(df, "NW", "NW", 35, False, controles.alin.centro, "", True, False, Nothing, "", False)
@@ -219,7 +219,7 @@ Public Class frmAlmacenBK
                 _valores.Add({"campo1", "MODELO", "Model", 1300, 800, 1})
 
                 ' These model branches mirror Estilo and must be kept in step with it.
-                If _modelo.Equals("BSKRPR") Then
+                If _modelo.Equals("BSKRPR") OrElse _modelo.Equals("BSKRPREU") Then
                     If Not "BKAEN@BKPEN".Contains(_modelo) Then
                         _valores.Add({"campo2", "NW", "NW", 600, 2100, 2})
                     End If

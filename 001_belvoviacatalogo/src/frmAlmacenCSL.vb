@@ -64,7 +64,7 @@ Public Class frmAlmacenCSL
         Dim colFamilia As New miCol(df, "FAMILIA", "", 20, True, alin.centro, "", True, True, Nothing, "", False)
         Dim colGama As New miCol(df, "GAMA", "", 10, True, alin.derecha, "", True, True, Nothing, "", False)
         Dim colAlto As New miCol(df, "ALTO", "", 25, True, alin.derecha, "", True, True, Nothing, "", False)
-        Dim colVelocidad As New miCol(df, "Velocidad", "V", 30, True, alin.izquierda, "[V]", True, False, Nothing, "N1", False)
+        Dim colVelocidad As New miCol(df, "VOLTIOS", "V", 30, True, alin.izquierda, "[V]", True, False, Nothing, "N1", False)
 
         Dim colVZUtpc As New miCol(df, "VZUtpc", "%VL", 20, True, alin.izquierda, "[%]", True, False, Nothing, "N0", False)
         Dim colVZU As New miCol(df, "VZU", "VL", 30, True, alin.izquierda, "[m³/h]", True, False, Nothing, "N0", False)

@@ -53,10 +53,10 @@ Public Class frmAlmacenClapeta
             revisaIdioma(Me, idiomaForm.getListadoDT)
             revisaTT(Me, idiomaForm.getListadoDT)
             ' The caption takes the title as revisaIdioma left it, before the title is replaced by
-            ' the "tHJK" text.
+            ' the product's own text ("tHK", "tJK").
             Me.Text = miTitulo.Text
             'acceso con idioma
-            miTitulo.Text = SacaError("tHJK", textosTB)
+            miTitulo.Text = SacaError("t" & miProducto, textosTB)
         Catch ex As Exception
             objError.MsgAnexo = "Tecnico"
             objError.Excepcion = ex

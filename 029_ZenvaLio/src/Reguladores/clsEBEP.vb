@@ -256,6 +256,7 @@ Public Class clsEBEP
                 .Add("MOTOR", GetType(String))
                 .Add("MOTORTEXTO", GetType(String))
                 .Add("CODIGO", GetType(String))
+                .Add("TEXTO", GetType(String))
 
             End With
             .AcceptChanges()
@@ -431,6 +432,8 @@ Public Class clsEBEP
             ' Inserta la línea
             ' The code is model and size, as clsMBM gives it.
             actModelo.Item("CODIGO") = $"{actModelo.Item("MODELO").ToString.Trim}-{actModelo.Item("D").ToString.Trim}"
+            ' The description is the one the screen gives the project line (frmEBEP.GrabarLinea).
+            actModelo.Item("TEXTO") = $"{actModelo.Item("MODELO").ToString.Trim}{vbNewLine}NW = {actModelo.Item("D").ToString.Trim}{vbNewLine}{actModelo.Item("AIRE").ToString.Trim}{vbNewLine}{actModelo.Item("DS").ToString.Trim} {actModelo.Item("ZSQ").ToString.Trim}"
             If regFlujo IsNot Nothing Then
                 dtModelos.Rows.Add(actModelo)
                 miConteo += 1

@@ -252,6 +252,7 @@ Public Class clsMBEP
         dc.Add("PG", GetType(String))
         dc.Add("MOTOR", GetType(String))
         dc.Add("CODIGO", GetType(String))
+        dc.Add("TEXTO", GetType(String))
 
         dtModelos.AcceptChanges()
 
@@ -369,6 +370,8 @@ Public Class clsMBEP
 
             ' The code is model and size, as clsMBM gives it.
             filaRegl("CODIGO") = $"{filaRegl("MODELO").ToString.Trim}-{filaRegl("D").ToString.Trim}"
+            ' The description is the one the screen gives the project line (frmMBEP.GrabarLinea).
+            filaRegl("TEXTO") = $"{filaRegl("MODELO").ToString.Trim}{vbNewLine}NW = {filaRegl("D").ToString.Trim}{vbNewLine}{filaRegl("DS").ToString.Trim} {filaRegl("ZSQ").ToString.Trim}"
             If filaFlujo IsNot Nothing Then dtModelos.Rows.Add(filaRegl)
             miConteo += 1
         End If
