@@ -266,4 +266,69 @@ Public Class DiffuserScreensTests
         Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Assert.Equal(vzu & " calculated", Assert.Single(vista))
     End Sub
+    ''' <summary>
+    ''' A model double-clicked into the store (after the question) and the store opened from the
+    ''' toolbar: frmAlmDif lists it with its size under the title of the product's family.
+    ''' </summary>
+    <Theory>
+    <InlineData("frmDQJF", "300", "NW", "Square ceiling diffusers")>
+    <InlineData("frmSIA", "100", "L", "Square swirl diffusers")>
+    <InlineData("frmDSCL", "300", "L", "Linear slot diffusers")>
+    <InlineData("frmDSCXL", "300", "L", "Linear slot diffusers")>
+    <InlineData("frmDSCXLS", "300", "L", "Linear slot diffusers")>
+    <InlineData("frmIGA", "600", "NW", "Ceiling diffusers")>
+    <InlineData("frmLWD", "300", "L", "Linear diffusers")>
+    Public Sub Store_ListsTheModelWithItsSizeUnderItsTitle(nombre As String, vzu As String, tamano As String, titulo As String)
+        Calcula(nombre, vzu, Sub(f)
+                                 respuesta = DialogResult.Yes
+                                 DobleClic(CType(Control(f, "dgModels"), DataGridView), 1, 0)
+                                 respuesta = DialogResult.OK
+                                 Pulsa(f, "tsAlmacen")
+                                 Using store = Application.OpenForms.OfType(Of frmAlmDif).Single
+                                     Dim lineas = CType(Control(store, "dgModels"), DataGridView)
+                                     Assert.Equal(1, lineas.Rows.Count)
+                                     Assert.Equal(Resultado(f, "dgModels").Rows(0)(tamano).ToString, lineas.Rows(0).Cells(tamano).Value.ToString)
+                                     Assert.Equal(titulo, Control(store, "miTitulo").Text)
+                                 End Using
+                             End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Two lines stored, the second chosen in the store and its delete button pressed: the question
+    ''' names that line, and the answer Yes removes it and keeps the first (diffuser, grille and
+    ''' regulator stores).
+    ''' </summary>
+    <Theory>
+    <InlineData("frmDQJ", "dgModels", "300", Nothing)>
+    <InlineData("frmKG", "dgModels", "300", Nothing)>
+    <InlineData("frmVARS", "dgSeleccion", "600", "100")>
+    Public Sub Store_DeletesTheLineItNames(nombre As String, grid As String, vzu As String, apt As String)
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Dim store As Form = Nothing
+        Try
+            f = Abre(nombre)
+            Escribe(f, "txtVZU", vzu)
+            If apt IsNot Nothing Then Escribe(f, "txtApt", apt)
+            Pulsa(f, "tsCalculo")
+            respuesta = DialogResult.Yes
+            DobleClic(CType(Control(f, grid), DataGridView), 1, 0)
+            DobleClic(CType(Control(f, grid), DataGridView), 1, 0)
+            Dim antes = Application.OpenForms.Cast(Of Form).ToList
+            Pulsa(f, "tsAlmacen")
+            store = Application.OpenForms.Cast(Of Form).Except(antes).Single
+            Dim lineas = CType(Control(store, "dgModels"), DataGridView)
+            Assert.Equal(2, lineas.Rows.Count)
+            lineas.CurrentCell = lineas.Rows(1).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+            avisos.Clear()
+            Pulsa(store, "tsBorrar")
+            Assert.Contains("Line: 2", Assert.Single(avisos))
+            Assert.Equal(1, lineas.Rows.Count)
+            Assert.Equal("1", CType(lineas.DataSource, DataTable).Rows(0)("ID").ToString)
+        Finally
+            t.Stop()
+            If store IsNot Nothing Then store.Dispose()
+            If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
 End Class
