@@ -212,7 +212,7 @@ INSERT INTO tbl_Idiomas VALUES ('EN', 'TEXTO', 'rptResultado', 'Result', NULL);
 INSERT INTO tbl_Idiomas VALUES ('EN', 'TEXTO', 'Rradiado', 'Radiated noise', NULL);
 INSERT INTO tbl_Idiomas VALUES ('EN', 'TEXTO', 'Rtexto', 'Description', NULL);
 INSERT INTO tbl_Idiomas VALUES ('EN', 'TEXTO', 'SCOMPUERTA', 'Without damper', NULL);
-INSERT INTO tbl_Idiomas VALUES ('EN', 'TEXTO', 'tALA', 'Fan heaters', NULL);
+INSERT INTO tbl_Idiomas VALUES ('EN', 'TEXTO', 'tALA', 'Shutters', NULL);
 INSERT INTO tbl_Idiomas VALUES ('EN', 'TEXTO', 'tAQS', 'Ducted fan coils', NULL);
 INSERT INTO tbl_Idiomas VALUES ('EN', 'TEXTO', 'tBDN', 'Floor diffusers', NULL);
 INSERT INTO tbl_Idiomas VALUES ('EN', 'TEXTO', 'tBK', 'Dampers', NULL);
@@ -335,7 +335,7 @@ INSERT INTO tbl_Idiomas VALUES ('ES', 'TEXTO', 'rptResultado', 'Resultado', NULL
 INSERT INTO tbl_Idiomas VALUES ('ES', 'TEXTO', 'Rradiado', 'Ruido radiado', NULL);
 INSERT INTO tbl_Idiomas VALUES ('ES', 'TEXTO', 'Rtexto', 'Descripción', NULL);
 INSERT INTO tbl_Idiomas VALUES ('ES', 'TEXTO', 'SCOMPUERTA', 'Sin compuerta', NULL);
-INSERT INTO tbl_Idiomas VALUES ('ES', 'TEXTO', 'tALA', 'Aerotermos', NULL);
+INSERT INTO tbl_Idiomas VALUES ('ES', 'TEXTO', 'tALA', 'Obturadores', NULL);
 INSERT INTO tbl_Idiomas VALUES ('ES', 'TEXTO', 'tAQS', 'Fan coils de conducto', NULL);
 INSERT INTO tbl_Idiomas VALUES ('ES', 'TEXTO', 'tBDN', 'Difusores de suelo', NULL);
 INSERT INTO tbl_Idiomas VALUES ('ES', 'TEXTO', 'tBK', 'Compuertas', NULL);
