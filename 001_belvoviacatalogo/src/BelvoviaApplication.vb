@@ -71,7 +71,8 @@ Public Class BelvoviaApplication
     Dim culture As System.Globalization.CultureInfo = System.Windows.Forms.Application.CurrentCulture.Clone
     culture.NumberFormat.NumberDecimalSeparator = ","
     culture.NumberFormat.NumberGroupSeparator = "."
-    System.Windows.Forms.Application.CurrentCulture = culture
+    culture.DateTimeFormat.ShortDatePattern = "dd-MM-yyyy"
+    System.Threading.Thread.CurrentThread.CurrentCulture = culture
   End Sub
   Public Shared Function ParseLanguage(language As String) As String
     Dim result As String = language

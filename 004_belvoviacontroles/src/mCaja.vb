@@ -134,10 +134,9 @@ Public Class mCaja
     If keynum = Asc(".") Then 'para el punto que tambien separa decimales
       If conDecimal Then
         If InStr(Me.Text, ",") Then e.Handled = True : Exit Sub
-        ' A dot is replaced by a comma keystroke, which returns through KeyPress and passes the
-        ' one-comma check.
-        SendKeys.Send(",")
-        e.Handled = True : Exit Sub
+        ' A dot is typed as the comma.
+        e.KeyChar = ","c
+        e.Handled = False : Exit Sub
       Else
         e.Handled = True
       End If
