@@ -329,8 +329,8 @@ Partial Public Class frmDisa
         revisadibujos()
     End Sub
     Private Sub txtLG_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLG.Validated
-        ' This reads the current grid row, so the view must not be empty.
-        revisaLG(dtDISA.DefaultView(CType(dgSeleccion, DataGrid).CurrentRowIndex).Row)
+        ' Before the first calculation the grid has no current row, and there is no line to check.
+        If CType(dgSeleccion, DataGrid).CurrentRowIndex >= 0 Then revisaLG(dtDISA.DefaultView(CType(dgSeleccion, DataGrid).CurrentRowIndex).Row)
     End Sub
 
     ''' <summary>

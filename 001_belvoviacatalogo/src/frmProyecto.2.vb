@@ -131,7 +131,7 @@ Partial Public Class frmProyecto
 
             ' The divider sits 12 px right of centre and 20 px in from the top and bottom.
             ' Example: width 700 gives x = 362.
-            G.DrawLine(l, sender.Width / 2 + 12, 20, sender.Width / 2 + 12, sender.Height - 20)
+            G.DrawLine(l, sender.Width \ 2 + 12, 20, sender.Width \ 2 + 12, sender.Height - 20)
             G.Dispose()
         End If
     End Sub

@@ -178,6 +178,14 @@ Public Class nuevoDG
         End With
     End Sub
 
+    ''' <summary>
+    ''' A grid left before it has a data source, or while its list is empty, has no current row
+    ''' whose edit could end (Mono's DataGrid ends it without looking).
+    ''' </summary>
+    Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+        If ListManager IsNot Nothing AndAlso ListManager.Count > 0 Then MyBase.OnLeave(e)
+    End Sub
+
     Private Sub InitializeComponent()
         CType(Me, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
