@@ -146,7 +146,7 @@ Public Class frmProyectoSeek
             End If
             If Not Me.txtCliente.Text.Trim = "" Then
                 If Not filtro = "" Then filtro &= " AND "
-                filtro &= "nombre_c like '%" & Me.txtCliente.Text.Trim.Replace("'", "''") & "%'"
+                filtro &= "c_Nombre like '%" & Me.txtCliente.Text.Trim.Replace("'", "''") & "%'"
             End If
             If Not Me.deFecha.Text = "" Then
                 If Not filtro = "" Then filtro &= " AND "

@@ -44,6 +44,8 @@ Public Class miCol
             End If
 
             DataPropertyName = var
+            ' Its cells take the type of the value they are bound to (Mono's text cell says Object).
+            CellTemplate.ValueType = Nothing
             Name = var
             HeaderText = tit
             HeaderCell.ToolTipText = ttip
