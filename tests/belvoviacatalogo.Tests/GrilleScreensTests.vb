@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports belvovia.catalogo
 Imports Xunit
 
@@ -48,6 +49,21 @@ Public Class GrilleScreensTests
     Public Sub RFGeneration_CalculatesTheModelOfTheScreen(nombre As String, tipo As String, vzu As String)
         Dim dt = Calcula(nombre, "txtVzu", vzu, "dgSeleccion", False)
         Assert.All(dt.Rows.Cast(Of DataRow), Sub(r) Assert.Equal(tipo, r("TIPO").ToString))
+    End Sub
+
+    ''' <summary>The RF-generation screens: a flow typed, and the empty result grid (a nuevoDG) left before anything is calculated.</summary>
+    <Theory>
+    <InlineData("frmRF")>
+    <InlineData("frmFGHV")>
+    <InlineData("frmUKU")>
+    Public Sub RFGeneration_EmptyResultGridIsLeft(nombre As String)
+        Dim f = Abre(nombre)
+        Try
+            Escribe(f, "txtVzu", "300")
+            GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Control(f, "dgSeleccion"), {EventArgs.Empty})
+        Finally
+            f.Dispose()
+        End Try
     End Sub
 
     ''' <summary>The combi starts on supply and extract together ("C"), which asks for both flows.</summary>

@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports System.IO
 Imports belvovia.catalogo
 Imports Unity
@@ -139,5 +140,102 @@ Public Class ShellTests
         Dim pro As New clsProyecto(disco)
         pro.delProyecto(id)
         Assert.Empty(docs.DocumentoProyecto(id).Rows)
+    End Sub
+End Class
+
+''' <summary>
+''' The program's culture (BelvoviaApplication.Start sets it on the UI thread) as the screens use
+''' it, and the project window and its search window driven through their own handlers.
+''' </summary>
+Public Class ProjectScreensTests
+    Inherits Pantallas
+
+    ''' <summary>Runs accion with the culture that the program's start sets, and gives the thread its own back.</summary>
+    Private Shared Sub ConCultura(accion As Action)
+        Dim antes = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            GetType(BelvoviaApplication).GetMethod("ConfigureCulture", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
+            accion()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = antes
+        End Try
+    End Sub
+
+    Private Shared Sub Evento(c As Control, metodo As String, e As EventArgs)
+        GetType(Control).GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {e})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>CNVA: a dot typed into a number box is the decimal comma, and 21,5 °C calculates as 21.5, not 215 (out of range).</summary>
+    <Fact>
+    Public Sub NumberBox_ADotIsTheDecimalComma_AndTheScreenReadsIt()
+        ConCultura(Sub()
+                       Dim t = Vigila()
+                       Dim f As Form = Nothing
+                       Try
+                           f = Abre("frmCNVA")
+                           Escribe(f, "txtTR_C", "21")
+                           Dim tecla As New KeyPressEventArgs("."c)
+                           Evento(Control(f, "txtTR_C"), "OnKeyPress", tecla)
+                           Assert.False(tecla.Handled)
+                           Assert.Equal(","c, tecla.KeyChar)
+                           Escribe(f, "txtTR_C", "21,5")
+                           Pulsa(f, "tsCalculo")
+                           Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                           Assert.True(CType(Control(f, "dgModels"), DataGridView).Rows.Count > 0)
+                       Finally
+                           t.Stop()
+                           If f IsNot Nothing Then f.Dispose()
+                       End Try
+                   End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The project search: Search sets the dates day first (01-01-2000 to 31-12 of this year) and
+    ''' the filter finds the project by its client; two searches that find nothing, then the grid
+    ''' is left.
+    ''' </summary>
+    <Fact>
+    Public Sub ProjectSearch_ReadsItsDates_FindsTheClient_AndSurvivesEmptySearches()
+        ConCultura(Sub()
+                       Dim t = Vigila()
+                       Principal()
+                       Dim pro As New clsProyecto(belvovia.controles.superFrm.disco)
+                       pro.FichaCab(0, New Date(2026, 3, 1), "Busca " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
+                                    "", "Cliente Busca", "", "", "", "", "", "", "", "", "", "", "", "")
+                       Dim id = CInt(pro.setCabecera(0))
+                       Dim f = Abre(New frmProyectoSeek(id))
+                       Try
+                           Boton(f, "tbProSeek", 0)
+                           Assert.Equal(New Date(2000, 1, 1), CType(Control(f, "deFecha"), DateTimePicker).Value.Date)
+                           Escribe(f, "txtCliente", "Cliente Busca")
+                           CType(Control(f, "btnFiltro"), Button).PerformClick()
+                           Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                           Dim dg = CType(Control(f, "dgProyectos"), DataGrid)
+                           Assert.Contains(CType(dg.DataSource, DataTable).DefaultView.Cast(Of DataRowView), Function(r) CInt(r("Id")) = id)
+                           For Each nada In {"Nadie", "Nadie tampoco"}
+                               Boton(f, "tbProSeek", 0)
+                               Escribe(f, "txtCliente", nada)
+                               CType(Control(f, "btnFiltro"), Button).PerformClick()
+                           Next
+                           Assert.Equal(0, CType(dg.DataSource, DataTable).DefaultView.Count)
+                           Evento(dg, "OnLeave", EventArgs.Empty)
+                       Finally
+                           t.Stop()
+                           BorraProyecto(id)
+                       End Try
+                   End Sub)
+    End Sub
+
+    ''' <summary>The project window: the client data label shows the client panel, which paints its divider.</summary>
+    <Fact>
+    Public Sub ProjectWindow_ClientDataPanelPaints()
+        Dim f = Abre(New frmProyecto)
+        Evento(Control(f, "lblDatosCliente"), "OnClick", EventArgs.Empty)
+        Dim panel = Control(f, "pnCliente")
+        Assert.True(panel.Visible)
+        Using g = panel.CreateGraphics
+            Evento(panel, "OnPaint", New PaintEventArgs(g, panel.ClientRectangle))
+        End Using
     End Sub
 End Class

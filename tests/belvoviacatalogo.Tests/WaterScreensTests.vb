@@ -211,6 +211,21 @@ Public Class WaterScreensTests
     ''' The induction units (frmDisa, rebuilt layout): the models of the default family in its grid.
     ''' Loading gives no message; calculating may give the high outlet velocity notice.
     ''' </summary>
+    ''' <summary>Disa: a length typed into LG and left before the first calculation, when the grid has no current row.</summary>
+    <Fact>
+    Public Sub DISA_LengthLeftBeforeTheFirstCalculation()
+        Dim t = Vigila()
+        Dim f = Abre("frmDisa")
+        Try
+            Escribe(f, "txtLG", "1000")
+            GetType(Control).GetMethod("OnValidated", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Control(f, "txtLG"), {EventArgs.Empty})
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        Finally
+            t.Stop()
+            f.Dispose()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' The induction unit with its defaults; a double click on the result grid keeps the row in the
     ''' store (its question answered Yes), and the toolbar's store button opens the store with it.
