@@ -29,7 +29,7 @@ Public Class frmFichaUnidad
     Friend WithEvents picFicha As PictureBox
 
     Public Sub New()
-        tsMenu = New ToolStrip With {.Name = "tsMenu", .Dock = DockStyle.Right, .GripStyle = ToolStripGripStyle.Hidden}
+        tsMenu = New ToolStrip With {.Name = "tsMenu", .Dock = DockStyle.Right, .LayoutStyle = ToolStripLayoutStyle.HorizontalStackWithOverflow, .GripStyle = ToolStripGripStyle.Hidden}
         tsPortapapeles = New ToolStripButton("Clipboard") With {.Name = "tsPortapapeles"}
         tsImprimir = New ToolStripButton("Print") With {.Name = "tsImprimir"}
         tsSalir = New ToolStripButton("Exit") With {.Name = "tsSalir"}

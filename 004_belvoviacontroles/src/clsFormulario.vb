@@ -86,6 +86,19 @@ Public Class superFrm
     Protected Overrides Sub OnLoad(e As EventArgs)
         MyBase.OnLoad(e)
         muestraEtiquetas(Me)
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then pasaDesborde(Me)
+    End Sub
+    ''' <summary>
+    ''' Under Mono a click on a toolbar item that lies in the toolbar's overflow raises ItemClicked
+    ''' on the overflow's drop-down alone (Windows raises it on the toolbar too): it is handed on to
+    ''' the toolbar, whose ItemClicked the screens handle.
+    ''' </summary>
+    Private Shared Sub pasaDesborde(c As Control)
+        For Each h As Control In c.Controls
+            Dim ts As ToolStrip = TryCast(h, ToolStrip)
+            If ts IsNot Nothing Then AddHandler ts.OverflowButton.DropDown.ItemClicked, Sub(s, ev) GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(ts, {ev})
+            pasaDesborde(h)
+        Next
     End Sub
     Private Shared Sub muestraEtiquetas(c As Control)
         For Each h As Control In c.Controls

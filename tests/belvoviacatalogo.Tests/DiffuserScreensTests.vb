@@ -177,6 +177,22 @@ Public Class DiffuserScreensTests
                                  End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A toolbar item pushed into the overflow (as a long filter text pushes Exit there): its click,
+    ''' which Mono raises on the overflow's drop-down, runs the screen's handler and closes it.
+    ''' </summary>
+    <Fact>
+    Public Sub OverflowItem_RunsTheScreensHandler()
+        Dim f = Abre("frmDQJ")
+        Dim ts = CType(Control(f, "tsMenu"), ToolStrip)
+        ts.Items("tsSalir").Overflow = ToolStripItemOverflow.Always
+        ts.PerformLayout()
+        GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+            Invoke(ts.OverflowButton.DropDown, {New ToolStripItemClickedEventArgs(ts.Items("tsSalir"))})
+        Application.DoEvents()
+        Assert.True(f.IsDisposed)
+    End Sub
+
     ''' <summary>The code dialog: OK writes the edited code into the line, Cancel leaves it and says no.</summary>
     <Fact>
     Public Sub CodeDialog_WritesTheCodeOnlyWhenAccepted()
