@@ -50,7 +50,8 @@ Public Class frmFichaRejillaOctAK
             .Location = New Point(12, 172), .Size = New Size(596, 340), .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
         dgDatos.Columns.Add("Campo", "")
         dgDatos.Columns.Add("Valor", "")
-        Me.Controls.AddRange(New Control() {txtCodigo, txtTexto, dgDatos, tsMenu})
+        pnTotal.Controls.AddRange(New Control() {txtCodigo, txtTexto, dgDatos})
+        Me.Controls.Add(tsMenu)
     End Sub
 
     Private Sub frmFicha_Load(sender As Object, e As EventArgs) Handles MyBase.Load
