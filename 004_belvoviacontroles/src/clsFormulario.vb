@@ -82,6 +82,8 @@ Public Class superFrm
     ''' Under Mono a label whose inside is no taller than its font's line shows no text at all
     ''' (Windows shows it clipped): once every Load handler has run, such labels grow until their
     ''' inside is one pixel past the line. Thinner ones (colour bars) are no text line and stay.
+    ''' A button's caption Mono draws only inside the button less 4 pixels a side, and not at all
+    ''' where its line is higher than that: such buttons grow to their line plus 8 pixels.
     ''' </summary>
     Protected Overrides Sub OnLoad(e As EventArgs)
         MyBase.OnLoad(e)
@@ -103,6 +105,10 @@ Public Class superFrm
     Private Shared Sub muestraEtiquetas(c As Control)
         For Each h As Control In c.Controls
             If TypeOf h Is Label AndAlso Not h.AutoSize AndAlso h.ClientSize.Height > h.Font.Height \ 2 AndAlso h.ClientSize.Height <= h.Font.Height Then h.Height += h.Font.Height + 1 - h.ClientSize.Height
+            If TypeOf h Is Button AndAlso Not h.AutoSize AndAlso h.Text <> "" Then
+                Dim alto As Integer = TextRenderer.MeasureText(h.Text, h.Font).Height + 8
+                If h.Height > alto \ 2 AndAlso h.Height < alto Then h.Height = alto
+            End If
             muestraEtiquetas(h)
         Next
     End Sub

@@ -72,7 +72,8 @@ Public Class Ventanas
 
     ''' <summary>
     ''' A label no taller than its font's line (Mono then draws no text) grows one pixel past the
-    ''' line when its window loads; a taller one and a thin colour bar keep their heights.
+    ''' line when its window loads; a taller one and a thin colour bar keep their heights. A button
+    ''' lower than its line plus 8 pixels (FKF's 22-pixel ones) grows to that height.
     ''' </summary>
     <Fact>
     Public Sub LasEtiquetasBajasCrecenHastaLaLineaDeSuLetra()
@@ -80,14 +81,16 @@ Public Class Ventanas
             Dim baja As New Label With {.AutoSize = False, .Text = "12.3", .Size = New Size(60, 10)}
             Dim alta As New Label With {.AutoSize = False, .Text = "kW", .Size = New Size(60, 30)}
             Dim barra As New Label With {.AutoSize = False, .Size = New Size(60, 5)}
+            Dim boton As New Button With {.Text = "FKF", .Font = New Font("Tahoma", 9, FontStyle.Bold), .Size = New Size(111, 22)}
             Dim pn As New Panel
-            pn.Controls.AddRange({baja, alta, barra})
+            pn.Controls.AddRange({baja, alta, barra, boton})
             Control(frm, "pnTotal").Controls.Add(pn)
             frm.Show()
             Application.DoEvents()
             Assert.Equal(baja.Font.Height + 1, baja.Height)
             Assert.Equal(30, alta.Height)
             Assert.Equal(5, barra.Height)
+            Assert.Equal(TextRenderer.MeasureText("FKF", boton.Font).Height + 8, boton.Height)
         End Using
     End Sub
 
