@@ -13,14 +13,14 @@ Public Class frmReglerREG
 
     Public Sub New(ByVal regulador As DataRow)
         miReg = regulador
-        lblDatos = New System.Windows.Forms.Label With {.Location = New Point(12, 12), .Size = New Size(360, 120)}
-        btnSi = New System.Windows.Forms.Button With {.Name = "btnSi", .Text = "OK", .DialogResult = DialogResult.Yes, .Location = New Point(120, 140), .Size = New Size(120, 25)}
-        btnNo = New System.Windows.Forms.Button With {.Name = "btnNo", .Text = "X", .DialogResult = DialogResult.No, .Location = New Point(250, 140), .Size = New Size(120, 25)}
+        lblDatos = New System.Windows.Forms.Label With {.Location = New Point(12, 12), .Size = New Size(360, 150)}
+        btnSi = New System.Windows.Forms.Button With {.Name = "btnSi", .Text = "OK", .DialogResult = DialogResult.Yes, .Location = New Point(120, 170), .Size = New Size(120, 25)}
+        btnNo = New System.Windows.Forms.Button With {.Name = "btnNo", .Text = "X", .DialogResult = DialogResult.No, .Location = New Point(250, 170), .Size = New Size(120, 25)}
         Me.Controls.AddRange(New Control() {lblDatos, btnSi, btnNo})
         Me.FormBorderStyle = FormBorderStyle.FixedDialog
         Me.MinimizeBox = False : Me.MaximizeBox = False
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.ClientSize = New Size(384, 176)
+        Me.StartPosition = FormStartPosition.CenterScreen
+        Me.ClientSize = New Size(384, 206)
         Me.Text = "Regler"
         Me.AcceptButton = btnSi : Me.CancelButton = btnNo
         lblDatos.Text = Texto(regulador)
