@@ -87,6 +87,13 @@ Public Class frmAvisoNw
 #Region "Funciones"
     Private Sub revisaBotones()
 
+        ' Mono sizes the autosized label on one line, cut at its maximum width: it takes the size of
+        ' the message wrapped at that width, as Windows gives it.
+        Dim alto As Integer = TextRenderer.MeasureText(txtMensaje.Text, txtMensaje.Font, New Drawing.Size(txtMensaje.MaximumSize.Width, 0), TextFormatFlags.WordBreak).Height
+        txtMensaje.AutoSize = False
+        txtMensaje.Anchor = AnchorStyles.Top Or AnchorStyles.Left
+        txtMensaje.Size = New Drawing.Size(txtMensaje.MaximumSize.Width, alto)
+
         ' Form height is the label height plus 150, so a 32 px label gives 182 and buttons sit at
         ' 182 - 75 = 107.
         Me.Size = New Drawing.Size(430, txtMensaje.Height + 150)

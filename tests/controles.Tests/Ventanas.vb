@@ -46,12 +46,14 @@ Public Class Ventanas
         Try
             IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "galery", "zFile.skc"), local, True)
 
-            Using aviso As New frmAvisoNw("¿Borrar la línea?", "Borrar", frmAvisoNw.TipoAviso.Confirmar, 1)
+            Using aviso As New frmAvisoNw("¿Borrar la línea? La línea y sus datos calculados se quitan del proyecto.", "Borrar", frmAvisoNw.TipoAviso.Confirmar, 1)
                 aviso.Show()
                 Application.DoEvents()
 
                 Assert.Equal("Borrar", aviso.Text)
-                Assert.Equal("¿Borrar la línea?", Control(aviso, "txtMensaje").Text)
+                Assert.Equal("¿Borrar la línea? La línea y sus datos calculados se quitan del proyecto.", Control(aviso, "txtMensaje").Text)
+                ' The message wraps at 300 pixels and shows all its lines.
+                Assert.True(Control(aviso, "txtMensaje").Height >= 2 * Control(aviso, "txtMensaje").Font.Height)
                 ' Confirmar shows Aceptar and Cancelar side by side, 75 pixels above the bottom.
                 Assert.True(Control(aviso, "btnAceptar").Visible)
                 Assert.True(Control(aviso, "btnCancelar").Visible)
