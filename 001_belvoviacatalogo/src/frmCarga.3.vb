@@ -222,19 +222,21 @@ Partial Public Class frmCarga
     End Sub
 
     ''' <summary>
-    ''' A panel on a tab that is not selected is not shown. So each tab is selected and refreshed
-    ''' before its panel is captured.
+    ''' A panel on a tab that is not selected is not shown. So each tab is selected and refreshed,
+    ''' and its paint let run (Mono paints on its message loop), before its panel is captured.
     ''' </summary>
     Private Sub Imprime()
         Try
             mTab.SelectedTab = TabProyecto
             TabProyecto.Refresh()
+            Application.DoEvents()
             Dim bmp1 As Bitmap
             bmp1 = CaptureCuadro(pnProyecto)
             ' The project panel must be captured before the result tab is selected. The form is
             ' left showing the result tab.
             mTab.SelectedTab = TabResultado
             TabResultado.Refresh()
+            Application.DoEvents()
             Dim bmp2 As Bitmap
             bmp2 = CaptureCuadro(pnResultado)
             ' The project image is passed first and the result image second.
