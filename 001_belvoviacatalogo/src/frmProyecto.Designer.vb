@@ -829,7 +829,7 @@ Partial Class frmProyecto
         Me.pnGrid.BackColor = System.Drawing.Color.White
         Me.pnGrid.Location = New System.Drawing.Point(4, 90)
         Me.pnGrid.Name = "pnGrid"
-        Me.pnGrid.Size = New System.Drawing.Size(500, 300)
+        Me.pnGrid.Size = New System.Drawing.Size(500, 280)
         '
         'lbLineasPro
         '
@@ -851,12 +851,12 @@ Partial Class frmProyecto
         Me.lblTecnico.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTecnico.Location = New System.Drawing.Point(510, 90)
         Me.lblTecnico.Name = "lblTecnico"
-        Me.lblTecnico.Size = New System.Drawing.Size(234, 300)
+        Me.lblTecnico.Size = New System.Drawing.Size(234, 280)
         '
         'lblDespro
         '
         Me.lblDespro.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDespro.Location = New System.Drawing.Point(8, 395)
+        Me.lblDespro.Location = New System.Drawing.Point(8, 374)
         Me.lblDespro.Name = "lblDespro"
         Me.lblDespro.Size = New System.Drawing.Size(300, 15)
         Me.lblDespro.Text = ""
