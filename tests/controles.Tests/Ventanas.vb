@@ -46,12 +46,14 @@ Public Class Ventanas
         Try
             IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "galery", "zFile.skc"), local, True)
 
-            Using aviso As New frmAvisoNw("¿Borrar la línea?", "Borrar", frmAvisoNw.TipoAviso.Confirmar, 1)
+            Using aviso As New frmAvisoNw("¿Borrar la línea? La línea y sus datos calculados se quitan del proyecto.", "Borrar", frmAvisoNw.TipoAviso.Confirmar, 1)
                 aviso.Show()
                 Application.DoEvents()
 
                 Assert.Equal("Borrar", aviso.Text)
-                Assert.Equal("¿Borrar la línea?", Control(aviso, "txtMensaje").Text)
+                Assert.Equal("¿Borrar la línea? La línea y sus datos calculados se quitan del proyecto.", Control(aviso, "txtMensaje").Text)
+                ' The message wraps at 300 pixels and shows all its lines.
+                Assert.True(Control(aviso, "txtMensaje").Height >= 2 * Control(aviso, "txtMensaje").Font.Height)
                 ' Confirmar shows Aceptar and Cancelar side by side, 75 pixels above the bottom.
                 Assert.True(Control(aviso, "btnAceptar").Visible)
                 Assert.True(Control(aviso, "btnCancelar").Visible)
@@ -72,7 +74,8 @@ Public Class Ventanas
 
     ''' <summary>
     ''' A label no taller than its font's line (Mono then draws no text) grows one pixel past the
-    ''' line when its window loads; a taller one and a thin colour bar keep their heights.
+    ''' line when its window loads; a taller one and a thin colour bar keep their heights. A button
+    ''' lower than its line plus 8 pixels (FKF's 22-pixel ones) grows to that height.
     ''' </summary>
     <Fact>
     Public Sub LasEtiquetasBajasCrecenHastaLaLineaDeSuLetra()
@@ -80,14 +83,16 @@ Public Class Ventanas
             Dim baja As New Label With {.AutoSize = False, .Text = "12.3", .Size = New Size(60, 10)}
             Dim alta As New Label With {.AutoSize = False, .Text = "kW", .Size = New Size(60, 30)}
             Dim barra As New Label With {.AutoSize = False, .Size = New Size(60, 5)}
+            Dim boton As New Button With {.Text = "FKF", .Font = New Font("Tahoma", 9, FontStyle.Bold), .Size = New Size(111, 22)}
             Dim pn As New Panel
-            pn.Controls.AddRange({baja, alta, barra})
+            pn.Controls.AddRange({baja, alta, barra, boton})
             Control(frm, "pnTotal").Controls.Add(pn)
             frm.Show()
             Application.DoEvents()
             Assert.Equal(baja.Font.Height + 1, baja.Height)
             Assert.Equal(30, alta.Height)
             Assert.Equal(5, barra.Height)
+            Assert.Equal(TextRenderer.MeasureText("FKF", boton.Font).Height + 8, boton.Height)
         End Using
     End Sub
 
