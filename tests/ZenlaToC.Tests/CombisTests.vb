@@ -115,7 +115,8 @@ Public Class CombisTests
 
     <Fact> Sub COMBIDSC_textos_en_espanol_y_en_ingles_si_falta_la_lengua()
         Assert.StartsWith("Difusor lineal DSC con plenum | 2 ranuras", CStr(Fila(DSC(1000, "S", 0, 200, 3, "ES"), 2)("TEXTO")))
-        Assert.StartsWith("Slot diffuser DSC", CStr(Fila(DSC(1000, "S", 0, 200, 3, "DE"), 2)("TEXTO")))
+        Assert.StartsWith("Schlitzauslass DSC auf Anschlusskasten", CStr(Fila(DSC(1000, "S", 0, 200, 3, "DE"), 2)("TEXTO")))
+        Assert.StartsWith("Slot diffuser DSC", CStr(Fila(DSC(1000, "S", 0, 200, 3, "PT"), 2)("TEXTO")))
     End Sub
 
     <Fact> Sub Combi_campos_que_se_calculan_de_otros()
