@@ -81,6 +81,7 @@ Public Class frmFichaUnidad
         Try
             idiomaForm = New belvovia.datos.Aplicacion.Grupos.clsIdiomas(_idioma, Me.Name)
             Call revisaIdioma(Me, idiomaForm.getListadoDT)
+            Me.Text = miTitulo.Text
             Me.Location = New Point(0, 0)
             txtProducto.Text = miCodigo
             txtTexto.Text = miTexto
