@@ -88,7 +88,7 @@ Partial Public Class frmAL
 
             ' The total counts the filtered view, while the empty check below counts all rows.
             ' When there are no rows, the grid is not rebound.
-            msjTotal.Text = String.Format("{0}{1}", SacaError("5203", controles.superFrm.textosTB), dtModels.DefaultView.Count)
+            msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", controles.superFrm.textosTB), dtModels.DefaultView.Count)
             If dtModels.Rows.Count <= 0 Then Throw New System.Exception(SacaError("5204", controles.superFrm.textosTB))
             actDatos(dgModels, dtModels)
         Catch ex As datos.Excepcion.clsError

@@ -74,7 +74,7 @@ Partial Public Class frmBSG
                     msjFiltro.Text = "" : Call FILTRO("", "")
                 End If
 
-                msjTotal.Text = String.Format("{0}{1}", SacaError("5203", textosTB), dtModels.DefaultView.Count)
+                msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", textosTB), dtModels.DefaultView.Count)
                 ' An empty result is reported as an error after the count message is set, so
                 ' actDatos does not run and the grid is not rebound.
                 If dtModels.Rows.Count <= 0 Then Throw New Exception(SacaError("5204", textosTB))

@@ -122,7 +122,7 @@ Partial Public Class frmBSG
                 End If
                 dtModels.DefaultView.RowFilter &= Valor
             End If
-            msjTotal.Text = String.Format("{0}{1}", SacaError("5203", textosTB), dtModels.DefaultView.Count)
+            msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", textosTB), dtModels.DefaultView.Count)
 
         Catch ex As Exception
             objError.Excepcion = ex

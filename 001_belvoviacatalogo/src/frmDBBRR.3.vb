@@ -159,7 +159,7 @@ Partial Public Class frmDBBRR
 
             ' The count comes from the view, so with a filter it shows the filtered rows, not the
             ' whole table.
-            msjTotal.Text = String.Format("{0}{1}", SacaError("5203", controles.superFrm.textosTB), dtModels.DefaultView.Count)
+            msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", controles.superFrm.textosTB), dtModels.DefaultView.Count)
             ' An empty result is raised as an error so msgError shows it; the grid is not rebound
             ' and keeps the table cleared at the start.
             If dtModels.Rows.Count <= 0 Then

@@ -217,7 +217,7 @@ Partial Public Class frmDBBRR
                 If Not Me.dtModels.DefaultView.RowFilter = "" Then Valor = " And " & Valor
                 Me.dtModels.DefaultView.RowFilter &= Valor
             End If
-            Me.msjTotal.Text = String.Format("{0}{1}", SacaError("5203", controles.superFrm.textosTB), Me.dtModels.DefaultView.Count)
+            Me.msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", controles.superFrm.textosTB), Me.dtModels.DefaultView.Count)
         Catch ex As Exception
             objError.Excepcion = ex
             Throw objError

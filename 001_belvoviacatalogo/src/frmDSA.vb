@@ -533,7 +533,7 @@ Public Class frmDSA
                 msjFiltro.Text = ""
                 Me.FILTRO("", "")
             End If
-            msjTotal.Text = SacaError("5203", superFrm.textosTB) & dtModels.DefaultView.Count
+            msjTotal.Text = SacaError("5203", superFrm.textosTB) & ":" & dtModels.DefaultView.Count
 
             If dtModels.Rows.Count > 0 Then
                 actDatos(dgModels, dtModels)
@@ -821,7 +821,7 @@ Public Class frmDSA
                 If dtModels.DefaultView.RowFilter <> "" Then Valor = " And " & Valor
                 dtModels.DefaultView.RowFilter &= Valor
             End If
-            msjTotal.Text = SacaError("5203", superFrm.textosTB) & dtModels.DefaultView.Count
+            msjTotal.Text = SacaError("5203", superFrm.textosTB) & ":" & dtModels.DefaultView.Count
         Catch ex As Exception
             msgError(ex.Message)
         End Try

@@ -114,7 +114,7 @@ Partial Public Class frmFKF
             iModel.misModelos()
             dtModels = iModel.getModelos
             limitesForm()
-            msjTotal.Text = $"{SacaError("5203", textosTB)}{dtModels.Rows.Count}"
+            msjTotal.Text = $"{SacaError("5203", textosTB)}:{dtModels.Rows.Count}"
             If dtModels.Rows.Count <= 0 Then Throw New System.Exception(SacaError("5204", textosTB))
             Estilo(dgModels)
             dgModels.DataSource = dtModels

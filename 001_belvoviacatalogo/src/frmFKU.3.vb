@@ -113,7 +113,7 @@ Partial Public Class frmFKU
             iModel.misModelos()
             dtModels = iModel.getModelos
             limitesForm()
-            msjTotal.Text = $"{SacaError("5203", textosTB)}{dtModels.Rows.Count}"
+            msjTotal.Text = $"{SacaError("5203", textosTB)}:{dtModels.Rows.Count}"
             If dtModels.Rows.Count <= 0 Then Throw New System.Exception(SacaError("5204", textosTB))
             Estilo(dgModels)
             dgModels.DataSource = dtModels

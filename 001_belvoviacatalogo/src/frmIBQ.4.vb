@@ -82,7 +82,7 @@ Partial Public Class frmIBQ
             End If
             ' This count is the filtered view. The empty check below uses the unfiltered row
             ' count.
-            msjTotal.Text = $"{SacaError("5203", superFrm.textosTB)}{dtModels.DefaultView.Count}"
+            msjTotal.Text = $"{SacaError("5203", superFrm.textosTB)}:{dtModels.DefaultView.Count}"
             ' An empty result is raised as a plain Exception, so it is handled by the general
             ' catch tagged "IBQ".
             If dtModels.Rows.Count <= 0 Then Throw New Exception(SacaError("5204", superFrm.textosTB))

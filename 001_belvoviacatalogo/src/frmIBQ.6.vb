@@ -110,7 +110,7 @@ Partial Public Class frmIBQ
                 Me.dtModels.DefaultView.RowFilter += Valor
             End If
             ' The count reflects the view after this filter change.
-            Me.msjTotal.Text = String.Format("{0}{1}", SacaError("5203", belvovia.controles.superFrm.textosTB), Me.dtModels.DefaultView.Count)
+            Me.msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", belvovia.controles.superFrm.textosTB), Me.dtModels.DefaultView.Count)
         Catch ex As Exception
             Me.msgError(ex.Message)
         End Try

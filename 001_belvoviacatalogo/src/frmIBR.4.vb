@@ -77,7 +77,7 @@ Partial Public Class frmIBR
             End If
 
             ' The count shows only the rows that pass the filter.
-            msjTotal.Text = String.Format("{0}{1}", SacaError("5203", superFrm.textosTB), dtModels.DefaultView.Count)
+            msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", superFrm.textosTB), dtModels.DefaultView.Count)
             ' This checks the unfiltered total, so the error appears only when no models exist at
             ' all. It is caught below and reported with the "IBR" tag, and the grid is not
             ' rebound.

@@ -105,7 +105,7 @@ Partial Public Class frmIBR
             End If
             ' The total label is refreshed after every change, including a clear, and shows the
             ' count of rows left visible.
-            msjTotal.Text = $"{SacaError("5203", superFrm.textosTB)}{dtModels.DefaultView.Count}"
+            msjTotal.Text = $"{SacaError("5203", superFrm.textosTB)}:{dtModels.DefaultView.Count}"
         Catch ex As Exception
             msgError(ex.Message)
         End Try

@@ -62,7 +62,7 @@ Partial Public Class frmKG
                 msjFiltro.Text = "" : FILTRO("", "")
             End If
             ' The total counts filtered rows, but the empty check below uses all rows.
-            Me.msjTotal.Text = $"{SacaError("5203", textosTB)}{dtModels.DefaultView.Count}"
+            Me.msjTotal.Text = $"{SacaError("5203", textosTB)}:{dtModels.DefaultView.Count}"
             ' With no rows, the generic handler reports this message and the grid is not rebound.
             If dtModels.Rows.Count <= 0 Then Throw New System.Exception(SacaError("5204", textosTB))
             actDatos(Me.dgModels, dtModels)

@@ -90,7 +90,7 @@ Partial Public Class frmKG
                 If Not dtModels.DefaultView.RowFilter = "" Then Valor = " And " & Valor
                 dtModels.DefaultView.RowFilter &= Valor
             End If
-            msjTotal.Text = String.Format("{0}{1}", SacaError("5203", belvovia.controles.superFrm.textosTB), dtModels.DefaultView.Count)
+            msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", belvovia.controles.superFrm.textosTB), dtModels.DefaultView.Count)
         Catch ex As Exception
             msgError(ex.Message)
         End Try

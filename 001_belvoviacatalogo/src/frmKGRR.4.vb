@@ -178,7 +178,7 @@ Partial Public Class frmKGRR
 
             ' The count shown is that of the default view, so an active row filter lowers it. The
             ' empty check below counts every row.
-            msjTotal.Text = String.Format("{0}{1}", SacaError("5203", textosTB), dtModels.DefaultView.Count)
+            msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", textosTB), dtModels.DefaultView.Count)
 
             ' Throwing on an empty result skips actDatos, so the grid is not rebound.
             If dtModels.Rows.Count <= 0 Then Throw New Exception(SacaError("5204", textosTB))
@@ -257,7 +257,7 @@ Partial Public Class frmKGRR
                 FILTRO("", "")
             End If
 
-            msjTotal.Text = String.Format("{0}{1}", SacaError("5203", textosTB), dtModels.DefaultView.Count)
+            msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", textosTB), dtModels.DefaultView.Count)
 
             ' Here the empty-result exception reaches msgError, so the user sees the 5204 text.
             If dtModels.Rows.Count <= 0 Then Throw New Exception(SacaError("5204", textosTB))

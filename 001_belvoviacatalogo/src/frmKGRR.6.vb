@@ -93,7 +93,7 @@ Partial Public Class frmKGRR : Inherits controles.frmBaseA
                 If dtModels.DefaultView.RowFilter <> "" Then Valor = " And " + Valor
                 dtModels.DefaultView.RowFilter += Valor
             End If
-            msjTotal.Text = String.Format("{0}{1}", SacaError("5203", textosTB), dtModels.DefaultView.Count)
+            msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", textosTB), dtModels.DefaultView.Count)
         Catch ex As Exception
             msgError(ex.Message)
         End Try

@@ -111,7 +111,7 @@ Partial Public Class frmLK
                 End If
                 dtModels.DefaultView.RowFilter += Valor
             End If
-            msjTotal.Text = String.Format("{0}{1}", SacaError("5203", textosTB), dtModels.DefaultView.Count.ToString)
+            msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", textosTB), dtModels.DefaultView.Count.ToString)
 
         Catch ex As Exception
             msgError(ex.Message)

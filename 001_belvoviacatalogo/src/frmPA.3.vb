@@ -458,7 +458,7 @@ Partial Public Class frmPA
                 msjFiltro.Text = ""
                 FILTRO("", "")
             End If
-            msjTotal.Text = SacaError("5203", superFrm.textosTB) & dtModels.DefaultView.Count
+            msjTotal.Text = SacaError("5203", superFrm.textosTB) & ":" & dtModels.DefaultView.Count
             ' An empty result is raised as an error and shown under "PA", so actDatos does not run
             ' for it.
             If dtModels.Rows.Count <= 0 Then Throw New Exception(SacaError("5204", superFrm.textosTB))

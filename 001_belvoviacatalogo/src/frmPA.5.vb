@@ -183,7 +183,7 @@ Partial Public Class frmPA
                 dtModels.DefaultView.RowFilter &= Valor
             End If
             ' The count is refreshed after every change, so it always reflects the active filter.
-            msjTotal.Text = $"{SacaError("5203", textosTB)}{dtModels.DefaultView.Count}"
+            msjTotal.Text = $"{SacaError("5203", textosTB)}:{dtModels.DefaultView.Count}"
         Catch ex As Exception
             msgError(ex.Message)
         End Try

@@ -68,7 +68,7 @@ Partial Public Class frmWGA
                 msjFiltro.Text = ""
                 FILTRO("", "")
             End If
-            msjTotal.Text = $"{SacaError("5203", textosTB)}{dtModels.DefaultView.Count}"
+            msjTotal.Text = $"{SacaError("5203", textosTB)}:{dtModels.DefaultView.Count}"
             ' An empty result is raised as a plain Exception, so the second handler reports it,
             ' and the grid is not rebound and keeps the table cleared at the start.
             If dtModels.Rows.Count <= 0 Then

@@ -112,7 +112,7 @@ Partial Public Class frmWGA
                 Me.dtModels.DefaultView.RowFilter &= Valor
             End If
 
-            msjTotal.Text = String.Format("{0}{1}", SacaError("5203", textosTB), Me.dtModels.DefaultView.Count)
+            msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", textosTB), Me.dtModels.DefaultView.Count)
         Catch ex As Exception
             objError.Excepcion = ex
             Throw objError
