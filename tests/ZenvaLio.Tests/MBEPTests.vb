@@ -2,7 +2,7 @@ Imports ZenvaLio.Reguladores
 
 Public Class MBEPTests
 
-    Private Function Calcula(zsq As String) As DataTable
+    Private Function Calcula(zsq As String, Optional ap As Integer = 150) As DataTable
         ' The inputs frmMBEP sets (first actuator: MBE, supply air).
         Dim modelos As New clsMBEP()
         modelos.Modelo = "MBE"
@@ -11,7 +11,7 @@ Public Class MBEPTests
         modelos.VS = 0
         modelos.VZUbis = 0
         modelos.VSbis = 0
-        modelos.AP = 150
+        modelos.AP = ap
         modelos.Aire = "Z"
         modelos.Diametro = 160
         modelos.DS = "NO"
@@ -42,6 +42,16 @@ Public Class MBEPTests
     Public Sub Calcula_ConSilenciadorZS_BuscaSuPropioRuido()
         ' The flow noise is looked up under the ZSQ the form sends ("SI"/"NO").
         Assert.True(CInt(Calcula("SI").Rows(0)("LWAst")) < CInt(Calcula("NO").Rows(0)("LWAst")))
+    End Sub
+
+    <Theory>
+    <InlineData(600)>
+    <InlineData(1000)>
+    Public Sub Calcula_PresionHasta1000_DaRuidoQueSubeConLaPresion(ap As Integer)
+        ' The screen accepts 250-1000 Pa; the noise rises with the pressure.
+        Dim dt = Calcula("NO", ap)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.True(CInt(dt.Rows(0)("LWAst")) > CInt(Calcula("NO", 400).Rows(0)("LWAst")))
     End Sub
 
 End Class

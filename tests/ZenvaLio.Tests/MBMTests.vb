@@ -2,8 +2,7 @@ Imports ZenvaLio.Reguladores
 
 Public Class MBMTests
 
-    <Fact>
-    Public Sub Calcula_DevuelveModeloConCaudalPresionYRuido()
+    Private Function Calcula(ap As Integer) As DataTable
         ' The inputs frmMBM sets.
         Dim iModel As IMBM = New clsMBM()
         iModel.Idioma = "ES"
@@ -12,7 +11,7 @@ Public Class MBMTests
         iModel.Aire = "Z"
         iModel.VZU = 400
         iModel.VK = 0
-        iModel.AP = 150
+        iModel.AP = ap
         iModel.Diametro = 160
         iModel.DiametroX = 0
         iModel.LwaST = 80
@@ -20,7 +19,12 @@ Public Class MBMTests
         iModel.limitesVk = New Integer() {1, 12}
         iModel.Iniciame()
         iModel.llenaModelos()
-        Dim dt = iModel.getModelos()
+        Return iModel.getModelos()
+    End Function
+
+    <Fact>
+    Public Sub Calcula_DevuelveModeloConCaudalPresionYRuido()
+        Dim dt = Calcula(150)
         Assert.Equal(1, dt.Rows.Count)
         Dim l = dt.Rows(0)
         Assert.Equal(160, CInt(l("D")))
@@ -31,6 +35,16 @@ Public Class MBMTests
         Assert.InRange(CInt(l("LWAst")), 30, 50)
         Assert.True(CInt(l("LWAab")) < CInt(l("LWAst")))
         Assert.Equal("MBM-160", CStr(l("CODIGO")))
+    End Sub
+
+    <Theory>
+    <InlineData(600)>
+    <InlineData(1000)>
+    Public Sub Calcula_PresionHasta1000_DaRuidoQueSubeConLaPresion(ap As Integer)
+        ' The screen accepts 250-1000 Pa; the noise rises with the pressure.
+        Dim dt = Calcula(ap)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.True(CInt(dt.Rows(0)("LWAst")) > CInt(Calcula(400).Rows(0)("LWAst")))
     End Sub
 
 End Class
