@@ -205,4 +205,18 @@ Public Class DifusoresTests
         m.misModelos()
         Assert.Contains(compuerta & " %", CStr(Fila(m.getModelos, "NW = 400")("DC_TEXTO")))
     End Sub
+
+    ''' <summary>DO's sound level follows the flow and the size, as its pressure loss does.</summary>
+    <Theory>
+    <InlineData(160, 150, 250)>
+    <InlineData(250, 300, 600)>
+    Public Sub DO_RuidoSubeConElCaudalYBajaConElTamano(nw As Integer, vzu1 As Integer, vzu2 As Integer)
+        Dim lwa = Function(v As Integer, n As Integer)
+                      Dim m As New clsDO
+                      m.TIPO = "DO"
+                      Return CInt(Fila(Calcula(m, "DO-R-SR-F-Z-000-SB-9010-VM-B0", v), "NW = " & n)("LWA"))
+                  End Function
+        Assert.True(lwa(vzu2, nw) > lwa(vzu1, nw))
+        Assert.True(lwa(vzu1, 200) <> lwa(vzu1, nw))
+    End Sub
 End Class
