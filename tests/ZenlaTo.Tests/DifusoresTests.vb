@@ -219,4 +219,31 @@ Public Class DifusoresTests
         Assert.True(lwa(vzu2, nw) > lwa(vzu1, nw))
         Assert.True(lwa(vzu1, 200) <> lwa(vzu1, nw))
     End Sub
+
+    ''' <summary>DQJSLC lists each size once for the air jet chosen, its code carrying the size.</summary>
+    <Theory>
+    <InlineData("A")>
+    <InlineData("B")>
+    Public Sub DQJSLC_CadaTamanoUnaVez(vena As String)
+        Dim m As New clsDQJSLC
+        m.Vena = vena : m.Sak = "SI"
+        Dim t = Calcula(m, "DQJSLC-Z-000-SB-9010-L9010-" & vena & "-SM-A0-0", 300, 3)
+        Dim nws = t.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("NW"))).ToList
+        Assert.True(nws.Count > 1)
+        Assert.Equal(nws.Count, nws.Distinct.Count)
+        Assert.Equal(t.Rows.Count, t.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("CODIGO"))).Distinct.Count)
+    End Sub
+
+    ''' <summary>LWD's four sizes each give their own pressure loss and sound level at a flow.</summary>
+    <Theory>
+    <InlineData(200)>
+    <InlineData(400)>
+    Public Sub LWD_CadaTamanoSuPerdidaYRuido(vzu As Integer)
+        Dim m As New clsLWD
+        m.TIPO = "LWD" : m.Techo = "SI" : m.Sak = "S0" : m.Vena = "R"
+        Dim t = Calcula(m, "LWD-R-P-0000-000-0-SB-9010-9010-9010-SM", vzu)
+        Assert.Equal(4, t.Rows.Count)
+        Assert.Equal(4, t.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("APT"))).Distinct.Count)
+        Assert.Equal(4, t.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("LWA"))).Distinct.Count)
+    End Sub
 End Class
