@@ -19,8 +19,8 @@ Public Class ValvulasTests
         Dim l = t.Select("NW = 125").Single()
         ' 108 m³/h = 30 l/s: 1.2 (30 / 5.2)² = 40 Pa.
         Assert.Equal(40, CDbl(l("APT")))
-        Assert.Equal(30, CDbl(l("LWA")))
-        Assert.Equal(26, CInt(l("LP10A")))
+        Assert.Equal(27, CDbl(l("LWA")))
+        Assert.Equal(23, CInt(l("LP10A")))
         Assert.Equal("SVAFF-125-9010", l("CODIGO"))
         Assert.Equal("Extract air valve SVAFF | NW = 125 mm | Painted RAL 9010", l("TEXTO"))
         Assert.Equal("Opening 0 mm", l("DC_TEXTO"))
@@ -39,12 +39,25 @@ Public Class ValvulasTests
     Public Sub SVAFS_noise_gives_flow_and_pressure_drop()
         Dim t = Calcula(New SVAFS(), "SVAFS", "SVAFS-000-9010-Z00", 0, 0, 30)
         Dim l = t.Select("NW = 125").Single()
-        Assert.InRange(CInt(l("VZU")), 104, 112)
-        Assert.InRange(CInt(l("APT")), 37, 43)
+        Assert.InRange(CInt(l("VZU")), 130, 140)
+        Assert.InRange(CInt(l("APT")), 58, 66)
         Assert.Equal("SVAFS-125-9010-Z00", l("CODIGO"))
         Assert.Equal("Supply air valve SVAFS | NW = 125 mm | Painted RAL 9010 | Without accessories", l("TEXTO"))
-        ' The 238 m³/h flow limit of SVAFS leaves out NW 200 at this noise (its flow would be larger).
-        Assert.True(t.Rows.Count >= 3)
+        ' The larger the valve, the more air at the same noise.
+        Dim vzus = t.Rows.Cast(Of DataRow).OrderBy(Function(r) CInt(r("NW"))).Select(Function(r) CInt(r("VZU"))).ToList
+        Assert.Equal(4, vzus.Count)
+        Assert.Equal(vzus.OrderBy(Function(v) v).Distinct, vzus)
+    End Sub
+
+    ''' <summary>At one flow each size gives its own sound level, the larger the quieter.</summary>
+    <Theory>
+    <InlineData("SVAFF", "SVAFF-000-9010")>
+    <InlineData("SVAFS", "SVAFS-000-9010-Z00")>
+    Public Sub Each_size_gives_its_own_noise_at_a_flow(tipo As String, codigo As String)
+        Dim m As IValvulas = If(tipo = "SVAFF", CType(New SVAFF(), IValvulas), New SVAFS())
+        Dim lwas = Calcula(m, tipo, codigo, 0, 100).Rows.Cast(Of DataRow).OrderBy(Function(r) CInt(r("NW"))).Select(Function(r) CInt(r("LWA"))).ToList
+        Assert.True(lwas.Count > 2)
+        Assert.Equal(lwas.OrderByDescending(Function(v) v).Distinct, lwas)
     End Sub
 
     <Fact>
