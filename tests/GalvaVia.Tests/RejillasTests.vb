@@ -45,21 +45,21 @@ Public Class RejillasTests
     <Fact> Sub IBR_calcula()
         Dim m As IIBR = New IBR
         Impulsion(m, "IB-R-01", "IB-R-01-0000-000-N-L000-SB-9010-SM-ER0")
-        Assert.Equal(34.0, Fila(m, 125, 225)("APT"))
+        Assert.Equal(39.0, Fila(m, 125, 225)("APT"))
     End Sub
 
     <Fact> Sub AL_calcula()
         Dim m As IAL = New AL
         Impulsion(m, "AL-01", "AL-01-00000-000-N-L000-AL-ELOX-VM-ER0")
         Dim r = Fila(m, 125, 225)
-        Assert.Equal(41.0, r("LWA")) : Assert.Equal(8.3, r("I"))
+        Assert.Equal(45.0, r("LWA")) : Assert.Equal(8.3, r("I"))
     End Sub
 
     <Fact> Sub PA_calcula()
         Dim m As IPA = New PA
         Impulsion(m, "PA-01", "PA-Z-01-13-00000-000-N-ELOX-KB-ER0")
         Dim r = Fila(m, 225, 425)
-        Assert.Equal(20.0, r("LWA")) : Assert.Equal(5.0, r("APT"))
+        Assert.Equal(18.0, r("LWA")) : Assert.Equal(5.0, r("APT"))
     End Sub
 
     <Fact> Sub BSG_calcula()
@@ -67,13 +67,13 @@ Public Class RejillasTests
         m.OPC = "SB"
         Impulsion(m, "BSG-N", "BSG-N-0000-000-SB-9010-SS-ER0")
         Dim r = Fila(m, 125, 225)
-        Assert.Equal(41.0, r("LWA")) : Assert.Equal(34.0, r("APT"))
+        Assert.Equal(44.0, r("LWA")) : Assert.Equal(41.0, r("APT"))
     End Sub
 
     <Fact> Sub LK_calcula()
         Dim m As ILK = New LK
         Impulsion(m, "LK-01", "LK-01-0000-000-SM-ER0")
-        Assert.Equal(32.0, Fila(m, 125, 225)("APT"))
+        Assert.Equal(35.0, Fila(m, 125, 225)("APT"))
     End Sub
 
     <Fact> Sub WGA_calcula_vena_en_chorro()
@@ -131,5 +131,33 @@ Public Class RejillasTests
         Dim c = New KG().cuadroFN("GITx")
         Assert.Contains(c, Function(x) x.CUADRO = "VZU" AndAlso x.FUNCION = "LWA")
         Assert.Empty(New KG().cuadroFN("NADA"))
+    End Sub
+
+    ''' <summary>
+    ''' At the same flow and size each grille family gives its own pressure loss and sound level,
+    ''' not IBQ's.
+    ''' </summary>
+    <Theory>
+    <InlineData("IB-R-01", "IB-R-01-0000-000-N-L000-SB-9010-SM-ER0")>
+    <InlineData("AL-01", "AL-01-00000-000-N-L000-AL-ELOX-VM-ER0")>
+    <InlineData("PA-01", "PA-Z-01-13-00000-000-N-ELOX-KB-ER0")>
+    <InlineData("BSG-N", "BSG-N-0000-000-SB-9010-SS-ER0")>
+    <InlineData("LK-01", "LK-01-0000-000-SM-ER0")>
+    Sub Cada_familia_da_su_propia_perdida_y_ruido(tipo As String, codigo As String)
+        Dim valores = Function(g As IRejillas, t As String, c As String)
+                          Impulsion(g, t, c)
+                          Dim r = Fila(g, 125, 225)
+                          Return $"{r("APT")}/{r("LWA")}"
+                      End Function
+        Dim ibq = valores(New IBQ, "IB-Q-01", "IB-Q-01-0000-000-N-L000-SB-9010-SM-ER0")
+        Dim m As IRejillas
+        Select Case tipo.Split("-"c)(0)
+            Case "IB" : m = New IBR
+            Case "AL" : m = New AL
+            Case "PA" : m = New PA
+            Case "BSG" : m = New BSG With {.OPC = "SB"}
+            Case Else : m = New LK
+        End Select
+        Assert.NotEqual(ibq, valores(m, tipo, codigo))
     End Sub
 End Class
