@@ -150,9 +150,23 @@ Public Class ClsMWSK
     End Property
     Public Overloads Sub llenaModelos(Optional ByRef elFormulario As Object = Nothing) Implements iClsMWSK.llenaModelos
         MyBase.llenaModelos(elFormulario)
+        aplicaSalto()
     End Sub
     Private Sub llenaModelosMWSK(cuantos As Integer) Implements iClsMWSK.llenaModelos
         MyBase.llenaModelos(cuantos)
+        aplicaSalto()
+    End Sub
+    ''' <summary>
+    ''' ClsMAKS scans the widths in steps of 50; the step chosen on the screen keeps the widths
+    ''' that lie a whole number of steps above the narrowest one found.
+    ''' </summary>
+    Private Sub aplicaSalto()
+        Dim filas = MyBase.getModelos.Rows.Cast(Of DataRow).ToList
+        If miSalto <= 0 OrElse filas.Count = 0 Then Return
+        Dim menor As Integer = filas.Min(Function(r) CInt(r("BASE")))
+        For Each r In filas.Where(Function(f) (CInt(f("BASE")) - menor) Mod miSalto <> 0)
+            MyBase.getModelos.Rows.Remove(r)
+        Next
     End Sub
     Private Sub IniciameMWSK() Implements iClsMWSK.Iniciame
         Iniciame()

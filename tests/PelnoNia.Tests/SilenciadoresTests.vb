@@ -96,6 +96,27 @@ Public Class SilenciadoresTests
         Assert.Equal({"0", "600", "900"}, m.getMedidas(False).Take(3).ToArray())
     End Sub
 
+    ' frmMWSK's step: the widths found lie whole steps apart, not only whole double steps.
+    <Theory>
+    <InlineData(50)>
+    <InlineData(100)>
+    Public Sub MWSK_step_sets_the_widths_found(salto As Integer)
+        Dim m As iClsMWSK = New ClsMWSK With {.Idioma = "EN"}
+        m.Tipo = "MWS" : m.Atenuaciones = New LwaDTO
+        m.Celda100 = True : m.Celda200 = False : m.salto = salto : m.Material = "SV" : m.Barniz = "0000" : m.Marco = "M3"
+        m.Origen = "" : m.BaseX = 1 : m.AlturaX = 0 : m.LongX = 0
+        m.Base = 1000 : m.Altura = 500 : m.Longitud = 1200
+        m.VC = 16 : m.VS = 20 : m.VZU = 3000 : m.APT = 385 : m.LWA = 62
+        m.S = 200 : m.NUMCELDAS = 0 : m.LIMCELDAS = 0 : m.CeldaAero = False : m.Potencia = 0
+        m.Calculo = PelnoNia.calculo.clsGeneral.Calculado.vzu
+        m.Iniciame()
+        m.Modelo = "OB"
+        m.llenaModelos(CObj(Nothing))
+        Dim bases = m.getModelos.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("BASE"))).Distinct.OrderBy(Function(b) b).ToList
+        Assert.All(bases, Sub(b) Assert.Equal(0, (b - bases(0)) Mod salto))
+        Assert.Contains(bases, Function(b) (b - bases(0)) Mod (2 * salto) <> 0)
+    End Sub
+
     ' The inputs frmRSNM.Calcula sets: type RS, execution N, one size, flow given.
     <Fact>
     Public Sub RSNM_flow_gives_speed_and_noise_for_the_given_size()
