@@ -96,6 +96,26 @@ Public Class SilenciadoresTests
         Assert.Equal({"0", "600", "900"}, m.getMedidas(False).Take(3).ToArray())
     End Sub
 
+    ' Each NW of frmRSRRC's list (dimRS/pRS: silencer diameter and wall) finds its one silencer.
+    <Theory>
+    <InlineData(158, 20)>
+    <InlineData(182, 20)>
+    <InlineData(168, 40)>
+    <InlineData(198, 40)>
+    <InlineData(253, 50)>
+    <InlineData(398, 50)>
+    Public Sub RS_RR_each_NW_of_the_screen_finds_its_silencer(diametro As Integer, pared As Integer)
+        Dim m As New clsRS()
+        m.Modelo = "RS-RR" : m.DiametroX = 0 : m.LongitudX = 0 : m.ParedX = 0
+        m.Diametro = diametro : m.Longitud = 1000 : m.Pared = pared : m.VZU = 500
+        m.VC = m.VcLim(1) : m.VS = m.VsLim(1) : m.APT = m.AptLim(1) : m.LWA = m.LwaLim(1)
+        m.Calculo = 1
+        m.Iniciame()
+        m.llenaModelos()
+        Dim l = m.getModelos.Rows.Cast(Of DataRow).Single()
+        Assert.True(CInt(l("APT")) > 0 AndAlso CInt(l("F500")) > 0)
+    End Sub
+
     ' frmMWSK's step: the widths found lie whole steps apart, not only whole double steps.
     <Theory>
     <InlineData(50)>
