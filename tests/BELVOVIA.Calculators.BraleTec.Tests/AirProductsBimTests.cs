@@ -80,6 +80,7 @@ namespace BELVOVIA.Calculators.BraleTec.Tests
         public static IEnumerable<object[]> RowServices()
         {
             yield return new object[] { "grille", (Func<string>)(() => { var s = new KGBimService { idioma = "EN", dPoint = new KGDataPointDTO { Type = "KG-Q-08-0225-125-N-L000-SV-0000-SM-ER0-BN", AirThrow = "intake", L = 225, H = 125, AirFlow = 225, PressureLoss = 10, SoundLevel = 25 } }; return s.CreateExport(s.dPoint.Type); }), "ST", "225" };
+            yield return new object[] { "grille 225x425", (Func<string>)(() => { var s = new KGBimService { idioma = "EN", dPoint = new KGDataPointDTO { Type = "KG-Q-08-0425-225-N-L000-SV-0000-SM-ER0-BN", AirThrow = "intake", L = 425, H = 225, AirFlow = 800, PressureLoss = 10, SoundLevel = 25 } }; return s.CreateExport(s.dPoint.Type); }), "SD", "225" };
             yield return new object[] { "flap", (Func<string>)(() => { var s = new HKBimService { idioma = "EN", dPoint = new HKDataPointDTO { Type = "HK-P-0400-0400-SV-W01-R-E000-AU-NA-ER0-RB0-ES0", AirThrow = "outtake", B = 400, H = 400, AirFlow = 2300, PressureLoss = 10, SoundLevel = 25 } }; return s.CreateExport(s.dPoint.Type); }), "B", "400" };
             yield return new object[] { "regulator", (Func<string>)(() => { var s = new VARSBimService { idioma = "EN", dPoint = new VARSDataPointDTO { Type = "VARS-200-SV-A068-2-0", AirThrow = "intake", NW = 200, AirFlow = 650, PressureLoss = 10, SoundLevel = 25 } }; return s.CreateExport(s.dPoint.Type); }), "NW", "200" };
         }
