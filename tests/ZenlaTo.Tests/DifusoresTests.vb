@@ -246,4 +246,19 @@ Public Class DifusoresTests
         Assert.Equal(4, t.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("APT"))).Distinct.Count)
         Assert.Equal(4, t.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("LWA"))).Distinct.Count)
     End Sub
+
+    ''' <summary>TVO's gap n (1 to 3 on the screen) changes the pressure loss and the sound level.</summary>
+    <Theory>
+    <InlineData(1, 2)>
+    <InlineData(2, 3)>
+    Public Sub TVO_LaSeparacionCambiaPerdidaYRuido(n1 As Integer, n2 As Integer)
+        Dim valores = Function(n As Integer)
+                          Dim m As New clsTVO
+                          m.TIPO = "TVO" : m.Separa = n
+                          Dim r = Fila(Calcula(m, "TVO-A-000-SB-SM-0", 400), "NW = 100")
+                          Return (CInt(r("APT")), CInt(r("LWA")))
+                      End Function
+        Assert.True(valores(n1).Item1 > valores(n2).Item1)
+        Assert.True(valores(n1).Item2 > valores(n2).Item2)
+    End Sub
 End Class
