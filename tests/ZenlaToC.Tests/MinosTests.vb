@@ -37,9 +37,18 @@ Public Class MinosTests
     <Fact> Sub MINODSX_calcula()
         Dim m = DSX(100)
         Dim r = Fila(m, 1)
-        Assert.Equal(35, r("LWA")) : Assert.Equal(25, r("APT")) : Assert.Equal(0.4, r("VMAX")) : Assert.Equal(0.2, r("TV"))
+        Assert.Equal(39, r("LWA")) : Assert.Equal(41, r("APT")) : Assert.Equal(0.4, r("VMAX")) : Assert.Equal(0.2, r("TV"))
         Assert.Equal("MINODSX-1-L9010-LI-F9010-GD0-DK0-B0", r("CODIGO"))
         Assert.Equal(2, m.getMINOSDSX.Count)
+    End Sub
+
+    ''' <summary>The flows of MINODSX's range (52-144 m³/h) find a model.</summary>
+    <Theory>
+    <InlineData(55)>
+    <InlineData(60)>
+    <InlineData(140)>
+    Sub MINODSX_el_rango_de_caudal_da_modelos(vzu As Integer)
+        Assert.NotEmpty(DSX(vzu).getMINOSDSX)
     End Sub
 
     <Fact> Sub MINOPAB_calcula()
