@@ -96,6 +96,47 @@ Public Class SilenciadoresTests
         Assert.Equal({"0", "600", "900"}, m.getMedidas(False).Take(3).ToArray())
     End Sub
 
+    ' Each NW of frmRSRRC's list (dimRS/pRS: silencer diameter and wall) finds its one silencer.
+    <Theory>
+    <InlineData(158, 20)>
+    <InlineData(182, 20)>
+    <InlineData(168, 40)>
+    <InlineData(198, 40)>
+    <InlineData(253, 50)>
+    <InlineData(398, 50)>
+    Public Sub RS_RR_each_NW_of_the_screen_finds_its_silencer(diametro As Integer, pared As Integer)
+        Dim m As New clsRS()
+        m.Modelo = "RS-RR" : m.DiametroX = 0 : m.LongitudX = 0 : m.ParedX = 0
+        m.Diametro = diametro : m.Longitud = 1000 : m.Pared = pared : m.VZU = 500
+        m.VC = m.VcLim(1) : m.VS = m.VsLim(1) : m.APT = m.AptLim(1) : m.LWA = m.LwaLim(1)
+        m.Calculo = 1
+        m.Iniciame()
+        m.llenaModelos()
+        Dim l = m.getModelos.Rows.Cast(Of DataRow).Single()
+        Assert.True(CInt(l("APT")) > 0 AndAlso CInt(l("F500")) > 0)
+    End Sub
+
+    ' frmMWSK's step: the widths found lie whole steps apart, not only whole double steps.
+    <Theory>
+    <InlineData(50)>
+    <InlineData(100)>
+    Public Sub MWSK_step_sets_the_widths_found(salto As Integer)
+        Dim m As iClsMWSK = New ClsMWSK With {.Idioma = "EN"}
+        m.Tipo = "MWS" : m.Atenuaciones = New LwaDTO
+        m.Celda100 = True : m.Celda200 = False : m.salto = salto : m.Material = "SV" : m.Barniz = "0000" : m.Marco = "M3"
+        m.Origen = "" : m.BaseX = 1 : m.AlturaX = 0 : m.LongX = 0
+        m.Base = 1000 : m.Altura = 500 : m.Longitud = 1200
+        m.VC = 16 : m.VS = 20 : m.VZU = 3000 : m.APT = 385 : m.LWA = 62
+        m.S = 200 : m.NUMCELDAS = 0 : m.LIMCELDAS = 0 : m.CeldaAero = False : m.Potencia = 0
+        m.Calculo = PelnoNia.calculo.clsGeneral.Calculado.vzu
+        m.Iniciame()
+        m.Modelo = "OB"
+        m.llenaModelos(CObj(Nothing))
+        Dim bases = m.getModelos.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("BASE"))).Distinct.OrderBy(Function(b) b).ToList
+        Assert.All(bases, Sub(b) Assert.Equal(0, (b - bases(0)) Mod salto))
+        Assert.Contains(bases, Function(b) (b - bases(0)) Mod (2 * salto) <> 0)
+    End Sub
+
     ' The inputs frmRSNM.Calcula sets: type RS, execution N, one size, flow given.
     <Fact>
     Public Sub RSNM_flow_gives_speed_and_noise_for_the_given_size()

@@ -205,4 +205,60 @@ Public Class DifusoresTests
         m.misModelos()
         Assert.Contains(compuerta & " %", CStr(Fila(m.getModelos, "NW = 400")("DC_TEXTO")))
     End Sub
+
+    ''' <summary>DO's sound level follows the flow and the size, as its pressure loss does.</summary>
+    <Theory>
+    <InlineData(160, 150, 250)>
+    <InlineData(250, 300, 600)>
+    Public Sub DO_RuidoSubeConElCaudalYBajaConElTamano(nw As Integer, vzu1 As Integer, vzu2 As Integer)
+        Dim lwa = Function(v As Integer, n As Integer)
+                      Dim m As New clsDO
+                      m.TIPO = "DO"
+                      Return CInt(Fila(Calcula(m, "DO-R-SR-F-Z-000-SB-9010-VM-B0", v), "NW = " & n)("LWA"))
+                  End Function
+        Assert.True(lwa(vzu2, nw) > lwa(vzu1, nw))
+        Assert.True(lwa(vzu1, 200) <> lwa(vzu1, nw))
+    End Sub
+
+    ''' <summary>DQJSLC lists each size once for the air jet chosen, its code carrying the size.</summary>
+    <Theory>
+    <InlineData("A")>
+    <InlineData("B")>
+    Public Sub DQJSLC_CadaTamanoUnaVez(vena As String)
+        Dim m As New clsDQJSLC
+        m.Vena = vena : m.Sak = "SI"
+        Dim t = Calcula(m, "DQJSLC-Z-000-SB-9010-L9010-" & vena & "-SM-A0-0", 300, 3)
+        Dim nws = t.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("NW"))).ToList
+        Assert.True(nws.Count > 1)
+        Assert.Equal(nws.Count, nws.Distinct.Count)
+        Assert.Equal(t.Rows.Count, t.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("CODIGO"))).Distinct.Count)
+    End Sub
+
+    ''' <summary>LWD's four sizes each give their own pressure loss and sound level at a flow.</summary>
+    <Theory>
+    <InlineData(200)>
+    <InlineData(400)>
+    Public Sub LWD_CadaTamanoSuPerdidaYRuido(vzu As Integer)
+        Dim m As New clsLWD
+        m.TIPO = "LWD" : m.Techo = "SI" : m.Sak = "S0" : m.Vena = "R"
+        Dim t = Calcula(m, "LWD-R-P-0000-000-0-SB-9010-9010-9010-SM", vzu)
+        Assert.Equal(4, t.Rows.Count)
+        Assert.Equal(4, t.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("APT"))).Distinct.Count)
+        Assert.Equal(4, t.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("LWA"))).Distinct.Count)
+    End Sub
+
+    ''' <summary>TVO's gap n (1 to 3 on the screen) changes the pressure loss and the sound level.</summary>
+    <Theory>
+    <InlineData(1, 2)>
+    <InlineData(2, 3)>
+    Public Sub TVO_LaSeparacionCambiaPerdidaYRuido(n1 As Integer, n2 As Integer)
+        Dim valores = Function(n As Integer)
+                          Dim m As New clsTVO
+                          m.TIPO = "TVO" : m.Separa = n
+                          Dim r = Fila(Calcula(m, "TVO-A-000-SB-SM-0", 400), "NW = 100")
+                          Return (CInt(r("APT")), CInt(r("LWA")))
+                      End Function
+        Assert.True(valores(n1).Item1 > valores(n2).Item1)
+        Assert.True(valores(n1).Item2 > valores(n2).Item2)
+    End Sub
 End Class
