@@ -27,7 +27,7 @@ Public Class DamperScreensTests
         Dim r = Filas(f, "dgSeleccion")
         Assert.Equal({"200", "300"}, r.Select(Function(x) Celda(x, "H")).ToArray)
         ' 1200 m³/h through 0.06 m² is 5.6 m/s.
-        Assert.Equal("5.6", Celda(r(0), "VS"))
+        Assert.Equal("5,6", Celda(r(0), "VS"))
         Assert.Equal("38", Celda(r(0), "AP"))
         Assert.True(CInt(Celda(r(0), "LWAstr")) > CInt(Celda(r(1), "LWAstr")))
     End Sub
@@ -130,7 +130,7 @@ Public Class DamperScreensTests
         Escribe(f, "txtVzu", "3000")
         Pulsa(f, "tsCalculo")
         Dim r = Filas(f, "dgModels").First(Function(x) Celda(x, "NUMCELDAS") = "3" AndAlso Celda(x, "LONGITUD") = "1200")
-        Assert.Equal("5.6", Celda(r, "VS"))
+        Assert.Equal("5,6", Celda(r, "VS"))
         Assert.Equal("30", Celda(r, "APT"))
         Assert.Equal("14", Celda(r, "F250"))
     End Sub
@@ -144,7 +144,7 @@ Public Class DamperScreensTests
         Dim r = Filas(f, "dgModels")
         Assert.Equal(4, r.Count)
         Assert.All(r, Sub(x) Assert.Equal("N", Celda(x, "MODELO")))
-        Assert.Equal("7.2", Celda(r(0), "VS"))
+        Assert.Equal("7,2", Celda(r(0), "VS"))
         Dim linea = Campo(Of DataTable)(f, "dtModels").Select("LONGITUD = 1200 AND PARED = 50").Single
         Assert.Equal("RS-N-0315-1200-50-0-SV-0000-KA0", linea("CODIGO"))
     End Sub
@@ -193,7 +193,7 @@ Public Class DamperScreensTests
         Dim r = Filas(f, "dgModels")
         Assert.Equal(4, r.Count)
         Assert.Equal("HK-P", Celda(r(0), "TIPO"))
-        Assert.Equal("6.6", Celda(r(0), "VSTIRN"))
+        Assert.Equal("6,6", Celda(r(0), "VSTIRN"))
     End Sub
     ''' <summary>
     ''' A MWSK model saved as a line of the open project (frmProyectoLinea accepted) is listed by the

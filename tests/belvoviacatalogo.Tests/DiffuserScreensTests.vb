@@ -273,13 +273,13 @@ Public Class DiffuserScreensTests
     ''' the throw for a drop, isothermal and heating the vmax at the throw.
     ''' </summary>
     <Theory>
-    <InlineData("chkIsotermo", "400", "3", "0", "0", "3.00", "0.00", "vmax = 0.30")>
-    <InlineData("chkIsotermo", "600", "3", "0", "0", "3.00", "0.00", "vmax = 0.45")>
-    <InlineData("chkFrio", "400", "3", "0", "6", "3.00", "1.00", "vmax = 0.30")>
-    <InlineData("chkFrio", "400", "3", "0", "8", "3.00", "1.33", "vmax = 0.30")>
-    <InlineData("chkFrio", "400", "0", "2", "6", "4.25", "2.00", "vmax = 0.21")>
-    <InlineData("chkCalor", "400", "3", "0", "8", "3.00", "0.00", "vmax = 0.30")>
-    <InlineData("chkCalor", "400", "2", "0", "8", "2.00", "0.00", "vmax = 0.45")>
+    <InlineData("chkIsotermo", "400", "3", "0", "0", "3,00", "0,00", "vmax = 0,30")>
+    <InlineData("chkIsotermo", "600", "3", "0", "0", "3,00", "0,00", "vmax = 0,45")>
+    <InlineData("chkFrio", "400", "3", "0", "6", "3,00", "1,00", "vmax = 0,30")>
+    <InlineData("chkFrio", "400", "3", "0", "8", "3,00", "1,33", "vmax = 0,30")>
+    <InlineData("chkFrio", "400", "0", "2", "6", "4,25", "2,00", "vmax = 0,21")>
+    <InlineData("chkCalor", "400", "3", "0", "8", "3,00", "0,00", "vmax = 0,30")>
+    <InlineData("chkCalor", "400", "2", "0", "8", "2,00", "0,00", "vmax = 0,45")>
     Public Sub WDACurve_HandsItsInputsToTheCalculator(modo As String, vzu As String, x As String, y As String, at As String, laX As String, laY As String, vmax As String)
         Dim f = CType(Abre("frmWDACurva"), frmWDACurva)
         Try

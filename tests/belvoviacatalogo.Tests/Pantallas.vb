@@ -36,6 +36,8 @@ Public MustInherit Class Pantallas
     ''' </summary>
     Protected Shared Function NuevaPrincipal() As frmContainer
         ShellTests.PonBaseEnviada()
+        GetType(BelvoviaApplication).GetMethod("ConfigureCulture", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
+        Globalization.CultureInfo.DefaultThreadCurrentCulture = Threading.Thread.CurrentThread.CurrentCulture
         Dim c As New Unity.UnityContainer
         BelvoviaApplication.ConfigureServices(c)
         Dim p = CType(c.Resolve(Of IfrmContainer)("frmContainer"), frmContainer)

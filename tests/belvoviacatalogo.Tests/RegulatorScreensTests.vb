@@ -74,7 +74,7 @@ Public Class RegulatorScreensTests
     Public Sub VLV_CalculaYAvisaDeLaPresionMinima()
         ' With every size in the list, some sizes need more pressure than typed: the screen warns
         ' and still shows the sizes that work.
-        Calcula("frmVLV", "500", "300", aviso:="pressure is below the minimum")
+        Calcula("frmVLV", "500", "50", aviso:="pressure is below the minimum")
     End Sub
 
     ''' <summary>

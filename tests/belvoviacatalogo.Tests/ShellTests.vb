@@ -193,17 +193,6 @@ End Class
 Public Class ProjectScreensTests
     Inherits Pantallas
 
-    ''' <summary>Runs accion with the culture that the program's start sets, and gives the thread its own back.</summary>
-    Private Shared Sub ConCultura(accion As Action)
-        Dim antes = Threading.Thread.CurrentThread.CurrentCulture
-        Try
-            GetType(BelvoviaApplication).GetMethod("ConfigureCulture", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
-            accion()
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = antes
-        End Try
-    End Sub
-
     Private Shared Sub Evento(c As Control, metodo As String, e As EventArgs)
         GetType(Control).GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {e})
         Application.DoEvents()
@@ -212,25 +201,23 @@ Public Class ProjectScreensTests
     ''' <summary>CNVA: a dot typed into a number box is the decimal comma, and 21,5 °C calculates as 21.5, not 215 (out of range).</summary>
     <Fact>
     Public Sub NumberBox_ADotIsTheDecimalComma_AndTheScreenReadsIt()
-        ConCultura(Sub()
-                       Dim t = Vigila()
-                       Dim f As Form = Nothing
-                       Try
-                           f = Abre("frmCNVA")
-                           Escribe(f, "txtTR_C", "21")
-                           Dim tecla As New KeyPressEventArgs("."c)
-                           Evento(Control(f, "txtTR_C"), "OnKeyPress", tecla)
-                           Assert.False(tecla.Handled)
-                           Assert.Equal(","c, tecla.KeyChar)
-                           Escribe(f, "txtTR_C", "21,5")
-                           Pulsa(f, "tsCalculo")
-                           Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
-                           Assert.True(CType(Control(f, "dgModels"), DataGridView).Rows.Count > 0)
-                       Finally
-                           t.Stop()
-                           If f IsNot Nothing Then f.Dispose()
-                       End Try
-                   End Sub)
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Try
+            f = Abre("frmCNVA")
+            Escribe(f, "txtTR_C", "21")
+            Dim tecla As New KeyPressEventArgs("."c)
+            Evento(Control(f, "txtTR_C"), "OnKeyPress", tecla)
+            Assert.False(tecla.Handled)
+            Assert.Equal(","c, tecla.KeyChar)
+            Escribe(f, "txtTR_C", "21,5")
+            Pulsa(f, "tsCalculo")
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Assert.True(CType(Control(f, "dgModels"), DataGridView).Rows.Count > 0)
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -240,34 +227,32 @@ Public Class ProjectScreensTests
     ''' </summary>
     <Fact>
     Public Sub ProjectSearch_ReadsItsDates_FindsTheClient_AndSurvivesEmptySearches()
-        ConCultura(Sub()
-                       Dim t = Vigila()
-                       Principal()
-                       Dim pro As New clsProyecto(belvovia.controles.superFrm.disco)
-                       pro.FichaCab(0, New Date(2026, 3, 1), "Busca " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
-                                    "", "Cliente Busca", "", "", "", "", "", "", "", "", "", "", "", "")
-                       Dim id = CInt(pro.setCabecera(0))
-                       Dim f = Abre(New frmProyectoSeek(id))
-                       Try
-                           Boton(f, "tbProSeek", 0)
-                           Assert.Equal(New Date(2000, 1, 1), CType(Control(f, "deFecha"), DateTimePicker).Value.Date)
-                           Escribe(f, "txtCliente", "Cliente Busca")
-                           CType(Control(f, "btnFiltro"), Button).PerformClick()
-                           Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
-                           Dim dg = CType(Control(f, "dgProyectos"), DataGrid)
-                           Assert.Contains(CType(dg.DataSource, DataTable).DefaultView.Cast(Of DataRowView), Function(r) CInt(r("Id")) = id)
-                           For Each nada In {"Nadie", "Nadie tampoco"}
-                               Boton(f, "tbProSeek", 0)
-                               Escribe(f, "txtCliente", nada)
-                               CType(Control(f, "btnFiltro"), Button).PerformClick()
-                           Next
-                           Assert.Equal(0, CType(dg.DataSource, DataTable).DefaultView.Count)
-                           Evento(dg, "OnLeave", EventArgs.Empty)
-                       Finally
-                           t.Stop()
-                           BorraProyecto(id)
-                       End Try
-                   End Sub)
+        Dim t = Vigila()
+        Principal()
+        Dim pro As New clsProyecto(belvovia.controles.superFrm.disco)
+        pro.FichaCab(0, New Date(2026, 3, 1), "Busca " & Guid.NewGuid.ToString("N"), "", "", "", "", "", "", "", "", "",
+                     "", "Cliente Busca", "", "", "", "", "", "", "", "", "", "", "", "")
+        Dim id = CInt(pro.setCabecera(0))
+        Dim f = Abre(New frmProyectoSeek(id))
+        Try
+            Boton(f, "tbProSeek", 0)
+            Assert.Equal(New Date(2000, 1, 1), CType(Control(f, "deFecha"), DateTimePicker).Value.Date)
+            Escribe(f, "txtCliente", "Cliente Busca")
+            CType(Control(f, "btnFiltro"), Button).PerformClick()
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Dim dg = CType(Control(f, "dgProyectos"), DataGrid)
+            Assert.Contains(CType(dg.DataSource, DataTable).DefaultView.Cast(Of DataRowView), Function(r) CInt(r("Id")) = id)
+            For Each nada In {"Nadie", "Nadie tampoco"}
+                Boton(f, "tbProSeek", 0)
+                Escribe(f, "txtCliente", nada)
+                CType(Control(f, "btnFiltro"), Button).PerformClick()
+            Next
+            Assert.Equal(0, CType(dg.DataSource, DataTable).DefaultView.Count)
+            Evento(dg, "OnLeave", EventArgs.Empty)
+        Finally
+            t.Stop()
+            BorraProyecto(id)
+        End Try
     End Sub
 
     ''' <summary>The project window: the client data label shows the client panel, which paints its divider.</summary>

@@ -118,9 +118,9 @@ Public Class WaterScreensTests
             ficha.Show()
             Application.DoEvents()
             Assert.Equal("CTT-600-2", Control(ficha, "txtProducto").Text)
-            Assert.Equal("3.15", Control(ficha, "txtQT_F").Text)
-            Assert.Equal("4.20", Control(ficha, "txtQT_C").Text)
-            Assert.Equal("6.5", Control(ficha, "txtVENTRADA").Text)
+            Assert.Equal("3,15", Control(ficha, "txtQT_F").Text)
+            Assert.Equal("4,20", Control(ficha, "txtQT_C").Text)
+            Assert.Equal("6,5", Control(ficha, "txtVENTRADA").Text)
 
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Finally
@@ -414,7 +414,7 @@ Public Class WaterScreensTests
     <Theory>
     <InlineData("frmCNVA", "txtCW_C=150")>
     <InlineData("frmD601", "txtCW_F=200")>
-    <InlineData("frmAQS", "cmbEntra=VZUV;txtVolt=9.5")>
+    <InlineData("frmAQS", "cmbEntra=VZUV;txtVolt=9,5")>
     <InlineData("frmNBS", "cmbVelocidad=2")>
     <InlineData("frmCTT", "txtVr=650")>
     Public Sub WaterUnit_LineReopensWithItsValues(pantalla As String, valores As String)
