@@ -38,8 +38,8 @@ Partial Public Class frmAUDIXcode
             _codigoOldDif = _product.CODIGO_DIFUSOR
             xCodeAudix.Text = _product.CODIGO
             xCodeDif.Text = _product.CODIGO_DIFUSOR
-            empieza(combosAudix, _product.CODIGO)
-            empieza(combosDif, _product.CODIGO_DIFUSOR)
+            empieza(combosAudix, _product.CODIGO, "Audix")
+            If combosDif.Length > 0 Then empieza(combosDif, _product.CODIGO_DIFUSOR, _familiaDif)
             ' Handlers go on only after every combo is filled; from then on a changed choice
             ' rebuilds the code that OK hands back.
             For Each c In combosAudix.Concat(combosDif)
@@ -81,13 +81,34 @@ Partial Public Class frmAUDIXcode
     End Function
 
     ''' <summary>
-    ''' Each box gets a one-item list with its segment of the saved code, as frmD601code does for
-    ''' the parts it never changes.
+    ''' The text variable of each box, in the order of the segments of its code.
     ''' </summary>
-    Private Sub empieza(combos As FlatComboBox(), codigo As String)
+    Private Function variables(familia As String) As String()
+        Select Case familia
+            Case "Audix" : Return {"TIPO", "AISLAMIENTOCLASE", "DIFUSOR", "AIRE", "ALTURA", "LARGO", "FIJACION", "MATERIAL",
+                                   "COMPUERTA", "JUNTA", "EXTENSION", "MONTAJE", "TAPA"}
+            Case "ADSA" : Return {"TIPO", "EJECUCION", "AIRE", "LONGITUD", "ALTURA", "LINEA", "MATERIAL", "PINTURA", "COLORBOQUILLA", "FIJACION"}
+        End Select
+        Return {"TIPO", "EJECUCION", "AIRE", "MARCOPERFIL", "MARCOSUPERFICIE", "LAMACOLOR", "LAMAPOS", "LINEA", "LARGO", "FIJACION"}
+    End Function
+
+    ''' <summary>
+    ''' Each box offers the options of its variable in the family's text data (TorraTec's
+    ''' [familia]Textos.xml), with the segment of the saved code chosen; a segment the data holds
+    ''' no option for (a size) is its own only item.
+    ''' </summary>
+    Private Sub empieza(combos As FlatComboBox(), codigo As String, familia As String)
         Dim segmentos As String() = codigo.Trim.Split("-"c)
+        Dim vars As String() = variables(familia)
+        Dim textos As XElement
+        Using s = GetType(TorraTec.Audix.Services.Audix).Assembly.GetManifestResourceStream("TorraTec." & familia & "Textos.xml")
+            textos = XDocument.Load(s).Root
+        End Using
         For i As Integer = 0 To combos.Length - 1
-            IniCombo(combos(i), New List(Of comun.cmbItems) From {New comun.cmbItems(segmentos(i), "")}, "")
+            Dim opciones = (From t In textos.Elements Where t.Element("Var").Value = vars(i) AndAlso t.Element("Opc").Value <> "--"
+                            Select t.Element("Opc").Value).Distinct.ToList
+            If Not opciones.Contains(segmentos(i)) Then opciones.Insert(0, segmentos(i))
+            IniCombo(combos(i), opciones.Select(Function(o) New comun.cmbItems(o, "")).ToList, segmentos(i))
         Next
     End Sub
 

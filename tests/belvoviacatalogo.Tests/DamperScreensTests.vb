@@ -236,7 +236,7 @@ Public Class DamperScreensTests
     End Sub
 
     <Fact>
-    Public Sub AudixCodeDialog_ShowsEachSegmentInItsBoxAndHandsTheCodeBackOnOK()
+    Public Sub AudixCodeDialog_ShowsEachSegmentInItsBoxAndHandsTheChosenCodeBackOnOK()
         Dim f = Abre(New frmAUDIX)
         Escribe(f, "txtVzu", "200")
         Pulsa(f, "tsCalculo")
@@ -248,11 +248,14 @@ Public Class DamperScreensTests
         Application.DoEvents()
         Assert.Equal(codigo.Split("-"c)(4), CType(Control(d, "cmblALTURA"), ComboBox).SelectedValue)
         Assert.Equal(codigoDif.Split("-"c)(8), CType(Control(d, "cmbLARGOADSXW"), ComboBox).SelectedValue)
-        ' OK hands back the code rebuilt from the boxes.
-        dto.CODIGO = "" : dto.CODIGO_DIFUSOR = ""
+        ' A box offers its segment's options; the one chosen goes into the code that OK hands back.
+        Dim junta = CType(Control(d, "cmbJUNTA"), ComboBox)
+        Assert.True(junta.Items.Count > 1)
+        junta.SelectedValue = "GD1"
         CType(Control(d, "btnOK"), Button).PerformClick()
         Assert.True(d.estado)
-        Assert.Equal(codigo, dto.CODIGO)
+        Assert.Equal(codigo.Replace("-GD0-", "-GD1-"), dto.CODIGO)
+        Assert.Contains("With gasket", dto.TEXTO)
         Assert.Equal(codigoDif, dto.CODIGO_DIFUSOR)
     End Sub
 
