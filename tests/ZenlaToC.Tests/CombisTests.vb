@@ -70,8 +70,9 @@ Public Class CombisTests
         Dim r = Fila(m, 200)
         Assert.Equal(40, r("LWAzu")) : Assert.Equal(42, r("LWAab")) : Assert.Equal(44, r("LWA"))
         Assert.Equal(30, r("APTzu")) : Assert.Equal(42, r("APTab"))
-        ' The row carries the code that the screen built, which a project line keeps.
-        Assert.Equal("KWB-0-ZA-R0-ELOX-L9005-S-N-01000-FV-E0-Z0-BS0", r("CODIGO")) : Assert.Contains("KWB", CStr(r("TEXTO")))
+        ' The row carries the code that the screen built with the size's slot count, which a project line keeps.
+        Assert.Equal("2", r("RANURAS")) : Assert.Equal("1", Fila(m, 160)("RANURAS"))
+        Assert.Equal("KWB-2-ZA-R0-ELOX-L9005-S-N-01000-FV-E0-Z0-BS0", r("CODIGO")) : Assert.Contains("KWB", CStr(r("TEXTO")))
     End Sub
 
     ''' <summary>

@@ -64,6 +64,7 @@ Namespace KWB
             dtPatron = New DataTable With {.TableName = "PATRON"}
             dtPatron.Columns.Add("MODELO", GetType(String))
             dtPatron.Columns.Add("NW", GetType(Integer))
+            dtPatron.Columns.Add("RANURAS", GetType(Integer))
             dtPatron.AcceptChanges()
 
             Dim filtro As String = ""
@@ -108,6 +109,7 @@ Namespace KWB
 
             lin("MODELO") = linea.Item("MODELO")
             lin("NW") = linea.Item("NW")
+            lin("RANURAS") = linea.Item("RANURAS")
 
             Dim cw As DataRow = buscaCoe(lin)
 
@@ -149,9 +151,8 @@ Namespace KWB
 
             linea("MODELO") = ""
             linea("NW") = 0
-            ' The length, slots and blade position handed in by the form go with the line, so it reopens with them.
+            ' The length and blade position handed in by the form go with the line, so it reopens with them.
             linea("L") = miLargo
-            linea("RANURAS") = miRanuras
             linea("LAMAS") = miPosicionLamas
             ' An empty air code defaults to "Z", so the combined branch is reached only for other
             ' explicit codes.
@@ -384,9 +385,11 @@ Namespace KWB
 
         End Sub
 
-        ' The code is the one the screen builds (NuevoCodigo), as for COMBIDSC.
+        ' The code is the one the screen builds (NuevoCodigo) with the model's slot count, as for COMBIDSC.
         Protected Overrides Function creaCodigo(l As DataRow) As String
-            Return _xCodigo
+            Dim partes As String() = _xCodigo.Split("-"c)
+            partes(1) = CStr(l("RANURAS"))
+            Return String.Join("-", partes)
         End Function
 
         Protected Overrides Function sacaTexto(l As DataRow) As String
