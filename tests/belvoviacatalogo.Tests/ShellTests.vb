@@ -36,14 +36,20 @@ Public Class ShellTests
         Return origen
     End Function
 
+    Private Shared puesta As Boolean
+
     ''' <summary>
-    ''' The test host is not the program's folder: the shipped database is placed in the data folder
-    ''' as the program's first start does from galery.
+    ''' The test host is not the program's folder: once a run, the shipped database of this build is
+    ''' placed in the data folder as the program's first start does from galery, and the working copy
+    ''' that an earlier run left is removed, so the start makes it anew from this build's texts.
     ''' </summary>
     Friend Shared Sub PonBaseEnviada()
+        If puesta Then Exit Sub
         Dim datos As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "belvovia-luft")
         Directory.CreateDirectory(datos)
-        If Not File.Exists(Path.Combine(datos, "zFile.skc")) Then File.Copy(BaseEnviada(), Path.Combine(datos, "zFile.skc"))
+        File.Copy(BaseEnviada(), Path.Combine(datos, "zFile.skc"), True)
+        File.Delete(Path.Combine(datos, "xFile.skc"))
+        puesta = True
     End Sub
 
     Private Shared Function NuevoProyecto(disco As String, nombre As String) As Integer
