@@ -60,7 +60,7 @@ Public Class GrilleScreensTests
         Dim f = Abre(nombre)
         Try
             Escribe(f, "txtVzu", "300")
-            GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Control(f, "dgSeleccion"), {EventArgs.Empty})
+            Evento(Control(f, "dgSeleccion"), "OnLeave", EventArgs.Empty)
         Finally
             f.Dispose()
         End Try

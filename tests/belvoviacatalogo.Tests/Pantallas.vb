@@ -147,6 +147,12 @@ Public MustInherit Class Pantallas
         Application.DoEvents()
     End Sub
 
+    ''' <summary>A control's own event raised as Windows Forms raises it (OnLeave, OnClick, ...).</summary>
+    Protected Shared Sub Evento(c As Control, metodo As String, e As EventArgs)
+        GetType(Control).GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {e})
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>A button of an old tool bar (ToolBar) clicked: the bar raises ButtonClick.</summary>
     Protected Shared Sub Boton(f As Form, barra As String, i As Integer)
         Dim tb = CType(Control(f, barra), ToolBar)

@@ -199,11 +199,6 @@ End Class
 Public Class ProjectScreensTests
     Inherits Pantallas
 
-    Private Shared Sub Evento(c As Control, metodo As String, e As EventArgs)
-        GetType(Control).GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {e})
-        Application.DoEvents()
-    End Sub
-
     ''' <summary>CNVA: a dot typed into a number box is the decimal comma, and 21,5 °C calculates as 21.5, not 215 (out of range).</summary>
     <Fact>
     Public Sub NumberBox_ADotIsTheDecimalComma_AndTheScreenReadsIt()

@@ -218,7 +218,7 @@ Public Class WaterScreensTests
         Dim f = Abre("frmDisa")
         Try
             Escribe(f, "txtLG", "1000")
-            GetType(Control).GetMethod("OnValidated", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Control(f, "txtLG"), {EventArgs.Empty})
+            Evento(Control(f, "txtLG"), "OnValidated", EventArgs.Empty)
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Finally
             t.Stop()
