@@ -119,6 +119,8 @@ Public Class clsSDnew
                 ' third row gets "0003". Any ID copied from miCalculo is overwritten. Because the
                 ' ID follows the count, removing a row lets a later row repeat an ID.
                 miSil("ID") = (dtSilen.Rows.Count + 1).ToString.PadLeft(4, "0")
+                ' MAS/MAK rows name their product in TIPO alone; the store's Mod. column shows it.
+                If IsDBNull(.Item("MODELO")) Then .Item("MODELO") = .Item("TIPO")
             End With
             dtSilen.Rows.Add(miSil)
         Catch ex As belvovia.datos.Excepcion.clsError

@@ -26,6 +26,7 @@ Partial Public Class frmDisa
             iModel = New clsDISA
             iModel.Idioma = idioma
             iModel.Modelo = cmbModelo.SelectedItem & "-" & IIf(btnT2.Checked, "H", "HT") 'H=2 tubos // HT = 4 tubos
+            ultModelo = cmbModelo.SelectedItem
             iModel.Uso = cmbUso.SelectedIndex
             iModel.Tubos = IIf(btnT2.Checked, 2, 4)
             iModel.Ranuras = IIf(btnR1.Checked, 1, 2)

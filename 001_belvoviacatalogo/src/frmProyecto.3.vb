@@ -37,7 +37,7 @@ Partial Public Class frmProyecto
                 Dim idProyectoLin As Integer = CInt(ds.Tables(0).Rows(0)("Id_Proyecto").ToString)
                 Dim id1 As Integer = CInt(ds.Tables(0).Rows(0)("Id").ToString)
                 Dim unidades As Integer = CInt(ds.Tables(0).Rows(0)("Unidades").ToString)
-                Dim precio As Integer = CInt(ds.Tables(0).Rows(0)("Precio").ToString)
+                Dim precio As Double = CDbl(ds.Tables(0).Rows(0)("Precio").ToString)
                 Dim sGrupo As String = ds.Tables(0).Rows(0)("Grupo").ToString
                 Dim sTecnico As String = ds.Tables(0).Rows(0)("Tecnico").ToString
                 Dim sComercial As String = ds.Tables(0).Rows(0)("comercialTexto").ToString

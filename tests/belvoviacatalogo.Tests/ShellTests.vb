@@ -256,6 +256,27 @@ Public Class ProjectScreensTests
         End Try
     End Sub
 
+    ''' <summary>The project window's line Edit (tbLineas), accepted unchanged: the line keeps its price.</summary>
+    <Fact>
+    Public Sub ProjectWindow_EditedLineKeepsItsPrice()
+        Dim t = Vigila()
+        Principal()
+        Dim id = NuevoProyecto("Precio")
+        Try
+            With New clsLineas(belvovia.controles.superFrm.disco)
+                .FichaLin(0, id, "1", "A", "DQJ-SL 600", "", 2, 85.5, "DQJ", "", "", "", "")
+                .setLinea(0)
+            End With
+            Dim f = Abre(New frmProyecto)
+            CType(Control(f, "dglINEAS"), DataGrid).CurrentRowIndex = 0
+            Boton(f, "tbLineas", 2)
+            Assert.Equal(85.5, CDbl(LineasProyecto(id).Rows(0)("Precio")))
+        Finally
+            t.Stop()
+            BorraProyecto(id)
+        End Try
+    End Sub
+
     ''' <summary>The project window: the client data label shows the client panel, which paints its divider.</summary>
     <Fact>
     Public Sub ProjectWindow_ClientDataPanelPaints()

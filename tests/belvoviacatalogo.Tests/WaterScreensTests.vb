@@ -367,6 +367,26 @@ Public Class WaterScreensTests
         End Try
     End Sub
 
+    ''' <summary>Disa's data sheet (tsFicha) of a calculated row: titled and coded with the model calculated.</summary>
+    <Fact>
+    Public Sub DISA_DataSheet_NamesTheCalculatedModel()
+        Dim t = Vigila()
+        Dim f = Abre("frmDisa")
+        Try
+            Control(f, "txtPs").Text = "80"
+            Pulsa(f, "tsCalculo")
+            Pulsa(f, "tsFicha")
+            Dim ficha = Application.OpenForms.OfType(Of frmFichaDISA).Single
+            Dim modelo = CStr(CType(Control(f, "cmbModelo"), ComboBox).SelectedItem)
+            Assert.StartsWith(modelo, Control(ficha, "miTitulo").Text)
+            Assert.StartsWith(modelo, Control(ficha, "txtProducto").Text)
+            ficha.Dispose()
+        Finally
+            t.Stop()
+            f.Dispose()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' The induction units (frmDisa, frmD601): a calculated row saved to an open project as a line
     ''' (frmProyectoLinea accepted), then reopened from the project window's line grid, which builds
