@@ -59,7 +59,7 @@ Public Class ShellTests
         Return CInt(pro.setCabecera(0))
     End Function
 
-    Private Shared Sub NuevaLinea(disco As String, idPro As Integer, articulo As String, unidades As Double, precio As Double)
+    Friend Shared Sub NuevaLinea(disco As String, idPro As Integer, articulo As String, unidades As Double, precio As Double)
         Dim lin As New clsLineas(disco)
         lin.FichaLin(0, idPro, "1", "A", articulo, "Diffuser " & articulo, unidades, precio, "DQJ", "", "",
                      "<NewDataSet><DATOS><TIPO>DQJ</TIPO><VZU>300</VZU></DATOS></NewDataSet>", "", "")
@@ -263,10 +263,7 @@ Public Class ProjectScreensTests
         Principal()
         Dim id = NuevoProyecto("Precio")
         Try
-            With New clsLineas(belvovia.controles.superFrm.disco)
-                .FichaLin(0, id, "1", "A", "DQJ-SL 600", "", 2, 85.5, "DQJ", "", "", "", "")
-                .setLinea(0)
-            End With
+            ShellTests.NuevaLinea(belvovia.controles.superFrm.disco, id, "DQJ-SL 600", 2, 85.5)
             Dim f = Abre(New frmProyecto)
             CType(Control(f, "dglINEAS"), DataGrid).CurrentRowIndex = 0
             Boton(f, "tbLineas", 2)
