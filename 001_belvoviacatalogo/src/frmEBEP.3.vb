@@ -404,9 +404,15 @@ Partial Public Class frmEBEP
                     ncomercial = ncomercial & " -" & Lin("ZSQ").ToString.Trim
                 End If
 
-                ' The description is the row's own (clsEBEP): four lines, model, "NW = " with D, air,
-                ' then DS and ZSQ.
-                Dim descrip1 As String = Lin("TEXTO").ToString
+                ' The description always has four lines. The last one is a single space when both
+                ' DS and ZSQ are empty.
+                Dim descrip1 As String = Lin("MODELO").ToString.Trim
+                descrip1 = descrip1 & vbNewLine
+                descrip1 = descrip1 & "NW = " & Lin("D").ToString.Trim
+                descrip1 = descrip1 & vbNewLine
+                descrip1 = descrip1 & Lin("AIRE").ToString.Trim
+                descrip1 = descrip1 & vbNewLine
+                descrip1 = descrip1 & Lin("DS").ToString.Trim & " " & Lin("ZSQ").ToString.Trim
                 'Preparamos el Precio
                 Dim PrecioImportar As Double = IIf(linProyecto <> 0, CDbl(Precio), CDbl(Lin("PRECIO").ToString))
                 'Visualizamos el Formulario

@@ -381,8 +381,12 @@ Partial Public Class frmMBEP
                 Desc = Desc & "-" & Lin("D").ToString.Trim
                 If Not Lin("DS").ToString.Trim = "" Then Desc = Desc & " -" & Lin("DS").ToString.Trim
                 If Not Lin("ZSQ").ToString.Trim = "" Then Desc = Desc & " -" & Lin("ZSQ").ToString.Trim
-                ' Long description, the row's own (clsMBEP): model, "NW = " with D, then DS and ZSQ.
-                Dim Desc2 As String = Lin("TEXTO").ToString
+                ' Long description on three lines: model, "NW = " with D, then DS and ZSQ.
+                Dim Desc2 As String = Lin("MODELO").ToString.Trim
+                Desc2 = Desc2 & vbNewLine
+                Desc2 = Desc2 & "NW = " & Lin("D").ToString.Trim
+                Desc2 = Desc2 & vbNewLine
+                Desc2 = Desc2 & Lin("DS").ToString.Trim & " " & Lin("ZSQ").ToString.Trim
                 ' The stored price carries over only when an existing line is edited; a new line
                 ' starts at 0.
                 Dim Pvp As Double = IIf(Not linProyecto = 0, Precio, 0)

@@ -76,6 +76,8 @@ Public Class miPaColor
     End Sub
 
     Protected Overrides Sub Paint(ByVal g As Graphics, ByVal bounds As Rectangle, ByVal source As CurrencyManager, ByVal rowNum As Integer, ByVal backBrush As Brush, ByVal foreBrush As Brush, ByVal alignToRight As Boolean)
+        ' A row the list no longer holds (Mono paints it after the list is cleared) is not painted.
+        If rowNum >= source.Count Then Exit Sub
         ' Consigue el valor de una fila.
         Dim valor As Object = Me.GetColumnValueAtRow(source, rowNum)
         Dim mivar As String = Strings.Format(IIf(IsDBNull(valor), valor.ToString, valor), Me.Format)

@@ -42,6 +42,8 @@ Public Class miDisaColor
     End Sub
 
     Protected Overrides Sub Paint(ByVal g As Graphics, ByVal bounds As Rectangle, ByVal source As CurrencyManager, ByVal rowNum As Integer, ByVal backBrush As Brush, ByVal foreBrush As Brush, ByVal alignToRight As Boolean)
+        ' A row the list no longer holds (Mono paints it after the list is cleared) is not painted.
+        If rowNum >= source.Count Then Exit Sub
         Dim valor = Me.GetColumnValueAtRow(source, rowNum)
 
         ' DBNull is replaced by its string form before the column Format is applied.

@@ -207,10 +207,27 @@ Public Class WaterScreensTests
         End Try
     End Sub
 
-    ''' <summary>
-    ''' The induction units (frmDisa, rebuilt layout): the models of the default family in its grid.
-    ''' Loading gives no message; calculating may give the high outlet velocity notice.
-    ''' </summary>
+    ''' <summary>Disa: a row chosen after a calculation, then Reset empties the list; the grid paints it empty.</summary>
+    <Fact>
+    Public Sub DISA_ResetAfterAChosenRow_PaintsTheEmptyList()
+        Dim t = Vigila()
+        Dim f = Abre("frmDisa")
+        Try
+            Control(f, "txtPs").Text = "80"
+            Pulsa(f, "tsCalculo")
+            Dim dg = CType(Control(f, "dgSeleccion"), DataGrid)
+            dg.CurrentRowIndex = 1
+            Pulsa(f, "tsReset")
+            Using bmp As New Bitmap(dg.Width, dg.Height)
+                dg.DrawToBitmap(bmp, New Rectangle(0, 0, dg.Width, dg.Height))
+            End Using
+            Assert.Equal(0, CType(dg.DataSource, DataTable).Rows.Count)
+        Finally
+            t.Stop()
+            f.Dispose()
+        End Try
+    End Sub
+
     ''' <summary>Disa: a length typed into LG and left before the first calculation, when the grid has no current row.</summary>
     <Fact>
     Public Sub DISA_LengthLeftBeforeTheFirstCalculation()

@@ -432,7 +432,7 @@ Public Class clsEBEP
             ' Inserta la línea
             ' The code is model and size, as clsMBM gives it.
             actModelo.Item("CODIGO") = $"{actModelo.Item("MODELO").ToString.Trim}-{actModelo.Item("D").ToString.Trim}"
-            ' The description that the store and the project line (frmEBEP.GrabarLinea) show.
+            ' The description is the one the screen gives the project line (frmEBEP.GrabarLinea).
             actModelo.Item("TEXTO") = $"{actModelo.Item("MODELO").ToString.Trim}{vbNewLine}NW = {actModelo.Item("D").ToString.Trim}{vbNewLine}{actModelo.Item("AIRE").ToString.Trim}{vbNewLine}{actModelo.Item("DS").ToString.Trim} {actModelo.Item("ZSQ").ToString.Trim}"
             If regFlujo IsNot Nothing Then
                 dtModelos.Rows.Add(actModelo)

@@ -370,7 +370,7 @@ Public Class clsMBEP
 
             ' The code is model and size, as clsMBM gives it.
             filaRegl("CODIGO") = $"{filaRegl("MODELO").ToString.Trim}-{filaRegl("D").ToString.Trim}"
-            ' The description that the store and the project line (frmMBEP.GrabarLinea) show.
+            ' The description is the one the screen gives the project line (frmMBEP.GrabarLinea).
             filaRegl("TEXTO") = $"{filaRegl("MODELO").ToString.Trim}{vbNewLine}NW = {filaRegl("D").ToString.Trim}{vbNewLine}{filaRegl("DS").ToString.Trim} {filaRegl("ZSQ").ToString.Trim}"
             If filaFlujo IsNot Nothing Then dtModelos.Rows.Add(filaRegl)
             miConteo += 1
