@@ -136,7 +136,8 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
             // covers one extra pixel in each direction. For 1000 by 500 the edges fall on columns
             // 0 and 999 and rows 0 and 499.
             if (Frame) { g.DrawRectangle(Pens.DarkGray, 0, 0, picSize.Width - 1, picSize.Height - 1); }
-            // creaBMP writes into MiImageStream without truncating it first.
+            // creaBMP empties MiImageStream before writing into it.
+            MiImageStream.SetLength(0);
             pic.Save(MiImageStream, ImageFormat.Png);
 
             // Rewinding lets readers of MiImageStream start at the position 0. ToArray copies the
