@@ -81,11 +81,11 @@ namespace BELVOVIA.Calculators.Extensions
             PropertyInfo[] properties = item.GetType().GetProperties();
 
             // The schema comes from the item's public properties: one column per property, with
-            // the property's name and type.
+            // the property's name and type (the underlying type for nullable properties).
             DataTable tableFromItem = new DataTable();
             foreach (PropertyInfo prop in properties)
             {
-                DataColumn column = new DataColumn(prop.Name, prop.PropertyType);
+                DataColumn column = new DataColumn(prop.Name, Nullable.GetUnderlyingType(prop.PropertyType) ?? prop.PropertyType);
 
                 tableFromItem.Columns.Add(column);
             }
@@ -97,7 +97,7 @@ namespace BELVOVIA.Calculators.Extensions
             {
                 try
                 {
-                    row[column.ColumnName] = item.GetType().GetProperty(column.ColumnName).GetValue(item);
+                    row[column.ColumnName] = item.GetType().GetProperty(column.ColumnName).GetValue(item) ?? DBNull.Value;
                 }
                 catch (Exception ex)
                 {
