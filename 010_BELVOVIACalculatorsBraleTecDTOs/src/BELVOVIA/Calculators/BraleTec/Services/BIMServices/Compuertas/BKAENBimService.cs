@@ -163,6 +163,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Compuertas
                 }.ToArray()
             };
 
+            _longDescription = null;
             foreach (var item in Calculations.ToList())
             {
                 // A fresh calculator is built for each point, so nothing from the previous air
@@ -195,8 +196,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Compuertas
 
                 foreach (var bkaen in _SoldeVo.getBKAEN)
                 {
-                    // Only the first description text returned is kept. Because _longDescription
-                    // is not cleared here, a text from an earlier export is reused.
+                    // Only the first description text returned is kept. _longDescription is
+                    // cleared before the loop, so a text from an earlier export is not reused.
                     if (string.IsNullOrEmpty(_longDescription))
                     {
                         _longDescription = bkaen.TEXTO;
