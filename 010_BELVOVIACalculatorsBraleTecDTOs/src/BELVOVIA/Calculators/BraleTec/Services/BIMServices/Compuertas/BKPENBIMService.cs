@@ -154,6 +154,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Compuertas
                 }.ToArray()
             };
 
+            _longDescription = null;
             foreach (var item in Calculations.ToList())
             {
                 // A new calculator for each point keeps every result independent and replaces the
@@ -185,8 +186,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Compuertas
 
                 foreach (var bkaen in _SoldeVo.getBKPEN)
                 {
-                    // Only the first non-empty description is kept, and it persists across exports
-                    // on this instance because _longDescription is never reset here.
+                    // Only the first non-empty description of this call is kept.
                     if (string.IsNullOrEmpty(_longDescription))
                     {
                         _longDescription = bkaen.TEXTO;
