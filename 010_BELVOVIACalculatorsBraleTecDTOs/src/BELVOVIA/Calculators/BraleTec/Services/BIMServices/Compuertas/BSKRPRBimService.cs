@@ -220,6 +220,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Compuertas
             string result;
             try
             {
+                _longDescription = null;
                 var export = new BSKRPRExportDTO()
                 {
                     orderCode = nwCod,
