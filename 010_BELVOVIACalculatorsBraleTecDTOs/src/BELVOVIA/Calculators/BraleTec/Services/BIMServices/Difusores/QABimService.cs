@@ -92,6 +92,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                 // since both read _dPoint and would fail on null.
                 _dPoint = value;
                 _newCode = _dPoint.Type;
+                _longDescription = null;
                 // Parameters must be loaded before the geometry lookup, because the geometry file
                 // name includes _Parameter.TEILIG.
                 ChargeParameters(_RutaPARAMETERS + "Difusores.QAParameters.xml");
@@ -234,8 +235,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                 foreach (var diffuser in _QA.getDifusores)
                 {
                     // The first non-empty diffuser text is kept for the whole export. Later
-                    // samples do not overwrite it, and it stays set for later calls on this
-                    // instance.
+                    // samples do not overwrite it, and it stays set until dPoint is assigned
+                    // again.
                     if (string.IsNullOrEmpty(_longDescription))
                     {
                         _longDescription = diffuser.TEXTO;
