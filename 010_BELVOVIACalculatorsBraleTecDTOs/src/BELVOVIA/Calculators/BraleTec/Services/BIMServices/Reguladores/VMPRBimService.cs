@@ -38,6 +38,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
             set
             {
                 _dPoint = value;
+                _longDescription = null;
                 _newCode = _dPoint.Type;
                 _GEOLines = _GEOService.loadGEO(GEOFileName(_newCode));
                  // The parameters file is reloaded on every dPoint assignment, and the parameter
@@ -176,7 +177,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
                 _SLdlVMPR.llenaModelos();
                 foreach (var objVMP in _SLdlVMPR.GetVmpro)
                 {
-                    // The description is taken once and kept across exports on the same instance.
+                    // The description is taken once per product and kept until dPoint changes.
                     if (string.IsNullOrEmpty(_longDescription))
                         _longDescription = objVMP.TEXTO;
 
