@@ -41,6 +41,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
             // and it needs at least ten '-'-separated parts for GEOFileName.
             set {
                 _dPoint = value;
+                _longDescription = null;
                 _newCode = _dPoint.Type;
                 ChargeParameters(_RutaPARAMETERS + "Reguladores.VRAQParameters.xml");
                 // The parameter key is characters 0-4 joined to characters 8-16 of the type code.
@@ -165,7 +166,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
                 foreach (objVRAQ item in _SLdlVRAQ.GetVRAQ)
                 {
                     // Only the first non-empty TEXTO is kept. Once _longDescription is set, later
-                    // models and later exports reuse it.
+                    // models and later exports for the same data point reuse it.
                     if(String.IsNullOrEmpty(_longDescription))
                     {
                         _longDescription = item.TEXTO;
