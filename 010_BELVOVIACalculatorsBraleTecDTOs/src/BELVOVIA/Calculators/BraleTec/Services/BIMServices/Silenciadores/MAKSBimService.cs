@@ -180,7 +180,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Silenciadores
                 foreach (MAKSDto makscalc in _SLdlMAKS.GetMAKS)
                 {
                     // The long description comes from the first result that has one. Later results
-                    // never replace it, and it is not reset between exports.
+                    // never replace it, and CreateExport clears it before each export.
                     if (string.IsNullOrEmpty(_longDescription))
                     {
                         _longDescription = makscalc.TEXTO;
@@ -251,6 +251,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Silenciadores
                 }.ToList();
 
                 Exports.lineasBIM = _GEOLines;
+                _longDescription = null;
                 Exports.dataArray =
                     CreateOutComes(
                         CreateCalculators(
