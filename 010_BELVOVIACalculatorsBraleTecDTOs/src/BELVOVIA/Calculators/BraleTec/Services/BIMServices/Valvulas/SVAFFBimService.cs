@@ -44,7 +44,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Valvulas
             // Setting the data point reloads parameters and geometry. The type code must be at
             // least 9 characters long or Substring throws. _GEOLines becomes null when the
             // geometry file is missing.
-            set { _dPoint = value; _newCode = _dPoint.Type; ChargeParameters(_RutaPARAMETERS + "Valvulas.SVAFFParameters.xml"); _Parameter = GetOneParameters(x => x.Type.Contains(_newCode.Substring(0, 9) ?? "")); _GEOLines = _GEOService.loadGEO(GEOFileName(_newCode)); }
+            set { _dPoint = value; _longDescription = null; _newCode = _dPoint.Type; ChargeParameters(_RutaPARAMETERS + "Valvulas.SVAFFParameters.xml"); _Parameter = GetOneParameters(x => x.Type.Contains(_newCode.Substring(0, 9) ?? "")); _GEOLines = _GEOService.loadGEO(GEOFileName(_newCode)); }
         }
 
         public SVAFFBimService() : base("BELVOVIA.Calculators.BraleTec.Repository.LIMITS.Valvulas.SVAFFLimits.xml")
@@ -133,7 +133,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Valvulas
                 foreach (var OutCome in _SLdlVAL.getValvulas)
                 {
                     // The long description comes from the first result that has one and is kept
-                    // for the life of the service.
+                    // until the data point changes.
                     if (string.IsNullOrEmpty(_longDescription))
                     {
                         _longDescription = OutCome.TEXTO;
