@@ -36,6 +36,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Valvulas
             get { return _dPoint; }
             set { _dPoint = value;
                 _newCode = _dPoint.Type;
+                _longDescription = null;
                 // The parameter file is reloaded on every assignment of dPoint, so the parameter
                 // row always matches the current type code.
                 ChargeParameters(_RutaPARAMETERS + "Valvulas.SVAFSParameters.xml");
@@ -147,7 +148,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Valvulas
                 foreach (var Valvula in _SLdlVAL.getValvulas)
                 {
                     // The long description is taken from the first valve returned and is kept for
-                    // the lifetime of the service; later types do not overwrite it.
+                    // the current data point; it is cleared whenever dPoint is assigned.
                     if (string.IsNullOrEmpty(_longDescription))
                     {
                         _longDescription = Valvula.TEXTO;
