@@ -53,7 +53,7 @@ namespace BELVOVIA.Calculators.BraleTec.DTOs.OutcomesDTOs
         /// </summary>
         public override int GetHashCode()
         {
-            return Type.GetHashCode();
+            return Type == null ? 0 : Type.GetHashCode();
         }
     }
 }
