@@ -14,7 +14,7 @@ namespace BELVOVIA.Luft.Documentation.API.Client
     /// </summary>
     public static class BelvoviaDocumentationClient
     {
-        private const string ApiUrlString = "http://docs-api.example/documentation.api/api/";
+        private const string ApiUrlString = "https://docs-api.example/documentation.api/api/";
         private static readonly Uri ApiUri;
         private static HttpClient _RestClient;
         private static ICrypto _crypto;
