@@ -251,10 +251,11 @@ namespace BELVOVIA.Reports.Web
                 {
                     byte[] reportAsByte = this._PDFAsByte;
 
-                    // Writes under a "Belvovia" folder in the temp path; WriteAllBytes fails if
-                    // that folder does not exist yet, and nothing here deletes the file
+                    // Writes under a "Belvovia" folder in the temp path, creating that folder if
+                    // it does not exist yet; nothing here deletes the file
                     // afterwards.
                     var tmpFile = Path.GetTempPath() + "Belvovia/" + Guid.NewGuid().ToString("N") + ".pdf";
+                    Directory.CreateDirectory(Path.GetTempPath() + "Belvovia/");
                     File.WriteAllBytes(tmpFile, reportAsByte);
 
                     // Opens the PDF through the browser picked by GetDefaultBrowser rather than
