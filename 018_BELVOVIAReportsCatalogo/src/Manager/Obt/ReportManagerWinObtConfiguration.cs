@@ -94,14 +94,14 @@ namespace BELVOVIA.Reports.Catalogo.Manager.Obt
 
                 var columnasCat = new List<columnaReport>(); 
                 
-                // From here on, every entry of columns needs a third item at index 2.
+                // An entry without a third item at index 2 leaves campo3 null.
                 foreach (Array item in columns)
                 {
                     columnasCat.Add(new columnaReport()
                     {
                         campo1 = item.GetValue(0).ToString(),
                         campo2 = item.GetValue(1).ToString(),
-                        campo3 = item.GetValue(2).ToString()
+                        campo3 = item.Length > 2 ? item.GetValue(2).ToString() : null
                     });
                 }
  
