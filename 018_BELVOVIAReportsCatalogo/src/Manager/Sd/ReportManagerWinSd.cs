@@ -189,15 +189,14 @@ namespace BELVOVIA.Reports.Catalogo.Manager.Sd
                         List<columnaReport> colAux = new List<columnaReport>();
                         foreach (Array valor in columns)
                         {
-                            // Entries with fewer than three elements carry no format and are left
-                            // out of the lookup list.
-                            if (valor.Length > 2)
+                            // Entries with fewer than three elements carry no format.
+                            if (valor.Length > 1)
                             {
                                 colAux.Add(new columnaReport()
                                 {
                                     campo1 = valor.GetValue(0).ToString(),
                                     campo2 = valor.GetValue(1).ToString(),
-                                    campo3 = valor.GetValue(2).ToString()
+                                    campo3 = valor.Length > 2 ? valor.GetValue(2).ToString() : null
                                 });
                             }
                         }
@@ -214,7 +213,7 @@ namespace BELVOVIA.Reports.Catalogo.Manager.Sd
                             // "campo" replaced by "texto" and "1" appended, e.g. "campo3" looks up
                             // "texto31".
                             var colTexto = colAux.Where(o => o.campo1.Equals(String.Format("{0}{1}", col.campo1.Replace("campo", "texto"), "1"))).FirstOrDefault();
-                            if (colTexto != null)
+                            if (colTexto != null && colTexto.campo3 != null)
                             {
                                 parametros.Add(string.Format("mField{0:00}", (i + 1)), colTexto.campo3);
                             }
