@@ -56,7 +56,7 @@ namespace BraleTec.DTOs.DataPointsDTOs
         /// </summary>
         public override int GetHashCode()
         {
-            return Type.GetHashCode();
+            return Type?.GetHashCode() ?? 0;
         }
     }
 }
