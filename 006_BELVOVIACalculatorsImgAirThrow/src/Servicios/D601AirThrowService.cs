@@ -77,6 +77,7 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
             // Minus one because DrawRectangle with a one-pixel pen covers width + 1 pixels, so
             // without it the right and bottom edges would fall outside the bitmap.
             if (Frame) g.DrawRectangle(Pens.DarkGray, 0, 0, picSize.Width - 1, picSize.Height - 1);
+            MiImageStream.SetLength(0);
             pic.Save(MiImageStream, ImageFormat.Png);
 
             // Rewinds so a caller reading MiImageStream gets the PNG from its start. ToArray

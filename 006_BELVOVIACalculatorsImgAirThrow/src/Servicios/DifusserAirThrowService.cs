@@ -158,6 +158,7 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
                 if (Frame)
                     g.DrawRectangle(Pens.DarkGray, 0, 0, picSize.Width - 1, picSize.Height - 1);
 
+                MiImageStream.SetLength(0);
                 MyPicTempDibujo.Save(MiImageStream, System.Drawing.Imaging.ImageFormat.Png);
                 // ToArray copies the whole buffer regardless of position. The Seek leaves
                 // MiImageStream ready to be read from the start by callers.
