@@ -37,7 +37,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Combis
         /// least 12 characters and seven dash-separated fields before Substring and GEOFileName are
         /// reached, or they throw.
         /// </summary>
-        public COMBIDQJDataPointDTO dPoint { get { return _dPoint; } set { _dPoint = value; _newCode = _dPoint.Type; _newSK = _dPoint.Accesory; _GEOLines = _GEOService.loadGEO(GEOFileName(_newCode + "-" + _newSK)); ChargeParameters(_RutaPARAMETERS + "Combis.COMBIDQJParameters.xml"); _Parameter = GetOneParameters(x => x.Type.Contains(_newCode.Substring(0,12))); } }
+        public COMBIDQJDataPointDTO dPoint { get { return _dPoint; } set { _dPoint = value; _longDescription = null; _newCode = _dPoint.Type; _newSK = _dPoint.Accesory; _GEOLines = _GEOService.loadGEO(GEOFileName(_newCode + "-" + _newSK)); ChargeParameters(_RutaPARAMETERS + "Combis.COMBIDQJParameters.xml"); _Parameter = GetOneParameters(x => x.Type.Contains(_newCode.Substring(0,12))); } }
 
         public COMBIDQJBimService() : base("BELVOVIA.Calculators.BraleTec.Repository.LIMITS.Combis.COMBIDQJLimits.xml")
         {
@@ -145,8 +145,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Combis
                 
                 foreach (var calc in _COMBIDQJ.getCOMBIDQJ)
                 {
-                    // Only the first text returned is kept as the product description. Later calls
-                    // keep it even after the product changes, until _longDescription is cleared.
+                    // Only the first text returned is kept as the product description, until dPoint
+                    // is set again.
                     if (String.IsNullOrEmpty(_longDescription))
                     {
                         _longDescription = calc.TEXTO;

@@ -49,6 +49,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Combis
             set
             {
                 _dPoint = value;
+                _longDescription = null;
                 _newCode = _dPoint.Type;
                 ChargeParameters(_RutaPARAMETERS + @"Combis.COMBIDSCParameters.xml");
                 _Parameter = DataPointCurves.ParameterOf(_Parameters, _newCode);

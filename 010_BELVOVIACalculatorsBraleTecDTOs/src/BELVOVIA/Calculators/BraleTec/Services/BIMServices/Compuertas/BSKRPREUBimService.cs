@@ -56,6 +56,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Compuertas
             set
             {
                 _dPoint = value;
+                _longDescription = null;
                 _newCode = _dPoint.Type;
                 _GEOLines = _GEOService.loadGEO(GEOFileName(_newCode));
             }

@@ -49,6 +49,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
             set
             {
                 _dPoint = value;
+                _longDescription = null;
                 _newCode = _dPoint.Type;
                 ChargeParameters(_RutaPARAMETERS + @"Difusores.DSCXLParameters.xml");
                 _Parameter = DataPointCurves.ParameterOf(_Parameters, _newCode);

@@ -84,6 +84,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                 // Assign this before CreateExport or CreateOutComes: it fixes the code and
                 // geometry lines, and it supplies NW, Difusers, L and B, which those methods read.
                 _dPoint = value;
+                _longDescription = null;
                 _newCode = _dPoint.Type;
                 // Unlike QA, no parameter file is loaded here. The geometry name depends on the
                 // code alone.
@@ -211,8 +212,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Difusores
                 _SARP.misModelos();
                 foreach (var diffuser in _SARP.getDifusores)
                 {
-                    // Only the first non-empty diffuser text is kept, and it persists on this
-                    // instance across later calls.
+                    // Only the first non-empty diffuser text is kept, until dPoint is set again.
                     if (string.IsNullOrEmpty(_longDescription))
                     {
                         _longDescription = diffuser.TEXTO;

@@ -53,6 +53,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
             set
             {
                 _dPoint = value;
+                _longDescription = null;
                 _newCode = _dPoint.Type;
                 // Type must hold at least 12 dash-separated segments, because indices up to 11 are
                 // read. A shorter code throws IndexOutOfRangeException inside the setter.
@@ -212,8 +213,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
                 _SLdlPIANO.llenaModelos();
                 foreach (var outCome in _SLdlPIANO.GetPIANOnew)
                 {
-                    // Only the first non-empty text is kept. The field is never cleared here, so a
-                    // value left from an earlier call on the same service instance stays in place.
+                    // Only the first non-empty text is kept; setting dPoint clears it.
                     if (string.IsNullOrEmpty(_longDescription))
                     {
                         _longDescription = outCome.TEXTO;

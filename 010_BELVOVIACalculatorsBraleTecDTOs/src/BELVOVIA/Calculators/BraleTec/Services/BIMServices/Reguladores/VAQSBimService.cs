@@ -62,6 +62,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
             set
             {
                 _dPoint = value;
+                _longDescription = null;
                 _newCode = _dPoint.Type;
                 _GEOLines = _GEOService.loadGEO(GEOFileName(_newCode));
             }
@@ -177,7 +178,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
                 _SLdlVAQS.llenaModelos();
                 foreach (objVAQS x in _SLdlVAQS.GetVAQS)
                 {
-                    // The first non-empty text is kept for the whole life of the service instance.
+                    // The first non-empty text is kept until dPoint is set again.
                     if (String.IsNullOrEmpty(_longDescription))
                     {
                         _longDescription = x.TEXTO;

@@ -40,6 +40,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
             set
             {
                 _dPoint = value;
+                _longDescription = null;
                 _newCode = _dPoint.Type;
                 // Setting dPoint reloads the geometry at once, so Type must already be a full
                 // order code; a null value throws here.
@@ -168,8 +169,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
                 _SLdlVMPQ.llenaModelos();
                 foreach (var objVMP in _SLdlVMPQ.GetVmpro)
                 {
-                    // Only the first non-empty text is kept, and it is never reset, so later
-                    // exports on the same instance reuse the description from the first.
+                    // Only the first non-empty text is kept, until dPoint is set again.
                     if (string.IsNullOrEmpty(_longDescription))
                         _longDescription = objVMP.TEXTO;
 

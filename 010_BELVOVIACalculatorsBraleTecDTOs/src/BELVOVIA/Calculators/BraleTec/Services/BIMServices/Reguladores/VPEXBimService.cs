@@ -70,6 +70,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
                 // Setting the data point also reloads the geometry, so _GEOLines always follows
                 // the most recently assigned Type. Assigning null throws here.
                 _dPoint = value;
+                _longDescription = null;
                 _newCode = _dPoint.Type;
                 _GEOLines = _GEOService.loadGEO(GEOFileName(_newCode));
             }
@@ -195,8 +196,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
                 _SLdlVPEX.llenaModelos();
                 foreach (objVPEX x in _SLdlVPEX.GetVPEX)
                 {
-                    // Only the first non-empty text is kept, and it stays for the lifetime of this
-                    // service, across later exports.
+                    // Only the first non-empty text is kept, until dPoint is set again.
                     if (String.IsNullOrEmpty(_longDescription))
                     {
                         _longDescription = x.TEXTO;

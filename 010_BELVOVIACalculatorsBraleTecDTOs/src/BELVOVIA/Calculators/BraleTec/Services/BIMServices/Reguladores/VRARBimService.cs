@@ -37,6 +37,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
         public VRARDataPointDTO dPoint { get => _dPoint;
             set {
                 _dPoint = value;
+                _longDescription = null;
                 _newCode = _dPoint.Type;
                 _GEOLines =  _GEOService.loadGEO(GEOFileName(_newCode));
                 ChargeParameters(_RutaPARAMETERS + "Reguladores.VRARParameters.xml");
@@ -169,7 +170,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
                 foreach (objVRAR item in _SLdlVRAR.GetVRAR)
                 {
                     // The long description comes from the first engine text that is not empty and
-                    // is kept across later calls.
+                    // is kept until dPoint is set again.
                     if (String.IsNullOrEmpty(_longDescription))
                     {
                         _longDescription = item.TEXTO;

@@ -48,6 +48,7 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Silenciadores
             set
             {
                 _dPoint = value;
+                _longDescription = null;
                 _newCode = _dPoint.Type;
                 _GEOLines = _GEOService.loadGEO(GEOFileName(_newCode));
             }
