@@ -38,12 +38,11 @@ namespace BELVOVIA.Calculators.BraleTec.DTOs.ParametersDTOs
         }
 
         /// <summary>
-        /// Throws NullReferenceException when Type is null, so rows without a "TYP" cannot be put
-        /// in hash sets or used as dictionary keys.
+        /// A null Type, as in rows without a "TYP", hashes to 0, consistent with Equals.
         /// </summary>
         public override int GetHashCode()
         {
-            return Type.GetHashCode();
+            return Type?.GetHashCode() ?? 0;
         }
     }
 }

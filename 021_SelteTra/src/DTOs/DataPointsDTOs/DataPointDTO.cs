@@ -32,9 +32,7 @@ namespace SelteTra.DTOs.DataPointsDTOs
 
         public override int GetHashCode()
         {
-            // Throws NullReferenceException when Type is null, while Equals accepts two null Types
-            // as equal.
-            return this.Type.GetHashCode();
+            return this.Type?.GetHashCode() ?? 0;
         }
     }
 }

@@ -39,9 +39,7 @@ namespace SelteTra.DTOs.ParametersDTOs
 
         public override int GetHashCode()
         {
-            // Throws when Type is null, for example when the TYP element is absent. Equals still
-            // treats two null Types as equal.
-            return Type.GetHashCode();
+            return Type?.GetHashCode() ?? 0;
         }
     }
 }
