@@ -180,7 +180,7 @@ namespace BELVOVIA.Reports.Catalogo.Manager.Obt
                     {
                         campo1 = item.GetValue(0).ToString(),
                         campo2 = item.GetValue(1).ToString(),
-                        campo3 = item.GetValue(2).ToString()
+                        campo3 = item.Length > 2 ? item.GetValue(2).ToString() : null
                     });
                 }
  
