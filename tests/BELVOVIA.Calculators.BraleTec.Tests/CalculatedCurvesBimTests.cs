@@ -109,6 +109,10 @@ namespace BELVOVIA.Calculators.BraleTec.Tests
                 Assert.Equal(8, lw.Count);
                 Assert.True(lw.Zip(lw.Skip(1), (a, b) => b > a).All(x => x));
                 Assert.Contains("Ancho B 400 mm | Alto H 200 mm", (string)p.Element("longDescription"));
+
+                // The same service, given the next size, describes that size and not the first.
+                s.dPoint = new VQEXDataPointDTO { Type = "VQEX-HU-0600-0300-SV-A098-2-01500-04800-DS0-NA", AirThrow = "intake", Motor = "A098", MotorText = "A098", Mode = "2", Damper = "NA", DS = "DS0", Material = "SV", B = 600, H = 300, AirFlow = 3000, PressureLoss = 100, SoundLevel = 40 };
+                Assert.Contains("Ancho B 600 mm | Alto H 300 mm", (string)Export(s.CreateExport(s.dPoint.Type)).Element("longDescription"));
             }
             finally
             {

@@ -9,6 +9,7 @@ public class RowExtensionsTests
     {
         public string Name { get; set; }
         public double Flow { get; set; }
+        public int? Units { get; set; }
     }
 
     static DataRow Row(object name, object flow)
@@ -36,5 +37,8 @@ public class RowExtensionsTests
         var row = new Model { Name = "KG", Flow = 12.5 }.CreateRowFromItem(null);
         Assert.Equal("KG", row["Name"]);
         Assert.Equal(12.5, row["Flow"]);
+        // An unset nullable property gives an empty cell of its underlying type.
+        Assert.Equal(typeof(int), row.Table.Columns["Units"].DataType);
+        Assert.Equal(DBNull.Value, row["Units"]);
     }
 }

@@ -31,6 +31,13 @@ public class D601AirThrowServiceTests
         using (var bmp = new Bitmap(new MemoryStream(service.MiImageBytes)))
             Assert.Equal(new Size(600, 500), bmp.Size);
         Assert.True(DarkPixels(service.MiImageBytes) > 0);
+
+        // A smaller second picture from the same service holds no bytes of the first.
+        service.picSize = new Size(300, 250);
+        service.creaBMP();
+        var fresh = new D601AirThrowService { picSize = service.picSize, D601AirThrow = service.D601AirThrow };
+        fresh.creaBMP();
+        Assert.Equal(fresh.MiImageBytes, service.MiImageBytes);
     }
 
     [Fact]
