@@ -252,8 +252,7 @@ namespace BELVOVIA.Reports.Web
                     byte[] reportAsByte = this._PDFAsByte;
 
                     // Writes under a "Belvovia" folder in the temp path, creating that folder if
-                    // it does not exist yet; nothing here deletes the file
-                    // afterwards.
+                    // it does not exist yet; nothing here deletes the file afterwards.
                     var tmpFile = Path.GetTempPath() + "Belvovia/" + Guid.NewGuid().ToString("N") + ".pdf";
                     Directory.CreateDirectory(Path.GetTempPath() + "Belvovia/");
                     File.WriteAllBytes(tmpFile, reportAsByte);
