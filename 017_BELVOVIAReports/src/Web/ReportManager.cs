@@ -254,7 +254,7 @@ namespace BELVOVIA.Reports.Web
                     // Writes under a "Belvovia" folder in the temp path, creating that folder if
                     // it does not exist yet; nothing here deletes the file afterwards.
                     var tmpFile = Path.GetTempPath() + "Belvovia/" + Guid.NewGuid().ToString("N") + ".pdf";
-                    Directory.CreateDirectory(Path.GetTempPath() + "Belvovia/");
+                    Directory.CreateDirectory(Path.GetDirectoryName(tmpFile));
                     File.WriteAllBytes(tmpFile, reportAsByte);
 
                     // Opens the PDF through the browser picked by GetDefaultBrowser rather than
