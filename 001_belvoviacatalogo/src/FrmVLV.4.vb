@@ -321,6 +321,7 @@ Partial Public Class frmVLV
       End If
 
       If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+        Try
         Dim Articulo As String = Lin("CODIGO")
         Dim Des As String = Lin("TEXTO")
         ' The price is carried over only when an existing line is being edited. A new line starts
@@ -355,9 +356,11 @@ Partial Public Class frmVLV
           modLineas.setLinea(linProyecto)
           cosas.revisaLP(Me, llamado)
         End If
-        returnVal.Dispose()
+        Finally
+        If returnVal IsNot Nothing Then returnVal.Dispose()
         ' This unlock runs whether the line dialog was accepted or cancelled.
         modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+        End Try
       Else
         ' lockLinea refused the line, so nothing is opened.
         msgError(SacaError("930", textosTB))
