@@ -16,16 +16,20 @@ Public Class clsXml
             Dim lectorEsquema As IO.StreamReader
             assembly = System.Reflection.Assembly.GetExecutingAssembly
             lector = New IO.StreamReader(assembly.GetManifestResourceStream(fichero))
+            Using lector
 
-            lectorEsquema = New IO.StreamReader(assembly.GetManifestResourceStream(esquema))
+                lectorEsquema = New IO.StreamReader(assembly.GetManifestResourceStream(esquema))
+                Using lectorEsquema
 
-            Dim miDs As DataSet = New DataSet
+                    Dim miDs As DataSet = New DataSet
 
 
-            ' The schema is loaded first so the data gets its column types.
-            miDs.ReadXmlSchema(lectorEsquema)
-            miDs.ReadXml(lector)
-            Return miDs
+                    ' The schema is loaded first so the data gets its column types.
+                    miDs.ReadXmlSchema(lectorEsquema)
+                    miDs.ReadXml(lector)
+                    Return miDs
+                End Using
+            End Using
 
         Catch ex As clsError
             ' clsError passes through unchanged. Other errors are wrapped in this instance's
