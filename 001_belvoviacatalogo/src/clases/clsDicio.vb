@@ -45,8 +45,9 @@ Public Class clsDicio
             Dim resultado As String = ""
             ' "[*]" in stored texts marks a line break.
             Dim texto() As String = Split(IdiomaObj, "[*]")
-            For Each cadena As String In texto
-                If Array.IndexOf(texto, cadena) < texto.Length - 1 Then
+            For i As Integer = 0 To texto.Length - 1
+                Dim cadena As String = texto(i)
+                If i < texto.Length - 1 Then
                     resultado &= cadena & vbCrLf
                 Else
                     resultado &= cadena
@@ -125,7 +126,7 @@ Public Class clsDicio
         If linea.Table.Columns.Contains("ANGULO") Then
             If IsNumeric(linea("ANGULO")) Then
                 If linea("ANGULO") = 0 Then
-                    linea("VK") = ""
+                    linea("ANGULO") = ""
                 End If
             End If
         End If
