@@ -134,8 +134,17 @@ Public Class clsActualiza
                 FileClose(1)
                 Application.DoEvents()
             End Try
+            If SwDFileKO Then
+                Throw New System.Net.WebException
+            End If
 
-            If bPrgVer < bPrgCDV Then
+            Dim vPrg As Version = Nothing
+            Dim vCdv As Version = Nothing
+            If Version.TryParse(bPrgVer.Split("+"c)(0), vPrg) AndAlso Version.TryParse(bPrgCDV, vCdv) Then
+                If vPrg < vCdv Then
+                    Return miSubLinea
+                End If
+            ElseIf bPrgVer < bPrgCDV Then
                 Return miSubLinea
             End If
 
