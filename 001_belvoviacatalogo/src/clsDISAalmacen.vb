@@ -75,10 +75,13 @@ Public Class clsDISAalmacen
 
             newRow = dtCompu.NewRow
             ' Only columns whose names also exist in this table are copied, and each value is
-            ' stored as its string form. Columns the source lacks stay null.
+            ' stored as its string form. Columns the source lacks, and nulls bound for non-string
+            ' columns, stay null.
             For Each columnCumpu As DataColumn In miCalculo.Table.Columns
                 If newRow.Table.Columns.Contains(columnCumpu.ColumnName) Then
-                    newRow(columnCumpu.ColumnName) = miCalculo(columnCumpu.ColumnName).ToString
+                    If Not (miCalculo.IsNull(columnCumpu.ColumnName) AndAlso dtCompu.Columns(columnCumpu.ColumnName).DataType IsNot GetType(System.String)) Then
+                        newRow(columnCumpu.ColumnName) = miCalculo(columnCumpu.ColumnName).ToString
+                    End If
                 End If
             Next
 
