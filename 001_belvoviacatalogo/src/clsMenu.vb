@@ -62,7 +62,7 @@ Public Class clsMenu
         dt.AcceptChanges()
         For Each row As DataRow In dtMenu.Rows
             ' Each group appears once, in the order it is first met in the menu.
-            If dt.Select("mgr_descripcion = '" & row("mgr_descripcion") & "'").Length = 0 Then
+            If dt.Select("mgr_descripcion = '" & row("mgr_descripcion").ToString.Replace("'", "''") & "'").Length = 0 Then
                 Dim fila As DataRow = dt.NewRow
                 fila.Item("mgr_descripcion") = row("mgr_descripcion")
                 dt.Rows.Add(fila)
@@ -79,11 +79,11 @@ Public Class clsMenu
         dt.Columns.Add("mpr_familiaId", GetType(String))
         dt.AcceptChanges()
 
-        Dim rows As DataRow() = dtMenu.Select("mgr_descripcion  = '" & grupo & "'")
+        Dim rows As DataRow() = dtMenu.Select("mgr_descripcion  = '" & grupo.Replace("'", "''") & "'")
         For Each row As DataRow In rows
             ' A family listed under several products is added once, keeping the familiaId of its
             ' first row.
-            If dt.Select("mfa_descripcion = '" & row("mfa_descripcion") & "'").Length = 0 Then
+            If dt.Select("mfa_descripcion = '" & row("mfa_descripcion").ToString.Replace("'", "''") & "'").Length = 0 Then
                 Dim fila As DataRow = dt.NewRow
                 fila.Item("mfa_descripcion") = row("mfa_descripcion")
                 fila.Item("mpr_familiaId") = row("mpr_familiaId")
@@ -102,9 +102,9 @@ Public Class clsMenu
         dt.Columns.Add("mpr_textoId", GetType(String))
         dt.AcceptChanges()
 
-        Dim rows As DataRow() = dtMenu.Select("mgr_descripcion  = '" & grupo & "' AND mfa_descripcion = '" & familia & "'")
+        Dim rows As DataRow() = dtMenu.Select("mgr_descripcion  = '" & grupo.Replace("'", "''") & "' AND mfa_descripcion = '" & familia.Replace("'", "''") & "'")
         For Each row As DataRow In rows
-            If dt.Select("mpr_descripcion = '" & row("mpr_descripcion") & "'").Length = 0 Then
+            If dt.Select("mpr_descripcion = '" & row("mpr_descripcion").ToString.Replace("'", "''") & "'").Length = 0 Then
                 Dim fila As DataRow = dt.NewRow
                 fila.Item("mpr_descripcion") = row("mpr_descripcion")
                 ' ToString turns a missing html or text id into an empty string instead of DBNull.
@@ -125,9 +125,9 @@ Public Class clsMenu
         dt.Columns.Add("mpr_textoId", GetType(String))
         dt.AcceptChanges()
 
-        Dim rows As DataRow() = dtMenu.Select("mgr_descripcion  = '" & grupo & "' AND mfa_descripcion = '" & familia & "'")
+        Dim rows As DataRow() = dtMenu.Select("mgr_descripcion  = '" & grupo.Replace("'", "''") & "' AND mfa_descripcion = '" & familia.Replace("'", "''") & "'")
         For Each row As DataRow In rows
-            If dt.Select("mpr_descripcion = '" & row("mpr_descripcion") & "'").Length = 0 Then
+            If dt.Select("mpr_descripcion = '" & row("mpr_descripcion").ToString.Replace("'", "''") & "'").Length = 0 Then
                 ' A text id with more than three parts produces two rows with the same
                 ' description, one per variant from dblArt.
                 If dblArt(row("mpr_textoId").ToString) Is Nothing Then
@@ -163,7 +163,7 @@ Public Class clsMenu
         tdv(0) = ""
         tdv(1) = ""
         tdv(2) = ""
-        Dim row As DataRow() = dtMenu.Select("mpr_descripcion = '" & producto & "'")
+        Dim row As DataRow() = dtMenu.Select("mpr_descripcion = '" & producto.Replace("'", "''") & "'")
         If row.Length > 0 Then
             tdv(0) = row(0)("mpr_frmUno").ToString
             tdv(1) = row(0)("mpr_frmDos").ToString
