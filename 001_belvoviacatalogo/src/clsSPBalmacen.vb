@@ -46,8 +46,8 @@ Public Class clsSPBalmacen
             For Each dCol As DataColumn In miCalculo.Table.Columns
                 If miDataRow.Table.Columns.Contains(dCol.ColumnName) Then
                     ' Only same-named columns are copied. Each value goes in as text and is
-                    ' converted to the target column's type.
-                    miDataRow.Item(dCol.ColumnName) = miCalculo.Item(dCol.ColumnName).ToString()
+                    ' converted to the target column's type; a null stays null in a numeric column.
+                    miDataRow.Item(dCol.ColumnName) = If(miCalculo.IsNull(dCol.ColumnName) AndAlso miDataRow.Table.Columns(dCol.ColumnName).DataType IsNot GetType(String), CObj(DBNull.Value), CObj(miCalculo.Item(dCol.ColumnName).ToString()))
                 End If
             Next
             ' The ID is the current row count plus one, so it stays sequential only while rows are
