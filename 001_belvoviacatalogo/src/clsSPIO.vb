@@ -152,7 +152,12 @@ Public Class clsSPIO
         compressed = New MemoryStream(fileC)
         decompressStream = New DeflateStream(compressed, CompressionMode.Decompress, True)
 
-        decompressStream.Read(file, 0, unComp)
+        Dim leido As Integer = 0
+        Do While leido < unComp
+            Dim n As Integer = decompressStream.Read(file, leido, unComp - leido)
+            If n = 0 Then Exit Do
+            leido += n
+        Loop
         decompressStream.Close()
 
         Return file
@@ -206,7 +211,11 @@ Public Class clsSPIO
             Try
                 Dim nav As XPathNavigator = doc.CreateNavigator
                 For Each rw As dsBelvoviaPIO.DocumentosRow In dtD.Rows
-                    B64 = clsSPIO.File2B64s(SPIO_basePath & rw.Nombre, mode)
+                    Try
+                        B64 = clsSPIO.File2B64s(SPIO_basePath & rw.Nombre, mode)
+                    Catch exDoc As Exception
+                        Continue For
+                    End Try
 
                     nav.MoveToRoot()
                     Dim ni = nav.Select(String.Format("//Documentos[Id={0}]", rw.Id))
