@@ -109,7 +109,7 @@ Public Class clsVALalmacen
 
         ' Only SVA-FS and SVA-FF are handled, matched without regard to case; any other type
         ' returns two empty strings.
-        Select Case row("TIPO").ToString
+        Select Case row("TIPO").ToString.Trim
 
             Case "SVA-FS", _
                  "SVA-FF"
