@@ -63,6 +63,7 @@ Public Class clsCosas
         Next
         Dim nfrma As New frmProyecto
         nfrma.ShowDialog()
+        nfrma.Dispose()
 
         revisaPrincipal(mi)
 
