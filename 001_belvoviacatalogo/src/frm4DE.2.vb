@@ -101,7 +101,9 @@ Partial Public Class frm4DE
     ''' inset by 1 keeps the whole border inside the control.
     ''' </summary>
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, pic4DE.Paint, spnImg.Paint, picI.Paint, picD.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     ''' <summary>
