@@ -190,7 +190,7 @@ Partial Public Class frm4DE
         If Me.Proyecto <> 0 Then
             Dim dt As DataTable = Me.almacen4DE.getAlmacen
             frmN = New frmAlmDif(dt, "4DE", 9)
-            frmN.ShowDialog() : frmN.Focus()
+            frmN.ShowDialog() : frmN.Focus() : frmN.Dispose()
         Else
             ' Without a project, an open 4DE list is reused and restored instead of opening a
             ' second one.
@@ -245,15 +245,15 @@ Partial Public Class frm4DE
                 miCampo = .DataGridView.Columns(.ColumnIndex).Name
                 Dim miCabeText As String = .DataGridView.Columns(.ColumnIndex).HeaderText
                 ' A column is filterable only if its name is in misFiltros and does not already
-                ' appear in RowFilter. The check is a substring test, so X counts as present while
-                ' a clause on XKR is active.
-                If Array.Exists(misFiltros, Function(o) o.Equals(miCampo)) AndAlso dtModels.DefaultView.RowFilter.Contains(miCampo) = False Then
+                ' appear in RowFilter. The check looks for a clause that starts with the field
+                ' name followed by =, so X is not counted as present while a clause on XKR is active.
+                If Array.Exists(misFiltros, Function(o) o.Equals(miCampo)) AndAlso (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & miCampo & "=") = False Then
                     If .ValueType.Name = "String" Then
                         ' Single quotes are doubled for the RowFilter expression syntax, so a
                         ' value 4'A becomes TIPO='4''A'.
                         miTipo = String.Format("{0}='{1}'", miCampo, Convert.ToString(.Value).Replace("'", "''"))
                     Else
-                        miTipo = String.Format("{0}={1}", miCampo, .Value)
+                        miTipo = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", miCampo, .Value)
                     End If
                     miTipoText = String.Format("{0}={1} ", miCabeText, .Value)
                 End If
