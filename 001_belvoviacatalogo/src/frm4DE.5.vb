@@ -30,7 +30,7 @@ Partial Public Class frm4DE
                 cmbAire.SelectedValue = l("AIRE")
                 cmbVena.SelectedValue = l("LAMAS")
                 cmbCorredera.SelectedValue = If(l("SAK").ToString = "SSK", "SS", "SN")
-                cmbCompuerta.SelectedValue = If(l("COMPUERTA").ToString = "100", "100", If(l("SAK").ToString = "SSK", "0", "50"))
+                cmbCompuerta.SelectedValue = If(l("COMPUERTA").ToString = "100", "100", If(l("SAK").ToString = "SSK", "50", "0"))
             End If
 
             ' Only enabled boxes are filled, so a box already locked as derived keeps its value.
