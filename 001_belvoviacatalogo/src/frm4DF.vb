@@ -146,7 +146,9 @@ Public Class frm4DF
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, spnImg.Paint, pic4DF.Paint, picI.Paint
         ' A 2-pixel pen on a rectangle inset by 1 pixel keeps the border inside the control. For
         ' the 200 x 140 picture the rectangle is (1, 1, 198, 138).
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
     Public Overrides Sub control_Enter(sender As System.Object, e As KeyEventArgs)
         ' Enter in a box runs the calculation.
@@ -416,11 +418,12 @@ Public Class frm4DF
             ' The line is locked before editing and unlocked after the dialog, whether the user
             ' saves or cancels. If locking fails, message 930 is shown and nothing is written.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim Articulo As String = Lin("CODIGO")
                 Dim Descripcion As String = Lin("TEXTO")
                 ' An existing line keeps its price, while a new line (linProyecto 0) starts at 0.
                 Dim precioLinea As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
-                Dim f As New frmProyectoLinea(Pos1, Pos2, Articulo, Descripcion, Observa, Unidades, precioLinea, False, "4DF", Lin)
+                Using f As New frmProyectoLinea(Pos1, Pos2, Articulo, Descripcion, Observa, Unidades, precioLinea, False, "4DF", Lin)
                 f.ShowDialog()
                 If f.estado Then
                     ' linProyecto is an Integer here, and any nonzero value counts as True.
@@ -439,8 +442,10 @@ Public Class frm4DF
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                f.Dispose()
+                End Using
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If
