@@ -119,7 +119,9 @@ Partial Public Class frmAL
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picAL.Paint, spnImg.Paint, spnInicio.Paint
         ' The rectangle is inset by 1 and shrunk by 2 so the 2-pixel pen stays inside the control
         ' bounds.
-        e.Graphics.DrawRectangle(New System.Drawing.Pen(Drawing.Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New System.Drawing.Pen(Drawing.Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     ''' <summary>
