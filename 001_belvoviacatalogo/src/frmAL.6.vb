@@ -242,7 +242,8 @@ Partial Public Class frmAL
                 Calcula()
 
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 
