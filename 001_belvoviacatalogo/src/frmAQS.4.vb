@@ -60,7 +60,9 @@ Partial Public Class frmAQS
 
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picDibu.Paint, spnInicio.Paint, spnPlenum.Paint, spnResultado.Paint, picAquaris.Paint
         ' Insetting by 1 with a 2-pixel pen keeps the border inside the control's bounds.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using lapiz As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(lapiz, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
@@ -241,9 +243,9 @@ Partial Public Class frmAQS
     End Sub
     Private Sub cmbPOS_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbInstalacion.SelectedValueChanged, cmbPosCnxW.SelectedValueChanged
         Try
-            ' The sender's value is passed as the hydraulic position, so the result depends on
-            ' which combo raised the event.
-            IniCmbPosCnxElec(CStr(If(TryCast(sender, belvovia.controles.FlatComboBox).SelectedValue, String.Empty)), CStr(If(cmbMontaje.SelectedValue, String.Empty)), CStr(If(cmbPosCnxElec.SelectedValue, String.Empty)))
+            ' The hydraulic position is always read from cmbPosCnxW, whichever combo raised the
+            ' event.
+            IniCmbPosCnxElec(CStr(If(cmbPosCnxW.SelectedValue, String.Empty)), CStr(If(cmbMontaje.SelectedValue, String.Empty)), CStr(If(cmbPosCnxElec.SelectedValue, String.Empty)))
             SacaPic()
 
         Catch ex As Exception
