@@ -365,13 +365,15 @@ Partial Public Class frmAQS
             ' The line is locked for the whole edit and unlocked afterwards, whether or not the
             ' sheet was accepted.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Dim fichaLinea As frmProyectoLinea = Nothing
+                Try
                 str = l.CODIGO
                 estructura = l.TEXTO
 
                 ' A stored price carries over only when an existing line is being edited. A new
                 ' line starts at 0.
                 Dim precioLinea As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
-                Dim fichaLinea As New frmProyectoLinea(Pos1, Pos2, str, estructura, Observa, Unidades, precioLinea, False, "CTT", r)
+                fichaLinea = New frmProyectoLinea(Pos1, Pos2, str, estructura, Observa, Unidades, precioLinea, False, "CTT", r)
                 fichaLinea.ShowDialog()
                 If fichaLinea.estado Then
 
@@ -401,8 +403,10 @@ Partial Public Class frmAQS
                     cosas.revisaLP(Me, llamado)
 
                 End If
-                fichaLinea.Dispose()
-                modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                Finally
+                    If fichaLinea IsNot Nothing Then fichaLinea.Dispose()
+                    modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If
