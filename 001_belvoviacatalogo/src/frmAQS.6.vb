@@ -199,7 +199,7 @@ Partial Public Class frmAQS
             Next
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
 
     End Sub
