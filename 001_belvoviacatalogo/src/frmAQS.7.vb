@@ -135,8 +135,8 @@ Partial Public Class frmAQS
             If txtTEW_F.Text = "" Then txtTEW_F.Text = 0
             If txtTSW_F.Text = "" Then txtTSW_F.Text = 0
             If txtTEA_F.Text = "" Then txtTEA_F.Text = 0
-            If txtHR_C.Text = "" Then txtHR_C.Text = 0
-            If txtCW_C.Text = "" Then txtCW_C.Text = 0
+            If txtHR_F.Text = "" Then txtHR_F.Text = 0
+            If txtCW_F.Text = "" Then txtCW_F.Text = 0
             If txtTEW_C.Text = "" Then txtTEW_C.Text = 0
             If txtTSW_C.Text = "" Then txtTSW_C.Text = 0
             If txtTEA_C.Text = "" Then txtTEA_C.Text = 0
