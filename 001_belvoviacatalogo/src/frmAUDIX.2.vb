@@ -42,11 +42,11 @@ Partial Public Class frmAUDIX
             Navegar(String.Format("{0}HELP\{1}.mht", belvovia.controles.superFrm.rutaGaleria, "AUDIX"))
 
             If miModelo <> "" Then
-                ' miModelo must be at least five characters: the first three select the type and
-                ' the fifth the diffuser, with the fourth skipped. A shorter string throws, and
+                ' miModelo must be at least six characters: the first three select the type and
+                ' the fifth and sixth the diffuser, with the fourth skipped. A shorter string throws, and
                 ' the general handler below reports it.
                 cmbTipo.SelectedValue = miModelo.Substring(0, 3)
-                cmbDifusor.SelectedValue = miModelo.Substring(4, 1)
+                cmbDifusor.SelectedValue = miModelo.Substring(4, 2)
 
                 ' Cleared so the preset model is applied only once, on this first load.
                 miModelo = ""
@@ -116,7 +116,9 @@ Partial Public Class frmAUDIX
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnResultado.Paint, spnInicio.Paint, picAUDIX.Paint, spnImg.Paint, picRet.Paint, picImp.Paint
         ' The 2-pixel frame is drawn 1 pixel inside the control's bounds so that it is not
         ' clipped.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using framePen As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(framePen, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(sender As Object, e As KeyEventArgs)
