@@ -136,6 +136,7 @@ Partial Public Class frmAUDIX
                 ' line number gets price 0.
                 Dim price As Double = CDbl(IIf(linProyecto <> 0, CDbl(precio), 0))
                 Dim fProduct As New frmProyectoLinea(Pos1, Pos2, codigo, texto, Observa, Unidades, price, False, "AUDIX", fila)
+                Try
                 fProduct.ShowDialog()
                 If fProduct.estado Then
                     If linProyecto <> 0 Then
@@ -157,8 +158,10 @@ Partial Public Class frmAUDIX
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
+                Finally
                 fProduct.Dispose()
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If
