@@ -29,7 +29,7 @@ Partial Public Class frmAUDIX
             unlockAll(allTxt)
             ' A nonzero zu sound level replaces the ab sound level, so txtLwaab is closed. It
             ' reopens when txtLwazu is 0 or not a number.
-            If sender.name = "txtLwazu" And sender.valorNumerico <> 0 Then txtLwaab.Enabled = False
+            If IsNumeric(txtLwazu.Text) AndAlso txtLwazu.valorNumerico <> 0 Then txtLwaab.Enabled = False
 
             If sender.name = "txtLwazu" And sender.valorNumerico = 0 Then txtLwaab.Enabled = True
             lockCajas()
