@@ -16,7 +16,7 @@ Public Class frmAlmacenBK
     Protected _modelo As String = String.Empty
 
     'reportes
-    Private ReadOnly _reportViewerDif As frmReportViewer
+    Private _reportViewerDif As frmReportViewer
     Private _rptDif As BELVOVIA.Reports.Catalogo.Manager.Comp.IReportManagerWinComp
 
     ''' <summary>
@@ -292,6 +292,7 @@ Public Class frmAlmacenBK
             End If
 
             form = New frmReportViewer(Nothing, Nothing)
+            _reportViewerDif = form
 
             _rptDif = New BELVOVIA.Reports.Catalogo.Manager.Comp.ReportManagerWinComp() With {
                 .LocalReport = form.ReportViewer.LocalReport
