@@ -18,7 +18,7 @@ Imports BELVOVIA.Reports.Win
 Public Class frmAlmacenCNV
     Inherits frmBaseA
 
-    Private ReadOnly _reportViewerCnv As frmReportViewer
+    Private _reportViewerCnv As frmReportViewer
     Private _rptAqs As IReportManagerWinCnv
     Protected cosas As New clsCosas
     Protected modProyecto As New clsProyecto(superFrm.disco)
@@ -120,7 +120,7 @@ Public Class frmAlmacenCNV
     Private Sub BorraLinea()
         Try
             ' Borra linea en dg y en collection
-            If dgModels.CurrentRow.Index >= 0 Then
+            If dgModels.CurrentRow IsNot Nothing AndAlso dgModels.CurrentRow.Index >= 0 Then
                 Dim avs As New belvovia.controles.frmAvisoNw(SacaError("104", superFrm.textosTB) & DirectCast(dgModels.CurrentRow.DataBoundItem, ListadoCnvDTO).ID, "Borrar", 1, 1)
                 avs.ShowDialog()
                 If avs.DialogResult = Windows.Forms.DialogResult.Yes Then
@@ -175,6 +175,7 @@ Public Class frmAlmacenCNV
             End If
             ' Each print opens a new viewer window.
             form = New frmReportViewer(Nothing, Nothing)
+            _reportViewerCnv = form
             ' The manager builds into the new viewer's own LocalReport, so the report shows in
             ' that window.
             Dim rptManager As New ReportManagerWinCnv() With {.LocalReport = form.ReportViewer.LocalReport}
@@ -249,7 +250,7 @@ Public Class frmAlmacenCNV
     End Sub
 
     Private Sub frmAlmacen_Closed(sender As Object, e As EventArgs) Handles Me.Closed
-        If Almacen.Count >= 0 Then
+        If Almacen.Count > 0 Then
             ' Cierra el almacen
             Dim avs As New belvovia.controles.frmAvisoNw(SacaError("107", superFrm.textosTB), "Exit", 2, 1)
             avs.ShowDialog()
