@@ -58,7 +58,7 @@ Public Class frmAlmacenCNVA
             dgw.DataSource = alm
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -203,8 +203,10 @@ Public Class frmAlmacenCNVA
             form.ReportViewer.SetDisplayMode(Microsoft.Reporting.WinForms.DisplayMode.PrintLayout)
             form.Show()
         Catch ex As clsError
+            If form IsNot Nothing Then form.Dispose()
             Me.msgError(ex)
         Catch ex As Exception
+            If form IsNot Nothing Then form.Dispose()
             objError.MsgAnexo = "Configurador"
             objError.Excepcion = ex
             Me.msgError(objError)
