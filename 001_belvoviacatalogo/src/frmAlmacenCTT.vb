@@ -11,7 +11,7 @@ Imports BELVOVIA.Reports.Win
 Public Class frmAlmacenCTT
     Inherits frmBaseA
 
-    Private ReadOnly _reportViewerCtt As frmReportViewer
+    Private _reportViewerCtt As frmReportViewer
     Private _rptCtt As BELVOVIA.Reports.Catalogo.Manager.Lw.Ctt.IReportManagerWinCtt
 
     Protected cosas As New clsCosas
@@ -173,6 +173,7 @@ Public Class frmAlmacenCTT
                 form.Dispose()
             End If
             form = New frmReportViewer(Nothing, Nothing)
+            _reportViewerCtt = form
 
             ' The data set name "dsCTT" must match the data set declared in the embedded report,
             ' or the report gets no rows.
