@@ -19,7 +19,7 @@ Public Class frmAlmacenClapeta
     Protected dtAlmacen As New DataTable
     Protected bloqueo As Integer = 0
     Public miProducto As String
-    Private ReadOnly _reportViewerSd As frmReportViewer
+    Private _reportViewerSd As frmReportViewer
     Private _rptSd As IReportManagerWinObt
 
     ''' <summary>
@@ -81,7 +81,7 @@ Public Class frmAlmacenClapeta
             dgw.DataSource = tabla
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -176,9 +176,8 @@ Public Class frmAlmacenClapeta
                 arrValores.Add(New Object() {"campo4", "H", "H", 600, miPos(Posicion, 600, 50), 3})
                 arrValores.Add(New Object() {"campo5", "ANGULO", "α", 600, miPos(Posicion, 600, 50), 3})
                 arrValores.Add(New Object() {"campo6", "VSTIRN", "Vstirn", 600, miPos(Posicion, 600, 50), 3})
-                ' The report adds Vleck only for "HK", while the grid shows it for every product
-                ' except "JK".
-                If miProducto.Equals("HK") Then
+                ' The report adds Vleck for every product except "JK", as the grid does.
+                If miProducto <> "JK" Then
                     arrValores.Add(New Object() {"campo7", "VLECK", "Vleck", 600, miPos(Posicion, 600, 50), 3})
                 End If
                 ' A width and gap of 0 leave the position unchanged, so Vzu receives the same
@@ -203,8 +202,8 @@ Public Class frmAlmacenClapeta
                            ByVal form As frmReportViewer)
 
         Try
-            ' The passed viewer is ByVal, so the new viewer created below is not stored back in
-            ' the caller's variable.
+            ' The passed viewer is ByVal, so the new viewer created below is kept in
+            ' _reportViewerSd instead of the caller's variable.
             If Not IsNothing(form) Then
                 form.Close()
                 form.Dispose()
@@ -220,6 +219,7 @@ Public Class frmAlmacenClapeta
                            .CreateReport()
             form.ReportViewer.SetDisplayMode(Microsoft.Reporting.WinForms.DisplayMode.PrintLayout)
             form.Show()
+            _reportViewerSd = form
         Catch ex As belvovia.datos.Excepcion.clsError
             msgError(ex)
         Catch ex As Exception
