@@ -719,7 +719,7 @@ Public Class frmAlmacenDif
                 If frm.DialogResult = DialogResult.Yes Then
                     ' Delete followed by AcceptChanges removes the row at once, so the count check
                     ' below already sees the new size.
-                    dtAlmacen.Rows(dgAlmacen.CurrentRowIndex).Delete()
+                    dgAlmacen.DataSource.DefaultView(dgAlmacen.CurrentRowIndex).Row.Delete()
                     dtAlmacen.AcceptChanges()
                 End If
                 ' ShowDialog does not dispose the dialog, so it is disposed explicitly.
@@ -1183,7 +1183,7 @@ Public Class frmAlmacenDif
                         ' These families print X as one x+y figure with a single m label. The list
                         ' is matched by family name and is maintained separately from the grid
                         ' headers in actGrid.
-                        Case "DSX-XXL", "DSX-XXL-W", "DHV", "DQF", "KWB", "DQJ-SL", "DQJ-SLC", "SAQ", "SAR", "IDA", "IKA", "DAV", "DAV-F", "SIA", "PIL"
+                        Case "DSX-XXL", "DSX-XXL-W", "DHV", "DQF", "KWB", "DQJ-SL", "DQJ-SLC", "SAQ", "SAR", "SARSAQ", "IDA", "IKA", "DAV", "DAV-F", "SIA", "PIL"
                             Dim texto141 = {"texto141", "", "m", 500, 9000, 3}
                             arr.Add(texto141)
                             Dim campoX = {"campo14", "X", "x+y", 500, 9000, 3}
@@ -1248,7 +1248,7 @@ Public Class frmAlmacenDif
     ''' Runs on every close, including when the form closes itself after the last deletion.
     ''' </summary>
     Private Sub frmAlmacen_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
-        If dtAlmacen.Rows.Count >= 0 Then
+        If dtAlmacen.Rows.Count > 0 Then
             ' Takes FK_APT back out of APT first, so the caller's table gets its original values
             ' back before it is possibly cleared.
             revisaFK()
