@@ -14,7 +14,7 @@ Imports BELVOVIA.Reports.Win
 Partial Public Class frmAlmacenNBS
     Inherits frmBaseA
 
-    Private ReadOnly _reportViewerNBS As frmReportViewer
+    Private _reportViewerNBS As frmReportViewer
     Private _rptNbs As IReportManagerWinNbs
 
 
@@ -204,6 +204,7 @@ Partial Public Class frmAlmacenNBS
 
             ' A new viewer is created for every print.
             form = New frmReportViewer(Nothing, Nothing)
+            _reportViewerNBS = form
 
             _rptNbs = New BELVOVIA.Reports.Catalogo.Manager.Lw.Nbs.ReportManagerWinNbs() With {
                                                         .LocalReport = form.ReportViewer.LocalReport
