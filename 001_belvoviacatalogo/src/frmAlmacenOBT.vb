@@ -214,10 +214,9 @@ Public Class frmAlmacenOBT
                 Dim frmaviso = New frmAvisoNw(texto & dgAlmacen.DataSource.DefaultView(dgAlmacen.CurrentRowIndex)("TIPO").ToString, "Borrar", 1, 1, Nothing)
                 frmaviso.ShowDialog()
                 If frmaviso.DialogResult = DialogResult.Yes Then
-                    ' The grid's row index is used here as a table index. This holds only while
-                    ' the table's stored row order matches the ORD sort of the view, because the
-                    ' prompt above reads the row from the sorted view.
-                    dtAlmacen.Rows(dgAlmacen.CurrentRowIndex).Delete()
+                    ' The row is taken from the sorted view, the same one the prompt above reads,
+                    ' so the deleted row is the one shown in the grid.
+                    dgAlmacen.DataSource.DefaultView(dgAlmacen.CurrentRowIndex).Row.Delete()
                     ' AcceptChanges removes the deleted row from the table for good, so Rows.Count
                     ' drops at once and the check below sees the new count.
                     dtAlmacen.AcceptChanges()
