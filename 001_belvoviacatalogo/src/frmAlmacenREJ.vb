@@ -20,7 +20,7 @@ Public Class frmAlmacenREJ
     Protected idiomaForm As Grupos.clsIdiomas
     Protected dtAlmacen As DataTable = New DataTable()
     Protected bloqueo As Integer = 0
-    Private ReadOnly _reportViewerDif As frmReportViewer
+    Private _reportViewerDif As frmReportViewer
     Private _rptDif As IReportManagerWinRej
 
     ''' <summary>
@@ -341,7 +341,7 @@ Public Class frmAlmacenREJ
                 If dr.DialogResult = System.Windows.Forms.DialogResult.Yes Then
                     ' Delete only marks the row. AcceptChanges removes it from Rows, so the count
                     ' check below sees the new total.
-                    dtAlmacen.Rows(dgAlmacen.CurrentRowIndex).Delete()
+                    dgAlmacen.DataSource.DefaultView(dgAlmacen.CurrentRowIndex).Row.Delete()
                     dtAlmacen.AcceptChanges()
                 End If
                 ' The dialog is disposed only after its DialogResult has been read.
@@ -590,7 +590,7 @@ Public Class frmAlmacenREJ
                 Select Case miProducto
                     Case "FK"
                         miTitulo = IdiomaObj("tFK", idiomaForm.getListadoDT)
-                    Case "FD", "FW", "KF", "RF", "FGHV"
+                    Case "FD", "FW", "FDW", "KF", "RF", "FGHV"
                         miTitulo = IdiomaObj("tLFIL", idiomaForm.getListadoDT)
                     Case "PA", "DBB-RR", "KG", "AL", "IB", "IB-R", "LK", "BSG", "BSG-S-50"
                         miTitulo = IdiomaObj("tLGIT", idiomaForm.getListadoDT)
@@ -642,6 +642,7 @@ Public Class frmAlmacenREJ
             form.ReportViewer.SetDisplayMode(Microsoft.Reporting.WinForms.DisplayMode.PrintLayout)
             ' Show rather than ShowDialog leaves this form usable while the report is open.
             form.Show()
+            _reportViewerDif = form
         Catch ex As clsError
             msgError(ex)
         Catch ex As Exception
