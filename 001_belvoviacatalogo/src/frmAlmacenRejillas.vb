@@ -21,7 +21,7 @@ Public Class frmAlmacenRejillas
     Protected dtAlmacen As New DataTable
     Protected bloqueo As Integer = 0
     Public miProducto As String
-    Private ReadOnly _reportViewerDif As frmReportViewer
+    Private _reportViewerDif As frmReportViewer
     Private _rptDif As IReportManagerWinRej
 #Region "Declaraciones"
     ''' <summary>
@@ -260,8 +260,8 @@ Public Class frmAlmacenRejillas
                 End If
                 frmVentana.Dispose()
             End If
-            ' Deleting the last line closes the window, and the Closed handler then asks again
-            ' about clearing.
+            ' Deleting the last line closes the window, and the Closed handler then finds no
+            ' lines left to clear.
             If dtAlmacen.Rows.Count = 0 Then
                 Me.Close()
             End If
@@ -407,6 +407,7 @@ Public Class frmAlmacenRejillas
 
             ' A new viewer is built for every print.
             form = New frmReportViewer(Nothing, Nothing)
+            _reportViewerDif = form
             ' "dsDifusor" must match the dataset name inside the embedded report definition. Data
             ' and parameters are built from the same dt and valores so headers and columns line
             ' up.
@@ -475,7 +476,7 @@ Public Class frmAlmacenRejillas
     ''' </summary>
     Private Sub frmAlmacen_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         'Descargamos los datos que pudieran quedar.
-        If dtAlmacen.Rows.Count >= 0 Then
+        If dtAlmacen.Rows.Count > 0 Then
             ' Message "107" asks whether to discard the stored lines.
             Dim frmVentana As New frmAvisoNw(SacaError("107", superFrm.textosTB), "Exit", 2, 1, Nothing)
             frmVentana.ShowDialog()
