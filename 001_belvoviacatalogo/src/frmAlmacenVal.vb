@@ -27,7 +27,7 @@ Public Class frmAlmacenVal
     Protected idiomaForm As clsIdiomas
     Protected dtAlmacen As New DataTable
     Protected bloqueo As Integer = 0
-    Private ReadOnly _reportViewerDif As frmReportViewer
+    Private _reportViewerDif As frmReportViewer
     Private _rptDif As IReportManagerWinVal
 
     ''' <summary>
@@ -176,7 +176,7 @@ Public Class frmAlmacenVal
                 Dim frm As New frmAvisoNw(mt & dgAlmacen.DataSource.DefaultView(dgAlmacen.CurrentRowIndex)("TIPO").ToString, "Borrar", 1, 1, Nothing)
                 frm.ShowDialog()
                 If frm.DialogResult = DialogResult.Yes Then
-                    Me.dtAlmacen.Rows(Me.dgAlmacen.CurrentRowIndex).Delete()
+                    Me.dgAlmacen.DataSource.DefaultView(Me.dgAlmacen.CurrentRowIndex).Row.Delete()
                     ' The rows were accepted on load, so the deleted row stays in Rows until this
                     ' call; the count below depends on it.
                     dtAlmacen.AcceptChanges()
@@ -248,14 +248,15 @@ Public Class frmAlmacenVal
 
     Private Sub ImprimeReportViewer(ByVal dt As DataTable, ByVal valores As ArrayList, ByVal mTitulo As String, ByVal report As eResourceCatalogo, ByVal form As frmReportViewer)
         Try
-            ' form is passed by value. The viewer created below replaces only this local, not the
-            ' caller's field.
+            ' form is passed by value. The viewer created below is also kept in the field for the
+            ' next call.
             If Not IsNothing(form) Then
                 form.Close()
                 form.Dispose()
             End If
 
             form = New frmReportViewer(Nothing, Nothing)
+            _reportViewerDif = form
             _rptDif = (New ReportManagerWinVal With {
                 .LocalReport = form.ReportViewer.LocalReport
                 }).WithReportAsAssemblyEmbeddedResource(ReportManagerOptionsCatalogo.Assembly(eAssembly.ReportingCatalogoV001), ReportManagerOptionsCatalogo.Resource(report)) _
