@@ -56,7 +56,7 @@ Partial Public Class frmBKAEN
         Try
             revisaIdioma(Me, idiomaForm.getListadoDT)
             revisaTT(Me, idiomaForm.getListadoDT)
-            Me.Text = "BKP-EN"
+            Me.Text = "BKA-EN"
             Me.miTitulo.Text = Me.miTitulo.Text.Replace("[T]", "BKA-EN")
         Catch ex As Exception
             objError.MsgAnexo = "Tecnico" : objError.Excepcion = ex : msgError(objError)
@@ -94,8 +94,10 @@ Partial Public Class frmBKAEN
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, picBK.Paint, spnResultado.Paint, spnImg.Paint
         ' A 2-pixel pen drawn from (1,1) with size minus 2 keeps the whole border inside the
         ' control.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2),
+        Using p As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(p,
                                  New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
