@@ -141,13 +141,15 @@ Partial Public Class frmBKAEN:Inherits frmBaseA
 			' The line stays locked while the dialog is open and is unlocked afterwards
 			' whether or not it was accepted.
 			If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+				Dim LinPro As frmProyectoLinea = Nothing
+				Try
 				Dim modeloX As String = Lin("CODIGO")
 				Dim descrX As String = Lin("TEXTO")
 				' Only an existing project line carries its price over; a new line starts at
 				' 0.
 				Dim fPrecio As Double = IIf(linProyecto <> 0, precio, 0)
 
-				Dim LinPro As New frmProyectoLinea(Pos1, Pos2, modeloX, descrX, Observa, Unidades, fPrecio, False, "BK", Lin)
+				LinPro = New frmProyectoLinea(Pos1, Pos2, modeloX, descrX, Observa, Unidades, fPrecio, False, "BK", Lin)
 				LinPro.ShowDialog()
 				If LinPro.estado Then
 					If linProyecto <> 0 Then
@@ -168,8 +170,10 @@ Partial Public Class frmBKAEN:Inherits frmBaseA
 					modLineas.setLinea(linProyecto)
 					cosas.revisaLP(Me, llamado)
 				End If
-				LinPro.Dispose()
+				Finally
+				If LinPro IsNot Nothing Then LinPro.Dispose()
 				modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+				End Try
 			Else
 				msgError(SacaError("930", textosTB))
 			End If
@@ -405,7 +409,7 @@ Partial Public Class frmBKAEN:Inherits frmBaseA
 			dgw.DataSource = tabla
 			dgw.Invalidate()
 		Catch ex As Exception
-			MsgBox(ex)
+			MsgBox(ex.Message)
 		End Try
 	End Sub
 #End Region
