@@ -351,7 +351,10 @@ Partial Public Class frmBKAEN
 
             End If
 
-        Catch
+        Catch ex1 As clsError
+            msgError(ex1)
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
 
     End Sub
