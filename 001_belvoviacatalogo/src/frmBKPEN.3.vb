@@ -103,7 +103,9 @@ Partial Public Class frmBKPEN
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, picBK.Paint, spnResultado.Paint, spnImg.Paint
         ' The rectangle is inset by 1 px and shrunk by 2, so the 2 px pen stays inside the
         ' control.
-        e.Graphics.DrawRectangle(New Drawing.Pen(Drawing.Color.DarkGray, 2), New Drawing.Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using pen As New Drawing.Pen(Drawing.Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(pen, New Drawing.Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
 #End Region
