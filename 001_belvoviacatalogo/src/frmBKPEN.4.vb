@@ -140,6 +140,7 @@ Partial Public Class frmBKPEN : Inherits frmBaseA
             ' The line stays locked while the edit dialog is open. Every path through the If block
             ' unlocks it at the end.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim Art As String = Lin("CODIGO")
                 Dim Descrip As String = Lin("TEXTO")
                 ' Only a non-zero linProyecto carries the stored price into the dialog. Otherwise
@@ -156,6 +157,7 @@ Partial Public Class frmBKPEN : Inherits frmBaseA
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        msg1.Dispose()
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID,
                                        frmLinea.txtPos1.Text, frmLinea.txtPos2.Text, frmLinea.txtArticulo.Text,
@@ -165,7 +167,9 @@ Partial Public Class frmBKPEN : Inherits frmBaseA
                     Me.cosas.revisaLP(Me, llamado)
                 End If
                 frmLinea.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
                 Exit Sub
