@@ -142,7 +142,7 @@ Partial Public Class frmBKPEN
             If Array.Exists(misFiltros, Function(x) x = NOMBRE) Then
                 ' This checks the text of the current filter, so a column that already has a
                 ' condition is not added a second time.
-                If Not dtModels.DefaultView.RowFilter.Contains(NOMBRE) Then
+                If Not Array.Exists(dtModels.DefaultView.RowFilter.Split(New String() {" AND "}, StringSplitOptions.None), Function(x) x.StartsWith(NOMBRE & "=")) Then
                     ' String cells are quoted and other types go in bare, as DataView filter
                     ' syntax expects.
                     If miC.ValueType.Name = "String" Then
