@@ -87,7 +87,9 @@ Partial Public Class frmBSG
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, picBSG.Paint, spnImg.Paint
         ' A 2 px pen inset by 1 keeps the whole border inside the control. Width and Height are
         ' late-bound on sender.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using lapiz As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(lapiz, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
     Public Overrides Sub control_Enter(sender As Object, e As KeyEventArgs)
         ' Only Enter triggers a recalculation; other keys are ignored here.
