@@ -327,6 +327,8 @@ Partial Public Class frmBSG
             ' The line stays locked while the dialog is open and is unlocked at the end. If the
             ' lock fails, error 930 is shown and nothing is saved.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Dim F As frmProyectoLinea = Nothing
+                Try
                 Dim Ref As String, n As String, P As Double
 
                 Ref = CStr(Lin.Item("CODIGO"))
@@ -335,7 +337,7 @@ Partial Public Class frmBSG
                 ' line starts at 0.
                 P = IIf(linProyecto <> 0, CDbl(precio), 0)
 
-                Dim F As New frmProyectoLinea(Pos1, Pos2, Ref, n, Observa, Unidades, P, False, "BSG", Lin)
+                F = New frmProyectoLinea(Pos1, Pos2, Ref, n, Observa, Unidades, P, False, "BSG", Lin)
                 F.ShowDialog()
 
                 If F.estado = True Then
@@ -361,8 +363,10 @@ Partial Public Class frmBSG
                     cosas.revisaLP(Me, llamado)
                 End If
 
-                F.Dispose()
+                Finally
+                If F IsNot Nothing Then F.Dispose()
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 MyBase.msgError(MyBase.SacaError("930", MyBase.textosTB))
             End If
