@@ -97,6 +97,7 @@ Partial Public Class frmBSG
                 Dim almacenP As New frmAlmacenRejillas(dt, "BSG", 9)
                 almacenP.ShowDialog()
                 almacenP.Focus()
+                almacenP.Dispose()
             End If
 
 
@@ -149,13 +150,15 @@ Partial Public Class frmBSG
             ' Only columns listed in misFiltros can be filtered, and a column already present in
             ' the filter is not added again.
             If Array.Exists(misFiltros, Function(x) x = miNombre) Then
-                If Not dtModels.DefaultView.RowFilter.Contains(miNombre) Then
+                If Not System.Text.RegularExpressions.Regex.IsMatch(dtModels.DefaultView.RowFilter, "(^| And )" & System.Text.RegularExpressions.Regex.Escape(miNombre) & "( IS NULL|=)") Then
                     If fila.ValueType.Name = "String" Then
                         ' Quotes inside strings are doubled for the RowFilter syntax, so O'Neil
                         ' becomes 'O''Neil'.
                         Valor = String.Format("{0}='{1}'", miNombre, Convert.ToString(fila.Value).Replace("'", "''"))
+                    ElseIf IsDBNull(fila.Value) OrElse fila.Value Is Nothing Then
+                        Valor = String.Format("{0} IS NULL", miNombre)
                     Else
-                        Valor = String.Format("{0}={1}", miNombre, fila.Value)
+                        Valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", miNombre, fila.Value)
                     End If
 
                     Texto = String.Format("{0}={1} ", mitexto, fila.Value)
@@ -233,7 +236,9 @@ Partial Public Class frmBSG
                 Me.Calcula()
             End If
 
-        Catch
+        Catch ex As Exception
+            objError.Excepcion = ex
+            Throw objError
         End Try
     End Sub
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtXKR.TextChanged,
