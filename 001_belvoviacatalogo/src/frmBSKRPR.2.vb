@@ -109,7 +109,9 @@ Partial Public Class frmBSKRPR
     Private Sub frm_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spnResultado.Paint, spnInicio.Paint, spnImg.Paint, picBK.Paint
         ' Width and Height are read late-bound from the sender. The 2-pixel pen is inset by 1 so
         ' the border stays inside the control.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using lapiz As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(lapiz, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
