@@ -144,7 +144,7 @@ Partial Public Class frmBSKRPR
                 miText = .DataGridView.Columns(.ColumnIndex).HeaderText
                 ' Only columns listed in misFiltros can be filtered, and each only once: a column
                 ' whose name already appears in RowFilter is skipped.
-                If Array.Exists(misFiltros, Function(x) x = ColName) AndAlso Not dtModels.DefaultView.RowFilter.Contains(ColName) Then
+                If Array.Exists(misFiltros, Function(x) x = ColName) AndAlso Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & ColName & "=") Then
                     If .ValueType.Name = "String" Then
                         ' Quotes inside the value are doubled for DataView filter syntax, so O'B
                         ' becomes 'O''B'.
@@ -330,7 +330,7 @@ Partial Public Class frmBSKRPR
                 ' Under Option Compare Text, "ASG" matches in any letter case.
                 btnASG.Checked = If(l("ASG") = "ASG", True, False)
                 Me.cmbCalculo.SelectedValue = "Vzu"
-                Me.txtVzu.Text = String.Format("{0:#,##0}", l("VZU").ToString)
+                Me.txtVzu.Text = String.Format("{0:#,##0}", l("VZU"))
                 ' Rows that have an xTipo column keep their stored CODIGO. Other rows get a code
                 ' rebuilt from the selections made above, so those selections must come first.
                 If l.Table.Columns.Contains("xTipo") Then
@@ -341,8 +341,10 @@ Partial Public Class frmBSKRPR
 
                 Call Me.Calcula()
             End If
-        Catch
-
+        Catch ex As clsError
+            msgError(ex)
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
 
     End Sub
