@@ -101,7 +101,9 @@ Partial Public Class frmBSKRPREU
     End Sub
     Private Sub frm_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, picBK.Paint, spnResultado.Paint, spnImg.Paint
         ' The 2-pixel pen is drawn inset by 1 so the whole stroke stays inside the control.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using lapiz As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(lapiz, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
     Public Overrides Sub control_Enter(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         ' The Enter key runs the calculation from any control that routes its keys here.
