@@ -31,6 +31,7 @@ Partial Public Class frmCDD
             ' The line is locked for the whole edit and unlocked after the dialog, whether or not
             ' it was accepted. If the lock fails, only error 930 is shown.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim codigo As String = Lin("CODIGO")
                 Dim texto As String = Lin("TEXTO")
                 ' Only an existing line carries its current price into the dialog. A new line
@@ -61,7 +62,9 @@ Partial Public Class frmCDD
                     cosas.revisaLP(Me, llamado)
                 End If
                 frmLinea.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If
@@ -225,7 +228,7 @@ Partial Public Class frmCDD
             dgw.DataSource = tabla
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 
