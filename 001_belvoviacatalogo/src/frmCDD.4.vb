@@ -155,6 +155,7 @@ Partial Public Class frmCDD
             With New frmAlmDif(almacen, "CDD", 9)
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
         End If
 
@@ -200,7 +201,7 @@ Partial Public Class frmCDD
                     ' early.
                     miFiltro = String.Format("{0}='{1}'", miCell, Convert.ToString(miC.Value).Replace("'", "''"))
                 Else
-                    miFiltro = String.Format("{0}={1}", miCell, miC.Value)
+                    miFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", miCell, miC.Value)
                 End If
                 Texto = String.Format("{0}={1} ", miCellText, miC.Value)
             End If
@@ -236,7 +237,7 @@ Partial Public Class frmCDD
                 If txtXKR.Enabled() Then txtXKR.Text = Format(CType(l("XKR").ToString, Double), "#0.0")
                 If txtI.Enabled() Then txtI.Text = Format(CType(l("I").ToString, Double), "#0.0")
                 If txtTV.Enabled() Then txtTV.Text = Format(CType(l("TV").ToString, Double), "#0.00")
-                If l.Table.Columns.Contains("xTipo") Then
+                If l.Table.Columns.Contains("CODIGO") Then
                     miNwCode = l("CODIGO")
                 Else
                     miNwCode = codigoOn()
@@ -245,7 +246,8 @@ Partial Public Class frmCDD
                 Me.BringToFront()
                 Call Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
     Private Sub txt_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtVZU.TextChanged, txtTV.TextChanged, txtI.TextChanged, txtXKR.TextChanged, txtATK.TextChanged, txtVMAX.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged
