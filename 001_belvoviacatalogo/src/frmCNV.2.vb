@@ -86,7 +86,9 @@ Partial Public Class frmCNV
     End Sub
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, picDibu.Paint, picCNV.Paint, spnResultado.Paint
         ' The 1-pixel offset and the size minus 2 keep the 2-pixel border inside the control.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using p As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(p, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 #End Region 'Formulario
 
