@@ -33,6 +33,7 @@ Partial Public Class frmCNV
             Dim miform2 = New frmAlmacenCNV(Almacen, "CNV", 9)
             miform2.ShowDialog()
             miform2.Focus()
+            miform2.Dispose()
         End If
     End Sub
 
@@ -49,9 +50,9 @@ Partial Public Class frmCNV
                 _CARCASA = lin.Item("CARCASA").ToString
                 txtAltitud.Text = lin.Item("ALTITUD").ToString
                 cmbCalculo.SelectedValue = "flow"
-                txtTEW_C.Text = Format(CInt(lin.Item("TEW_C").ToString), "#0.#")
-                txtTSW_C.Text = Format(CInt(lin.Item("TSW_C").ToString), "#0.#")
-                txtTR_C.Text = Format(CInt(lin.Item("Traum_C").ToString), "#0.#")
+                txtTEW_C.Text = Format(CDbl(lin.Item("TEW_C").ToString), "#0.#")
+                txtTSW_C.Text = Format(CDbl(lin.Item("TSW_C").ToString), "#0.#")
+                txtTR_C.Text = Format(CDbl(lin.Item("Traum_C").ToString), "#0.#")
                 txtVW_C.Text = Format(CInt(lin.Item("Vw_C").ToString), "#0")
                 cmbRemate.SelectedValue = lin.Item("EJECUCION")
                 cmbRejSop.SelectedValue = lin.Item("SOPORTEREJILLA")
@@ -105,13 +106,14 @@ Partial Public Class frmCNV
         Try
             ' The limit check only runs for a non-zero LG, so zero is let through to the revisaLG
             ' comparison below.
-            If txtLG.Text <> 0 AndAlso txtLG.LimitesMira(0, 0, False) = False Then
+            If txtLG.Text <> "" AndAlso txtLG.Text <> 0 AndAlso txtLG.LimitesMira(0, 0, False) = False Then
                 txtLG.Focus()
                 Throw New Exception(String.Format("{0} LG {1}{2}", SacaError("5201", textosTB), vbNewLine & vbNewLine, txtLG.limiteText))
             End If
 
             Dim dr As DataRow
-            dr = ObjToRow(CType(dgModels.CurrentRow.DataBoundItem, CnvDTO))
+            Dim o = CType(dgModels.CurrentRow.DataBoundItem, CnvDTO)
+            dr = ObjToRow(o)
             'Procede
             If If(txtLG.Text <> "", CInt(txtLG.Text), 0) >= iModel.revisaLG(dr) Then
 
@@ -123,6 +125,13 @@ Partial Public Class frmCNV
                 dr("MEDIDAS") = iModel.creaMedidas(dr("BOCADIAMETRO"), dr("H"), dr("LG"), dr("B"))
 
                 dr("TEXTO") = iModel.sacaTexto(dr)
+
+                o.LG = dr("LG")
+                o.CARCASA = dr("CARCASA")
+                o.CODIGO = dr("CODIGO")
+                o.MEDIDAS = dr("MEDIDAS")
+                o.TEXTO = dr("TEXTO")
+                dgModels.Refresh()
 
                 pnCarcasa.Visible = False
                 btnCancelar.PerformClick()
