@@ -126,7 +126,9 @@ Partial Public Class frmCNVA
 
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, picDibu.Paint, picCNV.Paint, spnResultado.Paint
         ' A 2-pixel border inset by 1 keeps the whole stroke inside the control.
-        e.Graphics.DrawRectangle(New Pen(Drawing.Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using p As New Pen(Drawing.Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(p, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
