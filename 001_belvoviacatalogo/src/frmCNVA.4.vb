@@ -33,6 +33,8 @@ Partial Public Class frmCNVA
       txtAltitud.Text = Format(0, "#0")
       ' The room air value goes back to 100 in the "tpc" (%) unit, and altitude goes back to 0.
       txtVr.Text = 100.ToString("#0")
+      If cmbVrVar.Items.Count > 0 Then cmbVrVar.SelectedValue = "tpc"
+      OldVr = "tpc"
       txtTEW_F.Text = iniSl.Tewf.ToString("#0.0")
       txtTSW_F.Text = iniSl.Tswf.ToString("#0.0")
       txtTR_F.Text = iniSl.Trf.ToString("#0.0")
@@ -304,9 +306,10 @@ Partial Public Class frmCNVA
     limitesForm()
   End Sub
   Private Sub cmbVr_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbVrVar.SelectedValueChanged
-    ' The value is parsed before the unit changes. Non-numeric text in txtVr makes CType throw.
+    ' The value is parsed before the unit changes. Non-numeric text in txtVr is read as 0.
     Dim unitario As String = CType(sender, ComboBox).SelectedValue
-    Dim valor As Double = CType(txtVr.Text, Double)
+    Dim valor As Double
+    Double.TryParse(txtVr.Text, valor)
     Select Case unitario
       Case "tpc"
         pnRegulacion.Enabled = True
