@@ -381,6 +381,7 @@ Partial Public Class frmCNVA
             ' The line is locked for as long as frmProyectoLinea is open. The unlock call after
             ' the dialog is reached whether or not the user confirmed.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim vptCodigo As String = product.CODIGO
                 Dim vptTexto As String = product.TEXTO
                 ' linProyecto is an Integer used as a Boolean here. Any nonzero line passes the
@@ -408,7 +409,9 @@ Partial Public Class frmCNVA
                 End If
                 lista.Dispose()
 
-                modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                Finally
+                    modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", superFrm.textosTB))
             End If
