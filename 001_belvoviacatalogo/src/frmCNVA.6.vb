@@ -238,7 +238,7 @@ Partial Public Class frmCNVA
                 col.SortMode = DataGridViewColumnSortMode.Automatic
             Next
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 #End Region
