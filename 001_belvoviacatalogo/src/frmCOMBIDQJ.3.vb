@@ -215,6 +215,8 @@ Partial Public Class frmCOMBIDQJ
             ' in actDatos.
             Dim Lin As DataRow = dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row
             CARGAFICHA(Lin)
+        Catch ex As BELVOVIA.datos.Excepcion.clsError
+            msgError(ex)
         Catch ex As Exception
 
         End Try
