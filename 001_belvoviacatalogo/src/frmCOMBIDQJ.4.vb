@@ -129,7 +129,7 @@ Partial Public Class frmCOMBIDQJ
 
                 ' Vzu / Vab must be above 0.5, e.g. Vzu 600 and Vab 1000 gives 0.6 and passes,
                 ' while Vzu 400 and Vab 1000 gives 0.4 and is rejected.
-                Dim ratio = txtVzu.valorNumerico / txtVab.valorNumerico
+                Dim ratio = If(txtVzu.valorNumerico = 0 OrElse txtVab.valorNumerico = 0, 1, txtVzu.valorNumerico / txtVab.valorNumerico)
                 If ratio <= 0.5 Then
                     txtVzu.Focus()
                     Throw New Exception(SacaError("5201", textosTB) & (" Vzu ") & (" < Vab  ") & vbCrLf & vbCrLf & (" Vzu / Vab") & (" > 0.5  "))
@@ -240,6 +240,7 @@ Partial Public Class frmCOMBIDQJ
             Dim miModel2 As New frmAlmCOMBI(dt, "COMBIDQJ", 9)
             miModel2.ShowDialog()
             miModel2.Focus()
+            miModel2.Dispose()
         End If
 
     End Sub
@@ -318,7 +319,7 @@ Partial Public Class frmCOMBIDQJ
             unlockAll(allTxt)
             ' A supply sound power excludes the extract one; Lwaab stays editable only while Lwazu
             ' is zero or not numeric.
-            If sender.name = "txtLwazu" And sender.valorNumerico <> 0 Then txtLwaab.Enabled = False
+            If IsNumeric(txtLwazu.Text) AndAlso txtLwazu.valorNumerico <> 0 Then txtLwaab.Enabled = False
             If sender.name = "txtLwazu" And sender.valorNumerico = 0 Then txtLwaab.Enabled = True
             lockCajas()
         Else
