@@ -36,7 +36,7 @@ Partial Public Class frmCOMBIDQJ
             End If
           Case Is = "A"
             If txtVab.Enabled = True Then
-              txtVab.Text = Format(CInt(l("VZU").ToString), "#,##0")
+              txtVab.Text = Format(CInt(l("VAB").ToString), "#,##0")
             End If
             If txtAptab.Enabled = True Then
               txtAptab.Text = Format(CInt(l("APTAB").ToString), "#0")
@@ -55,7 +55,7 @@ Partial Public Class frmCOMBIDQJ
               txtLwazu.Text = Format(CInt(l("LWAZU").ToString), "#0")
             End If
             If txtVab.Enabled = True Then
-              txtVab.Text = Format(CInt(l("VZU").ToString), "#,##0")
+              txtVab.Text = Format(CInt(l("VAB").ToString), "#,##0")
             End If
             If txtAptab.Enabled = True Then
               txtAptab.Text = Format(CInt(l("APTAB").ToString), "#0")
