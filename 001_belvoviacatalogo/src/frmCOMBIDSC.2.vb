@@ -112,7 +112,9 @@ Partial Public Class frmCOMBIDSC
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, picCOMBIDSC.Paint, spnResultado.Paint, spnImg.Paint, picIR.Paint
         ' sender is read late-bound; every handled control has Width and Height. The 1-pixel inset
         ' keeps the 2-pixel border inside the control.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2.0F), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2.0F)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
     ''' <summary>
     ''' Enter in any input starts the calculation.
