@@ -12,6 +12,7 @@ Partial Public Class frmCOMBIDSC
 
 
     Private Sub GrabarLinea(Lin As DataRow)
+        Dim bloqueada As Boolean = False
         Try
             ' A stored project that no longer passes okProyecto is reset to 0 so the user is asked
             ' to open one.
@@ -35,6 +36,7 @@ Partial Public Class frmCOMBIDSC
                 Me.msgError(SacaError("930", superFrm.textosTB))
                 Exit Sub
             End If
+            bloqueada = True
             Dim miCode As String = Lin("CODIGO") & " | " & Lin("SK_CODIGO")
             Dim miText As String = Lin("TEXTO") & vbCrLf & vbCrLf & Lin("SK_TEXTO")
             ' The stored price is carried over only when an existing line is edited. A line with
@@ -52,6 +54,7 @@ Partial Public Class frmCOMBIDSC
                     tAv.ShowDialog()
                     If tAv.DialogResult = DialogResult.Yes Then
                         modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                        bloqueada = False
                         linProyecto = 0
                     End If
                 End If
@@ -63,10 +66,13 @@ Partial Public Class frmCOMBIDSC
             End If
             frmlin.Dispose()
             ' The line is unlocked whether the dialog was accepted or cancelled.
+            bloqueada = False
             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
         Catch objexc As datos.Excepcion.clsError
+            If bloqueada Then modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
             Throw objexc
         Catch ex As Exception
+            If bloqueada Then modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
             objError.Excepcion = ex
             Throw objError
         End Try
@@ -206,7 +212,7 @@ Partial Public Class frmCOMBIDSC
             dgw.Invalidate()
         Catch exa As Exception
             ' Binding errors are only shown to the user and are not rethrown.
-            MsgBox(exa)
+            MsgBox(exa.Message)
         End Try
     End Sub
 End Class
