@@ -85,8 +85,11 @@ Partial Public Class frmCOMBIDSC
             ' still maps to the right DataRow.
             Dim rr = dtModels.DefaultView(Me.dgModels.CurrentRow.Index).Row
             CARGAFICHA(rr)
+        Catch er As clsError
+            msgError(er)
         Catch ex As Exception
-
+            objError.Excepcion = ex
+            msgError(objError)
         End Try
 
     End Sub
