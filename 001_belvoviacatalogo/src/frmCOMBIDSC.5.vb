@@ -240,6 +240,7 @@ Partial Public Class frmCOMBIDSC
             With New frmAlmCOMBI(dt, "COMBIDSC", 9)
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
         End If
     End Sub
@@ -290,7 +291,7 @@ Partial Public Class frmCOMBIDSC
                         ' DataView expression stays valid. For example, O'Neil becomes 'O''Neil'.
                         VALOR = String.Format("{0}='{1}'", ColumnNAME, Convert.ToString(.Value).Replace("'", "''"))
                     Else
-                        VALOR = String.Format("{0}={1}", ColumnNAME, .Value)
+                        VALOR = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", ColumnNAME, .Value)
                     End If
                     TEXTO2 = String.Format("{0}={1} ", TEXTO, .Value)
                 End If
@@ -441,7 +442,8 @@ Partial Public Class frmCOMBIDSC
                 Calcula()
             End If
 
-        Catch
+        Catch ex As Exception
+            MsgError(ex.Message)
         End Try
     End Sub
     ''' <summary>
