@@ -201,6 +201,8 @@ Partial Public Class frmCOMBIPIL
             Lin = dtModels.DefaultView(dgModels.CurrentRow.Index).Row
             CARGAFICHA(Lin)
 
+        Catch ex As clsError
+            msgError(ex)
         Catch ex As Exception
 
         End Try
