@@ -112,7 +112,7 @@ Partial Public Class frmCOMBIPIL
 
                 ' In mode "C" supply must be more than half of extract. For example, Vzu 400 with
                 ' Vab 1000 gives 0.4 and is rejected, while 600 with 1000 gives 0.6 and passes.
-                If txtVzu.valorNumerico / txtVab.valorNumerico <= 0.5 Then
+                If (txtVzu.Enabled OrElse txtVzu.valorNumerico <> 0) AndAlso txtVzu.valorNumerico / txtVab.valorNumerico <= 0.5 Then
                     txtVzu.Focus()
                     Throw New Exception(String.Format("{0} Vzu   Vab  ", SacaError("5201", superFrm.textosTB)) & vbCrLf & vbCrLf & " Vzu / Vab > 0.5  ")
 
@@ -277,7 +277,7 @@ Partial Public Class frmCOMBIPIL
                     If dgC.ValueType.Name = "String" Then
                         valor = String.Format("{0}='{1}'", columna, dgC.Value)
                     Else
-                        valor = String.Format("{0}={1}", columna, dgC.Value)
+                        valor = String.Format(Globalization.CultureInfo.InvariantCulture, "{0}={1}", columna, dgC.Value)
                     End If
 
                     valorSeleccion = String.Format("{0}={1} ", headerText, dgC.Value)
@@ -303,7 +303,7 @@ Partial Public Class frmCOMBIPIL
             ' the boxes it had determined.
             unlockAll(allTxt)
             'validaciones de camara mezcla
-            If sender.name = "txtLwazu" And sender.valorNumerico <> 0 Then
+            If IsNumeric(txtLwazu.Text) AndAlso txtLwazu.valorNumerico <> 0 Then
                 txtLwaab.Enabled = False
             End If
             If sender.name = "txtLwazu" And sender.valorNumerico = 0 Then
