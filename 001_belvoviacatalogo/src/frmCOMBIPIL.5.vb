@@ -11,8 +11,8 @@ Partial Public Class frmCOMBIPIL
     ''' </summary>
     Public Sub lanzame(l As DataRow)
         ' Any failure, such as a null caller or a DBNull value that CInt or CDbl cannot convert,
-        ' ends the load silently. Fields already set stay set, and BringToFront and Calcula are
-        ' skipped.
+        ' ends the load and shows the error message. Fields already set stay set, and
+        ' BringToFront and Calcula are skipped.
         Try
             If llamado.Name = "frmProyecto" Then
                 cmbNW.SelectedValue = l("NW")
@@ -33,7 +33,7 @@ Partial Public Class frmCOMBIPIL
                         If txtLwazu.Enabled Then txtLwazu.Text = Format(CInt(l("LWAZU").ToString), "#0")
 
                     Case "A"
-                        If txtVab.Enabled Then txtVab.Text = Format(CInt(l("VZU").ToString), "#,##0")
+                        If txtVab.Enabled Then txtVab.Text = Format(CInt(l("VAB").ToString), "#,##0")
                         If txtAptab.Enabled Then txtAptab.Text = Format(CInt(l("APTAB").ToString), "#0")
                         If txtLwaab.Enabled Then txtLwaab.Text = Format(CInt(l("LWAAB").ToString), "#0")
 
@@ -41,7 +41,7 @@ Partial Public Class frmCOMBIPIL
                         If txtVzu.Enabled Then txtVzu.Text = Format(CInt(l("VZU").ToString), "#,##0")
                         If txtAptzu.Enabled Then txtAptzu.Text = Format(CInt(l("APTZU").ToString), "#0")
                         If txtLwazu.Enabled Then txtLwazu.Text = Format(CInt(l("LWAZU").ToString), "#0")
-                        If txtVab.Enabled Then txtVab.Text = Format(CInt(l("VZU").ToString), "#,##0")
+                        If txtVab.Enabled Then txtVab.Text = Format(CInt(l("VAB").ToString), "#,##0")
                         If txtAptab.Enabled Then txtAptab.Text = Format(CInt(l("APTAB").ToString), "#0")
                         If txtLwaab.Enabled Then txtLwaab.Text = Format(CInt(l("LWAAB").ToString), "#0")
 
@@ -60,7 +60,7 @@ Partial Public Class frmCOMBIPIL
 
             End If
         Catch ex As Exception
-
+            msgError(ex.Message)
         End Try
     End Sub
 
