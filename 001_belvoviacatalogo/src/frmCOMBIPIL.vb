@@ -150,8 +150,10 @@ Partial Public Class frmCOMBIPIL
 
     Private Sub frm_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, picCOMBIPIL.Paint, spnImg.Paint, spnResultado.Paint, picIR.Paint, picR.Paint, picI.Paint
         ' The 2-pixel pen is inset by 1 so the whole border stays inside the control.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), _
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, _
                                              New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Private Sub cmbAire_Hover(sender As Object, e As System.EventArgs) Handles cmbAire.MouseHover
