@@ -105,7 +105,9 @@ Partial Public Class frmCTT
 
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, picCTT.Paint, spnResultado.Paint
         ' The 2-pixel pen is inset by 1 so the whole border stays inside the control's bounds.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using pen As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(pen, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(sender As Object, e As KeyEventArgs)
