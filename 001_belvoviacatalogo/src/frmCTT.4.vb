@@ -461,12 +461,14 @@ Partial Public Class frmCTT
             'ITEMS
             cmbItems.Add(New cmbItems("DSX", ""))
             ' DBB and DSA are offered only for "0000" or a height of 2300 or more, so they are
-            ' absent at the default 2200. Or does not short-circuit, so CInt always runs. Text
-            ' such as "xxxx" makes it throw, and the Catch then leaves cmbDifZu as it was.
-            If cmbAltura.SelectedValue = "0000" Or CInt(cmbAltura.Text.ToString) >= 2300 Then
+            ' absent at the default 2200. Text such as "xxxx" is not a height, so it does not
+            ' qualify.
+            Dim altura As Double
+            Dim alturaAlta As Boolean = Double.TryParse(cmbAltura.Text, altura) AndAlso CInt(altura) >= 2300
+            If cmbAltura.SelectedValue = "0000" OrElse alturaAlta Then
                 cmbItems.Add(New cmbItems("DBB", ""))
             End If
-            If cmbAltura.SelectedValue = "0000" Or CInt(cmbAltura.Text.ToString) >= 2300 Then
+            If cmbAltura.SelectedValue = "0000" OrElse alturaAlta Then
                 cmbItems.Add(New cmbItems("DSA", ""))
             End If
             cmbItems.Add(New cmbItems("WGA", ""))
