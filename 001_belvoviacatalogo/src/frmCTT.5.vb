@@ -376,6 +376,8 @@ Partial Public Class frmCTT
             ' The line stays locked for the whole edit. If the lock cannot be taken, message 930
             ' is shown and no dialog opens.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Dim frm As frmProyectoLinea = Nothing
+                Try
 
                 Dim Articulo As String = l.CODIGO
                 Dim desc As String = l.Texto
@@ -383,7 +385,7 @@ Partial Public Class frmCTT
                 ' 0.
                 Dim fPrecio As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
 
-                Dim frm As New frmProyectoLinea(Pos1, Pos2, Articulo, desc, Observa, Unidades, fPrecio, False, "CTT", estaline)
+                frm = New frmProyectoLinea(Pos1, Pos2, Articulo, desc, Observa, Unidades, fPrecio, False, "CTT", estaline)
 
                 frm.ShowDialog()
                 If frm.estado Then
@@ -404,8 +406,10 @@ Partial Public Class frmCTT
 
                     Me.cosas.revisaLP(Me, llamado)
                 End If
-                frm.Dispose()
-                modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                Finally
+                    If frm IsNot Nothing Then frm.Dispose()
+                    modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", controles.superFrm.TextosTB))
             End If
