@@ -66,7 +66,7 @@ Partial Public Class frmCTT
     End Sub
 
     Private Sub Gd_move(sender As Object, e As EventArgs) Handles dgModels.CurrentCellChanged
-        ' Any exception while loading the sheet is swallowed here, including the clsError that
+        ' Any exception while loading the sheet is reported here, including the clsError that
         ' CARGAFICHA throws. The labels keep whatever values they held when the failure happened.
         Try
             If dgModels.Rows.Count <= 0 Then Return
@@ -74,8 +74,11 @@ Partial Public Class frmCTT
             Dim selected As SelroLix.CTT.DTOs.CttDTO = dgModels.CurrentRow.DataBoundItem
 
             CARGAFICHA(selected)
+        Catch ex As datos.Excepcion.clsError
+            msgError(ex)
         Catch ex As Exception
-
+            objError.Excepcion = ex
+            msgError(objError)
         End Try
     End Sub
 
