@@ -9,7 +9,7 @@ Partial Public Class frmCTT
 
     ''' <summary>
     ''' Loads a saved project line into the controls and recalculates. The row columns it reads are
-    ''' the ones ObjToRow writes. Any exception is caught with no message, such as CInt or CDbl on
+    ''' the ones ObjToRow writes. Any exception is caught and its message shown, such as CInt or CDbl on
     ''' an empty or DBNull cell. Controls set before it keep their new values, and Calcula is not
     ''' run.
     ''' </summary>
@@ -46,10 +46,10 @@ Partial Public Class frmCTT
                 txtHR_C.Text = Format(CInt(l("HR_H").ToString), "#0")
                 txtCW_C.Text = Format(CInt(l("VW_H").ToString), "#0")
 
-                ' When VP is 0 the fresh-air boxes are not touched and keep whatever they held
-                ' before.
+                ' The fresh-air volume is always loaded. When VP is 0 the other fresh-air boxes are
+                ' not touched, since a zero volume adds no fresh-air load whatever they hold.
+                txtVpr.Text = Format(CDbl(l("VP").ToString), "#0.#")
                 If l("VP") > 0 Then
-                    txtVpr.Text = Format(CDbl(l("VP").ToString), "#0.#")
                     txtTPR_F.Text = Format(CDbl(l("TP_K").ToString), "#0.#")
                     ' ObjToRow writes HRP_K as Double, but here it goes through CInt, so a
                     ' fractional humidity is rounded.
@@ -77,7 +77,8 @@ Partial Public Class frmCTT
                 Me.BringToFront()
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 
