@@ -24,7 +24,7 @@ Partial Public Class frmCULTRASL
     ''' Model, length, use and altitude come first, then the cooling (_F) fields, then the heating
     ''' (_C) fields in the same order.
     ''' </summary>
-    Dim kOrdenTabControles() As String = {"cmbModelo", "cmbLongitud", "cmbUso", "txtAltitud", "txtV", "txtCW_F", "txtTEW_F", "txtTSW_F", "txtTR_F", "txtHR_F", "txtCW_C", "txtTEW_C", "txtTSW_C", "txtTR_C", "txtHR_C"}
+    Dim kOrdenTabControles() As String = {"cmbModelo", "cmbLongitud", "cmbUso", "txtAltitud", "txtVr", "txtCW_F", "txtTEW_F", "txtTSW_F", "txtTR_F", "txtHR_F", "txtCW_C", "txtTEW_C", "txtTSW_C", "txtTR_C", "txtHR_C"}
     Dim misFiltros() As String = {"CODIGOGRID"}
 
     ''' <summary>
