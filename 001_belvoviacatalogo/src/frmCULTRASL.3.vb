@@ -97,11 +97,11 @@ Partial Public Class frmCULTRASL
             Me.spcGrande.Panel2MinSize = 0
             spcGrande.SplitterDistance = 572
         Else
-            ' The distance is moved first and the minimum raised afterwards to width minus 375, so
+            ' The distance is moved first and the minimum raised afterwards to the height of Panel2, so
             ' Panel2 keeps all the space below the splitter and the splitter cannot be dragged
             ' lower.
             spcGrande.SplitterDistance = 375
-            Me.spcGrande.Panel2MinSize = Me.spcGrande.Width - Me.spcGrande.SplitterDistance
+            Me.spcGrande.Panel2MinSize = Me.spcGrande.Panel2.Height
 
         End If
 
@@ -110,7 +110,9 @@ Partial Public Class frmCULTRASL
     Private Sub frm_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles spnResultado.Paint, spnInicio.Paint, picCULTRASL.Paint
         ' A 2 px pen drawn from (1, 1) with width and height reduced by 2 keeps the whole border
         ' inside the control's bounds.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using lapiz As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(lapiz, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
 
     End Sub
 
