@@ -10,9 +10,8 @@ Partial Public Class frmCULTRASL
 
     Private Sub cmbVr_SelectedChanged(sender As Object, e As EventArgs) Handles cmbVrVar.SelectedValueChanged
         Dim _selval As String = sender.SelectedValue
-        ' Empty or non-numeric text makes CDbl throw here, before any branch runs, even when
-        ' switching to "volt".
-        Dim _val As Double = CDbl(txtVr.Text)
+        ' Empty or non-numeric text is read as 0 here, before any branch runs.
+        Dim _val As Double = If(IsNumeric(txtVr.Text), CDbl(txtVr.Text), 0)
         Select Case _selval
             Case "volt"
                 txtVr.Text = 10
