@@ -47,7 +47,6 @@ Public Class frmComfort
         IniCmbRopa()
         IniCmbAct()
         reseteach()
-        calcula()
 
     End Sub
 
@@ -109,6 +108,8 @@ Public Class frmComfort
 
         tempAct = 21.6
         miCon.TA = 21.6
+        mPun = New Point(255, 351)
+        ppva = 1280
 
         trbTR.Value = 270
         miCon.TR = 27
@@ -121,6 +122,8 @@ Public Class frmComfort
         miCon.RH = 50
         btnCLO1.Checked = True
         btnMET1.Checked = True
+        calcula()
+        picFondo.Refresh()
     End Sub
 #Region "Variables"
     Private miCon As New ZenlaTo.clsConfor
@@ -377,6 +380,7 @@ Public Class frmComfort
         Dim penLinea As Pen = New Pen(Color.Black, 1)
         Dim penT32c As Pen = New Pen(Color.Green, 1)
         Dim penT40c As Pen = New Pen(Color.Blue, 1)
+        Dim fntCurva As New Font("Arial", 6, FontStyle.Bold)
 
         Dim pun100(12) As Point
         Dim pun90(10) As Point
@@ -419,7 +423,9 @@ Public Class frmComfort
         ' saturation curve are painted here as well and then hidden by the white polygon.
         For x As Integer = 0 To 600 Step 12
             For y As Integer = 0 To 400 Step 12
-                g.FillRectangle(colorPunto(x, y), x - 6, y - 6, 12, 12)
+                Using brCelda As SolidBrush = colorPunto(x, y)
+                    g.FillRectangle(brCelda, x - 6, y - 6, 12, 12)
+                End Using
             Next
         Next
         Dim path As New System.Drawing.Drawing2D.GraphicsPath
@@ -427,29 +433,31 @@ Public Class frmComfort
         path.CloseFigure()
 
         Dim rs As New Region
+        Dim rsAnterior As Region = sender.Region
         sender.Region = rs
+        If rsAnterior IsNot Nothing Then rsAnterior.Dispose()
 
         e.Graphics.FillPath(Brushes.White, path)
         g.DrawCurve(penLinea, pun90)
-        g.DrawString("90%", New Font("Arial", 6, FontStyle.Bold), New SolidBrush(Color.White), New Point(pun90(10).X - 20, pun90(10).Y + 41))
+        g.DrawString("90%", fntCurva, Brushes.White, New Point(pun90(10).X - 20, pun90(10).Y + 41))
         g.DrawCurve(penFondo, pun80)
-        g.DrawString("80%", New Font("Arial", 6, FontStyle.Bold), New SolidBrush(Color.White), New Point(pun80(10).X - 20, pun80(10).Y + 40))
+        g.DrawString("80%", fntCurva, Brushes.White, New Point(pun80(10).X - 20, pun80(10).Y + 40))
         g.DrawCurve(penFondo, pun70)
-        g.DrawString("70%", New Font("Arial", 6, FontStyle.Bold), New SolidBrush(Color.White), New Point(pun70(10).X - 20, pun70(10).Y + 40))
+        g.DrawString("70%", fntCurva, Brushes.White, New Point(pun70(10).X - 20, pun70(10).Y + 40))
         g.DrawCurve(penFondo, pun60)
-        g.DrawString("60%", New Font("Arial", 6, FontStyle.Bold), New SolidBrush(Color.White), New Point(pun60(10).X - 20, pun60(10).Y + 35))
+        g.DrawString("60%", fntCurva, Brushes.White, New Point(pun60(10).X - 20, pun60(10).Y + 35))
         g.DrawCurve(penFondo, pun50)
-        g.DrawString("50%", New Font("Arial", 6, FontStyle.Bold), New SolidBrush(Color.White), New Point(pun50(10).X - 20, pun50(10).Y + 30))
+        g.DrawString("50%", fntCurva, Brushes.White, New Point(pun50(10).X - 20, pun50(10).Y + 30))
         g.DrawCurve(penFondo, pun40)
-        g.DrawString("40%", New Font("Arial", 6, FontStyle.Bold), New SolidBrush(Color.White), New Point(pun40(10).X - 20, pun40(10).Y + 30))
+        g.DrawString("40%", fntCurva, Brushes.White, New Point(pun40(10).X - 20, pun40(10).Y + 30))
         g.DrawCurve(penFondo, pun30)
-        g.DrawString("30%", New Font("Arial", 6, FontStyle.Bold), New SolidBrush(Color.White), New Point(pun30(10).X - 20, pun30(10).Y + 30))
+        g.DrawString("30%", fntCurva, Brushes.White, New Point(pun30(10).X - 20, pun30(10).Y + 30))
         g.DrawCurve(penFondo, pun20)
-        g.DrawString("20%", New Font("Arial", 6, FontStyle.Bold), New SolidBrush(Color.White), New Point(pun20(10).X - 20, pun20(10).Y + 30))
+        g.DrawString("20%", fntCurva, Brushes.White, New Point(pun20(10).X - 20, pun20(10).Y + 30))
         g.DrawCurve(penFondo, pun10)
-        g.DrawString("10%", New Font("Arial", 6, FontStyle.Bold), New SolidBrush(Color.White), New Point(pun10(10).X - 20, pun10(10).Y + 30))
+        g.DrawString("10%", fntCurva, Brushes.White, New Point(pun10(10).X - 20, pun10(10).Y + 30))
         g.DrawCurve(penFondo, pun0)
-        g.DrawString("0%", New Font("Arial", 6, FontStyle.Bold), New SolidBrush(Color.White), New Point(pun0(10).X - 20, pun0(10).Y + 30))
+        g.DrawString("0%", fntCurva, Brushes.White, New Point(pun0(10).X - 20, pun0(10).Y + 30))
 
         ' t × 60 px is every 5 °C. Each line starts on the top curve point at that temperature so
         ' it stays out of the white area.
@@ -460,8 +468,15 @@ Public Class frmComfort
         ' mPun is the marker's top-left corner. The click handler already shifts it by 3 px so the
         ' 6 px circle centres on the click.
         g.FillEllipse(Brushes.White, New Rectangle(mPun, New Size(6, 6)))
-        g.DrawEllipse(New Pen(Color.Black, 1), New Rectangle(mPun, New Size(6, 6)))
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 1), New Rectangle(0, 0, sender.Width - 1, sender.Height - 1))
+        g.DrawEllipse(penLinea, New Rectangle(mPun, New Size(6, 6)))
+        e.Graphics.DrawRectangle(Pens.DarkGray, New Rectangle(0, 0, sender.Width - 1, sender.Height - 1))
+
+        penFondo.Dispose()
+        penLinea.Dispose()
+        penT32c.Dispose()
+        penT40c.Dispose()
+        fntCurva.Dispose()
+        path.Dispose()
 
     End Sub
 
@@ -651,20 +666,21 @@ Public Class frmComfort
         ' before calcula repaints pic. The point's temperature is x / 12, and its humidity is read
         ' from the chart the same way as for a click.
         Dim valor As Double = calcu(miCon.CLO, miCon.MET, x / 12, CDbl(lblTR.Text), CDbl(lblVel.Text), lahumedad(y, Math.Round(x / 12, 1)))
-        colorPunto = New SolidBrush(Color.FromArgb(255, 255, 255))
+        Dim colorFin As Color = Color.FromArgb(255, 255, 255)
         ' calcu already truncates to two decimals, so these roundings leave valor unchanged.
         ' Colour runs from blue at −3 through green at 0 to red at +3, at 85 per unit (3 × 85 =
         ' 255). Example: −1.5 gives (0, 128, 128), because 127.5 is rounded to the even 128 when
         ' converted to Integer.
         If Math.Round(valor, 2) < -3 Then
-            colorPunto = New SolidBrush(Color.FromArgb(0, 0, 255))
+            colorFin = Color.FromArgb(0, 0, 255)
         ElseIf Math.Round(valor, 2) <= 0 Then
-            colorPunto = New SolidBrush(Color.FromArgb(0, 85 * valor + 255, -85 * valor))
+            colorFin = Color.FromArgb(0, 85 * valor + 255, -85 * valor)
         ElseIf Math.Round(valor, 2) <= 3 Then
-            colorPunto = New SolidBrush(Color.FromArgb(85 * valor, -85 * valor + 255, 0))
+            colorFin = Color.FromArgb(85 * valor, -85 * valor + 255, 0)
         ElseIf Math.Round(valor, 2) > 3 Then
-            colorPunto = New SolidBrush(Color.FromArgb(255, 0, 0))
+            colorFin = Color.FromArgb(255, 0, 0)
         End If
+        colorPunto = New SolidBrush(colorFin)
     End Function
     ''' <summary>
     ''' PMV by ISO 7730 for one chart point. Only PMV is returned, truncated toward zero to two
