@@ -258,6 +258,7 @@ Partial Public Class frmCompuerta
             ' The line is locked before editing and unlocked after the dialog whether or not
             ' it was saved; a failed lock only shows error 930.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+              Try
                 Dim CODIGO As String = Lin("CODIGO")
                 Dim Texto As String = Lin("TEXTO")
                 ' Only an existing line keeps its stored price; a new line starts at 0.
@@ -275,14 +276,17 @@ Partial Public Class frmCompuerta
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        frm2.Dispose()
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, FL.txtPos1.Text, FL.txtPos2.Text, FL.txtArticulo.Text, FL.txtDescripcion.Text, FL.txtUnidades.Text, FL.txtPrecio.Text, "BK", FL.txtObservaciones.Text, "", filaXML(Lin), "", FL.comercialXML)
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
                 FL.Dispose()
+              Finally
                 ' Unlocks with the current value of linProyecto, which may have changed above.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+              End Try
             Else
                 msgError(SacaError("930", controles.superFrm.textosTB))
             End If
