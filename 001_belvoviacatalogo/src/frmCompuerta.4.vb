@@ -46,9 +46,9 @@ Partial Public Class frmCompuerta
             ultAPTlim = aAPT
             ultLWAlim = aLWAST
 
-            If pnEjecucion.Visible Then ultEjecuta = cmbEjecuta.SelectedValue
-            If pnActua.Visible Then ultActuador = cmbActua.SelectedValue
-            If pnL.Visible Then ultLargo = cmbL.SelectedItem
+            If pnEjecucion.Visible Then ultEjecuta = cmbEjecuta.SelectedValue Else ultEjecuta = Nothing
+            If pnActua.Visible Then ultActuador = cmbActua.SelectedValue Else ultActuador = Nothing
+            If pnL.Visible Then ultLargo = cmbL.SelectedItem Else ultLargo = Nothing
 
 
             iModel = New BELVOVIA.Calculators.SoldeVo.Compuertas.clsBK
@@ -181,7 +181,6 @@ Partial Public Class frmCompuerta
 
 
             tsFicha.Visible = True
-            Estilo(dgw)
 
             If Not IsNothing(tabla) Then
                 If tabla.Rows.Count > 0 Then
@@ -198,6 +197,7 @@ Partial Public Class frmCompuerta
                 End If
 
             End If
+            Estilo(dgw)
             dgw.DataSource = tabla
 
 
@@ -367,7 +367,7 @@ Partial Public Class frmCompuerta
             If Array.Exists(misFiltros, Function(x As String) x = miEtiqueta) Then
 
                 'esta marcado para filtrar y veremos si ya está filtrando por esta etiqueta
-                If Not dtCompuertas.DefaultView.RowFilter.Contains(miEtiqueta) Then
+                If Not (" " & dtCompuertas.DefaultView.RowFilter).Contains(" " & miEtiqueta & "=") Then
 
                     ' String values are quoted and apostrophes doubled as the DataView expression
                     ' syntax requires, e.g. MODELO='A''B'. Numbers are written unquoted.
