@@ -205,7 +205,7 @@ Partial Public Class frmCompuerta
                     Case "BSK-RPR", "BSK-RPR-EU"
 
                         cmbNW.Text = dato("D")
-                        lstH.SelectedIndex = 0
+                        lstNW.SelectedIndex = 0
 
                         cmbL.Text = dato("L").ToString.ToString
 
@@ -221,7 +221,7 @@ Partial Public Class frmCompuerta
                 ' Airflow is chosen as the calculation basis before its value is loaded, so the
                 ' recalculation starts from the saved airflow.
                 cmbCalculo.SelectedValue = "Vzu"
-                txtVzu.Text = String.Format("{0:#,##0}", dato("VZU").ToString)
+                txtVzu.Text = String.Format("{0:#,##0}", dato("VZU"))
 
                 Calcula()
 
