@@ -112,7 +112,9 @@ Partial Public Class frmD601
         ' The 2 px pen is centred on a rectangle inset by 1, so the frame stays inside the
         ' control. For example, a 100x50 control gets the rectangle (1,1,98,48). Every handled
         ' sender must expose Width and Height.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using pen As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(pen, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
 #End Region
