@@ -189,6 +189,8 @@ Partial Public Class frmD601
 				msgError(SacaError("930", textosTB))
 
 			Else
+				Dim printProyecto As frmProyectoLinea = Nothing
+				Try
 				Dim cod As String = lin.Item("CODIGO")
 				Dim Texto As String = lin.Item("TEXTO")
 
@@ -196,7 +198,7 @@ Partial Public Class frmD601
 				' edited; new lines start at 0.
 				Dim P As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
 
-				Dim printProyecto As New frmProyectoLinea(Pos1, Pos2, cod, Texto, Observa, Unidades, P, False, "DISA", lin)
+				printProyecto = New frmProyectoLinea(Pos1, Pos2, cod, Texto, Observa, Unidades, P, False, "DISA", lin)
 				printProyecto.ShowDialog()
 
 				If printProyecto.estado Then
@@ -210,6 +212,7 @@ Partial Public Class frmD601
 							modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
 							linProyecto = 0
 						End If
+						msgc.Dispose()
 					End If
 
 					With printProyecto
@@ -220,8 +223,10 @@ Partial Public Class frmD601
 					modLineas.setLinea(linProyecto)
 					cosas.revisaLP(Me, llamado)
 				End If
-				printProyecto.Dispose()
+				Finally
+				If printProyecto IsNot Nothing Then printProyecto.Dispose()
 				modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+				End Try
 			End If
 
 
@@ -402,6 +407,7 @@ Partial Public Class frmD601
 			_D601 = _iModelDISA601.getD601List
 
 		Catch ex As Exception
+			Throw
 		End Try
 
 
