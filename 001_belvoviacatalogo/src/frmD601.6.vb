@@ -196,7 +196,7 @@ Partial Public Class frmD601
             dgw.DataSource = aux
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
     Public Sub Estilo(ByRef df As miDGW)
