@@ -21,6 +21,7 @@ Public Class frmD601code
     Protected _product As D601DTO
     Dim _codigoDTO As D601CodigoDTO
     Dim _codigoOldDTO As D601CodigoDTO
+    Dim _codigoOld As String
     Dim _LGmin As Integer
     Public Sub New(ByRef d601 As D601DTO)
         Me.New()
@@ -48,6 +49,7 @@ Public Class frmD601code
                 Exit Sub
             End If
             _codigoOldDTO = _product.CODIGODTO
+            _codigoOld = _product.CODIGO
             _codigoDTO = _product.CODIGODTO
             ' The minimum is computed from the saved code before empieza, because
             ' IniCmbProlongacion compares against it.
@@ -305,8 +307,8 @@ Public Class frmD601code
     End Sub
 
     Private Sub cmbLG_Leave(sender As Object, e As EventArgs) Handles cmbLG.Leave
-        ' The list is rebuilt with no preferred value, so it restarts at M.
-        If RevisaLG() Then IniCmbProlongacion()
+        ' The list is rebuilt keeping the current choice when it is still offered.
+        If RevisaLG() Then IniCmbProlongacion(cmbProlongacion.SelectedValue)
     End Sub
     Public Sub IniCmbProlongacion(Optional standar As String = "")
         Try
@@ -557,9 +559,10 @@ Public Class frmD601code
     End Sub
 
     Private Sub btnExit_Click(sender As Object, e As EventArgs) Handles btnExit.Click
-        ' Restores the DTO held at load. estado stays False so the caller treats the dialog as
+        ' Restores the DTO and code held at load. estado stays False so the caller treats the dialog as
         ' cancelled.
         _product.CODIGODTO = _codigoOldDTO
+        _product.CODIGO = _codigoOld
         estado = False
         Me.Close()
         Exit Sub
