@@ -115,8 +115,8 @@ Partial Public Class frmDAV
             If txtI.Enabled Then txtI.Text = Format(CDbl(l("I").ToString), "#0.0")
             If txtTV.Enabled Then txtTV.Text = Format(CDbl(l("TV").ToString), "#0.00")
 
-            ' A row that carries xTipo keeps its saved CODIGO.
-            If l.Table.Columns.Contains("xTipo") Then
+            ' A row that carries CODIGO keeps its saved CODIGO.
+            If l.Table.Columns.Contains("CODIGO") Then
                 miNwCode = CStr(l("CODIGO"))
             Else
                 miNwCode = codigoOn()
@@ -125,6 +125,7 @@ Partial Public Class frmDAV
             Me.BringToFront()
             Calcula()
         Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 
