@@ -107,16 +107,17 @@ Partial Public Class frmDAV
             spcGrande.Panel2MinSize = 0
             spcGrande.SplitterDistance = 572
         Else
-            ' On the way back the splitter moves first, and only then is Panel2 pinned to all the
-            ' remaining width. With a width of 900 that gives a minimum of 586, so the right panel
-            ' cannot be shrunk while the image layer is hidden.
+            ' On the way back the splitter moves first, and only then is the 240-pixel minimum set
+            ' at load given back to Panel2.
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, picDAV.Paint, spnImg.Paint, picD.Paint
         ' The 2-pixel border is inset by 1 pixel so its full width stays inside the control.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
     ''' <summary>
     ''' Enter in any input runs the calculation.
