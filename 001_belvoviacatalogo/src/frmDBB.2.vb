@@ -87,7 +87,9 @@ Partial Public Class frmDBB
 
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, picDBB.Paint, spnImg.Paint, picF.Paint, picA.Paint, picE.Paint
         ' The 2-pixel pen is inset by 1, so the whole border stays inside the control.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using p As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(p, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
