@@ -97,6 +97,7 @@ Partial Public Class frmDBB
             Dim F As New frmAlmDif(dato, "DBB", 9)
             F.ShowDialog()
             F.Focus()
+            F.Dispose()
 
         End If
 
@@ -137,11 +138,11 @@ Partial Public Class frmDBB
             Dim nombreColumna = celdaActual.DataGridView.Columns.Item(celdaActual.ColumnIndex).Name
             Dim nombreColumnaT = celdaActual.DataGridView.Columns.Item(celdaActual.ColumnIndex).HeaderText
             If Array.Exists(misFiltros, Function(x) x = nombreColumna) Then
-                If Not dtModels.DefaultView.RowFilter.Contains(nombreColumna) Then
+                If Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & nombreColumna & "=") Then
                     If celdaActual.ValueType.Name = "String" Then
                         Value = $"{nombreColumna}='{celdaActual.Value}'"
                     Else
-                        Value = $"{nombreColumna}={celdaActual.Value}"
+                        Value = $"{nombreColumna}={Convert.ToString(celdaActual.Value, System.Globalization.CultureInfo.InvariantCulture)}"
                     End If
                     Msj = $"{nombreColumnaT}={celdaActual.Value} "
                 End If
@@ -168,7 +169,7 @@ Partial Public Class frmDBB
                 _AK = l("AK_CODIGO").ToString
                 _AKTexto = l("AK_TEXTO").ToString
 
-                cmbTipo.SelectedValue = l("xTipo")
+                If l.Table.Columns.Contains("xTipo") Then cmbTipo.SelectedValue = l("xTipo")
                 cmbEjecucion.SelectedValue = l("xEjecucion")
                 cmbAire.SelectedValue = l("xAire")
                 cmbL.SelectedItem = l("L")
