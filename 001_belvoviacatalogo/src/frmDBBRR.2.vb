@@ -107,7 +107,9 @@ Partial Class frmDBBRR
 
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spnImg.Paint, spnInicio.Paint, picDBBRR.Paint, picImg1.Paint, picImg2.Paint, picHelp.Paint
         ' A 2-pixel pen inset by 1 keeps the whole border inside the control.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
 
     End Sub
 
@@ -339,8 +341,12 @@ Partial Class frmDBBRR
                     Me.Close()
             End Select
 
+        Catch err As datos.Excepcion.clsError
+            msgError(err)
         Catch ex As Exception
-
+            objError.MsgAnexo = "DBBRR"
+            objError.Excepcion = ex
+            msgError(objError)
         End Try
 
     End Sub
