@@ -240,7 +240,7 @@ Partial Public Class frmDBBRR
                         ' the DataView expression.
                         Valor = String.Format("{0}='{1}'", cmi, Convert.ToString(c.Value).Replace("'", "''"))
                     Else
-                        Valor = String.Format("{0}={1}", cmi, c.Value)
+                        Valor = If(c.Value Is Nothing OrElse IsDBNull(c.Value), String.Format("{0} IS NULL", cmi), String.Format(Globalization.CultureInfo.InvariantCulture, "{0}={1}", cmi, c.Value))
                     End If
                     txt = String.Format("{0}={1} ", cmText, c.Value)
                 End If
@@ -334,7 +334,9 @@ Partial Public Class frmDBBRR
                 Me.BringToFront()
                 Me.Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            objError.Excepcion = ex
+            Throw objError
         End Try
     End Sub
 
