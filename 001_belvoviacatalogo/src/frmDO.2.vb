@@ -118,10 +118,11 @@ Partial Public Class frmDO
     End Sub
 
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picDO.Paint, spnInicio.Paint, spnImg.Paint, picI.Paint
-        Dim tp As New Pen(Color.DarkGray, 2)
-        ' The rectangle is inset by 1 with a 2-pixel pen, so the whole border stays inside the
-        ' control.
-        e.Graphics.DrawRectangle(tp, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using tp As New Pen(Color.DarkGray, 2)
+            ' The rectangle is inset by 1 with a 2-pixel pen, so the whole border stays inside the
+            ' control.
+            e.Graphics.DrawRectangle(tp, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(sender As Object, e As KeyEventArgs)
