@@ -37,6 +37,7 @@ Partial Public Class frmDO
             ' The project line must be locked before the edit dialog opens. If the lock fails,
             ' message 930 is shown and nothing is written.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+              Try
                 Dim mCodigo As String = Lin("CODIGO")
                 Dim mTexto As String = Lin("TEXTO")
                 ' Only an existing line keeps its stored price. A line with number 0 starts at
@@ -66,7 +67,9 @@ Partial Public Class frmDO
                     cosas.revisaLP(Me, llamado)
                 End If
                 p.Dispose()
+              Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+              End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If
@@ -212,7 +215,7 @@ Partial Public Class frmDO
             dgw.DataSource = tabla
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
     Public Sub Estilo(ByRef df As miDGW)
