@@ -218,6 +218,7 @@ Partial Public Class frmDO
             Dim frmNuevo As New frmAlmDif(almacenDOSR.getAlmacen, "DO", tipoForm.Proyecto)
             frmNuevo.ShowDialog()
             frmNuevo.Focus()
+            frmNuevo.Dispose()
 
         End If
 
@@ -272,7 +273,7 @@ Partial Public Class frmDO
                 If miCell.ValueType.Name = "String" Then
                     salida = String.Format("{0}='{1}'", miCampo, miCell.Value)
                 Else
-                    salida = String.Format("{0}={1}", miCampo, miCell.Value)
+                    salida = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", miCampo, miCell.Value)
                 End If
                 salidaText = String.Format("{0}={1} ", miTexto, miCell.Value)
             End If
@@ -331,7 +332,7 @@ Partial Public Class frmDO
                 Calcula()
             End If
         Catch ex As Exception
-
+            msgError(ex.Message)
         End Try
 
     End Sub
