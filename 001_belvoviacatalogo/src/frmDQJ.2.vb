@@ -106,7 +106,9 @@ Partial Public Class frmDQJ
     Private Sub frm_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, picDQJ.Paint, spnImg.Paint, picI.Paint, picD.Paint, picF.Paint
         ' The 2-pixel pen on a rectangle inset by 1 keeps the border inside the control. Width and
         ' Height are read late-bound from sender.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(sender As Object, e As System.Windows.Forms.KeyEventArgs)
@@ -264,6 +266,8 @@ Partial Public Class frmDQJ
         Dim nombre As String = String.Format("{0}-{1}-{2}", cmbTipo.SelectedValue, cmbEjecucion.SelectedValue, cmbLamasDis.SelectedValue)
         ' Resource names use underscores, for example "DQJ-Q-SR" becomes "DQJ_Q_SR". A missing
         ' resource makes GetObject return Nothing and the picture is cleared.
+        Dim anterior As Image = picDQJ.Image
         picDQJ.Image = CType(rm.GetObject(nombre.Replace("-", "_")), Bitmap)
+        If anterior IsNot Nothing AndAlso anterior IsNot picDQJ.Image Then anterior.Dispose()
     End Sub
 End Class
