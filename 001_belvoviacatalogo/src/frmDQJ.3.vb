@@ -358,6 +358,7 @@ Partial Public Class frmDQJ
                 Dim PrecioMod As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
                 Dim frmCabLin As New frmProyectoLinea(Pos1, Pos2, Articulo, Descripcion, Observa, Unidades, PrecioMod, False, "DQJ", Lin)
 
+                Try
                 frmCabLin.ShowDialog()
                 If frmCabLin.estado Then
                     If linProyecto <> 0 Then
@@ -383,8 +384,10 @@ Partial Public Class frmDQJ
 
                     cosas.revisaLP(Me, llamado)
                 End If
+                Finally
                 frmCabLin.Dispose()
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If
