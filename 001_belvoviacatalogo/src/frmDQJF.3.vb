@@ -272,6 +272,7 @@ Partial Public Class frmDQJF
             Dim frmDIFU2 As New frmAlmDif(dt, "DQJF", 9)
             frmDIFU2.ShowDialog()
             frmDIFU2.Focus()
+            frmDIFU2.Dispose()
         End If
 
     End Sub
@@ -313,10 +314,10 @@ Partial Public Class frmDQJF
             i.arr = df.DataGridView.Columns(df.ColumnIndex).Name
             Dim arrText As String = df.DataGridView.Columns(df.ColumnIndex).HeaderText
             If Array.Exists(misFiltros, AddressOf i.ars) Then
-                If Not dtModels.DefaultView.RowFilter.Contains(i.arr) Then
+                If Not (" " & dtModels.DefaultView.RowFilter).Contains(" " & i.arr & "=") Then
                     ' Text values are quoted and numbers are not. For example, TIPO "A" gives
                     ' TIPO='A', and NW 100 gives NW=100.
-                    If df.ValueType.Name = "String" Then Valor = String.Format("{0}='{1}'", i.arr, df.Value) Else Valor = String.Format("{0}={1}", i.arr, df.Value)
+                    If df.ValueType.Name = "String" Then Valor = String.Format("{0}='{1}'", i.arr, df.Value) Else Valor = String.Format(Globalization.CultureInfo.InvariantCulture, "{0}={1}", i.arr, df.Value)
                     ValorText = String.Format("{0}={1} ", arrText, df.Value)
                 End If
             End If
