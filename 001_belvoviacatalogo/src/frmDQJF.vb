@@ -158,7 +158,9 @@ Partial Public Class frmDQJF
 
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles picDQJF.Paint, picF.Paint, picD.Paint, spnInicio.Paint, picI.Paint, spnImg.Paint
         ' A 2-pixel border inset by 1 keeps the whole pen width inside the control's bounds.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using p As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(p, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
 
