@@ -128,7 +128,9 @@ Partial Public Class frmDQJSL
 
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles picD.Paint, spnImg.Paint, spnInicio.Paint, picDQJSL.Paint
         ' The 2-pixel border is drawn inset by one pixel so it stays inside the control.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using p As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(p, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     ''' <summary>
