@@ -152,14 +152,16 @@ Public Class frmDSA
             spcGrande.SplitterDistance = 572
         Else
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
     ''' <summary>
     ''' A 2 px border inset by 1 px so it stays inside the control's bounds.
     ''' </summary>
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picB.Paint, spnImg.Paint, spnInicio.Paint, picDSA.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using p As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(p, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
     Public Overrides Sub control_Enter(sender As Object, e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Enter Then
@@ -436,6 +438,7 @@ Public Class frmDSA
             ' The line is locked for the whole edit. Failing to get the lock shows message 930 and
             ' saves nothing.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim Ref, Txt As String
                 Dim Prc As Double
                 Ref = Lin("CODIGO")
@@ -462,8 +465,10 @@ Public Class frmDSA
                     cosas.revisaLP(Me, llamado)
                 End If
                 FormLP.Dispose()
+                Finally
                 ' Unlocks with the current linProyecto, which is 0 if the user chose Yes above.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", superFrm.textosTB))
             End If
@@ -802,6 +807,7 @@ Public Class frmDSA
             Dim frmAlm = New frmAlmDif(almacenDSA.getAlmacen, "DSA", 9)
             frmAlm.ShowDialog()
             frmAlm.Focus()
+            frmAlm.Dispose()
         End If
     End Sub
 #End Region
