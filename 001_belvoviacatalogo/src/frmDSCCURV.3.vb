@@ -162,13 +162,15 @@ Partial Public Class frmDSCCURV
             ' The line must be locked before the edit dialog opens. It is unlocked after the
             ' dialog closes, whether or not anything was saved.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Dim f0200 As frmProyectoLinea = Nothing
+                Try
                 codigo = Lin.Item("CODIGO") : texto = Lin.Item("TEXTO")
 
                 ' A price is prefilled only when an existing line is being edited; a new line
                 ' starts at 0.
                 a = CType(IIf(linProyecto <> 0, precio, 0), Double)
 
-                Dim f0200 As New frmProyectoLinea(Pos1, Pos2, codigo, texto, Observa, Unidades, a, False, "DSCU", Lin)
+                f0200 = New frmProyectoLinea(Pos1, Pos2, codigo, texto, Observa, Unidades, a, False, "DSCU", Lin)
                 f0200.ShowDialog()
 
                 If f0200.estado Then
@@ -186,8 +188,10 @@ Partial Public Class frmDSCCURV
                     cosas.revisaLP(Me, llamado)
                 End If
 
-                f0200.Dispose()
-                modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                Finally
+                    If f0200 IsNot Nothing Then f0200.Dispose()
+                    modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", superFrm.textosTB))
             End If
