@@ -138,6 +138,7 @@ Partial Public Class frmDSCL
             ' The project line is locked for the whole edit. When the lock can't be taken, message
             ' 930 is shown and nothing is saved.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Articulo = Lin.Item("CODIGO")
                 Descr = Lin.Item("TEXTO")
                 ' A stored price is offered only when an existing project line is being edited.
@@ -165,7 +166,9 @@ Partial Public Class frmDSCL
                     cosas.revisaLP(Me, llamado)
                 End If
                 newLin.Dispose()
-                modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                Finally
+                    modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", superFrm.textosTB))
             End If
@@ -321,7 +324,7 @@ Partial Public Class frmDSCL
             dgw.DataSource = tabla
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 
