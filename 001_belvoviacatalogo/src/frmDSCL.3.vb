@@ -117,9 +117,9 @@ Partial Public Class frmDSCL
         For Each X As Control In Me.pnCalculo.Controls
             If TypeOf X Is mCaja Then
                 If X.Name.StartsWith("txt") Then
-                    ' Only direct children of pnCalculo named "txt..." are reset. Boxes whose text
-                    ' already converts to False are left alone.
-                    If CBool(X.Text) Then X.Text = 0
+                    ' Only direct children of pnCalculo named "txt..." are reset. Boxes whose numeric
+                    ' text is already zero are left alone; empty or non-numeric text is set to 0.
+                    If Not IsNumeric(X.Text) OrElse CBool(X.Text) Then X.Text = 0
                 End If
             End If
         Next
