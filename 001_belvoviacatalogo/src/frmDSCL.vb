@@ -126,18 +126,18 @@ Partial Public Class frmDSCL
             spcGrande.Panel2MinSize = 0
             spcGrande.SplitterDistance = 572
         Else
-            ' The distance is set before the minimum. Then Panel2MinSize takes up all the
-            ' remaining width and locks the splitter at 314. For example, a width of 1000 gives a
-            ' minimum of 686.
+            ' The distance is set before the minimum goes back to the 240 set on load.
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
 
     Private Sub frm_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, spnImg.Paint
         ' The 2-pixel border is inset by 1 and shrunk by 2, so it stays inside the control's
         ' bounds.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
 
@@ -223,9 +223,8 @@ Partial Public Class frmDSCL
             lblCompuerta.Visible() = True
             cmbCompuerta.Visible() = True
 
-            ' With BIM and a plenum, length is capped at 1500. txtL must hold a number here,
-            ' because CDbl is applied to it unchecked.
-            If superFrm.withBIM = True AndAlso CDbl(txtL.Text) > 1500 Then
+            ' With BIM and a plenum, length is capped at 1500 when txtL holds a number.
+            If superFrm.withBIM = True AndAlso IsNumeric(txtL.Text) AndAlso CDbl(txtL.Text) > 1500 Then
                 txtL.Text = CInt(1500)
             End If
         Else
