@@ -170,6 +170,7 @@ Partial Public Class frmDSCXL
                 ' dialog starts at 0.
                 Dim elPrecio As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
                 Dim er As New frmProyectoLinea(Pos1, Pos2, coidgo, texto, Observa, Unidades, elPrecio, False, "DSCXL", Lin)
+                Try
                 er.ShowDialog()
 
                 If er.estado Then
@@ -190,9 +191,11 @@ Partial Public Class frmDSCXL
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
+                Finally
                 er.Dispose()
 
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If
@@ -352,7 +355,7 @@ Partial Public Class frmDSCXL
             dgw.Invalidate()
         Catch ex As Exception
             ' Binding errors are shown here and not passed on to the caller.
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
 
     End Sub
