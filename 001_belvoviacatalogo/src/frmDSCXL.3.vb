@@ -54,15 +54,18 @@ Partial Public Class frmDSCXL
 
     Private Sub Gd_move(sender As Object, e As EventArgs) Handles dgModels.CurrentCellChanged
         Try
-            If dtModels.Rows.Count > 0 Then
+            If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then
                 ' The view index is used because sorting or filtering the grid reorders the view
                 ' but not the table.
                 Dim Lin As DataRow = dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row
                 CARGAFICHA(Lin)
 
             End If
+        Catch ex As datos.Excepcion.clsError
+            msgError(ex)
         Catch ex As Exception
-
+            objError.Excepcion = ex
+            msgError(objError)
         End Try
 
     End Sub
@@ -169,7 +172,7 @@ Partial Public Class frmDSCXL
         For Each c As Control In pnCalculo.Controls
             ' Only mCaja boxes placed directly in pnCalculo with names starting with txt are
             ' reset; boxes inside nested containers are skipped.
-            If TypeOf c Is mCaja AndAlso c.Name.StartsWith("txt") AndAlso c.Text Then
+            If TypeOf c Is mCaja AndAlso c.Name.StartsWith("txt") AndAlso c.Text <> "0" Then
                 c.Text = 0
             End If
         Next
