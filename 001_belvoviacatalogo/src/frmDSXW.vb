@@ -168,12 +168,14 @@ Public Class frmDSXW
             spcGrande.SplitterDistance = 314
             ' Here the minimum is raised only after the distance is back at 314, so the assignment
             ' above is not constrained by the old minimum.
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
 
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, spnImg.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(sender As Object, e As KeyEventArgs)
@@ -1059,6 +1061,7 @@ Public Class frmDSXW
                 Calcula()
             End If
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
