@@ -79,7 +79,7 @@ Public Class frmDescargaDoc
 
 	Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
 		BackgroundWorker1.CancelAsync()
-		Me.Close()
+		If Not BackgroundWorker1.IsBusy Then Me.Close()
 	End Sub
 
 	Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
@@ -106,7 +106,9 @@ Public Class frmDescargaDoc
 		Dim readStopWatch As New Stopwatch
 		Dim speed As Double = -1
 		Dim tmrCounter As Integer = 0
+		Dim speedBytes As Long = 0
 
+			Try
 			While True
 				' Cancellation is checked only between reads, so a blocked read delays it.
 				If BackgroundWorker1.CancellationPending Then Exit While
@@ -115,7 +117,8 @@ Public Class frmDescargaDoc
 				Dim readLen As Integer = response.GetResponseStream.Read(outBuffer, 0, 4096)
 				bufferReadLen += readLen
 			' Percent of bytes received so far, for example 2048 of 8192 bytes gives 25.
-			Dim position As Short = CShort(CDbl(bufferReadLen) * 100 / fileLength)
+			Dim position As Short = 0
+			If fileLength > 0 Then position = CShort(CDbl(bufferReadLen) * 100 / fileLength)
 
 			'Invocamos al control
 			Me.Invoke(d2, fileLength, bufferReadLen, position, speed)
@@ -128,21 +131,24 @@ Public Class frmDescargaDoc
 
 				'Calculate speed every 5 read calls
 				tmrCounter += 1
-				If tmrCounter >= 5 Then
-					' Assumes each of the five reads filled the 4096-byte buffer: 5 × 4096 = 20480
-					' bytes. Example: 400 ms over five reads gives 20480 / 0.4 = 51200 B/s, shown
-					' as 50 KB/s.
-					speed = 20480 / (readStopWatch.ElapsedMilliseconds / 1000)
+				speedBytes += readLen
+				If tmrCounter >= 5 AndAlso readStopWatch.ElapsedMilliseconds > 0 Then
+					' Uses the bytes actually read since the last reset. Example: 20480 bytes in
+					' 400 ms gives 20480 / 0.4 = 51200 B/s, shown as 50 KB/s.
+					speed = speedBytes / (readStopWatch.ElapsedMilliseconds / 1000)
 					readStopWatch.Reset()
 					tmrCounter = 0
+					speedBytes = 0
 				End If
 
 			End While
-
+			Finally
 			response.GetResponseStream.Close()
+			response.Close()
 			' Both streams are closed before the delete below, which removes the partial file on
 			' cancel.
 			bufferWriteStream.Close()
+			End Try
 
 			If BackgroundWorker1.CancellationPending Then
 				File.Delete(whereToSave)
@@ -158,6 +164,14 @@ Public Class frmDescargaDoc
 			End If
 		End Sub
 
+	Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+		If e.Error IsNot Nothing Then
+			lblMensaje.Text = "Error"
+			MessageBox.Show("An error occurred while downloading file." & vbCrLf & e.Error.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+			Me.Close()
+		End If
+	End Sub
+
 	''' <summary>
 	''' True when the server's Last-Modified is not earlier than the local file's creation time;
 	''' False on any exception.
@@ -165,7 +179,9 @@ Public Class frmDescargaDoc
 	Public Function cFechas() As Boolean
 		Try
 			Dim d As DateTime
-			d = DirectCast(DirectCast(System.Net.WebRequest.Create(urlDonwload), System.Net.HttpWebRequest).GetResponse, System.Net.HttpWebResponse).LastModified
+			Using resp As System.Net.HttpWebResponse = DirectCast(DirectCast(System.Net.WebRequest.Create(urlDonwload), System.Net.HttpWebRequest).GetResponse, System.Net.HttpWebResponse)
+				d = resp.LastModified
+			End Using
 			Dim infoReader As New FileInfo(whereToSave)
 			If infoReader.CreationTime > d Then
 				Return False
