@@ -75,7 +75,9 @@ Partial Public Class frmDisa
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, picDibu.Paint, picDISA.Paint, spnResultado.Paint, spnVel.Paint, spnImg.Paint
 
         ' This draws a one-pixel dark grey border inset by 1 pixel on each handled panel.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 1), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using p As New Pen(Color.DarkGray, 1)
+            e.Graphics.DrawRectangle(p, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
 
     End Sub
 
@@ -425,6 +427,8 @@ Partial Public Class frmDisa
             ' The line stays locked while the dialog is open and is released at the end. A
             ' linProyecto of 0 means there is no existing project line to edit.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Dim ficha As frmProyectoLinea = Nothing
+                Try
 
                 modelo = iModel.creaCodigo(Lin)
                 descip = CStr(Lin("TEXTO"))
@@ -432,7 +436,7 @@ Partial Public Class frmDisa
                 ' starts at 0.
                 precioLin = CDbl(IIf(linProyecto <> 0, CDbl(precio), 0))
 
-                Dim ficha As New frmProyectoLinea(Pos1, Pos2, modelo, descip, Observa, Unidades, precioLin, False, "", Nothing)
+                ficha = New frmProyectoLinea(Pos1, Pos2, modelo, descip, Observa, Unidades, precioLin, False, "", Nothing)
                 ficha.ShowDialog()
 
                 If ficha.estado Then
@@ -452,8 +456,10 @@ Partial Public Class frmDisa
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                ficha.Dispose()
-                modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                Finally
+                    If ficha IsNot Nothing Then ficha.Dispose()
+                    modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
 
             Else
                 msgError(SacaError("930", textosTB))
