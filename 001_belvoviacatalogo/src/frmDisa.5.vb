@@ -11,11 +11,11 @@ Partial Public Class frmDisa
     Inherits belvovia.controles.frmBaseA
 
     Private Sub Calcula()
+        ' The active toolbar button is saved here and restored once the models are computed,
+        ' so the start button only stays pressed while the calculation runs.
+        Dim estado$ = Botonera.pulsado
         Try
 
-            ' The active toolbar button is saved here and restored once the models are computed,
-            ' so the start button only stays pressed while the calculation runs.
-            Dim estado$ = Botonera.pulsado
 
             Botonera.BontonClick(spnInicio.Tag)
             dtDISA.Clear()
@@ -193,9 +193,11 @@ Partial Public Class frmDisa
 
 
         Catch ex As clsError
+            Botonera.BontonClick(estado)
             msgError(ex)
 
         Catch ex As Exception
+            Botonera.BontonClick(estado)
             objError.MsgAnexo = "DISA"
             objError.Excepcion = ex
             Me.msgError(objError)
@@ -311,7 +313,9 @@ Partial Public Class frmDisa
 
             CargarIdiomas()
             Me.dgSeleccion.Refresh()
-            CARGAFICHA(dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row)
+            If dtDISA.DefaultView.Count > 0 Then
+                CARGAFICHA(dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row)
+            End If
 
 
 
