@@ -427,6 +427,7 @@ Partial Public Class frmDisa
             frmAlma.ShowDialog()
 
             frmAlma.Focus()
+            frmAlma.Dispose()
         End If
     End Sub
 
@@ -469,7 +470,7 @@ Partial Public Class frmDisa
                     btnT4.Checked = True
                 End If
             Else
-                cmbUso.SelectedItem = 2
+                cmbUso.SelectedIndex = 2
             End If
 
             If miDatos.Table.Columns.Contains("TUBOS") Then
