@@ -252,10 +252,10 @@ Public Class frmDocumentos
                         leaf.SelectedImageIndex = leaf.ImageIndex
                     Case "doc"
                         Dim fileName As String = item.Url.Substring(item.Url.LastIndexOf("/") + 1)
-                        ' The last URL segment must contain a dot. For example,
+                        ' A last URL segment without a dot is shown whole, with no extension. For example,
                         ' ".../manual.v2.pdf" shows "manual.v2" with extension ".pdf".
-                        Dim fileNameS As String = fileName.Substring(0, fileName.LastIndexOf("."))
-                        Dim fileExtension As String = fileName.Substring(fileName.LastIndexOf("."))
+                        Dim fileNameS As String = If(fileName.LastIndexOf(".") >= 0, fileName.Substring(0, fileName.LastIndexOf(".")), fileName)
+                        Dim fileExtension As String = If(fileName.LastIndexOf(".") >= 0, fileName.Substring(fileName.LastIndexOf(".")), "")
                         Dim leaf As TreeNode = childnode.Nodes.Add(fileNameS)
                         leaf.Tag = item.Url
                         leaf.ForeColor = Color.FromArgb(0, 100, 154)
@@ -264,8 +264,8 @@ Public Class frmDocumentos
                         leaf.SelectedImageIndex = leaf.ImageIndex
                     Case "pdf"
                         Dim fileName As String = item.Url.Substring(item.Url.LastIndexOf("/") + 1)
-                        Dim fileNameS As String = fileName.Substring(0, fileName.LastIndexOf("."))
-                        Dim fileExtension As String = fileName.Substring(fileName.LastIndexOf("."))
+                        Dim fileNameS As String = If(fileName.LastIndexOf(".") >= 0, fileName.Substring(0, fileName.LastIndexOf(".")), fileName)
+                        Dim fileExtension As String = If(fileName.LastIndexOf(".") >= 0, fileName.Substring(fileName.LastIndexOf(".")), "")
                         Dim leaf As TreeNode = childnode.Nodes.Add(fileNameS)
                         leaf.Tag = item.Url
                         leaf.ForeColor = Color.FromArgb(0, 100, 154)
