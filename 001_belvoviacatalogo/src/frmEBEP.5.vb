@@ -108,8 +108,8 @@ Partial Public Class frmEBEP
             End If
 
             If CDbl(txtVS.Text) < txtVSBis.Text Then
-                Dim V1 As Int32 = txtVS.Text
-                Dim V2 As Int32 = txtVSBis.Text
+                Dim V1 As String = txtVS.Text
+                Dim V2 As String = txtVSBis.Text
 
                 txtVS.Text = V2
                 txtVSBis.Text = V1
@@ -282,6 +282,7 @@ Partial Public Class frmEBEP
             With New frmAlmacenREG(almacen, "EBEP", 9, Nothing)
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
 
         End If
