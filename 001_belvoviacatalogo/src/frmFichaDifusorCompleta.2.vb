@@ -67,7 +67,7 @@ Partial Public Class frmFichaDifusorCompleta
             ' an earlier product's codes.
             txtSK.Text = ""
             txtDescripcionSK.Text = ""
-            If Not String.IsNullOrEmpty(miDif.Item("SK_CODIGO")) Then
+            If Not String.IsNullOrEmpty(miDif.Item("SK_CODIGO").ToString) Then
                 txtSK.Text = miDif.Item("SK_CODIGO")
                 txtDescripcionSK.Text = miDif.Item("SK_TEXTO")
             End If
@@ -213,7 +213,7 @@ Partial Public Class frmFichaDifusorCompleta
         ' For DBB-B and DBB-C, the S and M maxima share one text. The unit and legend are moved
         ' right and widened to fit it, e.g. "S: 1.20 M: 0.85".
         If miDif.Item("TIPO") = "DBB-B" Or miDif.Item("TIPO") = "DBB-C" Then
-            If IsNumeric(miDif.Item("VMAXM")) Then
+            If IsNumeric(miDif.Item("VMAXM")) AndAlso IsNumeric(miDif.Item("VMAXS")) Then
                 If Not CDbl(miDif.Item("VMAXM")) = 0 Then
                     saCam(aItemSM, True)
                     txtVmaxSM.Text = "S: " & Format(CDbl(miDif.Item("VMAXS").ToString), "#0.00") & " " & "M: " & Format(CDbl(miDif.Item("VMAXM").ToString), "#0.00")
@@ -311,7 +311,7 @@ Partial Public Class frmFichaDifusorCompleta
         If {"PIL", "DO"}.Contains(miFam) Then
             strRet = BuscaImagen(String.Format("{0}-{1}", miDif.Item("TIPO"), miDif.Item("xEjecucion")))
         ElseIf {"DSA", "PUSH"}.Contains(miFam) Then
-            strRet = BuscaImagen(miDif.Item("xTipo").ToString())
+            strRet = BuscaImagen(miDif.Item("xTipo").ToString().Trim())
         ElseIf {"STV"}.Contains(miFam) Then
             strRet = BuscaImagen(String.Format("{0}{1}", miDif.Item("TIPO"), miDif.Item("AIRE")))
         ElseIf miFam.Contains("WDA") Then
@@ -319,7 +319,7 @@ Partial Public Class frmFichaDifusorCompleta
         ElseIf miFam.Contains("CDD") Then
             strRet = BuscaImagen(String.Format("{0}-{1}-{2}", miDif.Item("TIPO"), miDif.Item("xTaladros"), miDif.Item("xEjecucion")))
         Else
-            strRet = BuscaImagen(miDif.Item("TIPO").ToString())
+            strRet = BuscaImagen(miDif.Item("TIPO").ToString().Trim())
         End If
         Return strRet.Trim.Replace("-", "_")
     End Function
