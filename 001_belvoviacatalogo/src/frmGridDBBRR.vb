@@ -91,7 +91,7 @@ Public Class frmGridDBBRR
                 Dim vzuUnidad As Integer = Me.Vzu / U
                 ' This local Vk is only what the model receives; the field Me.Vk keeps the real
                 ' value for the correction below.
-                Dim Vk As Integer = IIf(Me.Vk < 3, 3, Me.Vk)
+                Dim Vk As Double = IIf(Me.Vk < 3, 3, Me.Vk)
                 ' Only combinations whose per-unit flow lies between 50 and 1000 are calculated;
                 ' the others produce no rows.
                 If vzuUnidad >= 50 And vzuUnidad <= 1000 Then
@@ -262,9 +262,9 @@ Public Class frmGridDBBRR
             Return LWA
         Else
             Dim cGene As New calculo.clsGeneral
-            Dim Suma As Integer = 0
+            Dim Suma As Integer = LWA
             For ST1 = 2 To St
-                Suma = Math.Round(cGene.pb10(LWA, LWA), 0)
+                Suma = Math.Round(cGene.pb10(Suma, LWA), 0)
             Next
             Return Suma
 
@@ -291,8 +291,11 @@ Public Class frmGridDBBRR
                     Me.Close()
             End Select
 
+        Catch ex As Excepcion.clsError
+            msgError(ex)
         Catch ex As Exception
-
+            objError.Excepcion = ex
+            msgError(objError)
         End Try
     End Sub
 
