@@ -121,7 +121,9 @@ Partial Public Class frmIBQ
     Private Sub frm_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles picIBQ.Paint, spnInicio.Paint, spnImg.Paint
         ' The rectangle is inset by 1 and shrunk by 2 so the 2-pixel pen stays inside the control.
         ' sender is late-bound so the handler serves both the PictureBox and the panels.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using bordePen As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(bordePen, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
