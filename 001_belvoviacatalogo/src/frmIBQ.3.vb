@@ -38,6 +38,9 @@ Partial Public Class frmIBQ
             items.Add(New cmbItems("100", ""))
             frmBaseA.IniCombo(cmbCompuerta, items, "0")
         Catch ex As Exception
+            objError.MsgAnexo = "COMBI"
+            objError.Excepcion = ex
+            msgError(objError)
         End Try
     End Sub
     Public Sub IniCmbVena()
@@ -53,6 +56,9 @@ Partial Public Class frmIBQ
             items.Add(New cmbItems("LREG", ""))
             frmBaseA.IniCombo(cmbVena, items, "L000")
         Catch ex As Exception
+            objError.MsgAnexo = "COMBI"
+            objError.Excepcion = ex
+            msgError(objError)
         End Try
     End Sub
     Private Sub cmbVena_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbVena.SelectedValueChanged
