@@ -89,6 +89,7 @@ Partial Public Class frmIBQ
                 With New frmAlmacenRejillas(cmb, "IB-Q", 9)
                     .ShowDialog()
                     .Focus()
+                    .Dispose()
                 End With
         End Select
 
@@ -128,15 +129,15 @@ Partial Public Class frmIBQ
             Dim miCell As DataGridViewCell = CType(Me.dgModels, DataGridView).CurrentCell
             Dim coluxName As String = miCell.DataGridView.Columns(miCell.ColumnIndex).Name
             Dim coluxText As String = miCell.DataGridView.Columns(miCell.ColumnIndex).HeaderText
-            ' A column is filtered only if it is in misFiltros and its name does not already
-            ' appear in the filter text, so each column is filtered once.
-            If Array.Exists(Me.misFiltros, Function(x) x = coluxName) AndAlso Not (Me.dtModels.DefaultView.RowFilter.Contains(coluxName)) Then
+            ' A column is filtered only if it is in misFiltros and it does not already have a
+            ' condition in the filter text, so each column is filtered once.
+            If Array.Exists(Me.misFiltros, Function(x) x = coluxName) AndAlso Not (Me.dtModels.DefaultView.RowFilter.StartsWith(coluxName & "=") OrElse Me.dtModels.DefaultView.RowFilter.Contains(" And " & coluxName & "=")) Then
                 ' String values are quoted for the DataView expression, for example TIPO='X'.
                 ' Other types stay bare, for example H=300.
                 If miCell.ValueType.Name = "String" Then
                     myFiltro = String.Format("{0}='{1}'", coluxName, miCell.Value)
                 Else
-                    myFiltro = String.Format("{0}={1}", coluxName, miCell.Value)
+                    myFiltro = String.Format(Globalization.CultureInfo.InvariantCulture, "{0}={1}", coluxName, miCell.Value)
                 End If
                 Texto = String.Format("{0}={1} ", coluxText, miCell.Value)
 
@@ -230,7 +231,7 @@ Partial Public Class frmIBQ
                 Calcula()
             End If
         Catch ex As Exception
-
+            Me.msgError(ex.Message)
         End Try
 
     End Sub
