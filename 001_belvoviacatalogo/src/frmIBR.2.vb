@@ -110,7 +110,9 @@ Partial Public Class frmIBR
     Private Sub frm_Paint(sender As Object, e As Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, picIBR.Paint, spnImg.Paint
         ' The 2-pixel border is inset by 1 so it stays inside the control. sender is late-bound,
         ' so every handled control must expose Width and Height.
-        e.Graphics.DrawRectangle(New Pen(Drawing.Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borderPen As New Pen(Drawing.Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borderPen, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
     Public Overrides Sub control_Enter(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         ' Pressing Enter in a field runs the calculation.
