@@ -174,7 +174,7 @@ Partial Public Class frmIBR
 
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 #End Region
