@@ -76,9 +76,10 @@ Partial Public Class frmIBR
             FRM_A.Focus()
         Else
             miDatabase = almacenIBR.getAlmacen
-            Dim FRM_A As New frmAlmacenRejillas(miDatabase, "IB-R", 9)
-            FRM_A.ShowDialog()
-            FRM_A.Focus()
+            Using FRM_A As New frmAlmacenRejillas(miDatabase, "IB-R", 9)
+                FRM_A.ShowDialog()
+                FRM_A.Focus()
+            End Using
         End If
     End Sub
 #End Region
@@ -132,13 +133,13 @@ Partial Public Class frmIBR
                 ' Only columns listed in misFiltros can be filtered, and a column already named in
                 ' the filter is not added again.
                 If Array.Exists(misFiltros, Function(x) x = CAMPO) Then
-                    If Not dtModels.DefaultView.RowFilter.Contains(CAMPO) Then
+                    If Not (dtModels.DefaultView.RowFilter.StartsWith(CAMPO & "=") OrElse dtModels.DefaultView.RowFilter.Contains(" And " & CAMPO & "=")) Then
                         ' String values are quoted with single quotes doubled so a value
                         ' containing an apostrophe does not break the filter expression.
                         If .ValueType.Name = "String" Then
                             strFiltro = String.Format("{0}='{1}'", CAMPO, Convert.ToString(.Value).Replace("'", "''"))
                         Else
-                            strFiltro = String.Format("{0}={1}", CAMPO, .Value)
+                            strFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", CAMPO, .Value)
                         End If
                         TEXTO = String.Format("{0}={1} ", TEXTO, .Value)
                     End If
