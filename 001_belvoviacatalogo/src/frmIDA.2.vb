@@ -105,7 +105,9 @@ Partial Public Class frmIDA
     ''' is late-bound and must expose Width and Height.
     ''' </summary>
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, picIDA.Paint, spnImg.Paint, picI.Paint, picD.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using bordePen As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(bordePen, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(sender As Object, e As KeyEventArgs)
@@ -377,7 +379,7 @@ Partial Public Class frmIDA
         Try
             Select Case e.ClickedItem.Name
                 Case "tsBIM"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then
                         ' The grid's current index is read through dtModels.DefaultView, so the
                         ' row matches the grid's sorted or filtered order rather than the table's.
                         shootIDA(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
@@ -396,11 +398,11 @@ Partial Public Class frmIDA
                 Case "tsConfor"
                     reLanza()
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then
                         GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then
                         InformaIDA(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsAlmacen"
