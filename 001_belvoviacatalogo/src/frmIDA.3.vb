@@ -87,6 +87,7 @@ Partial Public Class frmIDA
             ' The line must be locked before it is edited, and it is unlocked after the dialog
             ' closes. If the lock fails, error 930 is shown instead.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+              Try
                 Dim cod As String = Lin("CODIGO")
                 Dim txt As String = Lin("TEXTO")
                 ' Only an existing line (linProyecto not 0) carries over its price. Otherwise the
@@ -116,7 +117,9 @@ Partial Public Class frmIDA
                     cosas.revisaLP(Me, llamado)
                 End If
                 frmLineas.Dispose()
+              Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+              End Try
 
             Else
                 msgError(SacaError("930", superFrm.textosTB))
@@ -282,7 +285,7 @@ Partial Public Class frmIDA
             dgw.Invalidate()
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
     Public Sub Estilo(ByRef df As miDGW)
