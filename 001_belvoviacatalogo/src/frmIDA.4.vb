@@ -280,9 +280,10 @@ Partial Public Class frmIDA
             ' Inside a project the store opens modally with mode 9, and a new window is created on
             ' every call.
             Dim quitado As DataTable = almacenIDA.getAlmacen
-            Dim miAlm As New frmAlmDif(quitado, "IDA", 9)
-            miAlm.ShowDialog()
-            miAlm.Focus()
+            Using miAlm As New frmAlmDif(quitado, "IDA", 9)
+                miAlm.ShowDialog()
+                miAlm.Focus()
+            End Using
         End If
     End Sub
 
@@ -387,13 +388,15 @@ Partial Public Class frmIDA
                 If txtVMAX.Enabled Then txtVMAX.Text = Format(CDbl(l("VMAX").ToString), "#0.00")
                 If txtATK.Enabled Then txtATK.Text = Format(CDbl(l("ATOK").ToString), "#0.0")
                 If txtXKR.Enabled Then txtXKR.Text = Format(CDbl(l("XKR").ToString), "#0.0")
+                If txtATH.Enabled Then txtATH.Text = Format(CDbl(l("ATOH").ToString), "#0.0")
+                If txtYH.Enabled Then txtYH.Text = Format(CDbl(l("YH").ToString), "#0.0")
 
                 If txtI.Enabled Then txtI.Text = Format(CDbl(l("I").ToString), "#0.0")
                 If txtTV.Enabled Then txtTV.Text = Format(CDbl(l("TV").ToString), "#0.00")
 
                 ' A saved line keeps its stored code; otherwise a default code is built from the
                 ' current combo values.
-                If l.Table.Columns.Contains("xTipo") Then
+                If l.Table.Columns.Contains("CODIGO") Then
                     miNwCode = l("CODIGO")
                 Else
                     miNwCode = codigoOn()
@@ -405,6 +408,7 @@ Partial Public Class frmIDA
                 Calcula()
             End If
         Catch ex As Exception
+            msgError(ex.Message)
 
         End Try
     End Sub
