@@ -97,7 +97,7 @@ Partial Public Class frmIDA
         Me.Proyecto = Proyecto
         Me.linProyecto = linProyecto
         Me.Unidades = Unidades
-        precio = Precio
+        Me.precio = Precio
         Me.Pos1 = Pos1
         Me.Pos2 = Pos2
         Me.Observa = Observa
