@@ -243,7 +243,7 @@ Partial Public Class frmIGA
             miAlm = almacenIGA.getAlmacen
             Dim frm As New frmAlmDif(miAlm, "IGA", 9)
             frm.ShowDialog()
-            frm.Focus()
+            frm.Dispose()
 
         End If
     End Sub
@@ -280,14 +280,14 @@ Partial Public Class frmIGA
                 If Array.Exists(misFiltros, Function(x As String) x = bdd) Then
                     ' A column whose name already appears in the filter string is not added again,
                     ' so each column filters at most once.
-                    If Not dtModels.DefaultView.RowFilter.Contains(bdd) Then
+                    If Not System.Text.RegularExpressions.Regex.IsMatch(dtModels.DefaultView.RowFilter, "(?<!\w)" & System.Text.RegularExpressions.Regex.Escape(bdd) & "(?!\w)") Then
                         ' String values are quoted, others are written raw. For example, column
                         ' AIRE with value S gives AIRE='S', and a numeric column VZU with 300
                         ' gives VZU=300.
                         If .ValueType.Name = "String" Then
-                            miFil = String.Format("{0}='{1}'", bdd, .Value)
+                            miFil = String.Format("{0}='{1}'", bdd, Convert.ToString(.Value).Replace("'", "''"))
                         Else
-                            miFil = String.Format("{0}={1}", bdd, .Value)
+                            miFil = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", bdd, .Value)
                         End If
                         miTx = String.Format("{0}={1} ", bdt, .Value)
                     End If
