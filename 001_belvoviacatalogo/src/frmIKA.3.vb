@@ -208,6 +208,7 @@ Partial Public Class frmIKA
             Dim frm As New belvovia.catalogo.frmAlmDif(dr, "IKA", 9)
             frm.ShowDialog()
             frm.Focus()
+            frm.Dispose()
         End If
 
     End Sub
@@ -224,11 +225,11 @@ Partial Public Class frmIKA
                 msjFiltro.Text = ""
                 dtModels.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text += Texto
                 If dtModels.DefaultView.RowFilter <> "" Then
                     Valor = " AND " & Valor
                 End If
                 dtModels.DefaultView.RowFilter += Valor
+                msjFiltro.Text += Texto
             End If
 
             ' The count shown is the number of rows left after filtering.
@@ -266,7 +267,7 @@ Partial Public Class frmIKA
                     If nombre = "String" Then
                         cadenaFiltro = String.Format("{0}='{1}'", nomcol, miCeld.Value)
                     Else
-                        cadenaFiltro = String.Format("{0}={1}", nomcol, miCeld.Value)
+                        cadenaFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", nomcol, miCeld.Value)
                     End If
                     msjFiltro = String.Format("{0}={1} ", nomHead, miCeld.Value)
 
@@ -292,7 +293,9 @@ Partial Public Class frmIKA
                 miNW = CInt(l.Item("NW").ToString)
                 _SK = l.Item("SK_CODIGO").ToString
                 _SKTexto = l.Item("SK_TEXTO").ToString
-                cmbTipo.SelectedValue = l.Item("xTipo")
+                If l.Table.Columns.Contains("xTipo") Then
+                    cmbTipo.SelectedValue = l.Item("xTipo")
+                End If
 
                 Dim akdv As String = l.Item("SAK").ToString
                 ' SAK maps "" to IKA, "AK" to IKAKR and "DV" to IKADV. Any other value leaves the
@@ -363,7 +366,8 @@ Partial Public Class frmIKA
                 Calcula()
             End If
 
-        Catch
+        Catch ex As Exception
+            Me.msgError(ex.Message)
         End Try
     End Sub
 
