@@ -110,7 +110,9 @@ Partial Public Class frmIKA
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, spnImg.Paint, picI.Paint, picD.Paint, picIKA.Paint, picF.Paint
         ' The rectangle is inset by 1 and shrunk by 2 so the 2 px border stays inside the
         ' control's bounds.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, CInt(sender.Width - 2), CInt(sender.Height - 2)))
+        Using p As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(p, New Rectangle(1, 1, CInt(sender.Width - 2), CInt(sender.Height - 2)))
+        End Using
     End Sub
     Public Overrides Sub control_Enter(sender As Object, e As KeyEventArgs)
         ' Pressing Enter in an input runs the calculation directly.
@@ -334,7 +336,7 @@ Partial Public Class frmIKA
                     ' The grid's current index is looked up in DefaultView, the filtered and
                     ' sorted view, rather than in Rows. The row-count check skips the action when
                     ' there are no results.
-                    If dtModels.Rows.Count > 0 Then shootIKA(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootIKA(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case "tsInfo"
                     showlimits()
                 Case "tsCalculo"
