@@ -163,18 +163,20 @@ Public Class frmJK
         If spnImg.Visible Then
             ' Panel2MinSize is lowered before the splitter moves down and raised only after it
             ' moves back. This keeps SplitterDistance within what the minimum size allows at each
-            ' step. With the designed width, 739 - 314 gives a minimum of 425.
+            ' step. The minimum goes back to the 240 set on load.
             spcGrande.Panel2MinSize = 0
             spcGrande.SplitterDistance = 572
         Else
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
 
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, spnImg.Paint, picLibre.Paint, picConducto.Paint, picJK.Paint
         ' Draws a 2 pixel dark grey border just inside each painted control.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using p As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(p, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     ''' <summary>
@@ -609,9 +611,10 @@ Public Class frmJK
                 .misModelos()
 
                 Dim rowf As String = dtModels.DefaultView.RowFilter
-                ' The model returns a new table, so any row filter set on the previous view does
-                ' not carry over.
+                ' The model returns a new table, so the row filter set on the previous view is
+                ' applied to it again.
                 dtModels = .getModelos()
+                dtModels.DefaultView.RowFilter = rowf
 
             End With
 
