@@ -106,7 +106,9 @@ Partial Public Class frmDSCXLS
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnImg.Paint, spnInicio.Paint
         ' The rectangle is inset by 1 pixel so the 2-pixel pen stays inside the control's bounds.
         Dim r As New Rectangle(1, 1, sender.Width - 2, sender.Height - 2)
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), r)
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, r)
+        End Using
     End Sub
 
 

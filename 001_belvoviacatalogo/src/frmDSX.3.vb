@@ -109,7 +109,9 @@ Partial Public Class frmDSX
     Private Sub frm_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picDSX.Paint, spnImg.Paint, spnInicio.Paint, picVena.Paint
         ' The rectangle is inset by 1 with a 2-pixel pen, so the whole border stays inside the
         ' control's bounds.
-        e.Graphics.DrawRectangle(New Pen(System.Drawing.Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(System.Drawing.Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Private Sub btnLamas_In(ByVal sender As Object, ByVal e As System.EventArgs)

@@ -63,7 +63,9 @@ Partial Public Class frmFichaDifusorCompleta
     End Sub
 
     Private Sub pn_Paint(sender As Object, e As PaintEventArgs) Handles pnPrint.Paint, pnProducto.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, CInt(sender.Width - 2), CInt(sender.Height - 2)))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, CInt(sender.Width - 2), CInt(sender.Height - 2)))
+        End Using
     End Sub
 
     ''' <summary>

@@ -186,6 +186,7 @@ Public Class frmHK
     ' The 2-pixel pen is inset by 1 so the whole border stays inside the control. sender is
     ' late-bound and must expose Width and Height.
     e.Graphics.DrawRectangle(drawPen, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+    drawPen.Dispose()
   End Sub
 
   Private Sub separa_In(sender As Object, e As EventArgs) Handles txtGRADOS.MouseHover

@@ -86,23 +86,31 @@ Partial Public Class frmKWB
     Private Sub pnDimension_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnDimension.Paint
         ' The rectangle is inset by 1 pixel for the 2-pixel pen; on a 200-pixel-wide panel it
         ' starts at x=1 and is 198 wide, so the whole border stays inside the panel.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Private Sub pnArriba_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) _
         Handles spnImg.Paint, pnImagen.Paint, pnGrid.Paint, dgSeleccion.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     ''' <summary>
     ''' pnImagen is also handled by frm_Paint, so this line is drawn together with the border.
     ''' </summary>
     Private Sub frmLINEA_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnImagen.Paint
-        e.Graphics.DrawLine(New Pen(Color.Orange, 2), New Point(25, 150), New Point(200, 150))
+        Using lapiz As New Pen(Color.Orange, 2)
+            e.Graphics.DrawLine(lapiz, New Point(25, 150), New Point(200, 150))
+        End Using
     End Sub
 
     ''' <summary>

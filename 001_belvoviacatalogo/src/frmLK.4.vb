@@ -95,8 +95,9 @@ Partial Public Class frmLK
 
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, picLK.Paint, spnImg.Paint
         ' A 2 px border inset by 1 px. sender is late-bound and must expose Width and Height.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), _
-                                 New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(sender As Object, e As KeyEventArgs)

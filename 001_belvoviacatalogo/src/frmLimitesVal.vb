@@ -90,9 +90,13 @@ Partial Public Class frmLimitesVal
         e.Graphics.FillRectangle(Brushes.WhiteSmoke, New Rectangle(0, CInt(sender.Height / 12 * i), CInt(sender.Width), CInt(sender.Height / 12)))
       End If
 
-      e.Graphics.DrawLine(New Pen(Color.LightGray, 1), New Point(0, CInt(sender.Height / 12 * i)), New Point(sender.Width, CInt(sender.Height / 12 * i)))
+      Using lapiz As New Pen(Color.LightGray, 1)
+        e.Graphics.DrawLine(lapiz, New Point(0, CInt(sender.Height / 12 * i)), New Point(sender.Width, CInt(sender.Height / 12 * i)))
+      End Using
     Next i
-    e.Graphics.DrawRectangle(New Pen(Color.Gray, 1), New Rectangle(0, 0, sender.Width - 1, sender.Height - 1))
+    Using borde As New Pen(Color.Gray, 1)
+      e.Graphics.DrawRectangle(borde, New Rectangle(0, 0, sender.Width - 1, sender.Height - 1))
+    End Using
 
   End Sub
 

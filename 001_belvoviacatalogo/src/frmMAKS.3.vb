@@ -94,7 +94,9 @@ Partial Public Class frmMAKS
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, picSD.Paint, spnImg.Paint, spnResultado.Paint
         ' The rectangle is inset by 1 for a 2-pixel pen, so the whole border falls inside the
         ' control.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
     Public Sub IniCmbTipo()
         Try

@@ -102,7 +102,9 @@ Partial Public Class frmMBEP
     Private Sub spn_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, spnRegulacion.Paint, pnGrid.Paint, pnDimension.Paint, spnResultado.Paint
         ' The frame is inset by 1 pixel and shrunk by 2 so the 2-pixel pen stays inside the
         ' panel's client area.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     'Tabulador para Calculadora

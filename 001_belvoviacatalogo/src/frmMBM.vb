@@ -122,7 +122,9 @@ Public Class frmMBM
     End Sub
 
     Private Sub spn_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnDimension.Paint, spnRegulacion.Paint, pnGrid.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     ''' <summary>
@@ -786,7 +788,9 @@ Public Class frmMBM
             ' Setting 1 sits at x = 120 and each step adds 25 px, so setting 12 lands at 120 + 11
             ' × 25 = 395, inside the 420 px scale; 4.5 gives 120 + 3.5 × 25 = 207.5.
             Dim posReg As Double = 120 + (miRegulacion - 1) * 25
-            Graphics.DrawLine(New Pen(Color.Red, 5), New PointF(posReg, CSng(30)), New PointF(posReg, CSng(50)))
+            Using lapiz As New Pen(Color.Red, 5)
+                Graphics.DrawLine(lapiz, New PointF(posReg, CSng(30)), New PointF(posReg, CSng(50)))
+            End Using
             Graphics.DrawString(miRegulacion, New Font("Verdana", 10, FontStyle.Bold), New SolidBrush(Color.Red), New PointF(CSng(40), CSng(2)))
             Graphics.DrawString(taVzu.Text, New Font("Verdana", 10, FontStyle.Bold), New SolidBrush(Color.Red), New PointF(CSng(65), CSng(38)))
         End If

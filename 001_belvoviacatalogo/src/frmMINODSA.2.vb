@@ -108,7 +108,9 @@ Partial Public Class frmMINODSA
         ' Width and Height are read late-bound from sender, so every control in the Handles
         ' list must expose them. The 2-pixel border is drawn inset by 1 so it stays inside the
         ' control.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2.0F), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2.0F)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     ''' <summary>

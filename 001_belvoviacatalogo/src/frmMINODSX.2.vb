@@ -106,7 +106,9 @@ Partial Public Class frmMINODSX
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, picMINODSX.Paint, spnImg.Paint, picP.Paint, picE.Paint
         ' The 2-pixel pen is inset by 1 so the whole border stays inside the control. sender is
         ' late bound, so any control with Width and Height works.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, CInt(sender.Width - 2), CInt(sender.Height - 2)))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, CInt(sender.Width - 2), CInt(sender.Height - 2)))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(sender As Object, e As KeyEventArgs)

@@ -108,7 +108,9 @@ Partial Public Class frmPA
 
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles picPA.Paint, spnImg.Paint, spnInicio.Paint
         ' The 2-pixel pen is inset by 1 so both edges of the border stay inside the control.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
 

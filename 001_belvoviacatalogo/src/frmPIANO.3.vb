@@ -116,7 +116,9 @@ Partial Public Class frmPIANO
 
         ' The 2-pixel pen is inset by 1 pixel so the whole border stays inside the control's
         ' bounds. Width and Height are read late-bound from sender.
-        e.Graphics.DrawRectangle(New Pen(Drawing.Color.DarkGray, 2), New Drawing.Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Drawing.Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Drawing.Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
 
     End Sub
 #End Region

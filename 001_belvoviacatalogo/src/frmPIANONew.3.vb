@@ -136,7 +136,9 @@ Partial Public Class frmPIANONew
                             picPIANO.Paint, spnResultado.Paint, spnImg.Paint
         ' A 2-pixel pen at offset 1 with size minus 2 keeps the whole border inside the
         ' control's bounds.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
 
     End Sub
 

@@ -97,7 +97,9 @@ Partial Public Class frmPIL
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, spnImg.Paint, picI.Paint, picPIL.Paint
         ' The 2 px border is inset by 1 px so it stays inside the control. Width and Height
         ' are read late-bound from sender.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
     Public Overrides Sub control_Enter(sender As Object, ByVal e As KeyEventArgs)
         ' Pressing Enter in any control that routes here runs the calculation.

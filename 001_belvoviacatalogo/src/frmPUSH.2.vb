@@ -94,7 +94,9 @@ Partial Public Class frmPUSH
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnImg.Paint, spnInicio.Paint, picPUSH.Paint
         ' A 2-pixel pen on a rectangle inset by 1 keeps the whole border inside the control's
         ' bounds.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
     Public Overrides Sub control_Enter(sender As Object, e As System.Windows.Forms.KeyEventArgs)
         ' Calculation runs only on Enter, not on every keystroke.

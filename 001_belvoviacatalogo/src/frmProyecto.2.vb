@@ -123,7 +123,9 @@ Partial Public Class frmProyecto
         Dim Rec As Rectangle
         Rec = New Rectangle(0, 0, sender.Width, sender.Height)
         LineGraphicsPath.AddRectangle(Rec)
-        e.Graphics.DrawPath(New Pen(Color.FromArgb(102, 102, 102), 4), LineGraphicsPath)
+        Using lapiz As New Pen(Color.FromArgb(102, 102, 102), 4)
+            e.Graphics.DrawPath(lapiz, LineGraphicsPath)
+        End Using
         If sender.name = "pnCliente" Then
             Dim l As Pen = New Pen(Color.FromArgb(255, 204, 0), 2)
             Dim G As Graphics
@@ -133,6 +135,7 @@ Partial Public Class frmProyecto
             ' Example: width 700 gives x = 362.
             G.DrawLine(l, sender.Width \ 2 + 12, 20, sender.Width \ 2 + 12, sender.Height - 20)
             G.Dispose()
+            l.Dispose()
         End If
     End Sub
 
@@ -148,11 +151,13 @@ Partial Public Class frmProyecto
         ' The rectangle is inset by the pen width so that the whole border falls inside the
         ' control.
         e.Graphics.DrawRectangle(myPen, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        myPen.Dispose()
     End Sub
 
     Private Sub frm_Paint2(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnGrid.Paint, lblDatosPro.Paint, lblTecnico.Paint
         Dim myPen As New Pen(System.Drawing.Color.DarkGray, 1)
         e.Graphics.DrawRectangle(myPen, New Rectangle(0, 0, sender.Width - 1, sender.Height - 1))
+        myPen.Dispose()
     End Sub
 
 #End Region

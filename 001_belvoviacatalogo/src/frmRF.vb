@@ -172,19 +172,27 @@ Public Class frmRF
         Next
     End Sub
     Private Sub pnDimension_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnDimension.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
     Private Sub pnArriba_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
     ''' <summary>
     ''' pnImagen is also handled by frmLINEA_Paint, so it gets both the frame and the orange line.
     ''' </summary>
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnGrid.Paint, pnImagen.Paint, dgSeleccion.Paint, spnImg.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
     Private Sub frmLINEA_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnImagen.Paint
-        e.Graphics.DrawLine(New Pen(Color.Orange, 2), New Point(15, 150), New Point(210, 150))
+        Using lapiz As New Pen(Color.Orange, 2)
+            e.Graphics.DrawLine(lapiz, New Point(15, 150), New Point(210, 150))
+        End Using
     End Sub
     Private Sub btnTV_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Me.picRF.Image = Me.RFImg.Images.Item(sender.Tag)

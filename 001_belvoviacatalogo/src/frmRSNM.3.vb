@@ -87,7 +87,9 @@ Partial Public Class frmRSNM
     End Sub
     Private Sub frm_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, picRS.Paint, spnImg.Paint, spnResultado.Paint
         ' Drawing a 2-pixel pen inset by 1 keeps the whole border inside the control's bounds.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
 

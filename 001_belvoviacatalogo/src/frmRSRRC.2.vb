@@ -167,6 +167,7 @@ Partial Public Class frmRSRRC
             g.DrawLine(pen, New Point(405, 220), New Point(405, 225))
             g.DrawLine(pen, New Point(604, 220), New Point(604, 225))
             g.DrawLine(pen, New Point(935, 220), New Point(935, 225))
+            pen.Dispose()
             'valores
 
             If Length_BK > 0 Then

@@ -167,9 +167,9 @@ Public Class frmSARQP
         Handles spnInicio.Paint, picSARQP.Paint, spnImg.Paint
         ' Inset by 1 with a 2-pixel pen so the whole border falls inside the control.
         Dim miRec As New Rectangle(1, 1, sender.Width - 2, sender.Height - 2)
-        With e.Graphics
-            .DrawRectangle(New Pen(Color.DarkGray, 2), miRec)
-        End With
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, miRec)
+        End Using
     End Sub
     Public Overrides Sub control_Enter(sender As Object, e As KeyEventArgs)
         ' Enter in any box runs the calculation.

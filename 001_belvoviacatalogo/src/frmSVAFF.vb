@@ -168,7 +168,9 @@ Public Class frmSVAFF
  End Sub
 
  Private Sub frm_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles spnInicio.Paint, spnImg.Paint, picSVAFF.Paint
-  e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+  Using borde As New Pen(Color.DarkGray, 2)
+    e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+  End Using
  End Sub
 
  Public Overrides Sub control_Enter(ByVal sender As Object, ByVal e As KeyEventArgs)

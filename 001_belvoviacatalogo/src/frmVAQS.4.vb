@@ -116,7 +116,9 @@ Partial Public Class frmVAQS
 
     Private Sub frm_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, spnImg.Paint, spnResultado.Paint, picVAQS.Paint
         ' Draws a 2-pixel dark grey frame, inset 1 pixel, on each of the handled controls.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, CInt(sender.Width - 2), CInt(sender.Height - 2)))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, CInt(sender.Width - 2), CInt(sender.Height - 2)))
+        End Using
     End Sub
 
     Private Sub btnInfoRegler_Click(sender As Object, e As EventArgs) Handles btnInfoRegler.Click

@@ -101,7 +101,9 @@ Partial Public Class frmVARS
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spnImg.Paint, spnInicio.Paint, spnResultado.Paint, picVARS.Paint
         ' The 2-pixel border is inset by 1 so the stroke stays inside the control. Width and
         ' Height are resolved late on sender.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
 #End Region

@@ -123,7 +123,9 @@ Partial Public Class frmVAS
 	  picVAS.Paint, spnInicio.Paint, spnResultado.Paint
 		' The 2-pixel pen is drawn 1 pixel in from the edge so the whole border stays inside the
 		' control.
-		e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+		Using borde As New Pen(Color.DarkGray, 2)
+			e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+		End Using
 	End Sub
 
 	Private Sub btnInfoReglerlick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfoRegler.Click

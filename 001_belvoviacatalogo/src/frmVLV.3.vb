@@ -115,7 +115,9 @@ Partial Public Class frmVLV
         spnInicio.Paint, picVLV.Paint, spnResultado.Paint, spnImg.Paint
         ' sender is late-bound, so every handled control must expose Width and Height. The 2-pixel
         ' border is inset by 1 pixel on each side.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Private Sub btnInfoRegler_Click(sender As Object, e As EventArgs) Handles btnInfoRegler.Click

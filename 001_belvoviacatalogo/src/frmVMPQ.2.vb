@@ -125,7 +125,9 @@ Partial Public Class frmVMPQ
         ' A 2-pixel pen is centred on its path, so a rectangle from 1 to Width-1 paints pixels 0
         ' to Width, keeping the border inside the control; for a 100-pixel-wide panel that is 1 to
         ' 99.
-        e.Graphics.DrawRectangle(New Pen(Drawing.Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Drawing.Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)

@@ -100,7 +100,9 @@ Partial Public Class frmVMPR
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, picVMP.Paint, spnResultado.Paint, spnImg.Paint
         ' The 2-pixel pen is drawn on a rectangle inset by 1, so the whole line stays inside the
         ' control's bounds.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)

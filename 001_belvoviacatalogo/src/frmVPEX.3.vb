@@ -101,7 +101,9 @@ Partial Public Class frmVPEX
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, picVPEX.Paint, spnResultado.Paint, spnImg.Paint
         ' The rectangle is inset by 1 pixel and shrunk by 2 so the 2-pixel pen stays within the
         ' control's bounds.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
     Public Overrides Sub control_Enter(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         ' Key code 13 is Enter. Pressing it in an input runs the calculation.

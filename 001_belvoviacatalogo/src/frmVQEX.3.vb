@@ -127,6 +127,7 @@ Partial Public Class frmVQEX
         Dim redPen As New Pen(Color.DarkGray, 2)
         ' Draw rectangle to screen.
         e.Graphics.DrawRectangle(redPen, rect)
+        redPen.Dispose()
 
     End Sub
 #End Region

@@ -101,7 +101,9 @@ Partial Public Class frmVRAPPS
 
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, picVRAPPS.Paint, spnResultado.Paint, spnImg.Paint
         ' The 2-pixel border is inset by 1 pixel so the whole pen width stays inside the control.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Private Sub btnInfoRegler_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfoRegler.Click

@@ -140,7 +140,9 @@ Partial Public Class frmVRAQnew
         Dim g As Graphics = e.Graphics
         ' The 2-pixel pen is centred on the line, so a 1-pixel inset and a size 2 smaller keep the
         ' whole border inside the control.
-        g.DrawRectangle(New Pen(Color.DarkGray, 2.0F), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2.0F)
+            g.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Private Sub btnInfoRegler_Click(sender As Object, e As EventArgs) Handles btnInfoRegler.Click

@@ -107,7 +107,9 @@ Partial Public Class frmVRARnew
     Private Sub frm_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, picVRAR.Paint, spnResultado.Paint, spnImg.Paint
         ' The rectangle is inset by 1 and shrunk by 2, so the 2-pixel pen stays inside the
         ' control's bounds.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
 #Region "Botonera inferior: "

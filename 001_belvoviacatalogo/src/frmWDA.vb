@@ -154,7 +154,9 @@ Partial Public Class frmWDA
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles picWDA.Paint, picJ.Paint, picD.Paint, spnInicio.Paint, spnImg.Paint, picI.Paint
         ' A 2-pixel pen on a rectangle inset by 1 keeps the whole border inside the control. Every
         ' handled sender is a control, so the late-bound Width and Height resolve.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(sender As Object, e As KeyEventArgs)

@@ -7,7 +7,9 @@ Public Class frmWhite
         Try
             ' The 2-pixel pen is centred on the path, so an inset of 1 and a size 2 smaller keep
             ' the whole line inside the panel.
-            e.Graphics.DrawRectangle(New Pen(Color.FromArgb(&H0, &H9F, &H59), 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+            Using borde As New Pen(Color.FromArgb(&H0, &H9F, &H59), 2)
+                e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

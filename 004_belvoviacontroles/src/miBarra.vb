@@ -48,7 +48,9 @@ Public Class miBarra
             Dim ReshapeRegion As New Region(omPoly)
             ' Setting the Region clips painting to the control's own rectangle.
             sender.Region = ReshapeRegion
-            e.Graphics.DrawPath(New Pen(Color.FromArgb(&H0, &H9F, &H59), 2), omPoly)
+            Using lapiz As New Pen(Color.FromArgb(&H0, &H9F, &H59), 2)
+                e.Graphics.DrawPath(lapiz, omPoly)
+            End Using
         Catch ex As clsError
             Throw ex
         Catch ex As Exception

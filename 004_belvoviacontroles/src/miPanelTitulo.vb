@@ -102,7 +102,9 @@ Public Class miPanelTitulo
         'pinta el borde
         If _borde Then
             ' Minus 1 keeps the right and bottom lines inside the client area.
-            e.Graphics.DrawRectangle(New Pen(Color.FromArgb(153, 153, 153), 1.0F), New Rectangle(0, 0, sender.Width - 1, sender.Height - 1))
+            Using borde As New Pen(Color.FromArgb(153, 153, 153), 1.0F)
+                e.Graphics.DrawRectangle(borde, New Rectangle(0, 0, sender.Width - 1, sender.Height - 1))
+            End Using
         End If
         ' Nothing is drawn for a zero tamano, and tamano.no leaves letraTitulo as Nothing.
         If _tamano <> 0 Then

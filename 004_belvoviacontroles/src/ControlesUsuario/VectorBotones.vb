@@ -141,7 +141,9 @@ Public Class VectorBotones
         ' sender is late-bound, so whatever raises Paint here must have Width, Height and Region.
         sender.Region = Redondo
 
-        e.Graphics.DrawPath(New Pen(Color.White, 3.0), forma)
+        Using lapiz As New Pen(Color.White, 3.0)
+            e.Graphics.DrawPath(lapiz, forma)
+        End Using
 
     End Sub
     Public Sub Remove()
