@@ -61,7 +61,7 @@ Public Class FrmAlmacenAudix
             dgw.DataSource = alm
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
     'BELVOVIA.Reports.Catalogo.DTO.Audix.ListadoAudixDTO

@@ -338,7 +338,7 @@ Partial Public Class frm4DE
             dgw.DataSource = tabla
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 #End Region

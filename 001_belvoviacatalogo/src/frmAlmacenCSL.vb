@@ -51,7 +51,7 @@ Public Class frmAlmacenCSL
             dgw.DataSource = alm
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
     Public Sub Estilo(ByRef df As miDGW)

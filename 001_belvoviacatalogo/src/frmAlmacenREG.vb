@@ -110,7 +110,7 @@ Public Class frmAlmacenREG
             dgw.Invalidate()
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -266,7 +266,7 @@ Partial Public Class frmCNV
             Next
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
 
 

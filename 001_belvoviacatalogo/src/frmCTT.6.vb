@@ -268,7 +268,7 @@ Partial Public Class frmCTT
                 dgwColumn.SortMode = DataGridViewColumnSortMode.Automatic
             Next
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
 
     End Sub

@@ -125,7 +125,7 @@ Partial Public Class frmCULTRASL
         Catch ex As Exception
 
             ' Errors while binding are shown to the user and are not rethrown.
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -398,7 +398,7 @@ Partial Public Class frmDQJF
             dgw.DataSource = tabla
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class

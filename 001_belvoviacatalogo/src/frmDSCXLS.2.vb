@@ -352,7 +352,7 @@ Partial Public Class frmDSCXLS
             dgw.Invalidate()
         Catch ex As Exception
             ' Binding errors are shown here and not passed on to the caller.
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
 
     End Sub

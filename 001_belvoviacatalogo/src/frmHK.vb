@@ -779,7 +779,7 @@ Public Class frmHK
       dgw.DataSource = tabla
       dgw.Invalidate()
     Catch ex As Exception
-      MsgBox(ex)
+      MsgBox(ex.Message)
     End Try
 
   End Sub

@@ -308,7 +308,7 @@ Partial Public Class frmIKA
             dgw.DataSource = tabla
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -355,7 +355,7 @@ Partial Public Class frmKGRR
             dgw.Invalidate()
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
 
     End Sub

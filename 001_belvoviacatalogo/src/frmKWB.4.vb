@@ -98,7 +98,7 @@ Partial Public Class frmKWB
                 End If
             Next
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
     Public Sub llenaCua()
@@ -134,7 +134,7 @@ Partial Public Class frmKWB
                 misCuadros.Item(fila.Item("cuadro")) = c
             Next
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
     Protected Sub actSeleccion()

@@ -135,7 +135,7 @@ Partial Public Class frmLK
             dgw.DataSource = tabla
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -231,7 +231,7 @@ Partial Public Class frmLWD
             dgw.DataSource = tabla
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
 
 

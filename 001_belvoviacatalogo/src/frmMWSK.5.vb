@@ -82,7 +82,7 @@ Partial Public Class frmMWSK
             CType(dgw, DataGridView).DataSource = tabla
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 

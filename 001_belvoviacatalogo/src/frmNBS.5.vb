@@ -290,7 +290,7 @@ Partial Public Class frmNBS
                 col.SortMode = DataGridViewColumnSortMode.Automatic
             Next
         Catch ex As System.Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class

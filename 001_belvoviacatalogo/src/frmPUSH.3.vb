@@ -390,7 +390,7 @@ Partial Public Class frmPUSH
 
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 

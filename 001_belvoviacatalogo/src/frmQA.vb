@@ -630,7 +630,7 @@ Public Class frmQA
             dgw.DataSource = tabla
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private misFiltros As String() = {"TIPO", "NW", "L"}

@@ -387,7 +387,7 @@ Public Class frmRF
             Next
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -426,7 +426,7 @@ Public Class frmRF
                 misCuadros.Item(row("cuadro")) = laCalve
             Next
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -81,7 +81,7 @@ Partial Public Class frmRSNM
             CType(dgw, DataGridView).DataSource = tabla
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -574,7 +574,7 @@ Public Class frmSARQP
             dgw.Invalidate()
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
     Public Sub Estilo(ByRef df As belvovia.controles.miDGW)

@@ -496,7 +496,7 @@ Public Class frmSVAFF
    dgw.DataSource = tabla
    dgw.Invalidate()
   Catch ex As Exception
-   MsgBox(ex)
+   MsgBox(ex.Message)
   End Try
  End Sub
  Sub Estilo(ByRef df As miDGW)

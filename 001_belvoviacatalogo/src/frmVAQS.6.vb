@@ -701,7 +701,7 @@ filaXML(Lin), "", frm.comercialXML)
             dgw.DataSource = tabla
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -372,7 +372,7 @@ Partial Public Class frmVRAQnew
             dgw.Invalidate()
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class

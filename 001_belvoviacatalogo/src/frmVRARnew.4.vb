@@ -116,7 +116,7 @@ Partial Public Class frmVRARnew
 
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
 
 

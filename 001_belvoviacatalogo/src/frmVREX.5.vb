@@ -98,7 +98,7 @@ Partial Public Class frmVREX
             dgw.Invalidate()
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
 
     End Sub
