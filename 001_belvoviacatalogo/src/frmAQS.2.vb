@@ -55,7 +55,7 @@ Partial Public Class frmAQS
         Me.Proyecto = Proyecto
         Me.linProyecto = linProyecto
         Me.Unidades = Unidades
-        precio = Precio
+        Me.precio = Precio
         Me.Pos1 = Pos1
         Me.Pos2 = Pos2
         Me.Observa = Observa
