@@ -147,6 +147,7 @@ Partial Public Class frm4DE
 
             'Bloqueo la linea proyecto, si procede
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim sCodigo As String = Lin("CODIGO")
                 Dim sTexto As String = Lin("TEXTO")
                 ' Only an existing project line keeps its stored price. A new line starts at 0.
@@ -174,8 +175,10 @@ Partial Public Class frm4DE
                     cosas.revisaLP(Me, llamado)
                 End If
                 frmLinea.Dispose()
+                Finally
                 ' The lock is released whether the line dialog was accepted or cancelled.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 MsgError(SacaError("930", textosTB))
             End If

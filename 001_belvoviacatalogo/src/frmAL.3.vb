@@ -408,6 +408,7 @@ Partial Public Class frmAL
 
             'bloqueo + alta 
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
 
                 'si des-reserva
                 Dim code As String = Lin("CODIGO") : Dim texto As String = Lin("TEXTO")
@@ -447,7 +448,10 @@ Partial Public Class frmAL
 
                 ' This unlock runs on both the confirmed and the cancelled path. It uses the
                 ' current linProyecto, which may already be 0.
-                f.Dispose() : modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                f.Dispose()
+                Finally
+                modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 ' The line could not be locked, so nothing is opened or written.
                 msgError(SacaError("930", textosTB))

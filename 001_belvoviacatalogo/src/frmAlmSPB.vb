@@ -200,6 +200,7 @@ Public Class frmAlmSPB
             End If
 
             If modLineas.lockLinea(frmContainer.ProActID, 0) Then
+                Try
                 'const producto
                 Dim lclProducto As String = almacenSPB.creaCodigo(Lin)
                 Dim lclDescripcion As String = ""
@@ -216,7 +217,9 @@ Public Class frmAlmSPB
                     cosas.revisaLP(Me)
                 End If
                 linea.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, 0)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

@@ -242,6 +242,7 @@ Public Class frmAlmacenDISA
             End If
             'CARGA LINEA DE PRODUCTO EN PROYECTO
             If modLineas.lockLinea(frmContainer.ProActID, 0) Then
+                Try
                 Dim CodLinea As String = mDisa.creaCodigo(Lin)
                 Dim des As String = ""
 
@@ -256,7 +257,9 @@ Public Class frmAlmacenDISA
                 End If
 
                 frmLin.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, 0)
+                End Try
             Else
                 msgError(SacaError("930", superFrm.textosTB))
             End If

@@ -183,6 +183,7 @@ Partial Public Class frmBSKRPR
             ' The project line stays locked while the dialog is open. It is released after the
             ' dialog whether it was accepted or cancelled.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim Codigo As String = Lin.Item("CODIGO")
                 Dim descrip As String = Lin.Item("TEXTO")
                 ' A price is carried over only when editing an existing line. A new line starts at
@@ -208,7 +209,9 @@ Partial Public Class frmBSKRPR
                     cosas.revisaLP(Me, llamado)
                 End If
                 ficha.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

@@ -188,6 +188,7 @@ Partial Public Class frmBSKRPREU
             ' The line is locked while the dialog is open and unlocked afterwards. If the lock
             ' fails, nothing is edited.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim codigo As String = Lin("CODIGO")
                 Dim texto As String = Lin("TEXTO")
                 ' A price is carried over only when editing an existing project line; a new line
@@ -213,7 +214,9 @@ Partial Public Class frmBSKRPREU
                     cosas.revisaLP(Me, llamado)
                 End If
                 mPrjLin.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

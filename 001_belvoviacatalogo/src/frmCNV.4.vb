@@ -39,6 +39,7 @@ Partial Public Class frmCNV
             ' The line is locked for the whole edit and unlocked after the dialog closes, whether
             ' or not it was saved.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 opcModel = Lin.CODIGO
                 Dim opcDesc As String = CStr(Lin.TEXTO)
                 ' The old price is carried over only when editing an existing line. A new line
@@ -65,7 +66,9 @@ Partial Public Class frmCNV
                 End If
 
                 fL.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

@@ -610,6 +610,7 @@ Partial Public Class frmCOMBIDQJ
             ' The line must be locked before the dialog opens. Once the lock succeeds, it is
             ' released after the dialog whether or not the user confirmed.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 ' The reference joins both codes with " | ", for example "A1" and "B2" give "A1 |
                 ' B2". The description puts the two texts one blank line apart.
                 Dim referencia As String = Lin("CODIGO") & " | " & Lin("SK_CODIGO")
@@ -641,7 +642,9 @@ Partial Public Class frmCOMBIDQJ
 
                 f.Dispose()
 
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
 
             Else
                 msgError(SacaError("930", superFrm.textosTB))

@@ -403,6 +403,7 @@ Partial Public Class frmCOMBIPIL
             ' The project line is locked before editing. The lock is released after the dialog
             ' closes, whether or not it was accepted.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim txt1 As String = Lin("CODIGO") & " | " & Lin("SK_CODIGO")
                 Dim txt2 As String = Lin("TEXTO") & vbCrLf & vbCrLf & Lin("SK_TEXTO")
                 ' A price is passed only when an existing line (linProyecto <> 0) is being edited.
@@ -432,7 +433,9 @@ Partial Public Class frmCOMBIPIL
                 End If
 
                 frm.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

@@ -249,6 +249,7 @@ Partial Public Class frmCULTRASL
             ' The line is edited only under the lock. If the lock fails, message 930 is shown and
             ' nothing is written.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 'Proyecto
                 Dim sArticulo As String = l.CODIGO
                 Dim sDescrip As String = l.TEXTO
@@ -278,9 +279,11 @@ Partial Public Class frmCULTRASL
                     cosas.revisaLP(Me, llamado) ' <- reactiva botonera
                 End If
                 pdtlin.Dispose()
+                Finally
                 ' This unlock uses the line number after setLinea, and it runs whether or not the
                 ' dialog was confirmed.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 MyBase.msgError(MyBase.SacaError("930", controles.superFrm.textosTB))
             End If

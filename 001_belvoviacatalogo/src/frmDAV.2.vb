@@ -167,6 +167,7 @@ Partial Public Class frmDAV
             ' The project line is locked while the line dialog is open and released after it
             ' closes, whether or not it was accepted.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim Cod As String = CStr(Lin("CODIGO"))
                 Dim Texto As String = CStr(Lin("TEXTO"))
 
@@ -200,8 +201,10 @@ Partial Public Class frmDAV
                 End If
 
                 frmD1025.Dispose()
+                Finally
                 'UNLOCK
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

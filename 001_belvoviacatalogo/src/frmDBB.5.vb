@@ -194,6 +194,7 @@ Partial Public Class frmDBB
             If Not codeRefresh(l, _nwCode) Then Exit Sub
 
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) = True Then
+                Try
                 Dim codigo As String = Lin.Item("CODIGO")
                 Dim Texto As String = Lin.Item("TEXTO")
                 ' An existing line keeps its price; a new line starts at 0.
@@ -217,7 +218,9 @@ Partial Public Class frmDBB
                     cosas.revisaLP(Me, llamado)
                 End If
                 fichaLin.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", controles.superFrm.textosTB))
             End If

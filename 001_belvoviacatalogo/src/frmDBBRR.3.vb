@@ -48,6 +48,7 @@ Partial Public Class frmDBBRR
                 Exit Sub
             End If
 
+            Try
             Dim lCatalogo As String = Lin("CODIGO")
             Dim lTexto As String = Lin("TEXTO")
             ' The stored price is carried over only when an existing line is edited; a new line
@@ -78,7 +79,9 @@ Partial Public Class frmDBBRR
 
             End If
             miLinea.Dispose()
+            Finally
             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+            End Try
 
         Catch ex As datos.Excepcion.clsError
             ' Errors already of type clsError pass up unchanged; any other exception is wrapped in

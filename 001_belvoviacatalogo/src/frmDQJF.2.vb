@@ -202,6 +202,7 @@ Partial Public Class frmDQJF
             ' The line must be locked before the form opens. If the lock fails, message 930 is
             ' shown and nothing is written.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) = True Then
+                Try
                 codigo = Lin.Item("CODIGO")
                 Texto = Lin.Item("TEXTO")
                 ' A price is carried into the line form only when linProyecto is nonzero, that is,
@@ -230,8 +231,10 @@ Partial Public Class frmDQJF
                     cosas.revisaLP(Me, llamado)
                 End If
                 fichaLin.Dispose()
+                Finally
                 ' The unlock runs whether or not the line form was accepted.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", controles.superFrm.textosTB))
             End If

@@ -127,6 +127,7 @@ Partial Public Class frmDQJSL
             ' The line must be locked before the form opens. If the lock fails, message 930 is
             ' shown and nothing is written.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) = True Then
+                Try
                 codigo = Lin.Item("CODIGO")
                 Texto = Lin.Item("TEXTO")
                 ' A price is carried into the line form only when linProyecto is nonzero, that is,
@@ -155,8 +156,10 @@ Partial Public Class frmDQJSL
                     cosas.revisaLP(Me, llamado)
                 End If
                 fichaLin.Dispose()
+                Finally
                 ' The unlock runs whether or not the line form was accepted.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", controles.superFrm.textosTB))
             End If

@@ -162,6 +162,7 @@ Partial Public Class frmDSCP
             ' The line must be locked before the edit dialog opens. It is unlocked after the
             ' dialog closes, whether or not anything was saved.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 codigo = Lin.Item("CODIGO") : texto = Lin.Item("TEXTO")
 
                 ' A price is prefilled only when an existing line is being edited; a new line
@@ -187,7 +188,9 @@ Partial Public Class frmDSCP
                 End If
 
                 f0200.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", superFrm.textosTB))
             End If

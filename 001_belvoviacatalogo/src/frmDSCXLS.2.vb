@@ -164,6 +164,7 @@ Partial Public Class frmDSCXLS
             ' The line must be locked before the edit dialog opens. It is unlocked after the
             ' dialog, whether or not it was accepted.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim coidgo As String = Lin.Item("CODIGO")
                 Dim texto As String = Lin.Item("TEXTO")
                 ' The stored price is only carried when editing an existing line. Otherwise the
@@ -192,7 +193,9 @@ Partial Public Class frmDSCXLS
                 End If
                 er.Dispose()
 
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

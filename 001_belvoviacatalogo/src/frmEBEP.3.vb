@@ -393,6 +393,7 @@ Partial Public Class frmEBEP
             ' The line is locked before editing. If the lock fails, message 930 is shown and
             ' nothing is written.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 'Preparamos la cadena de N.Comercial
                 Dim ncomercial As String = Lin("MODELO").ToString.Trim
                 ncomercial = ncomercial & "-" & Lin("AIRE").ToString.Trim
@@ -436,7 +437,9 @@ Partial Public Class frmEBEP
                     Me.cosas.revisaLP(Me, llamado)
                 End If
                 frmLin.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 MyBase.msgError(MyBase.SacaError("930", superFrm.textosTB))
             End If

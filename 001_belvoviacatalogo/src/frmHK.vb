@@ -587,6 +587,7 @@ Public Class frmHK
       ' The project line must be locked before editing; if locking fails, error 930 is shown. The
       ' lock is released below whether or not the line was saved.
       If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+        Try
         Dim Articulo As String = Lin.Item("CODIGO")
         Dim Descrip As String = Lin.Item("TEXTO")
         ' A price is carried over only when editing an existing project line; new lines start at
@@ -620,7 +621,9 @@ Public Class frmHK
 
         'Liberamos posición
         Linea.Dispose()
+        Finally
         modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+        End Try
       Else
         Me.msgError(Me.SacaError("930", textosTB))
       End If

@@ -334,6 +334,7 @@ Partial Public Class frmIGA
             If Not codeRefresh(l, _nwCode) Then Exit Sub
 
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) = True Then
+                Try
                 Dim codigo As String = Lin.Item("CODIGO")
                 Dim Texto As String = Lin.Item("TEXTO")
                 ' An existing line keeps its price; a new line starts at 0.
@@ -357,7 +358,9 @@ Partial Public Class frmIGA
                     cosas.revisaLP(Me, llamado)
                 End If
                 fichaLin.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", superFrm.textosTB))
             End If

@@ -85,6 +85,7 @@ Partial Public Class frmIKA
                 ' The line is locked for the whole edit. If the lock fails, message 930 is shown
                 ' and nothing is saved.
                 If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                    Try
                     Dim miCodigo As String = CStr(Lin("CODIGO"))
                     Dim miTexto As String = CStr(Lin("TEXTO"))
                     ' An existing line keeps its stored price. A new line starts at 0.
@@ -114,7 +115,9 @@ Partial Public Class frmIKA
                         cosas.revisaLP(Me, llamado)
                     End If
                     frmIns.Dispose()
+                    Finally
                     modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                    End Try
                 Else
                     msgError(SacaError("930", textosTB))
                 End If

@@ -313,6 +313,7 @@ Partial Public Class frmKGRR
 
             'Petición de BLOQUEO de proyecto
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim Cod As String = Lin("CODIGO")
                 Dim Tex As String = Lin("TEXTO")
                 'Resaltar el precio que ha fijado el usuario.
@@ -347,8 +348,10 @@ Partial Public Class frmKGRR
 
                 End If
                 frmProLin.Dispose()
+                Finally
                 ' Runs whether the dialog was accepted or cancelled.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

@@ -387,6 +387,7 @@ Partial Public Class frmKWB
             ' Both the line dialog and the write happen only while the line is locked, and the
             ' lock is released after the dialog whatever its result.
             If lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim articulo As String = almacenKWB.creaCd(Lin)(0)
                 Dim descripcion As String = almacenKWB.creaCd(Lin)(1)
                 ' The stored price is carried over only when an existing line is edited; a new
@@ -413,7 +414,9 @@ Partial Public Class frmKWB
                     cosas.revisaLP(Me, llamado)
                 End If
                 frmpl.Dispose()
+                Finally
                 Call unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", superFrm.textosTB))
             End If

@@ -31,6 +31,7 @@ Partial Public Class frmKWBx
             ' The line stays locked while the edit dialog is open. It is unlocked below whether or
             ' not the dialog was accepted.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim Ref As String = Lin("CODIGO") & " | " & Lin("SK_CODIGO")
 
                 Dim texto As String = Lin("TEXTO") & vbCrLf & vbCrLf & Lin("SK_TEXTO")
@@ -61,7 +62,9 @@ Partial Public Class frmKWBx
                 End If
                 frm.Dispose()
 
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", superFrm.textosTB))
             End If

@@ -328,6 +328,7 @@ Partial Public Class frmLK
             ' 930.
             If modLineas.lockLinea(
                 FrmContainer.ProActID, linProyecto) Then
+                Try
                 Dim Art As String = Lin("CODIGO")
                 Dim descripcion As String = Lin("TEXTO")
                 ' An existing line keeps its stored price and a new line starts at 0. IIf
@@ -363,10 +364,12 @@ Partial Public Class frmLK
                 End If
 
                 ctr.Dispose()
+                Finally
                 ' This unlock runs whether the line dialog was confirmed or cancelled. After a Yes
                 ' above, linProyecto is already 0 here.
                 modLineas.unlockLinea(
                             FrmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

@@ -38,6 +38,7 @@ Partial Public Class frmLWD
             If Not codeRefresh(drX, _nwCode) Then Exit Sub
             '-- lanzar Ventana que Obtendra el precio, unidades y las observaciones
             If modLineas.lockLinea(frmContainer.ProActID, Me.linProyecto) Then
+                Try
                 Dim CodModelo As String = Lin.Item("CODIGO")
                 Dim Descripcion As String = Lin.Item("TEXTO")
                 ' A price is only carried into the dialog when an existing line is being edited; a
@@ -64,9 +65,11 @@ Partial Public Class frmLWD
                     cosas.revisaLP(Me, llamado)
                 End If
                 Call LineaNueva.Dispose()    '=== Finaliza la grabacion
+                Finally
                 ' This runs on the accepted path and the cancelled path alike and uses the current
                 ' value of linProyecto, which may have been reset above.
                 modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto)  '-- Desbloquea
+                End Try
             Else
                 msgError(SacaError("930", superFrm.textosTB))
             End If

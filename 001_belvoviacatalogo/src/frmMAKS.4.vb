@@ -278,6 +278,7 @@ Partial Public Class frmMAKS
             ' The line is locked before the edit dialog opens and unlocked after it closes,
             ' whether or not anything was saved.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim Codigo As String = Lin.Item("CODIGO")
                 Dim Texto As String = Lin.Item("TEXTO")
 
@@ -308,7 +309,9 @@ Partial Public Class frmMAKS
                     cosas.revisaLP(Me, Me.llamado)
                 End If
                 fr.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

@@ -377,6 +377,7 @@ Partial Public Class frmMBEP
             ' The line is locked before the edit dialog and unlocked after it whether or not the
             ' dialog was confirmed. If the lock fails, nothing is shown for editing.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 ' Short description, e.g. MODELO "A", D "160", DS "X", empty ZSQ gives "A-160 -X";
                 ' empty parts add no separator.
                 Dim Desc As String = Lin("MODELO").ToString.Trim
@@ -417,7 +418,9 @@ Partial Public Class frmMBEP
                     cosas.revisaLP(Me, llamado)
                 End If
                 mFrm.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", controles.superFrm.textosTB))
             End If

@@ -398,6 +398,7 @@ Public Class frmMBM
             ' The line stays locked while the dialog is open and is unlocked at the end with the
             ' current line number.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
 
                 ' The article is model and NW joined by a hyphen; the description puts "NW = " and
                 ' the size on a second line.
@@ -431,7 +432,9 @@ Public Class frmMBM
 
                 End If
                 Informacion.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", controles.superFrm.textosTB))
             End If

@@ -135,6 +135,7 @@ Partial Public Class frmMINODSA
             End If
 
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim preci As Double = IIf(linProyecto <> 0, precio, 0)
                 Dim frm As New frmProyectoLinea(Pos1, Pos2, Lin("CODIGO"), Lin("TEXTO"), Observa, Unidades, preci, False, "MINODSA", Lin)
                 frm.ShowDialog()
@@ -153,7 +154,9 @@ Partial Public Class frmMINODSA
                     cosas.revisaLP(Me, llamado)
                 End If
                 frm.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

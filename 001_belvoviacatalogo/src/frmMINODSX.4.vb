@@ -162,6 +162,7 @@ Partial Public Class frmMINODSX
             End If
 
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim preci As Double = IIf(linProyecto <> 0, precio, 0)
                 Dim frm As New frmProyectoLinea(Pos1, Pos2, Lin("CODIGO"), Lin("TEXTO"), Observa, Unidades, preci, False, producto, Lin)
                 frm.ShowDialog()
@@ -180,7 +181,9 @@ Partial Public Class frmMINODSX
                     cosas.revisaLP(Me, llamado)
                 End If
                 frm.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

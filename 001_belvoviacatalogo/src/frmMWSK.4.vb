@@ -258,6 +258,7 @@ Partial Public Class frmMWSK
 
             ' If the line cannot be locked, the save is refused with message 930.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim Art As String = Lin("CODIGO")
                 Dim Des As String = Lin("TEXTO")
                 ' A price is carried over only when an existing line is being edited.
@@ -276,8 +277,10 @@ Partial Public Class frmMWSK
                     End If
                     .Dispose()
                 End With
+                Finally
                 ' The lock is released after the dialog, whether or not the line was saved.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

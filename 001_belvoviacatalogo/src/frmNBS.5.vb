@@ -58,6 +58,7 @@ Partial Public Class frmNBS
             End If
 
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim art As String = l.CODIGO
                 Dim txt As String = l.TEXTO
                 ' The price is only carried over when editing an existing line. New lines start at
@@ -82,7 +83,9 @@ Partial Public Class frmNBS
                     cosas.revisaLP(Me, llamado)
                 End If
                 f.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

@@ -341,6 +341,7 @@ Partial Public Class frmPA
             If Not codeRefresh(rs, _nwCode) Then Exit Sub
             ' Ok a grabar la linea
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim codigo As String = Lin.Item("CODIGO")
                 Dim Texto As String = Lin.Item("TEXTO")
                 ' A price is carried over only when an existing line is edited. A new line starts
@@ -367,7 +368,9 @@ Partial Public Class frmPA
                     Call cosas.revisaLP(Me, llamado)
                 End If
                 Ficha.Dispose()
+                Finally
                 Call modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", superFrm.textosTB))
             End If

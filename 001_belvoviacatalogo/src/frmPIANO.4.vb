@@ -229,6 +229,7 @@ Partial Public Class frmPIANO
             ' The line stays locked while the dialog is open. It is unlocked after the dialog
             ' whether or not anything was saved.
             If modLineas.lockLinea(frmContainer.ProActID, Me.linProyecto) = True Then
+                Try
                 Dim Articulo As String = Lin("CODIGO")
                 Dim Descripcion As String = Lin("TEXTO")
                 ' The stored price is carried only when editing an existing line; a new line
@@ -255,9 +256,11 @@ Partial Public Class frmPIANO
 
                 End If
                 FormLinea.Dispose()
+                Finally
                 ' This unlocks whatever linProyecto holds now, which is 0 if the question above
                 ' was answered Yes.
                 Me.modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", superFrm.textosTB))
             End If

@@ -279,6 +279,7 @@ Partial Public Class frmPIANONew
             End If
 
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim CodTexto As String = CStr(Lin("CODIGO")), textoArticulo As String = CStr(Lin("TEXTO"))
                 ' The stored price is only offered when an existing project line is being edited.
                 ' A new line starts at 0.
@@ -309,7 +310,9 @@ Partial Public Class frmPIANONew
                 End If
                 myFicha.Dispose()
 
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", belvovia.controles.superFrm.textosTB))
             End If

@@ -178,6 +178,7 @@ Partial Public Class frmPUSH
             ' The project line must be locked before the dialog opens. Otherwise error 930 is
             ' shown and nothing is written.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) = True Then
+                Try
 
                 Dim Articulo As String = Lin.Item("CODIGO")
                 Dim Descripcion As String = Lin.Item("TEXTO")
@@ -208,8 +209,10 @@ Partial Public Class frmPUSH
 
                 End If
                 FL.Dispose()
+                Finally
                 ' Unlock runs whether the dialog was accepted or cancelled.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", superFrm.textosTB))
             End If

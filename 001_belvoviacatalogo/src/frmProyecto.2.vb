@@ -684,6 +684,7 @@ Partial Public Class frmProyecto
 
         Try
             If Me.modLineas.lockLinea(idPro, idLin) Then
+                Try
                 Dim frm As New controles.frmAvisoNw(Me.SacaError("104", SuperFrm.textosTB) & vbCrLf & Me.dtLin.DefaultView.Item(Me.dglINEAS.CurrentRowIndex).Item("Articulo").ToString, "Borrar", 1, 1, Nothing)
 
                 frm.ShowDialog()
@@ -692,8 +693,10 @@ Partial Public Class frmProyecto
 
                 End If
                 frm.Dispose()
+                Finally
                 ' The line lock is released whether the user confirmed or cancelled.
                 Me.modLineas.unlockLinea(idPro, idLin)
+                End Try
             Else
                 Me.msgError(Me.SacaError("930", SuperFrm.textosTB))
             End If

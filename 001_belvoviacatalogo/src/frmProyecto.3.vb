@@ -23,6 +23,7 @@ Partial Public Class frmProyecto
             ' Editing happens only while the line lock is held. Whether the dialog is saved or
             ' cancelled, the lock is released below before the screen refreshes.
             If modLineas.lockLinea(idPro, idLin) Then
+                Try
                 ' The grid shows the sorted DefaultView, so CurrentRowIndex is a position in
                 ' that view, not in dtLin.Rows. Every row lookup here goes through DefaultView
                 ' so it matches what the user sees.
@@ -58,10 +59,12 @@ Partial Public Class frmProyecto
                     msgError(SacaError("114", belvovia.controles.superFrm.textosTB) & modLineas.setLinea(CInt(idLin)))
 
                 End If
+                fpl.Dispose()
+                Finally
                 ' Runs after the save on both the accepted and the cancelled path, so the line
                 ' is released only once FichaLin and setLinea have finished.
                 modLineas.unlockLinea(idPro, idLin)
-                fpl.Dispose()
+                End Try
 
                 ' Header first, lines last, so the lines step runs after the header has been
                 ' reloaded.

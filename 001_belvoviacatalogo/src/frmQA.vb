@@ -457,6 +457,7 @@ Public Class frmQA
             Dim _lin = dtModels.DefaultView.Item(Me.dgModels.CurrentRow.Index).Row
             If codeRefresh(_lin, _nwCode) Then
                 If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                    Try
                     Dim mCod As String = Lin("CODIGO")
                     Dim mTxt As String = Lin("TEXTO")
                     ' The caller's price is carried over only when editing an existing project
@@ -481,7 +482,9 @@ Public Class frmQA
                         Call Me.cosas.revisaLP(Me, llamado)
                     End If
                     objFicha.Dispose()
+                    Finally
                     Call modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                    End Try
                 Else
                     MyBase.msgError(SacaError("930", superFrm.textosTB))
                 End If

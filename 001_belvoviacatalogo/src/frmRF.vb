@@ -567,6 +567,7 @@ Public Class frmRF
             ' The line stays locked for the whole edit and is unlocked at the end whether or not
             ' the sheet was accepted.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim Art As String = almacenRF.creaCd(Lin)(0)
                 Dim Desc As String = almacenRF.creaCd(Lin)(1)
                 ' A price is carried only when an existing project line is being edited; otherwise
@@ -592,7 +593,9 @@ Public Class frmRF
                     Call cosas.revisaLP(Me, llamado)
                 End If
                 miFicha.Dispose()
+                Finally
                 Call modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
                 Exit Sub

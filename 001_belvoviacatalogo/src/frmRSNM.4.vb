@@ -268,6 +268,7 @@ Partial Public Class frmRSNM
                 If frmContainer.ProActID = 0 Then Return
             End If
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim CArticulo As String = Lin("CODIGO")
                 Dim DArticulo As String = Lin("TEXTO")
                 ' A price is carried over only when an existing line is being edited. A new line
@@ -300,9 +301,11 @@ Partial Public Class frmRSNM
                     End If
                     .Dispose()
                 End With
+                Finally
                 ' The line is unlocked with the current linProyecto value. If it was cleared
                 ' above, the original line was already released at that point.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", superFrm.textosTB)) 'Linea en uso por otro usuario")
             End If

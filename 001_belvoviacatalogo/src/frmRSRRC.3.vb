@@ -314,6 +314,7 @@ Partial Public Class frmRSRRC
             ' The line is locked for the whole edit and unlocked after the dialog, whether or not
             ' it was saved.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim articulo As String = "Rundrohrsyste RR-COMPLETE"
                 Dim descripcion As String = creaTexto()
                 ' The stored price is offered only when editing an existing line; a new line
@@ -340,7 +341,9 @@ Partial Public Class frmRSRRC
                     cosas.revisaLP(Me, llamado)
                 End If
                 frmPL.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

@@ -389,6 +389,7 @@ Public Class frmSARQP
             ' The line stays locked while the dialog is open and is unlocked after it, whether or
             ' not it was saved.
             If modLineas.lockLinea(frmContainer.ProActID, Me.linProyecto) Then
+                Try
                 Dim codigo As String = Lin("CODIGO")
                 Dim descripcion As String = Lin("TEXTO")
                 ' A price is only carried over when an existing line is being edited. A new line
@@ -410,7 +411,9 @@ Public Class frmSARQP
                     cosas.revisaLP(Me, Me.llamado)
                 End If
                 miFrm.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto)
+                End Try
             Else
                 MyBase.msgError(SacaError("930", superFrm.textosTB))
             End If

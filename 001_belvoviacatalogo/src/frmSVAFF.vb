@@ -338,6 +338,7 @@ Public Class frmSVAFF
     If frmContainer.ProActID = 0 Then Exit Sub
    End If
    If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+    Try
     Dim codigo As String = CStr(Lin("CODIGO"))
     Dim texto As String = CStr(Lin("TEXTO"))
     ' A price is carried over only when an existing line is being edited.
@@ -368,8 +369,10 @@ Public Class frmSVAFF
      cosas.revisaLP(Me, llamado)
     End If
     frmP.Dispose()
+    Finally
     ' This runs with the current linProyecto, which is 0 if the line was already released above.
     modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+    End Try
    Else
     msgError(SacaError("930", superFrm.textosTB))
    End If

@@ -358,6 +358,7 @@ Public Class frmSVAFS
             ' The project line stays locked while the dialog is open and is unlocked after it
             ' closes.
             If modLineas.lockLinea(frmContainer.ProActID, Me.linProyecto) Then
+                Try
                 Dim Modelo As String = Lin("CODIGO")
                 Dim Tipo As String = Lin("TEXTO")
                 ' The stored price is offered only when an existing line is edited. A new line
@@ -380,7 +381,9 @@ Public Class frmSVAFS
                     Me.cosas.revisaLP(Me, Me.llamado)
                 End If
                 Proyecto.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto)
+                End Try
             Else
                 Me.msgError(Me.SacaError("930", superFrm.textosTB))
             End If

@@ -474,6 +474,7 @@ Partial Public Class frmVAQS
             ' The line stays locked while the dialog is open and is released after it. A failed
             ' lock shows message 930 and saves nothing.
             If modLineas.lockLinea(frmContainer.ProActID, Me.linProyecto) Then
+                Try
                 Dim art As String = Lin("CODIGO")
                 Dim txt As String = Lin("TEXTO")
                 ' This local hides the Integer field of the same name. A stored price is offered
@@ -501,7 +502,9 @@ filaXML(Lin), "", frm.comercialXML)
                     Me.cosas.revisaLP(Me, llamado)
                 End If
                 frm.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

@@ -262,6 +262,7 @@ Partial Public Class frmVARS
             ' The line is edited only while it is locked. It is unlocked after the dialog, whether
             ' or not anything was saved.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim Ref1 As String = Lin("CODIGO")
                 Dim Ref2 As String = Lin("TEXTO")
                 ' The local precio hides the field. An existing line (linProyecto non-zero)
@@ -287,7 +288,9 @@ Partial Public Class frmVARS
 
                 End If
                 prLinea.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", controles.superFrm.textosTB))
             End If

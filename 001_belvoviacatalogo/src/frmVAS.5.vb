@@ -377,6 +377,7 @@ Partial Public Class frmVAS
             ' The line stays locked while its dialog is open and is unlocked after the dialog
             ' closes, whether or not it was confirmed. If locking fails, only error 930 is shown.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) = True Then
+                Try
                 Dim cod As String = Lin.Item("CODIGO")
                 Dim desc As String = Lin.Item("TEXTO")
                 ' A stored price is passed on only when an existing line is being edited
@@ -400,7 +401,9 @@ Partial Public Class frmVAS
                     cosas.revisaLP(Me, llamado)
                 End If
                 frmFicha.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

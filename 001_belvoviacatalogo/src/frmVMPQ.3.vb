@@ -290,6 +290,7 @@ Partial Public Class frmVMPQ
             ' The line is locked before editing and unlocked after the dialog, whether or not it
             ' was accepted.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 'Material y CL
                 Dim Codigo As String = Lin.Item("CODIGO")
                 Dim TEXTO As String = Lin.Item("TEXTO")
@@ -314,7 +315,9 @@ Partial Public Class frmVMPQ
                     Me.cosas.revisaLP(Me, llamado)
                 End If
                 frmLin.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

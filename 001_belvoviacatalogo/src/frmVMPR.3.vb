@@ -209,6 +209,7 @@ Partial Public Class frmVMPR
             End If
             '-------------------------------------------------------
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 '-------------------------------------------------------------------------------------------------------------
                 'Saco UN Nuevo CODIGO - TEXTO
                 Dim Codigo As String = Lin("CODIGO")
@@ -241,9 +242,11 @@ Partial Public Class frmVMPR
                 ' A form shown with ShowDialog is not disposed when it closes, so it is disposed
                 ' here.
                 mf.Dispose()
+                Finally
                 ' The unlock uses whatever linProyecto holds at this point, which may differ from
                 ' the value locked above.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

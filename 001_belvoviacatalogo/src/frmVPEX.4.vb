@@ -233,6 +233,7 @@ Partial Public Class frmVPEX
       ' The line stays locked while the dialog is open and is unlocked afterwards whether or not
       ' it was saved.
       If modLineas.lockLinea(frmContainer.ProActID, Me.linProyecto) Then
+        Try
         Dim poD1 As String = CStr(Lin("CODIGO")) : Dim poD2 As String = CStr(Lin("TEXTO"))
         ' The stored price is reused only when an existing line is edited; otherwise the price
         ' starts at 0.
@@ -251,7 +252,10 @@ Partial Public Class frmVPEX
           modLineas.setLinea(Me.linProyecto)
           Me.cosas.revisaLP(Me, Me.llamado)
         End If
-        f1.Dispose() : modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto)
+        f1.Dispose()
+        Finally
+        modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto)
+        End Try
       Else
         msgError(SacaError("930", controles.superFrm.textosTB))
       End If

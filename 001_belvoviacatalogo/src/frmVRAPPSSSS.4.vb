@@ -179,6 +179,7 @@ Partial Public Class frmVRAPPSSSS
             ' The project line must be locked before the line dialog opens. Without the lock, only
             ' message 930 is shown.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim ArtTxt As String = Lin("CODIGO")
                 Dim PosTxt As String = Lin("TEXTO")
                 ' A price is carried over only when editing an existing line. A new line starts at
@@ -203,9 +204,11 @@ Partial Public Class frmVRAPPSSSS
                     Me.cosas.revisaLP(Me, Me.llamado)
                 End If
                 NwProy.Dispose()
+                Finally
                 ' This runs whether the dialog was accepted or cancelled. It releases the line
                 ' lockLinea took, or the one setLinea set after saving.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

@@ -149,6 +149,7 @@ Partial Public Class frmVRAQnew
 
             ' Modelo
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Cod = Lin("CODIGO")
                 Txt = Lin("TEXTO")
                 ' A nonzero linProyecto counts as True here, so an existing line keeps its price
@@ -178,8 +179,10 @@ Partial Public Class frmVRAQnew
                 End If
 
                 fmPosicion.Dispose()
+                Finally
                 ' The line lock is released whether or not the position dialog was confirmed.
                 modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto)
+                End Try
             Else
                 Me.msgError(Me.SacaError("930", controles.superFrm.textosTB))
             End If

@@ -284,6 +284,7 @@ Partial Public Class frmVRAPPS
             ' The project line is locked before the edit dialog opens. If the lock fails, the line
             ' is in use elsewhere and nothing is written.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim articulo As String = Lin("CODIGO")
                 Dim txtcodLT As String = Lin("TEXTO")
                 ' The stored price is carried over only when an existing line is being edited; a
@@ -311,7 +312,9 @@ Partial Public Class frmVRAPPS
                     cosas.revisaLP(Me, llamado)
                 End If
                 frm.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", superFrm.textosTB)) 'linea en uso
             End If

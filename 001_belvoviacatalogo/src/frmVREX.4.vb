@@ -307,6 +307,7 @@ Partial Public Class frmVREX
                 If frmContainer.ProActID = 0 Then Exit Sub
             End If
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim articulo As String = Lin.Item("CODIGO")
                 Dim descripcion As String = Lin.Item("TEXTO")
                 ' Only an existing line keeps its stored price. Otherwise the form opens with 0.
@@ -329,7 +330,9 @@ Partial Public Class frmVREX
                     cosas.revisaLP(Me, llamado)
                 End If
                 frmLin.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 ' The line could not be locked, so no form is opened.
                 msgError(SacaError("930", controles.superFrm.textosTB))

@@ -364,6 +364,7 @@ Partial Public Class frmWDA
 
             'creo la ficha de la linea
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
 
                 Dim mArti As String = CStr(Lin("CODIGO"))
                 Dim mDesc As String = CStr(Lin("TEXTO"))
@@ -399,9 +400,11 @@ Partial Public Class frmWDA
 
                 End If
                 miform.Dispose() 'destruyo form linea
+                Finally
                 ' Unlock runs whether or not the user saved, so the lock never outlives this
                 ' dialog.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", controles.superFrm.textosTB))
             End If

@@ -457,6 +457,7 @@ Partial Public Class frmWGA
             ' The project line is locked for the whole edit and released after the dialog, whether
             ' or not it was accepted.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
 
                 Dim modelo As String = Lin.Item("CODIGO")
                 Dim descrip As String = Lin.Item("TEXTO")
@@ -500,7 +501,9 @@ Partial Public Class frmWGA
 
                 End If
                 frmML.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

@@ -185,6 +185,7 @@ Partial Public Class frmZMD
             ' The line is locked before the edit dialog opens and released after it closes. If the
             ' lock fails, nothing is edited.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then 'bloqueamos registro
+                Try
                 Dim opart As String = almacenZMD.creaCd(Lin)(0)
                 Dim odesc As String = almacenZMD.creaCd(Lin)(1)
                 ' Only an existing line keeps its price. A new line starts with price 0.
@@ -217,7 +218,9 @@ Partial Public Class frmZMD
                     cosas.revisaLP(Me, llamado)
                 End If
                 actForm.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", controles.superFrm.textosTB))
             End If
