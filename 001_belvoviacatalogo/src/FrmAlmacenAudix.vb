@@ -25,7 +25,7 @@ Public Class FrmAlmacenAudix
     ''' In config, the report is changed to belvovia.Reports, which are located in the Calculations module, so if you want to view them from here
     ''' the files must be copied into Catalogo so that they can be accessed by the .vb
     ''' </summary>
-    Private ReadOnly _reportViewerAdx As frmReportViewer
+    Private _reportViewerAdx As frmReportViewer
     Private _rptAdx As IReportManagerWinDif
 #End Region
 
@@ -169,6 +169,7 @@ Public Class FrmAlmacenAudix
             ' Show keeps the viewer modeless, so each print opens a new viewer window while the
             ' list stays usable.
             form = New frmReportViewer(Nothing, Nothing)
+            _reportViewerAdx = form
 
 
             ' "dsAUDIX" and the parameter keys from LoadParameters must match the names defined in

@@ -22,7 +22,7 @@ Public Class frmAlmCOMBI
     Protected dtAlmacen As DataTable = New DataTable
     Protected bloqueo As Integer = 0
 
-    ReadOnly _reportViewerDif As frmReportViewer
+    Dim _reportViewerDif As frmReportViewer
     Private _rptDif As IReportManagerWinDif
     Public miProducto As String
 
@@ -224,9 +224,10 @@ Public Class frmAlmCOMBI
                 form.Close()
                 form.Dispose()
             End If
-            ' Every print opens a new report window without blocking, so several can be open at
-            ' once.
+            ' Every print opens a new report window without blocking; the one before is closed
+            ' above.
             form = New frmReportViewer(Nothing, Nothing)
+            _reportViewerDif = form
 
             ' The data source name "dsDifusor" must match the dataset name in the embedded report
             ' definition, or the report gets no data.

@@ -19,7 +19,7 @@ Public Class frmAlmSD
     Protected dtAlmacen As New DataTable
     Protected bloqueo As Integer = 0
     Public miProducto As String
-    Private ReadOnly _reportViewerSd As frmReportViewer
+    Private _reportViewerSd As frmReportViewer
     Private _rptSd As IReportManagerWinObt
 
     ''' <summary>
@@ -181,13 +181,14 @@ Public Class frmAlmSD
                            ByVal form As frmReportViewer)
 
         Try
-            ' The passed viewer is ByVal, so the new viewer created below is not stored back in
-            ' the caller's variable.
+            ' The passed viewer is ByVal, so the new viewer created below is kept in
+            ' _reportViewerSd instead of the caller's variable.
             If Not IsNothing(form) Then
                 form.Close()
                 form.Dispose()
             End If
             form = New frmReportViewer
+            _reportViewerSd = form
             _rptSd = New ReportManagerWinObt() With {.LocalReport = form.ReportViewer.LocalReport} _
                            .WithReportAsAssemblyEmbeddedResource(ReportManagerOptionsCatalogo.Assembly(eAssembly.ReportingCatalogoV001), ReportManagerOptionsCatalogo.Resource(report)) _
                            .WithReportDataSources(New List(Of ReportDSource) From {

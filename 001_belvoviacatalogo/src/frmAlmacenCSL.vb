@@ -14,7 +14,7 @@ Imports BELVOVIA.Reports.Win
 Public Class frmAlmacenCSL
     Inherits frmBaseA
 
-    Private ReadOnly _reportViewerCsl As frmReportViewer
+    Private _reportViewerCsl As frmReportViewer
     Private _rptCsl As BELVOVIA.Reports.Catalogo.Manager.Lw.Csl.IReportManagerWinCsl
 
     Protected cosas As New clsCosas
@@ -176,6 +176,7 @@ Public Class frmAlmacenCSL
                 form.Dispose()
             End If
             form = New frmReportViewer(Nothing, Nothing)
+            _reportViewerCsl = form
 
             ' The data set name "dsCSL" must match the data set declared in the embedded report,
             ' or the report gets no rows.

@@ -25,7 +25,7 @@ Public Class frmAlmacenREG
     Protected bloqueo As Integer = 0
     Protected _params As Dictionary(Of String, String)
     Public miProducto As String
-    Private ReadOnly _reportViewerReg As frmReportViewer
+    Private _reportViewerReg As frmReportViewer
     Private _rptReg As IReportManagerWinReg
 
 #End Region
@@ -507,6 +507,7 @@ Public Class frmAlmacenREG
                 form.Dispose()
             End If
             form = New frmReportViewer(Nothing, Nothing)
+            _reportViewerReg = form
 
 
             _rptReg = _
