@@ -285,11 +285,10 @@ Public Class frmAlmCOMBI
         Return posicion
     End Function
     ''' <summary>
-    ''' Rows.Count is never negative, so this prompt appears on every close, even when the list is
-    ''' empty.
+    ''' This prompt appears on close only while the list has rows.
     ''' </summary>
     Private Sub frmAlmacen_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
-        If dtAlmacen.Rows.Count >= 0 Then
+        If dtAlmacen.Rows.Count > 0 Then
             Dim frmA As New controles.frmAvisoNw(SacaError("107", superFrm.textosTB), "Exit", 2, 1, Nothing)
             frmA.ShowDialog()
             If (frmA.DialogResult = DialogResult.Yes) Then

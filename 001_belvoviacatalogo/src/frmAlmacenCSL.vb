@@ -256,7 +256,7 @@ Public Class frmAlmacenCSL
     ''' Answering Yes empties the shared list.
     ''' </summary>
     Private Sub frmAlmacen_Closed(sender As Object, e As EventArgs) Handles MyBase.Closed
-        If Almacen.Count >= 0 Then
+        If Almacen.Count > 0 Then
             Dim dialog As New frmAvisoNw(Me.SacaError("107", superFrm.textosTB), "Exit", 2, 1, Nothing)
             With dialog
                 .ShowDialog()

@@ -344,9 +344,8 @@ Public Class frmAlmacenDISA
     End Function
 
     Private Sub frmAlmacen_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
-        ' Rows.Count is never negative, so this always runs and the question appears even for an
-        ' empty list.
-        If dtAlmacen.Rows.Count >= 0 Then
+        ' The question appears only while the list has rows.
+        If dtAlmacen.Rows.Count > 0 Then
             Dim frmCuest As New belvovia.controles.frmAvisoNw(SacaError("107", superFrm.textosTB), "Borrar", 2)
             frmCuest.ShowDialog()
             If frmCuest.DialogResult = Windows.Forms.DialogResult.Yes Then

@@ -570,9 +570,9 @@ Public Class frmAlmacenREG
 
     Private Sub frmAlmacen_Closed(sender As Object, e As EventArgs) Handles Me.Closed
 
-        ' Rows.Count is never negative, so the exit prompt shows on every close, including when
-        ' BorraLinea closes the form after removing the last line.
-        If dtAlmacen.Rows.Count >= 0 Then
+        ' The exit prompt shows only while the list has rows, so not when BorraLinea closes the
+        ' form after removing the last line.
+        If dtAlmacen.Rows.Count > 0 Then
             Dim frm As New frmAvisoNw(SacaError("107", textosTB), "Exit", 2, 1)
             frm.ShowDialog()
             If frm.DialogResult = Windows.Forms.DialogResult.Yes Then
