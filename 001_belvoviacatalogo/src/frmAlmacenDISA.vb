@@ -210,7 +210,7 @@ Public Class frmAlmacenDISA
                 Dim frmAviso As New belvovia.controles.frmAvisoNw(auxiTexto & dgAlmacen.DataSource.DefaultView(dgAlmacen.CurrentRowIndex)("LINEA").ToString, "Borrar", 1)
                 frmAviso.ShowDialog()
                 If frmAviso.DialogResult = Windows.Forms.DialogResult.Yes Then
-                    dtAlmacen.Rows(dgAlmacen.CurrentRowIndex).Delete()
+                    dgAlmacen.DataSource.DefaultView(dgAlmacen.CurrentRowIndex).Row.Delete()
                     dtAlmacen.AcceptChanges()
                 End If
                 frmAviso.Dispose()

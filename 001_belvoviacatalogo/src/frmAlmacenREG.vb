@@ -324,7 +324,7 @@ Public Class frmAlmacenREG
                 Dim frm As New frmAvisoNw(SacaError("104", textosTB) + dtAlmacen.DefaultView(dgModels.CurrentRow.[Index]).Row("ID").ToString(), "Borrar", 1, 1)
                 frm.ShowDialog()
                 If frm.DialogResult = Windows.Forms.DialogResult.Yes Then
-                    dtAlmacen.Rows(dgModels.CurrentRow.[Index]).Delete()
+                    dtAlmacen.DefaultView(dgModels.CurrentRow.[Index]).Row.Delete()
                     ' Delete only marks the row as Deleted; AcceptChanges takes it out of Rows, so
                     ' the empty-list check below sees the lower count.
                     dtAlmacen.AcceptChanges()
