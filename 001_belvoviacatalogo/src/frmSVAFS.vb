@@ -763,7 +763,7 @@ Public Class frmSVAFS
                     Me.cmbTipo.SelectedValue = l("xTipo")
                     Me.cmbPintura.SelectedValue = l("xPintura")
                     Me.cmbACCESORIOS.SelectedValue = l("xAccesorios")
-                    If l.Table.Columns.Contains("xTipo") Then
+                    If l.Table.Columns.Contains("CODIGO") Then
                         miNwCode = l("CODIGO")
                     Else
                         miNwCode = codigoOn()
