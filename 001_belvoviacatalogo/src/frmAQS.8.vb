@@ -93,6 +93,7 @@ Partial Public Class frmAQS
                 reLinea(r1)
             End If
         Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
     ''' <summary>

@@ -365,7 +365,8 @@ Partial Public Class frmAUDIX
                 Me.BringToFront()
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 

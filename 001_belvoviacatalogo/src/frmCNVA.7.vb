@@ -200,6 +200,7 @@ Partial Public Class frmCNVA
                 Calcula()
             End If
         Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 

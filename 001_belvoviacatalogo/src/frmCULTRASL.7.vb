@@ -72,7 +72,8 @@ Partial Public Class frmCULTRASL
                 Me.BringToFront()
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
 
     End Sub

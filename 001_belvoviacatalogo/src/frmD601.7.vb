@@ -52,6 +52,7 @@ Partial Public Class frmD601
                 calcula()
             End If
         Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 

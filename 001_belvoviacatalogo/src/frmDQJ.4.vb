@@ -410,8 +410,8 @@ Partial Public Class frmDQJ
     End Sub
 
     Public Sub lanzame(ByVal l As DataRow)
-        ' Any failure, such as an empty column making CInt throw, silently stops filling the
-        ' remaining fields.
+        ' Any failure, such as an empty column making CInt throw, stops filling the
+        ' remaining fields and is shown to the user.
         Try
             ' Only a row coming from frmProyecto is loaded; any other caller leaves the form
             ' unchanged.
@@ -447,7 +447,7 @@ Partial Public Class frmDQJ
                 BringToFront()
                 Calcula()
             End If
-        Catch : End Try
+        Catch ex As Exception : msgError(ex.Message) : End Try
     End Sub
 
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtTV.TextChanged, txtI.TextChanged, txtVMAX.TextChanged, txtY.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, txtYH.TextChanged, txtATH.TextChanged

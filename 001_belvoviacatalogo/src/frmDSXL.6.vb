@@ -174,7 +174,8 @@ Partial Public Class frmDSXL
                 Me.BringToFront()
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
     Private Sub txt_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _

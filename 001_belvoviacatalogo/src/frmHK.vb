@@ -1130,6 +1130,7 @@ Public Class frmHK
         Calcula()
       End If
     Catch ex As Exception
+        msgError(ex.Message)
     End Try
 
   End Sub

@@ -199,7 +199,8 @@ Partial Public Class frmKG
                 Me.BringToFront()
                 Me.Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
 
         End Try
     End Sub

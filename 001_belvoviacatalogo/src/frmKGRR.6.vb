@@ -175,6 +175,7 @@ Partial Public Class frmKGRR : Inherits controles.frmBaseA
                 Calcula()
             End If
         Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 

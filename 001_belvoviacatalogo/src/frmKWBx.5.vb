@@ -8,7 +8,7 @@ Partial Public Class frmKWBx
 
     ''' <summary>
     ''' Acts only when the calling form is named frmProyecto. Any failure, such as a missing column
-    ''' or a DBNull value, is silently dropped and can leave the form partly filled.
+    ''' or a DBNull value, is shown to the user and can leave the form partly filled.
     ''' </summary>
     Public Sub lanzame(l As DataRow)
         Try
@@ -61,6 +61,7 @@ Partial Public Class frmKWBx
                 Calcula()
             End If
         Catch ex As Exception
+            msgError(ex.Message)
 
         End Try
     End Sub

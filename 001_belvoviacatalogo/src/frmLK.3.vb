@@ -206,7 +206,8 @@ Partial Public Class frmLK
                 BringToFront()
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 

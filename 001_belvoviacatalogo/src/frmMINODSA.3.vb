@@ -232,7 +232,8 @@ Partial Public Class frmMINODSA
                     .Calcula()
                 End If
             End With
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtTV.TextChanged, txtI.TextChanged, txtXKR.TextChanged, txtATK.TextChanged, txtVMAX.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, txtVZU.TextChanged

@@ -204,8 +204,8 @@ Partial Public Class frmMINODSX
 
     Public Sub lanzame(l As DataRow)
         Try
-            ' Only a row sent back from frmProyecto is loaded. Any error while loading is silently
-            ' ignored.
+            ' Only a row sent back from frmProyecto is loaded. Any error while loading is shown to
+            ' the user.
             If llamado.Name = "frmProyecto" Then
                 cmbTipo.SelectedValue = l("TIPO")
                 cmbNW.SelectedValue = l("NW")
@@ -227,7 +227,8 @@ Partial Public Class frmMINODSX
                 BringToFront()
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 

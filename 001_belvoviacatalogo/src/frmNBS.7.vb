@@ -299,7 +299,8 @@ Partial Public Class frmNBS
                 ' Calcula runs only after every input box and combo has been filled from the row.
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 

@@ -294,7 +294,8 @@ Partial Public Class frmPA
                 Calcula()
             End If
 
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 #Region "Cajas Control"

@@ -152,7 +152,7 @@ Partial Public Class frmPIANO
     Public Sub lanzame(ByVal l As DataRow)
         Try
             ' Only lines sent from frmProyecto are reloaded. Errors in this method are caught and
-            ' dropped, so a missing column leaves the form partly filled and not recalculated.
+            ' shown; a missing column leaves the form partly filled and not recalculated.
             If llamado.Name = "frmProyecto" Then
                 '1) NW
                 cmbNW.SelectedItem = l.Item("NW").ToString
@@ -199,7 +199,8 @@ Partial Public Class frmPIANO
                 Me.Calcula()
             End If
 
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
     Public Sub sacaRegulacion(ByVal lin As DataRow)

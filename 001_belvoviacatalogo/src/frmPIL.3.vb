@@ -215,7 +215,7 @@ Partial Public Class frmPIL
     Sub lanzame(ByVal l As DataRow)
         Try
             ' The row is applied only when this window was opened from frmProyecto. Any error
-            ' while loading is silently dropped.
+            ' while loading is shown to the user.
             If llamado.Name = "frmProyecto" Then
                 ' A row with xTipo comes from the project layout and already carries the
                 ' selections and its own CODIGO. Any other row is a model row whose code is
@@ -269,7 +269,8 @@ Partial Public Class frmPIL
                 Me.BringToFront()
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
 
         End Try
     End Sub

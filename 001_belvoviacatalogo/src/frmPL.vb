@@ -632,7 +632,8 @@ Public Class frmPL
                 TextoPL.Text = ""
                 TablaRuidos(LwaInicial)
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
     ''' <summary>

@@ -316,6 +316,7 @@ Partial Public Class frmPUSH
                 Calcula()
             End If
         Catch ex As Exception
+            msgError(ex.Message)
 
         End Try
 

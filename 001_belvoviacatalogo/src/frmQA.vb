@@ -912,8 +912,8 @@ Public Class frmQA
     End Sub
     ''' <summary>
     ''' Only rows coming from frmProyecto are applied; any other caller leaves the form at its
-    ''' defaults. Any error is swallowed, so a row with missing columns leaves the form partly
-    ''' filled.
+    ''' defaults. Any error is shown to the user; a row with missing columns leaves the form
+    ''' partly filled.
     ''' </summary>
     Public Sub lanzame(ByVal l As DataRow)
         Try
@@ -980,6 +980,7 @@ Public Class frmQA
                 Me.Calcula()
             End If
         Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
     Private Sub Txt_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTV.TextChanged, txtATK.TextChanged, txtVMAX.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, txtVZU.TextChanged

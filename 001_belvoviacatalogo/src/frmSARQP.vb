@@ -866,7 +866,7 @@ Public Class frmSARQP
         Try
             ' Runs only when the caller is frmProyecto. Rows that have an xTipo column supply
             ' type, slot count, VZU and their own code. Other rows supply TIPO and VZUpu, use 1
-            ' for miEle and get a default code. Any error is ignored.
+            ' for miEle and get a default code. Any error is shown to the user.
             If llamado.Name = "frmProyecto" Then
                 miNW = (l("NW").ToString)
 
@@ -891,7 +891,8 @@ Public Class frmSARQP
                 Me.BringToFront()
                 Call Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles _

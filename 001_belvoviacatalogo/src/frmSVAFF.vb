@@ -750,7 +750,8 @@ Public Class frmSVAFF
     Me.BringToFront()
     Calcula()
    End If
-  Catch
+  Catch ex As Exception
+      msgError(ex.Message)
   End Try
  End Sub
 

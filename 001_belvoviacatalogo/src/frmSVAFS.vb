@@ -755,7 +755,7 @@ Public Class frmSVAFS
         Try
             ' Values are taken over only when the caller is the project form. A row with an xTipo
             ' column also carries the combo selections and its own CODIGO. A failure here is
-            ' ignored without any message.
+            ' shown to the user.
             If llamado.Name = "frmProyecto" Then
                 miNW = l("NW").ToString
                 txtSepara.Text = CDbl(l("SEPARA"))
@@ -781,6 +781,7 @@ Public Class frmSVAFS
                 Call Calcula()
             End If
         Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 

@@ -368,6 +368,7 @@ Partial Public Class frmVAQS
                 Calcula()
             End If
         Catch e1 As Exception
+            msgError(e1.Message)
         End Try
     End Sub
 #End Region

@@ -9,7 +9,7 @@ Partial Public Class frmVAS
 
     ''' <summary>
     ''' Loads a saved selection. Only calls from the form named frmProyecto are handled, and any
-    ''' error abandons the load without a message.
+    ''' error abandons the load and is shown to the user.
     ''' </summary>
     Public Sub lanzame(li As DataRow)
         Try
@@ -37,7 +37,8 @@ Partial Public Class frmVAS
                 txtApt.Text = String.Format("{0:#0}", li.Item("AP").ToString())
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
             Return
         End Try
     End Sub

@@ -192,7 +192,7 @@ Partial Public Class frmVLV
     End Sub
 
     ''' <summary>
-    ''' Acts only when the caller is named frmProyecto. Errors are swallowed, so a row with missing
+    ''' Acts only when the caller is named frmProyecto. Errors are shown to the user; a row with missing
     ''' columns leaves the form partly filled.
     ''' </summary>
     Public Sub lanzame(l As DataRow)
@@ -217,6 +217,7 @@ Partial Public Class frmVLV
 
             End If
         Catch ex As Exception
+            msgError(ex.Message)
         End Try
 
     End Sub

@@ -27,7 +27,8 @@ Partial Public Class frmVMPQ
                 ' Runs only after every field is loaded.
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 

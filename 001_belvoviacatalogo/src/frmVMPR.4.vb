@@ -293,7 +293,7 @@ Partial Public Class frmVMPR
     Public Sub lanzame(l As DataRow)
         Try
             ' A row is only loaded back into the inputs when this form was opened from
-            ' frmProyecto. Any error during loading is ignored.
+            ' frmProyecto. Any error during loading is shown to the user.
             If llamado.Name = "frmProyecto" Then
                 cmbNW.Text = l("D").ToString.ToString
                 cmbMaterial.SelectedValue = l("MATERIAL").ToString
@@ -309,6 +309,7 @@ Partial Public Class frmVMPR
                 Calcula()
             End If
         Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 

@@ -67,8 +67,8 @@ Partial Public Class frmVPEX
     End Sub
     Public Sub lanzame(ByVal l As DataRow)
         Try
-            ' Only a call from frmProyecto loads the row. A missing llamado ends here silently
-            ' through the Catch.
+            ' Only a call from frmProyecto loads the row. A missing llamado ends here through the
+            ' Catch, which shows the error.
             If llamado.Name = "frmProyecto" Then
                 cmbNW.SelectedValue = l("NW")
                 cmbModelo.SelectedValue = l("MODELO")
@@ -89,6 +89,7 @@ Partial Public Class frmVPEX
                 Calcula()
             End If
         Catch ex As Exception
+            msgError(ex.Message)
 
         End Try
     End Sub

@@ -368,7 +368,8 @@ Partial Public Class frmVQEX
 
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 

@@ -77,7 +77,7 @@ Partial Public Class frmVRAPPS
     End Sub
     ''' <summary>
     ''' Loads a saved selection. Only calls from the form named frmProyecto are handled, and any
-    ''' error abandons the load without a message.
+    ''' error abandons the load and is shown to the user.
     ''' </summary>
     Public Sub lanzame(li As DataRow)
         Try
@@ -105,7 +105,8 @@ Partial Public Class frmVRAPPS
                 txtApt.Text = String.Format("{0:#0}", li.Item("AP").ToString())
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
             Return
         End Try
     End Sub

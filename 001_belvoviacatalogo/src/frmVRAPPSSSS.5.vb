@@ -457,7 +457,8 @@ Partial Public Class frmVRAPPSSSS
             End If
 
 
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
 
     End Sub

@@ -108,8 +108,8 @@ Partial Public Class frmVRAQnew
 
         Try
 
-            ' Only rows sent from frmProyecto are loaded. A null llamado throws here and is
-            ' swallowed.
+            ' Only rows sent from frmProyecto are loaded. A null llamado throws here and the
+            ' error is shown.
             If llamado.Name = "frmProyecto" Then
 
                 cmbModelo.SelectedValue = l("MODELO")
@@ -139,6 +139,7 @@ Partial Public Class frmVRAQnew
             End If
 
         Catch ex As Exception
+            msgError(ex.Message)
         End Try
 
     End Sub

@@ -199,7 +199,7 @@ Partial Public Class frmVREX
         Try
 
             ' The form is filled only when it was opened from frmProyecto. Any error, including a
-            ' missing column, is ignored, and Calcula is then skipped.
+            ' missing column, is shown to the user, and Calcula is then skipped.
             If llamado.Name = "frmProyecto" Then
                 cmbNW.SelectedValue = l.Item("NW")
                 cmbModelo.SelectedValue = l.Item("MODELO")
@@ -222,7 +222,8 @@ Partial Public Class frmVREX
 
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
 
         End Try
     End Sub

@@ -225,7 +225,7 @@ Partial Public Class frmWDA
     Public Sub lanzame(ByVal l As DataRow)
         Try
             ' Rows are loaded only when the caller is frmProyecto and the row has a CODIGO column.
-            ' Any exception here is swallowed, so a bad row simply leaves the form partly filled.
+            ' Any exception here is shown to the user; a bad row leaves the form partly filled.
             If llamado.Name = "frmProyecto" Then
                 If l.Table.Columns.Contains("CODIGO") Then
                     miNW = CInt(l("NW").ToString)
@@ -266,6 +266,7 @@ Partial Public Class frmWDA
             End If
 
         Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 

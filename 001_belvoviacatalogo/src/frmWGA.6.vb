@@ -213,7 +213,7 @@ Partial Public Class frmWGA
                     cmbL.SelectedValue = l("L")
                     cmbH.SelectedValue = l("H")
                     cmbVena.SelectedValue = l("MONTAJE")
-                    ' SS when COMPUERTA > 0, otherwise SN. Non-numeric data throws, and the silent
+                    ' SS when COMPUERTA > 0, otherwise SN. Non-numeric data throws, and the
                     ' Catch stops loading there, leaving later fields unset.
                     cmbSSK.SelectedValue = If(CInt(l("COMPUERTA")) > 0, "SS", "SN")
                     cmbCompuerta.SelectedValue = l("COMPUERTA")
@@ -251,6 +251,7 @@ Partial Public Class frmWGA
                 Calcula()
             End If
         Catch ex As Exception
+            msgError(ex.Message)
         End Try
 
 
