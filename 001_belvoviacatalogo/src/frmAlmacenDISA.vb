@@ -185,7 +185,7 @@ Public Class frmAlmacenDISA
 
     End Sub
 
-    Protected Sub tbDatos_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbDatos.ButtonClick
+    Protected Sub tbDatos_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs)
         ' Buttons are matched by position. Index 3 is the separator j, so Salir is 4, and
         ' reordering the toolbar changes these cases.
         Select Case tbDatos.Buttons.IndexOf(e.Button)
