@@ -245,10 +245,13 @@ Public Class WaterScreensTests
 
     ''' <summary>
     ''' The induction unit with its defaults; a double click on the result grid keeps the row in the
-    ''' store (its question answered Yes), and the toolbar's store button opens the store with it.
+    ''' store (its question answered Yes), and the toolbar's store button opens the store with the
+    ''' rows kept. Its delete takes the row the user sees: with the list sorted the other way round
+    ''' (as a click on a column header does), the first row shown is the second one kept, and only
+    ''' it goes.
     ''' </summary>
     <Fact>
-    Public Sub DISA_Calculates_KeepsARowInTheStore()
+    Public Sub DISA_Calculates_KeepsRowsInTheStore_AndDeletesTheOneShown()
         Dim t = Vigila()
         Dim f As Form = Nothing
         Dim almacen As Form = Nothing
@@ -258,16 +261,25 @@ Public Class WaterScreensTests
             Pulsa(f, "tsCalculo")
             Dim dg = CType(Control(f, "dgSeleccion"), DataGrid)
             Dim dt = CType(dg.DataSource, DataTable)
-            Assert.True(dt.Rows.Count > 0)
+            Assert.True(dt.Rows.Count > 1)
             respuesta = DialogResult.Yes
-            GetType(DataGrid).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).
-                Invoke(dg, {New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0)})
-            respuesta = DialogResult.OK
+            For Each fila In {0, 1}
+                dg.CurrentRowIndex = fila
+                GetType(DataGrid).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).
+                    Invoke(dg, {New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0)})
+            Next
 
             Pulsa(f, "tsAlmacen")
             almacen = Application.OpenForms.OfType(Of frmAlmacenDISA).Single
-            Dim guardados = CType(CType(Control(almacen, "dgAlmacen"), DataGrid).DataSource, DataTable)
-            Assert.Equal(dt.DefaultView(dg.CurrentRowIndex)("MODELO").ToString, Assert.Single(guardados.Rows.Cast(Of DataRow))("MODELO").ToString)
+            Dim lista = CType(Control(almacen, "dgAlmacen"), DataGrid)
+            Dim guardados = CType(lista.DataSource, DataTable)
+            Assert.Equal({dt.DefaultView(0)("TEXTO").ToString, dt.DefaultView(1)("TEXTO").ToString},
+                         guardados.Rows.Cast(Of DataRow).Select(Function(r) r("TEXTO").ToString).ToArray)
+
+            guardados.DefaultView.Sort = "ID DESC"
+            lista.CurrentRowIndex = 0
+            Boton(almacen, "tbDatos", 1)
+            Assert.Equal("1", Assert.Single(guardados.Rows.Cast(Of DataRow))("ID").ToString)
         Finally
             t.Stop()
             If almacen IsNot Nothing Then almacen.Dispose()
