@@ -573,7 +573,7 @@ Public Class frm4DF
             dgw.DataSource = tabla
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
     Public Sub Estilo(ByRef df As belvovia.controles.miDGW)

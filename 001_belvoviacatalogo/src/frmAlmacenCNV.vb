@@ -54,7 +54,7 @@ Public Class frmAlmacenCNV
             dgw.Invalidate()
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -48,7 +48,7 @@ Public Class frmAlmacenCTT
             dgw.DataSource = alm
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
     Public Sub Estilo(ByRef df As miDGW)

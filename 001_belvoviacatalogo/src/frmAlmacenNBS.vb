@@ -67,7 +67,7 @@ Partial Public Class frmAlmacenNBS
             dgw.Invalidate()
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
 
     End Sub

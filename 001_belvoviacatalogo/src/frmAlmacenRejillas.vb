@@ -86,7 +86,7 @@ Public Class frmAlmacenRejillas
             dgw.DataSource = tabla
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
     Sub Estilo(ByRef df As miDGW)

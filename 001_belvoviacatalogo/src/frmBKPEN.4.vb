@@ -372,7 +372,7 @@ Partial Public Class frmBKPEN : Inherits frmBaseA
         Catch ex As Exception
             ' Errors here are shown directly and not rethrown, so callers carry on after a failed
             ' bind.
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class

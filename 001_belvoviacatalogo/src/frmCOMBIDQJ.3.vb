@@ -152,7 +152,7 @@ Partial Public Class frmCOMBIDQJ
             dgw.DataSource = tabla
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -147,7 +147,7 @@ Partial Public Class frmCOMBIPIL
             dgw.Invalidate()
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -64,11 +64,15 @@ Public Class frmComfort
 
     Private Sub pnUno_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnPMV.Paint, pnRl.Paint, pnMs.Paint, picBarra.Paint
         ' Width − 1 and Height − 1 keep the right and bottom edges inside the control.
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 1), New Rectangle(0, 0, sender.Width - 1, sender.Height - 1))
+        Using borde As New Pen(Color.DarkGray, 1)
+            e.Graphics.DrawRectangle(borde, New Rectangle(0, 0, sender.Width - 1, sender.Height - 1))
+        End Using
     End Sub
 
     Private Sub pnTres_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnTLA.Paint, pnATR.Paint, pnDPC.Paint, pnSCF.Paint
-        e.Graphics.DrawRectangle(New Pen(Color.DarkGray, 1), New Rectangle(0, 0, sender.Width - 1, sender.Height - 1))
+        Using borde As New Pen(Color.DarkGray, 1)
+            e.Graphics.DrawRectangle(borde, New Rectangle(0, 0, sender.Width - 1, sender.Height - 1))
+        End Using
     End Sub
 
     Private Sub txtRI_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
@@ -882,9 +886,11 @@ Public Class frmComfort
         ' Maps PMV −3…+3 onto 0…303 px of picBarra at 50.5 px per unit, so PMV 0 lands at 151.5.
         ' Values beyond ±3 are pinned to the ends but still printed in red.
         posMas = (col + 3) * 50.5
-        grafico.DrawLine(New Pen(Color.Black, 5), New PointF(posMas, 0), New PointF(posMas, 15))
-        grafico.DrawLine(New Pen(Color.White, 5), New PointF(posMas, 15), New PointF(posMas, 47))
-        grafico.DrawLine(New Pen(Color.Black, 5), New PointF(posMas, 47), New PointF(posMas, 57))
+        Using negro As New Pen(Color.Black, 5), blanco As New Pen(Color.White, 5)
+            grafico.DrawLine(negro, New PointF(posMas, 0), New PointF(posMas, 15))
+            grafico.DrawLine(blanco, New PointF(posMas, 15), New PointF(posMas, 47))
+            grafico.DrawLine(negro, New PointF(posMas, 47), New PointF(posMas, 57))
+        End Using
         ' Near either edge the caption and value are shifted so the text stays inside the 305 px
         ' bar.
         grafico.DrawString("PMV:", New Font("TAHOMA", 8, FontStyle.Regular), New SolidBrush(IIf(pmv > 3 Or pmv < -3, Color.Red, Color.Black)), New PointF(IIf(posMas - 25 > 0, IIf(posMas + 25 > 300, posMas - 50, posMas - 25), posMas), 60))

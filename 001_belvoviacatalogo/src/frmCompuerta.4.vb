@@ -205,7 +205,7 @@ Partial Public Class frmCompuerta
 
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
 
     End Sub

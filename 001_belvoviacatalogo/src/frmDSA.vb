@@ -600,7 +600,7 @@ Public Class frmDSA
             dgw.DataSource = tabla
             dgw.Invalidate()
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
     Sub Estilo(ByRef df As miDGW)

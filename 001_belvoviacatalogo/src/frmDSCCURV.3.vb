@@ -303,7 +303,7 @@ Partial Public Class frmDSCCURV
             dgw.Invalidate()
         Catch ex As Exception
             ' Binding errors are shown here and not passed on.
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class
