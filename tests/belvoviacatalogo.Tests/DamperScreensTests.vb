@@ -81,6 +81,23 @@ Public Class DamperScreensTests
         Assert.True(CInt(Control(f, "txtLwa_RS").Text) > 0)
     End Sub
 
+    ''' <summary>
+    ''' The plant's diffuser choice (frmGridDBBRR, as its DBB button opens it for the space left):
+    ''' n units sound 10·log n above one, so three units are 5 dB louder than one and two 3 dB.
+    ''' </summary>
+    <Fact>
+    Public Sub CombinedPlantRSRRC_DiffuserUnits_AddTheirSoundLevels()
+        Dim f = Abre(New frmGridDBBRR(200, 8200, 4, 1500))
+        Dim barra = CType(Control(f, "tbMenu"), ToolStrip)
+        GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+            Invoke(barra, {New ToolStripItemClickedEventArgs(barra.Items("btnCalcular"))})
+        Dim filas = Campo(Of DataTable)(f, "dtRejillas").Rows.Cast(Of DataRow).Where(Function(r) CInt(r("ST")) > 1 AndAlso CInt(r("ST")) < 4).ToList
+        Assert.Contains(filas, Function(r) CInt(r("ST")) = 3)
+        For Each r In filas
+            Assert.Equal(CInt(r("LWA")) + If(CInt(r("ST")) = 3, 5, 3), CInt(r("LWA_T")))
+        Next
+    End Sub
+
     <Fact>
     Public Sub ExtractValveSVAFF_Flow_GivesOneRowPerSizeWithFallingPressureDrop()
         Dim f = Abre(New frmSVAFF)
