@@ -416,6 +416,7 @@ Partial Public Class frmAQS
             With New frmAlmacenAQS(Almacen, "AQS", 9)
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
         End If
 

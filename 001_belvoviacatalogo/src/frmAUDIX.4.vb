@@ -275,6 +275,7 @@ Partial Public Class frmAUDIX
             Dim frm As New FrmAlmacenAudix(Almacen, "AUDIX", Proyecto)
             frm.ShowDialog()
             frm.Focus()
+            frm.Dispose()
         End If
     End Sub
 

@@ -222,6 +222,7 @@ Partial Public Class frmCNVA
             Dim miform2 As New frmAlmacenCNVA(Almacen, "CNVA", 9)
             miform2.ShowDialog()
             miform2.Focus()
+            miform2.Dispose()
         End If
     End Sub
 

@@ -70,6 +70,7 @@ Partial Public Class frmCTT
             Dim miform2 As New frmAlmacenCTT(Almacen, "CTT", 9)
             miform2.ShowDialog()
             miform2.Focus()
+            miform2.Dispose()
         End If
     End Sub
 

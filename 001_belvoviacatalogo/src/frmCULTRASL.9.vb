@@ -70,6 +70,7 @@ Partial Public Class frmCULTRASL
             Dim miform2 As New frmAlmacenCSL(Almacen, "CULTRASL", 9)
             miform2.ShowDialog()
             miform2.Focus()
+            miform2.Dispose()
         End If
     End Sub
 

@@ -354,6 +354,7 @@ Partial Public Class frmDQJ
             Dim frmDIFU2 As New frmAlmDif(dt, "DQJ", 9)
             frmDIFU2.ShowDialog()
             frmDIFU2.Focus()
+            frmDIFU2.Dispose()
         End If
 
     End Sub

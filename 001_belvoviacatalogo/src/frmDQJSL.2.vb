@@ -586,6 +586,7 @@ Partial Public Class frmDQJSL
             Dim frmDIFU2 As New frmAlmDif(dt, Producto, 9)
             frmDIFU2.ShowDialog()
             frmDIFU2.Focus()
+            frmDIFU2.Dispose()
         End If
 
     End Sub

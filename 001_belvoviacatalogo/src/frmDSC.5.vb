@@ -41,6 +41,7 @@ Partial Public Class frmDSC
             With New frmAlmDif(myDt, "DSC", tipoForm.Proyecto)
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
 
         End If

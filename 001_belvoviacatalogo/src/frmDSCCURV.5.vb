@@ -41,6 +41,7 @@ Partial Public Class frmDSCCURV
             With New frmAlmDif(myDt, "DSCU", tipoForm.Proyecto)
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
 
         End If

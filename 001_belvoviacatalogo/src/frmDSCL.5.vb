@@ -135,6 +135,7 @@ Partial Public Class frmDSCL
             With New frmAlmDif(myDt, "DSCL", tipoForm.Proyecto)
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
 
         End If

@@ -41,6 +41,7 @@ Partial Public Class frmDSCPLASTER
             With New frmAlmDif(myDt, "DSCPL", tipoForm.Proyecto)
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
 
         End If

@@ -97,6 +97,7 @@ Partial Public Class frmDSCXL
             With New frmAlmDif(myDt, "DSCXL", tipoForm.Proyecto)
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
 
         End If

@@ -97,6 +97,7 @@ Partial Public Class frmDSCXLS
             With New frmAlmDif(myDt, "DSCXLS", tipoForm.Proyecto)
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
 
         End If

@@ -41,6 +41,7 @@ Partial Public Class frmDSX
             With New frmAlmDif(myDt, "DSX", tipoForm.Proyecto)
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
 
         End If

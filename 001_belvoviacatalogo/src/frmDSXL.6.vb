@@ -41,6 +41,7 @@ Partial Public Class frmDSXL
             With New frmAlmDif(myDt, "DSXL", tipoForm.Proyecto)
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
 
         End If

@@ -1027,6 +1027,7 @@ Public Class frmHK
       Dim Almacen As New frmAlmacenClapeta(dtAlm, "HK", 9)
       Almacen.ShowDialog()
       Almacen.Focus()
+      Almacen.Dispose()
     End If
   End Sub
 

@@ -71,6 +71,7 @@ Partial Public Class frmKG
             With almacen
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
         End If
     End Sub

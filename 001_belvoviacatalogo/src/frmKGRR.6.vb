@@ -77,6 +77,7 @@ Partial Public Class frmKGRR : Inherits controles.frmBaseA
             Dim frmAlmacen As New frmAlmacenRejillas(dtAlmacen, "KGRR", 9)
             frmAlmacen.ShowDialog()
             frmAlmacen.Focus()
+            frmAlmacen.Dispose()
         End If
     End Sub
 

@@ -359,6 +359,7 @@ Partial Public Class frmKWB
             Dim frmVisor As New frmAlmacenDif(dt, "KWB", 9)
             frmVisor.ShowDialog()
             frmVisor.Focus()
+            frmVisor.Dispose()
         End If
 
     End Sub

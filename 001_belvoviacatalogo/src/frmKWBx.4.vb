@@ -338,7 +338,7 @@ Partial Public Class frmKWBx
             fa.Show() : fa.Focus()
         Else
             Dim fa As New frmAlmCOMBI(almacenCOMBI.getAlmacen, "KWB", 9)
-            fa.ShowDialog() : fa.Focus()
+            fa.ShowDialog() : fa.Focus() : fa.Dispose()
         End If
 
     End Sub

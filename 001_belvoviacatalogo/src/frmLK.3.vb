@@ -87,6 +87,7 @@ Partial Public Class frmLK
             Dim nwAlm As New frmAlmacenRejillas(dtLK, "LK", 9)
             nwAlm.ShowDialog()
             nwAlm.Focus()
+            nwAlm.Dispose()
         End If
     End Sub
 #End Region

@@ -88,6 +88,7 @@ Partial Public Class frmLWD
             With New frmAlmDif(almacenLWD.getAlmacen, "LWD", tipoForm.Proyecto)
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
         End If
     End Sub

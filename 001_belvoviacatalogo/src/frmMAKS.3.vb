@@ -323,6 +323,7 @@ Partial Public Class frmMAKS
             With New frmAlmSD(miTabla, "MAKS", 9)
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
         End If
     End Sub

@@ -245,6 +245,7 @@ Partial Public Class frmMBEP
             Dim formulario As New belvovia.catalogo.frmAlmacenREG(almacenMBEP.getAlmacen, "MBEP", 9, Nothing)
             formulario.ShowDialog()
             formulario.Focus()
+            formulario.Dispose()
         End If
     End Sub
 #End Region

@@ -966,6 +966,7 @@ Public Class frmMBM
             Dim als As New frmAlmacenREG(dt, "MBM", 9, Nothing)
             als.ShowDialog()
             als.Focus()
+            als.Dispose()
         End If
     End Sub
 

@@ -142,6 +142,7 @@ Partial Public Class frmMINODSA
             Dim frm1 = New frmAlmMino(dt, "MINODSA", 9)
             frm1.ShowDialog()
             frm1.Focus()
+            frm1.Dispose()
         End If
 
     End Sub

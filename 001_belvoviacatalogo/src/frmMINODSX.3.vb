@@ -144,6 +144,7 @@ Partial Public Class frmMINODSX
             Dim newfrm As New frmAlmMino(almacenMINODSX.getAlmacen, producto, 9)
             newfrm.ShowDialog()
             newfrm.Focus()
+            newfrm.Dispose()
         End If
     End Sub
 #End Region

@@ -61,7 +61,7 @@ Partial Public Class frmMWSK
 
         Else
             ' Inside a project, the stock list opens modally with mode 9.
-            With New frmAlmSD(almacenSD.getAlmacen, "SD", 9) : .ShowDialog() : .Focus() : End With
+            With New frmAlmSD(almacenSD.getAlmacen, "SD", 9) : .ShowDialog() : .Focus() : .Dispose() : End With
         End If
     End Sub
     Private Sub reLanza(ByVal l As DataRow)

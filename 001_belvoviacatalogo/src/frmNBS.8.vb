@@ -46,6 +46,7 @@ Partial Public Class frmNBS
             Dim f As New frmAlmacenNBS(AlmacenNBS, "NBS", 9) With {.FrmNBS = Me}
             f.ShowDialog()
             f.Focus()
+            f.Dispose()
         End If
 
     End Sub

@@ -163,6 +163,7 @@ Partial Public Class frmPA
             With New frmAlmacenRejillas(dtdtAlmacen, "PA", 9)
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
         End If
     End Sub

@@ -134,6 +134,7 @@ Partial Public Class frmPIANO
 
             almacen.ShowDialog()
             almacen.Focus()
+            almacen.Dispose()
         End If
     End Sub
     Public Function miraMotores() As DataRow

@@ -424,7 +424,7 @@ Partial Public Class frmPIANONew
                                                             {"txtVsBis", txtVsBis.Text},
                                                             {"txtVzuBis", txtVzuBis.Text}
                                                     })
-            ll.ShowDialog() : ll.Focus()
+            ll.ShowDialog() : ll.Focus() : ll.Dispose()
         End If
     End Sub
 #End Region

@@ -147,6 +147,7 @@ Partial Public Class frmPIL
             Dim cAlmacen As New frmAlmDif(asp, "PIL", 9)
             cAlmacen.ShowDialog()
             cAlmacen.Focus()
+            cAlmacen.Dispose()
         End If
     End Sub
 

@@ -209,6 +209,7 @@ Partial Public Class frmPUSH
             With New frmAlmDif(dt, "PUSH", 9)
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
         End If
     End Sub

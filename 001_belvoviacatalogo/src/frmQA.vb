@@ -860,6 +860,7 @@ Public Class frmQA
         Dim almProyecto As New frmAlmDif(tabla, "QA", 9)
         almProyecto.ShowDialog()
         almProyecto.Focus()
+        almProyecto.Dispose()
     End Sub
 
     Public Sub FILTRO(Optional ByVal Valor As String = "", Optional ByVal Texto As String = "")

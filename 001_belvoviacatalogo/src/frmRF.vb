@@ -712,6 +712,7 @@ Public Class frmRF
             Dim frmXalmacen As Form = nuevoAlmacen(xalmacen, 9)
             frmXalmacen.ShowDialog()
             frmXalmacen.Focus()
+            frmXalmacen.Dispose()
         End If
 
     End Sub

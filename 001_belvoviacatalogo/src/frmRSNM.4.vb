@@ -44,6 +44,7 @@ Partial Public Class frmRSNM
             mialmacen.ShowDialog()
 
             mialmacen.Focus()
+            mialmacen.Dispose()
 
         End If
 

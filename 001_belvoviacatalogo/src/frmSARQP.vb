@@ -804,7 +804,7 @@ Public Class frmSARQP
         Else
             Dim datos As DataTable = almacenSARQP.getAlmacen()
             Dim frm As New frmAlmDif(datos, "SARQP", 9)
-            frm.ShowDialog() : frm.Focus()
+            frm.ShowDialog() : frm.Focus() : frm.Dispose()
 
         End If
     End Sub

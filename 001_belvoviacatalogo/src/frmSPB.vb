@@ -57,7 +57,7 @@ Public Class frmSPB
                 Case "tsAlmacen"
                     If almacenSPB.getAlmacen.Rows.Count > 0 Then
                         Dim ctr As New frmAlmSPB(almacenSPB.getAlmacen, "SPB")
-                        If Me.Modal Then ctr.ShowDialog() Else ctr.MdiParent = Me.MdiParent : ctr.Show()
+                        If Me.Modal Then ctr.ShowDialog() : ctr.Dispose() Else ctr.MdiParent = Me.MdiParent : ctr.Show()
                     End If
                 Case "tsSalir" : Me.Close()
             End Select

@@ -672,6 +672,7 @@ Public Class frmSVAFF
    Dim frmD As New frmAlmDif(tabla, "SVAFF", 9)
    frmD.ShowDialog()
    frmD.Focus()
+   frmD.Dispose()
   End If
  End Sub
 

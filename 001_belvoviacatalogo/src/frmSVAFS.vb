@@ -690,6 +690,7 @@ Public Class frmSVAFS
             Dim nuevaFrm As New frmAlmDif(listado, "SVAFS", 9)
             nuevaFrm.ShowDialog()
             nuevaFrm.Focus()
+            nuevaFrm.Dispose()
         End If
 
     End Sub

@@ -331,6 +331,7 @@ Partial Public Class frmVAQS
             Dim FORMA As New frmAlmacenREG(mda, "VAQS", 9, New Dictionary(Of String, String) From {{"txtVsBis", txtVsBis.Text}, {"txtVzuBis", txtVzuBis.Text}})
             FORMA.ShowDialog()
             FORMA.Focus()
+            FORMA.Dispose()
         End If
     End Sub
 #End Region

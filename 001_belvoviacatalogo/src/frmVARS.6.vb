@@ -165,6 +165,7 @@ Partial Public Class frmVARS
                  {"txtVsBis", txtVsBis.Text}, {"txtVzuBis", txtVzuBis.Text}})
             frmA.ShowDialog()
             frmA.Focus()
+            frmA.Dispose()
         End If
     End Sub
     ''' <summary>

@@ -463,6 +463,7 @@ Partial Public Class frmVAS
             })
             frm.ShowDialog()
             frm.Focus()
+            frm.Dispose()
         End If
 
 

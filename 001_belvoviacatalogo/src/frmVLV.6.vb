@@ -188,6 +188,7 @@ Partial Public Class frmVLV
             Dim Alm As New frmAlmacenREG(t, "VLV", 9, New Dictionary(Of String, String) From {{"txtVsBis", txtVsBis.Text}, {"txtVzuBis", txtVzuBis.Text}})
             Alm.ShowDialog()
             Alm.Focus()
+            Alm.Dispose()
         End If
     End Sub
 

@@ -354,6 +354,7 @@ Partial Public Class frmVMPQ
             Dim dialogo As New frmAlmacenREG(dt, "VMPROQ", 9, Nothing)
             dialogo.ShowDialog()
             dialogo.Focus()
+            dialogo.Dispose()
         End If
     End Sub
 

@@ -286,6 +286,7 @@ Partial Public Class frmVMPR
             Dim mialmacen As New frmAlmacenREG(almacenVMPR.getAlmacen, "VMPROR", 9, Nothing)
             mialmacen.ShowDialog()
             mialmacen.Focus()
+            mialmacen.Dispose()
         End If
     End Sub
 

@@ -60,7 +60,7 @@ Partial Public Class frmVPEX
                                          {"txtVsBis", txtVsBis.Text},
                                          {"txtVzuBis", txtVzuBis.Text}
                                          })
-            f1.ShowDialog() : f1.Focus()
+            f1.ShowDialog() : f1.Focus() : f1.Dispose()
 
         End If
 

@@ -331,6 +331,7 @@ Partial Public Class frmVQEX
             With New frmAlmacenREG(tmpAlmacen, "VQEX", 9, losControlesBis)
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
         End If
     End Sub

@@ -73,6 +73,7 @@ Partial Public Class frmVRAPPS
                  {"txtVsBis", txtVsBis.Text}, {"txtVzuBis", txtVzuBis.Text}})
             frmA.ShowDialog()
             frmA.Focus()
+            frmA.Dispose()
         End If
     End Sub
     ''' <summary>

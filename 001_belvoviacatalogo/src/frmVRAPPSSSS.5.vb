@@ -414,6 +414,7 @@ Partial Public Class frmVRAPPSSSS
         Dim miAlmacen1 As New frmAlmacenREG(lAlma, "VRAPPS", AreaProducto.proyecto, New Dictionary(Of String, String) From {{"txtVsBis", txtVsBis.Text}, {"txtVzuBis", txtVzuBis.Text}})
         miAlmacen1.ShowDialog()
         miAlmacen1.Focus()
+        miAlmacen1.Dispose()
 
     End Sub
 #End Region

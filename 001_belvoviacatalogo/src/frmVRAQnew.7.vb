@@ -98,6 +98,7 @@ Partial Public Class frmVRAQnew
             With New frmAlmacenREG(dt, "VRAQ", 9, New Dictionary(Of String, String)() From {{"txtVsBis", txtVsBis.Text}, {"txtVzuBis", txtVzuBis.Text}})
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
 
         End If

@@ -588,6 +588,7 @@ Partial Public Class frmVRARnew
                  {"txtVsBis", txtVsBis.Text}, {"txtVzuBis", txtVzuBis.Text}})
             frmA.ShowDialog()
             frmA.Focus()
+            frmA.Dispose()
         End If
     End Sub
     ''' <summary>

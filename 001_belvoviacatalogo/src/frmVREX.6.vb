@@ -188,6 +188,7 @@ Partial Public Class frmVREX
                                        })
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
         End If
 

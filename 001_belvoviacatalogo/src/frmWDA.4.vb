@@ -166,6 +166,7 @@ Partial Public Class frmWDA
             With New frmAlmDif(almacenWDA.getAlmacen, "WDA", 9)
                 .ShowDialog()
                 .Focus()
+                .Dispose()
             End With
         End If
     End Sub

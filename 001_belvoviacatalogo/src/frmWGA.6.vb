@@ -85,6 +85,7 @@ Partial Public Class frmWGA
                 Dim frm As New frmAlmacenRejillas(almacenWGA.getAlmacen, "WGA", 9)
                 frm.ShowDialog()
                 frm.Focus()
+                frm.Dispose()
             End If
         Catch ex As Exception
             ' Callers receive objError, with the original exception stored in Excepcion.

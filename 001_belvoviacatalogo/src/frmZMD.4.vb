@@ -334,6 +334,7 @@ Partial Public Class frmZMD
             Dim nw As New frmAlmacenDif(dt, "ZMD", 9)
             nw.ShowDialog()
             nw.Focus()
+            nw.Dispose()
         End If
     End Sub
 
