@@ -136,7 +136,7 @@ Partial Public Class frmD601
                     If .ValueType.Name = "String" Then
                         miTipo = String.Format("{0}='{1}'", miCampo, Convert.ToString(.Value).Replace("'", "''"))
                     Else
-                        miTipo = String.Format("{0}={1}", miCampo, .Value)
+                        miTipo = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", miCampo, .Value)
                     End If
                     miTipoText = String.Format("{0}={1} ", .DataGridView.Columns(.ColumnIndex).HeaderText, .Value)
                 End If

@@ -141,7 +141,7 @@ Partial Public Class frmDSCXLS
                 If celdaActual.ValueType.Name = "String" Then
                     Filtro = String.Format("{0}='{1}'", NombreCampo, celdaActual.Value)
                 Else
-                    Filtro = String.Format("{0}={1}", NombreCampo, celdaActual.Value)
+                    Filtro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", NombreCampo, celdaActual.Value)
                 End If
                 texto = String.Format("{0}={1} ", Titulo, celdaActual.Value)
             End If

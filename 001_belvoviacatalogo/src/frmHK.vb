@@ -1070,7 +1070,7 @@ Public Class frmHK
           ' Single quotes are doubled for the filter expression: O'X becomes 'O''X'.
           vFiltro = String.Format("{0}='{1}'", sCol, Convert.ToString(df.Value).Replace("'", "''"))
         Else
-          vFiltro = String.Format("{0}={1}", sCol, df.Value)
+          vFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", sCol, df.Value)
         End If
         vTexto = String.Format("{0}={1} ", Head, df.Value)
       End If

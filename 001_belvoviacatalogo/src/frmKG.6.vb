@@ -118,7 +118,7 @@ Partial Public Class frmKG
                         ' RowFilter syntax. Other types are inserted as their plain text.
                         Valor = String.Format("{0}='{1}'", columnaF, Convert.ToString(.Value).Replace("'", "''"))
                     Else
-                        Valor = String.Format("{0}={1}", columnaF, .Value)
+                        Valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", columnaF, .Value)
                     End If
                     Texto = String.Format("{0}={1} ", columnaT, .Value)
                 End If

@@ -116,7 +116,7 @@ Partial Public Class frmKGRR : Inherits controles.frmBaseA
                 If miCell.ValueType.Name = "String" Then
                     oFilt = String.Format("{0}='{1}'", cpg, miCell.Value)
                 Else
-                    oFilt = String.Format("{0}={1}", cpg, miCell.Value)
+                    oFilt = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", cpg, miCell.Value)
                 End If
                 Txt = String.Format("{0}={1} ", cphead, miCell.Value)
             End If

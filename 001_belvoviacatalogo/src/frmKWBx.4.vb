@@ -394,7 +394,7 @@ Partial Public Class frmKWBx
                         If .ValueType.Name = "String" Then
                             laExpresion = String.Format("{0}='{1}'", li.apo, .Value)
                         Else
-                            laExpresion = String.Format("{0}={1}", li.apo, .Value)
+                            laExpresion = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", li.apo, .Value)
                         End If
                         Texto = String.Format("{0}={1} ", Labelcoll, .Value)
 

@@ -137,7 +137,7 @@ Partial Public Class frmLK
                         ' the DataView filter expression.
                         Valor = String.Format("{0}='{1}'", CampoTxt, Convert.ToString(.Value).Replace("'", "''"))
                     Else
-                        Valor = String.Format("{0}={1}", CampoTxt, .Value)
+                        Valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", CampoTxt, .Value)
                     End If
 
                     Texto = String.Format("{0}={1} ", Campo, .Value)

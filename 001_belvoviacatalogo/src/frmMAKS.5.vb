@@ -170,7 +170,7 @@ Partial Public Class frmMAKS
                         ' in the RowFilter expression.
                         miFiltro = String.Format("{0}='{1}'", clase.ColumnDataName, Convert.ToString(celda.Value).Replace("'", "''"))
                     Else
-                        miFiltro = String.Format("{0}={1}", clase.ColumnDataName, celda.Value)
+                        miFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", clase.ColumnDataName, celda.Value)
                     End If
                     txtFiltro = String.Format("{0}={1} ", Columna, celda.Value)
                 End If

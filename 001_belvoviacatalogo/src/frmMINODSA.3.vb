@@ -186,7 +186,7 @@ Partial Public Class frmMINODSA
                         ' 'O''Neil'.
                         valor = String.Format("{0}='{1}'", Campo, Convert.ToString(.Value).Replace("'", "''"))
                     Else
-                        valor = String.Format("{0}={1}", Campo, .Value)
+                        valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", Campo, .Value)
                     End If
                     texto = String.Format("{0}={1} ", NombreCol, .Value)
                 End If

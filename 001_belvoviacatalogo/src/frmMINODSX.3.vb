@@ -189,7 +189,7 @@ Partial Public Class frmMINODSX
                         ' 'O''Neil'. Non-string values are inserted unquoted.
                         myFil = String.Format("{0}='{1}'", cdq, Convert.ToString(mCell.Value).Replace("'", "''"))
                     Else
-                        myFil = String.Format("{0}={1}", cdq, mCell.Value)
+                        myFil = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", cdq, mCell.Value)
                     End If
                     msj = String.Format("{0}={1} ", cdqTxt, mCell.Value)
                 End If

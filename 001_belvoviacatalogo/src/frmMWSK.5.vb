@@ -241,7 +241,7 @@ Partial Public Class frmMWSK
                             ' becomes 'O''Neil'.
                             valor = $"{NombreColumna}='{Convert.ToString(l.Value).Replace("'", "''")}'"
                         Else
-                            valor = $"{NombreColumna}={l.Value}"
+                            valor = $"{NombreColumna}={Convert.ToString(l.Value, System.Globalization.CultureInfo.InvariantCulture)}"
                         End If
                         NFiltro = $"{Nombre}={l.Value} "
                     End If

@@ -211,7 +211,7 @@ Partial Public Class frmPA
                 If miCelda.ValueType.Name = "String" Then
                     strFiltro = $"{MiColumna}='{miCelda.Value}'"
                 Else
-                    strFiltro = $"{MiColumna}={miCelda.Value}"
+                    strFiltro = $"{MiColumna}={Convert.ToString(miCelda.Value, System.Globalization.CultureInfo.InvariantCulture)}"
                 End If
                 Mensa = $"{MiColumnaTexto}={miCelda.Value} "
             End If

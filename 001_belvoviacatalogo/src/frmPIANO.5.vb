@@ -210,7 +210,7 @@ Partial Public Class frmPIANO
                 If CeldaActual.ValueType.Name = "String" Then
                     Valor = $"{NombreCol}='{CeldaActual.Value}'"
                 Else
-                    Valor = $"{NombreCol}={CeldaActual.Value}"
+                    Valor = $"{NombreCol}={Convert.ToString(CeldaActual.Value, System.Globalization.CultureInfo.InvariantCulture)}"
                 End If
                 ' The trailing space separates this caption from the next one that FILTRO appends.
                 Texto = $"{CabeceraCol}={CeldaActual.Value} "

@@ -179,7 +179,7 @@ Partial Public Class frmPIANONew
                         sFiltro = String.Format("{0}='{1}'", FIL.cfu, Convert.ToString(Columna.Value).Replace("'", "''"))
                     Else
                         ' Non-string values go into the expression unquoted.
-                        sFiltro = String.Format("{0}={1}", FIL.cfu, Columna.Value)
+                        sFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", FIL.cfu, Columna.Value)
                     End If
                     sTextoFiltro = String.Format("{0}={1} ", sCabecera, Columna.Value)
                 End If

@@ -195,7 +195,7 @@ Partial Public Class frmPIL
                 If c.ValueType.Name = "String" Then
                     miFiltro = String.Format("{0}='{1}'", campo, Replace(Convert.ToString(c.Value), "'", "''"))
                 Else
-                    miFiltro = String.Format("{0}={1}", campo, c.Value)
+                    miFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", campo, c.Value)
                 End If
 
                 miFiltroTexto = String.Format("{0}={1} ", campoTexto, c.Value)

@@ -251,7 +251,7 @@ Partial Public Class frmPUSH
                     miFiltro = String.Format("{0}='{1}'", miColumna, Convert.ToString(mCelda.Value).Replace("'", "''"))
                 Else
                     ' Values that are not strings are inserted as they are, without quotes.
-                    miFiltro = String.Format("{0}={1}", miColumna, mCelda.Value)
+                    miFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", miColumna, mCelda.Value)
                 End If
                 mifiltroVisible = String.Format("{0}={1} ", miColumnaTXT, mCelda.Value)
             End If

@@ -900,7 +900,7 @@ Public Class frmQA
                 If col.ValueType.Name = "String" Then
                     CellValue = String.Format("{0}='{1}'", ColCode, col.Value)
                 Else
-                    CellValue = String.Format("{0}={1}", ColCode, col.Value)
+                    CellValue = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", ColCode, col.Value)
                 End If
                 CellText = String.Format("{0}={1} ", ColText, col.Value)
             End If

@@ -850,7 +850,7 @@ Public Class frmSARQP
                 If current.ValueType.Name = "String" Then
                     miFiltro = columna & "='" & current.Value & "'"
                 Else
-                    miFiltro = columna & "=" & current.Value
+                    miFiltro = columna & "=" & Convert.ToString(current.Value, System.Globalization.CultureInfo.InvariantCulture)
                 End If
                 Comen = encabezado & "=" & current.Value & " "
             Else

@@ -709,7 +709,7 @@ Public Class frmSVAFF
     If celda.ValueType.Name = "String" Then
      miFiltro = $"{columna}='{celda.Value}'"
     Else
-     miFiltro = $"{columna}={celda.Value}"
+     miFiltro = $"{columna}={Convert.ToString(celda.Value, System.Globalization.CultureInfo.InvariantCulture)}"
     End If
     meaning = $"{c}={celda.Value} "
    End If

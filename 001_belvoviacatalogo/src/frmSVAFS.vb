@@ -734,7 +734,7 @@ Public Class frmSVAFS
                 If campoCurrent.ValueType.Name = "String" Then
                     miFiltro = String.Format("{0}='{1}'", nameColumn, campoCurrent.Value)
                 Else
-                    miFiltro = String.Format("{0}={1}", nameColumn, campoCurrent.Value)
+                    miFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", nameColumn, campoCurrent.Value)
 
                 End If
                 miMicroFiltro = String.Format("{0}={1} ", headerColumn, campoCurrent.Value)

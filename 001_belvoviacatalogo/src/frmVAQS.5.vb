@@ -133,7 +133,7 @@ Partial Public Class frmVAQS
                     If LaCelda.ValueType.Name = "String" Then
                         Valor = String.Format("{0}='{1}'", buscador.cfn, LaCelda.Value)
                     Else
-                        Valor = String.Format("{0}={1}", buscador.cfn, LaCelda.Value)
+                        Valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", buscador.cfn, LaCelda.Value)
                     End If
                     ValorTexto = String.Format("{0}={1} ", SeleccionadaTEXTO, LaCelda.Value)
                 End If

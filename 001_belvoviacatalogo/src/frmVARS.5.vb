@@ -299,7 +299,7 @@ Partial Public Class frmVARS
                         If .ValueType.Name = "String" Then
                             a = String.Format("{0}='{1}'", f.cfs, .Value)
                         Else
-                            a = String.Format("{0}={1}", f.cfs, .Value)
+                            a = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", f.cfs, .Value)
                         End If
                         t = String.Format("{0}={1} ", l, .Value)
                     End If

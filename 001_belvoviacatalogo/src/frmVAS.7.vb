@@ -171,7 +171,7 @@ Partial Public Class frmVAS
                     ' DataView expression syntax requires. For example, d'x becomes 'd''x'.
                     Valor = String.Format("{0}='{1}'", miWc.cgf, Convert.ToString(MiCelda.Value).Replace("'", "''"))
                 Else
-                    Valor = String.Format("{0}={1}", miWc.cgf, MiCelda.Value)
+                    Valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", miWc.cgf, MiCelda.Value)
                 End If
                 Texto = String.Format("{0}={1} ", vTitulo, MiCelda.Value)
             End If

@@ -310,7 +310,7 @@ Partial Public Class frmVLV
                 If dgCelda.ValueType.Name = "String" Then
                     aFiltro = String.Format("{0}='{1}'", wf.cgn, dgCelda.Value)
                 Else
-                    aFiltro = String.Format("{0}={1}", wf.cgn, dgCelda.Value)
+                    aFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", wf.cgn, dgCelda.Value)
                 End If
                 ' The user-facing text uses the header caption, while the RowFilter uses the
                 ' column name.

@@ -207,7 +207,7 @@ Partial Public Class frmVMPQ
                 If celda.ValueType.Name = "String" Then
                     valor = String.Format("{0}='{1}'", columna, celda.Value)
                 Else
-                    valor = String.Format("{0}={1}", columna, celda.Value)
+                    valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", columna, celda.Value)
                 End If
                 texto = String.Format("{0}={1} ", cabecera, celda.Value)
             End If

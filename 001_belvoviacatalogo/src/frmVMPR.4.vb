@@ -141,7 +141,7 @@ Partial Public Class frmVMPR
                         ' value A'B becomes 'A''B' instead of ending the literal early.
                         distinto = String.Format("{0}='{1}'", nombre, Convert.ToString(r.Value).Replace("'", "''"))
                     Else
-                        distinto = String.Format("{0}={1}", nombre, r.Value)
+                        distinto = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", nombre, r.Value)
                     End If
                     ' The label uses the header text rather than the column name, so the user sees
                     ' what was filtered.

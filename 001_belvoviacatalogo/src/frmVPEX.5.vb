@@ -246,7 +246,7 @@ Partial Public Class frmVPEX
                         ' a valid filter expression.
                         valor = String.Format("{0}='{1}'", campo, Convert.ToString(celda.Value).Replace("'", "''"))
                     Else
-                        valor = String.Format("{0}={1}", campo, celda.Value)
+                        valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", campo, celda.Value)
                     End If
                     valorTexto = String.Format("{0}={1} ", NomCol, celda.Value)
                 End If

@@ -138,7 +138,7 @@ Partial Public Class frmVQEX
                     If .ValueType.Name = "String" Then
                         miFiltro = String.Format("{0}='{1}'", chb, .Value)
                     Else
-                        miFiltro = String.Format("{0}={1}", chb, .Value)
+                        miFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", chb, .Value)
                     End If
                     miTexto = String.Format("{0}={1} ", Titulo, .Value)
                 End If

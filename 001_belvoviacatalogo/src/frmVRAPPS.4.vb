@@ -231,7 +231,7 @@ Partial Public Class frmVRAPPS
                         ' expression.
                         Valor = String.Format("{0}='{1}'", wn.chf, Convert.ToString(c.Value).Replace("'", "''"))
                     Else
-                        Valor = String.Format("{0}={1}", wn.chf, c.Value)
+                        Valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", wn.chf, c.Value)
                     End If
 
                     ' The trailing space keeps labels apart when FILTRO appends several of them.

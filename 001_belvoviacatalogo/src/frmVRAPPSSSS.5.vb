@@ -176,7 +176,7 @@ Partial Public Class frmVRAPPSSSS
                         ' quotes are doubled: a'b becomes 'a''b'.
                         Valor = String.Format("{0}='{1}'", lColumna, Convert.ToString(lCelda.Value).Replace("'", "''"))
                     Else
-                        Valor = String.Format("{0}={1}", lColumna, lCelda.Value)
+                        Valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", lColumna, lCelda.Value)
                     End If
 
                     Texto = String.Format("{0}={1} ", lCeldaText, lCelda.Value)

@@ -217,7 +217,7 @@ Partial Public Class frmVRAQnew
                 If cel.ValueType.Name = "String" Then
                     wValor = String.Format("{0}='{1}'", w.chx, cel.Value)
                 Else
-                    wValor = String.Format("{0}={1}", w.chx, cel.Value)
+                    wValor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", w.chx, cel.Value)
                 End If
                 msj = String.Format("{0}={1} ", wTexto, cel.Value)
             End If

@@ -343,7 +343,7 @@ Partial Public Class frmVRARnew
                         ' inserted without quotes.
                         miFiltro = String.Format("{0}='{1}'", ColField, Convert.ToString(Cell.Value).Replace("'", "''"))
                     Else
-                        miFiltro = String.Format("{0}={1}", ColField, Cell.Value)
+                        miFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", ColField, Cell.Value)
                     End If
                     Text = String.Format("{0}={1} ", ColName, Cell.Value)
                 End If

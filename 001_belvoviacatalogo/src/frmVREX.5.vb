@@ -353,7 +353,7 @@ Partial Public Class frmVREX
                     ' becomes 'O''Neil'.
                     valor = String.Format("{0}='{1}'", columna, Convert.ToString(c.Value).Replace("'", "''"))
                 Else
-                    valor = String.Format("{0}={1}", columna, c.Value)
+                    valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", columna, c.Value)
                 End If
                 textofiltro = String.Format("{0}={1} ", htext, c.Value)
             End If

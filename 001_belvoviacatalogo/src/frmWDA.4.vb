@@ -212,7 +212,7 @@ Partial Public Class frmWDA
                             ' string literal.
                             sale = String.Format("{0}='{1}'", columna, Convert.ToString(.Value).Replace("'", "''"))
                         Else
-                            sale = String.Format("{0}={1}", columna, .Value)
+                            sale = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", columna, .Value)
                         End If
                         msj = String.Format("{0}={1} ", mencion, .Value)
                     End If

@@ -142,7 +142,7 @@ Partial Public Class frmWGA
                 If celda.ValueType.Name = "String" Then
                     FilterSi = String.Format("{0}='{1}'", columna, celda.Value)
                 Else
-                    FilterSi = String.Format("{0}={1}", columna, celda.Value)
+                    FilterSi = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", columna, celda.Value)
                 End If
 
                 Texto = String.Format("{0}={1} ", msj, celda.Value)
