@@ -132,7 +132,7 @@ Partial Public Class frmD601
             Dim miTipo As String = "", miTipoText As String = ""
             With Me.dgD601.CurrentCell
                 Dim miCampo As String = .DataGridView.Columns(.ColumnIndex).Name
-                If Array.Exists(misFiltros, Function(o) o.Equals(miCampo)) AndAlso dtModels.DefaultView.RowFilter.Contains(miCampo) = False Then
+                If Array.Exists(misFiltros, Function(o) o.Equals(miCampo)) AndAlso (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & miCampo & "=") = False Then
                     If .ValueType.Name = "String" Then
                         miTipo = String.Format("{0}='{1}'", miCampo, Convert.ToString(.Value).Replace("'", "''"))
                     Else

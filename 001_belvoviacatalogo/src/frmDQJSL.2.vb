@@ -629,7 +629,7 @@ Partial Public Class frmDQJSL
             i.arr = df.DataGridView.Columns(df.ColumnIndex).Name
             Dim arrText As String = df.DataGridView.Columns(df.ColumnIndex).HeaderText
             If Array.Exists(misFiltros, AddressOf i.ars) Then
-                If Not dtModels.DefaultView.RowFilter.Contains(i.arr) Then
+                If Not (" " & dtModels.DefaultView.RowFilter).Contains(" " & i.arr & "=") Then
                     ' Text values are quoted and numbers are not. For example, TIPO "A" gives
                     ' TIPO='A', and NW 100 gives NW=100.
                     If df.ValueType.Name = "String" Then Valor = String.Format("{0}='{1}'", i.arr, df.Value) Else Valor = String.Format(Globalization.CultureInfo.InvariantCulture, "{0}={1}", i.arr, df.Value)

@@ -80,7 +80,7 @@ Partial Public Class frmDSCPLASTER
 
             ' Only the columns listed in misFiltros can be filtered, and a column already named in
             ' the filter is not added again.
-            If Array.Exists(misFiltros, Function(x) x = NombreCampo) AndAlso Not dtModels.DefaultView.RowFilter.Contains(NombreCampo) Then
+            If Array.Exists(misFiltros, Function(x) x = NombreCampo) AndAlso Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & NombreCampo & "=") Then
                 ' String values are quoted in the filter expression; numbers are not.
                 If celdaActual.ValueType.Name = "String" Then
                     Filtro = String.Format("{0}='{1}'", NombreCampo, celdaActual.Value)

@@ -1065,7 +1065,7 @@ Public Class frmHK
       Dim Head As String = df.DataGridView.Columns(df.ColumnIndex).HeaderText
       ' Only the sort columns can be filtered, and a column whose name already appears in
       ' RowFilter is not added again.
-      If Array.Exists(misFiltros, Function(x) x = sCol) AndAlso dtModels.DefaultView.RowFilter.Contains(sCol) = False Then
+      If Array.Exists(misFiltros, Function(x) x = sCol) AndAlso (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & sCol & "=") = False Then
         If df.ValueType.Name = "String" Then
           ' Single quotes are doubled for the filter expression: O'X becomes 'O''X'.
           vFiltro = String.Format("{0}='{1}'", sCol, Convert.ToString(df.Value).Replace("'", "''"))

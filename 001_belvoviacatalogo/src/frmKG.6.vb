@@ -110,9 +110,9 @@ Partial Public Class frmKG
                 columnaF = .DataGridView.Columns(.ColumnIndex).Name
                 columnaT = .DataGridView.Columns(.ColumnIndex).HeaderText
 
-                ' Only columns listed in misFiltros can filter, and a column is skipped once its
-                ' name already appears in the current filter text.
-                If Array.Exists(misFiltros, Function(x) x = columnaF) AndAlso Not dtModels.DefaultView.RowFilter.Contains(columnaF) Then
+                ' Only columns listed in misFiltros can filter, and a column is skipped once the
+                ' current filter text has a clause for it.
+                If Array.Exists(misFiltros, Function(x) x = columnaF) AndAlso Not (dtModels.DefaultView.RowFilter.StartsWith(columnaF & "=") OrElse dtModels.DefaultView.RowFilter.Contains(" And " & columnaF & "=")) Then
                     If .ValueType.Name = "String" Then
                         ' String values are quoted and their single quotes doubled so they fit
                         ' RowFilter syntax. Other types are inserted as their plain text.

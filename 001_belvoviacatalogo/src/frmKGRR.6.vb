@@ -108,9 +108,9 @@ Partial Public Class frmKGRR : Inherits controles.frmBaseA
             Dim miCell = CType(dgModels, DataGridView).CurrentCell
             Dim cpg = miCell.DataGridView.Columns(miCell.ColumnIndex).Name
             Dim cphead = miCell.DataGridView.Columns(miCell.ColumnIndex).HeaderText
-            ' Only columns listed in misFiltros are filtered. A column whose name already appears
-            ' anywhere in the filter text is skipped, so clicking it again adds nothing.
-            If Array.Exists(misFiltros, Function(x) x = cpg) AndAlso Not dtModels.DefaultView.RowFilter.Contains(cpg) Then
+            ' Only columns listed in misFiltros are filtered. A column that already has a clause
+            ' in the filter text is skipped, so clicking it again adds nothing.
+            If Array.Exists(misFiltros, Function(x) x = cpg) AndAlso Not (dtModels.DefaultView.RowFilter.StartsWith(cpg & "=") OrElse dtModels.DefaultView.RowFilter.Contains(" And " & cpg & "=")) Then
                 ' String values are quoted in the filter expression, and other types are inserted
                 ' as they are.
                 If miCell.ValueType.Name = "String" Then

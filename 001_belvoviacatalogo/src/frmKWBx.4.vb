@@ -388,7 +388,7 @@ Partial Public Class frmKWBx
                 If Array.Exists(misFiltros, AddressOf li.app) Then
 
                     ' si ya existe el filtro sobre el misumo campo o ya existe ese campo en el filtro no hacemos nada
-                    If Not dtModels.DefaultView.RowFilter.Contains(li.apo) Then
+                    If Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & li.apo & "=") Then
                         ' String values are quoted in the filter expression. Other types are
                         ' inserted as written.
                         If .ValueType.Name = "String" Then

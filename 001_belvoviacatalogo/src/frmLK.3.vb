@@ -131,7 +131,7 @@ Partial Public Class frmLK
 
                 ' Only columns listed in misFiltros can filter, and a column whose name already
                 ' appears in RowFilter is not added again.
-                If Array.Exists(misFiltros, Function(x) x = CampoTxt) AndAlso Not dtModels.DefaultView.RowFilter.Contains(CampoTxt) Then
+                If Array.Exists(misFiltros, Function(x) x = CampoTxt) AndAlso Not (dtModels.DefaultView.RowFilter.StartsWith(CampoTxt & "=") OrElse dtModels.DefaultView.RowFilter.Contains(" And " & CampoTxt & "=")) Then
                     If .ValueType.Name = "String" Then
                         ' Single quotes are doubled so the value stays a valid string literal in
                         ' the DataView filter expression.

@@ -163,8 +163,8 @@ Partial Public Class frmMAKS
             clase.ColumnDataName = celda.DataGridView.Columns(celda.ColumnIndex).Name
             Dim Columna As String = celda.DataGridView.Columns(celda.ColumnIndex).HeaderText
             If Array.Exists(misFiltros, New Predicate(Of String)(AddressOf clase.vfFVariables)) Then
-                ' A column whose name already appears in the filter text is not filtered twice.
-                If Not dtModels.DefaultView.RowFilter.Contains(clase.ColumnDataName) Then
+                ' A column that already has a clause in the filter text is not filtered twice.
+                If Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & clase.ColumnDataName & "=") Then
                     If celda.ValueType.Name = "String" Then
                         ' Single quotes are doubled so that text values stay valid string literals
                         ' in the RowFilter expression.

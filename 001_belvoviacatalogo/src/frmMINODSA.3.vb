@@ -177,10 +177,10 @@ Partial Public Class frmMINODSA
             With dgModels.CurrentCell
                 Campo = .DataGridView.Columns(.ColumnIndex).Name
                 Dim NombreCol As String = .DataGridView.Columns(.ColumnIndex).HeaderText
-                ' Only columns listed in misFiltros can filter. A column is skipped if its name
-                ' already appears anywhere in the filter text, which is a substring test. Under
-                ' Option Compare Text, the name match ignores case.
-                If Array.Exists(Me.misFiltros, Function(cd As String) cd = Campo) AndAlso Not dtModels.DefaultView.RowFilter.Contains(Campo) Then
+                ' Only columns listed in misFiltros can filter. A column is skipped if the filter
+                ' text already has a clause for it. Under Option Compare Text, the name match
+                ' ignores case.
+                If Array.Exists(Me.misFiltros, Function(cd As String) cd = Campo) AndAlso Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & Campo & "=") Then
                     If .ValueType.Name = "String" Then
                         ' Single quotes are doubled for the RowFilter syntax, so O'Neil becomes
                         ' 'O''Neil'.

@@ -183,7 +183,7 @@ Partial Public Class frmMINODSX
             ' Only columns listed in misFiltros can be filtered. A column whose name already
             ' appears in the filter text is not added again.
             If Array.Exists(misFiltros, Function(x) x = cdq) Then
-                If Not dtModels.DefaultView.RowFilter.Contains(cdq) Then
+                If Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & cdq & "=") Then
                     If mCell.ValueType.Name = "String" Then
                         ' Single quotes are doubled for the filter syntax, so O'Neil becomes
                         ' 'O''Neil'. Non-string values are inserted unquoted.

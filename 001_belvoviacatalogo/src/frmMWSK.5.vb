@@ -233,9 +233,9 @@ Partial Public Class frmMWSK
                 NombreColumna = .DataGridView.Columns(.ColumnIndex).Name
                 Dim Nombre = .DataGridView.Columns(.ColumnIndex).HeaderText
                 If Array.Exists(misFiltros, Function(f) f = NombreColumna) Then
-                    ' A column is not filtered twice. This is checked by searching for its name in
-                    ' the current filter text.
-                    If Not dtModels.DefaultView.RowFilter.Contains(NombreColumna) Then
+                    ' A column is not filtered twice. This is checked by searching for its clause
+                    ' (name followed by =) in the current filter text.
+                    If Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & NombreColumna & "=") Then
                         If l.ValueType.Name = "String" Then
                             ' Single quotes are doubled for the DataView expression, so O'Neil
                             ' becomes 'O''Neil'.

@@ -202,10 +202,10 @@ Partial Public Class frmPA
             Dim MiColumna As String = miCelda.DataGridView.Columns(miCelda.ColumnIndex).Name
             Dim MiColumnaTexto As String = miCelda.DataGridView.Columns(miCelda.ColumnIndex).HeaderText
 
-            ' Only columns listed in misFiltros can be filtered, and only once each. The check is
-            ' a substring test on the current filter text.
+            ' Only columns listed in misFiltros can be filtered, and only once each. The check
+            ' looks for the column's clause (name followed by =) in the current filter text.
             If Array.Exists(misFiltros, Function(x) x = MiColumna) AndAlso
-                Not dtModels.DefaultView.RowFilter.Contains(MiColumna) Then
+                Not (dtModels.DefaultView.RowFilter.StartsWith(MiColumna & "=") OrElse dtModels.DefaultView.RowFilter.Contains(" And " & MiColumna & "=")) Then
                 ' String columns get quoted values, e.g. Col='A'. Numeric ones are written bare,
                 ' e.g. Col=300.
                 If miCelda.ValueType.Name = "String" Then

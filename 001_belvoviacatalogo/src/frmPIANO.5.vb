@@ -204,7 +204,7 @@ Partial Public Class frmPIANO
             ' Under Option Compare Text the name match against misFiltros ignores case. A column
             ' whose name already appears in RowFilter is skipped, so each column filters at most
             ' once until the filter is cleared.
-            If Array.Exists(misFiltros, Function(f) f = NombreCol) AndAlso Not dtReguladores.DefaultView.RowFilter.Contains(NombreCol) Then
+            If Array.Exists(misFiltros, Function(f) f = NombreCol) AndAlso Not (" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & NombreCol & "=") Then
                 ' String values are quoted in the filter expression; values of other types are
                 ' inserted unquoted.
                 If CeldaActual.ValueType.Name = "String" Then

@@ -172,7 +172,7 @@ Partial Public Class frmPIANONew
                 Dim sCabecera As String = Columna.DataGridView.Columns(Columna.ColumnIndex).HeaderText
                 ' A filter is added only for columns in misFiltros whose name is not already in
                 ' RowFilter, so one column is not filtered twice.
-                If Array.Exists(Me.misFiltros, AddressOf FIL.cfv) AndAlso (Not Me.dtReguladores.DefaultView.RowFilter.Contains(FIL.cfu)) Then
+                If Array.Exists(Me.misFiltros, AddressOf FIL.cfv) AndAlso (Not (" AND " & Me.dtReguladores.DefaultView.RowFilter).Contains(" AND " & FIL.cfu & "=")) Then
                     If Columna.ValueType.Name = "String" Then
                         ' String values are quoted for the DataView expression, with single quotes
                         ' doubled; d'x becomes 'd''x'.

@@ -191,7 +191,7 @@ Partial Public Class frmPIL
             ' Each allowed column can be filtered only once. String values are quoted with
             ' embedded quotes doubled, so O'B becomes 'O''B'.
             If Array.Exists(misFiltros, Function(x) x = campo) AndAlso
-                Not dtModels.DefaultView.RowFilter.Contains(campo) Then
+                Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & campo & "=") Then
                 If c.ValueType.Name = "String" Then
                     miFiltro = String.Format("{0}='{1}'", campo, Replace(Convert.ToString(c.Value), "'", "''"))
                 Else

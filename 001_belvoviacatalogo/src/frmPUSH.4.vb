@@ -244,7 +244,7 @@ Partial Public Class frmPUSH
             Dim miColumnaTXT = mCelda.DataGridView.Columns(mCelda.ColumnIndex).HeaderText
 
             If Array.Exists(Of String)(misFiltros, Function(x As String) x = miColumna) AndAlso _
-            Not dtModels.DefaultView.RowFilter.Contains(miColumna) Then
+            Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & miColumna & "=") Then
                 If mCelda.ValueType.Name = "String" Then
                     ' Single quotes are doubled for the RowFilter literal. For example, A'B
                     ' becomes 'A''B'.

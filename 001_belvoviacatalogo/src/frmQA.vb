@@ -896,7 +896,7 @@ Public Class frmQA
             Dim Exists As Boolean = Array.Exists(misFiltros, Function(x) x = ColCode)
             ' Only TIPO, NW and L can be filtered, and each column only once. Text values are
             ' quoted, e.g. NW=200 but TIPO='QA-H'.
-            If Exists AndAlso Not Me.dtModels.DefaultView.RowFilter.Contains(ColCode) Then
+            If Exists AndAlso Not (" AND " & Me.dtModels.DefaultView.RowFilter).Contains(" AND " & ColCode & "=") Then
                 If col.ValueType.Name = "String" Then
                     CellValue = String.Format("{0}='{1}'", ColCode, col.Value)
                 Else

@@ -846,7 +846,7 @@ Public Class frmSARQP
             ' Only the TIPO and NW columns can be filtered. A column already named in the filter
             ' is not added twice. String values are quoted.
             If Array.Exists(misFiltros, Function(x) x = columna) Then
-                If dtModels.DefaultView.RowFilter.Contains(columna) Then Exit Sub
+                If (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & columna & "=") Then Exit Sub
                 If current.ValueType.Name = "String" Then
                     miFiltro = columna & "='" & current.Value & "'"
                 Else

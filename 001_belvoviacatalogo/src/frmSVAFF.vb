@@ -705,7 +705,7 @@ Public Class frmSVAFF
    Dim c As String = celda.DataGridView.Columns(celda.ColumnIndex).HeaderText
    ' Only TIPO and NW can be filtered, and each only once. String cells are quoted, for example
    ' TIPO='SVAFF'.
-   If Array.Exists(misFiltros, Function(x As String) x = columna) AndAlso Not dtModels.DefaultView.RowFilter.Contains(columna) Then
+   If Array.Exists(misFiltros, Function(x As String) x = columna) AndAlso Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & columna & "=") Then
     If celda.ValueType.Name = "String" Then
      miFiltro = $"{columna}='{celda.Value}'"
     Else

@@ -727,10 +727,10 @@ Public Class frmSVAFS
             campoCurrent = dgModels.CurrentCell
             nameColumn = campoCurrent.DataGridView.Columns(campoCurrent.ColumnIndex).Name
             headerColumn = campoCurrent.DataGridView.Columns(campoCurrent.ColumnIndex).HeaderText
-            ' Only TIPO and NW can be filtered, and each only once, judged by whether its name
+            ' Only TIPO and NW can be filtered, and each only once, judged by whether its clause
             ' already appears in the filter string. String cells are quoted and others are not,
             ' giving for example TIPO='SVAFS' or NW=200.
-            If Array.Exists(misFiltros, Function(x) x = nameColumn) AndAlso (Not dtModels.DefaultView.RowFilter.Contains(nameColumn)) Then
+            If Array.Exists(misFiltros, Function(x) x = nameColumn) AndAlso (Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & nameColumn & "=")) Then
                 If campoCurrent.ValueType.Name = "String" Then
                     miFiltro = String.Format("{0}='{1}'", nameColumn, campoCurrent.Value)
                 Else

@@ -127,7 +127,7 @@ Partial Public Class frmVAQS
             ' RowFilter is not added again.
             If Array.Exists(misFiltros, AddressOf buscador.cfo) Then
                 ' filtro que coge el valor tal y como esta
-                If Not dtReguladores.DefaultView.RowFilter.Contains(buscador.cfn) Then
+                If Not (" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & buscador.cfn & "=") Then
                     ' String cells are quoted in the filter expression; other types go in as they
                     ' are.
                     If LaCelda.ValueType.Name = "String" Then

@@ -290,10 +290,9 @@ Partial Public Class frmVARS
                 ' Array.Exists passes each name in misFiltros to f.cft after cfs has been set to
                 ' the clicked column's name. Only those columns can be filtered.
                 If Array.Exists(Of String)(misFiltros, AddressOf f.cft) Then
-                    ' This is a substring test on the whole filter text. A column already present
-                    ' is not added twice. A column whose name appears inside another active one,
-                    ' such as VK inside VK_BIS, is also skipped.
-                    If Not dtReguladores.DefaultView.RowFilter.Contains(f.cfs) Then
+                    ' A column already present is not added twice. The test looks for its clause
+                    ' (name followed by =), so VK is not taken as present while VK_BIS is.
+                    If Not (" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & f.cfs & "=") Then
                         ' String columns are quoted in the filter expression. Other values are
                         ' inserted unquoted.
                         If .ValueType.Name = "String" Then

@@ -162,10 +162,10 @@ Partial Public Class frmVAS
             miWc.cgf = MiCelda.DataGridView.Columns(MiCelda.ColumnIndex).Name
             Dim vTitulo As String = MiCelda.DataGridView.Columns(MiCelda.ColumnIndex).HeaderText
 
-            ' A column is filtered only when its name appears nowhere in the current filter text.
+            ' A column is filtered only when the current filter text has no clause for it.
             ' This keeps one condition per column. String.Contains is ordinal, so Option Compare
             ' Text does not affect this test.
-            If Array.Exists(Of String)(misFiltros, AddressOf miWc.cgg) AndAlso Not Me.dtReguladores.DefaultView.RowFilter.Contains(miWc.cgf) Then
+            If Array.Exists(Of String)(misFiltros, AddressOf miWc.cgg) AndAlso Not (" AND " & Me.dtReguladores.DefaultView.RowFilter).Contains(" AND " & miWc.cgf & "=") Then
                 If MiCelda.ValueType.Name = "String" Then
                     ' String values are quoted, and embedded single quotes are doubled as the
                     ' DataView expression syntax requires. For example, d'x becomes 'd''x'.

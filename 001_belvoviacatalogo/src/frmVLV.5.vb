@@ -304,7 +304,7 @@ Partial Public Class frmVLV
             Dim Hfiltro As String = dgCelda.DataGridView.Columns(dgCelda.ColumnIndex).HeaderText
             ' A column is filtered only if it is listed in misFiltros and its name does not
             ' already appear in RowFilter. This stops one column being filtered twice.
-            If Array.Exists(misFiltros, AddressOf wf.cgo) AndAlso (Not dtReguladores.DefaultView.RowFilter.Contains(wf.cgn)) Then
+            If Array.Exists(misFiltros, AddressOf wf.cgo) AndAlso (Not (" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & wf.cgn & "=")) Then
                 ' String cells are quoted in the RowFilter expression and other types are inserted
                 ' as they are, e.g. MODELO='X' but NW=100.
                 If dgCelda.ValueType.Name = "String" Then

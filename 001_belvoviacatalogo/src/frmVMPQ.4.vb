@@ -202,7 +202,7 @@ Partial Public Class frmVMPQ
             Dim cabecera As String = celda.DataGridView.Columns(celda.ColumnIndex).HeaderText
             ' Only columns listed in misFiltros can filter. A column whose name already appears in
             ' the filter text is skipped, so it is not added twice.
-            If Array.Exists(misFiltros, Function(x) x = columna) AndAlso Not dtReguladores.DefaultView.RowFilter.Contains(columna) Then
+            If Array.Exists(misFiltros, Function(x) x = columna) AndAlso Not (" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & columna & "=") Then
                 ' Text columns need quotes in a RowFilter expression. Numeric values go in bare.
                 If celda.ValueType.Name = "String" Then
                     valor = String.Format("{0}='{1}'", columna, celda.Value)

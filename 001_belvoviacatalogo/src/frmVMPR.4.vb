@@ -135,7 +135,7 @@ Partial Public Class frmVMPR
             If Array.Exists(misFiltros, Function(x) x = nombre) Then
                 ' A column that already appears in the filter is not added again, so the same
                 ' column is never ANDed twice.
-                If Not dtReguladores.DefaultView.RowFilter.Contains(nombre) Then
+                If Not (" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & nombre & "=") Then
                     If r.ValueType.Name = "String" Then
                         ' Apostrophes are doubled as the DataView filter syntax requires. A cell
                         ' value A'B becomes 'A''B' instead of ending the literal early.

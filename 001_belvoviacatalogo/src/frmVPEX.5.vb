@@ -240,7 +240,7 @@ Partial Public Class frmVPEX
             ' Only columns listed in misFiltros can be filtered, and a field already present in
             ' the filter is not added a second time.
             If Array.Exists(misFiltros, Function(f) f = campo) Then
-                If Not (dtReguladores.DefaultView.RowFilter.Contains(campo)) Then
+                If Not ((" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & campo & "=")) Then
                     If celda.ValueType.Name = "String" Then
                         ' Single quotes are doubled so a text value containing a quote still forms
                         ' a valid filter expression.

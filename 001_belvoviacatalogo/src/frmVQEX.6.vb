@@ -132,7 +132,7 @@ Partial Public Class frmVQEX
                 ' A column is filtered only if it is listed in misFiltros and its name does
                 ' not already appear in the row filter.
                 If Array.Exists(misFiltros, Function(x) x = chb) _
-                        AndAlso Not (dtReguladores.DefaultView.RowFilter.Contains(chb)) Then
+                        AndAlso Not ((" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & chb & "=")) Then
                     ' String columns need quoted values in a RowFilter expression. Other types
                     ' go in bare.
                     If .ValueType.Name = "String" Then

@@ -222,10 +222,9 @@ Partial Public Class frmVRAPPS
             Dim Head As String = c.DataGridView.Columns(c.ColumnIndex).HeaderText
 
             If Array.Exists(Me.misFiltros, New Predicate(Of String)(AddressOf wn.buscaf)) Then
-                ' This is a substring test on the whole filter text, so a column whose name
-                ' appears inside an already filtered column's name also counts as filtered. For
-                ' example, "VZU" appears inside "VZU_BIS=...".
-                If Not Me.dtReguladores.DefaultView.RowFilter.Contains(wn.chf) Then  'No filtres par esa propiedad
+                ' The test looks for the column's clause (name followed by =), so "VZU" does not
+                ' count as filtered while "VZU_BIS=..." is.
+                If Not (" AND " & Me.dtReguladores.DefaultView.RowFilter).Contains(" AND " & wn.chf & "=") Then  'No filtres par esa propiedad
                     If c.ValueType.Name = "String" Then
                         ' Single quotes are doubled so the value stays one literal in the DataView
                         ' expression.

@@ -168,9 +168,9 @@ Partial Public Class frmVRAPPSSSS
             ' Only columns listed in misFiltros can be used as filters.
             If Array.Exists(Of String)(misFiltros, Function(x) x = lColumna) Then
 
-                ' This keeps a column from being filtered twice. The test is a plain substring
-                ' match on the whole filter text.
-                If Not (dtReguladores.DefaultView.RowFilter.Contains(lColumna)) Then
+                ' This keeps a column from being filtered twice. The test looks for the column's
+                ' clause (name followed by =) in the filter text.
+                If Not ((" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & lColumna & "=")) Then
                     If lCelda.ValueType.Name = "String" Then
                         ' DataView expressions quote strings with single quotes, so embedded
                         ' quotes are doubled: a'b becomes 'a''b'.

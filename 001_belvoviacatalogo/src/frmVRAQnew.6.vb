@@ -211,7 +211,7 @@ Partial Public Class frmVRAQnew
             Dim wTexto As String = cel.DataGridView.Columns(cel.ColumnIndex).HeaderText
             ' A cell filters only if its column is in misFiltros and the column name does not
             ' already appear in RowFilter. Each column is therefore added at most once.
-            If Array.Exists(Me.misFiltros, AddressOf w.chy) AndAlso Not dtReguladores.DefaultView.RowFilter.Contains(w.chx) Then
+            If Array.Exists(Me.misFiltros, AddressOf w.chy) AndAlso Not (" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & w.chx & "=") Then
                 ' String columns get quoted values and other types get bare values, as RowFilter
                 ' syntax needs. Example: MODELO='X' and H=300.
                 If cel.ValueType.Name = "String" Then

@@ -332,10 +332,9 @@ Partial Public Class frmVRARnew
             ' Only columns listed in misFiltros can be clicked into a filter. Each field is added
             ' at most once.
             If Array.Exists(misFiltros, Function(f) f = ColField) Then
-                ' This is a substring test on the whole filter text, so a field counts as filtered
-                ' when its name appears inside another filtered field's name. For example, VZU
-                ' counts as filtered once VZU_bis is.
-                If Not dtReguladores.DefaultView.RowFilter.Contains(ColField) Then
+                ' The test looks for the field's clause (name followed by =), so VZU does not
+                ' count as filtered once VZU_bis is.
+                If Not (" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & ColField & "=") Then
 
                     If Cell.ValueType.Name = "String" Then
                         ' Text values are quoted and single quotes are doubled for the DataView

@@ -342,10 +342,10 @@ Partial Public Class frmVREX
 
             Dim columna As String = c.DataGridView.Columns(c.ColumnIndex).Name
             Dim htext As String = c.DataGridView.Columns(c.ColumnIndex).HeaderText
-            ' Only columns listed in misFiltros can be filtered. The "already filtered" check is a
-            ' substring match on the filter text, so "VZU" counts as present once "VZU_BIS=..." is
-            ' set.
-            If Array.Exists(misFiltros, Function(f) f = columna) AndAlso Not dtReguladores.DefaultView.RowFilter.Contains(columna) Then
+            ' Only columns listed in misFiltros can be filtered. The "already filtered" check looks
+            ' for the column's clause (name followed by =), so "VZU" is not present once only
+            ' "VZU_BIS=..." is set.
+            If Array.Exists(misFiltros, Function(f) f = columna) AndAlso Not (" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & columna & "=") Then
 
                 If c.ValueType.Name = "String" Then
 

@@ -204,9 +204,9 @@ Partial Public Class frmWDA
                 columna = .DataGridView.Columns(.ColumnIndex).Name
                 mencion = .DataGridView.Columns(.ColumnIndex).HeaderText
                 If Array.Exists(misFiltros, Function(x) x = columna) Then
-                    ' The column is skipped if its name already appears anywhere in the filter
-                    ' text. The check is a substring match on that text.
-                    If Not dtModels.DefaultView.RowFilter.Contains(columna) Then
+                    ' The column is skipped if the filter text already has a clause for it (its
+                    ' name followed by =).
+                    If Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & columna & "=") Then
                         If .ValueType.Name = "String" Then
                             ' Single quotes are doubled so a value like O'B stays one DataView
                             ' string literal.

@@ -135,9 +135,9 @@ Partial Public Class frmWGA
             Dim columna As String = celda.DataGridView.Columns(celda.ColumnIndex).Name
             Dim msj = celda.DataGridView.Columns(celda.ColumnIndex).HeaderText
 
-            ' Only columns listed in misFiltros are used. A column is skipped when its name
-            ' already appears anywhere in the filter text, so each column filters at most once.
-            If Array.Exists(misFiltros, Function(x) x = columna) AndAlso Not dtModels.DefaultView.RowFilter.Contains(columna) Then
+            ' Only columns listed in misFiltros are used. A column is skipped when the filter
+            ' text already has a clause for it, so each column filters at most once.
+            If Array.Exists(misFiltros, Function(x) x = columna) AndAlso Not (dtModels.DefaultView.RowFilter.StartsWith(columna & "=") OrElse dtModels.DefaultView.RowFilter.Contains(" And " & columna & "=")) Then
                 ' String values go in single quotes as RowFilter requires.
                 If celda.ValueType.Name = "String" Then
                     FilterSi = String.Format("{0}='{1}'", columna, celda.Value)
