@@ -177,7 +177,7 @@ Partial Public Class frmDSCL
             If Array.Exists(misFiltros, Function(x) x = NombreCampo) AndAlso Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & NombreCampo & "=") Then
                 ' String values are quoted in the filter expression; numbers are not.
                 If celdaActual.ValueType.Name = "String" Then
-                    Filtro = String.Format("{0}='{1}'", NombreCampo, celdaActual.Value)
+                    Filtro = String.Format("{0}='{1}'", NombreCampo, Convert.ToString(celdaActual.Value).Replace("'", "''"))
                 Else
                     Filtro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", NombreCampo, celdaActual.Value)
                 End If

@@ -114,7 +114,7 @@ Partial Public Class frmKGRR : Inherits controles.frmBaseA
                 ' String values are quoted in the filter expression, and other types are inserted
                 ' as they are.
                 If miCell.ValueType.Name = "String" Then
-                    oFilt = String.Format("{0}='{1}'", cpg, miCell.Value)
+                    oFilt = String.Format("{0}='{1}'", cpg, Convert.ToString(miCell.Value).Replace("'", "''"))
                 Else
                     oFilt = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", cpg, miCell.Value)
                 End If

@@ -392,7 +392,7 @@ Partial Public Class frmKWBx
                         ' String values are quoted in the filter expression. Other types are
                         ' inserted as written.
                         If .ValueType.Name = "String" Then
-                            laExpresion = String.Format("{0}='{1}'", li.apo, .Value)
+                            laExpresion = String.Format("{0}='{1}'", li.apo, Convert.ToString(.Value).Replace("'", "''"))
                         Else
                             laExpresion = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", li.apo, .Value)
                         End If

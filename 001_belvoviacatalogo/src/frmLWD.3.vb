@@ -128,7 +128,7 @@ Partial Public Class frmLWD
             Dim arrText As String = df.DataGridView.Columns(df.ColumnIndex).HeaderText
             If Array.Exists(misFiltros, AddressOf i.ars) Then
                 If Not (" " & dtModels.DefaultView.RowFilter).Contains(" " & i.arr & "=") Then
-                    If df.ValueType.Name = "String" Then Valor = String.Format("{0}='{1}'", i.arr, df.Value) Else Valor = String.Format(Globalization.CultureInfo.InvariantCulture, "{0}={1}", i.arr, df.Value)
+                    If df.ValueType.Name = "String" Then Valor = String.Format("{0}='{1}'", i.arr, Convert.ToString(df.Value).Replace("'", "''")) Else Valor = String.Format(Globalization.CultureInfo.InvariantCulture, "{0}={1}", i.arr, df.Value)
                     ValorText = String.Format("{0}={1} ", arrText, df.Value)
                 End If
             End If

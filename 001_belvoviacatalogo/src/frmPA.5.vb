@@ -209,7 +209,7 @@ Partial Public Class frmPA
                 ' String columns get quoted values, e.g. Col='A'. Numeric ones are written bare,
                 ' e.g. Col=300.
                 If miCelda.ValueType.Name = "String" Then
-                    strFiltro = $"{MiColumna}='{miCelda.Value}'"
+                    strFiltro = $"{MiColumna}='{Convert.ToString(miCelda.Value).Replace("'", "''")}'"
                 Else
                     strFiltro = $"{MiColumna}={Convert.ToString(miCelda.Value, System.Globalization.CultureInfo.InvariantCulture)}"
                 End If

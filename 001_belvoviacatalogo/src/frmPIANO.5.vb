@@ -208,7 +208,7 @@ Partial Public Class frmPIANO
                 ' String values are quoted in the filter expression; values of other types are
                 ' inserted unquoted.
                 If CeldaActual.ValueType.Name = "String" Then
-                    Valor = $"{NombreCol}='{CeldaActual.Value}'"
+                    Valor = $"{NombreCol}='{Convert.ToString(CeldaActual.Value).Replace("'", "''")}'"
                 Else
                     Valor = $"{NombreCol}={Convert.ToString(CeldaActual.Value, System.Globalization.CultureInfo.InvariantCulture)}"
                 End If

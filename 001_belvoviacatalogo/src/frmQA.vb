@@ -898,7 +898,7 @@ Public Class frmQA
             ' quoted, e.g. NW=200 but TIPO='QA-H'.
             If Exists AndAlso Not (" AND " & Me.dtModels.DefaultView.RowFilter).Contains(" AND " & ColCode & "=") Then
                 If col.ValueType.Name = "String" Then
-                    CellValue = String.Format("{0}='{1}'", ColCode, col.Value)
+                    CellValue = String.Format("{0}='{1}'", ColCode, Convert.ToString(col.Value).Replace("'", "''"))
                 Else
                     CellValue = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", ColCode, col.Value)
                 End If

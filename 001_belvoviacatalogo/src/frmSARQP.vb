@@ -848,7 +848,7 @@ Public Class frmSARQP
             If Array.Exists(misFiltros, Function(x) x = columna) Then
                 If (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & columna & "=") Then Exit Sub
                 If current.ValueType.Name = "String" Then
-                    miFiltro = columna & "='" & current.Value & "'"
+                    miFiltro = columna & "='" & Convert.ToString(current.Value).Replace("'", "''") & "'"
                 Else
                     miFiltro = columna & "=" & Convert.ToString(current.Value, System.Globalization.CultureInfo.InvariantCulture)
                 End If

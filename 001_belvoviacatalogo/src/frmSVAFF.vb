@@ -707,7 +707,7 @@ Public Class frmSVAFF
    ' TIPO='SVAFF'.
    If Array.Exists(misFiltros, Function(x As String) x = columna) AndAlso Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & columna & "=") Then
     If celda.ValueType.Name = "String" Then
-     miFiltro = $"{columna}='{celda.Value}'"
+     miFiltro = $"{columna}='{Convert.ToString(celda.Value).Replace("'", "''")}'"
     Else
      miFiltro = $"{columna}={Convert.ToString(celda.Value, System.Globalization.CultureInfo.InvariantCulture)}"
     End If

@@ -732,7 +732,7 @@ Public Class frmSVAFS
             ' giving for example TIPO='SVAFS' or NW=200.
             If Array.Exists(misFiltros, Function(x) x = nameColumn) AndAlso (Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & nameColumn & "=")) Then
                 If campoCurrent.ValueType.Name = "String" Then
-                    miFiltro = String.Format("{0}='{1}'", nameColumn, campoCurrent.Value)
+                    miFiltro = String.Format("{0}='{1}'", nameColumn, Convert.ToString(campoCurrent.Value).Replace("'", "''"))
                 Else
                     miFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", nameColumn, campoCurrent.Value)
 

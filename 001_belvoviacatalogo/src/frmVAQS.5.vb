@@ -131,7 +131,7 @@ Partial Public Class frmVAQS
                     ' String cells are quoted in the filter expression; other types go in as they
                     ' are.
                     If LaCelda.ValueType.Name = "String" Then
-                        Valor = String.Format("{0}='{1}'", buscador.cfn, LaCelda.Value)
+                        Valor = String.Format("{0}='{1}'", buscador.cfn, Convert.ToString(LaCelda.Value).Replace("'", "''"))
                     Else
                         Valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", buscador.cfn, LaCelda.Value)
                     End If

@@ -296,7 +296,7 @@ Partial Public Class frmVARS
                         ' String columns are quoted in the filter expression. Other values are
                         ' inserted unquoted.
                         If .ValueType.Name = "String" Then
-                            a = String.Format("{0}='{1}'", f.cfs, .Value)
+                            a = String.Format("{0}='{1}'", f.cfs, Convert.ToString(.Value).Replace("'", "''"))
                         Else
                             a = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", f.cfs, .Value)
                         End If

@@ -308,7 +308,7 @@ Partial Public Class frmVLV
                 ' String cells are quoted in the RowFilter expression and other types are inserted
                 ' as they are, e.g. MODELO='X' but NW=100.
                 If dgCelda.ValueType.Name = "String" Then
-                    aFiltro = String.Format("{0}='{1}'", wf.cgn, dgCelda.Value)
+                    aFiltro = String.Format("{0}='{1}'", wf.cgn, Convert.ToString(dgCelda.Value).Replace("'", "''"))
                 Else
                     aFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", wf.cgn, dgCelda.Value)
                 End If

@@ -205,7 +205,7 @@ Partial Public Class frmVMPQ
             If Array.Exists(misFiltros, Function(x) x = columna) AndAlso Not (" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & columna & "=") Then
                 ' Text columns need quotes in a RowFilter expression. Numeric values go in bare.
                 If celda.ValueType.Name = "String" Then
-                    valor = String.Format("{0}='{1}'", columna, celda.Value)
+                    valor = String.Format("{0}='{1}'", columna, Convert.ToString(celda.Value).Replace("'", "''"))
                 Else
                     valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", columna, celda.Value)
                 End If

@@ -136,7 +136,7 @@ Partial Public Class frmVQEX
                     ' String columns need quoted values in a RowFilter expression. Other types
                     ' go in bare.
                     If .ValueType.Name = "String" Then
-                        miFiltro = String.Format("{0}='{1}'", chb, .Value)
+                        miFiltro = String.Format("{0}='{1}'", chb, Convert.ToString(.Value).Replace("'", "''"))
                     Else
                         miFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", chb, .Value)
                     End If

@@ -215,7 +215,7 @@ Partial Public Class frmVRAQnew
                 ' String columns get quoted values and other types get bare values, as RowFilter
                 ' syntax needs. Example: MODELO='X' and H=300.
                 If cel.ValueType.Name = "String" Then
-                    wValor = String.Format("{0}='{1}'", w.chx, cel.Value)
+                    wValor = String.Format("{0}='{1}'", w.chx, Convert.ToString(cel.Value).Replace("'", "''"))
                 Else
                     wValor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", w.chx, cel.Value)
                 End If

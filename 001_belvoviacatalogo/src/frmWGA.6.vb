@@ -140,7 +140,7 @@ Partial Public Class frmWGA
             If Array.Exists(misFiltros, Function(x) x = columna) AndAlso Not (dtModels.DefaultView.RowFilter.StartsWith(columna & "=") OrElse dtModels.DefaultView.RowFilter.Contains(" And " & columna & "=")) Then
                 ' String values go in single quotes as RowFilter requires.
                 If celda.ValueType.Name = "String" Then
-                    FilterSi = String.Format("{0}='{1}'", columna, celda.Value)
+                    FilterSi = String.Format("{0}='{1}'", columna, Convert.ToString(celda.Value).Replace("'", "''"))
                 Else
                     FilterSi = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", columna, celda.Value)
                 End If
