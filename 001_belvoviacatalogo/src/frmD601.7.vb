@@ -116,9 +116,9 @@ Partial Public Class frmD601
                 Me.msjFiltro.Text = ""
                 Me.dtModels.DefaultView.RowFilter = ""
             Else
-                Me.msjFiltro.Text &= Texto
                 If Me.dtModels.DefaultView.RowFilter <> "" Then Valor = " AND " & Valor
                 Me.dtModels.DefaultView.RowFilter &= Valor
+                Me.msjFiltro.Text &= Texto
             End If
             Me.msjTotal.Text = String.Format("{0}:{1}", MyBase.SacaError("5203", superFrm.textosTB), dtModels.DefaultView.Count)
         Catch ex As Exception

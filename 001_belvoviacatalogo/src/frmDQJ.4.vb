@@ -369,11 +369,11 @@ Partial Public Class frmDQJ
                 msjFiltro.Text = ""
                 dtModels.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text &= Texto
                 If dtModels.DefaultView.RowFilter <> "" Then
                     Valor = " AND " & Valor
                 End If
                 dtModels.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
             End If
             ' The count is taken from the view after filtering, so it shows how many rows are
             ' still visible.

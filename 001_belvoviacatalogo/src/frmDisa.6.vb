@@ -133,11 +133,11 @@ Partial Public Class frmDisa
             Else
                 ' Filters accumulate. Each call narrows the view with AND, and its caption is
                 ' appended to the previous ones.
-                msjFiltro.Text &= Texto
                 If dtDISA.DefaultView.RowFilter <> "" Then
                     Valor = " AND " & Valor
                 End If
                 dtDISA.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
             End If
             ' The row count is always refreshed after filtering.
             msjTotal.Text = SacaError("5203", superFrm.textosTB) + ":" & dtDISA.DefaultView.Count

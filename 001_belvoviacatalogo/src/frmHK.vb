@@ -1045,10 +1045,10 @@ Public Class frmHK
         msjFiltro.Text = ""
         dtModels.DefaultView.RowFilter = ""
       Else
-        msjFiltro.Text += Texto
         'añadimos filtro
         If dtModels.DefaultView.RowFilter <> "" Then Valor = " AND " & Valor
         dtModels.DefaultView.RowFilter += Valor
+        msjFiltro.Text += Texto
       End If
       msjTotal.Text = String.Format("{0}:{1}", Me.SacaError("5203", textosTB), dtModels.DefaultView.Count)
     Catch ex As System.Exception

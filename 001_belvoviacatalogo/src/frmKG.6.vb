@@ -85,11 +85,11 @@ Partial Public Class frmKG
                 msjFiltro.Text = ""
                 dtModels.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text &= Texto
                 ' Filters add up. For example, "A=1" followed by "B='x'" gives "A=1 And B='x'".
                 ' Calling with an empty Valor is the only way to clear them.
                 If Not dtModels.DefaultView.RowFilter = "" Then Valor = " And " & Valor
                 dtModels.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
             End If
             msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", belvovia.controles.superFrm.textosTB), dtModels.DefaultView.Count)
         Catch ex As Exception

@@ -87,12 +87,12 @@ Partial Public Class frmKGRR : Inherits controles.frmBaseA
                 msjFiltro.Text = ""
                 dtModels.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text += Texto
                 ' Filters pile up, joined with " And ". For example, "COL='A'" followed by
                 ' "COL2=3" gives "COL='A' And COL2=3". An empty Valor clears the row filter and
                 ' the filter label.
                 If dtModels.DefaultView.RowFilter <> "" Then Valor = " And " + Valor
                 dtModels.DefaultView.RowFilter += Valor
+                msjFiltro.Text += Texto
             End If
             msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", textosTB), dtModels.DefaultView.Count)
         Catch ex As Exception

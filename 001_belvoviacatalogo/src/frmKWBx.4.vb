@@ -354,10 +354,10 @@ Partial Public Class frmKWBx
             If Valor = "" Then
                 msjFiltro.Text = "" : dtModels.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text &= Texto
 
                 If dtModels.DefaultView.RowFilter <> "" Then Valor = " AND " & Valor
                 dtModels.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
 
             End If
 

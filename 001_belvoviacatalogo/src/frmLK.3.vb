@@ -104,13 +104,13 @@ Partial Public Class frmLK
                 msjFiltro.Text = ""
                 dtModels.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text += Texto
                 ' New clauses are joined with And, so each filter narrows the previous one. The
                 ' label text accumulates the same way.
                 If dtModels.DefaultView.RowFilter <> "" Then
                     Valor = " And " & Valor
                 End If
                 dtModels.DefaultView.RowFilter += Valor
+                msjFiltro.Text += Texto
             End If
             msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", textosTB), dtModels.DefaultView.Count.ToString)
 

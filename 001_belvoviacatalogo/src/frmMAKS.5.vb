@@ -135,12 +135,12 @@ Partial Public Class frmMAKS
             If Valor = "" Then dtModels.DefaultView.RowFilter = ""
 
             If Valor <> "" Then
-                msjFiltro.Text += Texto
                 ' Each new condition is joined to the existing ones with AND. The label text keeps
                 ' growing the same way, so filters only narrow the list until FILTRO is called
                 ' with no value.
                 If dtModels.DefaultView.RowFilter <> "" Then Valor = " AND " & Valor
                 dtModels.DefaultView.RowFilter += Valor
+                msjFiltro.Text += Texto
             End If
             ' The count is taken from the filtered view, so it shows the rows that are visible.
             msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", textosTB), dtModels.DefaultView.Count)

@@ -154,11 +154,11 @@ Partial Public Class frmMINODSA
                 Me.msjFiltro.Text = ""
                 dtModels.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text &= Texto
                 ' Filters add up with AND. For example, "TIPO='A'" followed by "NW=2" gives
                 ' "TIPO='A' AND NW=2".
                 If dtModels.DefaultView.RowFilter <> "" Then Valor = " AND " & Valor
                 dtModels.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
             End If
 
             ' The row count is refreshed after both clearing and filtering.

@@ -160,9 +160,9 @@ Partial Public Class frmMINODSX
                 msjFiltro.Text = ""
                 dtModels.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text &= Texto
                 If dtModels.DefaultView.RowFilter <> "" Then Valor = " AND " & Valor
                 dtModels.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
             End If
             msjTotal.Text = $"{SacaError("5203", textosTB)}:{dtModels.DefaultView.Count}"
         Catch ex As Exception

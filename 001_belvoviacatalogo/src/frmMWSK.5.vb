@@ -202,13 +202,13 @@ Partial Public Class frmMWSK
                 msjFiltro.Text = ""
                 dtModels.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text &= Texto
                 ' Each new condition is combined with the existing ones using AND. For example,
                 ' "TIPO='A'" followed by "BASE=300" gives "TIPO='A' AND BASE=300".
                 If dtModels.DefaultView.RowFilter <> "" Then
                     Valor = " AND " & Valor
                 End If
                 dtModels.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
 
             End If
             ' The count is taken from the filtered view, not from the whole table.

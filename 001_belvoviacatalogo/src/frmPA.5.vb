@@ -179,9 +179,9 @@ Partial Public Class frmPA
                 msjFiltro.Text = ""
                 dtModels.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text &= Texto
                 If dtModels.DefaultView.RowFilter <> "" Then Valor = " And " & Valor
                 dtModels.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
             End If
             ' The count is refreshed after every change, so it always reflects the active filter.
             msjTotal.Text = $"{SacaError("5203", textosTB)}:{dtModels.DefaultView.Count}"

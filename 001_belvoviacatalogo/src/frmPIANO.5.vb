@@ -174,12 +174,12 @@ Partial Public Class frmPIANO
                 msjFiltro.Text = ""
                 dtReguladores.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text &= Texto
                 ' Filters accumulate by joining each new condition with AND. For example,
                 ' "MODELO='A'" followed by "NW=200" gives "MODELO='A' AND NW=200". Only an empty
                 ' Valor clears them.
                 Valor = If(dtReguladores.DefaultView.RowFilter <> "", " AND " & Valor, Valor)
                 dtReguladores.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
             End If
 
             msjTotal.Text = SacaError("5203", textosTB) & ":" & dtReguladores.DefaultView.Count

@@ -147,11 +147,11 @@ Partial Public Class frmPIANONew
                 msjFiltro.Text = ""
                 dtReguladores.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text += Texto
                 ' Conditions accumulate and are joined with AND, and their captions are appended
                 ' to msjFiltro.
                 If dtReguladores.DefaultView.RowFilter <> "" Then Valor = " AND " & Valor
                 dtReguladores.DefaultView.RowFilter += Valor
+                msjFiltro.Text += Texto
             End If
             ' The count is taken after filtering, so it shows the visible rows only.
             msjTotal.Text = SacaError("5203", superFrm.textosTB) & ":" & dtReguladores.DefaultView.Count

@@ -164,9 +164,9 @@ Partial Public Class frmPIL
                 msjFiltro.Text = CType("", String)
                 dtModels.DefaultView.RowFilter = CType("", String)
             Else
-                msjFiltro.Text &= Texto
                 If dtModels.DefaultView.RowFilter <> "" Then Valor = " AND " & Valor
                 dtModels.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
             End If
 
             msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", textosTB), dtModels.DefaultView.Count)

@@ -220,11 +220,11 @@ Partial Public Class frmPUSH
                 msjFiltro.Text = ""
                 dtModels.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text &= Texto
                 ' Filters accumulate with AND, and the visible text is appended. Calling with an
                 ' empty Valor clears both.
                 If dtModels.DefaultView.RowFilter <> "" Then Valor = " AND " & Valor
                 dtModels.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
             End If
             ' The count shown is the number of rows left after filtering.
             msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", textosTB), dtModels.DefaultView.Count)

@@ -869,13 +869,13 @@ Public Class frmQA
                 Me.msjFiltro.Text = ""
                 Me.dtModels.DefaultView.RowFilter = ""
             Else
-                Me.msjFiltro.Text &= Texto
                 ' Conditions are combined with AND, and msjFiltro accumulates each label. An empty
                 ' Valor drops every condition at once.
                 If Me.dtModels.DefaultView.RowFilter <> "" Then
                     Valor = " AND " & Valor
                 End If
                 Me.dtModels.DefaultView.RowFilter &= Valor
+                Me.msjFiltro.Text &= Texto
             End If
             Me.msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", superFrm.textosTB), Me.dtModels.DefaultView.Count)
         Catch Ex As Exception

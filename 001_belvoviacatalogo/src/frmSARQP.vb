@@ -819,11 +819,11 @@ Public Class frmSARQP
                 msjFiltro.Text = ""
                 dtModels.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text &= Texto
                 If dtModels.DefaultView.RowFilter <> "" Then
                     Valor = " AND " & Valor
                 End If
                 dtModels.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
             End If
             msjTotal.Text = SacaError("5203", superFrm.textosTB) & ":" _
                                 & dtModels.DefaultView.Count.ToString

@@ -682,11 +682,11 @@ Public Class frmSVAFF
     msjFiltro.Text = ""
     dtModels.DefaultView.RowFilter = ""
    Else
-    msjFiltro.Text += Texto
     ' A second filter is joined with AND. msjFiltro keeps adding the readable text, and an empty
     ' Valor clears both.
     If dtModels.DefaultView.RowFilter <> "" Then Valor = " AND " & Valor
     dtModels.DefaultView.RowFilter += Valor
+    msjFiltro.Text += Texto
    End If
    msjTotal.Text = $"{SacaError("5203", superFrm.textosTB)}:{dtModels.DefaultView.Count}"
   Catch ex As Exception

@@ -703,11 +703,11 @@ Public Class frmSVAFS
             Else
                 ' Conditions accumulate. Filtering TIPO and then NW gives "TIPO='SVAFS' AND
                 ' NW=200", and the label text grows the same way. An empty value clears both.
-                msjFiltro.Text += Texto
                 If dtModels.DefaultView.RowFilter <> "" Then
                     Valor = " AND " + Valor
                 End If
                 dtModels.DefaultView.RowFilter += Valor
+                msjFiltro.Text += Texto
             End If
             Me.msjTotal.Text = String.Format("{0}:{1}", Me.SacaError("5203", superFrm.textosTB), dtModels.DefaultView.Count)
         Catch ex As Exception

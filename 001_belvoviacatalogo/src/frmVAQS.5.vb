@@ -99,9 +99,9 @@ Partial Public Class frmVAQS
                 msjFiltro.Text = ""
                 dtReguladores.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text &= Texto
                 If dtReguladores.DefaultView.RowFilter <> "" Then Valor = " AND " & Valor
                 dtReguladores.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
             End If
 
             ' The total always shows the row count after the current filter.

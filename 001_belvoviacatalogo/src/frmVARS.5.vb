@@ -267,9 +267,9 @@ Partial Public Class frmVARS
                 msjFiltro.Text = ""
                 dtReguladores.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text &= Texto
                 If dtReguladores.DefaultView.RowFilter <> "" Then Valor = " AND " & Valor
                 dtReguladores.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
             End If
             ' The count reflects the view after the filter change.
             msjTotal.Text = SacaError("5203", superFrm.textosTB) & ":" & dtReguladores.DefaultView.Count

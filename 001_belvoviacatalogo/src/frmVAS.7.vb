@@ -131,7 +131,6 @@ Partial Public Class frmVAS
 
                 Me.dtReguladores.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text &= Texto
                 ' The AND is added only when a filter already exists, so the first condition never
                 ' starts with a dangling AND.
                 If Me.dtReguladores.DefaultView.RowFilter <> "" Then
@@ -141,6 +140,7 @@ Partial Public Class frmVAS
                 ' Conditions accumulate. With "Motor='A1'" already set, adding "Tam=3" gives
                 ' "Motor='A1' AND Tam=3". Only an empty Valor resets the filter.
                 Me.dtReguladores.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
             End If
             ' The total shows the rows still visible after the filter.
             msjTotal.Text = SacaError("5203", textosTB) & ":" & Me.dtReguladores.DefaultView.Count

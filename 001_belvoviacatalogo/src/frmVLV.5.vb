@@ -280,11 +280,11 @@ Partial Public Class frmVLV
                 msjFiltro.Text = ""
                 dtReguladores.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text &= Texto
                 ' Filters build up with AND. For example, "NW=100" followed by "MODELO='X'" gives
                 ' "NW=100 AND MODELO='X'". An empty Valor is the only way to clear them.
                 If dtReguladores.DefaultView.RowFilter <> "" Then Valor = " AND " & Valor
                 dtReguladores.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
             End If
             ' The shown total is recounted from the filtered view after every change, including a
             ' clear.

@@ -175,7 +175,6 @@ Partial Public Class frmVMPQ
                 msjFiltro.Text = ""
                 dtReguladores.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text &= Texto
                 If dtReguladores.DefaultView.RowFilter <> "" Then
                     Valor = " AND " & Valor
                 End If
@@ -183,6 +182,7 @@ Partial Public Class frmVMPQ
                 ' "H=200" gives "B=400 AND H=200". An empty value is the only way to clear the
                 ' filter.
                 dtReguladores.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
             End If
             ' The total shown is the row count after filtering.
             msjTotal.Text = SacaError("5203", superFrm.textosTB) & ":" & CStr(dtReguladores.DefaultView.Count)

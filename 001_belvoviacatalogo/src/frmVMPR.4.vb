@@ -112,11 +112,11 @@ Partial Public Class frmVMPR
                 msjFiltro.Text = ""
                 dtReguladores.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text += Texto
                 ' The AND is only prefixed when a filter already exists. Otherwise the expression
                 ' would start with AND and the view would reject it.
                 If dtReguladores.DefaultView.RowFilter <> "" Then Valor = " AND " & Valor
                 dtReguladores.DefaultView.RowFilter +=  Valor
+                msjFiltro.Text += Texto
             End If
             msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", textosTB), dtReguladores.DefaultView.Count)
         Catch ex As Exception

@@ -212,11 +212,11 @@ Partial Public Class frmVPEX
                 msjFiltro.Text = ""
                 dtReguladores.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text += Texto
                 If dtReguladores.DefaultView.RowFilter <> "" Then
                     Valor = " AND " + Valor
                 End If
                 dtReguladores.DefaultView.RowFilter += Valor
+                msjFiltro.Text += Texto
             End If
             ' The count reflects the view after the filter is applied.
             msjTotal.Text = SacaError("5203", textosTB) + ":" & dtReguladores.DefaultView.Count

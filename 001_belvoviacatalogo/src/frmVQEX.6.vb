@@ -105,11 +105,11 @@ Partial Public Class frmVQEX
                 msjFiltro.Text = ""
                 dtReguladores.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text += Texto
                 ' " AND " is added only after an existing filter, so the first condition
                 ' stands alone. For example, "MODO='A'" plus "B=3" gives "MODO='A' AND B=3".
                 If dtReguladores.DefaultView.RowFilter <> "" Then Valor = " AND " & Valor
                 dtReguladores.DefaultView.RowFilter += Valor
+                msjFiltro.Text += Texto
             End If
             ' The row count is refreshed after each change.
             msjTotal.Text = SacaError("5203", textosTB) & ":" & dtReguladores.DefaultView.Count

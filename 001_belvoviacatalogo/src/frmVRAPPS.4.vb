@@ -192,13 +192,13 @@ Partial Public Class frmVRAPPS
                 msjFiltro.Text = ""
                 Me.dtReguladores.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text &= Texto
                 ' Conditions accumulate with AND, and their labels are appended to msjFiltro, so
                 ' each call narrows the list further.
                 If Me.dtReguladores.DefaultView.RowFilter <> "" Then
                     Valor = " AND " & Valor
                 End If
                 Me.dtReguladores.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
             End If
             Me.msjTotal.Text = Me.SacaError("5203", controles.superFrm.textosTB) & ":" & Me.dtReguladores.DefaultView.Count
 

@@ -131,7 +131,6 @@ Partial Public Class frmVRAPPSSSS
             Else
 
 
-                msjFiltro.Text += Texto
                 Dim new_valor As String
                 ' Filters accumulate with AND. Each call narrows the rows already shown, and
                 ' msjFiltro keeps every label added so far.
@@ -143,6 +142,7 @@ Partial Public Class frmVRAPPSSSS
 
                 End If
                 dtReguladores.DefaultView.RowFilter += new_valor
+                msjFiltro.Text += Texto
 
             End If
             ' The count shown is the rows left after filtering.

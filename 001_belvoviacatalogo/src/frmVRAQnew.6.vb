@@ -184,13 +184,13 @@ Partial Public Class frmVRAQnew
                 msjFiltro.Text = ""
                 dtReguladores.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text += Texto
                 ' Filters build up with AND. Example: "MODELO='X'" followed by "B=200" gives
                 ' "MODELO='X' AND B=200". The message text grows in the same way.
                 If dtReguladores.DefaultView.RowFilter <> "" Then
                     Valor = " AND " + Valor
                 End If
                 dtReguladores.DefaultView.RowFilter += Valor
+                msjFiltro.Text += Texto
             End If
             msjTotal.Text = SacaError("5203", textosTB) + ":" + CStr(dtReguladores.DefaultView.Count)
         Catch ex As Exception

@@ -305,12 +305,12 @@ Partial Public Class frmVRARnew
                 msjFiltro.Text = ""
                 dtReguladores.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text &= Texto
 
                 ' Conditions accumulate with AND, and the message text is appended in the same
                 ' order. Only an empty Valor resets both.
                 If dtReguladores.DefaultView.RowFilter <> "" Then Valor = " AND " & Valor
                 dtReguladores.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
             End If
             ' The count reflects the rows left after the current filter.
             msjTotal.Text = SacaError("5203", textosTB) & ":" & CType(dtReguladores.DefaultView.Count, String)

@@ -178,11 +178,11 @@ Partial Public Class frmWDA
                 msjFiltro.Text = ""
                 dtModels.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text += Texto
                 If dtModels.DefaultView.RowFilter <> "" Then
                     Valor = " AND " + Valor
                 End If
                 dtModels.DefaultView.RowFilter += Valor
+                msjFiltro.Text += Texto
             End If
             ' The row count is refreshed on both clear and append.
             msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", superFrm.textosTB), dtModels.DefaultView.Count)

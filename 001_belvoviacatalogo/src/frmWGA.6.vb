@@ -106,11 +106,11 @@ Partial Public Class frmWGA
                 msjFiltro.Text = ""
                 Me.dtModels.DefaultView.RowFilter = ""
             Else
-                msjFiltro.Text &= Texto
                 If dtModels.DefaultView.RowFilter <> "" Then
                     Valor = " And " & Valor
                 End If
                 Me.dtModels.DefaultView.RowFilter &= Valor
+                msjFiltro.Text &= Texto
             End If
 
             msjTotal.Text = String.Format("{0}:{1}", SacaError("5203", textosTB), Me.dtModels.DefaultView.Count)
