@@ -42,7 +42,7 @@ Partial Public Class frm4DE
                     ' The grid row index is mapped through DefaultView, so the row picked is the
                     ' one shown under the current sort and filter. Reading dtModels.Rows by that
                     ' index would pick a different row once the view is sorted or filtered.
-                    If dtModels.Rows.Count > 0 Then shoot4DE(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shoot4DE(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case "tsInfo"
                     showlimits()
                 Case "tsCalculo"
@@ -56,9 +56,9 @@ Partial Public Class frm4DE
                 Case "tsConfor"
                     reLanza()
                 Case "tsProyecto" '4DE
-                    If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case "tsFicha" '4DE
-                    If dtModels.Rows.Count > 0 Then Informa4DE(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then Informa4DE(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case "tsAlmacen" '4DE
                     If almacen4DE.getAlmacen.Rows.Count > 0 Then miAlmacen()
                 Case "tsDocumentos" '4DE

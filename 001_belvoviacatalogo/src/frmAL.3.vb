@@ -295,7 +295,7 @@ Partial Public Class frmAL
                 ' Row commands run only when there are results. They read the row through
                 ' DefaultView at the grid's current index, so the row is the one shown in the
                 ' sorted or filtered grid, not the one at that position in dtModels.
-                Case "tsBIM" : If dtModels.Rows.Count > 0 Then shootAL(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                Case "tsBIM" : If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootAL(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsInfo" : showlimits()
 
@@ -309,9 +309,9 @@ Partial Public Class frmAL
 
                 Case "tsConfor" : reLanza()
 
-                Case "tsProyecto" : If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                Case "tsProyecto" : If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
-                Case "tsFicha" : If dtModels.Rows.Count > 0 Then InformaAL(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                Case "tsFicha" : If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaAL(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 ' The stock window opens only when the store has at least one row.
                 Case "tsAlmacen" : If almacenAL.getAlmacen.Rows.Count > 0 Then miAlmacen()

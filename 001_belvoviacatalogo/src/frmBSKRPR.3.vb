@@ -76,7 +76,7 @@ Partial Public Class frmBSKRPR
                     ' The row comes from DefaultView at the grid's current index, so it follows
                     ' the filtered and sorted view. The guard counts the table's rows, not the
                     ' view's.
-                    If dtModels.Rows.Count > 0 Then shootBK(dtModels.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then shootBK(dtModels.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
                 Case "tsInfo"
                     lanzaInforme()
                 Case "tsCalculo"
@@ -88,11 +88,11 @@ Partial Public Class frmBSKRPR
                 Case "tsFiltroNo"
                     FILTRO("", "")
                 Case "tsSD"
-                    If dtModels.Rows.Count > 0 Then reLanza(dtModels.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then reLanza(dtModels.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then InformaBK(dtModels.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then InformaBK(dtModels.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
                 Case "tsAlmacen"
                     ' The store window opens only when the store has rows.
                     If almacenBK.getAlmacen.Rows.Count > 0 Then miAlmacen()

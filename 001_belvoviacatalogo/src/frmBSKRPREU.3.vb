@@ -74,7 +74,7 @@ Partial Public Class frmBSKRPREU
         Try
             Select Case e.ClickedItem.Name
                 Case "tsBIM"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then
                         ' The grid shows DefaultView (filtered/sorted), so the current row index
                         ' is resolved against the view, not against dtModels.Rows.
                         shootBK(dtModels.DefaultView(dgSeleccion.CurrentRow.Index).Row)
@@ -90,15 +90,15 @@ Partial Public Class frmBSKRPREU
                 Case "tsFiltroNo"
                     FILTRO("", "")
                 Case "tsSD"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then
                         reLanza(dtModels.DefaultView(dgSeleccion.CurrentRow.Index).Row)
                     End If
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then
                         GrabarLinea(dtModels.DefaultView(dgSeleccion.CurrentRow.Index).Row)
                     End If
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then
                         InformaBK(dtModels.DefaultView(dgSeleccion.CurrentRow.Index).Row)
                     End If
                 Case "tsAlmacen"

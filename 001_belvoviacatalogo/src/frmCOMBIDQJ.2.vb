@@ -462,7 +462,7 @@ Partial Public Class frmCOMBIDQJ
                     ' Rows.Count guards the empty table. DefaultView(index).Row maps the grid's
                     ' current position to the underlying row, which also holds when the view is
                     ' sorted or filtered.
-                    If dtModels.Rows.Count > 0 Then shootCOMBIDQJ(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootCOMBIDQJ(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsInfo"
                     showlimits()
@@ -482,10 +482,10 @@ Partial Public Class frmCOMBIDQJ
                 Case "tsConfor"
                     reLanza()
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then Informa(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then Informa(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsAlmacen"
                     ' The store window opens only when the store has rows.

@@ -299,11 +299,11 @@ Partial Public Class frmCOMBIPIL
                 Case "tsConfor"
                     reLanza()
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then
                         GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then
                         Informa(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsAlmacen"

@@ -45,15 +45,15 @@ Partial Public Class frmDAV
                 Case "tsBIM"
                     ' The grid is bound to a sorted, possibly filtered view, so the current row
                     ' index must be read through DefaultView, not dtModels.Rows.
-                    If Me.dtModels.Rows.Count > 0 Then shootDAV(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If Me.dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootDAV(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case "tsInfo" : Me.showlimits()
                 Case "tsCalculo" : Calcula()
                 Case "tsReset" : resetForm()
                 Case "tsFiltroSi" : FiltroSi()
                 Case "tsFiltroNo" : FILTRO(String.Empty, "")
                 Case "tsConfor" : reLanza()
-                Case "tsProyecto" : If dtModels.Rows.Count > 0 Then GrabarLinea(Me.dtModels.DefaultView.Item(Me.dgModels.CurrentRow.Index).Row)
-                Case "tsFicha" : If dtModels.Rows.Count > 0 Then InformaDAV(Me.dtModels.DefaultView.Item(Me.dgModels.CurrentRow.Index).Row)
+                Case "tsProyecto" : If dtModels.Rows.Count > 0 AndAlso Me.dgModels.CurrentRow IsNot Nothing Then GrabarLinea(Me.dtModels.DefaultView.Item(Me.dgModels.CurrentRow.Index).Row)
+                Case "tsFicha" : If dtModels.Rows.Count > 0 AndAlso Me.dgModels.CurrentRow IsNot Nothing Then InformaDAV(Me.dtModels.DefaultView.Item(Me.dgModels.CurrentRow.Index).Row)
                 ' Open the store only when it has entries.
                 Case "tsAlmacen" : If Me.almacenDAV.getAlmacen.Rows.Count > 0 Then miAlmacen()
                 Case "tsDocumentos"

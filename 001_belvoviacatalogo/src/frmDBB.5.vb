@@ -105,7 +105,7 @@ Partial Public Class frmDBB
         Try
             Select Case e.ClickedItem.Name
                 Case "tsBIM"
-                    If dtModels.Rows.Count > 0 Then shootDBB(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootDBB(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
                 Case "tsInfo"
                     showlimits()
                 Case "tsCalculo"
@@ -119,9 +119,9 @@ Partial Public Class frmDBB
                 Case "tsConfor"
                     reLanza()
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then InformaDBB(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaDBB(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
                 Case "tsAlmacen"
                     If almacenDBB.getAlmacen.Rows.Count > 0 Then miAlmacen()
                 Case "tsDocumentos"

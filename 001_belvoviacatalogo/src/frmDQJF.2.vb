@@ -95,7 +95,7 @@ Partial Public Class frmDQJF
                 Case "tsBIM"
                     ' The grid is bound to the DefaultView, so the current grid row index points
                     ' into the sorted and filtered view, not into dtModels.Rows.
-                    If dtModels.Rows.Count > 0 Then shootDQJF(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootDQJF(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
                 Case "tsInfo"
                     showlimits()
                 Case "tsCalculo"
@@ -109,9 +109,9 @@ Partial Public Class frmDQJF
                 Case "tsConfor"
                     reLanza()
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then InformaDQJF(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaDQJF(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
                 Case "tsAlmacen"
                     ' The stock view opens only when the stock table has rows.
                     If almacenDQJ.getAlmacen.Rows.Count > 0 Then miAlmacen()

@@ -37,7 +37,7 @@ Partial Public Class frmDSCXLS
                 Case "tsBIM"
                     ' The grid is bound to the table's DefaultView, so the current row index
                     ' points into that sorted and filtered view, not into dtModels.Rows.
-                    If dtModels.Rows.Count > 0 Then shootDSC(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootDSC(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case "tsCalculo" : Calcula()
                 Case "tsReset" : resetForm()
                 Case "tsFiltroSi" : FiltroSi()
@@ -45,9 +45,9 @@ Partial Public Class frmDSCXLS
                 Case "tsFiltroNo" : FILTRO("", "")
                 Case "tsConfor" : reLanza()
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then Informa(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then Informa(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case "tsAlmacen"
                     ' The warehouse form opens only when the warehouse has entries.
                     If almacenDSC.getAlmacen.Rows.Count > 0 Then miAlmacen()

@@ -25,7 +25,7 @@ Partial Public Class frmDSXL
         Try
             Select Case e.ClickedItem.Name
                 Case "tsBIM"
-                    If dtModels.Rows.Count > 0 Then shootDSC(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootDSC(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsInfo"           '------------Tool Truco
                     showlimits()
@@ -48,10 +48,10 @@ Partial Public Class frmDSXL
                 Case "tsProyecto"
                     ' The grid row index points into the sorted and filtered DefaultView, not into
                     ' Rows.
-                    If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then InformaCURV(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaCURV(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsAlmacen"
                     If almacenDSXL.getAlmacen.Rows.Count > 0 Then miAlmacen()

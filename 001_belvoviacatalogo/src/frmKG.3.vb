@@ -299,7 +299,7 @@ Partial Public Class frmKG
                     ' The grid row index is looked up in DefaultView, so the chosen row follows
                     ' the view's current sort and filter, not the table's raw order. Each row
                     ' action needs at least one model.
-                    If dtModels.Rows.Count > 0 Then shootKG(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootKG(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
                 Case "tsInfo" : showlimits()
                 Case "tsCalculo" : Calcula()
 
@@ -308,8 +308,8 @@ Partial Public Class frmKG
                 Case "tsFiltroNo" : FILTRO("", "")
 
                 Case "tsConfor" : reLanza()
-                Case "tsProyecto" : If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
-                Case "tsFicha" : If dtModels.Rows.Count > 0 Then InformaKG(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                Case "tsProyecto" : If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                Case "tsFicha" : If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaKG(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
                 Case "tsAlmacen" : If almacenKG.getAlmacen.Rows.Count > 0 Then miAlmacen()
                 ' The documents window is modeless, and each click opens a new one.
                 Case "tsDocumentos" : Dim ctr As New frmDocumentos("KG") : ctr.Show()

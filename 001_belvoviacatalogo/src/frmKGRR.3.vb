@@ -179,7 +179,7 @@ Partial Public Class frmKGRR
                 Case "tsBIM"
                     ' The grid row index is applied to DefaultView, not Rows, so it has to follow
                     ' the order the grid shows after filtering or sorting.
-                    If dtModels.Rows.Count > 0 Then shootKGRR(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootKGRR(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
 
 
                 Case "tsInfo"
@@ -201,10 +201,10 @@ Partial Public Class frmKGRR
                     reLanza()
 
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
 
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then InformaKGRR(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaKGRR(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
 
                 Case "tsAlmacen"
                     If almacenKGRR.getAlmacen.Rows.Count > 0 Then miAlmacen()

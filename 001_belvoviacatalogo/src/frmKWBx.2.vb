@@ -450,7 +450,7 @@ Partial Public Class frmKWBx
                         GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsFicha"
-                    If (dtModels.Rows.Count > 0) Then
+                    If (dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing) Then
                         Informa(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsAlmacen"

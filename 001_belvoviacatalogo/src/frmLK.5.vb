@@ -218,7 +218,7 @@ Partial Public Class frmLK
                     ' The grid row index is looked up in DefaultView, so the chosen row follows
                     ' the view's current sort and filter, not the table's raw order. Each row
                     ' action needs at least one model.
-                    If dtModels.Rows.Count > 0 Then shootLK(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootLK(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
                 Case "tsInfo" : showlimits()
                 Case "tsCalculo" : Calcula()
 
@@ -227,8 +227,8 @@ Partial Public Class frmLK
                 Case "tsFiltroNo" : FILTRO("", "")
 
                 Case "tsConfor" : reLanza()
-                Case "tsProyecto" : If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
-                Case "tsFicha" : If dtModels.Rows.Count > 0 Then InformaLK(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                Case "tsProyecto" : If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                Case "tsFicha" : If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaLK(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
                 Case "tsAlmacen" : If almacenLK.getAlmacen.Rows.Count > 0 Then miAlmacen()
                 ' The documents window is modeless, and each click opens a new one.
                 Case "tsDocumentos" : Dim ctr As New frmDocumentos("LK") : ctr.Show()

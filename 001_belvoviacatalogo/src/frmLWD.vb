@@ -341,7 +341,7 @@ Partial Public Class frmLWD
                 Case "tsBIM"
                     ' CurrentRow.Index is read through DefaultView so the row matches the sorted
                     ' and filtered grid, not the table order.
-                    If dtModels.Rows.Count > 0 Then shootLWD(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootLWD(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case "tsInfo"
                     showlimits()
                 Case "tsCalculo"
@@ -355,9 +355,9 @@ Partial Public Class frmLWD
                 Case "tsConfor"
                     reLanza()
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then InformaLWD(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaLWD(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case "tsAlmacen"
                     If almacenLWD.getAlmacen.Rows.Count > 0 Then miAlmacen()
                 Case "tsDocumentos"

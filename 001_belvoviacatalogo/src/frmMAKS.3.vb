@@ -255,7 +255,7 @@ Partial Public Class frmMAKS
                     ' The row comes from DefaultView by grid index, so it follows the view's
                     ' current sort and filter, not the table order. It needs a current row in
                     ' dgModels.
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then
                         shootMAKS(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsInfo"
@@ -270,11 +270,11 @@ Partial Public Class frmMAKS
                 Case "tsFiltroNo"
                     FILTRO("", "")
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then
                         GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then
                         InformaSD(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsAlmacen"

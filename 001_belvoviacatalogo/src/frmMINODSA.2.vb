@@ -348,7 +348,7 @@ Partial Public Class frmMINODSA
                     ' The selected row is read from dtModels.DefaultView by the grid's row
                     ' index, so a filtered or sorted grid still maps to the right data row.
                     ' This assumes the grid shows rows in DefaultView order.
-                    If dtModels.Rows.Count > 0 Then shootMINO(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootMINO(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case "tsInfo"
                     showlimits()
                 Case "tsCalculo"
@@ -363,7 +363,7 @@ Partial Public Class frmMINODSA
                 Case "tsConfor"
                     reLanza()
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case "tsFicha"
                     If dtModels.Rows.Count > 0 Then InformaMINODSA()
                 Case "tsAlmacen"

@@ -317,7 +317,7 @@ Partial Public Class frmMINODSX
                     ' Both the row count and CurrentRow are used here. The row is taken from
                     ' DefaultView, so sorting or filtering the grid still gives the model the user
                     ' selected.
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then
                         shootMINO(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsInfo"
@@ -333,7 +333,7 @@ Partial Public Class frmMINODSX
                 Case "tsConfor"
                     reLanza()
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then
                         GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsFicha"

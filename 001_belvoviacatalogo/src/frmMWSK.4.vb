@@ -15,7 +15,7 @@ Partial Public Class frmMWSK
                 ' The grid shows the filtered or sorted DefaultView, so the current grid index is
                 ' looked up in the view rather than in dtModels.Rows. The same applies to the
                 ' other row actions below.
-                Case "tsBIM" : If dtModels.Rows.Count > 0 Then shootMWSK(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                Case "tsBIM" : If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootMWSK(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
                 Case "tsInfo" : showlimits()
                 Case "tsCalculo" : cierratodo() : Calcula()
                 Case "tsReset" : resetForm()
@@ -23,9 +23,9 @@ Partial Public Class frmMWSK
                 Case "tsFiltroSi" : FiltroSi()
                 Case "tsFiltroNo" : FILTRO()
 
-                Case "tsSD" : If dtModels.Rows.Count > 0 Then reLanza(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
-                Case "tsProyecto" : If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
-                Case "tsFicha" : If dtModels.Rows.Count > 0 Then InformaSD(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                Case "tsSD" : If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then reLanza(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                Case "tsProyecto" : If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                Case "tsFicha" : If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaSD(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
                 Case "tsAlmacen" : If almacenSD.getAlmacen.Rows.Count > 0 Then miAlmacen()
                 Case "tsDocumentos" : With New frmDocumentos("MWS") : .Show() : End With
                 Case "tsSalir" : Me.Close()

@@ -239,7 +239,7 @@ Partial Public Class frmPA
                 Case "tsBIM"
                     ' The current grid row is looked up in DefaultView, so its index counts rows
                     ' in the view's filter and sort order, not in dtModels.Rows.
-                    If dtModels.Rows.Count > 0 Then shootPA(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootPA(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case "tsInfo"
                     showlimits()
                 Case "tsCalculo"
@@ -253,9 +253,9 @@ Partial Public Class frmPA
                 Case "tsConfor"
                     reLanza()
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then InformaPA(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaPA(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case "tsAlmacen"
                     If almacenPA.getAlmacen.Rows.Count > 0 Then miAlmacen()
                 Case "tsDocumentos"

@@ -138,7 +138,7 @@ Partial Public Class frmPIANO
                         reLanza(Me.dtReguladores.DefaultView.Item(Me.dgSeleccion.CurrentRow.Index).Row)
                     End If
                 Case "tsProyecto"
-                    If Me.dtReguladores.Rows.Count > 0 Then
+                    If Me.dtReguladores.Rows.Count > 0 AndAlso Me.dgSeleccion.CurrentRow IsNot Nothing Then
                         GrabarLinea(Me.dtReguladores.DefaultView.Item(Me.dgSeleccion.CurrentRow.Index).Row)
                     End If
                 Case "tsFicha"

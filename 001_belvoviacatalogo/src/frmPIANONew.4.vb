@@ -155,7 +155,7 @@ Partial Public Class frmPIANONew
         Try
             Select Case e.ClickedItem.Name
                 Case "tsBIM"
-                    If Me.dtReguladores.Rows.Count > 0 Then
+                    If Me.dtReguladores.Rows.Count > 0 AndAlso Me.dgSeleccion.CurrentRow IsNot Nothing Then
                         shootPIANO(Me.dtReguladores.DefaultView.Item(Me.dgSeleccion.CurrentRow.Index).Row)
                     End If
                 Case "tsCalculo"
@@ -167,11 +167,11 @@ Partial Public Class frmPIANONew
                 Case "tsFiltroNo"
                     FILTRO("", "")
                 Case "tsSD"
-                    If Me.dtReguladores.Rows.Count > 0 Then
+                    If Me.dtReguladores.Rows.Count > 0 AndAlso Me.dgSeleccion.CurrentRow IsNot Nothing Then
                         reLanza(Me.dtReguladores.DefaultView.Item(Me.dgSeleccion.CurrentRow.Index).Row)
                     End If
                 Case "tsProyecto"
-                    If Me.dtReguladores.Rows.Count > 0 Then
+                    If Me.dtReguladores.Rows.Count > 0 AndAlso Me.dgSeleccion.CurrentRow IsNot Nothing Then
                         GrabarLinea(Me.dtReguladores.DefaultView.Item(Me.dgSeleccion.CurrentRow.Index).Row)
                     End If
                 Case "tsFicha"

@@ -364,7 +364,7 @@ Partial Public Class frmPIL
                 Case "tsBIM"
                     ' The row is taken from DefaultView at the grid's current index, so it
                     ' matches the sorted or filtered order shown in the grid.
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then
                         shootPIL(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsInfo"
@@ -381,11 +381,11 @@ Partial Public Class frmPIL
                 Case "tsConfor"
                     reLanza()
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then
                         GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then
                         InformaPIL(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                     End If
 

@@ -54,7 +54,7 @@ Partial Public Class frmPUSH
                     ' The grid shows the sorted and filtered DefaultView, so the current grid
                     ' index must be looked up through DefaultView, not dtModels.Rows. The same
                     ' applies to every row lookup in this handler.
-                    If dtModels.Rows.Count > 0 Then shootPUSH(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootPUSH(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case "tsInfo"
                     showlimits()
                 Case "tsCalculo"
@@ -68,9 +68,9 @@ Partial Public Class frmPUSH
                 Case "tsConfor"
                     reLanza()
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then InformaPUSH(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaPUSH(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsAlmacen"
                     If almacenPUSH.getAlmacen.Rows.Count > 0 Then

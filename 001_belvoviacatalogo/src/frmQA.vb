@@ -344,7 +344,7 @@ Public Class frmQA
 
             Select Case Id
                 Case "tsBIM"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso Me.dgModels.CurrentRow IsNot Nothing Then
                         ' The grid is bound to dtModels' DefaultView, so the current grid row
                         ' index is also the DefaultView index.
                         shootQA(dtModels.DefaultView.Item(Me.dgModels.CurrentRow.Index).Row)
@@ -362,11 +362,11 @@ Public Class frmQA
                 Case "tsConfor"
                     reLanza()
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso Me.dgModels.CurrentRow IsNot Nothing Then
                         GrabarLinea(dtModels.DefaultView.Item(Me.dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso Me.dgModels.CurrentRow IsNot Nothing Then
                         InformaQA(dtModels.DefaultView.Item(Me.dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsAlmacen"

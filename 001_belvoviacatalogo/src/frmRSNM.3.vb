@@ -362,15 +362,15 @@ Partial Public Class frmRSNM
                     FILTRO("", "")
 
                 Case "tsSD"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then
                         reLanza(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then
                         GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then
                         InformaSD(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsAlmacen"

@@ -298,7 +298,7 @@ Public Class frmSARQP
                 Case tsBIM.Name
                     ' The grid is bound to the sorted and filtered view. The current grid index is
                     ' therefore resolved through DefaultView, not through Rows.
-                    If dtModels.Rows.Count > 0 Then Call shootSARQP(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then Call shootSARQP(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case tsInfo.Name
                     Call showlimits()
                 Case tsCalculo.Name
@@ -312,9 +312,9 @@ Public Class frmSARQP
                 Case tsConfor.Name
                     Call reLanza()
                 Case tsProyecto.Name
-                    If dtModels.Rows.Count > 0 Then Call GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then Call GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case tsFicha.Name
-                    If dtModels.Rows.Count > 0 Then Call InformaSARQP(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then Call InformaSARQP(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 Case tsAlmacen.Name
                     If almacenSARQP.getAlmacen.Rows.Count > 0 Then Call miAlmacen()
                 Case tsDocumentos.Name

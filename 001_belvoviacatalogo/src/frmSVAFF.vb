@@ -251,15 +251,15 @@ Public Class frmSVAFF
     ' The grid shows dtModels.DefaultView, which is sorted and filtered. CurrentRow.Index is
     ' therefore an index into the view, not into dtModels.Rows. The same applies wherever this
     ' pattern appears.
-    Case "tsBIM" : If dtModels.Rows.Count > 0 Then shootSVAFF(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+    Case "tsBIM" : If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootSVAFF(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
     Case "tsInfo" : showlimits()
     Case "tsCalculo" : Calcula()
     Case "tsReset" : resetForm()
     Case "tsFiltroSi" : FiltroSi()
     Case "tsFiltroNo" : FILTRO("", "")
     Case "tsConfor" : reLanza()
-    Case "tsProyecto" : If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
-    Case "tsFicha" : If dtModels.Rows.Count > 0 Then InformaSVAFF(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+    Case "tsProyecto" : If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+    Case "tsFicha" : If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaSVAFF(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
     Case "tsAlmacen" : If almacenSVAFF.getAlmacen.Rows.Count > 0 Then miAlmacen()
 
     Case "tsDocumentos"

@@ -261,7 +261,7 @@ Public Class frmSVAFS
                 Case "tsBIM"
                     ' The grid index is mapped through DefaultView rather than Rows, because the
                     ' view is sorted and may be filtered.
-                    If dtModels.Rows.Count > 0 Then shootSVAFS(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootSVAFS(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
                 Case "tsInfo"
                     showlimits()
                 Case "tsCalculo"
@@ -275,9 +275,9 @@ Public Class frmSVAFS
                 Case "tsConfor"
                     reLanza()
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then InformaSVAFS(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaSVAFS(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
                 Case "tsAlmacen"
                     If almacenSVAFS.getAlmacen.Rows.Count > 0 Then miAlmacen()
                 Case "tsDocumentos"

@@ -265,7 +265,7 @@ Partial Public Class frmVAS
                     ' The grid row index is looked up through DefaultView, so the chosen row
                     ' follows the current filter and sort. The Count check keeps the row lookup
                     ' from running when there are no results.
-                    If dtReguladores.Rows.Count > 0 Then shootVRAR(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
+                    If dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then shootVRAR(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
                 Case "tsCalculo"
                     Calcula()
                 Case "tsReset"
@@ -275,9 +275,9 @@ Partial Public Class frmVAS
                 Case "tsFiltroNo"
                     FILTRO("", "")
                 Case "tsSD"
-                    If dtReguladores.Rows.Count > 0 Then reLanza(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
+                    If dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then reLanza(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
                 Case "tsProyecto"
-                    If dtReguladores.Rows.Count > 0 Then GrabarLinea(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
+                    If dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then GrabarLinea(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
                 Case "tsFicha"
                     If dtReguladores.Rows.Count > 0 Then InformaVAS()
                 Case "tsAlmacen"

@@ -187,11 +187,11 @@ Partial Public Class frmVMPQ
                 Case Is = "tsFiltroNo"
                     FILTRO("", "")
                 Case Is = "tsSD"
-                    If dtReguladores.Rows.Count > 0 Then
+                    If dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then
                         Me.reLanza(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
                     End If
                 Case Is = "tsProyecto"
-                    If dtReguladores.Rows.Count > 0 Then
+                    If dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then
                         Me.GrabarLinea(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
                     End If
                 Case Is = "tsFicha"

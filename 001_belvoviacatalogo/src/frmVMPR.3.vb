@@ -101,7 +101,7 @@ Partial Public Class frmVMPR
         Try
             Select Case e.ClickedItem.Name
                 Case "tsBIM"
-                    If dtReguladores.Rows.Count > 0 Then
+                    If dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then
                         ' The grid is bound to the sorted and filtered DefaultView, so the current
                         ' grid index has to be resolved through DefaultView and not through Rows.
                         shootVMPQ(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
@@ -115,9 +115,9 @@ Partial Public Class frmVMPR
                 Case "tsFiltroNo"
                     FILTRO("", "")
                 Case "tsSD"
-                    If dtReguladores.Rows.Count > 0 Then reLanza(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
+                    If dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then reLanza(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
                 Case "tsProyecto"
-                    If dtReguladores.Rows.Count > 0 Then GrabarLinea(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
+                    If dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then GrabarLinea(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
                 Case "tsFicha"
                     If dtReguladores.Rows.Count > 0 Then InformaVMPRO()
                     '-----------------------------------------------------------------------------------------------------

@@ -141,7 +141,7 @@ Partial Public Class frmVPEX
         Case "tsBIM"
           ' The grid index points into DefaultView, not Rows, so the chosen row still matches when
           ' the list is filtered or sorted.
-          If dtReguladores.Rows.Count > 0 Then Me.shootVPEX(Me.dtReguladores.DefaultView(Me.dgSeleccion.CurrentRow.Index).Row)
+          If dtReguladores.Rows.Count > 0 AndAlso Me.dgSeleccion.CurrentRow IsNot Nothing Then Me.shootVPEX(Me.dtReguladores.DefaultView(Me.dgSeleccion.CurrentRow.Index).Row)
         Case "tsCalculo"
           Calcula()
         Case "tsReset"
@@ -151,9 +151,9 @@ Partial Public Class frmVPEX
         Case "tsFiltroNo"
           FILTRO("", "")
         Case "tsSD"
-          If Me.dtReguladores.Rows.Count > 0 Then reLanza(Me.dtReguladores.DefaultView(Me.dgSeleccion.CurrentRow.Index).Row)
+          If Me.dtReguladores.Rows.Count > 0 AndAlso Me.dgSeleccion.CurrentRow IsNot Nothing Then reLanza(Me.dtReguladores.DefaultView(Me.dgSeleccion.CurrentRow.Index).Row)
         Case "tsProyecto"
-          If Me.dtReguladores.Rows.Count > 0 Then GrabarLinea(Me.dtReguladores.DefaultView(Me.dgSeleccion.CurrentRow.Index).Row)
+          If Me.dtReguladores.Rows.Count > 0 AndAlso Me.dgSeleccion.CurrentRow IsNot Nothing Then GrabarLinea(Me.dtReguladores.DefaultView(Me.dgSeleccion.CurrentRow.Index).Row)
         Case "tsFicha"
           If Me.dtReguladores.Rows.Count > 0 Then InformaVPEX()
         Case "tsAlmacen"

@@ -314,12 +314,12 @@ Partial Public Class frmVQEX
                 Case "tsFiltroNo"
                     FILTRO("", "")
                 Case "tsSD"
-                    If Me.dtReguladores.Rows.Count > 0 Then
+                    If Me.dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then
                         Dim Lin As System.Data.DataRow = Me.dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row
                         reLanza(Lin)
                     End If
                 Case "tsProyecto"
-                    If Me.dtReguladores.Rows.Count > 0 Then
+                    If Me.dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then
                         Dim Lin As System.Data.DataRow = Me.dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row
                         GrabarLinea(Lin)
                     End If

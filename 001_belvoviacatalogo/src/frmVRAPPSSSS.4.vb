@@ -82,13 +82,13 @@ Partial Public Class frmVRAPPSSSS
                     FILTRO("", "")
                     Return
                 Case "tsSD"
-                    If dtReguladores.Rows.Count > 0 Then
+                    If dtReguladores.Rows.Count > 0 AndAlso Me.dgSeleccion.CurrentRow IsNot Nothing Then
                         ' The grid is bound to the sorted and filtered DefaultView, so the grid
                         ' row index is looked up in the view, not in Rows.
                         reLanza(dtReguladores.DefaultView.Item(Me.dgSeleccion.CurrentRow.Index).Row)
                     End If
                 Case "tsProyecto"
-                    If dtReguladores.Rows.Count > 0 Then
+                    If dtReguladores.Rows.Count > 0 AndAlso Me.dgSeleccion.CurrentRow IsNot Nothing Then
                         GrabarLinea(dtReguladores.DefaultView.Item(Me.dgSeleccion.CurrentRow.Index).Row)
                     End If
                 Case "tsFicha"

@@ -189,15 +189,15 @@ Partial Public Class frmVRARnew
                 Case "tsBIM"
                     ' The grid's current row index is looked up in DefaultView, so the row follows
                     ' the filtered and sorted order the grid shows.
-                    If dtReguladores.Rows.Count > 0 Then shootVRAR(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
+                    If dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then shootVRAR(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
                 Case "tsCalculo" : Calcula()
                 Case "tsReset" : ReseteaCh()
                 Case "tsFiltroSi" : FiltroSi()
                 Case "tsFiltroNo" : FILTRO("", "")
                 Case "tsSD"
-                    If dtReguladores.Rows.Count > 0 Then reLanza(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
+                    If dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then reLanza(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
                 Case "tsProyecto"
-                    If dtReguladores.Rows.Count > 0 Then GrabarLinea(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
+                    If dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then GrabarLinea(dtReguladores.DefaultView.Item(dgSeleccion.CurrentRow.Index).Row)
                 Case "tsFicha"
                     If dtReguladores.Rows.Count > 0 Then InformaVRAR()
                 Case "tsAlmacen"

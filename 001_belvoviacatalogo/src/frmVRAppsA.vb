@@ -160,7 +160,7 @@ Partial Public Class frmVRAPPS
             ' Cases match the ToolStrip item names, so renaming a button breaks its action.
             Select Case e.ClickedItem.Name
                 Case "tsBIM"
-                    If dtReguladores.Rows.Count > 0 Then
+                    If dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then
                         ' Rows are taken through DefaultView because the grid shows the sorted and
                         ' filtered view. Its row index does not match the table's own row order.
                         shootVRAPPS(dtReguladores.DefaultView(dgSeleccion.CurrentRow.Index).Row)
@@ -174,11 +174,11 @@ Partial Public Class frmVRAPPS
                 Case "tsFiltroNo"
                     FILTRO("", "")
                 Case "tsSD"
-                    If dtReguladores.Rows.Count > 0 Then
+                    If dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then
                         reLanza(dtReguladores.DefaultView(dgSeleccion.CurrentRow.Index).Row)
                     End If
                 Case "tsProyecto"
-                    If dtReguladores.Rows.Count > 0 Then
+                    If dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then
                         GrabarLinea(dtReguladores.DefaultView(dgSeleccion.CurrentRow.Index).Row)
                     End If
                 Case "tsFicha"

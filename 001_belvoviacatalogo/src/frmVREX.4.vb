@@ -204,7 +204,7 @@ Partial Public Class frmVREX
                     ' The row count is checked before CurrentRow is used. The grid index is looked
                     ' up in DefaultView, not Rows, so it follows the view's current filter and
                     ' sort.
-                    If dtReguladores.Rows.Count > 0 Then
+                    If dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then
                         shootVREX(dtReguladores.DefaultView(dgSeleccion.CurrentRow.Index).Row)
                     End If
                 Case "tsCalculo"
@@ -216,9 +216,9 @@ Partial Public Class frmVREX
                 Case "tsFiltroNo"
                     FILTRO("", "")
                 Case "tsSD"
-                    If dtReguladores.Rows.Count > 0 Then reLanza(dtReguladores.DefaultView(dgSeleccion.CurrentRow.Index).Row)
+                    If dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then reLanza(dtReguladores.DefaultView(dgSeleccion.CurrentRow.Index).Row)
                 Case "tsProyecto"
-                    If dtReguladores.Rows.Count > 0 Then GrabarLinea(dtReguladores.DefaultView(dgSeleccion.CurrentRow.Index).Row)
+                    If dtReguladores.Rows.Count > 0 AndAlso dgSeleccion.CurrentRow IsNot Nothing Then GrabarLinea(dtReguladores.DefaultView(dgSeleccion.CurrentRow.Index).Row)
                 Case "tsFicha"
                     If dtReguladores.Rows.Count > 0 Then InformaVREX()
                 Case "tsAlmacen"

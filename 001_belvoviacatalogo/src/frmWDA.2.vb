@@ -232,7 +232,7 @@ Partial Public Class frmWDA
                 Case "tsBIM"
                     ' The row is taken from the DefaultView at the grid's current index, so a
                     ' filtered or sorted grid points to the same row it shows.
-                    If dtModels.Rows.Count > 0 Then shootWDA(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootWDA(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsInfo" 'parametros limites
                     showlimits()
@@ -250,16 +250,16 @@ Partial Public Class frmWDA
                     FILTRO("", "") 'quitar filtro
 
                 Case "tsCurva"
-                    If dtModels.Rows.Count > 0 Then curvaWDA(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then curvaWDA(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsConfor" 'Configurador
                     reLanza()
 
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 Then InformaWDA(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaWDA(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsAlmacen"
                     If almacenWDA.getAlmacen.Rows.Count > 0 Then miAlmacen()
