@@ -140,7 +140,7 @@ Public Class frm4DF
             spcGrande.SplitterDistance = 572
         Else
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = (spcGrande.Width - spcGrande.SplitterDistance)
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, spnImg.Paint, pic4DF.Paint, picI.Paint

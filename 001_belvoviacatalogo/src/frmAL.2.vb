@@ -101,9 +101,8 @@ Partial Public Class frmAL
 
     ''' <summary>
     ''' SplitterDistance must leave room for Panel2MinSize, so the minimum is cleared before moving
-    ''' the splitter to 572 for the picture panel. When the picture panel is hidden, the minimum is
-    ''' set to the width left after 314. For example, a width of 1000 gives 686, which holds the
-    ''' right pane at that size.
+    ''' the splitter to 572 for the picture panel. When the picture panel is hidden, the minimum
+    ''' goes back to the 240 set on load.
     ''' </summary>
     Private Sub siFoco(ByVal sender As Object, ByVal e As System.EventArgs) Handles spnImg.VisibleChanged
         If spnImg.Visible Then
@@ -112,7 +111,7 @@ Partial Public Class frmAL
             Return
         End If
         Me.spcGrande.SplitterDistance = 314
-        spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+        spcGrande.Panel2MinSize = 240
     End Sub
 
 

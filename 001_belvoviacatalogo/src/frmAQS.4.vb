@@ -51,10 +51,8 @@ Partial Public Class frmAQS
             spcGrande.SplitterDistance = 572 ' aparecerá la imagen
         Else
             spcGrande.SplitterDistance = 314    'no aparecerá la imagen
-            ' The minimum is raised after the splitter moves. It takes all the width past the
-            ' splitter, so the splitter cannot be dragged back over the image area. For example, a
-            ' width of 1000 gives a minimum of 686.
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            ' After the splitter moves, the minimum goes back to the 240 set on load.
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
 

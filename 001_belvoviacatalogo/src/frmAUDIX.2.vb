@@ -106,10 +106,10 @@ Partial Public Class frmAUDIX
             spcGrande.Panel2MinSize = 0
             spcGrande.SplitterDistance = 572
         Else
-            ' In this branch the splitter moves first and the minimum follows, which pins Panel2
-            ' to the width left beside the splitter.
+            ' In this branch the splitter moves first and the minimum then goes back to the 240
+            ' set on load.
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
 

@@ -79,9 +79,8 @@ Partial Public Class frmBSG
             spcGrande.SplitterDistance = 572
         Else
             spcGrande.SplitterDistance = 314
-            ' This locks the right panel to the remaining width. For example, a 900 px container
-            ' gives a minimum of 586.
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            ' The minimum goes back to the 240 set on load.
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, picBSG.Paint, spnImg.Paint

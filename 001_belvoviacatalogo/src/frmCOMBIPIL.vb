@@ -142,9 +142,8 @@ Partial Public Class frmCOMBIPIL
             spcGrande.SplitterDistance = 572
         Else
             spcGrande.SplitterDistance = 314
-            ' Pins the splitter at 314 by making Panel2 take all the rest, e.g. width 1000 gives a
-            ' minimum of 686.
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            ' Panel2's minimum goes back to the 240 set on load.
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
 

@@ -105,7 +105,7 @@ Partial Public Class frmDO
     ''' Order matters in both branches, because SplitterDistance must always leave Panel2 at least
     ''' Panel2MinSize wide. When the image panel opens, the minimum is dropped to 0 before the
     ''' splitter moves out to 572. When it closes, the splitter moves back to 314 first. Only then
-    ''' is the minimum set to the remaining width, which keeps the splitter at that position.
+    ''' does the minimum go back to the 240 set on load.
     ''' </summary>
     Private Sub siFoco(sender As Object, e As EventArgs) Handles spnImg.VisibleChanged
         If spnImg.Visible Then
@@ -113,7 +113,7 @@ Partial Public Class frmDO
             spcGrande.SplitterDistance = 572
         Else
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
 

@@ -95,9 +95,8 @@ Partial Public Class frmDQJ
             spcGrande.SplitterDistance = 572
         Else
             spcGrande.SplitterDistance = 314
-            ' Pins Panel2 to what remains right of 314, so it cannot shrink. Example: width 1000
-            ' gives a minimum of 686.
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            ' Panel2's minimum goes back to the 240 set on load.
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
 

@@ -142,7 +142,6 @@ Partial Public Class frmDQJF
 #Region "Control Spcgrande PNL2 SI/no"
 
     Private Sub siFoco(sender As Object, e As EventArgs) Handles spnImg.VisibleChanged
-        'minsize es ancho de spcgrande.width - distance del central
         If spnImg.Visible Then
             ' The minimum is dropped first so the large minimum set while hidden cannot conflict
             ' with moving the splitter out to 572.
@@ -150,9 +149,8 @@ Partial Public Class frmDQJF
             spcGrande.SplitterDistance = 572
         Else
             spcGrande.SplitterDistance = 274 + 40
-            ' This runs after the distance is set because it is computed from it. For example, a
-            ' width of 1000 gives 1000 - 314 = 686, which locks panel 2 to the rest of the width.
-            spcGrande.Panel2MinSize = (spcGrande.Width) - spcGrande.SplitterDistance
+            ' After the distance is set, the minimum goes back to the 240 set on load.
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
 

@@ -114,7 +114,7 @@ Partial Public Class frmDQJSL
     ''' Min size and splitter distance are set in opposite orders in the two branches. When the
     ''' image panel shows, the minimum drops to zero before the splitter moves to 572, so the new
     ''' distance does not clash with the old minimum. Otherwise the splitter goes back to 314 first,
-    ''' then the right panel's minimum becomes the remaining width, which holds the splitter there.
+    ''' then the lower panel's minimum goes back to the 240 set on load.
     ''' </summary>
     Private Sub siFoco(sender As Object, e As EventArgs) Handles spnImg.VisibleChanged
         If spnImg.Visible Then
@@ -122,7 +122,7 @@ Partial Public Class frmDQJSL
             spcGrande.SplitterDistance = 572
         Else
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
 

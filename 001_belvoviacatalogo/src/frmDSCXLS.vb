@@ -95,11 +95,9 @@ Partial Public Class frmDSCXLS
             spcGrande.Panel2MinSize = 0
             spcGrande.SplitterDistance = 572
         Else
-            ' The splitter is set to 314 first. Panel2MinSize is then set to the remaining width,
-            ' which locks the splitter in place. For example, a width of 1000 gives a minimum of
-            ' 686.
+            ' The splitter is set to 314 first, then Panel2MinSize goes back to the 240 set on load.
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
 

@@ -173,7 +173,7 @@ Public Class frmHK
       spcGrande.SplitterDistance = 572
     Else
       spcGrande.SplitterDistance = 314
-      spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+      spcGrande.Panel2MinSize = 240
     End If
   End Sub
 

@@ -98,10 +98,10 @@ Partial Public Class frmIBR
             spcGrande.Panel2MinSize = 0
             spcGrande.SplitterDistance = 572
         Else
-            ' When the image is hidden, the splitter moves first, and then Panel2's minimum is set
-            ' to all the remaining width, which pins the splitter at 314.
+            ' When the image is hidden, the splitter moves first, and then Panel2's minimum goes
+            ' back to the 240 set on load.
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
 #End Region

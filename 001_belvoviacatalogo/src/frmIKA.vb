@@ -95,8 +95,8 @@ Partial Public Class frmIKA
     End Sub
     ''' <summary>
     ''' The order matters. Panel2MinSize is cleared before the splitter moves right to 572, and it
-    ''' is set only after the splitter moves back to 314. This keeps each SplitterDistance inside
-    ''' the allowed range and then pins panel 2 to the remaining width.
+    ''' goes back to the 240 set on load only after the splitter moves back to 314. This keeps
+    ''' each SplitterDistance inside the allowed range.
     ''' </summary>
     Private Sub siFoco(sender As Object, e As EventArgs) Handles spnImg.VisibleChanged
         If spnImg.Visible Then
@@ -104,7 +104,7 @@ Partial Public Class frmIKA
             spcGrande.SplitterDistance = 572
         Else
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, spnImg.Paint, picI.Paint, picD.Paint, picIKA.Paint, picF.Paint

@@ -85,8 +85,7 @@ Partial Public Class frmKGRR
 
     ''' <summary>
     ''' The panel-2 minimum is cleared before moving the splitter to 572, so the 240 set at load
-    ''' cannot block the new distance. When the image hides, the minimum is pinned to whatever width
-    ''' is left, e.g. a 900-px container gives 900 − 314 = 586.
+    ''' cannot block the new distance. When the image hides, the minimum goes back to that 240.
     ''' </summary>
     Private Sub siFoco(ByVal sender As Object, ByVal e As System.EventArgs) Handles spnImg.VisibleChanged
         If spnImg.Visible Then
@@ -94,7 +93,7 @@ Partial Public Class frmKGRR
             spcGrande.SplitterDistance = 572
         Else
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
 

@@ -81,10 +81,9 @@ Partial Public Class frmKWBx
             spcGrande.SplitterDistance = 572
         Else
             ' The order is reversed here. The splitter is placed at 314 first, and then Panel2's
-            ' minimum is set to all the remaining width, which pins the splitter until the image
-            ' panel shows again.
+            ' minimum goes back to the 240 set on load.
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
 

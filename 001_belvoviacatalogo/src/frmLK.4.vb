@@ -86,10 +86,9 @@ Partial Public Class frmLK
             spcGrande.Panel2MinSize = 0
             spcGrande.SplitterDistance = 572
         Else
-            ' The splitter is set before the minimum. The right pane is then locked to all the
-            ' remaining width, so the splitter cannot be dragged back.
+            ' The splitter is set before the minimum goes back to the 240 set on load.
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
 

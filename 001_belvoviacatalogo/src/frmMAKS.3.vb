@@ -80,7 +80,7 @@ Partial Public Class frmMAKS
     ''' <summary>
     ''' Order matters in both branches. Panel2MinSize is cleared before the splitter moves to 572,
     ''' so the new distance does not clash with the old minimum. When hiding, the distance is set
-    ''' first and Panel2 then takes the rest of the width, which holds the splitter at 314.
+    ''' first and the minimum then goes back to the designer's default of 25.
     ''' </summary>
     Private Sub siFoco(sender As Object, e As EventArgs) Handles spnImg.VisibleChanged
         If spnImg.Visible = True Then
@@ -88,7 +88,7 @@ Partial Public Class frmMAKS
             spcGrande.SplitterDistance = 572
         Else
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 25
         End If
     End Sub
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, picSD.Paint, spnImg.Paint, spnResultado.Paint

@@ -91,8 +91,8 @@ Partial Public Class frmMINODSA
     ''' <summary>
     ''' Order matters in both branches. When the image page shows, the minimum is dropped to 0
     ''' before the splitter moves to 572, so the old 240 minimum cannot limit the move. When it
-    ''' hides, the splitter moves back to 314 first, and then the right panel's minimum is set
-    ''' to whatever width is left.
+    ''' hides, the splitter moves back to 314 first, and then the minimum goes back to the 240
+    ''' set on load.
     ''' </summary>
     Private Sub siFoco(ByVal sender As Object, ByVal e As System.EventArgs) Handles spnImg.VisibleChanged
         If spnImg.Visible Then
@@ -100,7 +100,7 @@ Partial Public Class frmMINODSA
             spcGrande.SplitterDistance = 572
         Else
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
 

@@ -96,10 +96,9 @@ Partial Public Class frmMINODSX
             spcGrande.Panel2MinSize = 0
             spcGrande.SplitterDistance = 572
         Else
-            ' Move the splitter first, then fix Panel2MinSize to the remaining width, so panel 2
-            ' cannot be shrunk while the image layer is hidden.
+            ' Move the splitter first, then Panel2MinSize goes back to the 240 set on load.
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
 

@@ -95,10 +95,9 @@ Partial Public Class frmMWSK
             spcGrande.SplitterDistance = 572
         Else
             spcGrande.SplitterDistance = 314
-            ' Setting the distance first and then Panel2MinSize to the remaining width pins the
-            ' splitter: with a width of 1000 the minimum becomes 686, so the splitter cannot move
-            ' right of 314.
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            ' The distance is set first, then Panel2MinSize goes back to the designer's default
+            ' of 25.
+            spcGrande.Panel2MinSize = 25
 
         End If
     End Sub

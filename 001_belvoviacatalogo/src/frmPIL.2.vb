@@ -87,11 +87,9 @@ Partial Public Class frmPIL
             spcGrande.Panel2MinSize = 0
             spcGrande.SplitterDistance = 572
         Else
-            ' The distance is set before the minimum; the minimum then equals the remaining
-            ' width, which pins the splitter at 314. For example, a width of 1000 gives a
-            ' minimum of 686.
+            ' The distance is set before the minimum goes back to the 240 set on load.
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, spnImg.Paint, picI.Paint, picPIL.Paint

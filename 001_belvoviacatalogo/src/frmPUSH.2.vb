@@ -84,10 +84,9 @@ Partial Public Class frmPUSH
             spcGrande.Panel2MinSize = 0
             spcGrande.SplitterDistance = 572
         Else
-            ' The splitter moves first, then panel 2's minimum is pinned to whatever width is
-            ' left. This keeps the result side from being shrunk.
+            ' The splitter moves first, then panel 2's minimum goes back to the 240 set on load.
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
 
     End Sub

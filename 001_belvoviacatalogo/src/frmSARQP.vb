@@ -155,12 +155,12 @@ Public Class frmSARQP
             ' The minimum must drop to 0 before the split moves to 572. Otherwise the 240 minimum
             ' set on load would block it: 572 + 240 is more than the 577 height.
             spcGrande.Panel2MinSize = 0
-            ' Restores the 314 split first, then sets the lower panel's minimum from that
-            ' distance.
             spcGrande.SplitterDistance = 572
         Else
+            ' Restores the 314 split first, then the lower panel's minimum goes back to the 240
+            ' set on load.
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
     Private Sub frm_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) _

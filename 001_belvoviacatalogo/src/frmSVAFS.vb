@@ -164,7 +164,7 @@ Public Class frmSVAFS
             Me.spcGrande.SplitterDistance = 572
         Else
             Me.spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 240
         End If
     End Sub
 

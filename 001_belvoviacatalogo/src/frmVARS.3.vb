@@ -91,10 +91,10 @@ Partial Public Class frmVARS
             spcGrande.Panel2MinSize = 0
             spcGrande.SplitterDistance = 572
         Else
-            ' The distance is set first because the minimum below is computed from it. For
-            ' example, a width of 1000 gives Panel2MinSize 686.
+            ' The distance is set first, then Panel2MinSize goes back to the designer's default
+            ' of 25.
             spcGrande.SplitterDistance = 314
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 25
         End If
 
     End Sub

@@ -110,10 +110,9 @@ Partial Public Class frmVMPQ
             spcGrande.SplitterDistance = 500
         Else
             ' The order is reversed here: the splitter returns to 250 first, then Panel2MinSize
-            ' takes the remaining width, which keeps the splitter from being dragged further
-            ' right.
+            ' goes back to the designer's default of 25.
             spcGrande.SplitterDistance = 250
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 25
         End If
     End Sub
     ''' <summary>

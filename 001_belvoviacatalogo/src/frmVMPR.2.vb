@@ -89,11 +89,10 @@ Partial Public Class frmVMPR
             spcGrande.Panel2MinSize = 0
             spcGrande.SplitterDistance = 500
         Else
-            ' The distance goes back to 250 before Panel2MinSize is raised. Panel2 then takes all
-            ' the remaining width, e.g. Width 1000 gives a minimum of 750, which locks the
-            ' splitter at 250.
+            ' The distance goes back to 250 before Panel2MinSize returns to the designer's
+            ' default of 25.
             spcGrande.SplitterDistance = 250
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            spcGrande.Panel2MinSize = 25
         End If
     End Sub
 

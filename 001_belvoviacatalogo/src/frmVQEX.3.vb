@@ -113,8 +113,8 @@ Partial Public Class frmVQEX
             spcGrande.SplitterDistance = 560 + 12
         Else
             spcGrande.SplitterDistance = 302 + 12
-            ' Panel2 is pinned to the remaining width, so the splitter cannot move right of 314.
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            ' Panel2's minimum goes back to the designer's default of 25.
+            spcGrande.Panel2MinSize = 25
         End If
     End Sub
     ''' <summary>

@@ -93,9 +93,8 @@ Partial Public Class frmVRAPPSSSS
             spcGrande.SplitterDistance = 500
         Else
             spcGrande.SplitterDistance = 250
-            ' This pins the splitter at 250. With a width of 1000, Panel2MinSize becomes 750, so
-            ' the splitter cannot be dragged right.
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            ' Panel2MinSize goes back to the designer's default of 25.
+            spcGrande.Panel2MinSize = 25
         End If
     End Sub
 #End Region

@@ -97,10 +97,8 @@ Partial Public Class frmVRARnew
             spcGrande.SplitterDistance = 572
         Else
             spcGrande.SplitterDistance = 314
-            ' The minimum is set only after the move to 314, which pins the splitter there. For
-            ' example, a width of 1000 gives a Panel2 minimum of 686, so the splitter cannot be
-            ' dragged right.
-            spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            ' After the move to 314 the minimum goes back to the designer's default of 25.
+            spcGrande.Panel2MinSize = 25
         End If
     End Sub
 

@@ -65,9 +65,9 @@ Partial Public Class frmVREX
             ' throws ArgumentOutOfRangeException for leaving Panel2 under its minimum.
             spcGrande.Panel2MinSize = 0 : spcGrande.SplitterDistance = 572
         Else
-            ' Here the order is reversed. The splitter moves first, then Panel2MinSize takes all
-            ' the remaining width, so the splitter cannot be dragged further right.
-            spcGrande.SplitterDistance = 314 : spcGrande.Panel2MinSize = spcGrande.Width - spcGrande.SplitterDistance
+            ' Here the order is reversed. The splitter moves first, then Panel2MinSize goes back
+            ' to the designer's default of 25.
+            spcGrande.SplitterDistance = 314 : spcGrande.Panel2MinSize = 25
         End If
     End Sub
 
