@@ -529,6 +529,7 @@ Public Class frmDSXW
             If codeRefresh(l, _nwCode) = False Then Exit Sub
 
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim Articulo As String = Lin("CODIGO")
                 Dim Descripcion As String = Lin("TEXTO")
                 ' The stored price is offered only when an existing project line is being edited.
@@ -557,9 +558,11 @@ Public Class frmDSXW
                 End If
                 lineas.Dispose()
 
+                Finally
                 ' The line locked by lockLinea above is released whether or not the dialog was
                 ' confirmed.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
 

@@ -363,6 +363,7 @@ Partial Public Class frmIBQ
             ' The line stays locked while the dialog is open and is unlocked after it closes,
             ' whether or not the user confirmed.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim Des As String
                 Des = Lin.Item("CODIGO")
                 Dim txtDescrip As String
@@ -397,7 +398,9 @@ Partial Public Class frmIBQ
                     cosas.revisaLP(Me, llamado)
                 End If
                 miFLinea.Dispose()
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

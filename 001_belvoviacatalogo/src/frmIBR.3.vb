@@ -400,6 +400,7 @@ Partial Public Class frmIBR
 
             est = modLineas.lockLinea(frmContainer.ProActID, linProyecto)
             If est Then
+                Try
                 Dim cod = Lin.Item("CODIGO")
                 Dim Txt = Lin.Item("TEXTO")
                 ' A price is carried over only when an existing line is being edited, meaning
@@ -425,9 +426,11 @@ Partial Public Class frmIBR
                     cosas.revisaLP(Me, llamado)
                 End If
                 Flin.Dispose()
+                Finally
                 ' Runs whether or not the line dialog was accepted, releasing the lock taken by
                 ' lockLinea.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(SacaError("930", textosTB))
             End If

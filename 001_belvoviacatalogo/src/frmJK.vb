@@ -523,6 +523,7 @@ Public Class frmJK
             ' The project line is locked for the whole edit and unlocked after the dialog, whether
             ' or not it was confirmed.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Try
                 Dim Codigo As String = Lin("CODIGO")
                 Dim Texto As String = Lin("TEXTO")
 
@@ -549,7 +550,9 @@ Public Class frmJK
                 End If
                 frmLin1.Dispose()
 
+                Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
+                End Try
             Else
                 msgError(Me.SacaError("930", superFrm.textosTB))
             End If
