@@ -767,6 +767,7 @@ Public Class frm4DF
             Dim NM As New frmAlmDif(almacen4DF.getAlmacen, "4DF", 9)
             NM.ShowDialog()
             NM.Focus()
+            NM.Dispose()
         End If
     End Sub
 

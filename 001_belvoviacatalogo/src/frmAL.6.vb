@@ -106,6 +106,7 @@ Partial Public Class frmAL
             Dim frmAL As New frmAlmacenRejillas(xdt, "AL", 9)
             frmAL.ShowDialog()
             frmAL.Focus()
+            frmAL.Dispose()
         End If
 
     End Sub

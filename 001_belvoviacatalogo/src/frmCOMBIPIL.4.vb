@@ -227,6 +227,7 @@ Partial Public Class frmCOMBIPIL
             Dim newAlmcombi As New frmAlmCOMBI(datasrc, "COMBIPIL", 9)
             newAlmcombi.ShowDialog()
             newAlmcombi.Focus()
+            newAlmcombi.Dispose()
         End If
 
     End Sub

@@ -37,6 +37,7 @@ Partial Public Class frmDAV
             Dim f As New frmAlmDif(dt, "DAV", 9)
             f.ShowDialog()
             f.Focus()
+            f.Dispose()
         End If
     End Sub
     Public Sub FILTRO(Optional ByVal Valor As String = "", Optional ByVal Texto As String = "")

@@ -195,6 +195,7 @@ Partial Public Class frmDBBRR
                 With New frmAlmacenRejillas(TablaAlmacen, "DBBRR", 9)
                     .ShowDialog()
                     .Focus()
+                    .Dispose()
                 End With
             End If
 

@@ -990,6 +990,7 @@ Public Class frmDSXW
             Dim AlmacenDsxr As New frmAlmDif(data, "DSXW", 9)
             AlmacenDsxr.ShowDialog()
             AlmacenDsxr.Focus()
+            AlmacenDsxr.Dispose()
         End If
     End Sub
     Public Sub FILTRO(Optional Valor As String = "", Optional Texto As String = "")
