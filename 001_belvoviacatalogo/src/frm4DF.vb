@@ -799,7 +799,7 @@ Public Class frm4DF
             Dim cabecera As String = celda.DataGridView.Columns(celda.ColumnIndex).HeaderText
             ' Only TIPO and NW can be filtered, each at most once. String cells are quoted: an NW
             ' cell of 125 gives NW=125, and a TIPO cell of 4DF gives TIPO='4DF'.
-            If Array.Exists(misFiltros, Function(x) x = columna) AndAlso dtModels.DefaultView.RowFilter.Contains(columna) = False Then
+            If Array.Exists(misFiltros, Function(x) x = columna) AndAlso (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & columna & "=") = False Then
                 If celda.ValueType.Name = "String" Then
                     txtFiltro = String.Format("{0}='{1}'", columna, celda.Value)
                 Else

@@ -137,8 +137,8 @@ Partial Public Class frmAL
     End Sub
 
     ''' <summary>
-    ''' Only columns listed in misFiltros can filter, and a column already named in the RowFilter is
-    ''' skipped.
+    ''' Only columns listed in misFiltros can filter, and a column that already has a clause in the
+    ''' RowFilter is skipped.
     ''' </summary>
     Private Sub FiltroSi()
         Try
@@ -148,7 +148,7 @@ Partial Public Class frmAL
             Dim dgvc As DataGridViewCell = dgModels.CurrentCell
             Dim nombreCol = dgvc.DataGridView.Columns(dgvc.ColumnIndex).Name
             Dim nombreColHeader As String = dgvc.DataGridView.Columns(dgvc.ColumnIndex).HeaderText
-            If Array.Exists(Me.misFiltros, Function(x) x = nombreCol) AndAlso Not dtModels.DefaultView.RowFilter.Contains(nombreCol) Then
+            If Array.Exists(Me.misFiltros, Function(x) x = nombreCol) AndAlso Not (" And " & dtModels.DefaultView.RowFilter).Contains(" And " & nombreCol & "=") Then
                 If dgvc.ValueType.Name = "String" Then
                     ' Single quotes are doubled because RowFilter string literals use '' for a
                     ' quote, e.g. O'Neil becomes 'O''Neil'.

@@ -141,9 +141,9 @@ Partial Public Class frmBKAEN
             Dim midgCeldaActiva As DataGridViewCell = Me.dgSeleccion.CurrentCell
             Dim Nombre_Columna As String = midgCeldaActiva.DataGridView.Columns(midgCeldaActiva.ColumnIndex).Name
             Dim Caption_Columna As String = midgCeldaActiva.DataGridView.Columns(midgCeldaActiva.ColumnIndex).HeaderText
-            ' Only columns listed in misFiltros can be filtered, and a column already named in the
-            ' current RowFilter is not added again.
-            If Array.Exists(misFiltros, Function(x) x = Nombre_Columna) AndAlso Not dtModels.DefaultView.RowFilter.Contains(Nombre_Columna) Then
+            ' Only columns listed in misFiltros can be filtered, and a column that already has a
+            ' clause in the current RowFilter is not added again.
+            If Array.Exists(misFiltros, Function(x) x = Nombre_Columna) AndAlso Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & Nombre_Columna & "=") Then
                 ' String cells are quoted in the filter expression and other types are written as
                 ' bare literals, e.g. MODELO='X' against B=400.
                 If midgCeldaActiva.ValueType.Name = "String" Then

@@ -143,7 +143,7 @@ Partial Public Class frmBSKRPR
                 ColName = .DataGridView.Columns(.ColumnIndex).Name
                 miText = .DataGridView.Columns(.ColumnIndex).HeaderText
                 ' Only columns listed in misFiltros can be filtered, and each only once: a column
-                ' whose name already appears in RowFilter is skipped.
+                ' that already has a clause in RowFilter is skipped.
                 If Array.Exists(misFiltros, Function(x) x = ColName) AndAlso Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & ColName & "=") Then
                     If .ValueType.Name = "String" Then
                         ' Quotes inside the value are doubled for DataView filter syntax, so O'B

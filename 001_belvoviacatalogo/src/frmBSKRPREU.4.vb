@@ -146,7 +146,7 @@ Partial Public Class frmBSKRPREU
             Campo = col.DataGridView.Columns.Item(col.ColumnIndex).Name
             Dim nomColumn As String = col.DataGridView.Columns.Item(col.ColumnIndex).HeaderText
             'Revisa el campo está dentro de la diferenciación
-            If Array.Exists(Me.misFiltros, Function(x) x = Campo) AndAlso Not dtModels.DefaultView.RowFilter.Contains(Campo) Then
+            If Array.Exists(Me.misFiltros, Function(x) x = Campo) AndAlso Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & Campo & "=") Then
                 ' String values are quoted, e.g. MODELO='X'; other values go in as they are, e.g.
                 ' NW=200.
                 If col.ValueType.Name = "String" Then

@@ -193,9 +193,9 @@ Partial Public Class frmCDD
             Dim miC As DataGridViewCell = dgModels.CurrentCell
             Dim miCell As String = miC.DataGridView.Columns(miC.ColumnIndex).Name
             Dim miCellText As String = miC.DataGridView.Columns(miC.ColumnIndex).HeaderText
-            ' Only columns listed in misFiltros and not yet named in the filter are used. Because
-            ' of Option Compare Text, the name match ignores case.
-            If Array.Exists(misFiltros, Function(x As String) (x = miCell)) AndAlso Not dtModels.DefaultView.RowFilter.Contains(miCell) Then
+            ' Only columns listed in misFiltros and without a clause in the filter yet are used.
+            ' Because of Option Compare Text, the name match ignores case.
+            If Array.Exists(misFiltros, Function(x As String) (x = miCell)) AndAlso Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & miCell & "=") Then
                 If miC.ValueType.Name = "String" Then
                     ' Single quotes are doubled so a text value cannot end the quoted literal
                     ' early.

@@ -281,10 +281,10 @@ Partial Public Class frmCOMBIDQJ
                 myQG.bse = .DataGridView.Columns(.ColumnIndex).Name  ' MODEL NAME en la tabla
                 Dim hTxt As String = .DataGridView.Columns(.ColumnIndex).HeaderText
 
-                ' Only columns listed in misFiltros can be filtered, and a column already named in
-                ' RowFilter is not added again.
+                ' Only columns listed in misFiltros can be filtered, and a column that already has a
+                ' clause in RowFilter is not added again.
                 If Array.Exists(misFiltros, AddressOf myQG.bsf) Then
-                    If Not dtModels.DefaultView.RowFilter.Contains(myQG.bse) Then
+                    If Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & myQG.bse & "=") Then
                         ' String columns need their value in quotes inside the RowFilter
                         ' expression.
                         If .ValueType.Name = "String" Then

@@ -284,8 +284,8 @@ Partial Public Class frmCOMBIDSC
                 TEXTO = .DataGridView.Columns(.ColumnIndex).HeaderText
 
                 ' Only columns listed in misFiltros can be filtered, and each only once. The check
-                ' matches the column name as a substring of the whole filter text.
-                If Array.Exists(misFiltros, Function(x) x = ColumnNAME) AndAlso dtModels.DefaultView.RowFilter.Contains(ColumnNAME) = False Then
+                ' looks for the column's own clause in the filter text.
+                If Array.Exists(misFiltros, Function(x) x = ColumnNAME) AndAlso (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & ColumnNAME & "=") = False Then
                     If .ValueType.Name = "String" Then
                         ' String values are quoted, and embedded single quotes are doubled so the
                         ' DataView expression stays valid. For example, O'Neil becomes 'O''Neil'.

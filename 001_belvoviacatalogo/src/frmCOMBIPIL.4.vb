@@ -272,7 +272,7 @@ Partial Public Class frmCOMBIPIL
             Dim headerText = dgC.DataGridView.Columns(dgC.ColumnIndex).HeaderText
             If Array.Exists(Of String)(misFiltros, Function(filtro) filtro = columna) Then
                 ' A column already present in the filter expression is not added again.
-                If Not dtModels.DefaultView.RowFilter.Contains(columna) Then
+                If Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & columna & "=") Then
                     ' String values need quotes in a DataView filter expression; other types are
                     ' written bare.
                     If dgC.ValueType.Name = "String" Then

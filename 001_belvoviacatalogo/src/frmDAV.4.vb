@@ -73,7 +73,7 @@ Partial Public Class frmDAV
             Dim ByFilter As String = celdaActual.DataGridView.Columns(celdaActual.ColumnIndex).HeaderText
             If Array.Exists(misFiltros, Function(x) x = ByName) Then
                 ' A column that already appears in the filter is not added again.
-                If dtModels.DefaultView.RowFilter.Contains(ByName) Then Exit Sub
+                If (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & ByName & "=") Then Exit Sub
                 ' Text values are quoted in the filter expression; other types are inserted as
                 ' they are.
                 If celdaActual.ValueType.Name = "String" Then

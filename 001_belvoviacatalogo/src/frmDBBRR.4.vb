@@ -232,10 +232,10 @@ Partial Public Class frmDBBRR
             Dim c As DataGridViewCell = Me.dgModels.CurrentCell
             Dim cmi As String = c.DataGridView.Columns(c.ColumnIndex).Name
             Dim cmText As String = c.DataGridView.Columns(c.ColumnIndex).HeaderText
-            ' Only columns in misFiltros can filter. A column whose name already appears anywhere
-            ' in the filter text is not added again.
+            ' Only columns in misFiltros can filter. A column that already has a clause in the
+            ' filter text is not added again.
             If Array.Exists(misFiltros, Function(x) x = cmi) Then
-                If Not Me.dtModels.DefaultView.RowFilter.Contains(cmi) Then
+                If Not System.Text.RegularExpressions.Regex.IsMatch(Me.dtModels.DefaultView.RowFilter, "(^| And )" & System.Text.RegularExpressions.Regex.Escape(cmi) & "( IS NULL|=)") Then
                     If c.ValueType.Name = "String" Then
                         ' Single quotes are doubled so the value stays a valid string literal in
                         ' the DataView expression.

@@ -265,8 +265,8 @@ Partial Public Class frmDO
             Dim miTexto As String = miCell.DataGridView.Columns(miCell.ColumnIndex).HeaderText
 
             ' Filters only on the columns listed in misFiltros, and only when the filter text
-            ' does not already hold that column name, so a column is never added twice.
-            If Array.Exists(misFiltros, Function(x As String) x = miCampo) AndAlso Not dtModels.DefaultView.RowFilter.Contains(miCampo) Then
+            ' does not already hold a clause for that column, so a column is never added twice.
+            If Array.Exists(misFiltros, Function(x As String) x = miCampo) AndAlso Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & miCampo & "=") Then
 
                 ' String columns need quoted values in a RowFilter expression, for example
                 ' Tipo='A'. Numeric columns are compared without quotes.

@@ -840,9 +840,9 @@ Public Class frmDSA
             Dim celdaActual As DataGridViewCell = dgModels.CurrentCell
             Dim nomCampo As String = celdaActual.DataGridView.Columns.Item(celdaActual.ColumnIndex).Name
             Dim NomColumna As String = celdaActual.DataGridView.Columns.Item(celdaActual.ColumnIndex).HeaderText
-            ' Filters only on TIPO and RANURAS, and each at most once. The check is a substring
-            ' test on the whole filter text.
-            If Array.Exists(misFiltros, Function(x) x = nomCampo) AndAlso Not dtModels.DefaultView.RowFilter.Contains(nomCampo) Then
+            ' Filters only on TIPO and RANURAS, and each at most once. The check looks for the
+            ' column's own clause in the filter text.
+            If Array.Exists(misFiltros, Function(x) x = nomCampo) AndAlso Not (" And " & dtModels.DefaultView.RowFilter).Contains(" And " & nomCampo & "=") Then
                 ' String cells are quoted so the RowFilter expression compares them as text.
                 If celdaActual.ValueType.Name = "String" Then
                     fil = String.Format("{0}='{1}'", nomCampo, celdaActual.Value)

@@ -1025,7 +1025,7 @@ Public Class frmDSXW
             Dim header As String = celCorriente.DataGridView.Columns().Item(celCorriente.ColumnIndex).HeaderText
             ' Filters are allowed only on the columns in misFiltros, and each column at most once.
             ' String values are quoted, other values are written bare.
-            If Array.Exists(misFiltros, Function(x) x = columna) AndAlso Not dtModels.DefaultView.RowFilter.Contains(columna) Then
+            If Array.Exists(misFiltros, Function(x) x = columna) AndAlso Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & columna & "=") Then
                 If celCorriente.ValueType.Name = "String" Then
                     col = $"{columna}='{celCorriente.Value}'"
                 Else

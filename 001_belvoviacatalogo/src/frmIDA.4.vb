@@ -335,7 +335,7 @@ Partial Public Class frmIDA
                 'Miramos que este en el array de columnas para filtrar
                 '-----------------------
 
-                If Array.Exists(misFiltros, Function(x) x = qColumn) AndAlso Not dtModels.DefaultView.RowFilter.Contains(qColumn) Then
+                If Array.Exists(misFiltros, Function(x) x = qColumn) AndAlso Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & qColumn & "=") Then
 
                     If .ValueType.Name = "String" Then
                         ' Quotes are doubled for the DataView expression, e.g. O'Neil becomes

@@ -260,8 +260,8 @@ Partial Public Class frmIKA
                 Dim nomHead As String = dfNWtb.HeaderText
 
                 ' Only columns listed in misFiltros can be filtered, and each only once. The check
-                ' is a substring match on the column name in the current filter text.
-                If Array.Exists(Of String)(misFiltros, Function(x) x = nomcol) AndAlso Not dtModels.DefaultView.RowFilter.Contains(nomcol) Then
+                ' looks for the column's own clause in the current filter text.
+                If Array.Exists(Of String)(misFiltros, Function(x) x = nomcol) AndAlso Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & nomcol & "=") Then
                     ' String columns are quoted in the RowFilter expression. Other types use the
                     ' cell's text form as it is, so that text must parse as a RowFilter literal.
                     If nombre = "String" Then

@@ -1001,9 +1001,9 @@ fin:
             Dim col_B0 As String = columnas.DataGridView.Columns.Item(columnas.ColumnIndex).Name
             Dim ColumnaInfo As String = columnas.DataGridView.Columns.Item(columnas.ColumnIndex).HeaderText
 
-            ' Only TIPO, B and H can be filtered, and each column only once while it appears in
-            ' the current filter.
-            If Array.Exists(misFiltros, Function(x) x = col_B0) AndAlso Not dtModels.DefaultView.RowFilter.Contains(col_B0) Then
+            ' Only TIPO, B and H can be filtered, and each column only once while it has a clause
+            ' in the current filter.
+            If Array.Exists(misFiltros, Function(x) x = col_B0) AndAlso Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & col_B0 & "=") Then
                 ' String cells are quoted in the filter expression; numeric cells are not.
                 If columnas.ValueType.Name = "String" Then
                     Valor = String.Format("{0}='{1}'", col_B0, columnas.Value)
