@@ -803,7 +803,7 @@ Public Class frm4DF
                 If celda.ValueType.Name = "String" Then
                     txtFiltro = String.Format("{0}='{1}'", columna, celda.Value)
                 Else
-                    txtFiltro = String.Format("{0}={1}", columna, celda.Value)
+                    txtFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", columna, celda.Value)
                 End If
                 txtVisual = String.Format("{0}={1} ", cabecera, celda.Value)
             End If

@@ -154,7 +154,7 @@ Partial Public Class frmAL
                     ' quote, e.g. O'Neil becomes 'O''Neil'.
                     miValor = String.Format("{0}='{1}'", nombreCol, Convert.ToString(dgvc.Value).Replace("'", "''"))
                 Else
-                    miValor = String.Format("{0}={1}", nombreCol, dgvc.Value)
+                    miValor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", nombreCol, dgvc.Value)
                 End If
 
                 miTexto = String.Format("{0}={1} ", nombreColHeader, dgvc.Value)

@@ -149,7 +149,7 @@ Partial Public Class frmBKAEN
                 If midgCeldaActiva.ValueType.Name = "String" Then
                     Value = String.Format("{0}='{1}'", Nombre_Columna, midgCeldaActiva.Value)
                 Else
-                    Value = String.Format("{0}={1}", Nombre_Columna, midgCeldaActiva.Value)
+                    Value = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", Nombre_Columna, midgCeldaActiva.Value)
 
                 End If
                 Caption = String.Format("{0}={1} ", Caption_Columna, midgCeldaActiva.Value)

@@ -148,7 +148,7 @@ Partial Public Class frmBKPEN
                     If miC.ValueType.Name = "String" Then
                         Filtro = String.Format("{0}='{1}'", NOMBRE, miC.Value)
                     Else
-                        Filtro = String.Format("{0}={1}", NOMBRE, miC.Value)
+                        Filtro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", NOMBRE, miC.Value)
                     End If
                     sfiltro = String.Format("{0}={1} ", CABECERA, miC.Value)
                 End If

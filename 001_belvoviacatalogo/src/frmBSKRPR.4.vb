@@ -151,7 +151,7 @@ Partial Public Class frmBSKRPR
                         miWhere = String.Format("{0}='{1}'", ColName, Convert.ToString(.Value).Replace("'", "''"))
                     Else
                         ' Non-string values go into the filter unquoted.
-                        miWhere = String.Format("{0}={1}", ColName, .Value)
+                        miWhere = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", ColName, .Value)
                     End If
                     miTit = (String.Format("{0}={1} ", miText, .Value))
                 Else

@@ -152,7 +152,7 @@ Partial Public Class frmBSKRPREU
                 If col.ValueType.Name = "String" Then
                     Filtra = $"{Campo}='{col.Value}'"
                 Else
-                    Filtra = $"{Campo}={col.Value}"
+                    Filtra = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", Campo, col.Value)
                 End If
                 FiltraPad = $"{nomColumn}={col.Value} "
             End If

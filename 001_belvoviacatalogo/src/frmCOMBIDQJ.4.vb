@@ -290,7 +290,7 @@ Partial Public Class frmCOMBIDQJ
                         If .ValueType.Name = "String" Then
                             miWhere = String.Format("{0}='{1}'", myQG.bse, .Value)
                         Else
-                            miWhere = String.Format("{0}={1}", myQG.bse, .Value)
+                            miWhere = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", myQG.bse, .Value)
                         End If
                         miTexto = String.Format("{0}={1} ", hTxt, .Value)
                     End If

@@ -374,7 +374,7 @@ Partial Public Class frmCompuerta
                     If celActiva.ValueType.Name = "String" Then
                         cadena = String.Format("{0}='{1}'", miEtiqueta, Convert.ToString(celActiva.Value).Replace("'", "''"))
                     Else
-                        cadena = String.Format("{0}={1}", miEtiqueta, celActiva.Value)
+                        cadena = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", miEtiqueta, celActiva.Value)
                     End If
                     texto = String.Format("{0}={1} ", miEtiqueta, celActiva.Value)
 

@@ -79,7 +79,7 @@ Partial Public Class frmDAV
                 If celdaActual.ValueType.Name = "String" Then
                     Valor = String.Format("{0}='{1}'", ByName, celdaActual.Value)
                 Else
-                    Valor = String.Format("{0}={1}", ByName, celdaActual.Value)
+                    Valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", ByName, celdaActual.Value)
                 End If
                 Texto = String.Format("{0}={1} ", ByFilter, celdaActual.Value)
             End If

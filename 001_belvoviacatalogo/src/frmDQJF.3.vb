@@ -317,7 +317,7 @@ Partial Public Class frmDQJF
                 If Not (" " & dtModels.DefaultView.RowFilter).Contains(" " & i.arr & "=") Then
                     ' Text values are quoted and numbers are not. For example, TIPO "A" gives
                     ' TIPO='A', and NW 100 gives NW=100.
-                    If df.ValueType.Name = "String" Then Valor = String.Format("{0}='{1}'", i.arr, df.Value) Else Valor = String.Format(Globalization.CultureInfo.InvariantCulture, "{0}={1}", i.arr, df.Value)
+                    If df.ValueType.Name = "String" Then Valor = String.Format("{0}='{1}'", i.arr, Convert.ToString(df.Value).Replace("'", "''")) Else Valor = String.Format(Globalization.CultureInfo.InvariantCulture, "{0}={1}", i.arr, df.Value)
                     ValorText = String.Format("{0}={1} ", arrText, df.Value)
                 End If
             End If

@@ -847,7 +847,7 @@ Public Class frmDSA
                 If celdaActual.ValueType.Name = "String" Then
                     fil = String.Format("{0}='{1}'", nomCampo, celdaActual.Value)
                 Else
-                    fil = String.Format("{0}={1}", nomCampo, celdaActual.Value)
+                    fil = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", nomCampo, celdaActual.Value)
                 End If
                 txt = String.Format("{0}={1} ", NomColumna, celdaActual.Value)
             End If

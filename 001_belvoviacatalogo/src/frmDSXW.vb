@@ -1029,7 +1029,7 @@ Public Class frmDSXW
                 If celCorriente.ValueType.Name = "String" Then
                     col = $"{columna}='{celCorriente.Value}'"
                 Else
-                    col = $"{columna}={celCorriente.Value}"
+                    col = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", columna, celCorriente.Value)
                 End If
                 nomCol = $"{header}={celCorriente.Value} "
             End If

@@ -342,7 +342,7 @@ Partial Public Class frmIDA
                         ' 'O''Neil'.
                         filtroTXT = String.Format("{0}='{1}'", qColumn, Convert.ToString(.Value).Replace("'", "''"))
                     Else
-                        filtroTXT = String.Format("{0}={1}", qColumn, .Value)
+                        filtroTXT = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", qColumn, .Value)
                     End If
 
                     ' The trailing space keeps successive filters apart in the label, which FILTRO

@@ -1008,7 +1008,7 @@ fin:
                 If columnas.ValueType.Name = "String" Then
                     Valor = String.Format("{0}='{1}'", col_B0, columnas.Value)
                 Else
-                    Valor = String.Format("{0}={1}", col_B0, columnas.Value)
+                    Valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", col_B0, columnas.Value)
                 End If
                 Texto = String.Format("{0}={1} ", ColumnaInfo, columnas.Value)
             End If
