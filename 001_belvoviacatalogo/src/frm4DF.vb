@@ -801,7 +801,7 @@ Public Class frm4DF
             ' cell of 125 gives NW=125, and a TIPO cell of 4DF gives TIPO='4DF'.
             If Array.Exists(misFiltros, Function(x) x = columna) AndAlso (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & columna & "=") = False Then
                 If celda.ValueType.Name = "String" Then
-                    txtFiltro = String.Format("{0}='{1}'", columna, celda.Value)
+                    txtFiltro = String.Format("{0}='{1}'", columna, Convert.ToString(celda.Value).Replace("'", "''"))
                 Else
                     txtFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", columna, celda.Value)
                 End If

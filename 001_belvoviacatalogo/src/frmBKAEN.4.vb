@@ -147,7 +147,7 @@ Partial Public Class frmBKAEN
                 ' String cells are quoted in the filter expression and other types are written as
                 ' bare literals, e.g. MODELO='X' against B=400.
                 If midgCeldaActiva.ValueType.Name = "String" Then
-                    Value = String.Format("{0}='{1}'", Nombre_Columna, midgCeldaActiva.Value)
+                    Value = String.Format("{0}='{1}'", Nombre_Columna, Convert.ToString(midgCeldaActiva.Value).Replace("'", "''"))
                 Else
                     Value = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", Nombre_Columna, midgCeldaActiva.Value)
 

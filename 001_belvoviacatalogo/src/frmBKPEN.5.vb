@@ -146,7 +146,7 @@ Partial Public Class frmBKPEN
                     ' String cells are quoted and other types go in bare, as DataView filter
                     ' syntax expects.
                     If miC.ValueType.Name = "String" Then
-                        Filtro = String.Format("{0}='{1}'", NOMBRE, miC.Value)
+                        Filtro = String.Format("{0}='{1}'", NOMBRE, Convert.ToString(miC.Value).Replace("'", "''"))
                     Else
                         Filtro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", NOMBRE, miC.Value)
                     End If

@@ -150,7 +150,7 @@ Partial Public Class frmBSKRPREU
                 ' String values are quoted, e.g. MODELO='X'; other values go in as they are, e.g.
                 ' NW=200.
                 If col.ValueType.Name = "String" Then
-                    Filtra = $"{Campo}='{col.Value}'"
+                    Filtra = $"{Campo}='{Convert.ToString(col.Value).Replace("'", "''")}'"
                 Else
                     Filtra = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", Campo, col.Value)
                 End If

@@ -288,7 +288,7 @@ Partial Public Class frmCOMBIDQJ
                         ' String columns need their value in quotes inside the RowFilter
                         ' expression.
                         If .ValueType.Name = "String" Then
-                            miWhere = String.Format("{0}='{1}'", myQG.bse, .Value)
+                            miWhere = String.Format("{0}='{1}'", myQG.bse, Convert.ToString(.Value).Replace("'", "''"))
                         Else
                             miWhere = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", myQG.bse, .Value)
                         End If

@@ -276,7 +276,7 @@ Partial Public Class frmCOMBIPIL
                     ' String values need quotes in a DataView filter expression; other types are
                     ' written bare.
                     If dgC.ValueType.Name = "String" Then
-                        valor = String.Format("{0}='{1}'", columna, dgC.Value)
+                        valor = String.Format("{0}='{1}'", columna, Convert.ToString(dgC.Value).Replace("'", "''"))
                     Else
                         valor = String.Format(Globalization.CultureInfo.InvariantCulture, "{0}={1}", columna, dgC.Value)
                     End If

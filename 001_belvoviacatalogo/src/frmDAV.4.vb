@@ -77,7 +77,7 @@ Partial Public Class frmDAV
                 ' Text values are quoted in the filter expression; other types are inserted as
                 ' they are.
                 If celdaActual.ValueType.Name = "String" Then
-                    Valor = String.Format("{0}='{1}'", ByName, celdaActual.Value)
+                    Valor = String.Format("{0}='{1}'", ByName, Convert.ToString(celdaActual.Value).Replace("'", "''"))
                 Else
                     Valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", ByName, celdaActual.Value)
                 End If

@@ -140,7 +140,7 @@ Partial Public Class frmDBB
             If Array.Exists(misFiltros, Function(x) x = nombreColumna) Then
                 If Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & nombreColumna & "=") Then
                     If celdaActual.ValueType.Name = "String" Then
-                        Value = $"{nombreColumna}='{celdaActual.Value}'"
+                        Value = $"{nombreColumna}='{Convert.ToString(celdaActual.Value).Replace("'", "''")}'"
                     Else
                         Value = $"{nombreColumna}={Convert.ToString(celdaActual.Value, System.Globalization.CultureInfo.InvariantCulture)}"
                     End If

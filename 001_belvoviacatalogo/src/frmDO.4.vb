@@ -271,7 +271,7 @@ Partial Public Class frmDO
                 ' String columns need quoted values in a RowFilter expression, for example
                 ' Tipo='A'. Numeric columns are compared without quotes.
                 If miCell.ValueType.Name = "String" Then
-                    salida = String.Format("{0}='{1}'", miCampo, miCell.Value)
+                    salida = String.Format("{0}='{1}'", miCampo, Convert.ToString(miCell.Value).Replace("'", "''"))
                 Else
                     salida = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", miCampo, miCell.Value)
                 End If

@@ -845,7 +845,7 @@ Public Class frmDSA
             If Array.Exists(misFiltros, Function(x) x = nomCampo) AndAlso Not (" And " & dtModels.DefaultView.RowFilter).Contains(" And " & nomCampo & "=") Then
                 ' String cells are quoted so the RowFilter expression compares them as text.
                 If celdaActual.ValueType.Name = "String" Then
-                    fil = String.Format("{0}='{1}'", nomCampo, celdaActual.Value)
+                    fil = String.Format("{0}='{1}'", nomCampo, Convert.ToString(celdaActual.Value).Replace("'", "''"))
                 Else
                     fil = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", nomCampo, celdaActual.Value)
                 End If

@@ -1027,7 +1027,7 @@ Public Class frmDSXW
             ' String values are quoted, other values are written bare.
             If Array.Exists(misFiltros, Function(x) x = columna) AndAlso Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & columna & "=") Then
                 If celCorriente.ValueType.Name = "String" Then
-                    col = $"{columna}='{celCorriente.Value}'"
+                    col = $"{columna}='{Convert.ToString(celCorriente.Value).Replace("'", "''")}'"
                 Else
                     col = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", columna, celCorriente.Value)
                 End If

@@ -135,7 +135,7 @@ Partial Public Class frmIBQ
                 ' String values are quoted for the DataView expression, for example TIPO='X'.
                 ' Other types stay bare, for example H=300.
                 If miCell.ValueType.Name = "String" Then
-                    myFiltro = String.Format("{0}='{1}'", coluxName, miCell.Value)
+                    myFiltro = String.Format("{0}='{1}'", coluxName, Convert.ToString(miCell.Value).Replace("'", "''"))
                 Else
                     myFiltro = String.Format(Globalization.CultureInfo.InvariantCulture, "{0}={1}", coluxName, miCell.Value)
                 End If

@@ -265,7 +265,7 @@ Partial Public Class frmIKA
                     ' String columns are quoted in the RowFilter expression. Other types use the
                     ' cell's text form as it is, so that text must parse as a RowFilter literal.
                     If nombre = "String" Then
-                        cadenaFiltro = String.Format("{0}='{1}'", nomcol, miCeld.Value)
+                        cadenaFiltro = String.Format("{0}='{1}'", nomcol, Convert.ToString(miCeld.Value).Replace("'", "''"))
                     Else
                         cadenaFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", nomcol, miCeld.Value)
                     End If

@@ -1006,7 +1006,7 @@ fin:
             If Array.Exists(misFiltros, Function(x) x = col_B0) AndAlso Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & col_B0 & "=") Then
                 ' String cells are quoted in the filter expression; numeric cells are not.
                 If columnas.ValueType.Name = "String" Then
-                    Valor = String.Format("{0}='{1}'", col_B0, columnas.Value)
+                    Valor = String.Format("{0}='{1}'", col_B0, Convert.ToString(columnas.Value).Replace("'", "''"))
                 Else
                     Valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", col_B0, columnas.Value)
                 End If
