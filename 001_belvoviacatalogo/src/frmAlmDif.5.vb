@@ -20,6 +20,7 @@ Partial Public Class frmAlmDif
                 form.Dispose()
             End If
             form = New frmReportViewer(Nothing, Nothing)
+            _reportViewerDif = form
             _rptDif = New ReportManagerWinDif With {
               .LocalReport = form.ReportViewer.LocalReport
             }.

@@ -24,7 +24,7 @@ Partial Public Class frmAlmDif
 
     Protected bloqueo As Integer = 0
 
-    Private ReadOnly _reportViewerDif As frmReportViewer
+    Private _reportViewerDif As frmReportViewer
     Private _rptDif As BELVOVIA.Reports.Catalogo.Manager.Dif.IReportManagerWinDif
 
     Public miProducto As String

@@ -21,7 +21,7 @@ Public Class frmAlmMino
     Protected dtAlmacen As DataTable = New DataTable
     Protected bloqueo As Integer = 0
 
-    ReadOnly _reportViewerDif As frmReportViewer
+    Private _reportViewerDif As frmReportViewer
     Private _rptDif As IReportManagerWinDif
     Public miProducto As String
 
@@ -217,9 +217,10 @@ Public Class frmAlmMino
                 form.Close()
                 form.Dispose()
             End If
-            ' Every print opens a new report window without blocking, so several can be open at
-            ' once.
+            ' Every print opens a new report window without blocking; it is kept so the next
+            ' print closes it.
             form = New frmReportViewer(Nothing, Nothing)
+            _reportViewerDif = form
 
             ' The data source name "dsDifusor" must match the dataset name in the embedded report
             ' definition, or the report gets no data.

@@ -25,7 +25,7 @@ Public Class frmAlmacenAQS
     ''' In config, the report is changed to belvovia.Reports, which are located in the Calculations module, so if you want to view them from here
     ''' the files must be copied into Catalogo so that they can be accessed by the .vb
     ''' </summary>
-    Private ReadOnly _reportViewerAqs As frmReportViewer
+    Private _reportViewerAqs As frmReportViewer
     Private _rptAqs As IReportManagerWinAqs
 #End Region
 
@@ -189,8 +189,9 @@ Public Class frmAlmacenAQS
             End If
 
             ' Show keeps the viewer modeless, so each print opens a new viewer window while the
-            ' list stays usable.
+            ' list stays usable. It is kept so the next print closes it.
             form = New frmReportViewer(Nothing, Nothing)
+            _reportViewerAqs = form
 
 
             ' "dsAQS" and the parameter keys from LoadParameters must match the names defined in

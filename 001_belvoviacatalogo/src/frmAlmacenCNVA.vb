@@ -22,7 +22,7 @@ Imports BELVOVIA.Reports.Enums.eResourceCatalogo
 ''' </summary>
 Public Class frmAlmacenCNVA
     Inherits belvovia.controles.frmBaseA
-    Private ReadOnly _reportViewerCnva As frmReportViewer
+    Private _reportViewerCnva As frmReportViewer
     Private _rptCnva As IReportManagerWinCnva
     Protected cosas As New belvovia.catalogo.cosas.clsCosas
     Protected modProyecto As New clsProyecto(controles.superFrm.disco)
@@ -186,6 +186,7 @@ Public Class frmAlmacenCNVA
 
             ' Each print opens a new, non-modal viewer window.
             form = New frmReportViewer(Nothing, Nothing)
+            _reportViewerCnva = form
             ' "dsCNVA" must match the data set name in the embedded report definition, or the
             ' report has no data.
             _rptCnva =

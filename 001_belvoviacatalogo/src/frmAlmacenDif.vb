@@ -36,7 +36,7 @@ Public Class frmAlmacenDif
     ''' </summary>
     Protected xFK As Boolean = False
 
-    Private ReadOnly _reportViewerDif As frmReportViewer
+    Private _reportViewerDif As frmReportViewer
 
     ''' <summary>
     ''' Holds the report manager from the last print and is replaced on each print.
@@ -743,8 +743,8 @@ Public Class frmAlmacenDif
 
     ''' <summary>
     ''' Builds the report from the embedded frmProducto definition and shows it in a new viewer.
-    ''' form is ByVal, so closing it affects the passed viewer, and the new viewer is referenced
-    ''' only inside this call.
+    ''' form is ByVal, so closing it affects the passed viewer, and the new viewer is kept in
+    ''' _reportViewerDif so the next print closes it.
     ''' </summary>
     Private Sub ImprimeReportViewer(ByVal dt As DataTable, valores As ArrayList, mTitulo As String, report As Reports.Enums.eResourceCatalogo, ByVal form As frmReportViewer)
         Try
@@ -753,6 +753,7 @@ Public Class frmAlmacenDif
                 form.Dispose()
             End If
             form = New frmReportViewer(Nothing, Nothing)
+            _reportViewerDif = form
             ' dsDifusor must match the dataset name in the report definition, because LocalReport
             ' binds data sources by name. The table and the layout pass through LimpiaTabla before
             ' binding.

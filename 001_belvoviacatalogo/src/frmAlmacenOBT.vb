@@ -45,7 +45,7 @@ Public Class frmAlmacenOBT
 
 #Region "Variables"
 
-    Private ReadOnly _reportViewerDif As frmReportViewer
+    Private _reportViewerDif As frmReportViewer
     Private _rptDif As IReportManagerWinObt
 #End Region
 
@@ -364,6 +364,7 @@ Public Class frmAlmacenOBT
             ' Each print opens a new viewer window that is not modal, so this form stays usable
             ' while it is open.
             form = New frmReportViewer(Nothing, Nothing)
+            _reportViewerDif = form
             Dim miManager As New ReportManagerWinObt() With {.LocalReport = form.ReportViewer.LocalReport}
             ' The DataSetName must match the dataset name in the embedded report definition, or
             ' the report finds no data.
