@@ -154,7 +154,7 @@ Public Class frmAlmMino
                 End If
                 frmA.Dispose()
             End If
-            ' Deleting the last line closes the window, which then asks whether to clear the list.
+            ' Deleting the last line closes the window; with no rows left it asks nothing.
             If (dtAlmacen.Rows.Count = 0) Then
                 Me.Close()
             End If
@@ -278,11 +278,10 @@ Public Class frmAlmMino
         Return posicion
     End Function
     ''' <summary>
-    ''' Rows.Count is never negative, so this prompt appears on every close, even when the list is
-    ''' empty.
+    ''' This prompt appears on close only while the list has rows.
     ''' </summary>
     Private Sub frmAlmacen_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
-        If dtAlmacen.Rows.Count >= 0 Then
+        If dtAlmacen.Rows.Count > 0 Then
             Dim frmA As New controles.frmAvisoNw(SacaError("107", superFrm.textosTB), "Exit", 2, 1, Nothing)
             frmA.ShowDialog()
             If (frmA.DialogResult = DialogResult.Yes) Then

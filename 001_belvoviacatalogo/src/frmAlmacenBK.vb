@@ -359,9 +359,9 @@ Public Class frmAlmacenBK
 
     Private Sub frmAlmacen_Closed(sender As Object, e As EventArgs) Handles Me.Closed
 
-        If dtAlmacen.Rows.Count >= 0 Then
-            ' The prompt is shown on every close. Answering Yes empties the caller's table as
-            ' well.
+        If dtAlmacen.Rows.Count > 0 Then
+            ' The prompt is shown on close while the list has rows. Answering Yes empties the
+            ' caller's table as well.
             Dim frmAvisoNw As New controles.frmAvisoNw(Me.SacaError("107", controles.superFrm.textosTB), "Exit", 2, 1, Nothing)
             frmAvisoNw.ShowDialog()
             If frmAvisoNw.DialogResult = DialogResult.Yes Then

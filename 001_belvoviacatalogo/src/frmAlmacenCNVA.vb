@@ -140,7 +140,7 @@ Public Class frmAlmacenCNVA
                     End If
                 End Using
             End If
-            ' When the last line is deleted the window closes, which then raises the exit prompt.
+            ' When the last line is deleted the window closes, with no exit prompt for the empty list.
             If Me.Almacen.Count = 0 Then
                 Me.Close()
             End If
@@ -268,10 +268,10 @@ Public Class frmAlmacenCNVA
     End Sub
 
     ''' <summary>
-    ''' The prompt appears on every close. Yes empties the caller's list.
+    ''' The prompt appears on close while the list has rows. Yes empties the caller's list.
     ''' </summary>
     Private Sub frmAlmacen_Closed(sender As Object, e As EventArgs) Handles Me.Closed
-        If Me.Almacen.Count >= 0 Then
+        If Me.Almacen.Count > 0 Then
             Using frm As New controles.frmAvisoNw(Me.SacaError("107", textosTB),
                                           "Exit",
                                           2, 1, Nothing)

@@ -249,11 +249,11 @@ Public Class frmAlmacenCTT
     End Sub
 
     ''' <summary>
-    ''' Runs after every close, including the automatic close when the last row is deleted.
-    ''' Answering Yes empties the shared list.
+    ''' Runs after every close; the question is asked only while the list has rows, so not on
+    ''' the automatic close when the last row is deleted. Answering Yes empties the shared list.
     ''' </summary>
     Private Sub frmAlmacen_Closed(sender As Object, e As EventArgs) Handles MyBase.Closed
-        If Almacen.Count >= 0 Then
+        If Almacen.Count > 0 Then
             Dim dialog As New frmAvisoNw(Me.SacaError("107", superFrm.textosTB), "Exit", 2, 1, Nothing)
             With dialog
                 .ShowDialog()

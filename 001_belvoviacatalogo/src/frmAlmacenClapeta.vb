@@ -259,9 +259,8 @@ Public Class frmAlmacenClapeta
     End Function
 
     Private Sub frmAlmacen_Closed(sender As Object, e As EventArgs) Handles Me.Closed
-        ' Rows.Count is never negative, so the prompt always appears, even for an empty list.
-        ' Clearing acts on the caller's table.
-        If dtAlmacen.Rows.Count >= 0 Then
+        ' The prompt appears only while the list has rows. Clearing acts on the caller's table.
+        If dtAlmacen.Rows.Count > 0 Then
             Dim frm As New controles.frmAvisoNw(SacaError("107", textosTB), "Exit", 2)
             frm.ShowDialog()
             If frm.DialogResult = DialogResult.Yes Then

@@ -414,13 +414,13 @@ Public Class frmAlmacenOBT
     End Function
 
     ''' <summary>
-    ''' Asks whether to empty the caller's table on every close, including the close triggered when
-    ''' the last line is deleted. Clear plus AcceptChanges leaves the table with no rows and no
-    ''' pending changes.
+    ''' Asks whether to empty the caller's table on close while it has rows, so not on the close
+    ''' triggered when the last line is deleted. Clear plus AcceptChanges leaves the table with no
+    ''' rows and no pending changes.
     ''' </summary>
     Private Sub frmAlmacen_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
         Dim frmaviso As frmAvisoNw
-        If dtAlmacen.Rows.Count >= 0 Then
+        If dtAlmacen.Rows.Count > 0 Then
             frmaviso = New frmAvisoNw(SacaError("107", superFrm.textosTB), "Borrar", 2, 1, Nothing)
             frmaviso.ShowDialog()
             If frmaviso.DialogResult = DialogResult.Yes Then

@@ -347,8 +347,8 @@ Public Class frmAlmacenREJ
                 ' The dialog is disposed only after its DialogResult has been read.
                 dr.Dispose()
             End If
-            ' Deleting the last row closes the form, and the Closed handler then asks whether to
-            ' clear the table.
+            ' Deleting the last row closes the form; the Closed handler asks nothing for the empty
+            ' table.
             If dtAlmacen.Rows.Count = 0 Then
                 Me.Close()
             End If
@@ -685,11 +685,11 @@ Public Class frmAlmacenREJ
     End Function
 
     ''' <summary>
-    ''' This runs on every close, including the automatic closes when the table has no rows.
+    ''' This asks only while the table has rows, so not on the automatic closes when it has none.
     ''' Answering Yes empties the caller's table.
     ''' </summary>
     Private Sub frmAlmacen_Closed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Closed
-        If dtAlmacen.Rows.Count >= 0 Then
+        If dtAlmacen.Rows.Count > 0 Then
             Dim miTexto As String = SacaError("107", superFrm.textosTB)
             Dim dr As New frmAvisoNw(miTexto, "Borrar", 2, 1, Nothing)
             dr.ShowDialog()

@@ -307,9 +307,8 @@ Public Class frmAlmacenVal
         Return posicion
     End Function
     Private Sub frmAlmacen_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
-        ' The count is never negative, so the question is asked on every close, even for an empty
-        ' list.
-        If dtAlmacen.Rows.Count >= 0 Then
+        ' The question is asked on close only while the list has rows.
+        If dtAlmacen.Rows.Count > 0 Then
             Dim miMsg As String = SacaError("107", superFrm.textosTB)
             Dim frm As New frmAvisoNw(miMsg, "Borrar", 2, 1, Nothing)
             frm.ShowDialog()
