@@ -12,7 +12,7 @@ Partial Public Class frm4DE
     Public Sub lanzame(l As DataRow)
         Try
             ' Any failure in this method, such as a missing column or a value that is not numeric,
-            ' is silently ignored, and the form keeps whatever was filled before it.
+            ' is shown to the user, and the form keeps whatever was filled before it.
             If llamado.Name <> "frmProyecto" Then Return
             miNW = CInt(l("NW").ToString)
 
@@ -53,7 +53,8 @@ Partial Public Class frm4DE
             _nwCode = False
             BringToFront()
             Calcula()
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 

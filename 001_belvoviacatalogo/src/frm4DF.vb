@@ -820,7 +820,7 @@ Public Class frm4DF
     Sub lanzame(ByVal l As DataRow)
         Try
             ' Only a call from the project form restores a row, and any other caller gets no
-            ' change. Errors here are swallowed, so a malformed row leaves the form as it was
+            ' change. Errors here are shown, and a malformed row leaves the form as it was
             ' reset.
             If llamado.Name = "frmProyecto" Then
                 miNW = l.Item("NW").ToString
@@ -857,7 +857,8 @@ Public Class frm4DF
                 Me.BringToFront()
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
     ''' <summary>

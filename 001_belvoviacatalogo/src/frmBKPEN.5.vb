@@ -299,6 +299,7 @@ Partial Public Class frmBKPEN
                 Calcula()
             End If
         Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 

@@ -262,7 +262,7 @@ Partial Public Class frmBSKRPREU
     End Sub
     Public Sub lanzame(l As DataRow)
         Try
-            ' Only rows coming from frmProyecto are loaded; any error while loading is ignored.
+            ' Only rows coming from frmProyecto are loaded; any error while loading is shown.
             If llamado.Name = "frmProyecto" Then
                 cmbModelo.SelectedValue = l("MODELO") : cmbEjecuta.SelectedValue = l("EJECUTA")
                 cmbNW.Text = l("NW") : lstNW.SelectedIndex = 0 : cmbL.Text = l("L") : cmbActua.SelectedValue = l("ACTUADOR")
@@ -275,7 +275,8 @@ Partial Public Class frmBSKRPREU
                 If l.Table.Columns.Contains("xTipo") Then miNwCode = l("CODIGO") Else miNwCode = codigoOn()
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
     Public Function codigoOn() As String

@@ -70,14 +70,14 @@ Partial Public Class frmCNV
                 cmbPatas.SelectedValue = lin.Item("PATASNIVELACION")
                 cmbTapa.SelectedValue = lin.Item("TAPA")
 
-                ' Calcula runs only after every field is set. Any failure above is swallowed,
-                ' which leaves the remaining fields unset and skips Calcula.
+                ' Calcula runs only after every field is set. Any failure above is shown, and
+                ' leaves the remaining fields unset and skips Calcula.
                 BringToFront()
                 Calcula()
             End If
 
         Catch ex As Exception
-
+            msgError(ex.Message)
         End Try
     End Sub
 

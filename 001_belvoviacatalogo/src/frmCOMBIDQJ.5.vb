@@ -89,7 +89,7 @@ Partial Public Class frmCOMBIDQJ
         Calcula()
       End If
     Catch ex As Exception
-
+      msgError(ex.Message)
     End Try
   End Sub
 End Class

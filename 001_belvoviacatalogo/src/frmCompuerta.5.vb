@@ -226,7 +226,8 @@ Partial Public Class frmCompuerta
                 Calcula()
 
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 

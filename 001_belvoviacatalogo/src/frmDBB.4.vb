@@ -206,7 +206,8 @@ Partial Public Class frmDBB
 
 
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 

@@ -891,7 +891,8 @@ Public Class frmDSA
                 ' Runs the calculation straight away with the preset code and slot set above.
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 #End Region

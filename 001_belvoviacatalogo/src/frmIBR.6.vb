@@ -240,11 +240,12 @@ Partial Public Class frmIBR
                 Me.BringToFront()
 
 
-                ' Any failed conversion above ends the load silently, skipping the remaining
+                ' Any failed conversion above ends the load with a message, skipping the remaining
                 ' fields and this Calcula call.
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 

@@ -302,7 +302,7 @@ Partial Public Class frmIGA
 
     Public Sub lanzame(ByVal l As DataRow)
         Try
-            ' Only a call from frmProyecto loads the row; any error while loading is swallowed and
+            ' Only a call from frmProyecto loads the row; any error while loading is shown and
             ' the form keeps whatever was set so far.
             If llamado.Name = "frmProyecto" Then
                 miNW = CInt(l("NW").ToString())
@@ -349,7 +349,8 @@ Partial Public Class frmIGA
                 Me.BringToFront()
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 

@@ -1025,7 +1025,7 @@ fin:
     Public Sub lanzame(l As DataRow)
         Try
             ' Loading from a row happens only when the caller is frmProyecto. Any error in this
-            ' method is swallowed, so a partly loaded row leaves the form as far as it got.
+            ' method is shown, and a partly loaded row leaves the form as far as it got.
             If llamado.Name = "frmProyecto" Then
                 ' A row with an xTipo column carries its own execution and its own code. Otherwise
                 ' the execution is taken from TIPO: exactly "JK-LP 180" gives LP, anything else
@@ -1063,7 +1063,8 @@ fin:
                 Me.BringToFront()
                 Calcula()
             End If
-        Catch
+        Catch ex As Exception
+            msgError(ex.Message)
         End Try
     End Sub
 
