@@ -254,8 +254,9 @@ Public Class frmDocumentos
                         Dim fileName As String = item.Url.Substring(item.Url.LastIndexOf("/") + 1)
                         ' A last URL segment without a dot is shown whole, with no extension. For example,
                         ' ".../manual.v2.pdf" shows "manual.v2" with extension ".pdf".
-                        Dim fileNameS As String = If(fileName.LastIndexOf(".") >= 0, fileName.Substring(0, fileName.LastIndexOf(".")), fileName)
-                        Dim fileExtension As String = If(fileName.LastIndexOf(".") >= 0, fileName.Substring(fileName.LastIndexOf(".")), "")
+                        Dim punto As Integer = fileName.LastIndexOf(".")
+                        Dim fileNameS As String = If(punto >= 0, fileName.Substring(0, punto), fileName)
+                        Dim fileExtension As String = If(punto >= 0, fileName.Substring(punto), "")
                         Dim leaf As TreeNode = childnode.Nodes.Add(fileNameS)
                         leaf.Tag = item.Url
                         leaf.ForeColor = Color.FromArgb(0, 100, 154)
@@ -264,8 +265,9 @@ Public Class frmDocumentos
                         leaf.SelectedImageIndex = leaf.ImageIndex
                     Case "pdf"
                         Dim fileName As String = item.Url.Substring(item.Url.LastIndexOf("/") + 1)
-                        Dim fileNameS As String = If(fileName.LastIndexOf(".") >= 0, fileName.Substring(0, fileName.LastIndexOf(".")), fileName)
-                        Dim fileExtension As String = If(fileName.LastIndexOf(".") >= 0, fileName.Substring(fileName.LastIndexOf(".")), "")
+                        Dim punto As Integer = fileName.LastIndexOf(".")
+                        Dim fileNameS As String = If(punto >= 0, fileName.Substring(0, punto), fileName)
+                        Dim fileExtension As String = If(punto >= 0, fileName.Substring(punto), "")
                         Dim leaf As TreeNode = childnode.Nodes.Add(fileNameS)
                         leaf.Tag = item.Url
                         leaf.ForeColor = Color.FromArgb(0, 100, 154)

@@ -278,9 +278,9 @@ Partial Public Class frmIGA
                 Dim bdd As String = .OwningColumn.Name
                 Dim bdt As String = .OwningColumn.HeaderText
                 If Array.Exists(misFiltros, Function(x As String) x = bdd) Then
-                    ' A column whose name already appears in the filter string is not added again,
+                    ' A column that already has a clause in the filter string is not added again,
                     ' so each column filters at most once.
-                    If Not System.Text.RegularExpressions.Regex.IsMatch(dtModels.DefaultView.RowFilter, "(?<!\w)" & System.Text.RegularExpressions.Regex.Escape(bdd) & "(?!\w)") Then
+                    If Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & bdd & "=") Then
                         ' String values are quoted, others are written raw. For example, column
                         ' AIRE with value S gives AIRE='S', and a numeric column VZU with 300
                         ' gives VZU=300.
