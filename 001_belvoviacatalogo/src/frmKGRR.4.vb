@@ -186,7 +186,13 @@ Partial Public Class frmKGRR
             actDatos(Me.dgModels, dtModels)
 
 
+        Catch ex As belvovia.datos.Excepcion.clsError
+            msgError(ex)
+
         Catch ex As Exception
+            objError.MsgAnexo = "KG"
+            objError.Excepcion = ex
+            msgError(objError)
 
         End Try
 
