@@ -236,7 +236,14 @@ Partial Public Class frmKWB
 
 
     Private Sub dgSeleccion_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgSeleccion.CurrentCellChanged
-        CARGAFICHA(dtDifusores.DefaultView.Item(dgSeleccion.CurrentRowIndex).Row)
+        Try
+            CARGAFICHA(dtDifusores.DefaultView.Item(dgSeleccion.CurrentRowIndex).Row)
+        Catch ex2 As clsError
+            msgError(ex2)
+        Catch ex As Exception
+            objError.Excepcion = ex
+            msgError(objError)
+        End Try
     End Sub
 
 
