@@ -111,7 +111,9 @@ Partial Public Class frmLWD
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, picLWD.Paint, spnImg.Paint, picP.Paint
         ' A 2-pixel pen on a rectangle inset by 1 keeps the whole border inside the control's
         ' bounds.
-        e.Graphics.DrawRectangle(New Drawing.Pen(System.Drawing.Color.DarkGray, 2.0F), New System.Drawing.Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using lapiz As New Drawing.Pen(System.Drawing.Color.DarkGray, 2.0F)
+            e.Graphics.DrawRectangle(lapiz, New System.Drawing.Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
     Public Overrides Sub control_Enter(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         ' Pressing Enter in an input box runs the calculation, the same as the calculate button.
