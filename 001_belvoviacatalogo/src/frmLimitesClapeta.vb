@@ -53,7 +53,7 @@ Public Class frmLimitesClapeta
     Sub Cargamodelo()
         Me.txtProducto.Text = Me.miFam
 
-        Dim listStirn = {"lblStirn", "lblStirnU", "txtStirnmin", "txtStirnmax", "legStirn"}
+        Dim listStirn = {"lblVstirn", "lblVstirnU", "txtVstirnMin", "txtVstirnMax", "legVstirn"}
         Dim listVzu = {"lblVzu", "lblVzuU", "txtVzumin", "txtVzumax", "legVzu"}
         Dim listVleck = {"lblVleck", "lblVleckU", "txtVleckmin", "txtVleckmax", "legVleck"}
         Dim listApt = {"lblApt", "lblAptU", "txtAptmin", "txtAptmax", "legApt"}
@@ -67,7 +67,7 @@ Public Class frmLimitesClapeta
             ' also matches a box named "txtVzu".
             Select Case mc.Name
                 Case "txtVstirn"
-                    Me.saCam(listVzu, True)
+                    Me.saCam(listStirn, True)
                     Me.txtVstirnMin.Text = Format(mc.limiteMinimo, "#0.0")
                     Me.txtVstirnMax.Text = Format(mc.limiteMaximo, "#0.0")
                 Case "txtVZU"
