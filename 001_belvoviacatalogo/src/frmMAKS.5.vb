@@ -51,13 +51,14 @@ Partial Public Class frmMAKS
     Private Sub Gd_move(sender As Object, e As EventArgs) Handles dgModels.CurrentCellChanged
         Try
             If dtModels.Rows.Count <= 0 Then Exit Sub
+            If dgModels.CurrentRow Is Nothing Then Exit Sub
             Dim sdLin As DataRow
             ' The grid shows the DataView, so the current row index is looked up in DefaultView
             ' rather than dtModels.Rows; after a filter or sort the two orders differ.
             sdLin = dtModels.DefaultView(dgModels.CurrentRow.Index).Row
             CARGAFICHA(sdLin)
         Catch ex As Exception
-
+            msgError(ex.Message)
         End Try
     End Sub
 
@@ -83,6 +84,7 @@ Partial Public Class frmMAKS
             ' If the five calculated values add up to zero, no calculation applies to this model,
             ' so the result panel is hidden instead of showing zeros.
             If (CInt(Lin.Item("VZU").ToString) + CInt(Lin.Item("APT").ToString) + CDbl(Lin.Item("VC").ToString) + CDbl(Lin.Item("VS").ToString) + CDbl(Lin.Item("LWA").ToString)) <> 0 Then
+                pnVars_r.Visible = True
                 txtVZU_r.Text = Format(CInt(Lin.Item("VZU").ToString), "#,##0")
                 txtAPT_r.Text = Format(CInt(Lin.Item("APT").ToString), "##0")
                 txtVk_r.Text = Format(CDbl(Lin.Item("VC").ToString), "#0.0")
