@@ -235,7 +235,7 @@ Partial Public Class frmMAKS
     Public Sub TimerFired(ByVal sender As Object, _
                                             ByVal e As System.Timers.ElapsedEventArgs)
         Try
-            iModel.corta = miTecla
+            If miTecla Then iModel.corta = True
             tsPB.Value = iModel.Total
             msjTotal.Text = String.Format("Count,{0}/{1}", iModel.Contador, tsPB.Maximum)
         Catch ex As Exception
