@@ -51,10 +51,10 @@ Partial Class frmMAKS
             'Almaceno valores y actualizo el valor global del silenciador de "Entrada"
             txtDBI.Text = 0
             txtDBAI.Text = 0
-            ' The eight texts are joined into one number only to test for empty input. All zeros
-            ' give "00000000", which converts to 0 and skips the calculation.
-            If CDbl((txt63i.Text & txt125i.Text & txt250i.Text & txt500i.Text & _
-                     txt1000i.Text & txt2000i.Text & txt4000i.Text & txt8000i.Text)) <= 0 Then Exit Sub
+            ' Each of the eight bands is tested on its own. When all of them are zero the
+            ' calculation is skipped.
+            If CDbl(txt63i.Text) = 0 AndAlso CDbl(txt125i.Text) = 0 AndAlso CDbl(txt250i.Text) = 0 AndAlso CDbl(txt500i.Text) = 0 AndAlso _
+                     CDbl(txt1000i.Text) = 0 AndAlso CDbl(txt2000i.Text) = 0 AndAlso CDbl(txt4000i.Text) = 0 AndAlso CDbl(txt8000i.Text) = 0 Then Exit Sub
 
             ' Both totals are worked out from the same eight band values.
             txtDBI.Text = calGen.DB(CDbl(txt63i.Text), CDbl(txt125i.Text), CDbl(txt250i.Text), CDbl(txt500i.Text), CDbl(txt1000i.Text), _
