@@ -37,7 +37,7 @@ Partial Public Class frmMBEP
         End If
 
         txtNwC.Text = TaDiam.Text
-        txtVzuMinC.Text = 0
+        txtVzuMinC.Text = me1
         txtVzuMaxC.Text = me2
         ' Both combos need a selection, since a SelectedIndex of -1 makes Rows throw.
         txtQnennC.Text = calor.Rows(lCalor.SelectedIndex)("Qnenn")
@@ -47,7 +47,7 @@ Partial Public Class frmMBEP
         txtTPmaxC.Text = tpRel(txtVzuMaxC.Text, txtQnennC.Text)
 
         txtNwC.Text = TaDiam.Text
-        txtVzuMinV.Text = 0
+        txtVzuMinV.Text = me1
         txtVzuMaxV.Text = me2
         txtQnennV.Text = frio.Rows(lFrio.SelectedIndex)("Qnenn")
         txtLeitV.Text = frio.Rows(lFrio.SelectedIndex)("Leitwert")
