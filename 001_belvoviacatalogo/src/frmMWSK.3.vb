@@ -109,7 +109,9 @@ Partial Public Class frmMWSK
     Private Sub frm_Paint(sender As Object, e As PaintEventArgs) Handles spnInicio.Paint, picSD.Paint, spnImg.Paint, spnResultado.Paint
 
         ' Pintamos del lienzo
-        e.Graphics.DrawRectangle(New System.Drawing.Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using lapiz As New System.Drawing.Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(lapiz, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
 
     End Sub
 
