@@ -25,7 +25,7 @@ Partial Public Class frmMWSK
                         .Aero = l("AERO"),
                         .Material = l("MATERIAL"),
                         .Paint = l("BARNIZ"),
-                        .Profile = If(l("MARCO"), ""),
+                        .Profile = If(IsDBNull(l("MARCO")), "", l("MARCO")),
                         .AirThrow = "intake",
                         .AirFlow = CType(l("VZU"), Integer),
                         .PressureLoss = l("APT"),
@@ -175,6 +175,7 @@ Partial Public Class frmMWSK
             ' calculated values, so the values panel is hidden.
             If CInt(Lin.Item("VZU").ToString()) + CInt(Lin.Item("APT").ToString()) + CDbl(Lin.Item("VC").ToString()) +
                     CDbl(Lin.Item("VS").ToString()) + CDbl(Lin.Item("LWA").ToString()) <> 0 Then
+                pnVars_r.Visible = True
                 txtVZU_r.Text = Format(CInt(Lin.Item("VZU").ToString), "#,##0")
                 txtAPT_r.Text = Format(CInt(Lin.Item("APT").ToString), "##0")
                 txtVk_r.Text = Format(CDbl(Lin.Item("VC").ToString), "#0.0")
