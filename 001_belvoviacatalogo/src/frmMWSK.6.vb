@@ -46,6 +46,7 @@ Partial Public Class frmMWSK
             If Me.txtVs.Text = "" Then Me.txtVs.Text = 0
             If Me.txtApt.Text = "" Then Me.txtApt.Text = 0
             If Me.txtLwa.Text = "" Then Me.txtLwa.Text = 0
+            If Me.txtVzu.Text = "" Then Me.txtVzu.Text = 0
 
 
             ' At least one execution option must be ticked. These option checks run before any
