@@ -49,10 +49,10 @@ Partial Public Class frmMWSK
             Else
                 chk200.Checked = True
             End If
-            If laLinea("AERO").ToString = "O" Then
+            If laLinea("AERO").ToString = "A" Then
                 chkAero.Checked = True
             Else
-                chkAero.Checked = True
+                chkAero.Checked = False
             End If
 
             ' CInt rounds halves to even, so "12.5" becomes 12 before it is formatted.
@@ -203,6 +203,7 @@ Partial Public Class frmMWSK
     End Function
 
     Private Sub tsStop_Click(sender As System.Object, e As System.EventArgs) Handles tsStop.Click
+        miTecla = True
         iModel.Corta = True
     End Sub
 
@@ -232,11 +233,11 @@ Partial Public Class frmMWSK
 
     Private Sub txtRI(sender As Object, e As System.EventArgs) Handles txt8000i.TextChanged, txt4000i.TextChanged, txt2000i.TextChanged, txt1000i.TextChanged, txt500i.TextChanged, txt250i.TextChanged, txt125i.TextChanged, txt63i.TextChanged
         Try
-            ' Both totals are reset first, so non-numeric or non-positive band input leaves them
-            ' at 0.
+            ' Both totals are reset first, so non-numeric band input, or all eight bands at 0,
+            ' leaves them at 0.
             txtDBI.Text = 0
             txtDBAI.Text = 0
-            If (CDbl(txt63i.Text + txt125i.Text + txt250i.Text + txt500i.Text + txt1000i.Text + txt2000i.Text + txt4000i.Text + txt8000i.Text)) <= 0 Then Exit Sub
+            If CDbl(txt63i.Text) = 0 AndAlso CDbl(txt125i.Text) = 0 AndAlso CDbl(txt250i.Text) = 0 AndAlso CDbl(txt500i.Text) = 0 AndAlso CDbl(txt1000i.Text) = 0 AndAlso CDbl(txt2000i.Text) = 0 AndAlso CDbl(txt4000i.Text) = 0 AndAlso CDbl(txt8000i.Text) = 0 Then Exit Sub
             txtDBI.Text = calGen.DB(CDbl(txt63i.Text), CDbl(txt125i.Text), CDbl(txt250i.Text), CDbl(txt500i.Text), CDbl(txt1000i.Text), CDbl(txt2000i.Text), CDbl(txt4000i.Text), CDbl(txt8000i.Text))
             txtDBAI.Text = calGen.DBA(CDbl(txt63i.Text), CDbl(txt125i.Text), CDbl(txt250i.Text), CDbl(txt500i.Text), CDbl(txt1000i.Text), CDbl(txt2000i.Text), CDbl(txt4000i.Text), CDbl(txt8000i.Text))
         Catch ex As Exception
