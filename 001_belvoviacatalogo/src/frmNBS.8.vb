@@ -43,10 +43,10 @@ Partial Public Class frmNBS
             Formulario.Focus()
         Else
             ' Modal path: ShowDialog blocks until the store window closes.
-            Dim f As New frmAlmacenNBS(AlmacenNBS, "NBS", 9) With {.FrmNBS = Me}
-            f.ShowDialog()
-            f.Focus()
-            f.Dispose()
+            Using f As New frmAlmacenNBS(AlmacenNBS, "NBS", 9) With {.FrmNBS = Me}
+                f.ShowDialog()
+                f.Focus()
+            End Using
         End If
 
     End Sub
