@@ -249,6 +249,7 @@ Partial Public Class frmPIANO
                             Me.modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto)
                             Me.linProyecto = 0
                         End If
+                        pregunta.Dispose()
                     End If
                     Me.modLineas.FichaLin(Me.linProyecto, frmContainer.ProActID, FormLinea.txtPos1.Text, FormLinea.txtPos2.Text, FormLinea.txtArticulo.Text, FormLinea.txtDescripcion.Text, FormLinea.txtUnidades.Text, FormLinea.txtPrecio.Text, "PIANO", FormLinea.txtObservaciones.Text, "", varios.filaXML(Lin), "", FormLinea.comercialXML)
                     Me.modLineas.setLinea(Me.linProyecto)
@@ -370,7 +371,7 @@ Partial Public Class frmPIANO
 
     Protected Sub actDatos(ByVal dgw As belvovia.controles.miDGW, ByVal tabla As DataTable)
         Try
-            Me.tsFicha.Visible = True
+            Me.tsFicha.Visible = Not IsNothing(tabla)
             Estilo(dgw)
             If Not IsNothing(tabla) AndAlso CInt(tabla.Rows.Count) > 0 Then
                 ' Every entry of misFiltros must be a column of the table, otherwise the sort
