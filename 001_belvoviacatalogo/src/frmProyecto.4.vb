@@ -302,6 +302,7 @@ Partial Public Class frmProyecto
         ' the user edits it.
         frmAJ.ShowDialog()
         frmAJ.Focus()
+        frmAJ.Dispose()
       Else
         Me.msgError(Me.SacaError("930", belvovia.controles.superFrm.textosTB))
 
