@@ -254,13 +254,14 @@ Public Class frmProyectoDoc
         End Try
     End Sub
     Public Sub BorraPro()
+        Dim avis As frmAvisoNw = Nothing
         Try
             ' A window built without a project (idPro 0) never deletes.
             If Me.idPro > 0 Then
                 If modDoc.lockDocumento(Me.idPro, Me.idDoc) Then
                     ' The lock is taken so the entry is not deleted while another user edits it,
                     ' and it is released whether or not the user confirms.
-                    Dim avis As New frmAvisoNw(SacaError("120", textosTB) & vbCrLf & Me.lblArchivo.Text, "Borrar", 1, 1, Nothing)
+                    avis = New frmAvisoNw(SacaError("120", textosTB) & vbCrLf & Me.lblArchivo.Text, "Borrar", 1, 1, Nothing)
                     avis.ShowDialog()
                     If avis.DialogResult = System.Windows.Forms.DialogResult.Yes Then msgError(SacaError("119", textosTB) & modDoc.delDocumento(Me.idDoc))
                     avis.Dispose()
@@ -274,6 +275,8 @@ Public Class frmProyectoDoc
             modDoc.unlockDocumento(Me.idPro, Me.idDoc)
             msgError(SacaError("121", textosTB))
         Catch oEx As Exception
+            If avis IsNot Nothing Then avis.Dispose()
+            modDoc.unlockDocumento(Me.idPro, Me.idDoc)
             objError.MsgAnexo = "Configurador"
             objError.Excepcion = oEx
             msgError(objError)
@@ -308,6 +311,7 @@ Public Class frmProyectoDoc
         Catch Ex As Exception
             objError.MsgAnexo = "Configurador"
             objError.Excepcion = Ex
+            msgError(objError)
         End Try
     End Sub
     Public Sub cargaDoc(ByVal id As Integer)
