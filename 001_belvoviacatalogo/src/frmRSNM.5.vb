@@ -62,11 +62,11 @@ Partial Public Class frmRSNM : Inherits belvovia.controles.frmBaseA
             ' The diameter comes from the first of D, NW, DIAMETRO that is present and non-empty,
             ' and is never below 71. For example, D = 50 gives 71, and D = 1250 gives "1,250"
             ' using the current culture's group separator.
-            If laLinea.Table.Columns.Contains("D") AndAlso Not String.IsNullOrEmpty(laLinea("D")) Then
+            If laLinea.Table.Columns.Contains("D") AndAlso Not String.IsNullOrEmpty(laLinea("D").ToString) Then
                 cmbNW.Text = IIf(CInt(laLinea("D").ToString) > 71, Format(CInt(laLinea("D").ToString), "#,##0"), 71)
-            ElseIf laLinea.Table.Columns.Contains("NW") AndAlso Not String.IsNullOrEmpty(laLinea("NW")) Then
+            ElseIf laLinea.Table.Columns.Contains("NW") AndAlso Not String.IsNullOrEmpty(laLinea("NW").ToString) Then
                 cmbNW.Text = IIf(CInt(laLinea("NW").ToString) > 71, Format(CInt(laLinea("NW").ToString), "#,##0"), 71)
-            ElseIf laLinea.Table.Columns.Contains("DIAMETRO") AndAlso Not String.IsNullOrEmpty(laLinea("DIAMETRO")) Then
+            ElseIf laLinea.Table.Columns.Contains("DIAMETRO") AndAlso Not String.IsNullOrEmpty(laLinea("DIAMETRO").ToString) Then
                 cmbNW.Text = IIf(CInt(laLinea("DIAMETRO").ToString) > 71, Format(CInt(laLinea("DIAMETRO").ToString), "#,##0"), 71)
             Else
                 cmbNW.Text = 71
@@ -137,10 +137,10 @@ Partial Public Class frmRSNM : Inherits belvovia.controles.frmBaseA
         Try
             txtDBI.Text = 0
             txtDBAI.Text = 0
-            ' The band texts are joined as strings, not added: eight "0" give "00000000", which
-            ' reads as 0 and exits. Any nonzero digit in any band makes the joined text positive.
+            ' Each band is read on its own: when all eight are 0 the totals stay at 0 and this
+            ' exits. Any nonzero band goes on to the calculation.
             ' Text that does not parse lands in the catch with both totals at 0.
-            If CDbl(txt63i.Text + txt125i.Text + txt250i.Text + txt500i.Text + txt1000i.Text + txt2000i.Text + txt4000i.Text + txt8000i.Text) <= 0 Then Exit Sub
+            If CDbl(txt63i.Text) = 0 AndAlso CDbl(txt125i.Text) = 0 AndAlso CDbl(txt250i.Text) = 0 AndAlso CDbl(txt500i.Text) = 0 AndAlso CDbl(txt1000i.Text) = 0 AndAlso CDbl(txt2000i.Text) = 0 AndAlso CDbl(txt4000i.Text) = 0 AndAlso CDbl(txt8000i.Text) = 0 Then Exit Sub
             ' calGen must be assigned before any band text changes. If it is not, the failure is
             ' caught here and the totals simply stay at 0.
             txtDBI.Text = calGen.DB(CDbl(txt63i.Text), CDbl(txt125i.Text), CDbl(txt250i.Text), CDbl(txt500i.Text), CDbl(txt1000i.Text), CDbl(txt2000i.Text), CDbl(txt4000i.Text), CDbl(txt8000i.Text))
