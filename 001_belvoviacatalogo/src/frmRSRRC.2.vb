@@ -116,7 +116,10 @@ Partial Public Class frmRSRRC
 
         Dim g As Graphics
         Dim L As Integer
-        Dim pen As Pen
+        Dim pen As Pen = Nothing
+        Dim fuente As Font = Nothing
+        Dim brochaAzul As SolidBrush = Nothing
+        Dim brochaVerde As SolidBrush = Nothing
 
 
         Dim Length_BK As Integer
@@ -145,17 +148,20 @@ Partial Public Class frmRSRRC
 
             g = e.Graphics
             pen = New Pen(Color.FromArgb(0, 153, 89), 1)
+            fuente = New Font("Arial", 9, FontStyle.Regular)
+            brochaAzul = New SolidBrush(Color.Blue)
+            brochaVerde = New SolidBrush(Color.FromArgb(0, 153, 89))
 
 
             'rectangulo grande             
             g.DrawLine(pen, New Point(7, 195), New Point(935, 195))
             g.DrawLine(pen, New Point(7, 195), New Point(7, 200))
             g.DrawLine(pen, New Point(935, 195), New Point(935, 200))
-            g.DrawString(Length_RR.ToString & " mm.", New Font("Arial", 9, FontStyle.Regular),
-            New SolidBrush(Color.Blue), New Point(500, 180))
+            g.DrawString(Length_RR.ToString & " mm.", fuente,
+            brochaAzul, New Point(500, 180))
             ' This is a fixed label. It is not compared with Length_RR.
-            g.DrawString("<10 m.", New Font("Arial", 9, FontStyle.Regular),
-              New SolidBrush(Color.Blue), New Point(900, 180))
+            g.DrawString("<10 m.", fuente,
+              brochaAzul, New Point(900, 180))
 
 
             'rectangulo divisioiones
@@ -171,23 +177,23 @@ Partial Public Class frmRSRRC
             'valores
 
             If Length_BK > 0 Then
-                g.DrawString(Length_BK & " mm.", New Font("Arial", 9, FontStyle.Regular),
-               New SolidBrush(Color.Blue), New Point(100, 200))
+                g.DrawString(Length_BK & " mm.", fuente,
+               brochaAzul, New Point(100, 200))
 
             End If
             If Length_VR > 0 Then
-                g.DrawString(Length_VR & " mm.", New Font("Arial", 9, FontStyle.Regular),
-             New SolidBrush(Color.Blue), New Point(300, 200))
+                g.DrawString(Length_VR & " mm.", fuente,
+             brochaAzul, New Point(300, 200))
 
             End If
             If Length_RS > 0 Then
-                g.DrawString(Length_RS & " mm.", New Font("Arial", 9, FontStyle.Regular),
-           New SolidBrush(Color.Blue), New Point(500, 200))
+                g.DrawString(Length_RS & " mm.", fuente,
+           brochaAzul, New Point(500, 200))
 
             End If
             If Length_DBB > 0 Then
-                g.DrawString(Length_DBB & " mm.", New Font("Arial", 9, FontStyle.Regular),
-           New SolidBrush(Color.Blue), New Point(750, 200))
+                g.DrawString(Length_DBB & " mm.", fuente,
+           brochaAzul, New Point(750, 200))
 
             End If
 
@@ -196,33 +202,38 @@ Partial Public Class frmRSRRC
             ' A section is filled only when it is enabled and its length is positive. Otherwise it
             ' is painted white, which clears any earlier fill.
             If cBK And Length_BK > 0 Then
-                g.FillRectangle(New SolidBrush(Color.FromArgb(0, 153, 89)), 7, L, 199, 15)
+                g.FillRectangle(brochaVerde, 7, L, 199, 15)
             Else
                 g.FillRectangle(Brushes.White, 7, L, 199, 15)
             End If
 
 
             If cVR And Length_VR > 0 Then
-                g.FillRectangle(New SolidBrush(Color.FromArgb(0, 153, 89)), 206, L, 199, 15)
+                g.FillRectangle(brochaVerde, 206, L, 199, 15)
             Else
                 g.FillRectangle(Brushes.White, 206, L, 199, 15)
             End If
 
 
             If cRS And Length_RS > 0 Then
-                g.FillRectangle(New SolidBrush(Color.FromArgb(0, 153, 89)), 405, L, 199, 15)
+                g.FillRectangle(brochaVerde, 405, L, 199, 15)
             Else
                 g.FillRectangle(Brushes.White, 405, L, 199, 15)
             End If
 
             If cDBB And Length_DBB > 0 Then
-                g.FillRectangle(New SolidBrush(Color.FromArgb(0, 153, 89)), 604, L, 330, 15)
+                g.FillRectangle(brochaVerde, 604, L, 330, 15)
             Else
                 g.FillRectangle(Brushes.White, 604, L, 330, 15)
             End If
 
         Catch ex As Exception
 
+        Finally
+            If fuente IsNot Nothing Then fuente.Dispose()
+            If brochaAzul IsNot Nothing Then brochaAzul.Dispose()
+            If brochaVerde IsNot Nothing Then brochaVerde.Dispose()
+            If pen IsNot Nothing Then pen.Dispose()
         End Try
 
     End Sub
