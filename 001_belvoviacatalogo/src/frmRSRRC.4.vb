@@ -393,8 +393,12 @@ Partial Public Class frmRSRRC
                 cRS = True
                 repasaDatos()
             End If
+        Catch e As Excepcion.clsError
+            msgError(e)
         Catch ex As Exception
-
+            objError.MsgAnexo = "RRS-RR-C"
+            objError.Excepcion = ex
+            msgError(objError)
         End Try
     End Sub
 
