@@ -454,8 +454,8 @@ Partial Class frmSVAFS
         Me.txtSepara.conTexto = False
         Me.txtSepara.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtSepara.ForeColor = System.Drawing.Color.Black
-        Me.txtSepara.limiteMaximo = -15R
-        Me.txtSepara.limiteMinimo = 20R
+        Me.txtSepara.limiteMaximo = 20R
+        Me.txtSepara.limiteMinimo = -15R
         Me.txtSepara.Location = New System.Drawing.Point(180, 102)
         Me.txtSepara.Multiline = True
         Me.txtSepara.Name = "txtSepara"
