@@ -231,6 +231,7 @@ Partial Public Class frmVMPR
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        msg.Dispose()
                     End If
                     '-----------------------------------------------------------
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, mf.txtPos1.Text, mf.txtPos2.Text, mf.txtArticulo.Text, mf.txtDescripcion.Text, mf.txtUnidades.Text, mf.txtPrecio.Text, "VMPR", mf.txtObservaciones.Text, "", varios.filaXML(Lin), "", mf.comercialXML)
@@ -410,7 +411,7 @@ Partial Public Class frmVMPR
 
     Protected Sub actDatos(ByVal dgw As controles.miDGW, ByVal tabla As DataTable)
         Try
-            tsFicha.Visible = True
+            tsFicha.Visible = Not IsNothing(tabla) AndAlso tabla.Rows.Count > 0
             Estilo(dgw)
             '--------------------------------------------------------------
             If Not IsNothing(tabla) AndAlso tabla.Rows.Count > 0 Then tabla.DefaultView.Sort = String.Join(",", misFiltros)
