@@ -124,10 +124,10 @@ Partial Public Class frmVQEX
         ' Create rectangle.
         Dim rect As New Rectangle(1, 1, sender.Width - 2, sender.Height - 2)
         ' Create pen.
-        Dim redPen As New Pen(Color.DarkGray, 2)
-        ' Draw rectangle to screen.
-        e.Graphics.DrawRectangle(redPen, rect)
-        redPen.Dispose()
+        Using redPen As New Pen(Color.DarkGray, 2)
+            ' Draw rectangle to screen.
+            e.Graphics.DrawRectangle(redPen, rect)
+        End Using
 
     End Sub
 #End Region
