@@ -103,8 +103,10 @@ Partial Public Class frmVRAPPSSSS
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, picVRA.Paint, spnResultado.Paint, spnImg.Paint
         ' The 2-pixel pen is centred on a rectangle at 1,1, so the frame lies inside the control.
         ' sender is late-bound, so each handled control must expose Width and Height.
-        e.Graphics.DrawRectangle(New System.Drawing.Pen(Drawing.Color.DarkGray, 2), _
-        New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using pen As New System.Drawing.Pen(Drawing.Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(pen, _
+            New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
