@@ -85,9 +85,9 @@ Partial Public Class frmVRAQnew
             Dim listString = excepciones.Union(modelosMotores).ToList
             listString.Sort()
             listString.ForEach(Sub(t) motores.Add(New belvovia.controles.comun.cmbItems(t, t)))
-            ' The first motor is preselected; if both lists are empty, First throws and the empty
-            ' Catch leaves the previous motors in place.
-            belvovia.controles.frmBaseA.IniCombo(Me.cmbMotor, motores, motores.First.ID)
+            ' The first motor is preselected; if both lists are empty, the motor list is emptied
+            ' with no motor selected.
+            belvovia.controles.frmBaseA.IniCombo(Me.cmbMotor, motores, If(motores.Count > 0, motores.First.ID, ""))
         Catch ex As Exception
 
         End Try
@@ -233,9 +233,9 @@ Partial Public Class frmVRAQnew
         ' height selected, CInt gives 0.
         Dim value = CInt(cmbH.SelectedItem)
         Me.IniCmbAlturas(value)
-        ' This sets the previous height back even when the reloaded list does not contain it,
-        ' overriding the first-item fallback in IniCmbAlturas.
-        Me.cmbH.Text = value
+        ' The previous height is set back only when the reloaded list contains it, keeping the
+        ' first-item fallback in IniCmbAlturas.
+        If Me.cmbH.Items.Contains(CStr(value)) Then Me.cmbH.Text = value
     End Sub
     Private Sub cmbH_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbH.SelectionChangeCommitted
         If Me.cmbH.Text = 0 Then
@@ -243,7 +243,7 @@ Partial Public Class frmVRAQnew
         End If
         Dim value = CInt(cmbB.SelectedItem)
         Me.IniCmbBases(value)
-        Me.cmbB.Text = value
+        If Me.cmbB.Items.Contains(CStr(value)) Then Me.cmbB.Text = value
 
     End Sub
 
