@@ -82,7 +82,7 @@ Partial Public Class frmWDA
             ' The range is inclusive, 63 to 250. Values outside it raise an exception that is
             ' shown through msgError.
             If CInt(l.Item("NW")) >= 63 And CInt(l.Item("NW")) <= 250 Then
-                Dim fsx As New frmWDACurva(l)
+                Using fsx As New frmWDACurva(l)
                 fsx.ShowDialog()
 
                 If fsx.DialogResult = Windows.Forms.DialogResult.Yes Then
@@ -121,7 +121,7 @@ Partial Public Class frmWDA
                     Calcula()
                 End If
 
-                fsx.Dispose()
+                End Using
             Else
                 Throw New Exception("NW >= 63 ::  <= 250")
             End If
@@ -232,9 +232,9 @@ Partial Public Class frmWDA
         Try
             If dtModels.Rows.Count > 0 Then
 
-                ' The row is read through DefaultView so the grid index follows the view's sort
-                ' order, not the order of dtModels.Rows.
-                Dim fila As DataRow = dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row
+                ' The row is read from the grid's bound item, so it follows the view the grid
+                ' actually shows, not the order of dtModels.Rows.
+                Dim fila As DataRow = DirectCast(dgModels.CurrentRow.DataBoundItem, DataRowView).Row
                 CARGAFICHA(fila)
 
             End If
@@ -253,7 +253,7 @@ Partial Public Class frmWDA
                 Dim pr As New frmAvisoNw(SacaError("5206", textosTB), "", 1, 1, Nothing)
                 pr.ShowDialog()
                 If pr.DialogResult = Windows.Forms.DialogResult.Yes Then
-                    almacenWDA.cargaUno(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                    almacenWDA.cargaUno(DirectCast(dgModels.CurrentRow.DataBoundItem, DataRowView).Row)
                 End If
                 pr.Dispose()
             End If
