@@ -96,9 +96,9 @@ Partial Public Class frmWGA
     ''' Width and Height are read late-bound, so this works for panels and picture boxes alike.
     ''' </summary>
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint, picWGA.Paint, spnImg.Paint, picImg1.Paint, picImg2.Paint, picHelp.Paint
-        Dim pen As New Pen(System.Drawing.Color.DarkGray, 2)
-        e.Graphics.DrawRectangle(pen, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
-        pen.Dispose()
+        Using pen As New Pen(System.Drawing.Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(pen, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(ByVal sender As Object, _
