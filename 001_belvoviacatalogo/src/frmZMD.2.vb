@@ -99,7 +99,9 @@ Partial Public Class frmZMD
     Private Sub pnDimension_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnDimension.Paint
         ' A 2-pixel pen is centred on the outline, so starting at (1, 1) with Width - 2 keeps the
         ' border inside; a 200 x 100 panel gets a 198 x 98 rectangle.
-        e.Graphics.DrawRectangle(New System.Drawing.Pen(System.Drawing.Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using lapiz As New System.Drawing.Pen(System.Drawing.Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(lapiz, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
 
