@@ -14,12 +14,16 @@ Partial Public Class frmZMD
     ''' sender is late-bound, so this works for any control with Width and Height.
     ''' </summary>
     Private Sub pnArriba_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spnInicio.Paint
-        e.Graphics.DrawRectangle(New System.Drawing.Pen(System.Drawing.Color.DarkGray, 2), New System.Drawing.Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using p As New System.Drawing.Pen(System.Drawing.Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(p, New System.Drawing.Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) _
     Handles pnGrid.Paint, dgSeleccion.Paint, pnImagen.Paint, spnImg.Paint
-        e.Graphics.DrawRectangle(New System.Drawing.Pen(System.Drawing.Color.DarkGray, 2), New System.Drawing.Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using p As New System.Drawing.Pen(System.Drawing.Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(p, New System.Drawing.Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     ''' <summary>
@@ -27,7 +31,9 @@ Partial Public Class frmZMD
     ''' border.
     ''' </summary>
     Private Sub frmLINEA_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnImagen.Paint
-        e.Graphics.DrawLine(New System.Drawing.Pen(System.Drawing.Color.Orange, 2), New System.Drawing.Point(15, 150), New System.Drawing.Point(210, 150))
+        Using p As New System.Drawing.Pen(System.Drawing.Color.Orange, 2)
+            e.Graphics.DrawLine(p, New System.Drawing.Point(15, 150), New System.Drawing.Point(210, 150))
+        End Using
     End Sub
 
     Private Sub btn_In(ByVal sender As Object, ByVal e As System.EventArgs) _
