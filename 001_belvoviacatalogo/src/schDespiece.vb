@@ -123,8 +123,9 @@ Public Class schDespiece
         '----------------------------------------------------
         'PROCEDIMIENTO Incializa diversos parámetro del control
         '----------------------------------------------------
-        If String.IsNullOrEmpty(_recurso) Then _recurso = _modelo
-        rm = New Resources.ResourceManager(resxNS & _recurso, My.Application.GetType().Assembly)
+        Dim nombreRecurso As String = _recurso
+        If String.IsNullOrEmpty(nombreRecurso) Then nombreRecurso = _modelo
+        rm = New Resources.ResourceManager(resxNS & nombreRecurso, My.Application.GetType().Assembly)
         ' OrdenPintado, Trazado, IxTrzMax and Combinaciones must exist, and IxTrzMax must be
         ' numeric, or this throws. Only Literal may be missing.
         rscOrdenPintado = rm.GetString("OrdenPintado").Split(" ")
@@ -176,10 +177,12 @@ Public Class schDespiece
 
             Dim trazosIncompletos As Boolean
             Dim valor_trazo As String
+            Dim literales As String = ""
             ' Resource "_" plus a trace names further traces. These are prepended when not already
             ' in the macro, and the pass repeats until a pass adds nothing.
             Do
                 trazosIncompletos = True
+                literales = ""
 
                 Dim trazos() As String = macro.Replace("/", "_").Split(" ")
                 For Each trazo As String In trazos
@@ -188,7 +191,7 @@ Public Class schDespiece
                         If valor_trazo.StartsWith("'") Then 'Almacena literal
                             valor_trazo = String.Format(valor_trazo.Substring(1), dimensiones)
                             If valor_trazo.Contains("¡") Then
-                                Dim pat As String = "¡(.*)!"
+                                Dim pat As String = "¡(.*?)!"
                                 Dim r As Text.RegularExpressions.Regex = New Text.RegularExpressions.Regex(pat)
                                 ' Each ¡expr! is replaced by its evaluated value after formatting.
                                 ' Example: "¡{1}*2!" with dimension 1 = "10" gives "20".
@@ -197,8 +200,8 @@ Public Class schDespiece
                                     c = EvaluateBasic(c)
                                     valor_trazo = valor_trazo.Replace(m.Groups(0).Value, c)
                                 Next
-                                _text &= valor_trazo & "|"
                             End If
+                            literales &= valor_trazo & "|"
                         Else
                             valor_trazo &= " "
                             If Not macro.Contains(valor_trazo) Then
@@ -209,6 +212,7 @@ Public Class schDespiece
                     End If
                 Next
             Loop While Not trazosIncompletos 'bien, pruebo otra vez hasta que ya no se añada ningún trazo incompleto
+            _text &= literales
             _macro = macro
             Call pintaGx(PictureBox1, _macro)
         Catch ex As Exception
@@ -260,7 +264,7 @@ Public Class schDespiece
             Dim w = .Parent.Width, h = .Parent.Height
             If Not .Image Is Nothing Then .Image.Dispose()
             .Image = New Bitmap(w, h)
-            Dim g As Graphics = Graphics.FromImage(.Image)
+            Using g As Graphics = Graphics.FromImage(.Image)
 
             g.Clear(Color.White)
             If Not rm Is Nothing Then
@@ -272,16 +276,18 @@ Public Class schDespiece
                     ' Layers are drawn in OrdenPintado order, later ones on top. Each is stretched
                     ' to the whole area, with its top-left pixel colour made transparent.
                     For Each elem As String In rscOrdenPintado
-                        If macro.Contains(elem & " ") Then
+                        If (" " & macro).Contains(" " & elem & " ") Then
                             Dim bm As Bitmap = rm.GetObject(elem)
                             bm.MakeTransparent(bm.GetPixel(0, 0))
                             g.DrawImage(bm, New RectangleF(0, 0, w, h))
+                            bm.Dispose()
                         End If
                     Next
                     ' "|" in _text separates the lines shown.
-                    g.DrawString(_text.Replace("|", ControlChars.NewLine), Font, Brushes.Black, 10, 40)
+                    If _text IsNot Nothing Then g.DrawString(_text.Replace("|", ControlChars.NewLine), Font, Brushes.Black, 10, 40)
                 End If
             End If
+            End Using
         End With
     End Sub
 
