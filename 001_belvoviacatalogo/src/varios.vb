@@ -158,14 +158,14 @@ Module varios
                 Dim strm As MemoryStream = New MemoryStream
                 ' RawFormat keeps the image's original encoding rather than converting it.
                 pImagen.Save(strm, pImagen.RawFormat)
-                Dim buf As Byte() = strm.GetBuffer()
+                Dim buf As Byte() = strm.ToArray()
                 strm.Close()
                 Return buf
             Else
                 Return Nothing
             End If
         Catch excep As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 End Module
