@@ -139,6 +139,7 @@ Public Class clsBloqueo
                 objDatos.SQL_Actualizar("tbl_Bloqueos", objDataSet, "Id=" & Blo_Id)
             End If
             objDatos.Transaccion_FINALIZAR()
+            If bNuevo Then Blo_Id = getParametro("ID")
         Catch ex As clsError
             objDatos.Transaccion_CANCELAR()
             Throw ex
