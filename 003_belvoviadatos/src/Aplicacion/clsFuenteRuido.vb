@@ -43,6 +43,7 @@ Public Class clsFuenteRuido
     ''' instead of inserting again.
     ''' </summary>
     Public Sub setDatos()
+        Dim idPrevio As Long = fs_Id
         Try
             objDatos.Transaccion_INICIAR()
             Dim bNuevo As Boolean = False
@@ -65,9 +66,11 @@ Public Class clsFuenteRuido
             objDatos.Transaccion_FINALIZAR()
         Catch ex As clsError
             objDatos.Transaccion_CANCELAR()
+            fs_Id = idPrevio
             Throw ex
         Catch ex As Exception
             objDatos.Transaccion_CANCELAR()
+            fs_Id = idPrevio
             objError.Excepcion = ex
             Throw objError
         End Try
@@ -82,8 +85,10 @@ Public Class clsFuenteRuido
             objDatos.SQL_Eliminar("DELETE FROM tbl_Fuente_Ruido WHERE fr_Id=" & fs_Id)
             objDatos.Transaccion_FINALIZAR()
         Catch ex As clsError
+            objDatos.Transaccion_CANCELAR()
             Throw ex
         Catch ex As Exception
+            objDatos.Transaccion_CANCELAR()
             objError.Excepcion = ex
             Throw objError
         End Try
