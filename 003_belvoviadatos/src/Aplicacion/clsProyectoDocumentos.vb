@@ -59,12 +59,11 @@ Public Class clsProyectoDocumentos
         Try
 
             Dim bNuevo As Boolean = False
+            Dim id As Long
             If Pro_Id = 0 Then
                 bNuevo = True
-                Dim id As Long
                 id = objDatos.ultimoID("Id", "tbl_Proyectos_Documentos")
                 setParametro("Id", id)
-                Pro_Id = id
             Else
                 bNuevo = False
             End If
@@ -76,6 +75,7 @@ Public Class clsProyectoDocumentos
                 objDatos.SQL_Actualizar("tbl_Proyectos_Documentos", objDataSet, "Id=" & Pro_ID)
             End If
             objDatos.Transaccion_FINALIZAR()
+            If bNuevo Then Pro_Id = id
         Catch ex As clsError
             objDatos.Transaccion_CANCELAR()
             Throw ex
