@@ -57,12 +57,11 @@ Public Class clsProyectoLineas
 
     ''' <summary>
     ''' The new id is stored in both the row and Pro_Id before the transaction opens. A second call
-    ''' then updates rather than inserting again.
+    ''' then updates rather than inserting again; if the save fails, Pro_Id returns to 0.
     ''' </summary>
     Public Sub setDatos()
+        Dim bNuevo As Boolean = False
         Try
-
-            Dim bNuevo As Boolean = False
             If Pro_Id = 0 Then
                 bNuevo = True
                 Dim id As Long
@@ -82,9 +81,11 @@ Public Class clsProyectoLineas
             objDatos.Transaccion_FINALIZAR()
         Catch ex As clsError
             objDatos.Transaccion_CANCELAR()
+            If bNuevo Then Pro_Id = 0
             Throw ex
         Catch ex As Exception
             objDatos.Transaccion_CANCELAR()
+            If bNuevo Then Pro_Id = 0
             objError.Excepcion = ex
             Throw objError
         End Try
