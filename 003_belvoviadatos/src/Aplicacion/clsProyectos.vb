@@ -56,8 +56,8 @@ Public Class clsProyectos
     End Sub
 
     ''' <summary>
-    ''' Looks up a project by name. Pro_Id is not read from the row, so it stays 0 and setDatos
-    ''' takes the insert branch.
+    ''' Looks up a project by name. Pro_Id is read from the matching row, so setDatos takes the
+    ''' update branch when the project exists.
     ''' </summary>
     Public Sub New(Disco As String, Proyecto As String)
         MyBase.new(Disco)
@@ -69,6 +69,9 @@ Public Class clsProyectos
             objDataSet = objDatos.SQL_Consultar(strSQL, "PROYECTOS", True)
             If objDataSet.Tables.Count = 0 Then
                 Throw New Exception("Error 3")
+            End If
+            If objDataSet.Tables(0).Rows.Count > 0 Then
+                Pro_Id = CLng(objDataSet.Tables(0).Rows(0).Item("Id"))
             End If
         Catch ex As clsError
             Throw ex
@@ -84,11 +87,11 @@ Public Class clsProyectos
             If Pro_Id = 0 Then
                 bNuevo = True
                 Dim id As Long = 0
-                ' A failure in ultimoID is swallowed here. id stays 0, and the row is inserted
-                ' with Id 0.
+                ' A failure in ultimoID is passed on, and no row is inserted.
                 Try
                     id = objDatos.ultimoID("Id", "tbl_Proyectos")
                 Catch ex As Exception
+                    Throw
                 End Try
                 setParametro("Id", id)
                 Pro_Id = id
