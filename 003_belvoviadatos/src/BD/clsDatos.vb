@@ -13,8 +13,8 @@ Public Class clsDatos
     Protected miTransaccion As OleDbTransaction                        'Objeto para gestionar las transacciones
 
     ''' <summary>
-    ''' One shared error object is overwritten on each failure, never cleared, and rethrown. A
-    ''' description set by Transaccion_INICIAR stays on later errors.
+    ''' One shared error object is overwritten on each failure, never cleared, and rethrown. The
+    ''' description of Transaccion_INICIAR goes on a separate error object.
     ''' </summary>
     Protected objError As clsError = New clsError                       'Almacena el último error que se ha producido
 
@@ -98,10 +98,13 @@ Public Class clsDatos
                 Throw New System.Exception("Imposible realizar la transacción.")
             End If
         Catch ex As Exception
-            objError.laDescripcion = "No se han podido iniciar las transacciones."
             objError.MsgAnexo = "modulo BD"
             objError.Excepcion = ex
-            Throw (objError)
+            Dim errInicio As clsError = New clsError
+            errInicio.laDescripcion = "No se han podido iniciar las transacciones."
+            errInicio.MsgAnexo = "modulo BD"
+            errInicio.Excepcion = ex
+            Throw (errInicio)
         End Try
     End Sub
 
@@ -192,7 +195,7 @@ Public Class clsDatos
                 addReturn = addReturn & " / </b><br>Origen de la llamada: <b>" & OrigenDeLaLLamada
             End If
 
-            objError.MsgAnexo = "modulo BD"
+            objError.MsgAnexo = "modulo BD / " & addReturn
             objError.Excepcion = ex
             Throw (objError)
         End Try
