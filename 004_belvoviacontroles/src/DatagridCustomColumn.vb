@@ -16,6 +16,7 @@ Public Class miColSiNo
     Public Sub New(ByRef ts As DataGridTableStyle, ByVal campo As String, ByVal titulo As String, ByVal ancho As Integer)
         ' Texto predeterminado.
         Me.MappingName = campo
+        Me.HeaderText = titulo
         Me.Width = ancho
 
         ' Se agrega a la colección GridColumnStyles del estilo de la tabla.
@@ -26,14 +27,16 @@ Public Class miColSiNo
         ' Consigue el valor de una fila.
         Dim valor As Object = Me.GetColumnValueAtRow(source, rowNum)
 
+        Using selBack As New SolidBrush(Me.DataGridTableStyle.SelectionBackColor), selFore As New SolidBrush(Me.DataGridTableStyle.SelectionForeColor)
         ' ToUpper makes the match case-insensitive, so "si" and "Si" also paint "JA".
         If Strings.Format(IIf(IsDBNull(valor), valor.ToString(), valor), Me.Format).ToUpper = "SI" Then
             'El texto tiene color
-            Me.PaintText(g, bounds, "JA", New SolidBrush(Me.DataGridTableStyle.SelectionBackColor), New SolidBrush(Me.DataGridTableStyle.SelectionForeColor), alignToRight)
+            Me.PaintText(g, bounds, "JA", selBack, selFore, alignToRight)
 
         Else
-            Me.PaintText(g, bounds, "NEIN", New SolidBrush(Me.DataGridTableStyle.SelectionBackColor), New SolidBrush(Me.DataGridTableStyle.SelectionForeColor), alignToRight)
+            Me.PaintText(g, bounds, "NEIN", selBack, selFore, alignToRight)
         End If
+        End Using
 
     End Sub
 
@@ -81,13 +84,15 @@ Public Class miPaColor
         ' Consigue el valor de una fila.
         Dim valor As Object = Me.GetColumnValueAtRow(source, rowNum)
         Dim mivar As String = Strings.Format(IIf(IsDBNull(valor), valor.ToString, valor), Me.Format)
-        Dim Fila As Integer = CInt(Me.GetColumnValueAtRow(source, rowNum))
+        Dim Fila As Integer = If(IsDBNull(valor), 0, CInt(valor))
 
-        ' The formatted text must convert to Double, and the test is strict: 150.5 paints red
+        ' Non-null formatted text must convert to Double, and the test is strict: 150.5 paints red
         ' while 150 does not.
-        If CDbl(mivar) > 150 Then
+        If Not IsDBNull(valor) AndAlso CDbl(mivar) > 150 Then
             'El texto tiene color
-            Me.PaintText(g, bounds, mivar, backBrush, New SolidBrush(System.Drawing.Color.OrangeRed), alignToRight)
+            Using rojo As New SolidBrush(System.Drawing.Color.OrangeRed)
+                Me.PaintText(g, bounds, mivar, backBrush, rojo, alignToRight)
+            End Using
 
         Else
             Me.PaintText(g, bounds, mivar, backBrush, foreBrush, alignToRight)
