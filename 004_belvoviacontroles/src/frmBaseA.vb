@@ -36,6 +36,7 @@ Public Class frmBaseA
     Public Sub Print_Form(Optional ByVal apasiado As Boolean = False)
 
         cuadroImage = CaptureScreen()
+        cuadroImagebis = Nothing
         Dim dg As New PrintDialog
         dg.Document = miPrinter
         Dim ps As DialogResult = dg.ShowDialog
@@ -49,6 +50,7 @@ Public Class frmBaseA
     Public Sub Print_Cuadro(ByVal sender As Object, Optional ByVal apasiado As Boolean = False)
 
         cuadroImage = CaptureCuadro(sender)
+        cuadroImagebis = Nothing
         Dim dg As New PrintDialog
         dg.Document = miPrinter
         Dim ps As DialogResult = dg.ShowDialog
@@ -80,7 +82,7 @@ Public Class frmBaseA
         If My.Computer.Screen.WorkingArea.Height < 675 Then Me.Height = 505
         If Not IsNothing(Me.ParentForm) Then
             Me.StartPosition = FormStartPosition.Manual
-            Me.Location = New Point(CInt(Me.Location.X + ((Me.Width - Me.Width) / 2)), CInt(Me.Location.Y + ((Me.Height - Me.Height) / 2)))
+            Me.Location = New Point(CInt((Me.Parent.ClientSize.Width - Me.Width) / 2), CInt((Me.Parent.ClientSize.Height - Me.Height) / 2))
         End If
     End Sub
 
