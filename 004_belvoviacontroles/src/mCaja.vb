@@ -160,7 +160,7 @@ Public Class mCaja
     If _lMin > _lMax Then Return False
 
     Dim dValor, dMin, dMax As Double
-    dValor = Me.Text
+    If Not Double.TryParse(Me.Text, dValor) Then Return False
     dMin = _lMin
     dMax = _lMax
 
