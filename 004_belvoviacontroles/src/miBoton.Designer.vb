@@ -56,7 +56,7 @@ Partial Class miBoton
         'lstPic36x22
         '
         Me.lstPic36x22.ColorDepth = System.Windows.Forms.ColorDepth.Depth32Bit
-        Me.lstPic36x22.ImageSize = New System.Drawing.Size(36, 32)
+        Me.lstPic36x22.ImageSize = New System.Drawing.Size(36, 22)
         Me.lstPic36x22.TransparentColor = System.Drawing.Color.Transparent
         '
         'miBoton
