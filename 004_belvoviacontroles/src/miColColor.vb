@@ -45,11 +45,15 @@ Public Class miColColor
         '/* Si la fila esta seleccionada */
 
         If source.Position = rowNum Then
-            PaintText(g, bounds, dato, New SolidBrush(Me.DataGridTableStyle.SelectionBackColor), New SolidBrush(Me.DataGridTableStyle.SelectionForeColor), alignToRight)
+            Using selBack As New SolidBrush(Me.DataGridTableStyle.SelectionBackColor), selFore As New SolidBrush(Me.DataGridTableStyle.SelectionForeColor)
+                PaintText(g, bounds, dato, selBack, selFore, alignToRight)
+            End Using
         Else
             ' A nonzero flag paints an RGB 255,255,210 background, zero keeps the grid's back
-            ' brush; new brushes are created on every paint.
-            PaintText(g, bounds, dato, IIf(color, New SolidBrush(System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(210, Byte), Integer))), backBrush), foreBrush, alignToRight)
+            ' brush; brushes created here are disposed after each paint.
+            Using tint As New SolidBrush(System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(210, Byte), Integer)))
+                PaintText(g, bounds, dato, IIf(color, tint, backBrush), foreBrush, alignToRight)
+            End Using
         End If
 
     End Sub
