@@ -22,7 +22,14 @@ Public Class miColcolorin
         Format = formato
 
 
-        Alignment = HorizontalAlignment.Right
+        Select Case alinea
+            Case "I"
+                Alignment = HorizontalAlignment.Left
+            Case "C"
+                Alignment = HorizontalAlignment.Center
+            Case Else
+                Alignment = HorizontalAlignment.Right
+        End Select
 
         Dim xItem As DataGridTextBoxColumn = Me
         ts.GridColumnStyles.Add(xItem)
@@ -38,7 +45,16 @@ Public Class miColcolorin
         RaiseEvent SetCellFormat(Me, e)
         ' Text is painted with whatever brushes the handlers left, always left-to-right, and
         ' without applying the selection colours.
-        PaintText(g, bounds, Me.GetColumnValueAtRow(source, rowNum).ToString, e.BackBrush, e.ForeBrush, False)
+        Dim valor As Object = Me.GetColumnValueAtRow(source, rowNum)
+        Dim texto As String
+        If IsDBNull(valor) Then
+            texto = NullText
+        ElseIf Format <> "" AndAlso TypeOf valor Is IFormattable Then
+            texto = CType(valor, IFormattable).ToString(Format, FormatInfo)
+        Else
+            texto = valor.ToString
+        End If
+        PaintText(g, bounds, texto, e.BackBrush, e.ForeBrush, False)
     End Sub
 
 End Class
