@@ -10,7 +10,7 @@ Public Class miDGW
     Private styCabecera As New DataGridViewCellStyle
     Protected _autoajuste As Boolean = False
     Protected _colorBelvovia As Boolean = True
-    Protected colorin As Color = Nothing
+    Protected colorin As Color = Color.FromArgb(0, 153, 89)
     Protected _filtro() As String
     Protected _fRegular As New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, 0)
     Protected _fBold As New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, 0)
@@ -34,7 +34,7 @@ Public Class miDGW
         End Get
         Set(value As Boolean)
             _colorBelvovia = value
-            ' colorin stays Nothing until this setter runs. miStilo copies it into the header
+            ' colorin starts with the colour for True and changes when this setter runs. miStilo copies it into the header
             ' style, so set colorBelvovia before calling miStilo.
             colorin = If(_colorBelvovia, Color.FromArgb(0, 153, 89), Color.FromArgb(153, 153, 153))
         End Set
@@ -102,11 +102,14 @@ Public Class miDGW
         ' RowIndex -1 is the header row, which is never enlarged.
         If e.RowIndex >= 0 Then
             Try
-                Dim fuente As New Font(Rows(e.RowIndex).Cells(e.ColumnIndex).InheritedStyle.Font, Rows(e.RowIndex).Cells(e.ColumnIndex).InheritedStyle.Font.Style)
+                Using fuente As New Font(Rows(e.RowIndex).Cells(e.ColumnIndex).InheritedStyle.Font, Rows(e.RowIndex).Cells(e.ColumnIndex).InheritedStyle.Font.Style)
                 ' Hover adds 2 pt to the inherited font and leaving subtracts 2 pt, so the cell
                 ' returns to its original size. Any failure is ignored and the size stays as it
                 ' was.
+                Dim anterior As Font = Rows(e.RowIndex).Cells(e.ColumnIndex).Style.Font
                 Rows(e.RowIndex).Cells(e.ColumnIndex).Style.Font = New Font(fuente.FontFamily, fuente.Size + 2, fuente.Style, GraphicsUnit.Point)
+                If anterior IsNot Nothing Then anterior.Dispose()
+                End Using
             Catch ex As Exception
 
             End Try
@@ -116,8 +119,11 @@ Public Class miDGW
     Sub mi_CellMouseLeave(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles Me.CellMouseLeave
         If e.RowIndex >= 0 Then
             Try
-                Dim fuente As New Font(Rows(e.RowIndex).Cells(e.ColumnIndex).InheritedStyle.Font, Rows(e.RowIndex).Cells(e.ColumnIndex).InheritedStyle.Font.Style)
+                Using fuente As New Font(Rows(e.RowIndex).Cells(e.ColumnIndex).InheritedStyle.Font, Rows(e.RowIndex).Cells(e.ColumnIndex).InheritedStyle.Font.Style)
+                Dim anterior As Font = Rows(e.RowIndex).Cells(e.ColumnIndex).Style.Font
                 Rows(e.RowIndex).Cells(e.ColumnIndex).Style.Font = New Font(fuente.FontFamily, fuente.Size - 2, fuente.Style, GraphicsUnit.Point)
+                If anterior IsNot Nothing Then anterior.Dispose()
+                End Using
             Catch ex As Exception
 
             End Try
@@ -162,7 +168,7 @@ Public Class miDGW
 
         ' Applies to every grid: values outside 1 to 2.5 are shown in red.
         If sColumn = "VSI".ToUpper Or sColumn = "VSR".ToUpper Then
-            If e.Value < 1 Or e.Value > 2.5 Then
+            If Not IsDBNull(e.Value) AndAlso (e.Value < 1 Or e.Value > 2.5) Then
 
                 e.CellStyle.ForeColor = Color.Red
             End If
@@ -177,7 +183,7 @@ Public Class miDGW
             End If
         End If
         If sColumn = "equmov_resultado".ToUpper Then
-            If e.Value Then
+            If Not IsDBNull(e.Value) AndAlso e.Value Then
                 e.Value = "Ok"
             Else
                 e.Value = "--"
@@ -210,7 +216,7 @@ Public Class miDGW
         Dim busq As Integer = Buscar(donde, que, myBS)
         DataSource = myBS
         ' -1, meaning not found or failed, scrolls back to the first row.
-        FirstDisplayedScrollingRowIndex = IIf(busq = -1, 0, busq)
+        If RowCount > 0 Then FirstDisplayedScrollingRowIndex = IIf(busq = -1, 0, busq)
     End Sub
     Public Sub buscame(ByVal donde As String, ByVal que As Double)
         Dim myBS As New BindingSource With {
@@ -219,7 +225,7 @@ Public Class miDGW
 
         Dim busq As Integer = Buscar(donde, que, myBS)
         DataSource = myBS
-        FirstDisplayedScrollingRowIndex = IIf(busq = -1, 0, busq)
+        If RowCount > 0 Then FirstDisplayedScrollingRowIndex = IIf(busq = -1, 0, busq)
     End Sub
     Function Buscar(ByVal Columna As String, ByVal valor As String, ByVal BindingSource As BindingSource) As Integer
         Try
