@@ -48,16 +48,20 @@ Public Class miDisaColor
 
         ' DBNull is replaced by its string form before the column Format is applied.
         Dim dato As String = Strings.Format(IIf(IsDBNull(valor), valor.ToString, valor), Me.Format)
-        Dim DatoIZ As Integer = Me.GetColumnValueAtRow(source, rowNum)
+        Dim DatoIZ As Object = Me.GetColumnValueAtRow(source, rowNum)
         'PINTAR COLUMNA DEL DATOGRID
         '/* Si la fila esta seleccionada */
 
 
         If source.Position = rowNum Then
-            PaintText(g, bounds, dato, New SolidBrush(Me.DataGridTableStyle.SelectionBackColor), New SolidBrush(Me.DataGridTableStyle.SelectionForeColor), alignToRight)
+            Using selBack As New SolidBrush(Me.DataGridTableStyle.SelectionBackColor), selFore As New SolidBrush(Me.DataGridTableStyle.SelectionForeColor)
+                PaintText(g, bounds, dato, selBack, selFore, alignToRight)
+            End Using
         Else
             ' A nonzero flag paints text in RGB 20,143,204, zero in RGB 204,20,92.
-            PaintText(g, bounds, dato, backBrush, IIf(color, New SolidBrush(System.Drawing.Color.FromArgb(CType(20, Byte), CType(143, Byte), CType(204, Byte))), New SolidBrush(System.Drawing.Color.FromArgb(CType(204, Byte), CType(20, Byte), CType(92, Byte)))), alignToRight)
+            Using textBrush As New SolidBrush(If(color <> 0, System.Drawing.Color.FromArgb(CType(20, Byte), CType(143, Byte), CType(204, Byte)), System.Drawing.Color.FromArgb(CType(204, Byte), CType(20, Byte), CType(92, Byte))))
+                PaintText(g, bounds, dato, backBrush, textBrush, alignToRight)
+            End Using
         End If
 
 
