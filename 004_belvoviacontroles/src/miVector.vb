@@ -48,11 +48,14 @@ Public Class miVector
 
     Public Function calcularUnBoton(ByVal cadena As Button) As Integer
         Dim textLen As Integer
-        Dim label1 As New Label
-        label1.Text = cadena.Text
-        label1.Font = cadena.Font
-        Dim sizeF As SizeF = label1.CreateGraphics().MeasureString(cadena.Text, cadena.Font)
-        textLen = sizeF.Width
+        Using label1 As New Label
+            label1.Text = cadena.Text
+            label1.Font = cadena.Font
+            Using g As Graphics = label1.CreateGraphics()
+                Dim sizeF As SizeF = g.MeasureString(cadena.Text, cadena.Font)
+                textLen = sizeF.Width
+            End Using
+        End Using
         Return textLen
     End Function
     Public Function AddNewButton(ByVal pnl As System.Windows.Forms.Panel) As Button
@@ -117,9 +120,14 @@ Public Class miVector
         Dim myRegion As New System.Drawing.Region(myPath)
         ' The region cuts 3 pixels off both top corners, and the 4-pixel border is clipped to that
         ' shape.
+        Dim regionAnterior As System.Drawing.Region = sender.Region
         sender.Region = myRegion
+        If regionAnterior IsNot Nothing Then regionAnterior.Dispose()
 
-        e.Graphics.DrawPath(New System.Drawing.Pen(System.Drawing.Color.DarkGray, 4), myPath)
+        Dim lapiz As New System.Drawing.Pen(System.Drawing.Color.DarkGray, 4)
+        e.Graphics.DrawPath(lapiz, myPath)
+        lapiz.Dispose()
+        myPath.Dispose()
 
 
     End Sub
@@ -127,8 +135,12 @@ Public Class miVector
     Public Sub Remove()
         If arraylistbot.Count > 0 Then
             ' This always removes the most recently added button.
-            Me.Controls.Remove(Me.Item(arraylistbot.Count - 1))
+            Dim boton As Button = Me.Item(arraylistbot.Count - 1)
+            Me.Controls.Remove(boton)
             arraylistbot.RemoveAt(arraylistbot.Count - 1)
+            RemoveHandler boton.Click, AddressOf ClickHandler
+            RemoveHandler boton.Paint, AddressOf botonPaint
+            boton.Dispose()
         End If
     End Sub
 
@@ -178,7 +190,11 @@ Public Class miVector
     ''' Cargar lista de botones vector
     ''' </summary>
     Public Sub VB_Load()
+        While arraylistbot.Count > 0
+            Remove()
+        End While
         arraylistbot.RemoveRange(0, arraylistbot.Count)
+        posultBoton = 0
         For Each Control As Control In Me.Parent.Controls
             ' Only visible parent panels with a non-empty Tag get a button, in the parent's
             ' control order, and that Tag becomes the button caption.
