@@ -15,9 +15,9 @@ Public Class Xml
             ' than inferred strings.
             Dim corriente As Assembly = Assembly.GetExecutingAssembly()
             'Leemos los datos del resource
-            Dim ficheroXml As StreamReader = New StreamReader(corriente.GetManifestResourceStream(fichero))
+            Using ficheroXml As StreamReader = New StreamReader(corriente.GetManifestResourceStream(fichero))
             'Leemos el esquema del fichero xml
-            Dim esquemaXml As StreamReader = New StreamReader(corriente.GetManifestResourceStream(esquema))
+            Using esquemaXml As StreamReader = New StreamReader(corriente.GetManifestResourceStream(esquema))
             'Creamos un contenedor para pasar los datos
             Dim data As New DataSet
             'Leemos el esquema
@@ -26,6 +26,8 @@ Public Class Xml
             data.ReadXml(ficheroXml)
             'Devolvemos el contenedor relleno listo para utilizar
             leeXML = data
+            End Using
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
