@@ -43,27 +43,40 @@ Public Class cnvPic
             rm = New ResourceManager(resxNS & _Recurso, My.Application.GetType.Assembly)
             imputVal(Codigo)
             _miImagen = New Bitmap(w, h)
-            With Graphics.FromImage(_miImagen)
+            Using gx As Graphics = Graphics.FromImage(_miImagen)
+            With gx
                 .Clear(Color.White)
-                .DrawImage(ImgMaster(), New RectangleF(0, 0, _h, h))
-                .DrawImage(ImgCotas(), New RectangleF(0, 0, _h, h))
+                pintaCapa(gx, ImgMaster(), New RectangleF(0, 0, _h, h))
+                pintaCapa(gx, ImgCotas(), New RectangleF(0, 0, _h, h))
                 ' The grille layer goes last among the full-size images, and only for grille code
                 ' "0".
                 If _rejilla = "0" Then
-                    .DrawImage(ImgRejilla(), New RectangleF(0, 0, _h, h))
+                    pintaCapa(gx, ImgRejilla(), New RectangleF(0, 0, _h, h))
                 End If
                 If _boca <> "0" AndAlso _boca <> "9" Then
                     ' The badge is drawn only for outlet codes other than 0 or 9 and diameters
                     ' other than 0, 1 or 9. It is a 60 px square 90 px from the right and top.
                     If _bocadiametro <> "0" AndAlso _bocadiametro <> "1" AndAlso _bocadiametro <> "9" Then
-                        .DrawImage(CType(rm.GetObject("BocaRedonda"), Drawing.Bitmap), New RectangleF(w - 90, 90, 60, 60))
+                        pintaCapa(gx, CType(rm.GetObject("BocaRedonda"), Drawing.Bitmap), New RectangleF(w - 90, 90, 60, 60))
                     End If
                 End If
-                .DrawString(Medidas, miFont, New SolidBrush(Color.FromArgb(0, 159, 89)), New RectangleF(w - 150, 20, 150, 75))
+                Using br As New SolidBrush(Color.FromArgb(0, 159, 89))
+                    .DrawString(Medidas, miFont, br, New RectangleF(w - 150, 20, 150, 75))
+                End Using
             End With
+            End Using
 
         End If
     End Sub
+    Private Sub pintaCapa(g As Graphics, img As Image, r As RectangleF)
+        If img Is Nothing Then Exit Sub
+        Try
+            g.DrawImage(img, r)
+        Finally
+            img.Dispose()
+        End Try
+    End Sub
+
     Private Function ImgMaster() As Drawing.Image
         Try
             ' When the grille is "0" the name uses "L" instead. For example, "X", "0", "W1", "2"
