@@ -46,7 +46,8 @@ Public Class CnvaPic
             rm = New ResourceManager(resxNS & _Recurso, My.Application.GetType.Assembly)
             imputVal(Codigo)
             _miImagen = New Bitmap(w, h)
-            With Graphics.FromImage(_miImagen)
+            Using gx As Graphics = Graphics.FromImage(_miImagen)
+            With gx
                 .Clear(Color.White)
                 .DrawImage(ImgMaster(), New RectangleF(0, 0, _h, h))
                 .DrawImage(ImgCotas(), New RectangleF(0, 0, _h, h))
@@ -64,18 +65,24 @@ Public Class CnvaPic
                 End If
                 ' The measurement text goes in a 150×75 box against the right edge, starting 20 px
                 ' down.
-                .DrawString(Medidas, miFont, New SolidBrush(Color.FromArgb(0, 159, 89)), New RectangleF(w - 150, 20, 150, 75))
+                Using br As New SolidBrush(Color.FromArgb(0, 159, 89))
+                    .DrawString(Medidas, miFont, br, New RectangleF(w - 150, 20, 150, 75))
+                End Using
             End With
+            End Using
 
         End If
     End Sub
     Private Function ImgMaster() As Drawing.Image
+        ' The key is model_grille_connection_outlet, with grille "0" written as "L". For
+        ' example, model "X", grille "0", W1, outlet 2 gives "X_L_W1_2".
+        Dim aKey As String = _modelo & "_" & If(_rejilla = "0", "L", _rejilla) & "_" & _cnxagua & "_" & _boca
         Try
-            ' The key is model_grille_connection_outlet, with grille "0" written as "L". For
-            ' example, model "X", grille "0", W1, outlet 2 gives "X_L_W1_2".
-            Return CType(Me.rm.GetObject(_modelo & "_" & If(_rejilla = "0", "L", _rejilla) & "_" & _cnxagua & "_" & _boca), System.Drawing.Bitmap)
+            Dim aImg As Drawing.Image = CType(Me.rm.GetObject(aKey), System.Drawing.Bitmap)
+            If aImg Is Nothing Then Throw New MissingManifestResourceException(aKey)
+            Return aImg
         Catch ex As Exception
-            Return Nothing
+            Throw New InvalidOperationException("Cannot load image '" & aKey & "' from " & resxNS & _Recurso & ".", ex)
         End Try
     End Function
 
