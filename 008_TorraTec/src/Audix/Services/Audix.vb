@@ -19,6 +19,8 @@ Public Class Audix
     End Sub
 
     Public Overrides Sub misModelos()
+        listAudix.Clear()
+        miConteo = 0
         creaPatron()
         llenaTIPOs()
     End Sub
@@ -43,10 +45,11 @@ Public Class Audix
             Case Else
                 LL = New Integer() {L}
         End Select
+        _Patron.Clear()
         For Each valH In HH
             For Each valL In LL
-                ' This appends to _Patron and never clears it, so a second call to misModelos
-                ' repeats every size.
+                ' _Patron is emptied above, so a second call to misModelos holds only the
+                ' current sizes.
                 _Patron.Add(New AudixPatronDTO With {.H = valH, .L = valL})
             Next
         Next
