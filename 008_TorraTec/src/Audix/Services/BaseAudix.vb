@@ -57,9 +57,8 @@ Namespace Audix.Services
 
         Public WriteOnly Property Idioma As String Implements iAudix.Idioma
             Set(value As String)
-                ' Contains is case-sensitive, so "es" falls back to "EN" even though later text
-                ' lookups ignore case.
-                _lengua = If(lengList.Contains(value), value, lengList.First)
+                ' Contains ignores case here, matching the later text lookups.
+                _lengua = If(lengList.Contains(value, StringComparer.OrdinalIgnoreCase), value, lengList.First)
             End Set
         End Property
 
