@@ -8,8 +8,8 @@ Namespace gen
     ''' </summary>
     Public Function leeXML(ByVal fichero As String, ByVal esquema As String) As DataSet
       Dim datos As DataSet
-      Dim reader As StreamReader
-      Dim schema As StreamReader
+      Dim reader As StreamReader = Nothing
+      Dim schema As StreamReader = Nothing
       Dim assembly As Assembly
 
       Try
@@ -27,6 +27,9 @@ Namespace gen
 
       Catch ex As Exception
         Throw ex
+      Finally
+        If reader IsNot Nothing Then reader.Close()
+        If schema IsNot Nothing Then schema.Close()
       End Try
 
       Return datos
