@@ -281,8 +281,8 @@ Namespace Compuertas
             End With
         End Sub
         ''' <summary>
-        ''' Appends matching rows to dtPatron. Nothing here clears it, so each Iniciame call adds to
-        ''' earlier results. Height and width filter only when nonzero: X value 0 means equal, 1 at
+        ''' Clears dtPatron and fills it with the matching rows, so each Iniciame call starts
+        ''' afresh. Height and width filter only when nonzero: X value 0 means equal, 1 at
         ''' most, 2 at least, and any other value adds no condition. Length is always filtered.
         ''' </summary>
         Private Sub llenaPatron()
@@ -310,16 +310,19 @@ Namespace Compuertas
             End If
             filtro += String.Format(" AND L ={0}", miLongitud)
             ' Standard sizes are read from the second table of Compuertas.
+            dtPatron.Rows.Clear()
             For Each linea In Compuertas.Tables(1).Select(filtro)
                 dtPatron.ImportRow(linea)
             Next
         End Sub
         ''' <summary>
-        ''' VZU, VS, AP, Lwa, ASG and the limit arrays are read now, not in Iniciame. listBKAEN is
-        ''' cleared each run, but dtModelos is not.
+        ''' VZU, VS, AP, Lwa, ASG and the limit arrays are read now, not in Iniciame. listBKAEN,
+        ''' dtModelos and the count are cleared each run.
         ''' </summary>
         Private Sub llenaModelos()
             listBKAEN.Clear()
+            dtModelos.Rows.Clear()
+            miConteo = 0
             miVsOut = False
             For Each lineaPat As DataRow In dtPatron.Rows
                 unaBK(lineaPat, miVzu, miVs, miAP, miLwa)
@@ -588,7 +591,7 @@ Namespace Compuertas
                         End If
 
                         If linACT("LWAab") <> 0 Then
-                            If Not limites(linACT("LWAstr"), limLwa) Then
+                            If Not limites(linACT("LWAab"), limLwa) Then
                                 lineaValida = False
                                 Exit Function
                             End If
