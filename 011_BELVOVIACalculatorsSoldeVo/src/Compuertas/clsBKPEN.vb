@@ -316,6 +316,7 @@ Namespace Compuertas
 
             ' The filter always restricts to MODELO BKPEN, so dtPatron holds only sizes of that
             ' model.
+            dtPatron.Clear()
             For Each linea As DataRow In Me.Compuertas.Tables(1).Select(sBusca)
                 dtPatron.ImportRow(linea)
             Next
@@ -324,6 +325,8 @@ Namespace Compuertas
         Private Sub llenaModelos()
             ' Llena los modelos según los parámetros seleccionados
             listBKPEN.Clear()
+            dtModelos.Clear()
+            miConteo = 0
             miVsOut = False
 
             For Each linea As DataRow In dtPatron.Rows
@@ -416,6 +419,9 @@ Namespace Compuertas
             ' Needs exactly one coefficient row for this B, H and ASG value. When there is none,
             ' or there are several, buscaCoeBK returns Nothing.
             Dim coeGalgina As DataRow = buscaCoeBK(valorEnModelos)
+            If coeGalgina Is Nothing Then
+                Return
+            End If
 
             ' The inputs are tried in a fixed priority: VZU or VS first, then LWA, then AP. A
             ' lower-priority input is ignored whenever a higher one is non-zero. If all four are
@@ -545,7 +551,7 @@ Namespace Compuertas
                         End If
 
                         If linACT.Item("LWAab") <> 0 Then
-                            If Not limites(linACT.Item("LWAstr"), limLwa) Then
+                            If Not limites(linACT.Item("LWAab"), limLwa) Then
                                 Return False
 
 
