@@ -303,12 +303,15 @@ Public Class clsBSKRPR
         miFiltro &= String.Format(" AND L = {0} AND EJECUTA = '{1}' AND ACTUADOR = '{2}'", miLongitud, miEJECUTA, miACTUADOR)
         ' ImportRow keeps the values of columns whose names exist in dtPatron; other columns of
         ' the source table are dropped.
+        dtPatron.Rows.Clear()
         For Each dr1 As DataRow In Compuertas.Tables(1).Select(miFiltro)
             dtPatron.ImportRow(dr1)
         Next
     End Sub
     Private Sub llenaModelos()
         listBSKRPR.Clear()
+        dtModelos.Rows.Clear()
+        miConteo = 0
         miVsOut = False
         For Each dr As DataRow In dtPatron.Rows
             ' AP goes through CInt, so it is rounded to a whole number half to even: 2.5 becomes
