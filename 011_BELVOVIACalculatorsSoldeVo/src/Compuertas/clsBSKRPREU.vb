@@ -400,20 +400,23 @@ Namespace Compuertas
             miFiltro += String.Format(" AND L = {0} AND EJECUTA = '{1}' AND ACTUADOR = '{2}'", miLongitud, miEJECUTA, miACTUADOR)
             ' Models come from the second table of the set.
             Dim patron = Compuertas.Tables(1).Select(miFiltro)
+            dtPatron.Rows.Clear()
             '
             For Each miRow As DataRow In patron
-                ' ImportRow keeps only the columns that dtPatron defines. dtPatron is never
-                ' cleared, so each call adds its matches to the rows already there.
+                ' ImportRow keeps only the columns that dtPatron defines. dtPatron is cleared
+                ' first, so each call keeps only its own matches.
                 dtPatron.ImportRow(miRow)
             Next
         End Sub
         ''' <summary>
-        ''' The result list is cleared here, but dtModelos and miConteo are not, so repeated calls
-        ''' add to the table and to the count.
+        ''' The result list, dtModelos and miConteo are cleared here, so repeated calls start
+        ''' from an empty table and a zero count.
         ''' </summary>
         Private Sub llenaModelos()
             'borramos los datos de entrada previos
             listBSKRPREU.Clear()
+            dtModelos.Rows.Clear()
+            miConteo = 0
             miVsOut = False
             For Each miLin As DataRow In dtPatron.Rows
                 ' miAP is Double but esteAPT is Integer, so the pressure drop input is rounded to
@@ -598,8 +601,7 @@ Namespace Compuertas
                 ' added to dtModelos.
                 dtModelos.Rows.Add(miLinAct)
                 miConteo += 1
-                ' RowToObject swallows its own exceptions, so the list can hold fewer items than
-                ' miConteo.
+                ' A conversion error in RowToObject is passed on to the caller.
                 RowToObject(miLinAct)
             End If
 
@@ -623,7 +625,7 @@ Namespace Compuertas
                     ' LWAstr is at least 10 after the clamp above, so it is never skipped as
                     ' empty.
                     If linACT("LWAstr") <> 0 AndAlso Not limites(linACT("LWAstr"), limLwa) Then Return False
-                    If linACT("LWAab") <> 0 AndAlso Not limites(linACT("LWAstr"), limLwa) Then Return False
+                    If linACT("LWAab") <> 0 AndAlso Not limites(linACT("LWAab"), limLwa) Then Return False
                 End If
                 Return True
             Catch ex As Exception
@@ -765,7 +767,7 @@ Namespace Compuertas
                 miObjeto.DLLVERSION = drwTob("DLLVERSION")
                 listBSKRPREU.Add(miObjeto)
             Catch ex As Exception
-
+                Throw
             End Try
         End Sub
         ''' <summary>
