@@ -23,24 +23,21 @@ Namespace gen
                 Dim myAssembly = System.Reflection.Assembly.GetExecutingAssembly()
 
                 ' An unknown name returns Nothing, and the StreamReader below then throws.
-                Dim myStream = myAssembly.GetManifestResourceStream(fichero)
-                Dim myStream1 = myAssembly.GetManifestResourceStream(esquema)
+                Using myStream = myAssembly.GetManifestResourceStream(fichero), myStream1 = myAssembly.GetManifestResourceStream(esquema)
 
-                ' declaramos el lector, fichero, y el datset
-                Dim paramXmlr As IO.StreamReader
-                paramXmlr = New IO.StreamReader(myStream)
+                    ' declaramos el lector, fichero, y el datset
+                    Using paramXmlr As New IO.StreamReader(myStream), paramXsd As New IO.StreamReader(myStream1)
 
-                Dim paramXsd As IO.StreamReader
-                paramXsd = New IO.StreamReader(myStream1)
+                        ' creamos el dataset y leemos el fichero
+                        Dim resultados As New DataSet
+                        ' The schema is loaded first so the data columns take its types instead of being
+                        ' inferred.
+                        resultados.ReadXmlSchema(paramXsd)
+                        resultados.ReadXml(paramXmlr)
 
-                ' creamos el dataset y leemos el fichero
-                Dim resultados As New DataSet
-                ' The schema is loaded first so the data columns take its types instead of being
-                ' inferred.
-                resultados.ReadXmlSchema(paramXsd)
-                resultados.ReadXml(paramXmlr)
-
-                Return resultados
+                        Return resultados
+                    End Using
+                End Using
 
             Catch ex As Exception
                 Throw ex
