@@ -577,6 +577,8 @@ Public Class DISA601Service
 
         miConteo = 0
         _listDisa.Clear()
+        dtPatron.Clear()
+        dtModelos.Clear()
 
 
         miPatron()
@@ -671,7 +673,7 @@ Public Class DISA601Service
             ' 0.5)^2 = 400.
             If miV <> 0 AndAlso miPs = 0 Then
                 l("Ps") = (miV / areaUnitaria) ^ 2
-                miPs = l("Ps")
+                miPsTemp = l("Ps")
                 l("Vls") = miV
             End If
 
@@ -1335,7 +1337,7 @@ Public Class DISA601Service
             DTO.QT_H = l("PotenciaTotal_c")
             DTO.PAW_H = l("PerdidaCargaAgua_c")
             If DTO.USO.Equals("R") = False Then
-                DTO.TL2_H = TL2(DTO.QW_H, DTO.VW_H, DTO.TR_H, VI(DTO.VZU, DTO.MODELOTOBERA), rhoLR(DTO.TR_H, patm(DTO.ALTITUD)), "C", DTO.TP_K, DTO.VZU)
+                DTO.TL2_H = TL2(DTO.QW_H, DTO.VW_H, DTO.TR_H, VI(DTO.VZU, DTO.MODELOTOBERA), rhoLR(DTO.TR_H, patm(DTO.ALTITUD)), "C", DTO.TP_H, DTO.VZU)
             End If
 
             DTO.X = l("X")
