@@ -18,7 +18,7 @@ Namespace disa
             laAbsDeltaTw = Math.Abs(l.Item("T2_f") - l.Item("Tw_f"))
 
             ' Se existen paredes expostas
-            If (l.Item("X") <> 0 And l.Item("Y")) <> 0 Then
+            If l.Item("X") <> 0 AndAlso l.Item("Y") <> 0 Then
                 ldt = buscaVelW(l, "SI") ' Busca os Coeficientes
 
                 ' Every result is read and written through late-bound DataRow items, so each
@@ -126,7 +126,7 @@ Namespace disa
 
 
             ' Si existen paredes expostas
-            If (l.Item("X") <> 0 And l.Item("Y")) <> 0 Then
+            If l.Item("X") <> 0 AndAlso l.Item("Y") <> 0 Then
                 ldt = buscaVelB(l, "SI") ' Busca os Coeficientes
 
                 ' This is the inverse of the forward law: it solves X+Y = f101 * (Vmh*fk1)^f103 *
@@ -215,7 +215,7 @@ Namespace disa
 
 
             ' Si existen paredes expostas
-            If (l.Item("X") <> 0 And l.Item("Y")) <> 0 Then
+            If l.Item("X") <> 0 AndAlso l.Item("Y") <> 0 Then
                 ldt = buscaVel360(l, "SI") ' Busca los Coeficientes
 
                 ' The same inverse form as in the bidirectional calculation, using the 360
