@@ -247,7 +247,7 @@ Namespace disa
                     If CDbl(miUso) = 0 Then
                         Frio2Tubos300(miRow, buscaCoeW(miRow))
                     ElseIf CDbl(miUso) = 1 Then
-                        CalorFrio300(miRow, buscaCoe300(miRow), VW_CLim)
+                        CalorFrio300(miRow, buscaCoeW(miRow), VW_CLim)
                     ElseIf CDbl(miUso) = 2 Then
                         If miTubos = 4 Then
                             Frio300(miRow, buscaCoeW(miRow))
