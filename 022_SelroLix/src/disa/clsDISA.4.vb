@@ -68,7 +68,8 @@ Partial Public Class clsDISA
                 If l("Modelo").ToString().Contains("DISA-W") Then
                     l("PotenciaAgua_C") = l("PotenciaAgua_C") * 1.03
                 End If
-                If Math.Abs(l("PotenciaAgua_C") / 1000) / (AguaCE * (wcur / 3600) * AguaD) <= potdeseada Then
+                l("SaltoTermicoAgua_C") = Math.Abs(l("PotenciaAgua_C") / 1000) / (AguaCE * (wcur / 3600) * AguaD)
+                If l("SaltoTermicoAgua_C") <= potdeseada Then
                     Exit For
                 End If
             Next
@@ -259,7 +260,7 @@ Partial Public Class clsDISA
             potdeseada = l("SaltoTermicoAgua_f")
             Dim CurrecteOI As Double
             CurrecteOI = 0
-            ' Stops only when the rise is at or below the target and within 0.1 of it. Otherwise
+            ' Stops at the first flow whose rise is at or below the target. Otherwise
             ' it runs through 401 and the row keeps the last flow's results.
             For wcur As Integer = 50 To 401
                 l("VW_f") = wcur
@@ -267,9 +268,7 @@ Partial Public Class clsDISA
 
                 CurrecteOI = Math.Abs(l("PotenciaAgua_F") / 1000) / (AguaCE * (wcur / 3600) * AguaD)
                 If CurrecteOI <= potdeseada Then
-                    If Math.Abs(CurrecteOI - potdeseada) < 0.1 Then
-                        Exit For
-                    End If
+                    Exit For
                 End If
             Next
         End If
