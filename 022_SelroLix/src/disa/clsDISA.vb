@@ -328,6 +328,7 @@ Namespace disa
 		''' and resets the counter to 0.
 		''' </summary>
 		Public Sub Iniciame() Implements IDISA.Iniciame
+			dtPatron.Clear()
 			llenaPatron()
 			miConteo = 0
 		End Sub
@@ -366,6 +367,8 @@ Namespace disa
 		''' </summary>
 		Public Sub misModelos() Implements IDISA.misModelos
 			_listDisa.Clear()
+			dtModelos.Clear()
+			miConteo = 0
 			llenaModelos()
 		End Sub
 		Private Sub creaPatron()
