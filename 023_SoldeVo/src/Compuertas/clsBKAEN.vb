@@ -585,7 +585,7 @@ Namespace Compuertas
                     End If
                     'LWAab
                     If linACT.Item("LWAab") <> 0 Then
-                        If Not limites(linACT("LWAstr"), limLwa) Then Return False
+                        If Not limites(linACT("LWAab"), limLwa) Then Return False
                     End If
 
                 End If
