@@ -39,7 +39,7 @@ Partial Public Class frmKWBx
                 ' Only an existing line passes its stored price into the dialog. A new line
                 ' (number 0) starts at 0.
                 Dim Black As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
-                Dim frm As New frmProyectoLinea(Pos1, Pos2, Ref, texto, Observa, Unidades, Black, False, "KWB", Lin)
+                Using frm As New frmProyectoLinea(Pos1, Pos2, Ref, texto, Observa, Unidades, Black, False, "KWB", Lin)
                 frm.ShowDialog()
                 If frm.estado Then
 
@@ -60,7 +60,7 @@ Partial Public Class frmKWBx
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                frm.Dispose()
+                End Using
 
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
