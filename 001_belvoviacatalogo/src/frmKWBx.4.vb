@@ -267,7 +267,7 @@ Partial Public Class frmKWBx
                 End If
             End If
             cmbAire.SelectedValue.Equals("ZA")
-            If ((CDbl(txtVZU.Text) = 0 And CDbl(txtVAB.Text) = 0) And (CDbl(txtAPTZU.Text) = 0 And CDbl(txtAPTAB.Text) = 0) And txtLWAZU.Text = 0 And txtX.Text = 0 And txtY.Text = 0 And txtVMAX.Text = 0 And txtATK.Text = 0 And txtXKR.Text = 0 And txtI.Text = 0 And txtTV.Text = 0) Then
+            If ((CDbl(txtVZU.Text) = 0 And CDbl(txtVAB.Text) = 0) And (CDbl(txtAPTZU.Text) = 0 And CDbl(txtAPTAB.Text) = 0) And txtLWAZU.Text = 0 And txtLWAAB.Text = 0 And txtX.Text = 0 And txtY.Text = 0 And txtVMAX.Text = 0 And txtATK.Text = 0 And txtXKR.Text = 0 And txtATH.Text = 0 And txtI.Text = 0 And txtTV.Text = 0) Then
                 txtVZU.Focus()
                 Throw New Exception(SacaError("5210", superFrm.textosTB))
 
@@ -420,7 +420,7 @@ Partial Public Class frmKWBx
             unlockAll(allTxt)
             ' A nonzero LWAZU disables LWAAB before the lock rules run. Zero re-enables it. Any
             ' non-numeric LWAZU text also re-enables it but leaves other locks as they were.
-            If sender.name = "txtLWAZU" And sender.valorNumerico <> 0 Then
+            If txtLWAZU.valorNumerico <> 0 Then
                 txtLWAAB.Enabled = False
             End If
             If sender.name = "txtLWAZU" And sender.valorNumerico = 0 Then
