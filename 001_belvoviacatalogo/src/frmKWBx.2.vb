@@ -200,6 +200,7 @@ Partial Public Class frmKWBx
                 IniCmbTemperatura()
             Else
                 picIR.Image = rm.GetObject("EE")
+                CuadrosNew = IModelFN.sacaCuadroFn("KWB", "*")
             End If
             checkVar()
             limitesForm()
