@@ -181,10 +181,10 @@ Partial Public Class frmKGRR : Inherits controles.frmBaseA
     End Sub
 
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtYH.TextChanged, txtX.TextChanged, txtVZU.TextChanged, txtVMAX.TextChanged, txtTV.TextChanged, txtLWA.TextChanged, txtI.TextChanged, txtATK.TextChanged, txtATH.TextChanged, txtAPT.TextChanged, txtXKR.TextChanged, txtY.TextChanged
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             ' Every box is re-enabled before the locks are worked out again from the current
             ' values. This way, clearing an input frees any box that was locked because of it.
-            ' Text that is not numeric leaves the locks as they are.
+            ' Other text that is not numeric leaves the locks as they are.
             unlockAll(allTxt)
             lockCajas()
         End If
