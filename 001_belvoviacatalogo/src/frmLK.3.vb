@@ -213,9 +213,9 @@ Partial Public Class frmLK
     End Sub
 
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtTV.TextChanged, txtI.TextChanged, txtXKR.TextChanged, txtATK.TextChanged, txtVMAX.TextChanged, txtY.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged
-        ' Only numeric text triggers this. Everything is unlocked first, so a box freed by a
+        ' Only numeric or empty text triggers this. Everything is unlocked first, so a box freed by a
         ' cleared or changed input becomes editable again before the locks are recomputed.
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             Call unlockAll(allTxt)
             Call lockCajas()
         End If
