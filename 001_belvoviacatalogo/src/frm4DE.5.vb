@@ -59,8 +59,8 @@ Partial Public Class frm4DE
     End Sub
 
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtTV.TextChanged, txtI.TextChanged, txtXKR.TextChanged, txtATK.TextChanged, txtVMAX.TextChanged, txtY.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, txtYH.TextChanged, txtATH.TextChanged
-        If IsNumeric(sender.Text) Then
-            ' Unlocking everything first makes the locks follow only the current values. Text that
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
+            ' Unlocking everything first makes the locks follow only the current values. Other text that
             ' is not numeric leaves the locks as they are.
             unlockAll(allTxt)
             lockCajas()

@@ -863,10 +863,10 @@ Public Class frm4DF
     End Sub
     ''' <summary>
     ''' Locks are always rebuilt from scratch: all boxes are re-enabled and then lockCajas runs.
-    ''' Non-numeric text, such as an empty box while typing, leaves the current locks untouched.
+    ''' Non-numeric text other than an empty box leaves the current locks untouched.
     ''' </summary>
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtLwa.TextChanged, txtApt.TextChanged, txtX.TextChanged, txtVMax.TextChanged, txtAtk.TextChanged, txtXkr.TextChanged, txtI.TextChanged, txtTV.TextChanged
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(allTxt)
             lockCajas()
         End If

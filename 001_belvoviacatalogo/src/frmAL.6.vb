@@ -253,10 +253,10 @@ Partial Public Class frmAL
 
     ''' <summary>
     ''' Every box is unlocked and then locked again, so an edit can bring back a box that an earlier
-    ''' value had determined. Non-numeric text, including an empty box, changes nothing.
+    ''' value had determined. Non-numeric text other than an empty box changes nothing.
     ''' </summary>
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtTV.TextChanged, txtI.TextChanged, txtXKR.TextChanged, txtATK.TextChanged, txtVMAX.TextChanged, txtY.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, txtYH.TextChanged, txtATH.TextChanged
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(allTxt)
             lockCajas()
         End If

@@ -22,7 +22,7 @@ Partial Public Class frmAUDIX
     Private Sub txt_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtLwaab.TextChanged, txtVab.TextChanged, _
         txtAptab.TextChanged, txtAptzu.TextChanged, txtLwazu.TextChanged, txtVzu.TextChanged
 
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             ' Locks are rebuilt on every numeric edit. Everything is reopened, then lockCajas
             ' works out again which boxes follow from the filled ones, so setting a value back to
             ' 0 frees the boxes it had locked.

@@ -249,8 +249,8 @@ Partial Public Class frmBSG
                                                                     txtATH.TextChanged, txtTV.TextChanged
 
         ' Locks are rebuilt from scratch on each numeric entry so they match the current values.
-        ' Non-numeric text, including an empty box, leaves the current locks as they are.
-        If IsNumeric(sender.Text) Then
+        ' Non-numeric text other than an empty box leaves the current locks as they are.
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             Me.unlockAll(allTxt)
             Me.lockCajas()
         End If

@@ -251,10 +251,10 @@ Partial Public Class frmCDD
         End Try
     End Sub
     Private Sub txt_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtVZU.TextChanged, txtTV.TextChanged, txtI.TextChanged, txtXKR.TextChanged, txtATK.TextChanged, txtVMAX.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged
-        ' Non-numeric text, such as an empty or half-typed value, leaves the locks as they are.
+        ' Non-numeric text, such as a half-typed value, leaves the locks as they are.
         ' Otherwise all boxes are unlocked before being locked again, so locks from earlier values
         ' do not stay.
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             Call unlockAll(allTxt)
             Call lockCajas()
         End If

@@ -312,7 +312,7 @@ Partial Public Class frmCOMBIDQJ
         txtAptzu.TextChanged, txtAptab.TextChanged, txtVzu.TextChanged, txtVab.TextChanged, txtVmax.TextChanged,
         txtX.TextChanged, txtI.TextChanged, txtAtk.TextChanged, txtXkr.TextChanged, txtTv.TextChanged
 
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
 
             ' Locks are rebuilt from scratch on every numeric change, so clearing a value releases
             ' the boxes that were locked because of it.

@@ -310,11 +310,11 @@ Partial Public Class frmCOMBIDSC
 #Region "Clases Nuevas"
     ''' <summary>
     ''' Every numeric edit unlocks all boxes and then derives the locks again from scratch.
-    ''' Non-numeric text leaves the locks as they are. A non-zero LWAZU disables LWAAB. Zero or
-    ''' non-numeric text in LWAZU re-enables it.
+    ''' Non-numeric text other than an empty box leaves the locks as they are. A non-zero LWAZU
+    ''' disables LWAAB. Zero or non-numeric text in LWAZU re-enables it.
     ''' </summary>
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtTV.TextChanged, txtATK.TextChanged, txtXKR.TextChanged, txtATH.TextChanged, txtLWAZU.TextChanged, txtLWAAB.TextChanged, txtI.TextChanged, txtY.TextChanged, txtX.TextChanged, txtVMAX.TextChanged, txtVAB.TextChanged, txtAPTZU.TextChanged, txtAPTAB.TextChanged
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(Me.allTxt)
             If sender.name = "txtLWAZU" And sender.valorNumerico <> 0 Then
                 txtLWAAB.Enabled = False

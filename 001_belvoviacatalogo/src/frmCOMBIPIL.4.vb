@@ -299,7 +299,7 @@ Partial Public Class frmCOMBIPIL
 
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVzu.TextChanged, txtVab.TextChanged, txtLwaab.TextChanged, txtLwazu.TextChanged, txtAptab.TextChanged, txtAptzu.TextChanged, txtVmax.TextChanged, txtX.TextChanged, txtXkr.TextChanged, txtI.TextChanged,
     txtTv.TextChanged, txtAtk.TextChanged
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             ' Locks are rebuilt from scratch on every numeric edit, so clearing a value releases
             ' the boxes it had determined.
             unlockAll(allTxt)

@@ -135,9 +135,9 @@ Partial Public Class frmDAV
     txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, txtVZU.TextChanged, txtYH.TextChanged,
     txtATH.TextChanged, txtEH.TextChanged
         ' Every numeric edit unlocks all boxes and rebuilds the locks from scratch, so changing or
-        ' zeroing a value frees the boxes it had fixed. Non-numeric text leaves the current locks
-        ' unchanged.
-        If IsNumeric(sender.Text) Then
+        ' zeroing a value frees the boxes it had fixed. Other non-numeric text leaves the current
+        ' locks unchanged.
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(allTxt)
             lockCajas()
         End If

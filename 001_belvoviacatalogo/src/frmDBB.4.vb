@@ -213,7 +213,7 @@ Partial Public Class frmDBB
 
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtTV.TextChanged, txtI.TextChanged, txtXKR.TextChanged, txtATK.TextChanged, txtVMAX.TextChanged, txtY.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, txtVMAXm.TextChanged, txtVMAXs.TextChanged
         'para que gestione los caminos en los q los cuadros solo tiene un cuadro de entrada
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(allTxt)
             lockCajas()
         End If

@@ -343,12 +343,12 @@ Partial Public Class frmDBBRR
 
     ''' <summary>
     ''' Unlocking everything before re-locking lets a box become editable again once a value it
-    ''' depends on is cleared. Non-numeric text, such as an empty box or a lone minus sign
+    ''' depends on is cleared. Non-numeric text other than an empty box, such as a lone minus sign
     ''' mid-typing, leaves the previous lock state unchanged. txtVk is not in this list and never
     ''' triggers it.
     ''' </summary>
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtTV.TextChanged, txtI.TextChanged, txtVMAX.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, txtYH.TextChanged, txtATH.TextChanged
-        If Not IsNumeric(sender.Text) Then Exit Sub
+        If Not IsNumeric(sender.Text) AndAlso sender.Text <> "" Then Exit Sub
         unlockAll(allTxt)
         lockCajas()
     End Sub

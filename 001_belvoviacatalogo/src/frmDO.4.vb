@@ -338,14 +338,14 @@ Partial Public Class frmDO
     End Sub
 
     ''' <summary>
-    ''' Only numeric text triggers this. All boxes are unlocked first so the locks are rebuilt
+    ''' Only numeric or empty text triggers this. All boxes are unlocked first so the locks are rebuilt
     ''' from the current values rather than piling up on earlier ones.
     ''' </summary>
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, _
                     txtX.TextChanged, txtY.TextChanged, txtVMAX.TextChanged, txtATK.TextChanged, _
                     txtXKR.TextChanged, txtI.TextChanged, txtTV.TextChanged
 
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
 
             unlockAll(allTxt)
             lockCajas()

@@ -51,7 +51,7 @@ Partial Public Class frmDQJF
     End Sub
 
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtTV.TextChanged, txtI.TextChanged, txtVMAX.TextChanged, txtY.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, txtYH.TextChanged, txtATH.TextChanged
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             ' Everything is unlocked before recomputing, so changing an entry can release boxes it
             ' had locked.
             unlockAll(allTxt)

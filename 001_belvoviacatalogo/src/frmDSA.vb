@@ -899,11 +899,11 @@ Public Class frmDSA
 #Region "controles"
     ''' <summary>
     ''' Any numeric edit rebuilds the lock state from scratch: first everything is unlocked, then
-    ''' lockCajas locks again. Non-numeric text, such as an empty box mid-edit, leaves the current
+    ''' lockCajas locks again. Non-numeric text other than an empty box leaves the current
     ''' locks untouched.
     ''' </summary>
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, txtY.TextChanged, txtVMAX.TextChanged, txtATH.TextChanged, txtYH.TextChanged, txtI.TextChanged, txtTV.TextChanged
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(allTxt)
             lockCajas()
         End If

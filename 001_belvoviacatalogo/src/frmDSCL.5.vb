@@ -245,9 +245,9 @@ Partial Public Class frmDSCL
         txtX.TextChanged,
         txtLWA.TextChanged,
         txtAPT.TextChanged
-        ' Non-numeric text leaves the lock state as it is. A numeric edit unlocks every box and
-        ' then relocks whatever can be derived from the new values.
-        If IsNumeric(sender.Text) Then
+        ' Non-numeric text other than an empty box leaves the lock state as it is. A numeric
+        ' edit unlocks every box and then relocks whatever can be derived from the new values.
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(allTxt)
 
             lockCajas()

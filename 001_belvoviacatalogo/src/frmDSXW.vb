@@ -1072,10 +1072,10 @@ Public Class frmDSXW
 #Region "BIM Validar"
 
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtTV.TextChanged, txtI.TextChanged, txtXKR.TextChanged, txtATK.TextChanged, txtVMAX.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged
-        If IsNumeric(sender.Text()) Then
+        If IsNumeric(sender.Text()) OrElse sender.Text() = "" Then
             ' Every box is re-enabled before the locks are worked out again. Clearing a value
-            ' therefore frees the boxes that depended on it. Non-numeric text leaves the current
-            ' locks as they are.
+            ' therefore frees the boxes that depended on it. Other non-numeric text leaves the
+            ' current locks as they are.
             unlockAll(allTxt)
             lockCajas()
         End If

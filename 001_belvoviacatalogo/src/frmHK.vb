@@ -1137,12 +1137,12 @@ Public Class frmHK
   End Sub
 
   ''' <summary>
-  ''' Only numeric text triggers this. Every box is re-enabled and the locking is rebuilt from
+  ''' Only numeric or empty text triggers this. Every box is re-enabled and the locking is rebuilt from
   ''' scratch, so clearing a value frees the boxes that depended on it.
   ''' </summary>
   Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged,
                                                                          txtVLECK.TextChanged, txtVSTIRN.TextChanged, txtGRADOS.TextChanged
-    If IsNumeric(sender.Text) Then
+    If IsNumeric(sender.Text) OrElse sender.Text = "" Then
       unlockAll(allTxt)
       lockCajas()
     End If

@@ -237,7 +237,7 @@ Partial Public Class frmIBQ
     End Sub
 
     ''' <summary>
-    ''' Only numeric text triggers this, so emptying a box does not re-run the locking. Unlocking
+    ''' Only numeric or empty text triggers this, so emptying a box re-runs the locking. Unlocking
     ''' everything first makes the locks reflect the current values rather than piling up from
     ''' earlier edits.
     ''' </summary>
@@ -245,7 +245,7 @@ Partial Public Class frmIBQ
                                                                        txtXKR.TextChanged, txtVMAX.TextChanged, txtATK.TextChanged,
                                                                        txtX.TextChanged, txtY.TextChanged, txtLWA.TextChanged,
                                                                        txtYH.TextChanged, txtATH.TextChanged, txtI.TextChanged
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(allTxt)
             lockCajas()
         End If

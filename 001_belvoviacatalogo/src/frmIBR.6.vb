@@ -254,9 +254,9 @@ Partial Public Class frmIBR
 #Region "reCalculo"
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtTV.TextChanged, txtI.TextChanged, txtXKR.TextChanged, txtATK.TextChanged, txtVMAX.TextChanged, txtY.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, txtYH.TextChanged, txtATH.TextChanged
         Dim PadreReal As Object = sender
-        ' Non-numeric text, such as a half-typed entry, leaves the locks as they are; numeric text
-        ' clears every lock and rebuilds them from the current values.
-        If IsNumeric(PadreReal.Text) Then
+        ' Non-numeric text, such as a half-typed entry, leaves the locks as they are; numeric or
+        ' empty text clears every lock and rebuilds them from the current values.
+        If IsNumeric(PadreReal.Text) OrElse PadreReal.Text = "" Then
             unlockAll(allTxt)
             lockCajas()
         End If

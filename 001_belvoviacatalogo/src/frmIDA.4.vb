@@ -418,9 +418,9 @@ Partial Public Class frmIDA
                 txtXKR.TextChanged, txtATK.TextChanged, txtVMAX.TextChanged, txtX.TextChanged,
                 txtLWA.TextChanged, txtAPT.TextChanged, txtATH.TextChanged
         ' Locks are rebuilt from scratch: unlocking first lets a box that was fixed by a value now
-        ' cleared become editable again. Non-numeric text leaves the previous lock state
+        ' cleared become editable again. Other non-numeric text leaves the previous lock state
         ' untouched.
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             Call unlockAll(allTxt)
             Call lockCajas()
         End If

@@ -358,11 +358,11 @@ Partial Public Class frmIGA
 
 #Region "textbox"
     ''' <summary>
-    ''' Only numeric text recomputes locks; everything is re-enabled first so that clearing a value
-    ''' can free boxes locked earlier. Non-numeric text leaves the previous lock state.
+    ''' Only numeric or empty text recomputes locks; everything is re-enabled first so that
+    ''' clearing a value can free boxes locked earlier. Other text leaves the previous lock state.
     ''' </summary>
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtTV.TextChanged, txtI.TextChanged, txtXKR.TextChanged, txtATK.TextChanged, txtVMAX.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(allTxt)
             lockCajas()
         End If

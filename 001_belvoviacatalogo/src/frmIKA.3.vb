@@ -374,11 +374,11 @@ Partial Public Class frmIKA
     ''' <summary>
     ''' Any numeric edit clears every lock and recomputes the locks from scratch, so a box locked
     ''' because of a value that has since changed becomes editable again. Non-numeric text, such as
-    ''' an empty box while typing, leaves the current locks as they are.
+    ''' a lone minus sign while typing, leaves the current locks as they are.
     ''' </summary>
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles _
         txtVZU.TextChanged, txtTV.TextChanged, txtI.TextChanged, txtVMAX.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, txtYH.TextChanged, txtATH.TextChanged
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             Me.unlockAll(allTxt)
             lockCajas()
         End If

@@ -1069,11 +1069,11 @@ fin:
     End Sub
 
     ''' <summary>
-    ''' Runs only when the text is numeric. All boxes are unlocked first and the locks are rebuilt
-    ''' from scratch, so clearing a value frees the boxes that depended on it.
+    ''' Runs only when the text is numeric or empty. All boxes are unlocked first and the locks
+    ''' are rebuilt from scratch, so clearing a value frees the boxes that depended on it.
     ''' </summary>
     Private Sub txt_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtVZU.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, txtVSTIRN.TextChanged, txtGRADOS.TextChanged
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(allTxt)
             lockCajas()
         End If

@@ -212,9 +212,9 @@ Partial Public Class frmKG
         txtYH.TextChanged, txtATH.TextChanged, txtXKR.TextChanged, txtI.TextChanged
 
         ' Locks are rebuilt from scratch on every numeric edit, so clearing a value can free boxes
-        ' it had locked. Non-numeric text, such as an empty box mid-typing, leaves the current
+        ' it had locked. Non-numeric text, such as a lone minus sign mid-typing, leaves the current
         ' locks unchanged.
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(allTxt)
             lockCajas()
         End If

@@ -414,7 +414,7 @@ Partial Public Class frmKWBx
         End Try
     End Sub
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtAPTZU.TextChanged, txtLWAZU.TextChanged, txtVZU.TextChanged, txtAPTAB.TextChanged, txtVAB.TextChanged, txtTV.TextChanged, txtI.TextChanged, txtXKR.TextChanged, txtATK.TextChanged, txtVMAX.TextChanged, txtX.TextChanged, txtY.TextChanged, txtLWAAB.TextChanged, txtATH.TextChanged
-        If (IsNumeric(sender.Text)) Then
+        If (IsNumeric(sender.Text)) OrElse sender.Text = "" Then
             ' Locks are rebuilt from scratch on every numeric edit. Re-enabling everything first
             ' lets a cleared value release the boxes it had locked.
             unlockAll(allTxt)

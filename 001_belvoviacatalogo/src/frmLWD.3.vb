@@ -185,7 +185,7 @@ Partial Public Class frmLWD
         txtLWA.TextChanged,
         txtAPT.TextChanged
         ' A numeric edit unlocks every box and then relocks whatever the new values determine.
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(allTxt)
             lockCajas()
         End If

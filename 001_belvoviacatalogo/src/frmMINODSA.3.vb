@@ -238,9 +238,9 @@ Partial Public Class frmMINODSA
         End Try
     End Sub
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtTV.TextChanged, txtI.TextChanged, txtXKR.TextChanged, txtATK.TextChanged, txtVMAX.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, txtVZU.TextChanged
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             ' Locks are rebuilt from scratch on every numeric edit, so clearing a value can free a
-            ' box that was locked earlier. Non-numeric text leaves the current locks unchanged.
+            ' box that was locked earlier. Other non-numeric text leaves the current locks unchanged.
             unlockAll(allTxt)
             lockCajas()
         End If

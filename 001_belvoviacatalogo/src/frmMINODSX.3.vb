@@ -245,9 +245,9 @@ Partial Public Class frmMINODSX
 #Region "TextChanged"
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles _
         txtVZU.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, txtX.TextChanged, txtVMAX.TextChanged, txtATK.TextChanged, txtXKR.TextChanged, txtI.TextChanged, txtTV.TextChanged
-        ' Non-numeric text, such as a box being cleared, leaves the locks as they are. Numeric
-        ' text rebuilds all locks from scratch.
-        If IsNumeric(sender.Text) Then
+        ' Non-numeric text other than an empty box leaves the locks as they are. Numeric
+        ' or empty text rebuilds all locks from scratch.
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(allTxt)
             lockCajas()
         End If

@@ -302,7 +302,7 @@ Partial Public Class frmPA
 #Region "Cajas Control"
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtTV.TextChanged,
                                                             txtI.TextChanged, txtXKR.TextChanged, txtATK.TextChanged, txtVMAX.TextChanged, txtY.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, txtYH.TextChanged, txtATH.TextChanged
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             ' Locks are rebuilt from scratch on every numeric edit. This re-enables a box whose
             ' deciding inputs were just cleared.
             unlockAll(allTxt)

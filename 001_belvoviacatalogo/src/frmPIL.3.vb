@@ -284,7 +284,7 @@ Partial Public Class frmPIL
                 txtTV.TextChanged, txtX.TextChanged, txtXKR.TextChanged, txtVZU.TextChanged
         ' Any numeric edit clears every lock and rebuilds them, so the locks always reflect the
         ' current values and never earlier ones.
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(allTxt)
             lockCajas()
         End If

@@ -329,7 +329,7 @@ Partial Public Class frmPUSH
             txtLWA.TextChanged, txtAPT.TextChanged, txtVZU.TextChanged, txtYH.TextChanged, txtATH.TextChanged
         ' On any numeric edit, all boxes are re-enabled and the locks rebuilt, so clearing a value
         ' frees the boxes that depended on it.
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(allTxt)
             lockCajas()
         End If

@@ -985,9 +985,9 @@ Public Class frmQA
         End Try
     End Sub
     Private Sub Txt_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTV.TextChanged, txtATK.TextChanged, txtVMAX.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, txtVZU.TextChanged
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             ' Clears every lock before recomputing them, so locks from earlier values do not
-            ' survive. Non-numeric text (such as an empty box while typing) leaves the current
+            ' survive. Non-numeric text other than an empty box leaves the current
             ' locks as they are.
             unlockAll(allTxt)
             lockCajas()

@@ -897,10 +897,10 @@ Public Class frmSARQP
     End Sub
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles _
         txtVZU.TextChanged, txtAPT.TextChanged, txtLWA.TextChanged, txtX.TextChanged, txtVMAX.TextChanged, txtI.TextChanged, txtTV.TextChanged
-        ' Non-numeric text, such as an empty box while typing, leaves the current lock state
+        ' Non-numeric text other than an empty box leaves the current lock state
         ' untouched. Each numeric change unlocks everything and derives the locks again from
         ' scratch.
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(allTxt)
             Call lockCajas()
         End If

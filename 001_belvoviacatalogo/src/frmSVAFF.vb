@@ -757,12 +757,12 @@ Public Class frmSVAFF
  End Sub
 
  ''' <summary>
- ''' Only numeric text re-evaluates the locks. Every box is unlocked first so a box locked by an
+ ''' Only numeric or empty text re-evaluates the locks. Every box is unlocked first so a box locked by an
  ''' older combination can be locked again or freed.
  ''' </summary>
  Private Sub txt_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtVZU.TextChanged, txtLWA.TextChanged,
                                                                                    txtAPT.TextChanged
-  If IsNumeric(sender.Text) Then
+  If IsNumeric(sender.Text) OrElse sender.Text = "" Then
    unlockAll(allTxt)
    lockCajas()
   End If

@@ -790,11 +790,11 @@ Public Class frmSVAFS
 
 
     ''' <summary>
-    ''' Lock state is rebuilt from scratch on every numeric edit, so setting a value back to zero
-    ''' releases the boxes it had locked. Text that is not numeric leaves the locks as they were.
+    ''' Lock state is rebuilt from scratch on every numeric or empty edit, so setting a value back
+    ''' to zero releases the boxes it had locked. Other text leaves the locks as they were.
     ''' </summary>
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(allTxt)
             lockCajas()
         End If

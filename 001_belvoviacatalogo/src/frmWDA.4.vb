@@ -276,9 +276,9 @@ Partial Public Class frmWDA
         txtYH.TextChanged, txtI.TextChanged, txtTV.TextChanged
 
 
-        ' Non-numeric text leaves the locks as they are. Numeric text unlocks every box and
+        ' Text neither numeric nor empty leaves the locks. Other text unlocks every box and
         ' rebuilds the locks, so a box derived from older inputs becomes editable again.
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(allTxt)
             lockCajas()
         End If

@@ -259,11 +259,11 @@ Partial Public Class frmWGA
     End Sub
 
     ''' <summary>
-    ''' Non-numeric text, such as empty or partial input, leaves the current locks as they are.
+    ''' Non-numeric text, such as partial input, leaves the current locks as they are.
     ''' txtVk is not in this list.
     ''' </summary>
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtTV.TextChanged, txtI.TextChanged, txtVMAX.TextChanged, txtX.TextChanged, txtLWA.TextChanged, txtAPT.TextChanged, txtYH.TextChanged, txtATH.TextChanged, txtXKR.TextChanged, txtATK.TextChanged, txtY.TextChanged
-        If IsNumeric(sender.Text) Then
+        If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(allTxt)
             lockCajas()
         End If
