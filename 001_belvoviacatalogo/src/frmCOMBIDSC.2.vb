@@ -259,7 +259,7 @@ Partial Public Class frmCOMBIDSC
                 IniCmbTemperatura()
             Else
                 picIR.Image = rm.GetObject("EE")
-
+                CuadrosNew = iModelFN.sacaCuadroFn("COMBIDSC", "*")
             End If
             checkVar()
             limitesForm()
