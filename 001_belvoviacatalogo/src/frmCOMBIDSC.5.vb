@@ -121,8 +121,8 @@ Partial Public Class frmCOMBIDSC
             cmbAire.SelectedValue.Equals("ZA")
             ' At least one of these boxes must hold a value, otherwise error 5210 is raised.
             If CDbl(txtVZU.Text) = 0 And CDbl(txtVAB.Text) = 0 And CDbl(txtAPTZU.Text) = 0 And CDbl(txtAPTAB.Text) = 0 And
-                CDbl(txtLWAZU.Text) = 0 And CDbl(txtX.Text) = 0 And CDbl(txtY.Text) = 0 And CDbl(txtVMAX.Text) = 0 And
-                 CDbl(txtATK.Text) = 0 And CDbl(txtXKR.Text) = 0 And CDbl(txtI.Text) = 0 And CDbl(txtTV.Text) = 0 Then
+                CDbl(txtLWAZU.Text) = 0 And CDbl(txtLWAAB.Text) = 0 And CDbl(txtX.Text) = 0 And CDbl(txtY.Text) = 0 And CDbl(txtVMAX.Text) = 0 And
+                 CDbl(txtATK.Text) = 0 And CDbl(txtXKR.Text) = 0 And CDbl(txtATH.Text) = 0 And CDbl(txtI.Text) = 0 And CDbl(txtTV.Text) = 0 Then
                 txtVZU.Focus()
                 Throw New Exception(SacaError("5210", superFrm.textosTB))
             End If
@@ -316,7 +316,7 @@ Partial Public Class frmCOMBIDSC
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtVZU.TextChanged, txtTV.TextChanged, txtATK.TextChanged, txtXKR.TextChanged, txtATH.TextChanged, txtLWAZU.TextChanged, txtLWAAB.TextChanged, txtI.TextChanged, txtY.TextChanged, txtX.TextChanged, txtVMAX.TextChanged, txtVAB.TextChanged, txtAPTZU.TextChanged, txtAPTAB.TextChanged
         If IsNumeric(sender.Text) OrElse sender.Text = "" Then
             unlockAll(Me.allTxt)
-            If sender.name = "txtLWAZU" And sender.valorNumerico <> 0 Then
+            If txtLWAZU.valorNumerico <> 0 Then
                 txtLWAAB.Enabled = False
             End If
             If sender.name = "txtLWAZU" And sender.valorNumerico = 0 Then
