@@ -212,6 +212,32 @@ Public Class DamperScreensTests
         Assert.Equal("HK-P", Celda(r(0), "TIPO"))
         Assert.Equal("6,6", Celda(r(0), "VSTIRN"))
     End Sub
+
+    ''' <summary>
+    ''' The limits window (Info) of the butterfly damper fills the row of the face velocity box with
+    ''' its range.
+    ''' </summary>
+    <Fact>
+    Public Sub ButterflyDamperHK_Limits_ShowTheFaceVelocityRange()
+        Dim t = Vigila()
+        Try
+            Dim f = Abre(New frmHK)
+            Escribe(f, "txtVZU", "1500")
+            Pulsa(f, "tsCalculo")
+            Dim caja = CType(Control(f, "txtVSTIRN"), belvovia.controles.mCaja)
+            ' The boxes that showlimits hands over (Info); the rows are filled by Cargamodelo.
+            Dim cajas = Control(f, "pnCalculo").Controls.OfType(Of belvovia.controles.mCaja).Where(Function(c) c.Name.StartsWith("txt")).ToList
+            Using limites As New frmLimitesClapeta(cajas, "HK", "Z")
+                limites.Cargamodelo()
+                Assert.True(caja.limiteMaximo > 0)
+                Assert.Equal(Format(caja.limiteMaximo, "#0.0"), Control(limites, "txtVstirnMax").Text)
+                Assert.Equal(Format(caja.limiteMinimo, "#0.0"), Control(limites, "txtVstirnMin").Text)
+            End Using
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        Finally
+            t.Stop()
+        End Try
+    End Sub
     ''' <summary>
     ''' A MWSK model saved as a line of the open project (frmProyectoLinea accepted) is listed by the
     ''' project window, which loads its lines and texts without an error, and reopens it in frmMWSK.

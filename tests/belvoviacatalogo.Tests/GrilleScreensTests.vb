@@ -271,4 +271,42 @@ Public Class GrilleScreensTests
             If f IsNot Nothing Then f.Dispose()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' A box whose value locked other boxes, cleared again: the locks are worked out anew, as for a
+    ''' 0, so the boxes that only its value had fixed can be typed into again.
+    ''' </summary>
+    <Theory>
+    <InlineData("frmKG")>
+    <InlineData("frmLK")>
+    <InlineData("frmKGRR")>
+    <InlineData("frmKWBx")>
+    <InlineData("frmCOMBIDSC")>
+    Public Sub ClearingABox_FreesTheBoxesItsValueLocked(nombre As String)
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Try
+            f = Abre(nombre)
+            Dim cajas = Control(f, "pnCalculo").Controls.OfType(Of belvovia.controles.mCaja).Where(Function(c) c.Name.StartsWith("txt")).ToList
+            Dim cerradas = Function() String.Join(",", cajas.Where(Function(c) Not c.Enabled).Select(Function(c) c.Name))
+            Escribe(f, "txtVZU", "300")
+            Dim antes = cerradas()
+            Dim probadas = 0
+            For Each caja In cajas.Where(Function(c) c.Visible AndAlso c.Enabled AndAlso c.Name <> "txtVZU" AndAlso c.Name <> "txtL").ToList
+                Dim texto = caja.Text
+                Escribe(f, caja.Name, "2")
+                If cerradas() <> antes Then
+                    probadas += 1
+                    Escribe(f, caja.Name, "")
+                    Assert.True(antes = cerradas(), nombre & "." & caja.Name & " cleared: " & cerradas() & " <> " & antes)
+                End If
+                Escribe(f, caja.Name, texto)
+            Next
+            Assert.True(probadas > 0, nombre)
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
 End Class
