@@ -197,8 +197,8 @@ Partial Public Class frmVAQS
             If txtVs.Text = txtVsBis.Text Then txtVsBis.Text = 0
 
             If CDbl(txtVs.Text) < CDbl(txtVsBis.Text) Then
-                Dim AUX1 As Integer = txtVs.Text
-                Dim AUX2 As Integer = txtVsBis.Text
+                Dim AUX1 As Double = txtVs.Text
+                Dim AUX2 As Double = txtVsBis.Text
                 txtVs.Text = AUX2
                 txtVsBis.Text = AUX1
             End If
