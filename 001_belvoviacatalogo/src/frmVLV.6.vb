@@ -56,8 +56,8 @@ Partial Public Class frmVLV
                 txtVsBis.Text = 0
             End If
             If CDbl(txtVs.Text) < CDbl(txtVsBis.Text) Then
-                Dim aux1 As Integer = CInt(txtVs.Text)
-                Dim aux2 As Integer = CInt(txtVsBis.Text)
+                Dim aux1 As Double = CDbl(txtVs.Text)
+                Dim aux2 As Double = CDbl(txtVsBis.Text)
                 txtVs.Text = aux2
                 txtVsBis.Text = aux1
             End If
