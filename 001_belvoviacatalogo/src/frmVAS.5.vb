@@ -16,8 +16,8 @@ Partial Public Class frmVAS
             For Each item In iModel.MotoresNew.Motores
                 List.Add(New cmbItems(item.Id, ""))
             Next
-            ' With no motors, First throws. The empty catch then leaves cmbMotor as it was.
-            IniCombo(cmbMotor, List, List.First.ID)
+            ' With no motors, the combo is filled with the empty list and no default value.
+            IniCombo(cmbMotor, List, If(List.Count > 0, List.First.ID, ""))
         Catch ex As Exception
         End Try
     End Sub
