@@ -94,8 +94,10 @@ Partial Public Class frmVMPQ
     ''' <summary>
     ''' This handles SelectionChangeCommitted, which fires only when the user picks an item.
     ''' Refilling lists and setting cmbH.Text here therefore does not re-enter these handlers.
+    ''' While it runs, Text still holds the item picked before, so it is first set from SelectedItem.
     ''' </summary>
     Private Sub cmbB_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbB.SelectionChangeCommitted
+        cmbB.Text = cmbB.SelectedItem
         If cmbB.Text = 0 Then
             IniCmbBases()
         End If
@@ -106,6 +108,7 @@ Partial Public Class frmVMPQ
         cmbH.Text = altura
     End Sub
     Private Sub cmbH_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbH.SelectionChangeCommitted
+        cmbH.Text = cmbH.SelectedItem
         If cmbH.Text = 0 Then
             IniCmbAlturas()
         End If
