@@ -234,15 +234,15 @@ Partial Public Class frmVMPQ
 
     Private Sub fichaRevisada()
         Try
-            ' Limits are set before the checks below, because LimitesMira tests against the limits
-            ' limitesForm writes.
-            limitesForm()
-            ' Empty fields become 0 so that CDbl below does not fail on empty text.
+            ' Empty fields become 0 so that CDbl below and in limitesForm does not fail on empty text.
             If txtVzu.Text = "" Then txtVzu.Text = CStr(0)
             If txtRs.Text = "" Then txtRs.Text = CStr(0)
             If txtApt.Text = "" Then txtApt.Text = CStr(0)
             If txtLwaST.Text = "" Then txtLwaST.Text = CStr(0)
             If txtLwaAB.Text = "" Then txtLwaAB.Text = CStr(0)
+            ' Limits are set before the checks below, because LimitesMira tests against the limits
+            ' limitesForm writes.
+            limitesForm()
 
             ' Index 0 of cmbCalculo checks flow. Any other index checks velocity.
             If cmbCalculo.SelectedIndex = 0 Then
