@@ -49,7 +49,7 @@ Partial Public Class frmVMPQ
             ' ValueChanged does not fire again.
             txtRs.Text = (trbRS.Value / 10).ToString("#0.#")
             ' With the slider minimum of 10, this applies to txtRs from 1.0 to 2.0.
-            If CDbl(txtApt.Text) > 0 AndAlso (CDbl(txtRs.Text) > 0 And CDbl(txtRs.Text) <= 2) Then txtApt.Text = 100 'mmH20
+            If IsNumeric(txtApt.Text) AndAlso CDbl(txtApt.Text) > 0 AndAlso (CDbl(txtRs.Text) > 0 And CDbl(txtRs.Text) <= 2) Then txtApt.Text = 100 'mmH20
             limitesForm()
         Catch ex As Exception
         End Try
