@@ -65,8 +65,8 @@ Partial Public Class frmMBEP
             End If
 
             If CDbl(txtVs.Text) < CDbl(txtVsBis.Text) Then
-                Dim aux As Integer = txtVs.Text
-                Dim aux2 As Integer = txtVsBis.Text
+                Dim aux As Double = txtVs.Text
+                Dim aux2 As Double = txtVsBis.Text
                 txtVs.Text = aux2
                 txtVsBis.Text = aux
             End If

@@ -242,8 +242,8 @@ Partial Public Class frmVAS
             If txtVs.Text = txtVsBis.Text Then txtVsBis.Text = 0
 
             If CDbl(txtVs.Text) < CDbl(txtVsBis.Text) Then
-                Dim Dato1 As Integer = txtVs.Text
-                Dim Dato2 As Integer = txtVsBis.Text
+                Dim Dato1 As Double = txtVs.Text
+                Dim Dato2 As Double = txtVsBis.Text
                 txtVs.Text = Dato2
                 txtVsBis.Text = Dato1
             End If

@@ -226,8 +226,7 @@ Partial Public Class frmVRAPPSSSS
             ' collapse to a single operating point, with the second set to 0.
             If txtVzu.Text = 0 And txtVzuBis.Text <> 0 Then txtVzu.Text = txtVzuBis.Text
             If txtVzu.Text = txtVzuBis.Text Then txtVzuBis.Text = 0
-            ' Values pass through Integer for the swap, so fractional entries are rounded: a
-            ' velocity of 3.7 becomes 4, and 2.5 becomes 2 because VB rounds halves to even. After
+            ' Flows pass through Integer for the swap, so a fractional flow comes back rounded. After
             ' this block the first field always holds the larger value, e.g. 500 and 800 become
             ' 800 and 500.
             If CDbl(txtVzu.Text) < CDbl(txtVzuBis.Text) Then
@@ -241,8 +240,8 @@ Partial Public Class frmVRAPPSSSS
             If txtVs.Text = 0 And txtVsBis.Text <> 0 Then txtVs.Text = txtVsBis.Text
             If txtVs.Text = txtVsBis.Text Then txtVsBis.Text = 0
             If CDbl(txtVs.Text) < CDbl(txtVsBis.Text) Then
-                Dim z1 As Integer = txtVs.Text
-                Dim z2 As Integer = txtVsBis.Text
+                Dim z1 As Double = txtVs.Text
+                Dim z2 As Double = txtVsBis.Text
                 txtVs.Text = z2
                 txtVsBis.Text = z1
             End If

@@ -468,8 +468,8 @@ Partial Public Class frmVRARnew
             If txtVs.Text = 0 And txtVsBis.Text <> 0 Then txtVs.Text = txtVsBis.Text
             If txtVs.Text = txtVsBis.Text Then txtVsBis.Text = 0
             If CDbl(txtVs.Text) < CDbl(txtVsBis.Text) Then
-                Dim v As Integer = CInt(txtVs.Text)
-                Dim w As Integer = CInt(txtVsBis.Text)
+                Dim v As Double = CDbl(txtVs.Text)
+                Dim w As Double = CDbl(txtVsBis.Text)
                 txtVs.Text = w
                 txtVsBis.Text = v
             End If

@@ -54,8 +54,8 @@ Partial Public Class frmVREX
             If txtVs.Text = txtVsBis.Text Then txtVsBis.Text = 0
 
             If CDbl(txtVs.Text) < CDbl(txtVsBis.Text) Then
-                Dim inter1 As Integer = CInt(txtVs.Text)
-                Dim inter2 As Integer = CInt(txtVsBis.Text)
+                Dim inter1 As Double = CDbl(txtVs.Text)
+                Dim inter2 As Double = CDbl(txtVsBis.Text)
                 txtVs.Text = inter2
                 txtVsBis.Text = inter1
             End If
