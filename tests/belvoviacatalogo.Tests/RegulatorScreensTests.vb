@@ -219,4 +219,33 @@ Public Class RegulatorScreensTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Two velocities typed with decimals, the second the larger: the screen puts the larger one
+    ''' first and keeps both as typed.
+    ''' </summary>
+    <Theory>
+    <InlineData("frmVARS", False)>
+    <InlineData("frmVAQS", False)>
+    <InlineData("frmVLV", False)>
+    <InlineData("frmVAS", False)>
+    <InlineData("frmVREX", False)>
+    <InlineData("frmVRARnew", False)>
+    <InlineData("frmVRAPPSSSS", False)>
+    <InlineData("frmMBEP", True)>
+    Public Sub Pantalla_OrdenaLasVelocidadesSinRedondearlas(nombre As String, toolbar As Boolean)
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Try
+            f = Abre(nombre)
+            Escribe(f, "txtVs", "3,5")
+            Escribe(f, "txtVsBis", "4,5")
+            If toolbar Then Llama(f, "Calcula") Else Pulsa(f, "tsCalculo")
+            Assert.Equal("4,5", Control(f, "txtVs").Text)
+            Assert.Equal("3,5", Control(f, "txtVsBis").Text)
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
+
 End Class
