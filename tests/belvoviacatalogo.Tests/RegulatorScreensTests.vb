@@ -248,4 +248,25 @@ Public Class RegulatorScreensTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' VMPQ calculates from the flow with the velocity box left empty, as it does with 0 there.
+    ''' </summary>
+    <Fact>
+    Public Sub VMPQ_CalculaConLaVelocidadVacia()
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Try
+            f = Abre("frmVMPQ")
+            Escribe(f, "txtRs", "")
+            Escribe(f, "txtVzu", "600")
+            Escribe(f, "txtApt", "100")
+            Pulsa(f, "tsCalculo")
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Assert.True(Resultado(f, "dgSeleccion").Rows.Count > 0)
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
+
 End Class
