@@ -64,15 +64,18 @@ Partial Public Class frmVRAPPS
 
     Private Sub Gd_move(sender As Object, e As EventArgs) Handles dgSeleccion.CurrentCellChanged
         Try
-            If Me.dtReguladores.Rows.Count <= 0 Then
+            ' While the grid rebinds there is no current row yet.
+            If Me.dtReguladores.Rows.Count <= 0 OrElse dgSeleccion.CurrentRow Is Nothing Then
                 Exit Sub
             End If
             ' Indexes through DefaultView because the grid shows the filtered and sorted view, and
             ' its row numbers do not match dtReguladores.Rows.
             Dim r As DataRow = dtReguladores.DefaultView(dgSeleccion.CurrentRow.Index).Row
             CARGAFICHA(r)
+        Catch ex As belvovia.datos.Excepcion.clsError
+            Me.msgError(ex)
         Catch ex As Exception
-
+            Me.msgError(ex.Message)
         End Try
     End Sub
 
