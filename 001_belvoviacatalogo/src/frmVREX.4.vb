@@ -312,7 +312,7 @@ Partial Public Class frmVREX
                 Dim descripcion As String = Lin.Item("TEXTO")
                 ' Only an existing line keeps its stored price. Otherwise the form opens with 0.
                 Dim precioLinea As Double = IIf(linProyecto <> 0, precio, 0)
-                Dim frmLin As New frmProyectoLinea(Pos1, Pos2, articulo, descripcion, Observa, Unidades, precioLinea, , "VREX", Lin)
+                Using frmLin As New frmProyectoLinea(Pos1, Pos2, articulo, descripcion, Observa, Unidades, precioLinea, , "VREX", Lin)
                 frmLin.ShowDialog()
                 If frmLin.estado Then
                     If linProyecto <> 0 Then
@@ -329,7 +329,7 @@ Partial Public Class frmVREX
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                frmLin.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try
