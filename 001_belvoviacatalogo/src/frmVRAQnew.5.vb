@@ -155,7 +155,7 @@ Partial Public Class frmVRAQnew
                 ' A nonzero linProyecto counts as True here, so an existing line keeps its price
                 ' and a new line starts at 0.
                 PrecioLinea = IIf(Me.linProyecto, Me.precio, 0)
-                Dim fmPosicion As New frmProyectoLinea(Pos1, Pos2, Cod, Txt, Observa, Unidades, PrecioLinea, False, "VRAQ", Lin)
+                Using fmPosicion As New frmProyectoLinea(Pos1, Pos2, Cod, Txt, Observa, Unidades, PrecioLinea, False, "VRAQ", Lin)
                 fmPosicion.ShowDialog()
 
                 If fmPosicion.estado Then
@@ -178,7 +178,7 @@ Partial Public Class frmVRAQnew
                     cosas.revisaLP(Me, Me.llamado)
                 End If
 
-                fmPosicion.Dispose()
+                End Using
                 Finally
                 ' The line lock is released whether or not the position dialog was confirmed.
                 modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto)
