@@ -355,6 +355,8 @@ Partial Public Class frmWGA
                 Case Else
                     ' no hay más
             End Select
+        Catch errorHandled As belvovia.datos.Excepcion.clsError
+            msgError(errorHandled)
         Catch ex As Exception
         End Try
 
@@ -465,7 +467,7 @@ Partial Public Class frmWGA
                 ' starts at 0.
                 Dim preciolin As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
 
-                Dim frmML As New frmProyectoLinea(Pos1, Pos2, modelo, descrip, Observa, Unidades, preciolin, False, "WGA", Lin)
+                Using frmML As New frmProyectoLinea(Pos1, Pos2, modelo, descrip, Observa, Unidades, preciolin, False, "WGA", Lin)
                 frmML.ShowDialog()
 
                 If frmML.estado Then
@@ -500,7 +502,7 @@ Partial Public Class frmWGA
                     cosas.revisaLP(Me, llamado)
 
                 End If
-                frmML.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try
