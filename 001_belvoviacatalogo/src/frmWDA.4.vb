@@ -234,7 +234,7 @@ Partial Public Class frmWDA
                     cmbEjecucion.SelectedValue = l("xEjecucion")
                     ' An NW of 400 selects "400", and any other value selects "399".
                     cmbNW.SelectedValue = If(CInt(l("NW")) = 400, "400", "399")
-                    cmbDeflector.SelectedText = l("xDeflector")
+                    cmbDeflector.Text = l("xDeflector")
                     cmbReductora.SelectedValue = l("xReductora")
                     cmbRegulacion.SelectedValue = l("xRegulacion")
                     cmbCompuerta.SelectedValue = l("COMPUERTA")

@@ -284,6 +284,17 @@ Public Class DiffuserScreensTests
     End Sub
 
     ''' <summary>
+    ''' A WDA line of another deflector than the first, saved to the open project and reopened from
+    ''' the project window: the screen comes back with that deflector.
+    ''' </summary>
+    <Fact>
+    Public Sub WDA_ProjectLineKeepsItsDeflector()
+        Dim vista = LineaReabierta("frmWDA", "WDA", "300", Function(m) Control(m, "cmbDeflector").Text,
+                                   Sub(f) CType(Control(f, "cmbDeflector"), ComboBox).SelectedValue = "1")
+        Assert.Equal("DS1", Assert.Single(vista))
+    End Sub
+
+    ''' <summary>
     ''' The WDA curve window (menu 3300) offers the sizes of its curve table only, and hands the flow,
     ''' x, y and the mode's ΔtK or ΔtH to the WDA calculator: cooling gives the drop for a throw and
     ''' the throw for a drop, isothermal and heating the vmax at the throw.
