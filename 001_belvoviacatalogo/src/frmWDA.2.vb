@@ -230,9 +230,9 @@ Partial Public Class frmWDA
             Select Case e.ClickedItem.Name
 
                 Case "tsBIM"
-                    ' The row is taken from the DefaultView at the grid's current index, so a
-                    ' filtered or sorted grid points to the same row it shows.
-                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootWDA(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    ' The row is the grid's bound item, so it is the row the grid shows, also when
+                    ' the grid shows a copy of dtModels (BIM).
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootWDA(DirectCast(dgModels.CurrentRow.DataBoundItem, DataRowView).Row)
 
                 Case "tsInfo" 'parametros limites
                     showlimits()
@@ -250,16 +250,16 @@ Partial Public Class frmWDA
                     FILTRO("", "") 'quitar filtro
 
                 Case "tsCurva"
-                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then curvaWDA(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then curvaWDA(DirectCast(dgModels.CurrentRow.DataBoundItem, DataRowView).Row)
 
                 Case "tsConfor" 'Configurador
                     reLanza()
 
                 Case "tsProyecto"
-                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(DirectCast(dgModels.CurrentRow.DataBoundItem, DataRowView).Row)
 
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaWDA(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaWDA(DirectCast(dgModels.CurrentRow.DataBoundItem, DataRowView).Row)
 
                 Case "tsAlmacen"
                     If almacenWDA.getAlmacen.Rows.Count > 0 Then miAlmacen()
@@ -359,7 +359,7 @@ Partial Public Class frmWDA
 
             End If
 
-            Dim pindexRow As DataRow = dtModels.DefaultView(dgModels.CurrentRow.Index).Row 'dataview con los valores en cada registro
+            Dim pindexRow As DataRow = DirectCast(dgModels.CurrentRow.DataBoundItem, DataRowView).Row 'dataview con los valores en cada registro
             If Not codeRefresh(pindexRow, _nwCode) Then Exit Sub 'actualizamos el codigo
 
             'creo la ficha de la linea
