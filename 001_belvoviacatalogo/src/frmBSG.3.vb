@@ -234,8 +234,8 @@ Partial Public Class frmBSG
         End Select
     End Sub
     ''' <summary>
-    ''' Any exception from these actions ends here without a message, including the ones GrabarLinea
-    ''' rethrows.
+    ''' A clsError from these actions, as GrabarLinea rethrows it, is shown; any other exception ends
+    ''' here without a message.
     ''' </summary>
     Private Sub menu_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles tsMenu.ItemClicked
         Try
@@ -256,6 +256,8 @@ Partial Public Class frmBSG
                 Case "tsDocumentos" : Dim F As New frmDocumentos("BSG") : F.Show()
                 Case "tsSalir" : Me.Close()
             End Select
+        Catch err As datos.Excepcion.clsError
+            msgError(err)
         Catch ex As Exception
         End Try
     End Sub
