@@ -31,12 +31,15 @@ Public Class VectorBotones
     End Property
 
     Public Function calcularUnBoton(ByVal cadena As Button) As Integer
-        Dim tamPalabra As New Label
-        tamPalabra.Text = cadena.Text
-        tamPalabra.Font = cadena.Font
-        ' A throwaway Label supplies a Graphics to measure the text in the button's font; the
-        ' Single width is converted to Integer on return.
-        Return tamPalabra.CreateGraphics.MeasureString(cadena.Text, cadena.Font).Width
+        Using tamPalabra As New Label
+            tamPalabra.Text = cadena.Text
+            tamPalabra.Font = cadena.Font
+            ' A throwaway Label supplies a Graphics to measure the text in the button's font; the
+            ' Single width is converted to Integer on return.
+            Using g As Graphics = tamPalabra.CreateGraphics
+                Return g.MeasureString(cadena.Text, cadena.Font).Width
+            End Using
+        End Using
     End Function
     Public Function AddNewButton(ByVal pnl As System.Windows.Forms.Panel) As Windows.Forms.Button
         Dim nueboton As System.Windows.Forms.Button = New Windows.Forms.Button
@@ -139,16 +142,20 @@ Public Class VectorBotones
         '//ENVIAMOS EL BUFFER A LA REGIÓN
         Dim Redondo As New Region(forma)
         ' sender is late-bound, so whatever raises Paint here must have Width, Height and Region.
+        Dim anterior As Region = sender.Region
         sender.Region = Redondo
+        If anterior IsNot Nothing AndAlso anterior IsNot Redondo Then anterior.Dispose()
 
         Using lapiz As New Pen(Color.White, 3.0)
             e.Graphics.DrawPath(lapiz, forma)
         End Using
+        forma.Dispose()
 
     End Sub
     Public Sub Remove()
         If arraylistbot.Count > 0 Then
             ' Only the last-added button is removed; its panel keeps its current visibility.
+            posultBoton = Me.item(arraylistbot.Count - 1).Left
             Me.Controls.Remove(Me.item(arraylistbot.Count - 1))
             arraylistbot.RemoveAt(arraylistbot.Count - 1)
         End If
@@ -205,7 +212,11 @@ Public Class VectorBotones
         pulsado = BOTON
     End Sub
     Public Sub VB_Load(Optional ByVal letra10 As Boolean = False)
+        For Each viejo As Button In arraylistbot
+            Me.Controls.Remove(viejo)
+        Next
         arraylistbot.RemoveRange(0, arraylistbot.Count)
+        posultBoton = 0
 
         Dim control As Control
         '//Crear un botón por cada panel visible del contenedor
