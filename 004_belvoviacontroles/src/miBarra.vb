@@ -42,14 +42,17 @@ Public Class miBarra
 
     Private Sub miBarra_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Try
-            Dim omPoly As New GraphicsPath
-            omPoly.AddRectangle(New Rectangle(New Point(0, 0), New Size(sender.Width, sender.height)))
-            omPoly.CloseFigure()
-            Dim ReshapeRegion As New Region(omPoly)
-            ' Setting the Region clips painting to the control's own rectangle.
-            sender.Region = ReshapeRegion
-            Using lapiz As New Pen(Color.FromArgb(&H0, &H9F, &H59), 2)
-                e.Graphics.DrawPath(lapiz, omPoly)
+            Using omPoly As New GraphicsPath
+                omPoly.AddRectangle(New Rectangle(New Point(0, 0), New Size(sender.Width, sender.height)))
+                omPoly.CloseFigure()
+                Dim ReshapeRegion As New Region(omPoly)
+                ' Setting the Region clips painting to the control's own rectangle.
+                Dim oldRegion As Region = sender.Region
+                sender.Region = ReshapeRegion
+                If oldRegion IsNot Nothing Then oldRegion.Dispose()
+                Using lapiz As New Pen(Color.FromArgb(&H0, &H9F, &H59), 2)
+                    e.Graphics.DrawPath(lapiz, omPoly)
+                End Using
             End Using
         Catch ex As clsError
             Throw ex
@@ -79,13 +82,17 @@ Public Class miBarra
     Private Sub pnRelleno_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnRelleno.Paint
         Try
             Dim rRelleno As New Rectangle(0, 0, pintaW, sender.Height)
-            Dim simboRelleno As New SolidBrush(Color.FromArgb(&H0, &H9F, &H59))
-            e.Graphics.FillRectangle(simboRelleno, rRelleno)
+            Using simboRelleno As New SolidBrush(Color.FromArgb(&H0, &H9F, &H59))
+                e.Graphics.FillRectangle(simboRelleno, rRelleno)
 
-            Dim myFormat As New StringFormat
-            ' Far alignment right-aligns the message against the panel's right edge.
-            myFormat.Alignment = StringAlignment.Far
-            e.Graphics.DrawString(miMensa, New Font("Verdana", 7, FontStyle.Regular), New SolidBrush(Color.FromArgb(&H0, &H9F, &H59)), New PointF(sender.width, 4), myFormat)
+                Using myFormat As New StringFormat
+                    ' Far alignment right-aligns the message against the panel's right edge.
+                    myFormat.Alignment = StringAlignment.Far
+                    Using miFuente As New Font("Verdana", 7, FontStyle.Regular)
+                        e.Graphics.DrawString(miMensa, miFuente, simboRelleno, New PointF(sender.width, 4), myFormat)
+                    End Using
+                End Using
+            End Using
         Catch ex As clsError
             Throw ex
         Catch ex As Exception
