@@ -68,6 +68,7 @@ Public Class miPanelTitulo
         End Get
         Set(value As tamano)
             _tamano = value
+            Dim anterior As Font = letraTitulo
             Select Case _tamano
                 Case tamano.no
                     grosorTitulo = 0
@@ -94,6 +95,7 @@ Public Class miPanelTitulo
                     centroTitulo = 16
                     letraTitulo = New Font("Tahoma", 18, FontStyle.Bold)
             End Select
+            If anterior IsNot Nothing AndAlso anterior IsNot letraTitulo Then anterior.Dispose()
         End Set
     End Property
 
@@ -108,16 +110,20 @@ Public Class miPanelTitulo
         End If
         ' Nothing is drawn for a zero tamano, and tamano.no leaves letraTitulo as Nothing.
         If _tamano <> 0 Then
-            If _donde = 0 Then
-                ' The band is inset 5 px on each side.
-                e.Graphics.FillRectangle(New SolidBrush(colorin), 5, 5, sender.width - 10, grosorTitulo)
-            Else
-                e.Graphics.FillRectangle(New SolidBrush(colorin), 5, 5, grosorTitulo, sender.Height - 10)
-            End If
+            Using fondo As New SolidBrush(colorin)
+                If _donde = 0 Then
+                    ' The band is inset 5 px on each side.
+                    e.Graphics.FillRectangle(fondo, 5, 5, sender.width - 10, grosorTitulo)
+                Else
+                    e.Graphics.FillRectangle(fondo, 5, 5, grosorTitulo, sender.Height - 10)
+                End If
+            End Using
 
             If _donde = 0 Then
                 ' For tamano.m the text sits at y = 10 + 40 / 10 = 14.
-                e.Graphics.DrawString(_titulo, letraTitulo, New SolidBrush(Color.White), 10, centroTitulo + (grosorTitulo / 10))
+                Using blanco As New SolidBrush(Color.White)
+                    e.Graphics.DrawString(_titulo, letraTitulo, blanco, 10, centroTitulo + (grosorTitulo / 10))
+                End Using
             Else
                 Dim sizeTxtTitulo As Size = TextRenderer.MeasureText(_titulo, letraTitulo)
                 Dim wtituloAjustado As Integer = sizeTxtTitulo.Width
@@ -127,7 +133,9 @@ Public Class miPanelTitulo
                 ' starts at y = 125.
                 e.Graphics.TranslateTransform(centroTitulo, wtituloAjustado + 5)
                 e.Graphics.RotateTransform(270)
-                e.Graphics.DrawString(_titulo, letraTitulo, New SolidBrush(Color.White), 0, 0)
+                Using blanco As New SolidBrush(Color.White)
+                    e.Graphics.DrawString(_titulo, letraTitulo, blanco, 0, 0)
+                End Using
                 ' Undoes the rotation so later drawing on this Graphics is not rotated.
                 e.Graphics.ResetTransform()
             End If
