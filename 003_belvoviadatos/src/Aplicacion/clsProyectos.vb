@@ -94,7 +94,6 @@ Public Class clsProyectos
                     Throw
                 End Try
                 setParametro("Id", id)
-                Pro_Id = id
             Else
                 bNuevo = False
             End If
@@ -106,6 +105,7 @@ Public Class clsProyectos
                 objDatos.SQL_Actualizar("tbl_Proyectos", objDataSet, "Id=" & Pro_Id)
             End If
             objDatos.Transaccion_FINALIZAR()
+            If bNuevo Then Pro_Id = getParametro("Id")
         Catch ex As clsError
             objDatos.Transaccion_CANCELAR()
             Throw ex
