@@ -14,6 +14,7 @@ Public Class miDGW
     Protected _filtro() As String
     Protected _fRegular As New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, 0)
     Protected _fBold As New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, 0)
+    Private negrita As Font
 
     <Browsable(True)>
     <DefaultValue(False)>
@@ -162,7 +163,9 @@ Public Class miDGW
             If e.Value >= 40 Then
                 e.CellStyle.BackColor = Color.Red
                 e.CellStyle.ForeColor = Color.White
-                e.CellStyle.Font = New Font(e.CellStyle.Font, FontStyle.Bold)
+                ' One bold font serves every paint of these cells while their size stays the same.
+                If negrita Is Nothing OrElse negrita.Size <> e.CellStyle.Font.Size Then negrita = New Font(e.CellStyle.Font, FontStyle.Bold)
+                e.CellStyle.Font = negrita
             End If
         End If
 
