@@ -48,6 +48,15 @@ Public Class Cajas
     End Sub
 
     <Fact>
+    Public Sub UnaCajaVaciaOSoloConElSignoNoPasaLosLimites()
+        Dim caja As New mCaja With {.conTexto = False, .conNegativo = True, .limiteMinimo = -10, .limiteMaximo = 900}
+        caja.Text = ""
+        Assert.False(caja.LimitesMira())
+        caja.Text = "-"
+        Assert.False(caja.LimitesMira())
+    End Sub
+
+    <Fact>
     Public Sub LaRejillaAjustaColumnasYFormateaCeldas()
         Dim dt As New DataTable
         dt.Columns.Add("VZU", GetType(Double))
@@ -74,6 +83,26 @@ Public Class Cajas
             Assert.Equal(DataGridViewContentAlignment.MiddleCenter, c2.DefaultCellStyle.Alignment)
             Assert.Equal("Ok", dg.Rows(0).Cells(2).FormattedValue)
             Assert.Equal("--", dg.Rows(1).Cells(2).FormattedValue)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LaRejillaMuestraCeldasVacias()
+        Dim dt As New DataTable
+        dt.Columns.Add("VSI", GetType(Double))
+        dt.Columns.Add("equmov_resultado", GetType(Boolean))
+        dt.Rows.Add(DBNull.Value, DBNull.Value)
+
+        Using frm As New Form, dg As New miDGW
+            dg.miStilo()
+            Dim c1 As New miCol(dg, "VSI", "Vsi", 100, False, alin.centro)
+            Dim c2 As New miCol(dg, "equmov_resultado", "Ok", 50, False, alin.izquierda)
+            frm.Controls.Add(dg)
+            dg.DataSource = dt
+            frm.Show()
+
+            Assert.Equal("", dg.Rows(0).Cells(0).FormattedValue)
+            Assert.Equal("--", dg.Rows(0).Cells(1).FormattedValue)
         End Using
     End Sub
 

@@ -62,6 +62,24 @@ Public Class ProyectosTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub UnProyectoLeidoPorSuNombreSeGuardaSobreSiMismo()
+        Using bd As New BaseDatos
+            Dim proyecto As New clsProyectos(bd.Disco, 0)
+            proyecto.setParametro("PROYECTO", "Hotel")
+            proyecto.setParametro("FECHA", New Date(2024, 3, 5))
+            proyecto.setDatos()
+
+            Dim porNombre As New clsProyectos(bd.Disco, "Hotel")
+            porNombre.setParametro("FECHA", New Date(2024, 4, 9))
+            porNombre.setDatos()
+
+            Dim proyectos As DataTable = New clsGrpProyecto(bd.Disco).getDataTable
+            Assert.Equal(1, proyectos.Rows.Count)
+            Assert.Equal(New Date(2024, 4, 9), proyectos.Rows(0)("Fecha"))
+        End Using
+    End Sub
+
     ''' <summary>
     ''' The copy of projects into a new database (frmContainer.revisaDatos) hands over every column
     ''' of the old rows, also those the table does not have, and each copy takes a new Id.
