@@ -37,9 +37,7 @@ namespace BELVOVIA.Reports.Common
                 {
                     MemoryStream ms = new MemoryStream();
                     image.Save(ms, image.RawFormat);
-                    // GetBuffer returns the stream's whole internal buffer, which can be longer
-                    // than the bytes written, so the array may end in trailing zero bytes.
-                    byte[] ret = ms.GetBuffer();
+                    byte[] ret = ms.ToArray();
                     ms.Close();
                     return ret;
                 }
