@@ -139,6 +139,8 @@ Partial Public Class frmVQEX
     End Sub
 
     Private Sub cmbB_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbB.SelectionChangeCommitted
+        ' While it runs, Text still holds the item picked before, so it is first set from SelectedItem.
+        Me.cmbB.Text = Me.cmbB.SelectedItem
         If Me.cmbB.Text = 0 Then IniCmbBases()
         ' The height must be read before IniCmbAlturas, which clears the list and sets the text to
         ' 0. A missing selection converts to 0.
@@ -148,6 +150,7 @@ Partial Public Class frmVQEX
     End Sub
 
     Private Sub cmbH_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbH.SelectionChangeCommitted
+        Me.cmbH.Text = Me.cmbH.SelectedItem
         If Me.cmbH.Text = 0 Then IniCmbAlturas()
         Dim base As Integer = Me.cmbB.SelectedItem
         IniCmbBases()

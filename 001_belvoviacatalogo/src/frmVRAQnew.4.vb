@@ -224,6 +224,8 @@ Partial Public Class frmVRAQnew
     End Sub
 
     Private Sub cmbB_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbB.SelectionChangeCommitted
+        ' While it runs, Text still holds the item picked before, so it is first set from SelectedItem.
+        Me.cmbB.Text = Me.cmbB.SelectedItem
         ' Text is compared as a number because Option Strict is off, so a width of "0" reloads the
         ' full width list first.
         If Me.cmbB.Text = 0 Then
@@ -238,6 +240,7 @@ Partial Public Class frmVRAQnew
         If Me.cmbH.Items.Contains(CStr(value)) Then Me.cmbH.Text = value
     End Sub
     Private Sub cmbH_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbH.SelectionChangeCommitted
+        Me.cmbH.Text = Me.cmbH.SelectedItem
         If Me.cmbH.Text = 0 Then
             Me.IniCmbAlturas()
         End If
