@@ -340,6 +340,7 @@ Partial Public Class frmVLV
               modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
               linProyecto = 0
             End If
+            pregunta.Dispose()
           End If
           modLineas.FichaLin(linProyecto,
                              frmContainer.ProActID,

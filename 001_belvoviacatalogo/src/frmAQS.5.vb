@@ -386,6 +386,7 @@ Partial Public Class frmAQS
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        AVISAR.Dispose()
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, _
                                        fichaLinea.txtPos1.Text, fichaLinea.txtPos2.Text, _

@@ -162,6 +162,7 @@ Partial Public Class frmBKAEN:Inherits frmBaseA
 							modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
 							linProyecto = 0
 						End If
+						avs.Dispose()
 
 					End If
 

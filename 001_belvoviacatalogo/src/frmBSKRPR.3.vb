@@ -203,6 +203,7 @@ Partial Public Class frmBSKRPR
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        avno.Dispose()
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, ficha.txtPos1.Text, ficha.txtPos2.Text, ficha.txtArticulo.Text, ficha.txtDescripcion.Text, ficha.txtUnidades.Text, ficha.txtPrecio.Text, "BK", ficha.txtObservaciones.Text, "", filaXML(Lin), "", ficha.comercialXML)
                     modLineas.setLinea(linProyecto)

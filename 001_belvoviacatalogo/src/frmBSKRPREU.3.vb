@@ -207,6 +207,7 @@ Partial Public Class frmBSKRPREU
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        nMsg.Dispose()
                     End If
 
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, mPrjLin.txtPos1.Text, mPrjLin.txtPos2.Text, mPrjLin.txtArticulo.Text, mPrjLin.txtDescripcion.Text, mPrjLin.txtUnidades.Text, mPrjLin.txtPrecio.Text, "BK", mPrjLin.txtObservaciones.Text, "", filaXML(Lin), "", mPrjLin.comercialXML)

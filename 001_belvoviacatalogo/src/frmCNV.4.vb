@@ -59,6 +59,7 @@ Partial Public Class frmCNV
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        fv7.Dispose()
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, fL.txtPos1.Text, fL.txtPos2.Text, fL.txtArticulo.Text, fL.txtDescripcion.Text, fL.txtUnidades.Text, fL.txtPrecio.Text, "CNV", fL.txtObservaciones.Text, "", filaXML(miLin), "", fL.comercialXML)
                     modLineas.setLinea(linProyecto)

@@ -400,6 +400,7 @@ Partial Public Class frmCNVA
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        preg.Dispose()
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, lista.txtPos1.Text, lista.txtPos2.Text, lista.txtArticulo.Text, _
                     lista.txtDescripcion.Text, lista.txtUnidades.Text, lista.txtPrecio.Text, "CNVA", lista.txtObservaciones.Text, _

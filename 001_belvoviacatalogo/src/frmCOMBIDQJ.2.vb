@@ -634,6 +634,7 @@ Partial Public Class frmCOMBIDQJ
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        f1.Dispose()
                     End If
                     modLineas.FichaLin(linProyecto, CInt(frmContainer.ProActID), f.txtPos1.Text, f.txtPos2.Text, f.txtArticulo.Text, f.txtDescripcion.Text, CDbl(f.txtUnidades.Text), CDbl(f.txtPrecio.Text), "COMBIDQJ", f.txtObservaciones.Text, "", varios.filaXML(Lin), "", f.comercialXML)
                     modLineas.setLinea(linProyecto)

@@ -57,6 +57,7 @@ Partial Public Class frmCOMBIDSC
                         bloqueada = False
                         linProyecto = 0
                     End If
+                    tAv.Dispose()
                 End If
                 modLineas.FichaLin(linProyecto, frmContainer.ProActID, frmlin.txtPos1.Text, frmlin.txtPos2.Text, frmlin.txtArticulo.Text, _
                                    frmlin.txtDescripcion.Text, frmlin.txtUnidades.Text, frmlin.txtPrecio.Text, "COMBIDSC", _

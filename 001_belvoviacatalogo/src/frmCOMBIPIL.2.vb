@@ -423,6 +423,7 @@ Partial Public Class frmCOMBIPIL
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        frmA.Dispose()
                     End If
 
 

@@ -271,6 +271,7 @@ Partial Public Class frmCULTRASL
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        fAviso.Dispose()
                     End If
 
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, pdtlin.txtPos1.Text, pdtlin.txtPos2.Text, pdtlin.txtArticulo.Text, pdtlin.txtDescripcion.Text, pdtlin.txtUnidades.Text, pdtlin.txtPrecio.Text, sSistema, pdtlin.txtObservaciones.Text, "", varios.filaXML(estalinea), "", pdtlin.comercialXML)

@@ -180,6 +180,7 @@ Partial Public Class frmDSCP
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        fAviso2.Dispose()
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, f0200.txtPos1.Text, f0200.txtPos2.Text, f0200.txtArticulo.Text, f0200.txtDescripcion.Text, f0200.txtUnidades.Text, f0200.txtPrecio.Text, "DSCP", f0200.txtObservaciones.Text, "", filaXML(Lin), "", f0200.comercialXML)
 

@@ -183,6 +183,7 @@ Partial Public Class frmDSCPLASTER
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        fAviso2.Dispose()
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, f0200.txtPos1.Text, f0200.txtPos2.Text, f0200.txtArticulo.Text, f0200.txtDescripcion.Text, f0200.txtUnidades.Text, f0200.txtPrecio.Text, "DSCPL", f0200.txtObservaciones.Text, "", filaXML(Lin), "", f0200.comercialXML)
 

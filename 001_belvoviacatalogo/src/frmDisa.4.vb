@@ -449,6 +449,7 @@ Partial Public Class frmDisa
                             ' final unlock all receive 0 instead.
                             linProyecto = 0
                         End If
+                        aviso.Dispose()
                     End If
                     ' CDbl fails on non-numeric units or price text, and the error is rethrown to
                     ' the menu handler.

@@ -429,6 +429,7 @@ Partial Public Class frmEBEP
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        msjAviso2.Dispose()
                     End If
                     ' The saved values are read from the dialog's boxes, not from Lin. Only MODELO
                     ' and the XML row come from the catalogue row.

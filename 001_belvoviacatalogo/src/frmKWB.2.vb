@@ -408,6 +408,7 @@ Partial Public Class frmKWB
                             unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        fr.Dispose()
                     End If
                     Call FichaLin(linProyecto, frmContainer.ProActID, frmpl.txtPos1.Text, frmpl.txtPos2.Text, frmpl.txtArticulo.Text, frmpl.txtDescripcion.Text, CDbl(frmpl.txtUnidades.Text), CDbl(frmpl.txtPrecio.Text), "KWB", frmpl.txtObservaciones.Text, "", filaXML(Lin), "", frmpl.comercialXML)
                     Call setLinea(linProyecto)

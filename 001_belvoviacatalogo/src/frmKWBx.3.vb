@@ -54,6 +54,7 @@ Partial Public Class frmKWBx
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        tmp.Dispose()
                     End If
 
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, frm.txtPos1.Text, frm.txtPos2.Text, frm.txtArticulo.Text, frm.txtDescripcion.Text, frm.txtUnidades.Text, frm.txtPrecio.Text, "KWB", frm.txtObservaciones.Text, "", varios.filaXML(Lin), "", frm.comercialXML)

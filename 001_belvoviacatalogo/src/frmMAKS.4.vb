@@ -301,6 +301,7 @@ Partial Public Class frmMAKS
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        msgAviso1.Dispose()
                     End If
 
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, fr.txtPos1.Text, fr.txtPos2.Text, fr.txtArticulo.Text, fr.txtDescripcion.Text, fr.txtUnidades.Text, fr.txtPrecio.Text, Lin("TIPO").ToString.Trim, fr.txtObservaciones.Text, "", varios.filaXML(Lin), "", IIf(Lin.Item("TIPO") = "MAK", "", fr.comercialXML))

@@ -406,6 +406,7 @@ Partial Public Class frmMBEP
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        mFrmMsgP.Dispose()
                     End If
 
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, mFrm.txtPos1.Text, _

@@ -420,6 +420,7 @@ Public Class frmMBM
                             linProyecto = 0
 
                         End If
+                        frmPregunta.Dispose()
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, Informacion.txtPos1.Text, Informacion.txtPos2.Text, _
                                        Informacion.txtArticulo.Text, Informacion.txtDescripcion.Text, CType(Informacion.txtUnidades.Text, Double), _

@@ -174,6 +174,7 @@ Partial Public Class frmMINODSX
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        frmA.Dispose()
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, frm.txtPos1.Text, frm.txtPos2.Text, frm.txtArticulo.Text, frm.txtDescripcion.Text, frm.txtUnidades.Text, frm.txtPrecio.Text, producto,
                          frm.txtObservaciones.Text, "", filaXML(Lin), "", frm.comercialXML)

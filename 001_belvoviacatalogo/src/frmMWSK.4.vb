@@ -270,6 +270,7 @@ Partial Public Class frmMWSK
                         If linProyecto <> 0 Then
                             Dim OofrmAvisoNw = New frmAvisoNw(SacaError("5211", textosTB) & "?", "", 3, 1) : OofrmAvisoNw.ShowDialog()
                             If OofrmAvisoNw.DialogResult = DialogResult.Yes Then modLineas.unlockLinea(frmContainer.ProActID, linProyecto) : linProyecto = 0
+                            OofrmAvisoNw.Dispose()
                         End If
                         modLineas.FichaLin(linProyecto, frmContainer.ProActID, .txtPos1.Text, .txtPos2.Text, .txtArticulo.Text, .txtDescripcion.Text, .txtUnidades.Text, .txtPrecio.Text, Lin("TIPO").ToString.Trim, .txtObservaciones.Text, "", filaXML(Lin), "", IIf(Lin("TIPO") = "MWK", "", .comercialXML))
                         modLineas.setLinea(linProyecto)

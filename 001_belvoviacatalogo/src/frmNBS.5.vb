@@ -77,6 +77,7 @@ Partial Public Class frmNBS
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        av.Dispose()
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, f.txtPos1.Text, f.txtPos2.Text, f.txtArticulo.Text, f.txtDescripcion.Text, f.txtUnidades.Text, f.txtPrecio.Text, "NBS", f.txtObservaciones.Text, "", varios.filaXML(FilaXML), "", f.comercialXML)
                     modLineas.setLinea(linProyecto)

@@ -297,6 +297,7 @@ Partial Public Class frmPIANONew
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        myMsg.Dispose()
                     End If
 
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, myFicha.txtPos1.Text,

@@ -586,6 +586,7 @@ Public Class frmRF
                             ' so FichaLin gets 0 instead of the line being edited.
                             linProyecto = 0
                         End If
+                        fAviso.Dispose()
                     End If
                     Call modLineas.FichaLin(linProyecto, frmContainer.ProActID, miFicha.txtPos1.Text, miFicha.txtPos2.Text, miFicha.txtArticulo.Text, miFicha.txtDescripcion.Text, CType(miFicha.txtUnidades.Text, Double), CType(miFicha.txtPrecio.Text, Double), Lin("TIPO").ToString.Trim, miFicha.txtObservaciones.Text, "", filaXML(Lin), "", miFicha.comercialXML)
                     Call modLineas.setLinea(linProyecto)

@@ -287,6 +287,7 @@ Partial Public Class frmRSNM
                                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                                 linProyecto = 0
                             End If
+                            av.Dispose()
                         End If
 
                         modLineas.FichaLin(linProyecto, frmContainer.ProActID, .txtPos1.Text, .txtPos2.Text,

@@ -333,6 +333,7 @@ Partial Public Class frmRSRRC
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        msgErr.Dispose()
                     End If
                     ' The first row of miDT is stored as XML with the line, so a row must exist at
                     ' this point.

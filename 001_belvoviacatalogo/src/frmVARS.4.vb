@@ -280,6 +280,7 @@ Partial Public Class frmVARS
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        Avs.Dispose()
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, prLinea.txtPos1.Text, prLinea.txtPos2.Text, prLinea.txtArticulo.Text, prLinea.txtDescripcion.Text, prLinea.txtUnidades.Text, prLinea.txtPrecio.Text, "VARS", prLinea.txtObservaciones.Text, "", varios.filaXML(Lin), "", prLinea.comercialXML)
                     modLineas.setLinea(linProyecto)

@@ -392,6 +392,7 @@ Partial Public Class frmVAS
                         ' On Yes, the existing line is unlocked and linProyecto becomes 0, so
                         ' FichaLin below gets 0 instead of the old line number.
                         If msjCambio.DialogResult = DialogResult.Yes Then modLineas.unlockLinea(frmContainer.ProActID, linProyecto) : linProyecto = 0
+                        msjCambio.Dispose()
 
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, frmFicha.txtPos1.Text, frmFicha.txtPos2.Text,

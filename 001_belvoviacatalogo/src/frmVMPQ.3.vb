@@ -312,6 +312,7 @@ Partial Public Class frmVMPQ
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        aviso.Dispose()
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, frmLin.txtPos1.Text, frmLin.txtPos2.Text, frmLin.txtArticulo.Text, frmLin.txtDescripcion.Text, frmLin.txtUnidades.Text, frmLin.txtPrecio.Text, "VMPQ", frmLin.txtObservaciones.Text, "", varios.filaXML(Lin), "", frmLin.comercialXML)
                     modLineas.setLinea(linProyecto)

@@ -247,6 +247,7 @@ Partial Public Class frmVPEX
             If f.DialogResult = Windows.Forms.DialogResult.Yes Then
               modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto) : Me.linProyecto = 0
             End If
+            f.Dispose()
           End If
           modLineas.FichaLin(Me.linProyecto, frmContainer.ProActID, f1.txtPos1.Text, f1.txtPos2.Text, f1.txtArticulo.Text, f1.txtDescripcion.Text, CDbl(f1.txtUnidades.Text), CDbl(f1.txtPrecio.Text), "VPEX", f1.txtObservaciones.Text, "", varios.filaXML(Lin), "", f1.comercialXML)
           modLineas.setLinea(Me.linProyecto)

@@ -449,6 +449,7 @@ Partial Public Class frmVQEX
                             modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto)
                             Me.linProyecto = 0
                         End If
+                        frmCambio.Dispose()
                     End If
                     modLineas.FichaLin(Me.linProyecto, frmContainer.ProActID, frm.txtPos1.Text, frm.txtPos2.Text, frm.txtArticulo.Text, frm.txtDescripcion.Text,
                                         frm.txtUnidades.Text, frm.txtPrecio.Text, "VQEX", frm.txtObservaciones.Text, "",

@@ -197,6 +197,7 @@ Partial Public Class frmVRAPPSSSS
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        frmAv.Dispose()
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, NwProy.txtPos1.Text, NwProy.txtPos2.Text, NwProy.txtArticulo.Text, NwProy.txtDescripcion.Text,
                                                     NwProy.txtUnidades.Text, NwProy.txtPrecio.Text, "VRA-PPs", NwProy.txtObservaciones.Text, "", filaXML(Lin), "", NwProy.comercialXML)

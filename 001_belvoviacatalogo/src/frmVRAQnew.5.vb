@@ -170,6 +170,7 @@ Partial Public Class frmVRAQnew
                             modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto)
                             Me.linProyecto = 0
                         End If
+                        avisoSobre.Dispose()
 
                     End If
                     ' añade la nueva

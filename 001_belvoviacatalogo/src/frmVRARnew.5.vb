@@ -300,6 +300,7 @@ Partial Public Class frmVRARnew
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        Avs.Dispose()
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, prLinea.txtPos1.Text, prLinea.txtPos2.Text, prLinea.txtArticulo.Text, prLinea.txtDescripcion.Text, prLinea.txtUnidades.Text, prLinea.txtPrecio.Text, "VRAR", prLinea.txtObservaciones.Text, "", varios.filaXML(Lin), "", prLinea.comercialXML)
                     modLineas.setLinea(linProyecto)

@@ -303,6 +303,7 @@ Partial Public Class frmVRAPPS
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        form1.Dispose()
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID,
                                        frm.txtPos1.Text, frm.txtPos2.Text, frm.txtArticulo.Text,

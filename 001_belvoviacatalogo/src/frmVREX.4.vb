@@ -322,6 +322,7 @@ Partial Public Class frmVREX
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        fAviso.Dispose()
                     End If
                     ' CDbl throws if units or price are not numeric. The error is rethrown as
                     ' objError to the caller.

@@ -203,6 +203,7 @@ Partial Public Class frmZMD
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
+                        myform.Dispose()
                     End If
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, _
                                       actForm.txtPos1.Text, _
