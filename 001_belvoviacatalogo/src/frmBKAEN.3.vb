@@ -396,7 +396,7 @@ Partial Public Class frmBKAEN:Inherits frmBaseA
 
 	Protected Sub actDatos(ByVal dgw As miDGW, Optional tabla As DataTable = Nothing)
 		Try
-			tsFicha.Visible = True
+			tsFicha.Visible = Not IsNothing(tabla)
 			Estilo(dgw)
 			If Not IsNothing(tabla) Then
 				If tabla.Rows.Count > 0 Then

@@ -361,7 +361,7 @@ Partial Public Class frmBKPEN : Inherits frmBaseA
     End Sub
     Protected Sub actDatos(dgw As controles.miDGW, Optional tabla As DataTable = Nothing)
         Try
-            Me.tsFicha.Visible = True
+            Me.tsFicha.Visible = Not IsNothing(tabla)
             Estilo(dgw)
             ' The sort is applied only to a non-empty table. The column names in misFiltros are
             ' joined with commas, so {"VZU","AP"} becomes "VZU,AP".

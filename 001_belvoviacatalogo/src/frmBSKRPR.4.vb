@@ -9,7 +9,7 @@ Partial Public Class frmBSKRPR
 
     Protected Sub actDatos(dgw As controles.miDGW, tabla As DataTable)
         Try
-            tsFicha.Visible = True
+            tsFicha.Visible = Not IsNothing(tabla)
             Call Estilo(dgw)
             If Not IsNothing(tabla) Then
                 ' The view is sorted by the filterable columns in the order given in misFiltros.

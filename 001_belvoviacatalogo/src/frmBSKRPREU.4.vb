@@ -12,7 +12,7 @@ Partial Public Class frmBSKRPREU
 
     Protected Sub actDatos(ByVal dgw As miDGW, ByVal tabla As DataTable)
         Try
-            tsFicha.Visible = True
+            tsFicha.Visible = Not IsNothing(tabla)
             Estilo(dgw)
             If Not IsNothing(tabla) Then
                 If tabla.Rows.Count > 0 Then

@@ -180,7 +180,7 @@ Partial Public Class frmCompuerta
         Try
 
 
-            tsFicha.Visible = True
+            tsFicha.Visible = Not IsNothing(tabla)
 
             If Not IsNothing(tabla) Then
                 If tabla.Rows.Count > 0 Then

@@ -82,7 +82,7 @@ Partial Public Class frmPIANONew
 
     Protected Sub actDatos(ByVal dgw As miDGW, ByVal tabla As DataTable)
         Try
-            Me.tsFicha.Visible = True
+            Me.tsFicha.Visible = Not IsNothing(tabla)
             ' Columns are rebuilt before the data source is set, so binding finds the current
             ' layout.
             Estilo(dgw)

@@ -86,7 +86,7 @@ Partial Public Class frmVARS
     End Sub
     Protected Sub actDatos(ByVal dgw As controles.miDGW, ByVal tabla As DataTable)
         Try
-            tsFicha.Visible = True
+            tsFicha.Visible = Not IsNothing(tabla) AndAlso tabla.Rows.Count > 0
             Estilo(dgw)
             If Not IsNothing(tabla) Then
                 If tabla.Rows.Count > 0 Then

@@ -168,7 +168,7 @@ Partial Public Class frmVAS
     Protected Sub actDatos(ByVal dgw As belvovia.controles.miDGW, ByVal tabla As DataTable)
         Try
 
-            tsFicha.Visible = True
+            tsFicha.Visible = Not IsNothing(tabla)
 
             Estilo(dgw)
             If Not IsNothing(tabla) AndAlso tabla.Rows.Count > 0 Then

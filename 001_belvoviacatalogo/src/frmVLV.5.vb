@@ -85,7 +85,7 @@ Partial Public Class frmVLV
 #Region "visualizar datos de Reguladores"
     Protected Sub actDatos(dgw As controles.miDGW, tabla As DataTable)
         Try
-            tsFicha.Visible = True
+            tsFicha.Visible = Not IsNothing(tabla)
             Estilo(dgw)
             If (Not IsNothing(tabla)) AndAlso (tabla.Rows.Count > 0) Then
                 ' Sorting uses the filterable columns in the order they appear in misFiltros, and

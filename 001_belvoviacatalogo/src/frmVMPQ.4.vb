@@ -68,7 +68,7 @@ Partial Public Class frmVMPQ
 
     Protected Sub actDatos(ByVal dgw As miDGW, ByVal tabla As DataTable)
         Try
-            tsFicha.Visible = True
+            tsFicha.Visible = Not IsNothing(tabla)
             Estilo(dgw)
             If Not IsNothing(tabla) Then
                 ' The sort uses the filter columns in order and is set only when the table has

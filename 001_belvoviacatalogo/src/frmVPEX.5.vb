@@ -20,7 +20,7 @@ Partial Public Class frmVPEX
 #Region "Metodos"
     Protected Sub actDatos(dgw As miDGW, tabla As DataTable)
         Try
-            tsFicha.Visible = True
+            tsFicha.Visible = Not IsNothing(tabla)
             Estilo(dgw)
             If Not IsNothing(tabla) Then
                 If tabla.Rows.Count > 0 Then

@@ -157,7 +157,7 @@ Partial Public Class frmVQEX
 
     Protected Sub actDatos(ByVal dgw As miDGW, ByVal tabla As DataTable)
         Try
-            tsFicha.Visible = True
+            tsFicha.Visible = Not IsNothing(tabla)
             Estilo(dgw)
             If Not IsNothing(tabla) Then
                 If tabla.Rows.Count > 0 Then

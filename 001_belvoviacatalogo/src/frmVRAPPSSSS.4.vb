@@ -314,7 +314,7 @@ Partial Public Class frmVRAPPSSSS
     End Sub
     Protected Sub actDatos(ByVal dgw As controles.miDGW, ByVal tabla As DataTable)
         Try
-            Me.tsFicha.Visible = True
+            Me.tsFicha.Visible = Not IsNothing(tabla)
             Estilo(dgw)
             If Not IsNothing(tabla) Then
                 If tabla.Rows.Count > 0 Then

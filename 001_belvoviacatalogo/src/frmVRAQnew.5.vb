@@ -365,7 +365,7 @@ Partial Public Class frmVRAQnew
     Protected Sub actDatos(dgw As controles.miDGW, tabla As DataTable)
         Try
 
-            tsFicha.Visible = True
+            tsFicha.Visible = Not IsNothing(tabla)
             Estilo(dgw)
             If Not IsNothing(tabla) AndAlso tabla.Rows.Count > 0 Then
                 ' DataView.Sort takes a comma-separated column list, one entry per misFiltros

@@ -100,7 +100,7 @@ Partial Public Class frmVRARnew
 
     Protected Sub actDatos(ByVal dgw As belvovia.controles.miDGW, ByVal tabla As DataTable)
         Try
-            tsFicha.Visible = True
+            tsFicha.Visible = Not IsNothing(tabla) AndAlso tabla.Rows.Count > 0
 
             'aplicamos estilo
             Estilo(dgw)

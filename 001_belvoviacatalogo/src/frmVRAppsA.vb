@@ -433,7 +433,7 @@ Partial Public Class frmVRAPPS
     End Sub
     Protected Sub actDatos(ByVal dgw As miDGW, tabla As DataTable)
         Try
-            tsFicha.Visible = True
+            tsFicha.Visible = Not IsNothing(tabla)
             Estilo(dgw)
             If Not IsNothing(tabla) Then
                 If tabla.Rows.Count > 0 Then
