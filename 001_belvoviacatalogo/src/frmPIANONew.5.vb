@@ -117,7 +117,7 @@ Partial Public Class frmPIANONew
         ' point per column; otherwise each figure gets a min/max column pair.
         If CType(txtVsBis.Text, Double) = 0 And CType(txtVzuBis.Text, Integer) = 0 Then
             ' "Z" selects supply-air labels (Vzu); any other value gets extract-air labels (Vab).
-            col = New miCol(df, "VZU", IIf(cmbAire.SelectedValue = "Z", "Vzu", "Vab"), 20, False, alin.Derecha, "Vzu [m³/h]")
+            col = New miCol(df, "VZU", IIf(cmbAire.SelectedValue = "Z", "Vzu", "Vab"), 20, False, alin.Derecha, IIf(cmbAire.SelectedValue = "Z", "Vzu", "Vab") & " [m³/h]")
         Else
             col = New miCol(df, "VZU_BIS", IIf(cmbAire.SelectedValue = "Z", "Vzu -", "Vab -"), 20, False, alin.Derecha, IIf(cmbAire.SelectedValue = "Z", "Vzu", "Vab") & " min [m³/h]")
             col = New miCol(df, "VZU", IIf(cmbAire.SelectedValue = "Z", "Vzu +", "Vab +"), 20, False, alin.Derecha, IIf(cmbAire.SelectedValue = "Z", "Vzu", "Vab") & " max [m³/h]")
