@@ -236,10 +236,10 @@ Partial Public Class frmPIL
     End Sub
 
     ''' <summary>
-    ''' This runs only when the execution changes. The key joins type, flow and execution, so
+    ''' This runs when the flow or the execution changes. The key joins type, flow and execution, so
     ''' "PIL-N-QV" looks up the resource "PIL_N_QV".
     ''' </summary>
-    Private Sub modelo_SelectedValueChanged(sender As Object, e As System.EventArgs) Handles cmbEjecucion.SelectedValueChanged
+    Private Sub modelo_SelectedValueChanged(sender As Object, e As System.EventArgs) Handles cmbEjecucion.SelectedValueChanged, cmbCaudal.SelectedValueChanged
         Try
             Dim keybm As String = String.Format("{0}-{1}-{2}", cmbTipo.SelectedValue,
                                                 cmbCaudal.SelectedValue,
