@@ -237,7 +237,7 @@ Partial Public Class frmPIL
                     ' "Q"; then "S" if column S has a value, otherwise "N". For example, TIPO
                     ' "PIL-R-G" with S filled gives "RS".
                     Dim cEjecucion As String = If(l("TIPO").ToString.Contains("-R"), "R", "Q") &
-                                               If(Not String.IsNullOrEmpty(l("S")), "S", "N")
+                                               If(Not String.IsNullOrEmpty(l("S").ToString), "S", "N")
 
                     cmbTipo.SelectedValue = "PIL"
                     cmbCaudal.SelectedValue = If(l("TIPO").ToString.Contains("-G"), "G", "N")
