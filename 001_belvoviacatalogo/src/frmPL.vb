@@ -418,7 +418,7 @@ Public Class frmPL
         IniCmbGama()
         IniCmbFamilia()
         IniCmbModelo()
-        IniCmbTamano(_aqs.TAMANO)
+        IniCmbTamano(If(_aqs Is Nothing, "", _aqs.TAMANO))
         IniCmbEjecucion(_modo)
         IniCmbLongitud()
         IniCmbAislamiento()
