@@ -152,7 +152,9 @@ Public Class frmQA
         End If
     End Sub
     Private Sub frm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spnImg.Paint, spnInicio.Paint, picQA.Paint
-        e.Graphics.DrawRectangle(New System.Drawing.Pen(Color.DarkGray, 2), New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using borde As New System.Drawing.Pen(Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(borde, New Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
     ''' <summary>
     ''' Enter in any input box runs the search.
