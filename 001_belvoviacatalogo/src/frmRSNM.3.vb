@@ -128,7 +128,7 @@ Partial Public Class frmRSNM
             Dim listadonw As List(Of String) = iModel.NW(model)
             ' Falls back to the first entry when there is no match. An empty list makes index 0
             ' throw, and the Catch reports it.
-            IniCombo(cmbNW, listadonw, If(listadonw.Exists(Function(x) x = modelo), modelo, listadonw(0)))
+            IniCombo(cmbNW, listadonw, If(listadonw.Exists(Function(x) x = nw), nw, listadonw(0)))
 
         Catch ex As Exception
             objError.MsgAnexo = "Reguladores"
@@ -142,7 +142,7 @@ Partial Public Class frmRSNM
             Dim listadoL As List(Of String) = iModel.Longitudes(model)
             ' Falls back to the first length when there is no match. An empty list throws here and
             ' is reported by the Catch.
-            IniCombo(cmbL, listadoL, If(listadoL.Exists(Function(x) x = modelo), modelo, listadoL(0)))
+            IniCombo(cmbL, listadoL, If(listadoL.Exists(Function(x) x = L), L, listadoL(0)))
 
         Catch ex As Exception
             objError.MsgAnexo = "Reguladores"
