@@ -42,7 +42,7 @@ Partial Public Class frmRSRRC
         ' This mirrors txtVzu_TextChanged with the roles swapped. Failure handling is the same:
         ' both values drop to zero.
         Try
-            Dim lim As Boolean = IIf(miVs = CInt(txtVs.Text), False, True)
+            Dim lim As Boolean = IIf(miVs = CDbl(txtVs.Text), False, True)
             miVs = txtVs.Text
             miVzu = Math.Round(calGen.VVarea(Math.PI * (CInt(txtNW.Text) - 2) ^ 2 / 4, miVs, 0), 0)
             ' is the new value different
@@ -134,8 +134,9 @@ Partial Public Class frmRSRRC
     ''' Manages the nominal data update event
     ''' </summary>
     Public Sub repasaDatos()
-        ' Exceptions are swallowed here. A non-numeric field stops the update partway, leaving
-        ' earlier result fields filled and later ones untouched.
+        ' Exceptions are swallowed here, as this also runs on every repaint. A non-numeric field
+        ' stops the update partway, leaving earlier result fields filled and later ones untouched,
+        ' with saving hidden.
         Try
             ' "---" means no component of that kind is chosen, and it counts as complete for the
             ' totals check below.
@@ -171,7 +172,7 @@ Partial Public Class frmRSRRC
                 limpiaLinea()
             End If
         Catch ex As Exception
-
+            btnGraba.Visible = False
         End Try
     End Sub
 
@@ -190,7 +191,7 @@ Partial Public Class frmRSRRC
         Me.txtVS_RR.Text = 0.ToString("#0.0")
         Me.txtAPT_RR.Text = 0.ToString("#0")
         Me.txtLWA_RR.Text = 0.ToString("#0")
-        btnGraba.Visible = True
+        btnGraba.Visible = False
     End Sub
     ''' <summary>
     ''' It cleans the data of the components
@@ -276,8 +277,12 @@ Partial Public Class frmRSRRC
             ElseIf nameItem = "btnSalir" Then
                 Me.Close()
             End If
+        Catch exError As clsError
+            msgError(exError)
         Catch ex As Exception
-
+            objError.MsgAnexo = "RRS-RR-C"
+            objError.Excepcion = ex
+            msgError(objError)
         End Try
     End Sub
     ''' <summary>
@@ -314,6 +319,7 @@ Partial Public Class frmRSRRC
             ' The line is locked for the whole edit and unlocked after the dialog, whether or not
             ' it was saved.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Dim frmPL As frmProyectoLinea = Nothing
                 Try
                 Dim articulo As String = "Rundrohrsyste RR-COMPLETE"
                 Dim descripcion As String = creaTexto()
@@ -321,7 +327,7 @@ Partial Public Class frmRSRRC
                 ' starts at 0.
                 Dim precio As Double = IIf(linProyecto <> 0, Me.precio, 0)
                 'abro el formulario emergente con los datos y lo relleno en función de lo que haya
-                Dim frmPL As New frmProyectoLinea(Pos1, Pos2, articulo, descripcion, Observa, Unidades, precio, False, "", Nothing)
+                frmPL = New frmProyectoLinea(Pos1, Pos2, articulo, descripcion, Observa, Unidades, precio, False, "", Nothing)
                 frmPL.ShowDialog()
                 If frmPL.estado Then
                     ' When editing an existing line, the user is asked whether to save separately.
@@ -341,8 +347,8 @@ Partial Public Class frmRSRRC
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                frmPL.Dispose()
                 Finally
+                If frmPL IsNot Nothing Then frmPL.Dispose()
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try
             Else
