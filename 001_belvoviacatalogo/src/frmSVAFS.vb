@@ -170,7 +170,9 @@ Public Class frmSVAFS
 
     Private Sub frm_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picSVAFS.Paint, spnInicio.Paint, spnImg.Paint
         ' Draws a 2-pixel dark gray frame just inside the bounds of each painted control.
-        e.Graphics.DrawRectangle(New System.Drawing.Pen(System.Drawing.Color.DarkGray, 2), New System.Drawing.Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        Using marco As New System.Drawing.Pen(System.Drawing.Color.DarkGray, 2)
+            e.Graphics.DrawRectangle(marco, New System.Drawing.Rectangle(1, 1, sender.Width - 2, sender.Height - 2))
+        End Using
     End Sub
 
     Public Overrides Sub control_Enter(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
