@@ -279,12 +279,13 @@ Partial Public Class frmPIANONew
             End If
 
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Dim myFicha As frmProyectoLinea = Nothing
                 Try
                 Dim CodTexto As String = CStr(Lin("CODIGO")), textoArticulo As String = CStr(Lin("TEXTO"))
                 ' The stored price is only offered when an existing project line is being edited.
                 ' A new line starts at 0.
                 Dim Importe As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
-                Dim myFicha As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, CodTexto, textoArticulo, Observa, Unidades, Importe, False, "PIANONEW", Lin)
+                myFicha = New frmProyectoLinea(Pos1, Pos2, CodTexto, textoArticulo, Observa, Unidades, Importe, False, "PIANONEW", Lin)
 
                 myFicha.ShowDialog()
                 If myFicha.estado Then
@@ -309,9 +310,9 @@ Partial Public Class frmPIANONew
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                myFicha.Dispose()
 
                 Finally
+                If myFicha IsNot Nothing Then myFicha.Dispose()
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try
             Else
