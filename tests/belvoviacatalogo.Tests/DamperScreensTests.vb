@@ -82,6 +82,33 @@ Public Class DamperScreensTests
     End Sub
 
     ''' <summary>
+    ''' Switching the input to Vs writes the air velocity back into its box, one decimal kept
+    ''' (500 m³/h through NW 200 is 4,5 m/s): the value is unchanged, so the damper chosen and
+    ''' calculated stays, and the flow stays as typed.
+    ''' </summary>
+    <Fact>
+    Public Sub CombinedPlantRSRRC_SwitchingToVs_KeepsTheCalculatedDamper()
+        Dim t = Vigila()
+        Try
+            Dim f = Abre(New frmRSRRC)
+            CType(Control(f, "btnVzu"), RadioButton).Checked = True
+            Escribe(f, "txtVzu", "500")
+            CType(Control(f, "cmbModelosBK"), ComboBox).SelectedIndex = 1
+            CType(Control(f, "btnBK"), Button).PerformClick()
+            Dim apt = Control(f, "txtApt_BK").Text
+            Assert.True(CInt(apt) > 0, String.Join(" | ", avisos))
+            CType(Control(f, "btnVs"), RadioButton).Checked = True
+            Application.DoEvents()
+            Assert.Equal("4,5", Control(f, "txtVs").Text)
+            Assert.Equal(apt, Control(f, "txtApt_BK").Text)
+            Assert.Equal("500", Control(f, "txtVzu").Text)
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        Finally
+            t.Stop()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The plant's diffuser choice (frmGridDBBRR, as its DBB button opens it for the space left):
     ''' n units sound 10·log n above one, so three units are 5 dB louder than one and two 3 dB.
     ''' </summary>
@@ -164,6 +191,23 @@ Public Class DamperScreensTests
         Assert.Equal("7,2", Celda(r(0), "VS"))
         Dim linea = Campo(Of DataTable)(f, "dtModels").Select("LONGITUD = 1200 AND PARED = 50").Single
         Assert.Equal("RS-N-0315-1200-50-0-SV-0000-KA0", linea("CODIGO"))
+    End Sub
+
+    ''' <summary>
+    ''' The plenum screen built without a unit (its parameterless constructor) still loads: no
+    ''' message shows and the lists after the size (lengths, connections) are filled.
+    ''' </summary>
+    <Fact>
+    Public Sub PlenumPL_WithoutAUnit_LoadsItsLists()
+        Dim t = Vigila()
+        Try
+            Dim f = Abre(New frmPL)
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Assert.NotEqual(0, CType(Control(f, "cmbLongitud"), ComboBox).Items.Count)
+            Assert.NotEqual(0, CType(Control(f, "cmbCnxAire"), ComboBox).Items.Count)
+        Finally
+            t.Stop()
+        End Try
     End Sub
 
     <Fact>
