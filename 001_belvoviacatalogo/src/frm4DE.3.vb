@@ -153,7 +153,7 @@ Partial Public Class frm4DE
                 ' Only an existing project line keeps its stored price. A new line starts at 0.
                 Dim sPrecio As Double = IIf(linProyecto <> 0, precio, 0)
 
-                Dim frmLinea As New frmProyectoLinea(Pos1, Pos2, sCodigo, sTexto, Observa, Unidades, sPrecio, False, "4DE", Lin)
+                Using frmLinea As New frmProyectoLinea(Pos1, Pos2, sCodigo, sTexto, Observa, Unidades, sPrecio, False, "4DE", Lin)
                 frmLinea.ShowDialog()
 
                 If frmLinea.estado Then
@@ -174,7 +174,7 @@ Partial Public Class frm4DE
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                frmLinea.Dispose()
+                End Using
                 Finally
                 ' The lock is released whether the line dialog was accepted or cancelled.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)

@@ -415,7 +415,7 @@ Partial Public Class frmAL
                 ' The stored price is used only when linProyecto is nonzero; a new line starts at
                 ' 0.
                 Dim preci As Double = IIf(linProyecto, CDbl(precio), 0)
-                Dim f As New frmProyectoLinea(Pos1, Pos2, code, texto, Observa, Unidades, preci, False, "AL", Lin)
+                Using f As New frmProyectoLinea(Pos1, Pos2, code, texto, Observa, Unidades, preci, False, "AL", Lin)
                 f.ShowDialog()
 
                 ' The line is written only if the line dialog was confirmed.
@@ -448,7 +448,7 @@ Partial Public Class frmAL
 
                 ' This unlock runs on both the confirmed and the cancelled path. It uses the
                 ' current linProyecto, which may already be 0.
-                f.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

@@ -206,7 +206,7 @@ Public Class frmAlmSPB
                 Dim lclDescripcion As String = ""
 
                 'pregunta nueva/existente/cancelar
-                Dim linea As New frmProyectoLinea("", "", lclProducto, lclDescripcion, "", 0, 0, False, "")
+                Using linea As New frmProyectoLinea("", "", lclProducto, lclDescripcion, "", 0, 0, False, "")
                 linea.ShowDialog()
                 ' estado is false when the user cancelled, and then nothing is stored.
                 If linea.estado Then 'si no ha cancelado
@@ -216,7 +216,7 @@ Public Class frmAlmSPB
                     modLineas.setLinea(0)
                     cosas.revisaLP(Me)
                 End If
-                linea.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, 0)
                 End Try

@@ -246,7 +246,7 @@ Public Class frmAlmacenDISA
                 Dim CodLinea As String = mDisa.creaCodigo(Lin)
                 Dim des As String = ""
 
-                Dim frmLin As New frmProyectoLinea("", "", CodLinea, des, "", 0, 0.0R)
+                Using frmLin As New frmProyectoLinea("", "", CodLinea, des, "", 0, 0.0R)
                 frmLin.ShowDialog()
 
                 If frmLin.estado Then
@@ -256,7 +256,7 @@ Public Class frmAlmacenDISA
                     cosas.revisaLP(Me)
                 End If
 
-                frmLin.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, 0)
                 End Try

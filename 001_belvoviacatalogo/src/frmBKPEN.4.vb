@@ -146,7 +146,7 @@ Partial Public Class frmBKPEN : Inherits frmBaseA
                 ' Only a non-zero linProyecto carries the stored price into the dialog. Otherwise
                 ' the price starts at 0.
                 Dim miPrecio As Double = IIf(linProyecto, precio, 0)
-                Dim frmLinea = New frmProyectoLinea(Pos1, Pos2, Art, Descrip, Observa, Unidades, miPrecio, False, "BK", Lin)
+                Using frmLinea = New frmProyectoLinea(Pos1, Pos2, Art, Descrip, Observa, Unidades, miPrecio, False, "BK", Lin)
                 frmLinea.ShowDialog() 'MODAL
                 If frmLinea.estado Then
                     If linProyecto Then
@@ -166,7 +166,7 @@ Partial Public Class frmBKPEN : Inherits frmBaseA
                     modLineas.setLinea(linProyecto)
                     Me.cosas.revisaLP(Me, llamado)
                 End If
-                frmLinea.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

@@ -189,7 +189,7 @@ Partial Public Class frmBSKRPR
                 ' A price is carried over only when editing an existing line. A new line starts at
                 ' 0.
                 Dim PrecioLinea As Double = IIf(linProyecto <> 0, precio, 0)
-                Dim ficha As New frmProyectoLinea(Pos1, Pos2, Codigo, descrip, Observa, Unidades, PrecioLinea, False, "BK", Lin)
+                Using ficha As New frmProyectoLinea(Pos1, Pos2, Codigo, descrip, Observa, Unidades, PrecioLinea, False, "BK", Lin)
                 ficha.ShowDialog()
                 If ficha.estado Then
 
@@ -209,7 +209,7 @@ Partial Public Class frmBSKRPR
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                ficha.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

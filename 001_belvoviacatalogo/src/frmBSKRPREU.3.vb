@@ -194,7 +194,7 @@ Partial Public Class frmBSKRPREU
                 ' A price is carried over only when editing an existing project line; a new line
                 ' starts at 0.
                 Dim precioLin As Double = IIf(linProyecto <> 0, precio, 0)
-                Dim mPrjLin = New frmProyectoLinea(Pos1, Pos2, codigo, texto, Observa, Unidades, precioLin, False, "BK", Lin)
+                Using mPrjLin = New frmProyectoLinea(Pos1, Pos2, codigo, texto, Observa, Unidades, precioLin, False, "BK", Lin)
                 mPrjLin.ShowDialog()
                 If mPrjLin.estado Then
                     If linProyecto <> 0 Then
@@ -214,7 +214,7 @@ Partial Public Class frmBSKRPREU
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                mPrjLin.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

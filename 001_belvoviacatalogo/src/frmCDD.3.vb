@@ -38,7 +38,7 @@ Partial Public Class frmCDD
                 ' starts at 0.
                 Dim transfere As Double = IIf(linProyecto <> 0, precio, 0)    'Tenemos que pasar el precio actual a la pantalla
 
-                Dim frmLinea As New frmProyectoLinea(Pos1, Pos2, codigo, texto, Observa, Unidades, transfere, False, "CDD", Lin) 'frmProyectoLinea
+                Using frmLinea As New frmProyectoLinea(Pos1, Pos2, codigo, texto, Observa, Unidades, transfere, False, "CDD", Lin) 'frmProyectoLinea
 
 
                 frmLinea.ShowDialog()
@@ -61,7 +61,7 @@ Partial Public Class frmCDD
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                frmLinea.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

@@ -46,7 +46,7 @@ Partial Public Class frmCNV
                 ' starts at 0.
                 Dim opcPrecio As Double = CDbl(IIf(linProyecto <> 0, precio, 0))
 
-                Dim fL As New frmProyectoLinea(Pos1, Pos2, opcModel, opcDesc, Observa, Unidades, opcPrecio, False, "CNV", miLin)
+                Using fL As New frmProyectoLinea(Pos1, Pos2, opcModel, opcDesc, Observa, Unidades, opcPrecio, False, "CNV", miLin)
                 fL.ShowDialog()
 
                 If fL.estado Then
@@ -66,7 +66,7 @@ Partial Public Class frmCNV
                     cosas.revisaLP(Me, llamado)
                 End If
 
-                fL.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

@@ -388,7 +388,7 @@ Partial Public Class frmCNVA
                 ' stored precio, and a new line (0) starts at 0. IIf evaluates both branches, so
                 ' CDbl(precio) runs even when linProyecto is 0.
                 Dim vdpPrecio As Double = IIf(linProyecto, CDbl(precio), 0)
-                Dim lista As New frmProyectoLinea(Pos1, Pos2, vptCodigo, vptTexto, Observa, Unidades, vdpPrecio, False, "CNVA", datCnva)
+                Using lista As New frmProyectoLinea(Pos1, Pos2, vptCodigo, vptTexto, Observa, Unidades, vdpPrecio, False, "CNVA", datCnva)
                 lista.ShowDialog()
 
                 If lista.estado Then
@@ -408,7 +408,7 @@ Partial Public Class frmCNVA
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                lista.Dispose()
+                End Using
 
                 Finally
                     modLineas.unlockLinea(frmContainer.ProActID, linProyecto)

@@ -620,7 +620,7 @@ Partial Public Class frmCOMBIDQJ
                 ' new line (linProyecto = 0) starts at price 0.
                 Dim precio As Double = CDbl(IIf(linProyecto <> 0, CDbl(Me.precio), 0))
 
-                Dim f As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, referencia, descripcion, Observa, Unidades, precio, False, "COMBIDQJ", Lin)
+                Using f As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, referencia, descripcion, Observa, Unidades, precio, False, "COMBIDQJ", Lin)
                 f.ShowDialog()
 
                 If f.estado Then
@@ -641,7 +641,7 @@ Partial Public Class frmCOMBIDQJ
                     cosas.revisaLP(Me, llamado)
                 End If
 
-                f.Dispose()
+                End Using
 
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)

@@ -410,7 +410,7 @@ Partial Public Class frmCOMBIPIL
                 ' A new line starts at 0.
                 Dim preci As Double = IIf(linProyecto <> 0, precio, 0)
 
-                Dim frm As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, txt1, txt2, Observa, Unidades, preci, False, "COMBIPIL", Lin)
+                Using frm As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, txt1, txt2, Observa, Unidades, preci, False, "COMBIPIL", Lin)
                 frm.ShowDialog()
                 If frm.estado Then
                     If Not linProyecto = 0 Then
@@ -433,7 +433,7 @@ Partial Public Class frmCOMBIPIL
                     cosas.revisaLP(Me, llamado)
                 End If
 
-                frm.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

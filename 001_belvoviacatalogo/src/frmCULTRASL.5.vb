@@ -258,7 +258,7 @@ Partial Public Class frmCULTRASL
                 Dim dPrecio As Double = IIf(linProyecto <> 0, precio, 0)
                 Const sSistema As String = "CULTRASL"
 
-                Dim pdtlin As New frmProyectoLinea(Pos1, Pos2, sArticulo, sDescrip, Observa, Unidades, dPrecio, False, sSistema, estalinea)
+                Using pdtlin As New frmProyectoLinea(Pos1, Pos2, sArticulo, sDescrip, Observa, Unidades, dPrecio, False, sSistema, estalinea)
                 pdtlin.ShowDialog()
                 If pdtlin.estado Then
 
@@ -279,7 +279,7 @@ Partial Public Class frmCULTRASL
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado) ' <- reactiva botonera
                 End If
-                pdtlin.Dispose()
+                End Using
                 Finally
                 ' This unlock uses the line number after setLinea, and it runs whether or not the
                 ' dialog was confirmed.

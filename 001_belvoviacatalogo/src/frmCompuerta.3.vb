@@ -264,7 +264,7 @@ Partial Public Class frmCompuerta
                 ' Only an existing line keeps its stored price; a new line starts at 0.
                 Dim precioLinea As Double = IIf(linProyecto <> 0, Me.precio, 0)
 
-                Dim FL As New frmProyectoLinea(Pos1, Pos2, CODIGO, Texto, Observa, Unidades, precioLinea, False, "BK", Lin)
+                Using FL As New frmProyectoLinea(Pos1, Pos2, CODIGO, Texto, Observa, Unidades, precioLinea, False, "BK", Lin)
                 FL.ShowDialog()
                 If FL.estado Then
                     If linProyecto <> 0 Then
@@ -282,7 +282,7 @@ Partial Public Class frmCompuerta
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                FL.Dispose()
+                End Using
               Finally
                 ' Unlocks with the current value of linProyecto, which may have changed above.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)

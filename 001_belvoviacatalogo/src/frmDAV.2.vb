@@ -175,7 +175,7 @@ Partial Public Class frmDAV
                 ' starts at 0.
                 Dim Package1 As Double = CDbl(IIf(linProyecto <> 0, CDbl(precio), 0))
 
-                Dim frmD1025 As New frmProyectoLinea(Pos1, Pos2, Cod, Texto,
+                Using frmD1025 As New frmProyectoLinea(Pos1, Pos2, Cod, Texto,
                                                      Observa, Unidades, Package1, False, "DAV", Lin)
                 frmD1025.ShowDialog()
                 If frmD1025.estado Then
@@ -200,7 +200,7 @@ Partial Public Class frmDAV
                     cosas.revisaLP(Me, llamado)
                 End If
 
-                frmD1025.Dispose()
+                End Using
                 Finally
                 'UNLOCK
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)

@@ -200,7 +200,7 @@ Partial Public Class frmDBB
                 ' An existing line keeps its price; a new line starts at 0.
                 Dim dblPrecio As Double = IIf(CBool(linProyecto), CDbl(precio), 0)
 
-                Dim fichaLin As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, codigo, Texto, Observa, Unidades, dblPrecio, False, "DBB", Lin)
+                Using fichaLin As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, codigo, Texto, Observa, Unidades, dblPrecio, False, "DBB", Lin)
                 fichaLin.ShowDialog()
 
                 If fichaLin.estado Then
@@ -217,7 +217,7 @@ Partial Public Class frmDBB
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                fichaLin.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

@@ -54,7 +54,7 @@ Partial Public Class frmDBBRR
             ' The stored price is carried over only when an existing line is edited; a new line
             ' starts at 0.
             Dim miPrecio As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
-            Dim miLinea = New frmProyectoLinea(Pos1, Pos2, lCatalogo, lTexto, Observa, Unidades, miPrecio, False, "DBBRR", Lin)
+            Using miLinea = New frmProyectoLinea(Pos1, Pos2, lCatalogo, lTexto, Observa, Unidades, miPrecio, False, "DBBRR", Lin)
             miLinea.ShowDialog()
             If miLinea.estado Then
                 If linProyecto <> 0 Then
@@ -78,7 +78,7 @@ Partial Public Class frmDBBRR
                 cosas.revisaLP(Me, llamado)
 
             End If
-            miLinea.Dispose()
+            End Using
             Finally
             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
             End Try

@@ -44,7 +44,7 @@ Partial Public Class frmDO
                 ' price 0.
                 Dim mPrecio As Double = IIf(linProyecto <> 0, precio, 0)
 
-                Dim p As New frmProyectoLinea(pos1, pos2, mCodigo, mTexto, observa, unidades, mPrecio, False, "DO", Lin)
+                Using p As New frmProyectoLinea(pos1, pos2, mCodigo, mTexto, observa, unidades, mPrecio, False, "DO", Lin)
                 p.ShowDialog()
 
                 If p.estado Then
@@ -66,7 +66,7 @@ Partial Public Class frmDO
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                p.Dispose()
+                End Using
               Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
               End Try

@@ -209,7 +209,7 @@ Partial Public Class frmDQJF
                 ' when an existing line is edited. A new line starts at 0.
                 dblPrecio = IIf(CBool(linProyecto), CDbl(precio), 0)
 
-                Dim fichaLin As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, codigo, Texto, Observa, Unidades, dblPrecio, False, "DQJF", Lin)
+                Using fichaLin As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, codigo, Texto, Observa, Unidades, dblPrecio, False, "DQJF", Lin)
                 fichaLin.ShowDialog()
 
                 If fichaLin.estado Then
@@ -230,7 +230,7 @@ Partial Public Class frmDQJF
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                fichaLin.Dispose()
+                End Using
                 Finally
                 ' The unlock runs whether or not the line form was accepted.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)

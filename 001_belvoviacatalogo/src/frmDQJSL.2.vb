@@ -134,7 +134,7 @@ Partial Public Class frmDQJSL
                 ' when an existing line is edited. A new line starts at 0.
                 dblPrecio = IIf(CBool(linProyecto), CDbl(precio), 0)
 
-                Dim fichaLin As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, codigo, Texto, Observa, Unidades, dblPrecio, False, Producto, Lin)
+                Using fichaLin As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, codigo, Texto, Observa, Unidades, dblPrecio, False, Producto, Lin)
                 fichaLin.ShowDialog()
 
                 If fichaLin.estado Then
@@ -155,7 +155,7 @@ Partial Public Class frmDQJSL
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                fichaLin.Dispose()
+                End Using
                 Finally
                 ' The unlock runs whether or not the line form was accepted.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)

@@ -446,7 +446,7 @@ Public Class frmDSA
                 ' The caller's price is used only when editing an existing line. A new line starts
                 ' at 0.
                 Prc = IIf(linProyecto <> 0, CDbl(precio), 0)
-                Dim FormLP As New frmProyectoLinea(Pos1, Pos2, Ref, Txt, Observa, Unidades, Prc, False, "DSA", Lin)
+                Using FormLP As New frmProyectoLinea(Pos1, Pos2, Ref, Txt, Observa, Unidades, Prc, False, "DSA", Lin)
                 FormLP.ShowDialog()
                 If FormLP.estado Then
                     ' When editing an existing line, answering Yes unlocks it and sets linProyecto
@@ -464,7 +464,7 @@ Public Class frmDSA
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                FormLP.Dispose()
+                End Using
                 Finally
                 ' Unlocks with the current linProyecto, which is 0 if the user chose Yes above.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)

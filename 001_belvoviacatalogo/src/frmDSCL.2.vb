@@ -144,7 +144,7 @@ Partial Public Class frmDSCL
                 ' A stored price is offered only when an existing project line is being edited.
                 ' New lines start at 0.
                 precioLinea = IIf(linProyecto <> 0, CDbl(precio), 0)
-                Dim newLin As New frmProyectoLinea(Pos1, Pos2, Articulo, Descr, Observa, Unidades, precioLinea, False, "DSCL", Lin)
+                Using newLin As New frmProyectoLinea(Pos1, Pos2, Articulo, Descr, Observa, Unidades, precioLinea, False, "DSCL", Lin)
                 newLin.ShowDialog()
                 If newLin.estado Then
                     ' When an existing line is being edited and the user answers Yes, its lock is
@@ -165,7 +165,7 @@ Partial Public Class frmDSCL
 
                     cosas.revisaLP(Me, llamado)
                 End If
-                newLin.Dispose()
+                End Using
                 Finally
                     modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

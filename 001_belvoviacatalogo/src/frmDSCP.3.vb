@@ -169,7 +169,7 @@ Partial Public Class frmDSCP
                 ' starts at 0.
                 a = CType(IIf(linProyecto <> 0, precio, 0), Double)
 
-                Dim f0200 As New frmProyectoLinea(Pos1, Pos2, codigo, texto, Observa, Unidades, a, False, "DSCP", Lin)
+                Using f0200 As New frmProyectoLinea(Pos1, Pos2, codigo, texto, Observa, Unidades, a, False, "DSCP", Lin)
                 f0200.ShowDialog()
 
                 If f0200.estado Then
@@ -188,7 +188,7 @@ Partial Public Class frmDSCP
                     cosas.revisaLP(Me, llamado)
                 End If
 
-                f0200.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

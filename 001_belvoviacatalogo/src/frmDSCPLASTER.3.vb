@@ -172,7 +172,7 @@ Partial Public Class frmDSCPLASTER
                 ' starts at 0.
                 a = CType(IIf(linProyecto <> 0, precio, 0), Double)
 
-                Dim f0200 As New frmProyectoLinea(Pos1, Pos2, codigo, texto, Observa, Unidades, a, False, "DSCPL", Lin)
+                Using f0200 As New frmProyectoLinea(Pos1, Pos2, codigo, texto, Observa, Unidades, a, False, "DSCPL", Lin)
                 f0200.ShowDialog()
 
                 If f0200.estado Then
@@ -191,7 +191,7 @@ Partial Public Class frmDSCPLASTER
                     cosas.revisaLP(Me, llamado)
                 End If
 
-                f0200.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

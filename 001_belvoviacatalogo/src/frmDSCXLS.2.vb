@@ -170,7 +170,7 @@ Partial Public Class frmDSCXLS
                 ' The stored price is only carried when editing an existing line. Otherwise the
                 ' dialog starts at 0.
                 Dim elPrecio As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
-                Dim er As New frmProyectoLinea(Pos1, Pos2, coidgo, texto, Observa, Unidades, elPrecio, False, "DSCXLS", Lin)
+                Using er As New frmProyectoLinea(Pos1, Pos2, coidgo, texto, Observa, Unidades, elPrecio, False, "DSCXLS", Lin)
                 er.ShowDialog()
 
                 If er.estado Then
@@ -191,7 +191,7 @@ Partial Public Class frmDSCXLS
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                er.Dispose()
+                End Using
 
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)

@@ -155,7 +155,7 @@ Partial Public Class frmDSX
                 ' starts at 0.
                 a = CType(IIf(linProyecto <> 0, precio, 0), Double)
 
-                Dim f0200 As New frmProyectoLinea(Pos1, Pos2, codigo, texto, Observa, Unidades, a, False, "DSX", Lin)
+                Using f0200 As New frmProyectoLinea(Pos1, Pos2, codigo, texto, Observa, Unidades, a, False, "DSX", Lin)
                 f0200.ShowDialog()
 
                 If f0200.estado Then
@@ -174,7 +174,7 @@ Partial Public Class frmDSX
                     cosas.revisaLP(Me, llamado)
                 End If
 
-                f0200.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

@@ -536,7 +536,7 @@ Public Class frmDSXW
                 ' A new line starts at 0.
                 Dim precioLinea As Double = CType(IIf(linProyecto <> 0, CType(Me.precio, Double), 0), Double)
 
-                Dim lineas As New frmProyectoLinea(Pos1, Pos2, Articulo, Descripcion, Observa, Unidades, precioLinea, False, "DSXW", Lin)
+                Using lineas As New frmProyectoLinea(Pos1, Pos2, Articulo, Descripcion, Observa, Unidades, precioLinea, False, "DSXW", Lin)
                 lineas.ShowDialog()
                 If lineas.estado Then
                     'en caso de estar modificando, revisar si articulo es igual o distinto...
@@ -556,7 +556,7 @@ Public Class frmDSXW
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                lineas.Dispose()
+                End Using
 
                 Finally
                 ' The line locked by lockLinea above is released whether or not the dialog was

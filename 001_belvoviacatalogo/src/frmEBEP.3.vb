@@ -417,7 +417,7 @@ Partial Public Class frmEBEP
                 'Preparamos el Precio
                 Dim PrecioImportar As Double = IIf(linProyecto <> 0, CDbl(Precio), CDbl(Lin("PRECIO").ToString))
                 'Visualizamos el Formulario
-                Dim frmLin As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, ncomercial, descrip1, Observa, Unidades, PrecioImportar, False, "EBE-P", Lin)
+                Using frmLin As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, ncomercial, descrip1, Observa, Unidades, PrecioImportar, False, "EBE-P", Lin)
                 frmLin.ShowDialog()
                 If frmLin.estado = True Then
                     ' Answering Yes to message 5211 releases the edited line and passes 0 to
@@ -437,7 +437,7 @@ Partial Public Class frmEBEP
                     modLineas.setLinea(linProyecto)
                     Me.cosas.revisaLP(Me, llamado)
                 End If
-                frmLin.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

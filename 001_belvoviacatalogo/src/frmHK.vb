@@ -594,7 +594,7 @@ Public Class frmHK
         ' 0.
         Dim precioLinea As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
 
-        Dim Linea As New frmProyectoLinea(Pos1, Pos2, Articulo, Descrip, Observa, Unidades, precioLinea, False, "HK", Lin)
+        Using Linea As New frmProyectoLinea(Pos1, Pos2, Articulo, Descrip, Observa, Unidades, precioLinea, False, "HK", Lin)
 
         Linea.ShowDialog()
         If Linea.estado Then
@@ -620,7 +620,7 @@ Public Class frmHK
         End If
 
         'Liberamos posición
-        Linea.Dispose()
+        End Using
         Finally
         modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
         End Try

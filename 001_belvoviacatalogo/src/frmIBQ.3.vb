@@ -372,7 +372,7 @@ Partial Public Class frmIBQ
                 ' The stored price is kept only when an existing line is being edited. A new line
                 ' starts at 0.
                 pcio = IIf(linProyecto <> 0, precio, 0I)
-                Dim miFLinea As New frmProyectoLinea(Pos1, Pos2, Des, txtDescrip, Observa, Unidades, pcio, False, "IBQ", Lin)
+                Using miFLinea As New frmProyectoLinea(Pos1, Pos2, Des, txtDescrip, Observa, Unidades, pcio, False, "IBQ", Lin)
                 miFLinea.ShowDialog()
                 If miFLinea.estado Then
                     'Compruebo que no esté abierta
@@ -397,7 +397,7 @@ Partial Public Class frmIBQ
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                miFLinea.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

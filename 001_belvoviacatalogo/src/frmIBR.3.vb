@@ -406,7 +406,7 @@ Partial Public Class frmIBR
                 ' A price is carried over only when an existing line is being edited, meaning
                 ' linProyecto is not 0; a new line starts at 0.
                 Dim pP = IIf(linProyecto <> 0, CType(precio, Double), 0)
-                Dim Flin As New frmProyectoLinea(Pos1, Pos2, cod, Txt, Observa, Unidades, pP, False, "IBR", Lin)
+                Using Flin As New frmProyectoLinea(Pos1, Pos2, cod, Txt, Observa, Unidades, pP, False, "IBR", Lin)
                 Flin.ShowDialog()
                 If Flin.estado Then
                     If linProyecto <> 0 Then
@@ -425,7 +425,7 @@ Partial Public Class frmIBR
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                Flin.Dispose()
+                End Using
                 Finally
                 ' Runs whether or not the line dialog was accepted, releasing the lock taken by
                 ' lockLinea.

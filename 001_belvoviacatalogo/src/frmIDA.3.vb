@@ -94,7 +94,7 @@ Partial Public Class frmIDA
                 ' price starts at 0.
                 Dim fPrecio As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
 
-                Dim frmLineas As New frmProyectoLinea(Pos1, Pos2, cod, txt, Observa, Unidades, fPrecio, False, "IDA", Lin)
+                Using frmLineas As New frmProyectoLinea(Pos1, Pos2, cod, txt, Observa, Unidades, fPrecio, False, "IDA", Lin)
                 frmLineas.ShowDialog()
                 If frmLineas.estado Then
                     If linProyecto <> 0 Then
@@ -116,7 +116,7 @@ Partial Public Class frmIDA
 
                     cosas.revisaLP(Me, llamado)
                 End If
-                frmLineas.Dispose()
+                End Using
               Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
               End Try

@@ -340,7 +340,7 @@ Partial Public Class frmIGA
                 ' An existing line keeps its price; a new line starts at 0.
                 Dim dblPrecio As Double = IIf(CBool(linProyecto), CDbl(precio), 0)
 
-                Dim fichaLin As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, codigo, Texto, Observa, Unidades, dblPrecio, False, "IGA", Lin)
+                Using fichaLin As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, codigo, Texto, Observa, Unidades, dblPrecio, False, "IGA", Lin)
                 fichaLin.ShowDialog()
 
                 If fichaLin.estado Then
@@ -357,7 +357,7 @@ Partial Public Class frmIGA
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                fichaLin.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

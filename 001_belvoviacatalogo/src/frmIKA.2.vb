@@ -90,7 +90,7 @@ Partial Public Class frmIKA
                     Dim miTexto As String = CStr(Lin("TEXTO"))
                     ' An existing line keeps its stored price. A new line starts at 0.
                     Dim miPrecio As Double = CDbl(IIf(linProyecto <> Nothing, precio, 0))
-                    Dim frmIns As New frmProyectoLinea(Pos1, Pos2, miCodigo, miTexto, Observa, Unidades, miPrecio, False,
+                    Using frmIns As New frmProyectoLinea(Pos1, Pos2, miCodigo, miTexto, Observa, Unidades, miPrecio, False,
                                                        "IKA", Lin)
                     frmIns.ShowDialog()
                     If frmIns.estado Then
@@ -114,7 +114,7 @@ Partial Public Class frmIKA
                         modLineas.setLinea(linProyecto)
                         cosas.revisaLP(Me, llamado)
                     End If
-                    frmIns.Dispose()
+                    End Using
                     Finally
                     modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                     End Try

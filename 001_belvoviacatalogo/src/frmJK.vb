@@ -528,7 +528,7 @@ Public Class frmJK
                 Dim Texto As String = Lin("TEXTO")
 
                 ' A price is passed only when an existing project line is being edited.
-                Dim frmLin1 As New frmProyectoLinea(Pos1, Pos2, Codigo, Texto, Observa, Unidades, IIf(linProyecto <> 0, Me.precio, 0), False, "JK", Lin)
+                Using frmLin1 As New frmProyectoLinea(Pos1, Pos2, Codigo, Texto, Observa, Unidades, IIf(linProyecto <> 0, Me.precio, 0), False, "JK", Lin)
                 frmLin1.ShowDialog()
                 If frmLin1.estado Then
                     ' When editing an existing line, answering Yes to 5211 releases that line.
@@ -548,7 +548,7 @@ Public Class frmJK
 
                     Call cosas.revisaLP(Me, Me.llamado)
                 End If
-                frmLin1.Dispose()
+                End Using
 
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)

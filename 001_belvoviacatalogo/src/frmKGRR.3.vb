@@ -319,7 +319,7 @@ Partial Public Class frmKGRR
                 'Resaltar el precio que ha fijado el usuario.
                 Dim Pre As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
                 'Llamar al formulario
-                Dim frmProLin As New frmProyectoLinea(Pos1, Pos2, Cod, Tex, Observa, Unidades, Pre, False, "KGRR", Lin)
+                Using frmProLin As New frmProyectoLinea(Pos1, Pos2, Cod, Tex, Observa, Unidades, Pre, False, "KGRR", Lin)
                 frmProLin.ShowDialog()
                 If frmProLin.estado Then
 
@@ -347,7 +347,7 @@ Partial Public Class frmKGRR
                     cosas.revisaLP(Me, llamado)
 
                 End If
-                frmProLin.Dispose()
+                End Using
                 Finally
                 ' Runs whether the dialog was accepted or cancelled.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)

@@ -393,7 +393,7 @@ Partial Public Class frmKWB
                 ' The stored price is carried over only when an existing line is edited; a new
                 ' line starts at 0.
                 Dim p As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
-                Dim frmpl As New frmProyectoLinea(Pos1, Pos2, articulo, descripcion, Observa, Unidades, p, False, "KWB", Lin)
+                Using frmpl As New frmProyectoLinea(Pos1, Pos2, articulo, descripcion, Observa, Unidades, p, False, "KWB", Lin)
                 frmpl.ShowDialog()
 
                 'despues lockLinea 
@@ -414,7 +414,7 @@ Partial Public Class frmKWB
                     Call setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                frmpl.Dispose()
+                End Using
                 Finally
                 Call unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

@@ -336,7 +336,7 @@ Partial Public Class frmLK
                 Dim Pre As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
                 ' When an existing line was edited, answering Yes releases its lock and sets
                 ' linProyecto to 0, so FichaLin receives 0 instead of that line's number.
-                Dim ctr = New frmProyectoLinea(Pos1, Pos2, Art, descripcion, Observa, Unidades, Pre, False, "LK", Lin)
+                Using ctr = New frmProyectoLinea(Pos1, Pos2, Art, descripcion, Observa, Unidades, Pre, False, "LK", Lin)
                 ctr.ShowDialog()
                 If ctr.estado Then
 
@@ -363,7 +363,7 @@ Partial Public Class frmLK
 
                 End If
 
-                ctr.Dispose()
+                End Using
                 Finally
                 ' This unlock runs whether the line dialog was confirmed or cancelled. After a Yes
                 ' above, linProyecto is already 0 here.

@@ -347,7 +347,7 @@ Partial Public Class frmPA
                 ' A price is carried over only when an existing line is edited. A new line starts
                 ' at 0.
                 Dim fPrecio As Double = IIf(linProyecto <> 0, precio, 0)
-                Dim Ficha As New frmProyectoLinea(Pos1, Pos2, codigo, Texto, Observa, Unidades, fPrecio, False, "PA", Lin)
+                Using Ficha As New frmProyectoLinea(Pos1, Pos2, codigo, Texto, Observa, Unidades, fPrecio, False, "PA", Lin)
                 Ficha.ShowDialog()
                 If Ficha.estado Then
                     If linProyecto <> 0 Then
@@ -367,7 +367,7 @@ Partial Public Class frmPA
                     Call modLineas.setLinea(linProyecto)
                     Call cosas.revisaLP(Me, llamado)
                 End If
-                Ficha.Dispose()
+                End Using
                 Finally
                 Call modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

@@ -236,7 +236,7 @@ Partial Public Class frmPIANO
                 ' starts at 0.
                 Dim precioLinea As Double = IIf(Me.linProyecto <> 0, CDbl(Me.precio), 0)
 
-                Dim FormLinea As New frmProyectoLinea(Me.Pos1, Me.Pos2, Articulo, Descripcion, Me.Observa, Me.Unidades, precioLinea, False, "PIANO", Lin)
+                Using FormLinea As New frmProyectoLinea(Me.Pos1, Me.Pos2, Articulo, Descripcion, Me.Observa, Me.Unidades, precioLinea, False, "PIANO", Lin)
                 FormLinea.ShowDialog()
                 ' The line is written only when FormLinea.estado is set.
                 If FormLinea.estado Then
@@ -256,7 +256,7 @@ Partial Public Class frmPIANO
                     Me.cosas.revisaLP(Me, llamado)
 
                 End If
-                FormLinea.Dispose()
+                End Using
                 Finally
                 ' This unlocks whatever linProyecto holds now, which is 0 if the question above
                 ' was answered Yes.

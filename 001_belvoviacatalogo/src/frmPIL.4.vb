@@ -36,7 +36,7 @@ Partial Public Class frmPIL
                 ' when an existing line is edited. A new line starts at 0.
                 dblPrecio = IIf(CBool(linProyecto), CDbl(precio), 0)
 
-                Dim fichaLin As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, codigo, Texto, Observa, Unidades, dblPrecio, False, "PIL", Lin)
+                Using fichaLin As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, codigo, Texto, Observa, Unidades, dblPrecio, False, "PIL", Lin)
                 fichaLin.ShowDialog()
 
                 If fichaLin.estado Then
@@ -57,7 +57,7 @@ Partial Public Class frmPIL
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                fichaLin.Dispose()
+                End Using
                 Finally
                 ' The unlock runs whether or not the line form was accepted.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)

@@ -186,7 +186,7 @@ Partial Public Class frmPUSH
                 ' starts at 0.
                 Dim PrecioLinea As Double = CDbl(IIf(linProyecto <> 0, CDbl(precio), 0))
 
-                Dim FL As New frmProyectoLinea(Pos1, Pos2, Articulo, Descripcion, Observa, Unidades, PrecioLinea, False, "PUSH", Lin)
+                Using FL As New frmProyectoLinea(Pos1, Pos2, Articulo, Descripcion, Observa, Unidades, PrecioLinea, False, "PUSH", Lin)
                 FL.ShowDialog()
                 If FL.estado = True Then
                     If linProyecto <> 0 Then
@@ -208,7 +208,7 @@ Partial Public Class frmPUSH
                     cosas.revisaLP(Me, llamado)
 
                 End If
-                FL.Dispose()
+                End Using
                 Finally
                 ' Unlock runs whether the dialog was accepted or cancelled.
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)

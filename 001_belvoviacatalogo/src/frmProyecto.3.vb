@@ -49,7 +49,7 @@ Partial Public Class frmProyecto
                 If sComercial <> "" Then
                     bb = False
                 End If
-                Dim fpl As New frmProyectoLinea(posicion1, posicion2, articulo, descrip, observ, unidades, precio, bb, "", Nothing)
+                Using fpl As New frmProyectoLinea(posicion1, posicion2, articulo, descrip, observ, unidades, precio, bb, "", Nothing)
                 fpl.ShowDialog()
                 If fpl.estado Then
                     ' Group, technical and commercial text are passed back as they were read,
@@ -59,7 +59,7 @@ Partial Public Class frmProyecto
                     msgError(SacaError("114", belvovia.controles.superFrm.textosTB) & modLineas.setLinea(CInt(idLin)))
 
                 End If
-                fpl.Dispose()
+                End Using
                 Finally
                 ' Runs after the save on both the accepted and the cancelled path, so the line
                 ' is released only once FichaLin and setLinea have finished.

@@ -465,7 +465,7 @@ Public Class frmQA
                     ' The caller's price is carried over only when editing an existing project
                     ' line; new lines start at 0.
                     Dim mPre As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
-                    Dim objFicha As New frmProyectoLinea(Pos1, Pos2, mCod, mTxt, Observa, Unidades, mPre, False, "QA", Lin)
+                    Using objFicha As New frmProyectoLinea(Pos1, Pos2, mCod, mTxt, Observa, Unidades, mPre, False, "QA", Lin)
                     objFicha.ShowDialog()
                     If objFicha.estado Then
                         If linProyecto <> 0 Then
@@ -483,7 +483,7 @@ Public Class frmQA
                         Call modLineas.setLinea(linProyecto)
                         Call Me.cosas.revisaLP(Me, llamado)
                     End If
-                    objFicha.Dispose()
+                    End Using
                     Finally
                     Call modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                     End Try

@@ -574,7 +574,7 @@ Public Class frmRF
                 ' it starts at 0.
                 Dim pre As Double = IIf(linProyecto <> 0, CType(precio, Double), 0)
                 Dim modificando As Boolean = False
-                Dim miFicha As New frmProyectoLinea(Pos1, Pos2, Art, Desc, Observa, Unidades, pre, modificando, producto, Lin)
+                Using miFicha As New frmProyectoLinea(Pos1, Pos2, Art, Desc, Observa, Unidades, pre, modificando, producto, Lin)
                 miFicha.ShowDialog()
                 If miFicha.estado Then
                     If linProyecto <> 0 Then
@@ -593,7 +593,7 @@ Public Class frmRF
                     '18/1/17 añadido para revisar la modificacion del proyecto
                     Call cosas.revisaLP(Me, llamado)
                 End If
-                miFicha.Dispose()
+                End Using
                 Finally
                 Call modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

@@ -395,7 +395,7 @@ Public Class frmSARQP
                 ' A price is only carried over when an existing line is being edited. A new line
                 ' starts at 0.
                 Dim precio As Double = IIf(Me.linProyecto <> 0, CDbl(Me.precio), 0)
-                Dim miFrm As New frmProyectoLinea(Me.Pos1, Me.Pos2, codigo, descripcion, Me.Observa, Me.Unidades, precio, False, "SARQP", Lin)
+                Using miFrm As New frmProyectoLinea(Me.Pos1, Me.Pos2, codigo, descripcion, Me.Observa, Me.Unidades, precio, False, "SARQP", Lin)
                 miFrm.ShowDialog()
                 If miFrm.estado = True Then
                     If Me.linProyecto <> 0 Then
@@ -410,7 +410,7 @@ Public Class frmSARQP
                     modLineas.setLinea(Me.linProyecto)
                     cosas.revisaLP(Me, Me.llamado)
                 End If
-                miFrm.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto)
                 End Try

@@ -343,7 +343,7 @@ Public Class frmSVAFF
     Dim texto As String = CStr(Lin("TEXTO"))
     ' A price is carried over only when an existing line is being edited.
     Dim vPrecio As Double = CDbl(IIf(linProyecto <> 0, CDbl(miPrecio), 0))
-    Dim frmP As New frmProyectoLinea(Pos1, Pos2, codigo, texto, Observa, Unidades,
+    Using frmP As New frmProyectoLinea(Pos1, Pos2, codigo, texto, Observa, Unidades,
                                      vPrecio, False, "SVAFF", Lin)
     frmP.ShowDialog()
     If frmP.estado Then
@@ -368,7 +368,7 @@ Public Class frmSVAFF
      modLineas.setLinea(linProyecto)
      cosas.revisaLP(Me, llamado)
     End If
-    frmP.Dispose()
+    End Using
     Finally
     ' This runs with the current linProyecto, which is 0 if the line was already released above.
     modLineas.unlockLinea(frmContainer.ProActID, linProyecto)

@@ -366,7 +366,7 @@ Public Class frmSVAFS
                 ' The stored price is offered only when an existing line is edited. A new line
                 ' starts at 0.
                 Dim PrecioBase As Double = IIf(Me.linProyecto <> 0, CDbl(Me.precio), 0)
-                Dim Proyecto As New frmProyectoLinea(Me.Pos1, Me.Pos2, Modelo, Tipo, Me.Observa, Me.Unidades, PrecioBase, False, "SVAFS", Lin)
+                Using Proyecto As New frmProyectoLinea(Me.Pos1, Me.Pos2, Modelo, Tipo, Me.Observa, Me.Unidades, PrecioBase, False, "SVAFS", Lin)
                 Proyecto.ShowDialog()
                 If Proyecto.estado Then
                     If Me.linProyecto <> 0 Then
@@ -382,7 +382,7 @@ Public Class frmSVAFS
                     modLineas.setLinea(Me.linProyecto)
                     Me.cosas.revisaLP(Me, Me.llamado)
                 End If
-                Proyecto.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto)
                 End Try

@@ -383,7 +383,7 @@ Partial Public Class frmVAS
                 ' A stored price is passed on only when an existing line is being edited
                 ' (linProyecto <> 0). A new line starts at 0.
                 Dim pr As Double = CDbl(IIf(linProyecto <> 0, precio, 0))
-                Dim frmFicha As New frmProyectoLinea(Pos1, Pos2, cod, desc, Observa, Unidades, pr, False, "VAS", Lin)
+                Using frmFicha As New frmProyectoLinea(Pos1, Pos2, cod, desc, Observa, Unidades, pr, False, "VAS", Lin)
                 frmFicha.ShowDialog()
                 If frmFicha.estado = True Then
                     If linProyecto <> 0 Then
@@ -401,7 +401,7 @@ Partial Public Class frmVAS
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                frmFicha.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

@@ -301,7 +301,7 @@ Partial Public Class frmVMPQ
                 ' linProyecto is not 0; otherwise the price starts at 0.
                 Dim precio As Double = IIf(linProyecto <> 0, CDbl(Me.precio), 0)
                 'cargar datos
-                Dim frmLin As New frmProyectoLinea(Pos1, Pos2, Codigo, TEXTO, Observa, Unidades, precio, False, "VMPQ", Lin)
+                Using frmLin As New frmProyectoLinea(Pos1, Pos2, Codigo, TEXTO, Observa, Unidades, precio, False, "VMPQ", Lin)
                 frmLin.ShowDialog()
                 If frmLin.estado Then
                     'solo si estado=si continuo, porque no se cancelo
@@ -318,7 +318,7 @@ Partial Public Class frmVMPQ
                     modLineas.setLinea(linProyecto)
                     Me.cosas.revisaLP(Me, llamado)
                 End If
-                frmLin.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

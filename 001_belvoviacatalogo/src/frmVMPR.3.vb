@@ -219,7 +219,7 @@ Partial Public Class frmVMPR
                 ' Only an edited line carries its stored price into the dialog; a new line, with
                 ' linProyecto 0, starts at 0.
                 Dim dPrecio As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
-                Dim mf As New frmProyectoLinea(Pos1, Pos2, Codigo, Texto, Observa, Unidades, dPrecio, False, "VMPR", Lin)
+                Using mf As New frmProyectoLinea(Pos1, Pos2, Codigo, Texto, Observa, Unidades, dPrecio, False, "VMPR", Lin)
                 mf.ShowDialog()
                 '-------------------------------
                 If mf.estado = True Then
@@ -242,7 +242,7 @@ Partial Public Class frmVMPR
                 End If
                 ' A form shown with ShowDialog is not disposed when it closes, so it is disposed
                 ' here.
-                mf.Dispose()
+                End Using
                 Finally
                 ' The unlock uses whatever linProyecto holds at this point, which may differ from
                 ' the value locked above.

@@ -238,7 +238,7 @@ Partial Public Class frmVPEX
         ' The stored price is reused only when an existing line is edited; otherwise the price
         ' starts at 0.
         Dim precioUnit As Double = IIf(Me.linProyecto <> 0, Me.precio, 0)
-        Dim f1 As New frmProyectoLinea(Me.Pos1, Me.Pos2, poD1, poD2, Me.Observa, Me.Unidades, precioUnit, False, "VPEX", Lin) : f1.ShowDialog()
+        Using f1 As New frmProyectoLinea(Me.Pos1, Me.Pos2, poD1, poD2, Me.Observa, Me.Unidades, precioUnit, False, "VPEX", Lin) : f1.ShowDialog()
         If f1.estado Then
           If Me.linProyecto <> 0 Then
             Dim f As Form = New controles.frmAvisoNw(SacaError("5211", controles.superFrm.textosTB) & "?", "", 3) : f.ShowDialog()
@@ -253,7 +253,7 @@ Partial Public Class frmVPEX
           modLineas.setLinea(Me.linProyecto)
           Me.cosas.revisaLP(Me, Me.llamado)
         End If
-        f1.Dispose()
+        End Using
         Finally
         modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto)
         End Try

@@ -435,7 +435,7 @@ Partial Public Class frmVQEX
                 ' This local hides the Integer field of the same name. A stored price is offered
                 ' only when editing an existing line (linProyecto <> 0); a new line starts at 0.
                 Dim precio As Double = IIf(Me.linProyecto <> 0, Me.precio, 0)
-                Dim frm As New frmProyectoLinea(Me.Pos1, Me.Pos2, art, txt, Me.Observa,
+                Using frm As New frmProyectoLinea(Me.Pos1, Me.Pos2, art, txt, Me.Observa,
                                                 Me.Unidades, precio, False, "VQEX", Lin)
                 frm.ShowDialog()
                 If frm.estado Then
@@ -457,7 +457,7 @@ filaXML(Lin), "", frm.comercialXML)
                     modLineas.setLinea(Me.linProyecto)
                     Me.cosas.revisaLP(Me, llamado)
                 End If
-                frm.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto)
                 End Try

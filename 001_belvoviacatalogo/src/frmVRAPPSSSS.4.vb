@@ -185,7 +185,7 @@ Partial Public Class frmVRAPPSSSS
                 ' A price is carried over only when editing an existing line. A new line starts at
                 ' 0.
                 Dim precioLinea As Double = IIf(Me.linProyecto <> 0, precio, 0)
-                Dim NwProy As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, ArtTxt, PosTxt, Observa, Unidades, precioLinea, False, "VRA-PPs", Lin)
+                Using NwProy As frmProyectoLinea = New frmProyectoLinea(Pos1, Pos2, ArtTxt, PosTxt, Observa, Unidades, precioLinea, False, "VRA-PPs", Lin)
                 NwProy.ShowDialog()
                 If NwProy.estado Then
                     ' When an existing line was edited, Yes saves the result as a separate line.
@@ -204,7 +204,7 @@ Partial Public Class frmVRAPPSSSS
                     modLineas.setLinea(linProyecto)
                     Me.cosas.revisaLP(Me, Me.llamado)
                 End If
-                NwProy.Dispose()
+                End Using
                 Finally
                 ' This runs whether the dialog was accepted or cancelled. It releases the line
                 ' lockLinea took, or the one setLinea set after saving.

@@ -288,7 +288,7 @@ Partial Public Class frmVRARnew
                 ' The local precio hides the field. An existing line (linProyecto non-zero)
                 ' proposes the stored price, and a new line starts at 0.
                 Dim precio As Double = IIf(linProyecto <> 0, CDbl(Me.precio), 0)
-                Dim prLinea As New frmProyectoLinea(Pos1, Pos2, Ref1, Ref2, Observa, Unidades, precio, False, "VRAR", Lin)
+                Using prLinea As New frmProyectoLinea(Pos1, Pos2, Ref1, Ref2, Observa, Unidades, precio, False, "VRAR", Lin)
                 prLinea.ShowDialog()
 
                 If prLinea.estado Then
@@ -308,7 +308,7 @@ Partial Public Class frmVRARnew
 
 
                 End If
-                prLinea.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

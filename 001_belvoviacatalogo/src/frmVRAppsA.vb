@@ -290,7 +290,7 @@ Partial Public Class frmVRAPPS
                 ' The stored price is carried over only when an existing line is being edited; a
                 ' new line starts at 0.
                 Dim precioLin As Double = IIf(linProyecto <> 0, precio, 0)
-                Dim frm As New frmProyectoLinea(Pos1, Pos2, articulo, txtcodLT, Observa, Unidades, precioLin, False, "VRAPPS", Lin)
+                Using frm As New frmProyectoLinea(Pos1, Pos2, articulo, txtcodLT, Observa, Unidades, precioLin, False, "VRAPPS", Lin)
                 frm.ShowDialog()
                 Dim ok As Boolean = frm.estado
                 If ok Then
@@ -312,7 +312,7 @@ Partial Public Class frmVRAPPS
                     Call modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                frm.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try

@@ -190,7 +190,7 @@ Partial Public Class frmZMD
                 Dim odesc As String = almacenZMD.creaCd(Lin)(1)
                 ' Only an existing line keeps its price. A new line starts with price 0.
                 Dim oprecio As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
-                Dim actForm As New frmProyectoLinea(Pos1, Pos2, opart, odesc, Observa, Unidades, oprecio, False, "ZMD", Lin)
+                Using actForm As New frmProyectoLinea(Pos1, Pos2, opart, odesc, Observa, Unidades, oprecio, False, "ZMD", Lin)
                 actForm.ShowDialog()
                 If actForm.estado Then
                     If linProyecto <> 0 Then
@@ -218,7 +218,7 @@ Partial Public Class frmZMD
                     modLineas.setLinea(linProyecto)
                     cosas.revisaLP(Me, llamado)
                 End If
-                actForm.Dispose()
+                End Using
                 Finally
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try
