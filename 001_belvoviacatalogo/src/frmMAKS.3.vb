@@ -194,22 +194,24 @@ Partial Public Class frmMAKS
         revisacalculos(Not (cmbCalculo.SelectedValue = "0"))
         Select Case cmbCalculo.SelectedValue
             Case 1
-                txtVzu.Font = New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, 0)
+                txtVzu.Font = fuenteNegrita
             Case 2
-                txtVs.Font = New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, 0)
+                txtVs.Font = fuenteNegrita
             Case 3
-                txtApt.Font = New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, 0)
+                txtApt.Font = fuenteNegrita
             Case 4
-                txtLwa.Font = New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, 0)
+                txtLwa.Font = fuenteNegrita
         End Select
     End Sub
+    Private Shared ReadOnly fuenteNormal As New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, 0)
+    Private Shared ReadOnly fuenteNegrita As New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, 0)
     Public Sub revisacalculos(estado As Boolean)
         pnVars.Visible = estado
         pnRI.Visible = estado
-        txtVzu.Font = New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, 0)
-        txtVs.Font = New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, 0)
-        txtApt.Font = New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, 0)
-        txtLwa.Font = New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, 0)
+        txtVzu.Font = fuenteNormal
+        txtVs.Font = fuenteNormal
+        txtApt.Font = fuenteNormal
+        txtLwa.Font = fuenteNormal
         If Not estado Then
             ' With these patterns a zero shows as "0", or as "0.0" for the speed fields.
             txt63i.Text = Format(0, "##0")
