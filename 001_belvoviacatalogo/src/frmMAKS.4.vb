@@ -278,6 +278,7 @@ Partial Public Class frmMAKS
             ' The line is locked before the edit dialog opens and unlocked after it closes,
             ' whether or not anything was saved.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Dim fr As frmProyectoLinea = Nothing
                 Try
                 Dim Codigo As String = Lin.Item("CODIGO")
                 Dim Texto As String = Lin.Item("TEXTO")
@@ -287,7 +288,7 @@ Partial Public Class frmMAKS
                 Dim preciof As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
                 ' For TIPO "MAK" no row is passed to the line dialog, and no commercial XML is
                 ' saved.
-                Dim fr As New frmProyectoLinea(Pos1, Pos2, Codigo, Texto, Observa, Unidades, preciof, False, Lin.Item("TIPO"), If(Lin.Item("TIPO") = "MAK", Nothing, Lin))
+                fr = New frmProyectoLinea(Pos1, Pos2, Codigo, Texto, Observa, Unidades, preciof, False, Lin.Item("TIPO"), If(Lin.Item("TIPO") = "MAK", Nothing, Lin))
                 fr.ShowDialog()
 
                 If fr.estado Then
@@ -309,8 +310,8 @@ Partial Public Class frmMAKS
                     modLineas.setLinea(linProyecto) ' refrescar
                     cosas.revisaLP(Me, Me.llamado)
                 End If
-                fr.Dispose()
                 Finally
+                If fr IsNot Nothing Then fr.Dispose()
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try
             Else
