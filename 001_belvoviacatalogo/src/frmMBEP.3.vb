@@ -377,6 +377,7 @@ Partial Public Class frmMBEP
             ' The line is locked before the edit dialog and unlocked after it whether or not the
             ' dialog was confirmed. If the lock fails, nothing is shown for editing.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Dim mFrm As frmProyectoLinea = Nothing
                 Try
                 ' Short description, e.g. MODELO "A", D "160", DS "X", empty ZSQ gives "A-160 -X";
                 ' empty parts add no separator.
@@ -393,7 +394,7 @@ Partial Public Class frmMBEP
                 ' The stored price carries over only when an existing line is edited; a new line
                 ' starts at 0.
                 Dim Pvp As Double = IIf(Not linProyecto = 0, Precio, 0)
-                Dim mFrm As New frmProyectoLinea(Pos1, Pos2, Desc, Desc2, Observa, Unidades, Pvp, False, "MBE-P", Lin)
+                mFrm = New frmProyectoLinea(Pos1, Pos2, Desc, Desc2, Observa, Unidades, Pvp, False, "MBE-P", Lin)
                 mFrm.ShowDialog()
                 If mFrm.estado Then
                     ' When editing an existing line, a Yes answer releases its lock and resets
@@ -418,8 +419,8 @@ Partial Public Class frmMBEP
 
                     cosas.revisaLP(Me, llamado)
                 End If
-                mFrm.Dispose()
                 Finally
+                If mFrm IsNot Nothing Then mFrm.Dispose()
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try
             Else
