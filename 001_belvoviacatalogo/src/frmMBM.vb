@@ -398,6 +398,7 @@ Public Class frmMBM
             ' The line stays locked while the dialog is open and is unlocked at the end with the
             ' current line number.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
+                Dim Informacion As frmProyectoLinea = Nothing
                 Try
 
                 ' The article is model and NW joined by a hyphen; the description puts "NW = " and
@@ -407,7 +408,7 @@ Public Class frmMBM
                 ' The price passed in is used only when editing an existing line; a new line
                 ' starts at 0.
                 Dim Prec As Double = IIf(linProyecto <> 0, CDbl(Precio), 0)
-                Dim Informacion As New frmProyectoLinea(Pos1, Pos2, Articulo, Descrip, Observa, Unidades, Prec, False, "MBM", Lin)
+                Informacion = New frmProyectoLinea(Pos1, Pos2, Articulo, Descrip, Observa, Unidades, Prec, False, "MBM", Lin)
                 Informacion.ShowDialog()
                 If Informacion.estado Then
                     If linProyecto <> 0 Then
@@ -432,8 +433,8 @@ Public Class frmMBM
                     Me.cosas.revisaLP(Me, llamado)
 
                 End If
-                Informacion.Dispose()
                 Finally
+                If Informacion IsNot Nothing Then Informacion.Dispose()
                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                 End Try
             Else
@@ -792,11 +793,11 @@ Public Class frmMBM
             ' Setting 1 sits at x = 120 and each step adds 25 px, so setting 12 lands at 120 + 11
             ' × 25 = 395, inside the 420 px scale; 4.5 gives 120 + 3.5 × 25 = 207.5.
             Dim posReg As Double = 120 + (miRegulacion - 1) * 25
-            Using lapiz As New Pen(Color.Red, 5)
+            Using lapiz As New Pen(Color.Red, 5), fRegla As New Font("Verdana", 10, FontStyle.Bold), bRojo As New SolidBrush(Color.Red)
                 Graphics.DrawLine(lapiz, New PointF(posReg, CSng(30)), New PointF(posReg, CSng(50)))
+                Graphics.DrawString(miRegulacion, fRegla, bRojo, New PointF(CSng(40), CSng(2)))
+                Graphics.DrawString(taVzu.Text, fRegla, bRojo, New PointF(CSng(65), CSng(38)))
             End Using
-            Graphics.DrawString(miRegulacion, New Font("Verdana", 10, FontStyle.Bold), New SolidBrush(Color.Red), New PointF(CSng(40), CSng(2)))
-            Graphics.DrawString(taVzu.Text, New Font("Verdana", 10, FontStyle.Bold), New SolidBrush(Color.Red), New PointF(CSng(65), CSng(38)))
         End If
     End Sub
 
