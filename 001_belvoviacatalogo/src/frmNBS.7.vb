@@ -24,8 +24,8 @@ Partial Public Class frmNBS
             If txtTEW_F.Text = "" Then txtTEW_F.Text = 0
             If txtTSW_F.Text = "" Then txtTSW_F.Text = 0
             If txtTEA_F.Text = "" Then txtTEA_F.Text = 0
-            If txtHR_C.Text = "" Then txtHR_C.Text = 0
-            If txtCW_C.Text = "" Then txtCW_C.Text = 0
+            If txtHR_F.Text = "" Then txtHR_F.Text = 0
+            If txtCW_F.Text = "" Then txtCW_F.Text = 0
 
             'Comprobación Calor
             If txtTEW_C.Text = "" Then txtTEW_C.Text = 0
