@@ -92,11 +92,9 @@ Partial Public Class frmMAKS
             iModel.NUMCELDAS = misCeldas
             iModel.Potencia = txtPOI.Text
 
-            ' The + here joins the eight texts as strings rather than adding them, so the result
-            ' is above zero when any band holds a nonzero digit. For example
-            ' "0","85","0","0","0","0","0","0" joins to "085000000", which is 85000000. All zeros
-            ' give "00000000", which is 0, and the initial spectrum is then left unset.
-            If CDbl(txt63i.Text + txt125i.Text + txt250i.Text + txt500i.Text + txt1000i.Text + txt2000i.Text + txt4000i.Text + txt8000i.Text) > 0 Then
+            ' The initial spectrum is set when any band is not 0. With all eight bands at 0 it is
+            ' left unset.
+            If CDbl(txt63i.Text) <> 0 OrElse CDbl(txt125i.Text) <> 0 OrElse CDbl(txt250i.Text) <> 0 OrElse CDbl(txt500i.Text) <> 0 OrElse CDbl(txt1000i.Text) <> 0 OrElse CDbl(txt2000i.Text) <> 0 OrElse CDbl(txt4000i.Text) <> 0 OrElse CDbl(txt8000i.Text) <> 0 Then
                 iModel.Inicial = New PelnoNia.Silenciadores.DTOs.LwaDTO With
                 {
                     .F63 = CType(txt63i.Text, Integer),

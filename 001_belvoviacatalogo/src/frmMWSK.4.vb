@@ -137,7 +137,7 @@ Partial Public Class frmMWSK
                 .Potencia = txtPOI.Text
                 ' If every initial band is zero, Inicial stays unset and no initial spectrum is
                 ' passed.
-                If txt63i.Text + txt125i.Text + txt250i.Text + txt500i.Text + txt1000i.Text + txt2000i.Text + txt4000i.Text + txt8000i.Text > 0 Then .Inicial = New LwaDTO With {.F63 = txt63i.Text, .F125 = txt125i.Text, .F250 = txt250i.Text, .F500 = txt500i.Text, .F1000 = txt1000i.Text, .F2000 = txt2000i.Text, .F4000 = txt4000i.Text, .F8000 = txt8000i.Text}
+                If CDbl(txt63i.Text) <> 0 OrElse CDbl(txt125i.Text) <> 0 OrElse CDbl(txt250i.Text) <> 0 OrElse CDbl(txt500i.Text) <> 0 OrElse CDbl(txt1000i.Text) <> 0 OrElse CDbl(txt2000i.Text) <> 0 OrElse CDbl(txt4000i.Text) <> 0 OrElse CDbl(txt8000i.Text) <> 0 Then .Inicial = New LwaDTO With {.F63 = txt63i.Text, .F125 = txt125i.Text, .F250 = txt250i.Text, .F500 = txt500i.Text, .F1000 = txt1000i.Text, .F2000 = txt2000i.Text, .F4000 = txt4000i.Text, .F8000 = txt8000i.Text}
 
                 .Calculo = cmbCalculo.SelectedValue
 
