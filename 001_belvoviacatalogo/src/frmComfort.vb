@@ -487,20 +487,22 @@ Public Class frmComfort
     Private Sub picFondo_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picFondo.Paint
         Dim g As System.Drawing.Graphics = e.Graphics
 
-        g.DrawString("5º", New Font("Arial", 8), New SolidBrush(Color.Blue), New Point(5 * 12, 405))
-        g.DrawString("10º", New Font("Arial", 8), New SolidBrush(Color.Blue), New Point(10 * 12 - 5, 405))
-        g.DrawString("15º", New Font("Arial", 8), New SolidBrush(Color.Blue), New Point(15 * 12 - 5, 405))
-        g.DrawString("20º", New Font("Arial", 8), New SolidBrush(Color.Blue), New Point(20 * 12 - 5, 405))
-        g.DrawString("25º", New Font("Arial", 8), New SolidBrush(Color.Blue), New Point(25 * 12 - 5, 405))
-        g.DrawString("30º", New Font("Arial", 8), New SolidBrush(Color.Blue), New Point(30 * 12 - 5, 405))
-        g.DrawString("35º", New Font("Arial", 8), New SolidBrush(Color.Blue), New Point(35 * 12 - 5, 405))
-        g.DrawString("40º", New Font("Arial", 8), New SolidBrush(Color.Blue), New Point(40 * 12 - 5, 405))
-        g.DrawString("45º", New Font("Arial", 8), New SolidBrush(Color.Blue), New Point(45 * 12 - 5, 405))
-        g.DrawString("50º", New Font("Arial", 8), New SolidBrush(Color.Blue), New Point(50 * 12 - 5, 405))
-        g.DrawString(IdiomaObj("TempAire", idiomaForm.getListadoDT) & "  " & tempAct & "º", New Font("TAHOMA", 10), New SolidBrush(IIf(tempAct < 10 Or tempAct > 30, Color.Red, Color.DarkBlue)), New PointF(275.0F, 420.0F))
-        g.DrawString("PPVA " & ppva & " Pa", New Font("TAHOMA", 10, FontStyle.Regular), New SolidBrush(IIf(ppva > 2700, Color.Red, Color.DarkBlue)), New PointF(275.0F, 435.0F))
-        g.DrawString(IdiomaObj("HumRel", idiomaForm.getListadoDT), New Font("TAHOMA", 10, FontStyle.Bold), New SolidBrush(Color.DarkBlue), New PointF(610.0F, 200.0F))
-        g.DrawString(humAct & " %", New Font("TAHOMA", 10, FontStyle.Bold), New SolidBrush(Color.DarkBlue), New PointF(605.0F, 225.0F))
+        Using f8 As New Font("Arial", 8), f10 As New Font("TAHOMA", 10), f10b As New Font("TAHOMA", 10, FontStyle.Bold)
+            g.DrawString("5º", f8, Brushes.Blue, New Point(5 * 12, 405))
+            g.DrawString("10º", f8, Brushes.Blue, New Point(10 * 12 - 5, 405))
+            g.DrawString("15º", f8, Brushes.Blue, New Point(15 * 12 - 5, 405))
+            g.DrawString("20º", f8, Brushes.Blue, New Point(20 * 12 - 5, 405))
+            g.DrawString("25º", f8, Brushes.Blue, New Point(25 * 12 - 5, 405))
+            g.DrawString("30º", f8, Brushes.Blue, New Point(30 * 12 - 5, 405))
+            g.DrawString("35º", f8, Brushes.Blue, New Point(35 * 12 - 5, 405))
+            g.DrawString("40º", f8, Brushes.Blue, New Point(40 * 12 - 5, 405))
+            g.DrawString("45º", f8, Brushes.Blue, New Point(45 * 12 - 5, 405))
+            g.DrawString("50º", f8, Brushes.Blue, New Point(50 * 12 - 5, 405))
+            g.DrawString(IdiomaObj("TempAire", idiomaForm.getListadoDT) & "  " & tempAct & "º", f10, If(tempAct < 10 Or tempAct > 30, Brushes.Red, Brushes.DarkBlue), New PointF(275.0F, 420.0F))
+            g.DrawString("PPVA " & ppva & " Pa", f10, If(ppva > 2700, Brushes.Red, Brushes.DarkBlue), New PointF(275.0F, 435.0F))
+            g.DrawString(IdiomaObj("HumRel", idiomaForm.getListadoDT), f10b, Brushes.DarkBlue, New PointF(610.0F, 200.0F))
+            g.DrawString(humAct & " %", f10b, Brushes.DarkBlue, New PointF(605.0F, 225.0F))
+        End Using
     End Sub
 
     Private Sub Y_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pic.MouseClick
@@ -893,17 +895,19 @@ Public Class frmComfort
         End Using
         ' Near either edge the caption and value are shifted so the text stays inside the 305 px
         ' bar.
-        grafico.DrawString("PMV:", New Font("TAHOMA", 8, FontStyle.Regular), New SolidBrush(IIf(pmv > 3 Or pmv < -3, Color.Red, Color.Black)), New PointF(IIf(posMas - 25 > 0, IIf(posMas + 25 > 300, posMas - 50, posMas - 25), posMas), 60))
-        grafico.DrawString(pmv, New Font("TAHOMA", 8, FontStyle.Regular), New SolidBrush(IIf(pmv > 3 Or pmv < -3, Color.Red, Color.Black)), New PointF(IIf(posMas - 25 > 0, IIf(posMas + 25 > 300, posMas - 25, posMas), posMas + 25), 60))
-        grafico.DrawString("PPD:", New Font("TAHOMA", 8, FontStyle.Bold), New SolidBrush(Color.Black), New PointF(10, 75))
-        grafico.DrawString(ppd, New Font("TAHOMA", 8, FontStyle.Bold), New SolidBrush(Color.DarkBlue), New PointF(40, 75))
-        grafico.DrawString("%", New Font("TAHOMA", 8, FontStyle.Bold), New SolidBrush(Color.DarkOrange), New PointF(65, 75))
-        grafico.DrawString("OT:", New Font("TAHOMA", 8, FontStyle.Bold), New SolidBrush(Color.Black), New PointF(200, 75))
-        grafico.DrawString(tn, New Font("TAHOMA", 8, FontStyle.Bold), New SolidBrush(Color.DarkBlue), New PointF(225, 75))
-        grafico.DrawString("°C", New Font("TAHOMA", 8, FontStyle.Bold), New SolidBrush(Color.DarkOrange), New PointF(250, 75))
-        grafico.DrawString(IdiomaObj("PMV", idiomaForm.getListadoDT), New Font("Arial", 7, FontStyle.Regular), New SolidBrush(Color.Blue), New PointF(10, 95))
-        grafico.DrawString(IdiomaObj("PPD", idiomaForm.getListadoDT), New Font("Arial", 7, FontStyle.Regular), New SolidBrush(Color.Blue), New PointF(10, 105))
-        grafico.DrawString(IdiomaObj("TN", idiomaForm.getListadoDT), New Font("Arial", 7, FontStyle.Regular), New SolidBrush(Color.Blue), New PointF(10, 115))
+        Using f8 As New Font("TAHOMA", 8, FontStyle.Regular), f8b As New Font("TAHOMA", 8, FontStyle.Bold), f7 As New Font("Arial", 7, FontStyle.Regular)
+            grafico.DrawString("PMV:", f8, If(pmv > 3 Or pmv < -3, Brushes.Red, Brushes.Black), New PointF(IIf(posMas - 25 > 0, IIf(posMas + 25 > 300, posMas - 50, posMas - 25), posMas), 60))
+            grafico.DrawString(pmv, f8, If(pmv > 3 Or pmv < -3, Brushes.Red, Brushes.Black), New PointF(IIf(posMas - 25 > 0, IIf(posMas + 25 > 300, posMas - 25, posMas), posMas + 25), 60))
+            grafico.DrawString("PPD:", f8b, Brushes.Black, New PointF(10, 75))
+            grafico.DrawString(ppd, f8b, Brushes.DarkBlue, New PointF(40, 75))
+            grafico.DrawString("%", f8b, Brushes.DarkOrange, New PointF(65, 75))
+            grafico.DrawString("OT:", f8b, Brushes.Black, New PointF(200, 75))
+            grafico.DrawString(tn, f8b, Brushes.DarkBlue, New PointF(225, 75))
+            grafico.DrawString("°C", f8b, Brushes.DarkOrange, New PointF(250, 75))
+            grafico.DrawString(IdiomaObj("PMV", idiomaForm.getListadoDT), f7, Brushes.Blue, New PointF(10, 95))
+            grafico.DrawString(IdiomaObj("PPD", idiomaForm.getListadoDT), f7, Brushes.Blue, New PointF(10, 105))
+            grafico.DrawString(IdiomaObj("TN", idiomaForm.getListadoDT), f7, Brushes.Blue, New PointF(10, 115))
+        End Using
     End Sub
 
     ''' <summary>

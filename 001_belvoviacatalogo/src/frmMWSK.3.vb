@@ -305,20 +305,22 @@ Partial Public Class frmMWSK
         ' revisacalculos first resets all four result boxes to regular, so only the chosen unknown
         ' ends up bold; entry 0 matches no case and leaves none bold.
         Select Case CType(cmbCalculo, ListControl).SelectedValue
-            Case 1 : txtVzu.Font = New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
-            Case 2 : txtVs.Font = New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
-            Case 3 : txtApt.Font = New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
-            Case 4 : txtLwa.Font = New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
+            Case 1 : txtVzu.Font = fuenteNegrita
+            Case 2 : txtVs.Font = fuenteNegrita
+            Case 3 : txtApt.Font = fuenteNegrita
+            Case 4 : txtLwa.Font = fuenteNegrita
         End Select
     End Sub
 
+    Private Shared ReadOnly fuenteNormal As New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+    Private Shared ReadOnly fuenteNegrita As New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
     Public Sub revisacalculos(estado As Boolean)
         pnVars.Visible = estado
         pnRI.Visible = estado
-        txtVzu.Font = New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-        txtVs.Font = New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-        txtApt.Font = New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-        txtLwa.Font = New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        txtVzu.Font = fuenteNormal
+        txtVs.Font = fuenteNormal
+        txtApt.Font = fuenteNormal
+        txtLwa.Font = fuenteNormal
         If Not estado Then
             ' Zeros use the same formats as live values, so airflow shows "0" and the velocities
             ' "0.0".

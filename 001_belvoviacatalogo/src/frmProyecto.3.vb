@@ -206,12 +206,14 @@ Partial Public Class frmProyecto
         pulsaDatosCli()
     End Sub
 
+    Private Shared ReadOnly fuentePestana As New System.Drawing.Font("Trebuchet MS", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+    Private Shared ReadOnly fuentePestanaActiva As New System.Drawing.Font("Trebuchet MS", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Public Sub pulsaDatosCli()
         ' The active label is brought to the front at 9 pt, and the other drops to 8.25 pt.
         Me.lblDatosCliente.BringToFront()
 
-        Me.lblDatosProyecto.Font = New System.Drawing.Font("Trebuchet MS", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDatosCliente.Font = New System.Drawing.Font("Trebuchet MS", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDatosProyecto.Font = fuentePestana
+        Me.lblDatosCliente.Font = fuentePestanaActiva
         pnCliente.Visible = True
         pnProyecto.Visible = False
         ' Both panels share the same location and size and overlap; only the one being shown
@@ -224,8 +226,8 @@ Partial Public Class frmProyecto
     Public Sub pulsaDatosPro()
         Me.lblDatosProyecto.BringToFront()
 
-        Me.lblDatosCliente.Font = New System.Drawing.Font("Trebuchet MS", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDatosProyecto.Font = New System.Drawing.Font("Trebuchet MS", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDatosCliente.Font = fuentePestana
+        Me.lblDatosProyecto.Font = fuentePestanaActiva
         pnProyecto.Visible = True
         pnCliente.Visible = False
         Me.pnProyecto.Location = New System.Drawing.Point(4, 35)
