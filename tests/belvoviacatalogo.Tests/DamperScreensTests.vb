@@ -322,6 +322,41 @@ Public Class DamperScreensTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A MWSK line saved with the aero cells ticked or not reopens in frmMWSK with the same choice.
+    ''' </summary>
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub SplitterSilencerMWSK_ProjectLineReopensWithItsAeroChoice(aero As Boolean)
+        Dim t = Vigila()
+        Dim id As Integer = 0
+        Try
+            Dim f = Abre(New frmMWSK(True))
+            CType(Control(f, "chkAero"), CheckBox).Checked = aero
+            Escribe(f, "txtB", "600")
+            Escribe(f, "txtH", "500")
+            Escribe(f, "txtVzu", "3000")
+            Pulsa(f, "tsCalculo")
+            Assert.NotEmpty(Filas(f, "dgModels"))
+            id = NuevoProyecto("MWSK")
+            Pulsa(f, "tsProyecto")
+            f.Dispose()
+
+            Dim espera As Integer = 0
+            Dim vista = Reabre("frmMWSK", Function(m)
+                                              espera += 1
+                                              If Filas(m, "dgModels").Count = 0 AndAlso espera < 50 Then Return Nothing
+                                              Return "frmMWSK: aero=" & CType(Control(m, "chkAero"), CheckBox).Checked
+                                          End Function)
+            Assert.NotEmpty(vista)
+            Assert.All(vista, Sub(a) Assert.Equal("frmMWSK: aero=" & aero, a))
+        Finally
+            t.Stop()
+            BorraProyecto(id)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub AudixCodeDialog_ShowsEachSegmentInItsBoxAndHandsTheChosenCodeBackOnOK()
         Dim f = Abre(New frmAUDIX)

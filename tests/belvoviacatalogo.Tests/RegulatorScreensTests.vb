@@ -269,4 +269,29 @@ Public Class RegulatorScreensTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' MBEP with variable flow (the default) and a second, lower flow typed: the heating and cooling
+    ''' ranges of the regulation panel run from that lower flow to the flow typed.
+    ''' </summary>
+    <Fact>
+    Public Sub MBEP_CaudalVariable_MuestraElCaudalMinimoEnCalorYFrio()
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Try
+            f = Abre("frmMBEP")
+            Escribe(f, "txtVzu", "400")
+            Escribe(f, "txtVzuBis", "300")
+            Escribe(f, "txtApt", "300")
+            Llama(f, "Calcula")
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Assert.Equal("300", Control(f, "txtVzuMinC").Text)
+            Assert.Equal("400", Control(f, "txtVzuMaxC").Text)
+            Assert.Equal("300", Control(f, "txtVzuMinV").Text)
+            Assert.Equal("400", Control(f, "txtVzuMaxV").Text)
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
+
 End Class
