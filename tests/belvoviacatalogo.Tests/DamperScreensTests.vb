@@ -332,6 +332,8 @@ Public Class DamperScreensTests
         Dim t = Vigila()
         Dim id As Integer = 0
         Try
+            ' The main window is started before the screen is made, so the screen finds the open project.
+            Principal()
             Dim f = Abre(New frmMWSK(True))
             CType(Control(f, "chkAero"), CheckBox).Checked = aero
             Escribe(f, "txtB", "600")
@@ -342,6 +344,8 @@ Public Class DamperScreensTests
             id = NuevoProyecto("MWSK")
             Pulsa(f, "tsProyecto")
             f.Dispose()
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Assert.Equal(1, LineasProyecto(id).Rows.Count)
 
             Dim espera As Integer = 0
             Dim vista = Reabre("frmMWSK", Function(m)
