@@ -21,9 +21,9 @@ namespace eCargaCalc.general
             {
                 // Both resources must exist under these names; a missing one yields a null stream
                 // and the reader constructor throws.
-                var sr = new StreamReader(ensamblado
+                using var sr = new StreamReader(ensamblado
                     .GetManifestResourceStream(fichero));
-                var sr1 = new StreamReader(ensamblado
+                using var sr1 = new StreamReader(ensamblado
                     .GetManifestResourceStream(esquema));
                 var ds = new DataSet();
                 // The schema is read before the data so that the tables and column types come from

@@ -18,8 +18,6 @@ Namespace gen
             ' GetManifestResourceStream returns Nothing and the StreamReader constructor throws.
             Try
 
-                Dim dseEsou As StreamReader
-                Dim ds1 As StreamReader
 
                 'Obtenemos el ensamblado donde están los archivos xsd y xml
                 Dim ensamblado As Assembly
@@ -27,8 +25,8 @@ Namespace gen
                 ensamblado = Assembly.GetExecutingAssembly()
 
                 ' Definimos los stream de leidas de datos xml y el esquema
-                dseEsou = New StreamReader(ensamblado.GetManifestResourceStream(fichero))
-                ds1 = New StreamReader(ensamblado.GetManifestResourceStream(esquema))
+                Using dseEsou As New StreamReader(ensamblado.GetManifestResourceStream(fichero))
+                Using ds1 As New StreamReader(ensamblado.GetManifestResourceStream(esquema))
 
                 Dim dsPrincipal As New DataSet
 
@@ -40,6 +38,8 @@ Namespace gen
                 dsPrincipal.ReadXml(dseEsou)
 
                 Return dsPrincipal
+                End Using
+                End Using
             Catch ex As Exception
                 Throw ex
             End Try

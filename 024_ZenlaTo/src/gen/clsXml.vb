@@ -10,20 +10,21 @@ Public Class clsXml
 
 
         Try
-            Dim fxml As StreamReader, esq As StreamReader
 
             Dim dsp As Reflection.Assembly
 
 
             dsp = Reflection.Assembly.GetExecutingAssembly()
 
-            fxml = New StreamReader(dsp.GetManifestResourceStream(fichero))
-            esq = New StreamReader(dsp.GetManifestResourceStream(esquema))
+            Using fxml As New StreamReader(dsp.GetManifestResourceStream(fichero))
+            Using esq As New StreamReader(dsp.GetManifestResourceStream(esquema))
 
             Dim ds As New DataSet
             ds.ReadXmlSchema(esq)
             ds.ReadXml(fxml)
             Return ds
+            End Using
+            End Using
         Catch ex As Exception
             Throw ex
 

@@ -14,12 +14,10 @@ Public Class clsXml
     Function leeXML(fichero As String, esquema As String) As System.Data.DataSet
         Try
 
-            Dim fRead As StreamReader
-            Dim esRead As StreamReader
             Dim myAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
 
-            fRead = New StreamReader(myAssembly.GetManifestResourceStream(fichero))
-            esRead = New StreamReader(myAssembly.GetManifestResourceStream(esquema))
+            Using fRead As New StreamReader(myAssembly.GetManifestResourceStream(fichero))
+            Using esRead As New StreamReader(myAssembly.GetManifestResourceStream(esquema))
 
 
             Dim dIn As New DataSet
@@ -28,6 +26,8 @@ Public Class clsXml
             dIn.ReadXmlSchema(esRead)
             dIn.ReadXml(fRead)
             Return dIn
+            End Using
+            End Using
         Catch ex As Exception
             Throw ex
         End Try

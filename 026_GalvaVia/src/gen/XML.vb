@@ -9,8 +9,8 @@ Public Class Xml
         Try
 
             Dim ensamblado As Reflection.Assembly = Reflection.Assembly.GetExecutingAssembly
-            Dim Xml As New IO.StreamReader(ensamblado.GetManifestResourceStream(fichero))
-            Dim Xsd As New IO.StreamReader(ensamblado.GetManifestResourceStream(esquema))
+            Using Xml As New IO.StreamReader(ensamblado.GetManifestResourceStream(fichero))
+            Using Xsd As New IO.StreamReader(ensamblado.GetManifestResourceStream(esquema))
 
             Dim Ds As New DataSet
 
@@ -20,6 +20,8 @@ Public Class Xml
             Ds.ReadXml(Xml)
 
             Return Ds
+            End Using
+            End Using
 
         Catch ex As Exception
             Throw ex

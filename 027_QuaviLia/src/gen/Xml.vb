@@ -6,18 +6,19 @@ Public Class Xml
 
     Function leeXML(fichero As String, esquema As String) As DataSet
         Try
-            Dim datos, estructura As StreamReader
 
             '    *** Fichero embebido en el assembly ***
             Dim miAssembly As Reflection.Assembly = Assembly.GetExecutingAssembly()
-            datos = New StreamReader(miAssembly.GetManifestResourceStream(fichero))
-            estructura = New StreamReader(miAssembly.GetManifestResourceStream(esquema))
+            Using datos As New StreamReader(miAssembly.GetManifestResourceStream(fichero))
+            Using estructura As New StreamReader(miAssembly.GetManifestResourceStream(esquema))
 
             Dim ds As New DataSet
             ds.ReadXmlSchema(estructura)
             ds.ReadXml(datos)
 
             Return ds
+            End Using
+            End Using
         Catch ex As Exception
             Throw ex
         End Try

@@ -19,10 +19,10 @@ Namespace Global.PelnoNia.gen
 				Dim DS As DataSet
 				Dim ASM = System.Reflection.Assembly.GetExecutingAssembly()
 				'leemos el fichero y el esquema
-				Dim sr As New StreamReader(ASM.GetManifestResourceStream(fichero))
+				Using sr As New StreamReader(ASM.GetManifestResourceStream(fichero))
 				' The schema is read first so that ReadXml fills the tables the XSD defines
 				' instead of inferring them.
-				Dim srSchema As New StreamReader(ASM.GetManifestResourceStream(esquema))
+				Using srSchema As New StreamReader(ASM.GetManifestResourceStream(esquema))
 
 				'Creamos un DataSet
 				DS = New DataSet()
@@ -31,6 +31,8 @@ Namespace Global.PelnoNia.gen
 				'leemos el DataSet a partir del fichero 
 				DS.ReadXml(sr)
 				Return DS
+				End Using
+				End Using
 			Catch expAHU As Exception
 				Throw expAHU
 			End Try
