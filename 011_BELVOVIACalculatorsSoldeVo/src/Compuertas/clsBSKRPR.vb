@@ -509,7 +509,7 @@ Public Class clsBSKRPR
                     End If
 
                     If linACT.Item("LWAab") <> 0 Then
-                        If limites(linACT.Item("LWAstr"), limLwa) = False Then '*********** LWAb ó LWAstr son iguales *****
+                        If limites(linACT.Item("LWAab"), limLwa) = False Then
                             lineaValida = False
                             Exit Function
                         End If

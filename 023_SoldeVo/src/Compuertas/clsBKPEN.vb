@@ -536,7 +536,7 @@ Namespace Compuertas
                         If Not limites(linACT("LWAstr"), limLwa) Then Return False
                     End If
                     If linACT("LWAab") <> 0 Then
-                        If Not limites(linACT("LWAstr"), limLwa) Then Return False
+                        If Not limites(linACT("LWAab"), limLwa) Then Return False
                     End If
                 End If
 
