@@ -290,6 +290,9 @@ Public Class ClsMAKS
         ' nothing else.
         _textos = If(SLdata.SacaTextos(miTipo, _lengua).Rows.Count = 0, SLdata.SacaTextos(miTipo, "EN"), SLdata.SacaTextos(miTipo, _lengua))
 
+        dtPatron.Rows.Clear()
+        dtModelos.Rows.Clear()
+        _listMASK.Clear()
         llenaPatron()
         miConteo = 0
         Dim miAltura0 As Integer = hLim(0)
@@ -1281,8 +1284,8 @@ Public Class ClsMAKS
     End Sub
     ''' <summary>
     ''' Mode 0 scans only miBase. Other modes scan the whole bLim range in steps of 50, and
-    ''' lineasPatron keeps the part on the requested side. Rows are appended to dtPatron. Cell size
-    ''' is fixed at 100 and spacing lies between 50 and 100.
+    ''' lineasPatron keeps the part on the requested side. Rows are appended to dtPatron, which
+    ''' Iniciame clears first. Cell size is fixed at 100 and spacing lies between 50 and 100.
     ''' </summary>
     Private Sub llenaPatron()
         If miBaseX = 0 Then

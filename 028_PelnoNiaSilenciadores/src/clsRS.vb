@@ -298,6 +298,8 @@ End Function
 ''' </summary>
 Sub Iniciame()
     'Buscar los silanciadores que cumplen las condiciones del cliente (patrones)
+    dtPatron.Rows.Clear()
+    dtModelos.Rows.Clear()
     llenaPatron()
     miConteo = 0
     miTotal = dtPatron.Rows.Count
@@ -440,8 +442,6 @@ Private Sub llenaPatron()
             End Select
         End If
 
-        ' dtPatron is not cleared here, so a second Iniciame appends the same candidates
-        ' again.
         Dim filas() As DataRow = modelos.Tables(1).Select(filtro)
         For Each fila As DataRow In filas
             Dim dtFila As DataRow = dtPatron.NewRow()
@@ -464,7 +464,7 @@ End Sub
 ''' <summary>
 ''' The calculation properties must be set before this call. Total is recounted from 0 and ends
 ''' equal to the number of candidates examined, while Contador counts the accepted ones.
-''' dtModelos is not cleared, so accepted rows from earlier runs stay.
+''' dtModelos is cleared by Iniciame, so accepted rows stay until then.
 ''' </summary>
 Sub llenaModelos()
     'Busca los modelos disponible

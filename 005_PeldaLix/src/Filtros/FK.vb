@@ -22,6 +22,9 @@ Namespace Filtros
             If FILTROS IsNot Nothing AndAlso FILTROS.Length > 0 Then
                 filtro &= " AND (" & String.Join(" OR ", FILTROS.Select(Function(f) "FILTRO = '" & f & "'")) & ")"
             End If
+            dtModelos.Rows.Clear()
+            listFiltros.Clear()
+            Contador = 0
             For Each linea As DataRow In FiltrosDatos.Tables(1).Select(filtro)
                 unFK(linea)
             Next

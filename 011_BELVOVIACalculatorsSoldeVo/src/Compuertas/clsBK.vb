@@ -233,6 +233,8 @@ Public Class clsBK
         listBK.Clear()
         listBKQ.Clear()
         listBKR.Clear()
+        dtModelos.Rows.Clear()
+        miConteo = 0
         miVsOut = False
         For Each linea As DataRow In dtPatron.Rows
             unaBK(linea)
@@ -304,6 +306,7 @@ Public Class clsBK
             filtro &= filtroMedida("H", miAltura, miAlturaX)
         End If
         If miLargo <> 0 Then filtro &= " AND L = " & miLargo
+        dtPatron.Rows.Clear()
         For Each linea As DataRow In Compuertas.Tables(1).Select(filtro)
             dtPatron.ImportRow(linea)
         Next

@@ -35,6 +35,8 @@ Public Class clsSVAF
         ' Coefficients have to be loaded before llenaTIPOs, because buscaCoe reads Coef.Tables(1)
         ' for every size.
         Coef = SLdata.sacaDatos("COE")
+        dtModelos.Rows.Clear()
+        miConteo = 0
         creaPatron()
         llenaTIPOs()
     End Sub

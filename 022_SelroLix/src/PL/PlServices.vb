@@ -103,10 +103,12 @@ Public Class PlServices
         miConteo = 0
     End Sub
     ''' <summary>
-    ''' Contador and GetPL are not reset here, so they accumulate across calls on the same instance,
-    ''' while Total is replaced by the pattern row count, not the number of valid models.
+    ''' Contador and GetPL are reset here, while Total is replaced by the pattern row count, not
+    ''' the number of valid models.
     ''' </summary>
     Sub misModelos() Implements IPlServices.misModelos
+        listPL.Clear()
+        miConteo = 0
         OldVarNewVar() ' pasamos las variables a las de este objeto, para ir operando sobre ellas
         creaModelos()  ' Creamos el DT de modelos
         miPatron() ' Creamos el grupo de modelos a partir del patron

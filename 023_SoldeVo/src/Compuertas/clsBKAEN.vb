@@ -229,8 +229,6 @@ Namespace Compuertas
             ' misModelos before Iniciame fails on Coef.Tables(1).
             Me.Coef = SLdata.sacaCoeBKAEN()
 
-            ' dtPatron is never cleared, so each call to Iniciame appends its matches to the rows
-            ' imported by earlier calls.
             llenaPatron()
             miConteo = 0
         End Sub
@@ -345,6 +343,7 @@ Namespace Compuertas
 
             cQuery += String.Format(" AND L ={0}", miLongitud)
 
+            dtPatron.Rows.Clear()
             For Each fila As DataRow In (Compuertas.Tables(1)).Select(cQuery)
                 ' ImportRow copies only the columns whose names exist in dtPatron; the others in
                 ' the source row are dropped.
@@ -353,11 +352,12 @@ Namespace Compuertas
 
         End Sub
         ''' <summary>
-        ''' listBKAEN is cleared here, but dtModelos and miConteo are not, so repeated calls add to
-        ''' the previous rows and count.
+        ''' listBKAEN, dtModelos and miConteo are cleared here, so repeated calls start afresh.
         ''' </summary>
         Private Sub llenaModelos()
             listBKAEN.Clear()
+            dtModelos.Rows.Clear()
+            miConteo = 0
             miVsOut = False
 
             For Each elemento As DataRow In dtPatron.Rows

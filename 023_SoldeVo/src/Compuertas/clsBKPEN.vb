@@ -197,7 +197,7 @@ Namespace Compuertas
 
         ''' <summary>
         ''' Base, Altura and their comparison codes must be set before this call, because
-        ''' llenaPatron reads them here. miConteo is reset only here, not in misModelos.
+        ''' llenaPatron reads them here.
         ''' </summary>
         Public Sub Iniciame() Implements IBKPEN.Iniciame
             Coef = SLdata.sacaCoeBKPEN
@@ -289,7 +289,7 @@ Namespace Compuertas
         ''' <summary>
         ''' Builds the row filter. A size of zero adds no condition. For BaseX and AlturaX, 0 means
         ''' equal, 1 means up to and 2 means at least; any other code adds no condition. dtPatron is
-        ''' not cleared here, so every call adds the matching rows again.
+        ''' cleared first, so every call holds only its own matches.
         ''' </summary>
         Private Sub llenaPatron()
 
@@ -319,17 +319,19 @@ Namespace Compuertas
 
             ' Pattern rows come from the second table of the models set, and ImportRow copies only
             ' the columns that dtPatron defines.
+            dtPatron.Rows.Clear()
             For Each miLinea As DataRow In Compuertas.Tables(1).Select(sif)
                 dtPatron.ImportRow(miLinea)
             Next
 
         End Sub
         ''' <summary>
-        ''' listBKPEN is cleared but dtModelos is not, so after repeated calls dtModelos holds rows
-        ''' from every run.
+        ''' listBKPEN, dtModelos and miConteo are cleared, so each run holds only its own rows.
         ''' </summary>
         Private Sub llenaModelos()
             listBKPEN.Clear()
+            dtModelos.Rows.Clear()
+            miConteo = 0
             miVsOut = False
 
             For Each miLin As DataRow In dtPatron.Rows

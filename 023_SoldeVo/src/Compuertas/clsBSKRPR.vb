@@ -204,10 +204,8 @@ Namespace Compuertas
         Public Sub Iniciame() Implements IBSKRPR.Iniciame
             Coef = SLdata.sacaCoeBSKRPR()
             ' This reads diameter, length, EJECUTA and ACTUADOR, so those setters must run before
-            ' Iniciame. Rows are appended to dtPatron, which is not cleared here.
+            ' Iniciame.
             llenaPatron()
-            ' Only Iniciame resets the counter. misModelos clears listBSKRPR but leaves miConteo
-            ' and the rows already added to dtModelos.
             miConteo = 0
         End Sub
         Public Sub misModelos() Implements IBSKRPR.misModelos
@@ -300,12 +298,15 @@ Namespace Compuertas
             criterios &= String.Format(" AND L = {0} AND EJECUTA = '{1}' AND ACTUADOR = '{2}'", miLongitud, miEJECUTA, miACTUADOR)
             ' Tables(1) is the second table of the dataset loaded in the constructor.
             Dim fillRows = Compuertas.Tables(1).Select(criterios)
+            dtPatron.Rows.Clear()
             For Each dr As DataRow In fillRows
                 dtPatron.ImportRow(dr)
             Next
         End Sub
         Private Sub llenaModelos()
             listBSKRPR.Clear()
+            dtModelos.Rows.Clear()
+            miConteo = 0
             miVsOut = False
 
             For Each linPat As DataRow In dtPatron.Rows

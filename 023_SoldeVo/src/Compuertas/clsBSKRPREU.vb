@@ -207,8 +207,7 @@ Public Class clsBSKRPREU
 
     Public Sub Iniciame() Implements IBSKRPREU.Iniciame
         Coef = SLdata.sacaCoeBSKRPREU()
-        ' Coef is only loaded here, so Iniciame must run before misModelos. Calling it again
-        ' imports the matching rows again, because nothing here clears dtPatron.
+        ' Coef is only loaded here, so Iniciame must run before misModelos.
         llenaPatron()
         miConteo = 0
     End Sub
@@ -307,15 +306,17 @@ Public Class clsBSKRPREU
         ' outside the three cases, leaves NW unfiltered. Length, execution and actuator always
         ' filter.
         Dim filas As DataRow() = Compuertas.Tables(1).Select(mySel)
+        dtPatron.Rows.Clear()
         For Each dtrow As DataRow In filas
             dtPatron.ImportRow(dtrow)
         Next
     End Sub
 
     Private Sub llenaModelos()
-        ' Only the object list and the VsOut flag reset here. dtModelos keeps earlier rows, and
-        ' miConteo resets only in Iniciame.
+        ' The object list, dtModelos, the count and the VsOut flag reset here.
         listBSKRPREU.Clear()
+        dtModelos.Rows.Clear()
+        miConteo = 0
         miVsOut = False
         For Each dtrow As DataRow In dtPatron.Rows
             unaBK(dtrow, miVzu, miVs, Me.miAP, Me.miLwa)

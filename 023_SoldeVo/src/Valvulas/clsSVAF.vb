@@ -20,8 +20,6 @@ Namespace Valvulas
             SLdata = New clsSacaDatosValvulas("SVAF")
             Valvulas = SLdata.sacaDatos("MOD")
             iniLimites()
-            ' Nothing in this class resets the counter again, so a second misModelos call adds to
-            ' the previous count.
             miConteo = 0
         End Sub
 
@@ -32,6 +30,8 @@ Namespace Valvulas
             ' Order matters. unSV loops over dtPatron and looks up rows in Coef, so both must be
             ' loaded before llenaTIPOs runs.
             Coef = SLdata.sacaDatos("COE")
+            dtModelos.Rows.Clear()
+            miConteo = 0
             creaPatron()
             llenaTIPOs()
         End Sub

@@ -20,6 +20,9 @@ Public Class clsFK
 	End Sub
 
 	Public Overrides Sub misModelos()
+		dtModelos.Rows.Clear()
+		listDifusores.Clear()
+		miConteo = 0
 		'genera el dataTable de la serie para vacio
 		creaPatron()
 		'Crea las líneas correctas de la serie

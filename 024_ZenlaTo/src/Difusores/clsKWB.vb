@@ -16,7 +16,9 @@ Public Class clsKWB
     Protected Coef As New DataSet
 
     Public Overrides Sub misModelos()
-
+        dtModelos.Rows.Clear()
+        listDifusores.Clear()
+        miConteo = 0
         Call creaPatron()
         Call llenaTIPOs()
 

@@ -9,6 +9,9 @@ Public Class clsSIA : Inherits clsBaseDif
     End Sub
     Public Overrides Sub misModelos()
         Coef = SLdata.sacaDatos("COE")
+        dtModelos.Rows.Clear()
+        listDifusores.Clear()
+        miConteo = 0
         unSIA()
     End Sub
     Private Sub unSIA()

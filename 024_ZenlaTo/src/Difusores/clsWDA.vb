@@ -22,6 +22,9 @@ Public Class clsWDA
     ''' pattern row.
     ''' </summary>
     Public Overrides Sub misModelos()  'sin esta funcion no anda nada
+        dtModelos.Rows.Clear()
+        listDifusores.Clear()
+        miConteo = 0
         creaPatron()
         llenaTIPOs()
 

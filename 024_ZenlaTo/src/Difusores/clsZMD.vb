@@ -15,6 +15,8 @@ Public Class clsZMD : Inherits clsBaseDif
     End Sub
 
     Public Overrides Sub misModelos()
+        dtModelos.Rows.Clear()
+        listDifusores.Clear()
         creaPatron()
         llenaTIPOs()
     End Sub

@@ -22,6 +22,7 @@ Public Class clsALA
     ' ******************************
     Public Sub misModelos()
         miConteo = 0
+        dtModelos.Rows.Clear()
         ' Coefficients are reloaded and the count reset on every call, so miConteo counts the
         ' current run only.
         Coef = SLdata.sacaDatos("COE")                          ' Coeficientes para Ala de aspiracion

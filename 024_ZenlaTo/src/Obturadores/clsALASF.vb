@@ -35,6 +35,7 @@ Namespace Obturadores
         Public Sub misModelos()
             ' The count is reset on each run, and each valid row added in unALA increments it.
             miConteo = 0
+            dtModelos.Rows.Clear()
             ' Coefficients are reloaded on every run, so buscaCoe always searches the current COE
             ' data.
             Coef = SLdata.sacaDatos("COE")

@@ -32,6 +32,7 @@ Namespace Obturadores
 
         Public Sub misModelos()
             miConteo = 0
+            dtModelos.Rows.Clear()
             ' Coefficients are reloaded on every run, so buscaCoe searches the current COE data.
             Coef = SLdata.sacaDatos("COE")
             creaPatron()

@@ -20,6 +20,7 @@ Public Class clsUK
 
     Public Sub misModelos()
         miConteo = 0
+        dtModelos.Rows.Clear()
         Coef = SLdata.sacaDatos("COE")
         creaPatron()
         llenaTIPOs()

@@ -29,6 +29,8 @@ Public Class clsDBBRR
     ''' </summary>
 #Region "calculo modelos"
     Sub misModelos()
+        dtModelos.Rows.Clear()
+        miConteo = 0
         creaPatron()
         llenaTIPOs()
     End Sub

@@ -25,6 +25,8 @@ Public Class clsFDW
         ' A project line hands back the type as renamed (FG-D-M); sizes and coefficients are
         ' read by the plain type.
         If miTIPO.StartsWith("FG-") Then miTIPO = If(miTIPO = "FG-D-M", "FD", "FW")
+        dtModelos.Rows.Clear()
+        miConteo = 0
         creaPatron()
         llenaTIPOs()
 

@@ -25,6 +25,8 @@ Public Class clsFGHV
         ' A project line hands back the type as renamed (FG-D-L); sizes and coefficients are
         ' read by the plain type.
         If miTIPO.StartsWith("FG-") Then miTIPO = If(miTIPO = "FG-D-L", "FGH", "FGV")
+        dtModelos.Rows.Clear()
+        miConteo = 0
         creaPatron()
         llenaTIPOs()
 

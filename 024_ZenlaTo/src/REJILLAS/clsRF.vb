@@ -20,6 +20,8 @@ Public Class clsRF
     ''' creaPatron must run first because llenaTIPOs reads dtPatron.
     ''' </summary>
     Public Sub misModelos()
+        dtModelos.Rows.Clear()
+        miConteo = 0
         creaPatron()
         llenaTIPOs()
 

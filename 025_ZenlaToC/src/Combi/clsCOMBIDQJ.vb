@@ -106,6 +106,8 @@ Public Class clsCOMBIDQJ
 
         ' The list is rebuilt on every run.
         listCOMBIDQJ.Clear()
+        dtModelos.Rows.Clear()
+        miConteo = 0
 
         Dim linACT As DataRow ' modelos seleccionados por el patrón
 

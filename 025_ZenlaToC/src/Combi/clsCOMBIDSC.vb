@@ -90,6 +90,8 @@ Namespace Combi
 
         Private Sub llenaTIPOs()
             listCOMBIDSC.Clear()
+            dtModelos.Rows.Clear()
+            miConteo = 0
             For Each linea As DataRow In dtPatron.Rows
                 Call unCOMBIDSC(linea)
             Next

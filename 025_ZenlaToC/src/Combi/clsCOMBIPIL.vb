@@ -85,8 +85,11 @@ Namespace Combi
         'a partir de los TIPOs en dTPatron toca inflar los modelos
         'a partir de cada TIPO se sacarán modelos en función de W y LwA
         Private Sub llenaTIPOs()
-            ' The list is cleared so that repeated calls to misModelos do not pile up results.
+            ' The list, the table and the count are cleared so that repeated calls to misModelos
+            ' do not pile up results.
             listCOMBIPIL.Clear()
+            dtModelos.Rows.Clear()
+            miConteo = 0
             For Each linea As DataRow In dtPatron.Rows
                 Call unCOMBIPIL(linea)
             Next

@@ -96,6 +96,8 @@ Namespace KWB
         Private Sub llenaTIPOs()
             ' The list is rebuilt on each run, so results from an earlier call do not accumulate.
             listKWB.Clear()
+            dtModelos.Rows.Clear()
+            miConteo = 0
             For Each linea As DataRow In dtPatron.Rows
 
                 unKWB(linea)

@@ -247,9 +247,10 @@ Public Class ClsVAQS
         creaModelos()
     End Sub
     Public Sub Iniciame() Implements IVAQS.Iniciame
-        ' Modelo, Motor, Base, Altura, BaseX and AlturaX must be set before this call. Rows are
-        ' added to those already in dtPatron, and only miConteo is reset, not dtModelos or the
-        ' object list.
+        ' Modelo, Motor, Base, Altura, BaseX and AlturaX must be set before this call.
+        dtPatron.Rows.Clear()
+        dtModelos.Rows.Clear()
+        _listVAQS.Clear()
         llenaPatron() '--- genera el patron de busqueda
         miConteo = 0
     End Sub

@@ -238,11 +238,13 @@ Namespace Reguladores
             End Get
         End Property
         ''' <summary>
-        ''' llenaPatron adds to dtPatron without clearing it, and dtModelos and the GetVARS list are
-        ''' not cleared here either. Rows from earlier searches therefore stay, and only the counter
-        ''' restarts.
+        ''' dtPatron, dtModelos, the GetVARS list and the counter start afresh here, so rows from
+        ''' earlier searches do not stay.
         ''' </summary>
         Public Sub Iniciame() Implements IVARS.Iniciame
+            dtPatron.Rows.Clear()
+            dtModelos.Rows.Clear()
+            _listVARS.Clear()
             Call llenaPatron()
             miConteo = 0
         End Sub

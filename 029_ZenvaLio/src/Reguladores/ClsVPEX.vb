@@ -207,10 +207,13 @@ Namespace Reguladores
             End Get
         End Property
         ''' <summary>
-        ''' Appends the matching rows to dtPatron without clearing it. Only miConteo is reset;
-        ''' dtModelos, _listVPEX and psMin keep what earlier runs added.
+        ''' Fills dtPatron afresh with the matching rows and clears dtModelos, _listVPEX and
+        ''' miConteo; psMin keeps what earlier runs set.
         ''' </summary>
         Public Sub Iniciame() Implements IVPEX.Iniciame
+            dtPatron.Rows.Clear()
+            dtModelos.Rows.Clear()
+            _listVPEX.Clear()
             llenaPatron()
             miConteo = 0
         End Sub

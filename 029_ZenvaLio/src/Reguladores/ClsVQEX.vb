@@ -248,10 +248,13 @@ Namespace Reguladores
 
         ''' <summary>
         ''' Modelo, Base, Altura, BaseX and AlturaX must be set before this call, because the size
-        ''' filter is built from them. Only the counter is reset here. PATRON, the result table and
-        ''' the result list keep their earlier rows.
+        ''' filter is built from them. PATRON, the result table, the result list and the counter
+        ''' start afresh here.
         ''' </summary>
         Public Sub Iniciame() Implements IVQEX.Iniciame
+            dtPatron.Rows.Clear()
+            dtModelos.Rows.Clear()
+            _listVQEX.Clear()
             Call llenaPatron()
             miConteo = 0
         End Sub

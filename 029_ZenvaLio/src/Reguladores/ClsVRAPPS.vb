@@ -221,11 +221,13 @@ Namespace Reguladores
         End Property
 
         ''' <summary>
-        ''' Appends the sizes matching Modelo, NW and NWX to dtPatron and restarts the accepted-row
-        ''' count. Set those properties, and Motor, before calling. dtPatron is not cleared here, so
-        ''' repeated calls add to it.
+        ''' Fills dtPatron afresh with the sizes matching Modelo, NW and NWX, clears the results and
+        ''' restarts the accepted-row count. Set those properties, and Motor, before calling.
         ''' </summary>
         Public Sub Iniciame() Implements IVRAPPS.Iniciame
+            dtPatron.Rows.Clear()
+            dtModelos.Rows.Clear()
+            _listVRAPPS.Clear()
             llenaPatron()
             miConteo = 0
         End Sub

@@ -277,6 +277,9 @@ Namespace Reguladores
         ''' Needs Modelo, Motor and Ejecucion set first, since the filter reads them.
         ''' </summary>
         Public Sub Iniciame() Implements IVRAQ.Iniciame
+            dtPatron.Rows.Clear()
+            dtModelos.Rows.Clear()
+            _listVRAQ.Clear()
             llenaPatron()
             miConteo = 0
         End Sub

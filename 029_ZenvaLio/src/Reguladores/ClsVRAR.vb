@@ -247,11 +247,14 @@ Namespace Reguladores
 #Region "METODOS"
 
         ''' <summary>
-        ''' Only miConteo is reset here. dtPatron gets rows appended, and dtModelos, _listVRAR,
-        ''' psMin and _miRegula keep what earlier runs put in them.
+        ''' dtPatron, dtModelos, _listVRAR and miConteo start afresh here; psMin and _miRegula keep
+        ''' what earlier runs put in them.
         ''' </summary>
         Public Sub Iniciame() Implements IVRAR.Iniciame
 
+            dtPatron.Rows.Clear()
+            dtModelos.Rows.Clear()
+            _listVRAR.Clear()
             llenaPatron()
             miConteo = 0
 

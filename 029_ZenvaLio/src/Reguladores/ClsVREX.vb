@@ -184,10 +184,13 @@ Public Class ClsVREX
         End Get
     End Property
     ''' <summary>
-    ''' Only the counter is reset here. dtPatron gets this run's matches added to what it already
-    ''' holds, and dtModelos, _listVREX and psMin keep earlier results.
+    ''' dtPatron, dtModelos, _listVREX and the counter start afresh here; psMin keeps earlier
+    ''' results.
     ''' </summary>
     Public Sub Iniciame() Implements IVREX.Iniciame
+        dtPatron.Rows.Clear()
+        dtModelos.Rows.Clear()
+        _listVREX.Clear()
         llenaPatron()
         miConteo = 0
     End Sub

@@ -164,8 +164,8 @@ Public Class clsEBEP
     End Property
 
     ''' <summary>
-    ''' Returns the results table itself. Rows accumulate across llenaModelos calls because nothing
-    ''' here clears REGULADORES.
+    ''' Returns the results table itself. Rows accumulate across llenaModelos calls until Iniciame
+    ''' clears REGULADORES.
     ''' </summary>
     Public Function getModelos() As DataTable
         getModelos = dtModelos
@@ -195,6 +195,8 @@ Public Class clsEBEP
     ' Cálculo
     Public Sub Iniciame()
         ' Calcula todos lo modelos que cumplen las condiciones de entrada
+        dtPatron.Rows.Clear()
+        dtModelos.Rows.Clear()
         llenaPatron()
         ' inicializar la variable de progreso
         miConteo = 0

@@ -190,11 +190,12 @@ Public Class clsMBEP
     End Sub
 
     ''' <summary>
-    ''' llenaPatron reads Modelo, Diametro and DiametroX, so set those before calling this. Neither
-    ''' dtPatron nor dtModelos is cleared; a repeat call appends the sizes again and keeps earlier
-    ''' results, while only the counter restarts at zero.
+    ''' llenaPatron reads Modelo, Diametro and DiametroX, so set those before calling this.
+    ''' dtPatron, dtModelos and the counter start afresh.
     ''' </summary>
     Public Sub Iniciame()
+        dtPatron.Rows.Clear()
+        dtModelos.Rows.Clear()
         Call llenaPatron()
         miConteo = 0
     End Sub

@@ -176,10 +176,13 @@ Namespace Reguladores
 
 #Region "Públicos"
         ''' <summary>
-        ''' Only the counter is reset. dtPatron, dtModelos and GetMBM keep rows from earlier calls,
-        ''' so a second Iniciame appends another set of diameters.
+        ''' dtPatron, dtModelos, GetMBM and the counter start afresh, so a second Iniciame holds
+        ''' only its own diameters.
         ''' </summary>
         Sub Iniciame() Implements IMBM.Iniciame
+            dtPatron.Rows.Clear()
+            dtModelos.Rows.Clear()
+            _listMBM.Clear()
             llenaPatron()
             miConteo = 0
         End Sub

@@ -194,10 +194,12 @@ Namespace Reguladores
         End Property
         ''' <summary>
         ''' Modelo, NW and NWX must be set first, because the candidate filter is built from them.
-        ''' llenaPatron appends rows; nothing here clears dtPatron, dtModelos or _listPIANO, only
-        ''' the counter.
+        ''' dtPatron, dtModelos, _listPIANO and the counter start afresh here.
         ''' </summary>
         Public Sub Iniciame() Implements IPIANO.Iniciame
+            dtPatron.Rows.Clear()
+            dtModelos.Rows.Clear()
+            _listPIANO.Clear()
             llenaPatron()
             miConteo = 0
         End Sub

@@ -276,11 +276,14 @@ Namespace Reguladores
 
         ''' <summary>
         ''' Call after Modelo, Ejecucion, Motor, NW and NWX are set, and before llenaModelos, since
-        ''' the pattern filter reads them. Only the counter is reset here; rows already in dtPatron,
-        ''' dtModelos and the result list stay.
+        ''' the pattern filter reads them. dtPatron, dtModelos, the result list and the counter
+        ''' start afresh here.
         ''' </summary>
         Public Sub Iniciame() Implements IPIANOnew.Iniciame
             'procedimiento que debe ser ejecutado antes de proceder al cálculo propiamente dichho
+            dtPatron.Rows.Clear()
+            dtModelos.Rows.Clear()
+            _listPIANOnew.Clear()
             llenaPatron()
             miConteo = 0
         End Sub

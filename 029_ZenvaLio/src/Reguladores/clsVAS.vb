@@ -310,6 +310,9 @@ Namespace Reguladores
         ''' Call after the inputs are set and before llenaModelos.
         ''' </summary>
         Public Sub Iniciame() Implements IVAS.Iniciame
+            dtPatron.Rows.Clear()
+            dtModelos.Rows.Clear()
+            _listVAS.Clear()
             llenaPatron()
             miConteo = 0
         End Sub

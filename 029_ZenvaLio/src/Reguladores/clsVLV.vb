@@ -224,6 +224,9 @@ Namespace Reguladores
         ''' is reset here.
         ''' </summary>
         Public Sub Iniciame() Implements IVLV.Iniciame
+            dtPatron.Rows.Clear()
+            dtModelos.Rows.Clear()
+            _listVLV.Clear()
             llenaPatron()
             miConteo = 0
         End Sub
@@ -241,7 +244,7 @@ Namespace Reguladores
         ''' <summary>
         ''' NW is filtered only when it is non-zero, using the operator calGen.xOper gives for
         ''' miNWX. ImportRow keeps only the MODELO, NW and AREA columns of dtPatron. Rows are
-        ''' appended and dtPatron is not cleared here, so each call adds to earlier imports.
+        ''' appended to dtPatron, which Iniciame clears first.
         ''' </summary>
         Private Sub llenaPatron()
             Dim filtroMODELO As String = String.Format("MODELO = '{0}'", miModelo)

@@ -184,8 +184,10 @@ Public Class clsVMP : Implements IVMP
 
     '------------------------------------------------------------------------------
     Sub Iniciame() Implements IVMP.Iniciame
-        ' Only the counter is reset. dtPatron keeps rows from earlier calls and gets the new
-        ' matches appended, and dtModelos, _listVmpro and psMin keep earlier results.
+        ' psMin is not reset here, so it keeps earlier results.
+        dtPatron.Rows.Clear()
+        dtModelos.Rows.Clear()
+        _listVmpro.Clear()
         llenaPatron()
         miConteo = 0
     End Sub

@@ -261,10 +261,11 @@ Namespace Reguladores
 #Region "metodos"
         ''' <summary>
         ''' Must run after the input properties and before LlenaModelos. It adds pattern rows for
-        ''' the current filters and resets the object list and the counter. Neither _dtPatron nor
-        ''' _dtModelos is cleared here, so rows from earlier calls remain in both.
+        ''' the current filters and resets _dtPatron, _dtModelos, the object list and the counter.
         ''' </summary>
         Public Sub Iniciame() Implements IVRAOLD.Iniciame
+            _dtPatron.Rows.Clear()
+            _dtModelos.Rows.Clear()
             LlenaPatron()
             _miConteo = 0
         End Sub

@@ -330,6 +330,7 @@ Namespace D601.Services
             ' The filter values come from the service properties, so all of them must be set
             ' before this call.
             _Patron = miPatron(params)
+            _D601s.Clear()
 
             For Each obMod As D601ModeloDTO In _Patron
                 Dim D601Lim As D601CodigoDTO
