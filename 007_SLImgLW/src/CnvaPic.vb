@@ -49,18 +49,26 @@ Public Class CnvaPic
             Using gx As Graphics = Graphics.FromImage(_miImagen)
             With gx
                 .Clear(Color.White)
-                .DrawImage(ImgMaster(), New RectangleF(0, 0, _h, h))
-                .DrawImage(ImgCotas(), New RectangleF(0, 0, _h, h))
+                Using img As Image = ImgMaster()
+                    .DrawImage(img, New RectangleF(0, 0, _h, h))
+                End Using
+                Using img As Image = ImgCotas()
+                    .DrawImage(img, New RectangleF(0, 0, _h, h))
+                End Using
                 ' The grille is drawn over the base and dimension layers, and only when the grille
                 ' code is "0".
                 If _rejilla = "0" Then
-                    .DrawImage(ImgRejilla(), New RectangleF(0, 0, _h, h))
+                    Using img As Image = ImgRejilla()
+                        .DrawImage(img, New RectangleF(0, 0, _h, h))
+                    End Using
                 End If
                 If _boca <> "0" AndAlso _boca <> "9" Then
                     ' The round-outlet badge needs an outlet other than 0 or 9 and a diameter
                     ' other than 0, 1 or 9. With w = 400 it covers x 310–370, y 90–150.
                     If _bocadiametro <> "0" AndAlso _bocadiametro <> "1" AndAlso _bocadiametro <> "9" Then
-                        .DrawImage(CType(rm.GetObject("BocaRedonda"), Drawing.Bitmap), New RectangleF(w - 90, 90, 60, 60))
+                        Using img As Image = CType(rm.GetObject("BocaRedonda"), Drawing.Bitmap)
+                            .DrawImage(img, New RectangleF(w - 90, 90, 60, 60))
+                        End Using
                     End If
                 End If
                 ' The measurement text goes in a 150×75 box against the right edge, starting 20 px

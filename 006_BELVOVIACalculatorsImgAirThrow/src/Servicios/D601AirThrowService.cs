@@ -71,12 +71,14 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
 
             // The stored background is scaled to picSize, but the labels use fixed pixel
             // positions, so they line up only at the size the background was drawn for.
-            Bitmap pic = new Bitmap(ImgFondo(D601AirThrow), picSize.Width, picSize.Height);
+            using Bitmap fondo = ImgFondo(D601AirThrow);
+            Bitmap pic = new Bitmap(fondo, picSize.Width, picSize.Height);
             if (D601AirThrow.TipoVena == AirThrowD601.DISA601) pic = EscribeVenas0(D601AirThrow, pic);
             Graphics g = Graphics.FromImage(pic);
             // Minus one because DrawRectangle with a one-pixel pen covers width + 1 pixels, so
             // without it the right and bottom edges would fall outside the bitmap.
             if (Frame) g.DrawRectangle(Pens.DarkGray, 0, 0, picSize.Width - 1, picSize.Height - 1);
+            g.Dispose();
             MiImageStream.SetLength(0);
             pic.Save(MiImageStream, ImageFormat.Png);
 
@@ -84,51 +86,52 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
             // copies the whole stream whatever the position.
             MiImageStream.Seek(0, System.IO.SeekOrigin.Begin);
             MiImageBytes = MiImageStream.ToArray();
+            pic.Dispose();
         }
 
         private Bitmap ImgFondo(D601AirThrowDataDTO D601)
         {
-            Bitmap pic = new Bitmap(picSize.Width, picSize.Height);
             return (Bitmap)rm.GetObject(D601.TipoVena.ToDescriptionStringD601());
         }
 
         private Bitmap EscribeVenas0(D601AirThrowDataDTO D601, Bitmap pPic)
         {
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = System.Drawing.Drawing2D.PixelOffsetMode.HighQuality;
-            g.DrawString("0,10 m", miFont, new SolidBrush(blackMe), 425, 237);
+            g.DrawString("0,10 m", miFont, br, 425, 237);
             // Each label is drawn only for a positive value, so zero or negative values leave it
             // off.
             if (D601.VmaxTE > 0)
             {
-                g.DrawString("x = " + D601.x.ToString().PadLeft(4) + " m", miFont, new SolidBrush(blackMe), 72, 162);
-                g.DrawString("y = " + D601.y.ToString().PadLeft(4) + " m", miFont, new SolidBrush(blackMe), 55, 75);
+                g.DrawString("x = " + D601.x.ToString().PadLeft(4) + " m", miFont, br, 72, 162);
+                g.DrawString("y = " + D601.y.ToString().PadLeft(4) + " m", miFont, br, 55, 75);
                 // Speeds under 0.1 print as "< 0,1". PadLeft(4) right-aligns short numbers, so 2.5
                 // becomes " 2.5" in the current culture's format.
                 g.DrawString("Vmax1 = " + ((D601.VmaxTE < 0.1) ? " < 0,1" : D601.VmaxTE.ToString().PadLeft(4) + " m/s"),
-                    miFont, new SolidBrush(blackMe), 10, 140);
+                    miFont, br, 10, 140);
             }
             if (D601.VmaxSU > 0)
             {
-                g.DrawString("L2 = " + D601.LSU.ToString() + " m", miFont, new SolidBrush(blackMe), 460, 215);
+                g.DrawString("L2 = " + D601.LSU.ToString() + " m", miFont, br, 460, 215);
                 g.DrawString("Vmax2 = " + ((D601.VmaxSU < 0.1) ? " < 0,1" : D601.VmaxSU.ToString().PadLeft(4) + " m/s"),
-                    miFont, new SolidBrush(blackMe), 260, 225);
+                    miFont, br, 260, 225);
             }
             if (D601.Xw > 0)
             {
-                g.DrawString("Xw = " + D601.Xw.ToString().PadLeft(4) + " m", miFont, new SolidBrush(blackMe), 260, 162);
+                g.DrawString("Xw = " + D601.Xw.ToString().PadLeft(4) + " m", miFont, br, 260, 162);
             }
             if (D601.xkr > 0)
             {
-                g.DrawString("Xkr =  " + D601.xkr.ToString().PadLeft(4) + " m", miFont, new SolidBrush(blackMe), 205, 60);
+                g.DrawString("Xkr =  " + D601.xkr.ToString().PadLeft(4) + " m", miFont, br, 205, 60);
             }
             if (D601.tv > 0)
             {
-                g.DrawString("TV = " + D601.tv.ToString().PadLeft(4), miFont, new SolidBrush(blackMe), 440, 100);
+                g.DrawString("TV = " + D601.tv.ToString().PadLeft(4), miFont, br, 440, 100);
             }
             if (D601.i > 0)
             {
-                g.DrawString("I = " + D601.i.ToString().PadLeft(4), miFont, new SolidBrush(blackMe), 450, 115);
+                g.DrawString("I = " + D601.i.ToString().PadLeft(4), miFont, br, 450, 115);
             }
             return pPic;
         }

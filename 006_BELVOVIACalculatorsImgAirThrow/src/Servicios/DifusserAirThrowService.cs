@@ -119,7 +119,8 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
                 // Scales the resource image to picSize. All text positions below are fixed pixel
                 // coordinates and are not scaled with picSize. ImgFondo returns null when no
                 // resource matches the key, and this constructor then throws.
-                Bitmap MyPicTempDibujo = new Bitmap(ImgFondo(DifusserAirThrow), picSize.Width, picSize.Height);
+                using Bitmap fondo = ImgFondo(DifusserAirThrow);
+                Bitmap MyPicTempDibujo = new Bitmap(fondo, picSize.Width, picSize.Height);
                 // There is no default case: a TipoVena not listed keeps the bare background with
                 // no labels.
                 switch (DifusserAirThrow.TipoVena)
@@ -158,12 +159,14 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
                 if (Frame)
                     g.DrawRectangle(Pens.DarkGray, 0, 0, picSize.Width - 1, picSize.Height - 1);
 
+                g.Dispose();
                 MiImageStream.SetLength(0);
                 MyPicTempDibujo.Save(MiImageStream, System.Drawing.Imaging.ImageFormat.Png);
                 // ToArray copies the whole buffer regardless of position. The Seek leaves
                 // MiImageStream ready to be read from the start by callers.
                 MiImageStream.Seek(0, SeekOrigin.Begin);
                 MiImageBytes = MiImageStream.ToArray();
+                MyPicTempDibujo.Dispose();
 
             }
         }
@@ -173,229 +176,237 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
 
         private Bitmap EscribeVenas_Techo_V_SI_1_X_C(DifusserAirThrowDataDTO Difusser, Bitmap pPic)
         {
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = System.Drawing.Drawing2D.PixelOffsetMode.HighQuality;
             // The vertical-jet images carry only the Yh label, and only when it is above zero.
             if (Difusser.yh > 0)
-                g.DrawString($"Yh =  {Difusser.yh.ToString()} m", miFont, new SolidBrush(blackMe),
+                g.DrawString($"Yh =  {Difusser.yh.ToString()} m", miFont, br,
                             new Point(90, 140));
 
             return pPic;
         }
         private Bitmap EscribeVenas_Techo_V_NO_1_X(DifusserAirThrowDataDTO Difusser, Bitmap pPic)
         {
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = System.Drawing.Drawing2D.PixelOffsetMode.HighQuality;
             if (Difusser.yh > 0)
-                g.DrawString($"Yh =  {Difusser.yh.ToString()} m", miFont, new SolidBrush(blackMe),
+                g.DrawString($"Yh =  {Difusser.yh.ToString()} m", miFont, br,
                             new Point(90, 140));
             return pPic;
         }
         private Bitmap EscribeVenas_Techo_V_SI_1_X_F(DifusserAirThrowDataDTO Difusser, Bitmap pPic)
         {
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = System.Drawing.Drawing2D.PixelOffsetMode.HighQuality;
             // The total throw x+y is printed only when above zero. The x and y axis letters are
             // always drawn.
             if ((Difusser.x + Difusser.y) > 0)
-                g.DrawString($"x+y =  {(Difusser.x + Difusser.y).ToString()} m", miFont, new SolidBrush(blackMe),
+                g.DrawString($"x+y =  {(Difusser.x + Difusser.y).ToString()} m", miFont, br,
                              new Point(275, 100));
 
-            g.DrawString($"x ", miFont, new SolidBrush(blackMe),
+            g.DrawString($"x ", miFont, br,
                          new Point(550, 475));
-            g.DrawString($"y", miFont, new SolidBrush(blackMe),
+            g.DrawString($"y", miFont, br,
                          new Point(650, 275));
             if (Difusser.vmax > 0)
-                g.DrawString($"Vmax =  {Difusser.vmax.ToString()} m/s", miFont, new SolidBrush(blackMe),
+                g.DrawString($"Vmax =  {Difusser.vmax.ToString()} m/s", miFont, br,
                              new Point(660, 475));
             if (Difusser.vmit > 0)
-                g.DrawString($"Vmit =  {Difusser.vmit.ToString()} m/s", miFont, new SolidBrush(blackMe),
+                g.DrawString($"Vmit =  {Difusser.vmit.ToString()} m/s", miFont, br,
                              new Point(660, 500));
             // Every layout puts the title at the same bottom-left position.
             if (!string.IsNullOrWhiteSpace(_ImgTitle))
-                g.DrawString($"{_ImgTitle}", miFontL, new SolidBrush(blackMe), new Point(15, 485));
+                g.DrawString($"{_ImgTitle}", miFontL, br, new Point(15, 485));
             return pPic;
         }
         private Bitmap EscribeVenas_Techo_X_SI_1_X(DifusserAirThrowDataDTO Difusser, Bitmap pPic)
         {
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = System.Drawing.Drawing2D.PixelOffsetMode.HighQuality;
             if ((Difusser.x + Difusser.y) > 0)
-                g.DrawString($"x+y =  {(Difusser.x + Difusser.y).ToString()} m", miFont, new SolidBrush(blackMe),
+                g.DrawString($"x+y =  {(Difusser.x + Difusser.y).ToString()} m", miFont, br,
                              new Point(700, 200));
 
             // The value is printed only when 0 < x <= xkr. Otherwise just the axis letter is
             // shown, since RevisaDatos has cleared the data beyond the critical radius.
             if ((Difusser.x > 0) && (Difusser.xkr > 0) && (Difusser.x <= Difusser.xkr))
-                g.DrawString($"x =  {Difusser.x.ToString()} m", miFont, new SolidBrush(blackMe),
+                g.DrawString($"x =  {Difusser.x.ToString()} m", miFont, br,
                              new Point(720, 295));
             else
-                g.DrawString($"x ", miFont, new SolidBrush(blackMe),
+                g.DrawString($"x ", miFont, br,
                              new Point(720, 295));
 
-            g.DrawString($"y", miFont, new SolidBrush(blackMe),
+            g.DrawString($"y", miFont, br,
                          new Point(875, 135));
             if (Difusser.vmax > 0)
-                g.DrawString($"Vmax =  {Difusser.vmax.ToString()} m/s", miFont, new SolidBrush(blackMe),
+                g.DrawString($"Vmax =  {Difusser.vmax.ToString()} m/s", miFont, br,
                              new Point(30, 270));
             if (Difusser.vmit > 0)
-                g.DrawString($"Vmit =  {Difusser.vmit.ToString()} m/s", miFont, new SolidBrush(blackMe),
+                g.DrawString($"Vmit =  {Difusser.vmit.ToString()} m/s", miFont, br,
                              new Point(30, 300));
             if (!string.IsNullOrWhiteSpace(_ImgTitle))
-                g.DrawString($"{_ImgTitle}", miFontL, new SolidBrush(blackMe), new Point(15, 485));
+                g.DrawString($"{_ImgTitle}", miFontL, br, new Point(15, 485));
             return pPic;
         }
         private Bitmap EscribeVenas_Techo_X_SI_1_Xkr(DifusserAirThrowDataDTO Difusser, Bitmap pPic)
         {
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = System.Drawing.Drawing2D.PixelOffsetMode.HighQuality;
             // With both distances known, y is printed on its own. Otherwise the combined x+y
             // distance is printed with a bare y label.
             if (Difusser.x > 0 && Difusser.y > 0)
             {
-                g.DrawString($"y = {Difusser.y.ToString()} m", miFont, new SolidBrush(blackMe),
+                g.DrawString($"y = {Difusser.y.ToString()} m", miFont, br,
                              new Point(800, 135));
             }
             else
             {
-                g.DrawString($"y", miFont, new SolidBrush(blackMe),
+                g.DrawString($"y", miFont, br,
                              new Point(875, 135));
                 if ((Difusser.x + Difusser.y) > 0)
-                    g.DrawString($"x+y =  {(Difusser.x + Difusser.y).ToString()} m", miFont, new SolidBrush(blackMe),
+                    g.DrawString($"x+y =  {(Difusser.x + Difusser.y).ToString()} m", miFont, br,
                                  new Point(200, 100));
             }
             if (Difusser.xkr > 0)
-                g.DrawString($"xkr = {Difusser.xkr.ToString()} m", miFont, new SolidBrush(blackMe),
+                g.DrawString($"xkr = {Difusser.xkr.ToString()} m", miFont, br,
                              new Point(550, 280));
 
 
             if (Difusser.vmax > 0)
-                g.DrawString($"Vmax =  {Difusser.vmax.ToString()} m/s", miFont, new SolidBrush(blackMe),
+                g.DrawString($"Vmax =  {Difusser.vmax.ToString()} m/s", miFont, br,
                              new Point(30, 270));
             if (Difusser.vmit > 0)
-                g.DrawString($"Vmit =  {Difusser.vmit.ToString()} m/s", miFont, new SolidBrush(blackMe),
+                g.DrawString($"Vmit =  {Difusser.vmit.ToString()} m/s", miFont, br,
                              new Point(30, 300));
 
             if (!string.IsNullOrWhiteSpace(_ImgTitle))
-                g.DrawString($"{_ImgTitle}", miFontL, new SolidBrush(blackMe), new Point(15, 485));
+                g.DrawString($"{_ImgTitle}", miFontL, br, new Point(15, 485));
 
             return pPic;
         }
         private Bitmap EscribeVenas_Techo_X_SI_2_X(DifusserAirThrowDataDTO Difusser, Bitmap pPic)
         {
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = System.Drawing.Drawing2D.PixelOffsetMode.HighQuality;
             // Only "X+Y" families print the combined distance. "XY" families print x and y
             // separately below.
             if (Difusser.XY.Equals("X+Y") && (Difusser.x + Difusser.y) > 0)
-                g.DrawString($"x+y =  {(Difusser.x + Difusser.y).ToString()} m", miFont, new SolidBrush(blackMe),
+                g.DrawString($"x+y =  {(Difusser.x + Difusser.y).ToString()} m", miFont, br,
                              new Point(550, 50));
 
             
             if (Difusser.y > 0)
             {
-                g.DrawString($"y =  {Difusser.y.ToString()} m", miFont, new SolidBrush(blackMe),
+                g.DrawString($"y =  {Difusser.y.ToString()} m", miFont, br,
                              new Point(800, 135));
             }
             else
             {
-                g.DrawString($"y", miFont, new SolidBrush(blackMe), new Point(850, 135));
+                g.DrawString($"y", miFont, br, new Point(850, 135));
             }
                       
             // The x label takes one of three forms: a bare letter for "X+Y", a value when there is
             // no critical radius, or a value when x is within it.
             if (Difusser.XY.Equals("X+Y") && (Difusser.x + Difusser.y) > 0)
-                g.DrawString($"x", miFont, new SolidBrush(blackMe),
+                g.DrawString($"x", miFont, br,
                              new Point(600, 265));
             else if (Difusser.x > 0 && Difusser.y >0 && Difusser.xkr == 0)
-                g.DrawString($"x = {Difusser.x.ToString()} m", miFont, new SolidBrush(blackMe),
+                g.DrawString($"x = {Difusser.x.ToString()} m", miFont, br,
                              new Point(575, 265));
 
             else if ((Difusser.x > 0) && (Difusser.xkr > 0) && (Difusser.x <= Difusser.xkr))
-                g.DrawString($"x =  {Difusser.x.ToString()} m", miFont, new SolidBrush(blackMe),
+                g.DrawString($"x =  {Difusser.x.ToString()} m", miFont, br,
                              new Point(575, 265));
 
             if (Difusser.vmax > 0)
-                g.DrawString($"Vmax =  {Difusser.vmax.ToString()} m/s", miFont, new SolidBrush(blackMe),
+                g.DrawString($"Vmax =  {Difusser.vmax.ToString()} m/s", miFont, br,
                              new Point(400, 325));
             if (Difusser.vmit > 0)
-                g.DrawString($"Vmit =  {Difusser.vmit.ToString()} m/s", miFont, new SolidBrush(blackMe),
+                g.DrawString($"Vmit =  {Difusser.vmit.ToString()} m/s", miFont, br,
                              new Point(400, 350));
             
             
             if (!string.IsNullOrWhiteSpace(_ImgTitle))
-                g.DrawString($"{_ImgTitle}", miFontL, new SolidBrush(blackMe), new Point(15, 485));
+                g.DrawString($"{_ImgTitle}", miFontL, br, new Point(15, 485));
 
             return pPic;
         }
         private Bitmap EscribeVenas_Techo_Z1_SI_1_X(DifusserAirThrowDataDTO Diffusers, Bitmap pPic)
         {
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = System.Drawing.Drawing2D.PixelOffsetMode.HighQuality;
             // Uses the non-short-circuit & on two bools, which gives the same result as &&.
             if (Diffusers.x > 0 & Diffusers.y > 0)
             {
-                g.DrawString($"y =  {Diffusers.y.ToString()} m", miFont, new SolidBrush(blackMe),
+                g.DrawString($"y =  {Diffusers.y.ToString()} m", miFont, br,
                             new Point(795, 120));
                 // Both branches print the same value; only the vertical position differs by 5
                 // pixels.
                 if ((Diffusers.x > 0) && (Diffusers.xkr > 0) && (Diffusers.x <= Diffusers.xkr))
-                    g.DrawString($"x =  {Diffusers.x.ToString()} m", miFont, new SolidBrush(blackMe),
+                    g.DrawString($"x =  {Diffusers.x.ToString()} m", miFont, br,
                                  new Point(475, 335));
                 else
-                    g.DrawString($"x = {Diffusers.x.ToString()} m", miFont, new SolidBrush(blackMe),
+                    g.DrawString($"x = {Diffusers.x.ToString()} m", miFont, br,
                                  new Point(475, 340));
             }
             else
             {
-                g.DrawString($"y", miFont, new SolidBrush(blackMe),
+                g.DrawString($"y", miFont, br,
                              new Point(880, 120));
 
                 if ((Diffusers.x > 0) && (Diffusers.xkr > 0) && (Diffusers.x <= Diffusers.xkr))
-                    g.DrawString($"x =  {Diffusers.x.ToString()} m", miFont, new SolidBrush(blackMe),
+                    g.DrawString($"x =  {Diffusers.x.ToString()} m", miFont, br,
                                  new Point(475, 335));
                 else
-                    g.DrawString($"x", miFont, new SolidBrush(blackMe),
+                    g.DrawString($"x", miFont, br,
                                  new Point(475, 340));
 
                 if ((Diffusers.x + Diffusers.y) > 0)
-                    g.DrawString($"x+y =  {(Diffusers.x + Diffusers.y).ToString()} m", miFont, new SolidBrush(blackMe),
+                    g.DrawString($"x+y =  {(Diffusers.x + Diffusers.y).ToString()} m", miFont, br,
                                  new Point(700, 150));
             }
             
             if (Diffusers.vmax > 0)
-                g.DrawString($"Vmax =  {Diffusers.vmax.ToString()} m/s", miFont, new SolidBrush(blackMe),
+                g.DrawString($"Vmax =  {Diffusers.vmax.ToString()} m/s", miFont, br,
                              new Point(700, 270));
             if (Diffusers.vmit > 0)
-                g.DrawString($"Vmit =  {Diffusers.vmit.ToString()} m/s", miFont, new SolidBrush(blackMe),
+                g.DrawString($"Vmit =  {Diffusers.vmit.ToString()} m/s", miFont, br,
                              new Point(700, 300));
             if (!string.IsNullOrWhiteSpace(_ImgTitle))
-                g.DrawString($"{_ImgTitle}", miFontL, new SolidBrush(blackMe), new Point(15, 485));
+                g.DrawString($"{_ImgTitle}", miFontL, br, new Point(15, 485));
 
             return pPic;
         }
         private Bitmap EscribeVenas_Techo_Z1_SI_1_Xkr(DifusserAirThrowDataDTO Diffusers, Bitmap pPic)
         {
 
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = System.Drawing.Drawing2D.PixelOffsetMode.HighQuality;
             if (Diffusers.x > 0 & Diffusers.y > 0)
             {
-                g.DrawString($"y =  {Diffusers.y.ToString()} m", miFont, new SolidBrush(blackMe),
+                g.DrawString($"y =  {Diffusers.y.ToString()} m", miFont, br,
                             new Point(795, 120));
             }
             else
             {
-                g.DrawString($"y", miFont, new SolidBrush(blackMe),
+                g.DrawString($"y", miFont, br,
                              new Point(870, 120));
                 if ((Diffusers.x + Diffusers.y) > 0)
-                    g.DrawString($"x+y =  {(Diffusers.x + Diffusers.y).ToString()} m", miFont, new SolidBrush(blackMe),
+                    g.DrawString($"x+y =  {(Diffusers.x + Diffusers.y).ToString()} m", miFont, br,
                                  new Point(420, 150));
             }
 
             // xkr is printed unconditionally, unlike the other labels, so a cleared value shows as
             // 0.
-            g.DrawString($"xkr =" + Diffusers.xkr.ToString() + " m", miFont, new SolidBrush(blackMe),
+            g.DrawString($"xkr =" + Diffusers.xkr.ToString() + " m", miFont, br,
                          new Point(250, 280));
 
             
@@ -403,13 +414,13 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
 
 
             if (Diffusers.vmax > 0)
-                g.DrawString($"Vmax =  {Diffusers.vmax.ToString()} m/s", miFont, new SolidBrush(blackMe),
+                g.DrawString($"Vmax =  {Diffusers.vmax.ToString()} m/s", miFont, br,
                              new Point(700, 270));
             if (Diffusers.vmit > 0)
-                g.DrawString($"Vmit =  {Diffusers.vmit.ToString()} m/s", miFont, new SolidBrush(blackMe),
+                g.DrawString($"Vmit =  {Diffusers.vmit.ToString()} m/s", miFont, br,
                              new Point(700, 300));
             if (!string.IsNullOrWhiteSpace(_ImgTitle))
-                g.DrawString($"{_ImgTitle}", miFontL, new SolidBrush(blackMe), new Point(15, 485));
+                g.DrawString($"{_ImgTitle}", miFontL, br, new Point(15, 485));
 
             return pPic;
         }
@@ -575,13 +586,10 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
         #region Metodos Carga de archvos de referencia
 
         /// <summary>
-        /// The resource key is the description text of TipoVena. The bitmap built on the next line
-        /// is not returned.
+        /// The resource key is the description text of TipoVena.
         /// </summary>
         Bitmap ImgFondo(DifusserAirThrowDataDTO Difusser)
         {
-            Bitmap MyPicTemp = new Bitmap(picSize.Width, picSize.Height);
-            
             return (Bitmap)rm.GetObject(Difusser.TipoVena.ToDescriptionStringDiffuser());
         }
         /// <summary>

@@ -105,7 +105,8 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
             // TipoVena must be set before this line, because ImgFondo builds the resource name
             // from it. The background is scaled to picSize, so picSize needs a positive width and
             // height: Bitmap rejects zero, and that is the default size.
-            Bitmap pic = new Bitmap(ImgFondo(SlotDiffusersAirThrow), picSize.Width, picSize.Height);
+            using Bitmap fondo = ImgFondo(SlotDiffusersAirThrow);
+            Bitmap pic = new Bitmap(fondo, picSize.Width, picSize.Height);
 
             // The two X_Y cases share one drawing method, so only their backgrounds differ. A
             // TipoVena without a case keeps the bare background with no labels.
@@ -137,6 +138,7 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
             // 0 and 999 and rows 0 and 499.
             if (Frame) { g.DrawRectangle(Pens.DarkGray, 0, 0, picSize.Width - 1, picSize.Height - 1); }
             // creaBMP empties MiImageStream before writing into it.
+            g.Dispose();
             MiImageStream.SetLength(0);
             pic.Save(MiImageStream, ImageFormat.Png);
 
@@ -144,6 +146,7 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
             // whole buffer whatever the position is.
             MiImageStream.Seek(0, SeekOrigin.Begin);
             MiImageBytes = MiImageStream.ToArray();
+            pic.Dispose();
         }
 
         /// <summary>
@@ -152,19 +155,20 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
         private Bitmap EscribeVenas_Techo_V_SI_1_X_YH(SlotDifusserAirThrowDataDTO SlotDiffusers, Bitmap pPic)
         {
             
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = PixelOffsetMode.HighQuality;
             if (SlotDiffusers.yh > 0)
             {
-                g.DrawString("yh =  " + SlotDiffusers.yh.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(90, 140));
+                g.DrawString("yh =  " + SlotDiffusers.yh.ToString() + " m", miFont, br, new Point(90, 140));
             }
             if (SlotDiffusers.vmax > 0)
             {
-                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(380, 280));
+                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, br, new Point(380, 280));
             }
             if (SlotDiffusers.vmit > 0)
             {
-                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(380, 310));
+                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, br, new Point(380, 310));
             }
 
             return pPic;
@@ -176,59 +180,61 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
         private Bitmap EscribeVenas_Techo_V_SI_1_X_Y(SlotDifusserAirThrowDataDTO SlotDiffusers, Bitmap pPic)
         {
             
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = PixelOffsetMode.HighQuality;
             if (SlotDiffusers.y > 0)
             {
-                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(90, 140));
+                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, br, new Point(90, 140));
             }
             if (SlotDiffusers.vmax > 0)
             {
-                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(380, 280));
+                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, br, new Point(380, 280));
             }
             if (SlotDiffusers.vmit > 0)
             {
-                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(380, 310));
+                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, br, new Point(380, 310));
             }
 
             return pPic;
         }
         private Bitmap EscribeVenas_Pared_X_NO_1_X(SlotDifusserAirThrowDataDTO SlotDiffusers, Bitmap pPic)
         {
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = PixelOffsetMode.HighQuality;
             if (SlotDiffusers.x > 0 & SlotDiffusers.y > 0)
             {
-                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(795, 120));
+                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, br, new Point(795, 120));
  
                 if (SlotDiffusers.x > 0 && SlotDiffusers.xkr > 0 && SlotDiffusers.x <= SlotDiffusers.xkr)
                 {
-                    g.DrawString("x =  " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(275, 335));
+                    g.DrawString("x =  " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(275, 335));
                 }
                 else
                 {
-                    g.DrawString("x = " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(275, 335));
+                    g.DrawString("x = " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(275, 335));
                 }
             }
             else
             {
-                g.DrawString("y", miFont, new SolidBrush(blackMe), new Point(880, 120));
-                g.DrawString("x", miFont, new SolidBrush(blackMe), new Point(275, 335));
+                g.DrawString("y", miFont, br, new Point(880, 120));
+                g.DrawString("x", miFont, br, new Point(275, 335));
                 if (SlotDiffusers.x + SlotDiffusers.y > 0)
                 {
-                    g.DrawString("x+y =  " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(700, 150));
+                    g.DrawString("x+y =  " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(700, 150));
                 }
             }
             if (SlotDiffusers.vmax > 0)
             {
-                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(700, 270));
+                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, br, new Point(700, 270));
             }
             if (SlotDiffusers.vmit > 0)
             {
-                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(700, 300));
+                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, br, new Point(700, 300));
             }
             if (!string.IsNullOrWhiteSpace(_ImgTitle))
-            { g.DrawString(_ImgTitle, miFontL, new SolidBrush(blackMe), new Point(15, 485)); }
+            { g.DrawString(_ImgTitle, miFontL, br, new Point(15, 485)); }
 
             return pPic;
         }
@@ -239,43 +245,44 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
         /// </summary>
         private Bitmap EscribeVenas_Pared_X_SI_1_X(SlotDifusserAirThrowDataDTO SlotDiffusers, Bitmap pPic)
         {
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = PixelOffsetMode.HighQuality;
             if (SlotDiffusers.x > 0 & SlotDiffusers.y > 0)
             {
                 // Numbers use ToString with the current culture, so any decimal separator follows
                 // the thread's culture.
-                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(795, 120));
+                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, br, new Point(795, 120));
                 // Both branches print the same x value; they differ only in spacing.
                 if (SlotDiffusers.x > 0 && SlotDiffusers.xkr > 0 && SlotDiffusers.x <= SlotDiffusers.xkr)
                 {
-                    g.DrawString("x =  " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(475, 335));
+                    g.DrawString("x =  " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(475, 335));
                 }
                 else
                 {
-                    g.DrawString("x = " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(475, 335));
+                    g.DrawString("x = " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(475, 335));
                 }
             }
             else
             {
-                g.DrawString("y", miFont, new SolidBrush(blackMe), new Point(880, 120));
-                g.DrawString("x", miFont, new SolidBrush(blackMe), new Point(475, 335));
+                g.DrawString("y", miFont, br, new Point(880, 120));
+                g.DrawString("x", miFont, br, new Point(475, 335));
 
                 if (SlotDiffusers.x + SlotDiffusers.y > 0)
                 {
-                    g.DrawString("x+y =  " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(700, 150));
+                    g.DrawString("x+y =  " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(700, 150));
                 }
             }
             if (SlotDiffusers.vmax > 0)
             {
-                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(700, 270));
+                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, br, new Point(700, 270));
             }
             if (SlotDiffusers.vmit > 0)
             {
-                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(700, 300));
+                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, br, new Point(700, 300));
             }
             if (!string.IsNullOrWhiteSpace(_ImgTitle))
-            { g.DrawString(_ImgTitle, miFontL, new SolidBrush(blackMe), new Point(15, 485)); }
+            { g.DrawString(_ImgTitle, miFontL, br, new Point(15, 485)); }
 
             return pPic;
         }
@@ -285,32 +292,33 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
         /// </summary>
         private Bitmap EscribeVenas_Pared_X_SI_1_Xkr(SlotDifusserAirThrowDataDTO SlotDiffusers, Bitmap pPic)
         {
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = PixelOffsetMode.HighQuality;
             if (SlotDiffusers.x > 0 & SlotDiffusers.y > 0)
             {
-                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(795, 120));
+                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, br, new Point(795, 120));
             }
             else
             {
-                g.DrawString("y", miFont, new SolidBrush(blackMe), new Point(870, 120));
+                g.DrawString("y", miFont, br, new Point(870, 120));
                 if (SlotDiffusers.x + SlotDiffusers.y > 0)
                 {
-                    g.DrawString("x+y =  " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(420, 150));
+                    g.DrawString("x+y =  " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(420, 150));
                 }
             }
-            g.DrawString("xkr =" + SlotDiffusers.xkr.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(350, 280));
+            g.DrawString("xkr =" + SlotDiffusers.xkr.ToString() + " m", miFont, br, new Point(350, 280));
 
             if (SlotDiffusers.vmax > 0)
             {
-                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(700, 270));
+                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, br, new Point(700, 270));
             }
             if (SlotDiffusers.vmit > 0)
             {
-                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(700, 300));
+                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, br, new Point(700, 300));
             }
             if (!string.IsNullOrWhiteSpace(_ImgTitle))
-            { g.DrawString(_ImgTitle, miFontL, new SolidBrush(blackMe), new Point(15, 485)); }
+            { g.DrawString(_ImgTitle, miFontL, br, new Point(15, 485)); }
 
             return pPic;
         }
@@ -321,56 +329,58 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
         private Bitmap EscribeVenas_Techo_B_SI_1_Xkr(SlotDifusserAirThrowDataDTO SlotDiffusers, Bitmap pPic)
         {
             
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = PixelOffsetMode.HighQuality;
 
             if (SlotDiffusers.y > 0)
             {
-                g.DrawString("y = " + SlotDiffusers.y.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(800, 135));
+                g.DrawString("y = " + SlotDiffusers.y.ToString() + " m", miFont, br, new Point(800, 135));
             }
             else
             {
-                g.DrawString("y", miFont, new SolidBrush(blackMe), new Point(875, 135));
+                g.DrawString("y", miFont, br, new Point(875, 135));
                 if (SlotDiffusers.x + SlotDiffusers.y > 0)
                 {
-                    g.DrawString("x+y =  " + (SlotDiffusers.x + SlotDiffusers.y).ToString() + " m", miFont, new SolidBrush(blackMe), new Point(200, 150));
+                    g.DrawString("x+y =  " + (SlotDiffusers.x + SlotDiffusers.y).ToString() + " m", miFont, br, new Point(200, 150));
                 }
             }
 
             if (SlotDiffusers.xkr > 0)
             {
-                g.DrawString("xkr = " + SlotDiffusers.xkr.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(550, 280));
+                g.DrawString("xkr = " + SlotDiffusers.xkr.ToString() + " m", miFont, br, new Point(550, 280));
             }
 
             if (SlotDiffusers.vmax > 0)
             {
-                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(30, 270));
+                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, br, new Point(30, 270));
             }
             if (SlotDiffusers.vmit > 0)
             {
-                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(30, 300));
+                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, br, new Point(30, 300));
             }
             if (!string.IsNullOrWhiteSpace(_ImgTitle))
-            { g.DrawString(_ImgTitle, miFontL, new SolidBrush(blackMe), new Point(15, 485)); }
+            { g.DrawString(_ImgTitle, miFontL, br, new Point(15, 485)); }
 
             return pPic;
         }
         private Bitmap EscribeVenas_Techo_B_SI_2_X(SlotDifusserAirThrowDataDTO SlotDiffusers, Bitmap pPic)
         {
            
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = PixelOffsetMode.HighQuality;
 
             if (SlotDiffusers.y > 0)
             {
-                g.DrawString("y = " + SlotDiffusers.y.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(800, 135));
+                g.DrawString("y = " + SlotDiffusers.y.ToString() + " m", miFont, br, new Point(800, 135));
             }
             else
             {
-                g.DrawString("y", miFont, new SolidBrush(blackMe), new Point(875, 135));
+                g.DrawString("y", miFont, br, new Point(875, 135));
                 if (SlotDiffusers.x + SlotDiffusers.y > 0)
                 {
-                    g.DrawString("x+y =  " + (SlotDiffusers.x + SlotDiffusers.y).ToString() + " m", miFont, new SolidBrush(blackMe), new Point(550, 50));
+                    g.DrawString("x+y =  " + (SlotDiffusers.x + SlotDiffusers.y).ToString() + " m", miFont, br, new Point(550, 50));
                 }
             }
 
@@ -378,26 +388,26 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
             // positive and xkr is zero. Otherwise only the letter marks the axis.
             if (SlotDiffusers.x > 0 && SlotDiffusers.xkr > 0 && SlotDiffusers.x <= SlotDiffusers.xkr)
             {
-                g.DrawString("x = " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(550, 270));
+                g.DrawString("x = " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(550, 270));
             }
             else if (SlotDiffusers.x > 0 && SlotDiffusers.y > 0 && SlotDiffusers.xkr == 0)
             {
-                g.DrawString("x = " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(550, 270));
+                g.DrawString("x = " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(550, 270));
             }
             else
             {
-                g.DrawString("x", miFont, new SolidBrush(blackMe), new Point(600, 270));
+                g.DrawString("x", miFont, br, new Point(600, 270));
             }
             if (SlotDiffusers.vmax > 0)
             {
-                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(400, 315));
+                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, br, new Point(400, 315));
             }
             if (SlotDiffusers.vmit > 0)
             {
-                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(400, 340));
+                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, br, new Point(400, 340));
             }
             if (!string.IsNullOrWhiteSpace(_ImgTitle))
-            { g.DrawString(_ImgTitle, miFontL, new SolidBrush(blackMe), new Point(15, 485)); }
+            { g.DrawString(_ImgTitle, miFontL, br, new Point(15, 485)); }
 
 
             return pPic;
@@ -405,33 +415,34 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
         private Bitmap EscribeVenas_Techo_B_SI_1_X(SlotDifusserAirThrowDataDTO SlotDiffusers, Bitmap pPic)
         {
            
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = PixelOffsetMode.HighQuality;
 
             if (SlotDiffusers.y > 0)
             {
-                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(875, 135));
+                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, br, new Point(875, 135));
             }
             else
             {
-                g.DrawString("y", miFont, new SolidBrush(blackMe), new Point(875, 135));
+                g.DrawString("y", miFont, br, new Point(875, 135));
                 if (SlotDiffusers.x + SlotDiffusers.y > 0)
                 {
-                    g.DrawString("x+y =  " + (SlotDiffusers.x + SlotDiffusers.y).ToString() + " m", miFont, new SolidBrush(blackMe), new Point(700, 50));
+                    g.DrawString("x+y =  " + (SlotDiffusers.x + SlotDiffusers.y).ToString() + " m", miFont, br, new Point(700, 50));
                 }
             }
-            g.DrawString("x ", miFont, new SolidBrush(blackMe), new Point(210, 340));
+            g.DrawString("x ", miFont, br, new Point(210, 340));
 
             if (SlotDiffusers.vmax > 0)
             {
-                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(30, 270));
+                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, br, new Point(30, 270));
             }
             if (SlotDiffusers.vmit > 0)
             {
-                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(30, 300));
+                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, br, new Point(30, 300));
             }
             if (!string.IsNullOrWhiteSpace(_ImgTitle))
-            { g.DrawString(_ImgTitle, miFontL, new SolidBrush(blackMe), new Point(15, 485)); }
+            { g.DrawString(_ImgTitle, miFontL, br, new Point(15, 485)); }
 
             return pPic;
         }
@@ -441,249 +452,256 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
         private Bitmap EscribeVenas_Techo_D_SI_1_Xkr(SlotDifusserAirThrowDataDTO SlotDiffusers, Bitmap pPic)
         {
             
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = PixelOffsetMode.HighQuality;
 
             if (SlotDiffusers.x > 0 && SlotDiffusers.y > 0)
             {
-                g.DrawString("y = " + SlotDiffusers.y.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(800, 135));
+                g.DrawString("y = " + SlotDiffusers.y.ToString() + " m", miFont, br, new Point(800, 135));
             }
             else
             {
-                g.DrawString("y", miFont, new SolidBrush(blackMe), new Point(875, 135));
+                g.DrawString("y", miFont, br, new Point(875, 135));
                 if (SlotDiffusers.x + SlotDiffusers.y > 0)
                 {
-                    g.DrawString("x+y =  " + (SlotDiffusers.x + SlotDiffusers.y).ToString() + " m", miFont, new SolidBrush(blackMe), new Point(200, 150));
+                    g.DrawString("x+y =  " + (SlotDiffusers.x + SlotDiffusers.y).ToString() + " m", miFont, br, new Point(200, 150));
                 }
             }
-            if (SlotDiffusers.xkr > 0) { g.DrawString("xkr = " + SlotDiffusers.xkr.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(600, 330)); }
+            if (SlotDiffusers.xkr > 0) { g.DrawString("xkr = " + SlotDiffusers.xkr.ToString() + " m", miFont, br, new Point(600, 330)); }
 
-            if (SlotDiffusers.vmax > 0) { g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(30, 270)); }
-            if (SlotDiffusers.vmit > 0) { g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(30, 300)); }
-            if (!string.IsNullOrWhiteSpace(_ImgTitle)) { g.DrawString(_ImgTitle, miFontL, new SolidBrush(blackMe), new Point(15, 485)); }
+            if (SlotDiffusers.vmax > 0) { g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, br, new Point(30, 270)); }
+            if (SlotDiffusers.vmit > 0) { g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, br, new Point(30, 300)); }
+            if (!string.IsNullOrWhiteSpace(_ImgTitle)) { g.DrawString(_ImgTitle, miFontL, br, new Point(15, 485)); }
 
             return pPic;
         }
         private Bitmap EscribeVenas_Techo_D_SI_2_X(SlotDifusserAirThrowDataDTO SlotDiffusers, Bitmap pPic)
         {
            
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = PixelOffsetMode.HighQuality;
 
             // y is printed only when positive, with no placeholder letter. The x label is always
             // drawn with its value, even when x is zero.
             if (SlotDiffusers.y > 0)
             {
-                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(800, 135));
+                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, br, new Point(800, 135));
             }
             if (SlotDiffusers.x > 0 && SlotDiffusers.xkr > 0 && SlotDiffusers.x <= SlotDiffusers.xkr)
             {
-                g.DrawString("x =  " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(550, 275));
+                g.DrawString("x =  " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(550, 275));
             }
             else
             {
-                g.DrawString("x = " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(550, 275));
+                g.DrawString("x = " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(550, 275));
             }
 
 
             if (SlotDiffusers.vmax > 0)
             {
-                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(400, 315));
+                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, br, new Point(400, 315));
             }
             if (SlotDiffusers.vmit > 0)
             {
-                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(400, 340));
+                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, br, new Point(400, 340));
             }
             if (!string.IsNullOrWhiteSpace(_ImgTitle))
-            { g.DrawString(_ImgTitle, miFontL, new SolidBrush(blackMe), new Point(15, 485)); }
+            { g.DrawString(_ImgTitle, miFontL, br, new Point(15, 485)); }
 
             return pPic;
         }
         private Bitmap EscribeVenas_Techo_D_SI_1_X(SlotDifusserAirThrowDataDTO SlotDiffusers, Bitmap pPic)
         {
            
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = PixelOffsetMode.HighQuality;
             // When x and y are both positive, the y value is placed near the left edge, away from
             // the placeholder position used otherwise.
             if (SlotDiffusers.x > 0 & SlotDiffusers.y > 0)
             {
-                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(40, 120));
+                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, br, new Point(40, 120));
 
                 if (SlotDiffusers.x > 0 && SlotDiffusers.xkr > 0 && SlotDiffusers.x <= SlotDiffusers.xkr)
                 {
-                    g.DrawString("x =  " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(475, 335));
+                    g.DrawString("x =  " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(475, 335));
                 }
                 else
                 {
-                    g.DrawString("x = " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(475, 340));
+                    g.DrawString("x = " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(475, 340));
                 }
 
             }
             else
             {
-                g.DrawString("y", miFont, new SolidBrush(blackMe), new Point(875, 135));
-                g.DrawString("x ", miFont, new SolidBrush(blackMe), new Point(720, 295));
+                g.DrawString("y", miFont, br, new Point(875, 135));
+                g.DrawString("x ", miFont, br, new Point(720, 295));
 
                 if (SlotDiffusers.x + SlotDiffusers.y > 0)
                 {
-                    g.DrawString("x+y =  " + (SlotDiffusers.x + SlotDiffusers.y).ToString() + " m", miFont, new SolidBrush(blackMe), new Point(700, 150));
+                    g.DrawString("x+y =  " + (SlotDiffusers.x + SlotDiffusers.y).ToString() + " m", miFont, br, new Point(700, 150));
                 }
             }
             if (SlotDiffusers.vmax > 0)
             {
-                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(400, 275));
+                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, br, new Point(400, 275));
             }
             if (SlotDiffusers.vmit > 0)
             {
-                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(400, 310));
+                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, br, new Point(400, 310));
             }
             if (!string.IsNullOrWhiteSpace(_ImgTitle))
-            { g.DrawString(_ImgTitle, miFontL, new SolidBrush(blackMe), new Point(15, 485)); }
+            { g.DrawString(_ImgTitle, miFontL, br, new Point(15, 485)); }
 
             return pPic;
         }
         private Bitmap EscribeVenas_Techo_L_SI_1_X(SlotDifusserAirThrowDataDTO SlotDiffusers, Bitmap pPic)
         {
             
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = PixelOffsetMode.HighQuality;
             if (SlotDiffusers.x > 0 & SlotDiffusers.y > 0)
             {
-                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(80, 120));
+                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, br, new Point(80, 120));
 
                 if (SlotDiffusers.x > 0 && SlotDiffusers.xkr > 0 && SlotDiffusers.x <= SlotDiffusers.xkr)
                 {
-                    g.DrawString("x =  " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(475, 335));
+                    g.DrawString("x =  " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(475, 335));
                 }
                 else
                 {
-                    g.DrawString("x = " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(475, 340));
+                    g.DrawString("x = " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(475, 340));
                 }
             }
             else
             {
-                g.DrawString("y", miFont, new SolidBrush(blackMe), new Point(40, 120));
-                g.DrawString("x", miFont, new SolidBrush(blackMe), new Point(475, 340));
+                g.DrawString("y", miFont, br, new Point(40, 120));
+                g.DrawString("x", miFont, br, new Point(475, 340));
                 if (SlotDiffusers.x + SlotDiffusers.y > 0)
                 {
-                    g.DrawString("x+y =  " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(150, 150));
+                    g.DrawString("x+y =  " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(150, 150));
                 }
             }
             if (SlotDiffusers.vmax > 0)
             {
-                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(40, 280));
+                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, br, new Point(40, 280));
             }
             if (SlotDiffusers.vmit > 0)
             {
-                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(40, 310));
+                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, br, new Point(40, 310));
             }
             if (!string.IsNullOrWhiteSpace(_ImgTitle))
-            { g.DrawString(_ImgTitle, miFontL, new SolidBrush(blackMe), new Point(15, 485)); }
+            { g.DrawString(_ImgTitle, miFontL, br, new Point(15, 485)); }
 
             return pPic;
         }
         private Bitmap EscribeVenas_Techo_L_SI_1_Xkr(SlotDifusserAirThrowDataDTO SlotDiffusers, Bitmap pPic)
         {
             
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = PixelOffsetMode.HighQuality;
             if (SlotDiffusers.x > 0 & SlotDiffusers.y > 0)
             {
-                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(80, 120));
+                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, br, new Point(80, 120));
             }
             else
             {
-                g.DrawString("y", miFont, new SolidBrush(blackMe), new Point(40, 120));
+                g.DrawString("y", miFont, br, new Point(40, 120));
                 if (SlotDiffusers.x + SlotDiffusers.y > 0)
                 {
-                    g.DrawString("x+y =  " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(400, 150));
+                    g.DrawString("x+y =  " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(400, 150));
                 }
             }
-            g.DrawString("xkr =" + SlotDiffusers.xkr.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(550, 280));
+            g.DrawString("xkr =" + SlotDiffusers.xkr.ToString() + " m", miFont, br, new Point(550, 280));
 
             if (SlotDiffusers.vmax > 0)
             {
-                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(40, 280));
+                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, br, new Point(40, 280));
             }
             if (SlotDiffusers.vmit > 0)
             {
-                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(40, 310));
+                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, br, new Point(40, 310));
             }
             if (!string.IsNullOrWhiteSpace(_ImgTitle))
-            { g.DrawString(_ImgTitle, miFontL, new SolidBrush(blackMe), new Point(15, 485)); }
+            { g.DrawString(_ImgTitle, miFontL, br, new Point(15, 485)); }
 
             return pPic;
         }
         private Bitmap EscribeVenas_Techo_R_SI_1_X(SlotDifusserAirThrowDataDTO SlotDiffusers, Bitmap pPic)
         {
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = PixelOffsetMode.HighQuality;
             if (SlotDiffusers.x > 0 & SlotDiffusers.y > 0)
             {
-                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(795, 120));
+                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, br, new Point(795, 120));
 
                 if (SlotDiffusers.x > 0 && SlotDiffusers.xkr > 0 && SlotDiffusers.x <= SlotDiffusers.xkr)
                 {
-                    g.DrawString("x =  " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(475, 335));
+                    g.DrawString("x =  " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(475, 335));
                 }
                 else
                 {
-                    g.DrawString("x = " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(475, 340));
+                    g.DrawString("x = " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(475, 340));
                 }
 
             }
             else
             {
-                g.DrawString("y", miFont, new SolidBrush(blackMe), new Point(880, 120));
-                g.DrawString("x", miFont, new SolidBrush(blackMe), new Point(475, 340));
+                g.DrawString("y", miFont, br, new Point(880, 120));
+                g.DrawString("x", miFont, br, new Point(475, 340));
 
                 if (SlotDiffusers.x + SlotDiffusers.y > 0)
                 {
-                    g.DrawString("x+y =  " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(700, 150));
+                    g.DrawString("x+y =  " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(700, 150));
                 }
             }
             if (SlotDiffusers.vmax > 0)
             {
-                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(700, 270));
+                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, br, new Point(700, 270));
             }
             if (SlotDiffusers.vmit > 0)
             {
-                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(700, 300));
+                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, br, new Point(700, 300));
             }
             if (!string.IsNullOrWhiteSpace(_ImgTitle))
-            { g.DrawString(_ImgTitle, miFontL, new SolidBrush(blackMe), new Point(15, 485)); }
+            { g.DrawString(_ImgTitle, miFontL, br, new Point(15, 485)); }
 
             return pPic;
         }
         private Bitmap EscribeVenas_Techo_R_SI_1_Xkr(SlotDifusserAirThrowDataDTO SlotDiffusers, Bitmap pPic)
         {
-            Graphics g = Graphics.FromImage(pPic);
+            using Graphics g = Graphics.FromImage(pPic);
+            using SolidBrush br = new SolidBrush(blackMe);
             g.PixelOffsetMode = PixelOffsetMode.HighQuality;
             if (SlotDiffusers.x > 0 & SlotDiffusers.y > 0)
             {
-                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(795, 120));
+                g.DrawString("y =  " + SlotDiffusers.y.ToString() + " m", miFont, br, new Point(795, 120));
             }
             else
             {
-                g.DrawString("y", miFont, new SolidBrush(blackMe), new Point(870, 120));
+                g.DrawString("y", miFont, br, new Point(870, 120));
                 if (SlotDiffusers.x + SlotDiffusers.y > 0)
                 {
-                    g.DrawString("x+y =  " + SlotDiffusers.x.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(420, 150));
+                    g.DrawString("x+y =  " + SlotDiffusers.x.ToString() + " m", miFont, br, new Point(420, 150));
                 }
             }
-            g.DrawString("xkr =" + SlotDiffusers.xkr.ToString() + " m", miFont, new SolidBrush(blackMe), new Point(250, 280));
+            g.DrawString("xkr =" + SlotDiffusers.xkr.ToString() + " m", miFont, br, new Point(250, 280));
 
             if (SlotDiffusers.vmax > 0)
             {
-                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(700, 270));
+                g.DrawString("Vmax =  " + (SlotDiffusers.vmax).ToString() + " m/s", miFont, br, new Point(700, 270));
             }
             if (SlotDiffusers.vmit > 0)
             {
-                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, new SolidBrush(blackMe), new Point(700, 300));
+                g.DrawString("Vmit =  " + (SlotDiffusers.vmit).ToString() + " m/s", miFont, br, new Point(700, 300));
             }
             if (!string.IsNullOrWhiteSpace(_ImgTitle))
-            { g.DrawString(_ImgTitle, miFontL, new SolidBrush(blackMe), new Point(15, 485)); }
+            { g.DrawString(_ImgTitle, miFontL, br, new Point(15, 485)); }
 
             return pPic;
         }
@@ -829,7 +847,6 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
         /// </summary>
         private Bitmap ImgFondo(SlotDifusserAirThrowDataDTO SlotDiffusers)
         {
-            Bitmap pPic = new Bitmap(picSize.Width, picSize.Height);
             return (Bitmap)rm.GetObject(SlotDiffusers.TipoVena.ToDescriptionStringSlotDiffuser());
 
         }
