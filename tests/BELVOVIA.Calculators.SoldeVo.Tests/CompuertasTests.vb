@@ -65,6 +65,18 @@ Public Class CompuertasTests
     End Sub
 
     <Fact>
+    Public Sub BKAEN_a_second_search_on_the_same_calculator_holds_only_its_own_sizes()
+        Dim m = CalculaBKAEN(300, 0)
+        ' A new base, as frmBKAEN sends it for the next search.
+        m.Base = 200
+        m.Iniciame()
+        m.misModelos()
+        Assert.Equal({200}, m.getModelos.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("B"))).ToArray())
+        Assert.Equal(1, m.Contador)
+        Assert.Single(m.getBKAEN)
+    End Sub
+
+    <Fact>
     Public Sub BKPEN_flow_gives_speed_pressure_drop_and_noise()
         Dim m As IBKPEN = New clsBKPEN()
         m.Idioma = "ES" : m.Modelo = "BKPEN"

@@ -42,6 +42,16 @@ Public Class DisaD601PlenumTests
         Assert.StartsWith("Code: DISA-300-H-LB-SR-C-298-1800-1792-M-WS1-H-AS1-123-2E", r.TEXTO)
     End Sub
 
+    <Fact>
+    Public Sub DISA_con_paredes_a_distancia_fraccionaria_calcula_velocidad_y_TV()
+        Dim m = Disa("DISA-W-H", 0, 2)
+        m.X = 2 : m.Y = 0.5
+        m.Iniciame()
+        m.misModelos()
+        Assert.NotEmpty(m.getDISA)
+        Assert.All(m.getDISA, Sub(r) Assert.True(r.TV > 0))
+    End Sub
+
     Private Shared Function Codigo() As D601CodigoDTO
         Return New D601CodigoDTO With {.Gama = "D601", .Modelo = "A", .ViasImpulsion = "2", .NL = "", .ModeloTobera = "", .Instalacion = "2F",
                                        .PosicionBoca = "P2", .BocaAire = ""}
@@ -90,6 +100,28 @@ Public Class DisaD601PlenumTests
         Assert.InRange(r.PAW_K, 1, 40)                ' kPa on the water side
         Assert.Equal("1192", r.CODIGODTO.LG)
         Assert.Contains("nozzles C", r.TEXTO)          ' the texts are read in English whatever the language
+    End Sub
+
+    Private Shared Function Disa601Calor(t1Frio As Double) As D601DTO
+        Dim m As IDISA601Service = New DISA601Service With {.Idioma = "EN"}
+        m.Modelo = "DISA-601-H" : m.Uso = "C" : m.Tubos = 2 : m.Ranuras = 2 : m.Toberas = "*"
+        m.LongitudX = 0 : m.Longitud = 1200 : m.Conexiones = 1 : m.DiametroX = 0 : m.Diametro = 0
+        m.CalcPs = True : m.Ps = 60 : m.V = 0
+        m.T1_F = t1Frio : m.T2_F = 24 : m.TW_F = 15 : m.ATW_F = 0 : m.VW_F = 0
+        m.T1_C = 23 : m.T2_C = 20 : m.TW_C = 40 : m.ATW_C = 0 : m.VW_C = 150
+        m.ALTITUD = 0 : m.HR = 47 : m.X = 0 : m.Y = 0 : m.Lsu = 0
+        m.NuevoCodigo = "D601-A-2-12--2F-0-L-B3-Z-V0-0000-M-SR-2-0-P2--A0-0-C0-L0-0"
+        m.CodigoDTO = Codigo()
+        m.llenaModelos()
+        Return m.getD601List.Single(Function(x) x.MODELOTOBERA = "C")
+    End Function
+
+    <Fact>
+    Public Sub DISA601_en_calor_la_temperatura_de_impulsion_sale_del_aire_primario_de_calor()
+        Dim r = Disa601Calor(14)
+        Assert.InRange(r.TL2_H, 20, 40)
+        ' The cooling primary air plays no part in a heating-only unit.
+        Assert.Equal(r.TL2_H, Disa601Calor(10).TL2_H)
     End Sub
 
     <Fact>

@@ -26,6 +26,15 @@ Public Class AudixTests
     End Sub
 
     <Fact>
+    Public Sub Audix_a_second_calculation_with_another_length_gives_only_that_length()
+        Dim m = Calcula(100)
+        m.L = 608
+        m.misModelos()
+        Assert.Equal(608, m.getAudix.Single().L)
+        Assert.Equal(1, m.Contador)
+    End Sub
+
+    <Fact>
     Public Sub Audix_flow_above_limit_gives_no_row()
         Assert.Empty(Calcula(300).getAudix)
     End Sub
