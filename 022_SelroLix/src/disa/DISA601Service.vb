@@ -816,16 +816,14 @@ Public Class DISA601Service
             a = l("SaltoTermicoAgua_f")
             Dim cal As Double = 0
             ' Searches water flows from 50 to 401 l/h in 1 l/h steps. It stops at the first flow
-            ' whose temperature rise is at or below the target and within 0.1 K of it. If none
+            ' whose temperature rise is at or below the target. If none
             ' qualifies, VW_f is left at 401. The target itself stays in SaltoTermicoAgua_f.
             For i As Integer = 50 To 401
                 l("VW_f") = i
                 l("PotenciaAgua_F") = potencia601(l, c, "FRIO")
                 cal = (Math.Abs(l("PotenciaAgua_F") / 1000) / (AguaCE * (i / 3600) * AguaD))
                 If cal <= a Then
-                    If Math.Abs(cal - a) < 0.1 Then
-                        Exit For
-                    End If
+                    Exit For
                 End If
             Next
         End If
@@ -873,9 +871,7 @@ Public Class DISA601Service
 
                 cal = (Math.Abs(l("PotenciaAgua_F") / 1000) / (AguaCE * (i / 3600) * AguaD))
                 If cal <= a Then
-                    If Math.Abs(cal - a) < 0.1 Then
-                        Exit For
-                    End If
+                    Exit For
                 End If
             Next
         End If
@@ -927,9 +923,7 @@ Public Class DISA601Service
                 l("SaltoTermicoAgua_C") = (Math.Abs(l("PotenciaAgua_C") / 1000) / (AguaCE * (i / 3600) * AguaD))
                 cal = (Math.Abs(l("PotenciaAgua_C") / 1000) / (AguaCE * (i / 3600) * AguaD))
                 If cal <= a Then
-                    If Math.Abs(cal - a) < 0.1 Then
-                        Exit For
-                    End If
+                    Exit For
                 End If
             Next
         End If
@@ -962,9 +956,7 @@ Public Class DISA601Service
                 l("PotenciaAgua_C") = potencia601(l, c, "CALOR")
                 cal = (Math.Abs(l("PotenciaAgua_C") / 1000) / (AguaCE * (i / 3600) * AguaD))
                 If cal <= a Then
-                    If Math.Abs(cal - a) < 0.1 Then
-                        Exit For
-                    End If
+                    Exit For
                 End If
             Next
         End If

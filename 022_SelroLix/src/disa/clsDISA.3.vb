@@ -113,9 +113,8 @@ Namespace disa
         l.Item("SaltoTermicoAgua_F") = Abs(l.Item("PotenciaAgua_F") / 1000) / (AguaCE * (miVw_F / 3600) * AguaD)
       Else
         ' With no flow given, the row's SaltoTermicoAgua_f is the target rise. Flows 50 to 401 are
-        ' tried in rising order, stopping at the first whose rise is at or below the target and
-        ' within 0.1 of it. If none qualifies, VW_f is left at 401. The row keeps the target rise,
-        ' not the computed one.
+        ' tried in rising order, stopping at the first whose rise is at or below the target. If none
+        ' qualifies, VW_f is left at 401. The row keeps the target rise, not the computed one.
         Dim SaltoTermicoAguaC As Double = l.Item("SaltoTermicoAgua_f")
         Dim s = 0.0
         For intCaudal As Integer = 50 To 401
@@ -134,9 +133,7 @@ Namespace disa
           End If
           s = Abs(l.Item("PotenciaAgua_F") / 1000) / (AguaCE * (intCaudal / 3600) * AguaD)
           If s <= SaltoTermicoAguaC Then
-            If Abs(s - SaltoTermicoAguaC) < 0.1 Then
-              Exit For
-            End If
+            Exit For
           End If
         Next
 
@@ -201,9 +198,7 @@ Namespace disa
           End If
           s = Abs(l.Item("PotenciaAgua_F") / 1000) / (AguaCE * (intCaudal / 3600) * AguaD)
           If s <= SaltoTermicoAguaC Then
-            If Abs(s - SaltoTermicoAguaC) < 0.1 Then
-              Exit For
-            End If
+            Exit For
           End If
 
 
@@ -255,9 +250,7 @@ Namespace disa
           s = Abs(l.Item("PotenciaAgua_C") / 1000) / (AguaCE * (intCaudal / 3600) * AguaD)
           If s <= SaltoTermicoAguaC Then
 
-            If Abs(s - SaltoTermicoAguaC) < 0.1 Then
-              Exit For
-            End If
+            Exit For
 
           End If
         Next

@@ -313,9 +313,7 @@ Partial Public Class clsDISA
                 l("PotenciaAgua_F") = l("PotenciaAgua_F") * (1 + factor * -1 * (l("PotenciaAgua_F") / ((l("LONGITUD") - 110) / 1000)) - 0.008)
                 CurrecteOI = Math.Abs(l("PotenciaAgua_F") / 1000) / (AguaCE * (wcur / 3600) * AguaD)
                 If CurrecteOI <= potdeseada Then
-                    If Math.Abs(CurrecteOI - potdeseada) < 0.1 Then
-                        Exit For
-                    End If
+                    Exit For
                 End If
             Next
         End If 'miVw_F <> 0 Then

@@ -52,11 +52,9 @@ Partial Public Class clsDISA
                 l("SaltoTermicoAgua_C") = Abs(l("PotenciaAgua_C") / 1000) / (AguaCE * (x / 3600) * AguaD)
                 dtotact = Abs(l("PotenciaAgua_C") / 1000) / (AguaCE * (x / 3600) * AguaD)
                 If dtotact <= dtotcal Then
-                    ' A flow is accepted only when its rise is at or below the target and within
-                    ' 0.1 of it. Flows that overshoot the target never stop the search.
-                    If Abs(dtotact - dtotcal) < 0.1 Then
-                        Exit For
-                    End If
+                    ' The first flow whose rise is at or below the target is taken. Flows that
+                    ' overshoot the target never stop the search.
+                    Exit For
                 End If
             Next
         End If
@@ -89,9 +87,7 @@ Partial Public Class clsDISA
                 l("PotenciaAgua_C") = potencia601(l, c, "CALOR")
                 dtotact = Abs(l("PotenciaAgua_C") / 1000) / (AguaCE * (x / 3600) * AguaD)
                 If dtotact <= dtotcal Then
-                    If Abs(dtotact - dtotcal) < 0.1 Then
-                        Exit For
-                    End If
+                    Exit For
                 End If
             Next
         End If
@@ -194,9 +190,7 @@ Partial Public Class clsDISA
                 l("PotenciaAgua_F") = potenciaH(l, c, "FRIO")
                 dtotact = Abs(l("PotenciaAgua_F") / 1000) / (AguaCE * (x / 3600) * AguaD)
                 If dtotact <= dtotcal Then
-                    If Abs(dtotact - dtotcal) < 0.1 Then
-                        Exit For
-                    End If
+                    Exit For
                 End If
             Next
         End If
@@ -223,9 +217,7 @@ Partial Public Class clsDISA
                 l("PotenciaAgua_F") = potenciaH(l, c, "FRIO")
                 dtotact = Abs(l("PotenciaAgua_F") / 1000) / (AguaCE * (x / 3600) * AguaD)
                 If dtotact <= dtotcal Then
-                    If Abs(dtotact - dtotcal) < 0.1 Then
-                        Exit For
-                    End If
+                    Exit For
                 End If
             Next
         End If
