@@ -103,14 +103,13 @@ Public Class miDGW
         ' RowIndex -1 is the header row, which is never enlarged.
         If e.RowIndex >= 0 Then
             Try
-                Using fuente As New Font(Rows(e.RowIndex).Cells(e.ColumnIndex).InheritedStyle.Font, Rows(e.RowIndex).Cells(e.ColumnIndex).InheritedStyle.Font.Style)
+                Dim fuente As Font = Rows(e.RowIndex).Cells(e.ColumnIndex).InheritedStyle.Font
                 ' Hover adds 2 pt to the inherited font and leaving subtracts 2 pt, so the cell
                 ' returns to its original size. Any failure is ignored and the size stays as it
                 ' was.
                 Dim anterior As Font = Rows(e.RowIndex).Cells(e.ColumnIndex).Style.Font
                 Rows(e.RowIndex).Cells(e.ColumnIndex).Style.Font = New Font(fuente.FontFamily, fuente.Size + 2, fuente.Style, GraphicsUnit.Point)
                 If anterior IsNot Nothing Then anterior.Dispose()
-                End Using
             Catch ex As Exception
 
             End Try
@@ -120,11 +119,10 @@ Public Class miDGW
     Sub mi_CellMouseLeave(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles Me.CellMouseLeave
         If e.RowIndex >= 0 Then
             Try
-                Using fuente As New Font(Rows(e.RowIndex).Cells(e.ColumnIndex).InheritedStyle.Font, Rows(e.RowIndex).Cells(e.ColumnIndex).InheritedStyle.Font.Style)
+                Dim fuente As Font = Rows(e.RowIndex).Cells(e.ColumnIndex).InheritedStyle.Font
                 Dim anterior As Font = Rows(e.RowIndex).Cells(e.ColumnIndex).Style.Font
                 Rows(e.RowIndex).Cells(e.ColumnIndex).Style.Font = New Font(fuente.FontFamily, fuente.Size - 2, fuente.Style, GraphicsUnit.Point)
                 If anterior IsNot Nothing Then anterior.Dispose()
-                End Using
             Catch ex As Exception
 
             End Try
