@@ -401,6 +401,8 @@ Namespace Compuertas
             ' Iniciame must have loaded the coefficients first. buscaCoeBK gives Nothing unless
             ' exactly one row matches this NW and ASG flag.
             Dim coeRows As DataRow = buscaCoeBK(linACT)
+            ' Without coefficients this size cannot be computed from a given input, so it is skipped.
+            If coeRows Is Nothing AndAlso (esteVZU <> 0 Or esteVS <> 0 Or esteLWA <> 0 Or esteAPT <> 0) Then Return
 
             ' Input priority: whichever of VZU or VS is non-zero drives the row. LWA is used only
             ' when both are zero, and AP only when VZU, VS and LWA are all zero. With all four
