@@ -67,7 +67,7 @@ Namespace calculo
             matrizAtenua(3, 0) = 0.2 : matrizAtenua(3, 1) = -7
             matrizAtenua(4, 0) = 0.25 : matrizAtenua(4, 1) = -6
             matrizAtenua(5, 0) = 0.3 : matrizAtenua(5, 1) = -5
-            matrizAtenua(6, 0) = 0.4 : matrizAtenua(6, 1) = -5
+            matrizAtenua(6, 0) = 0.4 : matrizAtenua(6, 1) = -4
             matrizAtenua(7, 0) = 0.5 : matrizAtenua(7, 1) = -3
             matrizAtenua(8, 0) = 0.8 : matrizAtenua(8, 1) = -1
             matrizAtenua(9, 0) = 1 : matrizAtenua(9, 1) = 0
