@@ -74,9 +74,11 @@ Public Class cls4DF : Inherits clsBaseDif : Implements I4DF
         ' known. A value found late in one pass can feed an earlier formula in the next. For
         ' example, X from TV is set after the VMAX formulas, so VZU from VMAX only runs on the
         ' following pass.
-        For i As Integer = 1 To 4
-            calculo4DF(lin, coe)
-        Next
+        If coe IsNot Nothing Then
+            For i As Integer = 1 To 4
+                calculo4DF(lin, coe)
+            Next
+        End If
 
         ' Only lines that pass lineaValida get a code and texts, are added to dtModelos and are
         ' counted.
@@ -143,8 +145,8 @@ Public Class cls4DF : Inherits clsBaseDif : Implements I4DF
             la.Item("VZU") = calGen.miRedondeo(Math.Exp((la.Item("LWA") - k.Item("A1")) / k.Item("B1")), 0)
         End If
         If la.Item("VZU") = 0 And la.Item("APT") <> 0 Then 'VZU
-            ' This is the inverse of APT = 1.2*(VZU/CW)^2. With CW=50 and APT=120, VZU =
-            ' 50*(100)^(1/B2), so VZU depends on B2 as stored.
+            ' This is the inverse of APT = 1.2*(VZU/CW)^B2. With CW=50, B2=2 and APT=120, VZU =
+            ' 50*(100)^(1/2) = 500.
             la.Item("VZU") = calGen.miRedondeo(k.Item("CW") * (la.Item("APT") / 1.2) ^ (1 / k.Item("B2")), 0)
         End If
         '-----------------------------
@@ -152,8 +154,8 @@ Public Class cls4DF : Inherits clsBaseDif : Implements I4DF
             la.Item("LWA") = calGen.miRedondeo(k.Item("A1") + k.Item("B1") * Math.Log((la.Item("VZU"))), 0)
         End If
         If la.Item("APT") = 0 And la.Item("VZU") <> 0 Then 'APT
-            ' With CW=50 and VZU=500, APT = 10^2 * 1.2 = 120.
-            la.Item("APT") = calGen.miRedondeo(((la.Item("VZU") / k.Item("CW")) ^ 2) * 1.2, 0)
+            ' With CW=50, B2=2 and VZU=500, APT = 10^2 * 1.2 = 120.
+            la.Item("APT") = calGen.miRedondeo(((la.Item("VZU") / k.Item("CW")) ^ k.Item("B2")) * 1.2, 0)
         End If
         '-----------------------------
         If la.Item("VMAX") = 0 And la.Item("VZU") <> 0 And la.Item("X") <> 0 Then 'VMAXZ
