@@ -71,8 +71,9 @@ Namespace Difusores
             nueLin.Item("xNW") = linea.Item("NW")
 
             ' Exactly one coefficient row must match NW and COMPUERTA. No match or several matches
-            ' give Nothing, and calculoBDA reads K without checking it.
+            ' give Nothing, and then this base record is skipped.
             Dim linK As DataRow = buscaCoe(nueLin)
+            If linK Is Nothing Then Exit Sub
 
             For r = 1 To 4
                 calculoBDA(nueLin, linK)
@@ -174,7 +175,7 @@ Namespace Difusores
             End If
 
             If la.Item("Y") = 0 And la.Item("TV") <> 0 Then
-                la.Item("Y") = calGen.miRedondeo((la.Item("TV") / (K("f501") * K("f502"))) ^ (1 / K("f503")), 1)
+                la.Item("Y") = calGen.miRedondeo((la.Item("TV") / (K("f501") * K("f502"))) ^ (1 / K("f503")), 2)
             End If
         End Sub
 
