@@ -174,6 +174,14 @@ Namespace Difusores
                 _textos = SLtexto.sacaTextos("CDD", _lengua)
             ElseIf Me.GetType.Name = "clsLWD" Then
                 _textos = SLtexto.sacaTextos("LWD", _lengua)
+            ElseIf Me.GetType.Name = "clsIGA" Then
+                _textos = SLtexto.sacaTextos("IGA", _lengua)
+            ElseIf Me.GetType.Name = "clsDSX" Then
+                _textos = SLtexto.sacaTextos("DSX", _lengua)
+            ElseIf Me.GetType.Name = "clsDSXL" Then
+                _textos = SLtexto.sacaTextos("DSXL", _lengua)
+            ElseIf Me.GetType.Name = "clsDSXW" Then
+                _textos = SLtexto.sacaTextos("DSXW", _lengua)
             Else
                 ' Generic texts with no model key, used for any class not named above.
                 _textos = SLtexto.sacaTextos(_lengua)
