@@ -72,6 +72,7 @@ Namespace Difusores
             ' calculoDOSR indexes coe directly, so exactly one coefficient row must match this
             ' size, air mode and damper. Zero or several matches give Nothing.
             Dim coe As DataRow = buscaCoe(laLin)
+            If coe Is Nothing Then Exit Sub
 
             ' Each pass fills only fields still at zero from fields already known, and later
             ' formulas can produce values that earlier ones need. Repeating the pass four times
