@@ -127,6 +127,8 @@ Public Class clsDQJAR
 
     Private Sub calculoDQJAR(ByRef la As DataRow, c As DataRow)
 
+        If c Is Nothing Then Exit Sub
+
         ' LWA takes priority over APT for finding VZU. APT is used only if VZU is still zero after
         ' this step.
         If la("VZU") = 0 And la("LWA") <> 0 Then
