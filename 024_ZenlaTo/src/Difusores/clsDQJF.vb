@@ -52,9 +52,11 @@ Public Class clsDQJF
         ' size filter.
         Dim miSql As String = "TIPO = 'DQJ-R-SR' AND "
 
-        If miAire = "Z" Then miSql &= "LAMAS = '" & miLama & "' AND TECHO = '" & miTecho & "' AND "
+        Dim elAire As String = If(miAire = "", "Z", miAire)
 
-        miSql &= "AIRE = '" & miAire & "'"
+        If elAire = "Z" Then miSql &= "LAMAS = '" & miLama & "' AND TECHO = '" & miTecho & "' AND "
+
+        miSql &= "AIRE = '" & elAire & "'"
 
         If miNW <> 0 Then
             Select Case miNWx
