@@ -72,6 +72,7 @@ Public Class clsDSA
         dif("xAltura") = linea("RANURAS") '----------> Altura para las ranuras
 
         Dim miCoe As DataRow = buscaCoe(dif)
+        If miCoe Is Nothing Then Return
 
         ' Four passes because one pass can only fill a value from others already known; e.g. Y
         ' found from TV on one pass lets VMAX be found from Y on the next.
