@@ -72,7 +72,7 @@ Public Class clsDSCL : Inherits clsBaseDif : Implements IDSCL
 
         ' Octave bands are only filled for air type "Z", which is also the default when no air
         ' type is given.
-        If miLin("AIRE") = "Z" Then FrLwa(miLin, xCoe)
+        If miLin("AIRE") = "Z" AndAlso xCoe IsNot Nothing Then FrLwa(miLin, xCoe)
 
         If lineaValidaLineal(miLin) Then
             miLin("CODIGO") = CreaCodigo(miLin)
@@ -99,7 +99,7 @@ Public Class clsDSCL : Inherits clsBaseDif : Implements IDSCL
 
             ' This is the inverse of the LWA formula below, scaled back from per-metre flow to the
             ' full length. For L=2000, k0=0.5, kL=2 and kLAp=10·log10(2)≈3.01.
-            If la("VZU") = 0 And la("LWA") <> 0 Then la("VZU") = calGen.miRedondeo(Math.Exp((la("LWA") - coe("CL")) / coe("MLQ")) * kL, 0) 'VZU
+            If la("VZU") = 0 And la("LWA") <> 0 Then la("VZU") = calGen.miRedondeo(Math.Exp((la("LWA") - coe("CL") - kLAp) / coe("MLQ")) * kL, 0) 'VZU
 
             If la("VZU") = 0 And la("APT") <> 0 Then la("VZU") = calGen.miRedondeo((la("APT") ^ 0.5 * coe("CW") * kL), 0) 'VZU
 
