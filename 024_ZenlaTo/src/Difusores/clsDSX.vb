@@ -73,9 +73,11 @@ Public Class clsDSX
         ' Each pass fills only values still at 0, so already known values stay unchanged. Four
         ' passes let chained results settle, e.g. VZU found from throw data on one pass then feeds
         ' LWA and APT on the next.
-        For rango As Integer = 1 To 4
-            calculoDSX(unaFila, coe)
-        Next
+        If coe IsNot Nothing Then
+            For rango As Integer = 1 To 4
+                calculoDSX(unaFila, coe)
+            Next
+        End If
 
         'Validacion
         If lineaValidaLineal(unaFila) Then
@@ -467,7 +469,7 @@ Public Class clsDSX
     End Function
     Function pp11(ByVal y As Double, ByVal coe As DataRow, ByVal la As DataRow, ByVal CorVzu As Double) As Double
         Dim unCoe As DataRow = difPol.sacaCoeP(y, 1, la("TIPO").ToString.Trim & la("LAMAS").ToString.Trim)
-        Dim VZUS As Double = (la("VMAX") / (coe("f604") * (la("VZU") * CorVzu) ^ coe("f605"))) ^ (1 / coe("f606"))
+        Dim VZUS As Double = (la("VMAX") / coe("F701") / (coe("f604") * (la("VZU") * CorVzu) ^ coe("f605"))) ^ (1 / coe("f606"))
         Dim XX As Double = coe("f602") * Math.Log(VZUS) + coe("f601")
         Return unCoe("f06") * XX ^ 6 + unCoe("f05") * XX ^ 5 + unCoe("f04") * XX ^ 4 + unCoe("f03") * XX ^ 3 + unCoe("f02") * XX ^ 2 _
                       + unCoe("f01") * XX + unCoe("f00")
@@ -478,7 +480,7 @@ Public Class clsDSX
         If unCoe Is Nothing Then
             Return 0
         Else
-            Dim VZUS As Double = (la("VMAX") / (coe("f604") * (la("VZU") * CorVzu) ^ coe("f605"))) ^ (1 / coe("f606"))
+            Dim VZUS As Double = (la("VMAX") / coe("F701") / (coe("f604") * (la("VZU") * CorVzu) ^ coe("f605"))) ^ (1 / coe("f606"))
             Dim XX As Double = coe("f602") * Math.Log(VZUS) + coe("f601")
             Return unCoe("f06") * XX ^ 6 + unCoe("f05") * XX ^ 5 + unCoe("f04") * XX ^ 4 + unCoe("f03") * XX ^ 3 + unCoe("f02") * XX ^ 2 _
                                   + unCoe("f01") * XX + unCoe("f00")
