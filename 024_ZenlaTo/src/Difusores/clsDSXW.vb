@@ -63,7 +63,9 @@ Public Class clsDSXW
         la("L") = linea("L")
         ' The second code segment carries the slot count, replacing the value taken from _xCodigo.
         la("xEjecucion") = linea("RANURAS")
+        la("xLongitud") = linea("L")
         Dim coe = buscaCoe(la)
+        If coe Is Nothing Then Exit Sub
         ' The formulas feed each other, so four passes let a value found late in one pass feed the
         ' earlier lines in the next, e.g. X from TV and then VZU from VMAX and X. Each line fills
         ' only a field still at zero, so later passes never overwrite a value.
