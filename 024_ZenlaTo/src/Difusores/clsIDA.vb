@@ -203,6 +203,7 @@ Namespace Difusores
             miLin("NW") = linea("NW")
             miLin("xNW") = linea("NW")
             Dim K As DataRow = buscaCoe(miLin)
+            If K Is Nothing Then Return
 
             ' Four passes are needed because one pass cannot fill everything in order. For
             ' example, VZU found from YH and ATOH late in a pass only feeds LWA and APT on the
