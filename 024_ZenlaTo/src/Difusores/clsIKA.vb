@@ -66,6 +66,9 @@ Public Class clsIKA
         ' The coefficient row is looked up while SAK still holds "NO", so the table is matched on
         ' "NO". SAK is blanked only afterwards, for the output.
         Dim linCOE As DataRow = buscaCoe(oDatarow)
+        If linCOE Is Nothing Then
+            Exit Sub
+        End If
 
         If oDatarow.Item("SAK") = "NO" Then
             oDatarow.Item("SAK") = ""
