@@ -78,6 +78,7 @@ Public Class clsKWB
         mliLinea("NW") = linea("NW")
         mliLinea("RANURAS") = linea("RANURAS")
         Dim micoe As DataRow = buscaCoe(mliLinea)
+        If micoe Is Nothing Then Exit Sub
 
         ' Each rule below fills a field only while it is still zero, so one pass can miss values
         ' that depend on a field derived later in the same pass (e.g. VZU found from VMAX). Four
