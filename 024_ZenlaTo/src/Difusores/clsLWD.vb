@@ -74,6 +74,7 @@ Namespace Difusores
             ' Descripcion turns it back into 600 for the [L] placeholder.
             L("xLongitud") = linea("L").ToString.PadLeft(5, "0"c)
             Dim k As DataRow = buscaCoe(L)
+            If k Is Nothing Then Exit Sub
             ' Several passes are needed because one pass fills values in a fixed order. A value
             ' found late in a pass, such as X from TV, only feeds the earlier formulas (VMAX, VZU)
             ' on the next pass.
