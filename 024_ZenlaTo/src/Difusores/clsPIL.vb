@@ -51,7 +51,7 @@ Public Class clsPIL
 
         ' miNW = 0 means no size filter. Otherwise miNWx picks the comparison: 0 for an exact
         ' size, 1 for at most miNW, 2 for at least miNW.
-        Dim miSEL As String = "TIPO = '" & miTIPO & "' AND AIRE = '" & miAire & "' "
+        Dim miSEL As String = "TIPO = '" & miTIPO & "' AND AIRE = '" & If(miAire = "", "Z", miAire) & "' "
         If miNW <> 0 Then
             Select Case miNWx
                 Case 0
@@ -86,6 +86,7 @@ Public Class clsPIL
         LA("xNW") = linea("NW")
 
         Dim COE As DataRow = buscaCoe(LA)
+        If COE Is Nothing Then Exit Sub
 
         ' Each pass only fills values still at zero from values already known. A value found late
         ' in one pass, such as VZU from XKR and ATOK, can feed the earlier formulas on the next
