@@ -85,6 +85,7 @@ Public Class clsQA : Inherits clsBaseDif
         entra = If(miLwa <> 0, 0, If(miAPT <> 0, 1, 2))
         ' buscaCoe returns Nothing unless exactly one coefficient row matches TIPO, NW and L.
         Dim COEDIF As DataRow = buscaCoe(LinACT)
+        If COEDIF Is Nothing Then Exit Sub
         ' calculoQA fills a value only while it is still 0, so repeating it never overwrites an
         ' input. Each pass can use values derived in the previous one. For example, X worked out
         ' from TV on one pass lets VMAX or ATOK be derived on the next. Four passes are enough for
@@ -172,7 +173,7 @@ Public Class clsQA : Inherits clsBaseDif
                 If la.Item("APT") = 0 Then
                     la.Item("APT") = miRedondeo(C.Item("f105") * (la.Item("VZU") ^ C.Item("f106")) * C.Item("kfd"))
                 End If
-                If la.Item("LWA") = 0 Then
+                If la.Item("LWA") = 0 And la.Item("VZU") <> 0 Then
                     la.Item("LWA") = miRedondeo(C.Item("f101") + C.Item("f102") * Log(la.Item("VZU") / C.Item("kfv")))
                 End If
         End Select
