@@ -82,7 +82,7 @@ Public Class clsSIA : Inherits clsBaseDif
         End If
         'Inversa
         If la("X") = 0 And la("VMAX") <> 0 And la("VZU") <> 0 Then
-            la("X") = calGen.miRedondeo(((la("VMAX") / NdivL) / (K("f301") * (la("VZU") * NdivL) ^ K("f303"))) ^ (1 / K("f302")), 0)
+            la("X") = calGen.miRedondeo(((la("VMAX") / NdivL) / (K("f301") * (la("VZU") * NdivL) ^ K("f303"))) ^ (1 / K("f302")), 2)
         End If
         If la("VZU") = 0 And la("VMAX") <> 0 And la("X") <> 0 Then
             la("VZU") = calGen.miRedondeo(((la("VMAX") / NdivL) / (K("f301") * la("X") ^ K("f302"))) ^ (1 / K("f303")) * Ldiv1000, 2)
