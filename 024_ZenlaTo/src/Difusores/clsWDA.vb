@@ -79,6 +79,7 @@ Public Class clsWDA
         ' Four passes are needed because each formula fills a field only while it is still zero. A
         ' value derived late in one pass can then feed an earlier formula on the next pass. Fields
         ' that are already non-zero are never recomputed.
+        If C Is Nothing Then Exit Sub
         For i As Integer = 1 To 4
             calculoWDA(lineaDeArriba, C)
         Next
