@@ -62,6 +62,7 @@ Public Class clsZMD : Inherits clsBaseDif
 
         la("TIPO") = linea("TIPO")
         Dim k As DataRow = buscaCoe(la)
+        If k Is Nothing Then Exit Sub
 
         ' Zero in a field means "not known". Each pass fills zero fields from fields already
         ' known, and later steps may feed earlier ones. Four passes let chained values settle; a
@@ -293,7 +294,7 @@ Public Class clsZMD : Inherits clsBaseDif
 
         ' For ZMD-150 with W lamas and MAX regulation, the coefficient row is keyed by VZU=100 and
         ' ATK=4; every other case uses the row keyed by zeros. Zero matches or several matches
-        ' return Nothing, and calculoZMD reads k without a check.
+        ' return Nothing, and unZMD then skips the model.
         Dim miL As String = "TIPO ='" & linACT("TIPO") & "' AND LAMAS ='" & linACT("LAMAS") & "' AND  REGULACION='" & linACT("COMPUERTA") & "' AND TECHO='" & linACT("TECHO") & "' " & If(linACT("TIPO") = "ZMD-150" And linACT("LAMAS") = "W" And linACT("COMPUERTA") = "MAX", "AND VZU=100 AND ATK=4", "AND VZU=0 AND ATK=0")
         Dim lineaD() As DataRow = Coef.Tables(1).Select(miL)
         If lineaD.Length = 1 Then
