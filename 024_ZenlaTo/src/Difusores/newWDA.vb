@@ -73,6 +73,7 @@ Public Class newWDA : Inherits clsBaseDif : Implements IWDA
         'asigno un valor "Codigo-Caja" pero como debo calcular todos los codigo, creo un proceso que asigna los valores del codigo desde xTIPO-->xDIAMETRO
         nuevaL("xDeflector") = "DS" & linea("DS")
         Dim CoefL As DataRow = buscaCoe(nuevaL)
+        If CoefL Is Nothing Then Return
         ' Each pass only fills values whose inputs are already non-zero, and later formulas in
         ' calculoWDA feed earlier ones (Y from TV feeds VMAX, for example). Four passes let such
         ' chains settle; a value that needs a longer chain stays 0.
