@@ -96,6 +96,7 @@ Public Class clsALA
         ' Coeficientes
         '===================
         Cale = buscaCoe(nofa)
+        If Cale Is Nothing Then Exit Sub
 
         '===================
         'Calculo de las incertidumbres
