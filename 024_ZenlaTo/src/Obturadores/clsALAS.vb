@@ -95,6 +95,7 @@ Public Class clsALAS
         ' Coeficientes
         '===================
         Cale = buscaCoe(nofa)
+        If Cale Is Nothing Then Return
 
         '===================
         'Calculo de las incertidumbres
