@@ -115,6 +115,7 @@ Namespace Obturadores
 
             ' The match is by action and exact size, so each size needs its own coefficient row.
             Dim lineC As DataRow = buscaCoe(line)
+            If lineC Is Nothing Then Exit Sub
 
             ' Calculos de cada ALA
             For i As Integer = 1 To 4
