@@ -103,6 +103,7 @@ Namespace Obturadores
             ' Coefficients depend only on the action, not on the size. Size enters the results
             ' only through vz.
             Dim lineC As DataRow = buscaCoe(line)
+            If lineC Is Nothing Then Exit Sub
 
             ' Calculos de cada ALA
             For i As Integer = 1 To 4
