@@ -78,7 +78,7 @@ Public Class clsDBBRR
         lin("RANURAS") = linea("RANURAS")
         Dim i As Integer
         For i = 1 To 4
-            calculoPA(lin)
+            If Not calculoPA(lin) Then Exit Sub
         Next
         ' Only rows that pass the limit check are kept and counted.
         If lineaValida(lin) = True Then
@@ -124,11 +124,12 @@ Public Class clsDBBRR
     End Function
 #End Region
 
-    Sub calculoPA(ByRef la As DataRow)
+    Function calculoPA(ByRef la As DataRow) As Boolean
         ' Coefficient rows are keyed by whole VK values, so a whole VK is computed directly.
         If Floor(la("VK")) = la("VK") Then
             'hay que calcular solo para ese caudal
             Dim miCal As DataRow = calculo(la, la("VK"))
+            If miCal Is Nothing Then Return False
             la("VZU") = miCal("VZU")
             la("LWA") = miCal("LWA")
             la("APT") = miCal("APT")
@@ -166,7 +167,8 @@ Public Class clsDBBRR
             la("I") = calGen.interpolar(miVk, mi1, mi2, linea1("I"), linea2("I"), 1)
             la("TV") = calGen.interpolar(miVk, mi1, mi2, linea1("TV"), linea2("TV"), 2)
         End If
-    End Sub
+        Return True
+    End Function
     ''' <summary>
     ''' Works on a copy of the row in a cloned table, so the caller's row is not changed. Returns
     ''' Nothing if any step fails, including a missing coefficient row.
