@@ -269,7 +269,7 @@ Namespace Mino
             Try
                 ' If a field fails to convert, the row stays in dtModelos and miConteo but is left
                 ' out of the list.
-                Dim mino As objMinoDSX = New objMinoDSX With {.TIPO = l("TIPO"), .NW = l("NW"), .VENA = l("VENA"), .VZU = l("VZU"), .LWA = l("LWA"), .APT = l("APT"), .X = l("X"), .VMAX = l("VMAX"), .ATH = l("ATH"), .ATK = l("ATK"), .XKR = l("XKR"), .YH = l("YH"), .I = l("I"), .TV = l("TV"), .ColorLamas = l("ColorLamas"), .Placa = l("Placa"), .DireccionVena = l("DireccionVena"), .Conexion = l("Conexion"), .Accesorios = l("Accesorios"), .Fijacion = l("fIJACION"), .PRECIO = l("PRECIO"), .PG = l("PG"), .DLLVERSION = l("DLLVERSION"), .CODIGO = l("CODIGO"), .TEXTO = l("TEXTO")}
+                Dim mino As objMinoDSX = New objMinoDSX With {.TIPO = l("TIPO"), .NW = l("NW"), .VENA = l("VENA"), .VZU = l("VZU"), .LWA = l("LWA"), .APT = l("APT"), .X = l("X"), .VMAX = l("VMAX"), .ATH = l("ATH"), .ATK = l("ATK"), .XKR = l("XKR"), .YH = l("YH"), .I = l("I"), .TV = l("TV"), .ColorLamas = l("ColorLamas").ToString(), .Placa = l("Placa").ToString(), .DireccionVena = l("DireccionVena").ToString(), .Conexion = l("Conexion").ToString(), .Accesorios = l("Accesorios").ToString(), .Fijacion = l("fIJACION").ToString(), .PRECIO = l("PRECIO"), .PG = l("PG"), .DLLVERSION = l("DLLVERSION"), .CODIGO = l("CODIGO"), .TEXTO = l("TEXTO")}
                 listMINODSX.Add(mino)
             Catch ex As Exception
             End Try
