@@ -129,6 +129,7 @@ Public Class clsMINODSA
         lin("NW") = linea("NW")
 
         Dim drCOEFS As DataRow = buscaCoe(lin)
+        If drCOEFS Is Nothing Then Return
         ' Four passes let a value found in one pass feed formulas that ran earlier in the same
         ' pass. For example, VZU found from VMAX then yields LWA and APT. Each formula only fills
         ' a field that is still zero, so later passes never overwrite given or already derived
