@@ -186,6 +186,9 @@ Namespace REJILLAS
                 dtTemp.Rows.Add(nuevoRID)
 
                 Dim laLineaCoeficiente As DataRow = buscaCoe(nuevoRID)
+                If laLineaCoeficiente Is Nothing Then
+                    Throw New InvalidOperationException(String.Format("No unique coefficient row for AL H={0} L={1} AIRE={2} TECHO={3} COMPUERTA={4} SALIDA={5} VK={6}", nuevoRID("H"), nuevoRID("L"), nuevoRID("AIRE"), nuevoRID("TECHO"), nuevoRID("COMPUERTA"), nuevoRID("MONTAJE"), Vk))
+                End If
                 ' An area-dependent term added to every noise formula below.
                 Dim ff1 As Double = laLineaCoeficiente.Item("f198") + (laLineaCoeficiente("f199") * Math.Log(laLineaCoeficiente("AREA")))
                 Dim Ly As Double = 1
@@ -330,7 +333,7 @@ Namespace REJILLAS
                 Return nuevoRID
 
             Catch ex As Exception
-                Return Nothing
+                Throw
             End Try
         End Function
 
