@@ -91,7 +91,7 @@ Namespace REJILLAS
             ' pass copies its results back into laLinEst, so a value derived in one pass can feed
             ' an equation that lacked an input in the pass before.
             For nVk As Integer = 1 To 4  ' 1 2 3 4
-                calculoBSG(laLinEst)
+                If Not calculoBSG(laLinEst) Then Exit Sub
             Next
 
             ' Rows that fail lineaValida are dropped and never counted. CODIGO must be set before
@@ -160,9 +160,11 @@ Namespace REJILLAS
             Return fila
         End Function
         ''' <summary>
-        ''' Results are written into la in place. A later call sees them as known inputs.
+        ''' Results are written into la in place. A later call sees them as known inputs. False
+        ''' when calculo gives Nothing, e.g. for a missing coefficient row, so unBSG leaves the
+        ''' size out.
         ''' </summary>
-        Public Sub calculoBSG(ByRef la As DataRow)
+        Public Function calculoBSG(ByRef la As DataRow) As Boolean
             Dim laLin As DataRow ' la original de la tabla
             ' 
             'el ABMA De INT 
@@ -179,6 +181,7 @@ Namespace REJILLAS
                 ' SI NO HAY AK no se hace un rango
                 'para que no guarde en la calculadora.orgdata lo que estoy calculando
                 laLin = calculo(la, la.Item("VK"))
+                If laLin Is Nothing Then Return False
 
                 la.Item("VZU") = laLin.Item("VZU")
                 la.Item("LWA") = laLin.Item("LWA")
@@ -193,7 +196,7 @@ Namespace REJILLAS
                 la.Item("I") = laLin.Item("I")
                 la.Item("TV") = laLin.Item("TV")
 
-                Return
+                Return True
             Else
                 ' Si hay AK  (la.Item("VK")),  miAk
 
@@ -211,6 +214,7 @@ Namespace REJILLAS
                 r_inf = calculo(la, vkNum)
                 'para que no guarde en la calculadora.orgdata lo que estoy calculando
                 r_sup = calculo(la, vkDaux)
+                If r_inf Is Nothing OrElse r_sup Is Nothing Then Return False
 
                 ' PARTIMOS DE QUE ELEGIMOS UN VALOR AK(2000) y "r_inf" COMO LOS VALORES "less" Y "r_sup" SON los "more"
                 la.Item("VZU") = calGen.interpolar(miVk, vkNum, vkDaux, r_inf.Item("VZU"), r_sup.Item("VZU"), 0)
@@ -227,8 +231,8 @@ Namespace REJILLAS
                 la.Item("TV") = calGen.interpolar(miVk, vkNum, vkDaux, r_inf.Item("TV"), r_sup.Item("TV"), 2)
             End If
 
-
-        End Sub
+            Return True
+        End Function
         Public Function calculo(laLin As DataRow, Vk As Integer) As DataRow
             '---------------------------------------------------------
             ' Calculos
