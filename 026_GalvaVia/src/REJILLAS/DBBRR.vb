@@ -221,7 +221,7 @@ Public Class DBBRR : Inherits BaseREJ : Implements IDBBRR
             Dim alamas As Double = If(mLin2("LAMAS").Equals("E"), mikDBBRRImpulsion.E, If(mLin2("LAMAS").Equals("B"), mikDBBRRImpulsion.B, If(mLin2("LAMAS").Equals("V"), mikDBBRRImpulsion.V, mikDBBRRImpulsion.K)))
             ' E and B lamellas use the VMAX/X throw formulas. All other lamellas use the YH/ATOH
             ' formulas instead.
-            If "E, B".Contains(mLin2("LAMAS")) Then
+            If mLin2("LAMAS").Equals("E") OrElse mLin2("LAMAS").Equals("B") Then
                 ' Each of the three lines derives one unknown from the other two, and only when
                 ' exactly that one is still zero.
                 If mLin2("VMAX") = 0 And mLin2("VZU") <> 0 And mLin2("X") <> 0 Then mLin2("VMAX") = calGen.miRedondeo((miCoe("f201") * ((mLin2("VZU") * Xxr) ^ miCoe("f202")) * (mLin2("X") ^ miCoe("f203"))) * alamas, 2)
