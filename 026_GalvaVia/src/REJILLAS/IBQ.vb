@@ -307,7 +307,7 @@ Public Class IBQ
             End If
             laLinea = fila
         Catch ex As Exception
-            laLinea = Nothing
+            Throw
         End Try
         Return laLinea
     End Function
