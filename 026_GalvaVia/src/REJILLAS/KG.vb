@@ -94,7 +94,7 @@ Namespace REJILLAS
             ' input to another equation in the next. A quantity whose inputs appear only late in
             ' the chain needs the extra passes.
             Do
-                calculoKG(LinModelo)
+                If Not calculoKG(LinModelo) Then Exit Sub
                 x += 1
             Loop While x <= 4
 
@@ -170,15 +170,17 @@ Namespace REJILLAS
 
         ''' <summary>
         ''' Writes the results into the row passed in. A whole VK is solved directly, and a
-        ''' fractional VK is interpolated between the two neighbouring whole values.
+        ''' fractional VK is interpolated between the two neighbouring whole values. False when calculo
+        ''' gives Nothing, e.g. for a missing coefficient row, so unKG leaves the size out.
         ''' </summary>
-        Sub calculoKG(ByRef la As DataRow)
+        Function calculoKG(ByRef la As DataRow) As Boolean
             Dim lin As DataRow
 
             ' A whole VK such as 6 needs one calculo call. Only whole VK values exist as
             ' coefficient rows, because buscaCoe filters on VK as an integer.
             If Int(la("VK")) = la("VK") Then
                 lin = calculo(la, la("VK"))
+                If lin Is Nothing Then Return False
 
                 la("VZU") = lin("VZU")
                 la("LWA") = lin("LWA")
@@ -201,6 +203,7 @@ Namespace REJILLAS
 
                 Dim linMin As DataRow = calculo(la, superior)
                 Dim linMax As DataRow = calculo(la, inferior)
+                If linMin Is Nothing OrElse linMax Is Nothing Then Return False
 
                 '*** Interpolar en funcion de la VK
                 la("VZU") = calGen.interpolar(miVk, superior, inferior, linMin("VZU"), linMax("VZU"), 0)
@@ -219,7 +222,8 @@ Namespace REJILLAS
                 la("I") = calGen.interpolar(miVk, superior, inferior, linMin("I"), linMax("I"), 2)
                 la("TV") = calGen.interpolar(miVk, superior, inferior, linMin("TV"), linMax("TV"), 2)
             End If
-        End Sub
+            Return True
+        End Function
 
         Function calculo(laLin As DataRow, Vk As Integer) As DataRow
 
