@@ -225,7 +225,7 @@ Public Class KGRR : Inherits BaseREJ : Implements IKGRR
                     ' root.
                     If linea("ATOK") = 0 And linea("VZU") <> 0 And linea("X") <> 0 And linea("Y") <> 0 Then linea("ATOK") = calGen.miRedondeo((linea("Y") / KY) / coe("KY") / linea("VZU") ^ (-2) / linea("X") ^ 3, 1)
                     'y
-                    If linea("X") = 0 And linea("VZU") <> 0 And linea("ATOK") <> 0 And linea("Y") Then linea("X") = calGen.miRedondeo(((linea("Y") / KY) / coe("KY") / linea("ATOK") / linea("VZU") ^ (-2)) ^ 0.33, 2)
+                    If linea("X") = 0 And linea("VZU") <> 0 And linea("ATOK") <> 0 And linea("Y") <> 0 Then linea("X") = calGen.miRedondeo(((linea("Y") / KY) / coe("KY") / linea("ATOK") / linea("VZU") ^ (-2)) ^ 0.33, 2)
                     'x
                     If linea("Y") = 0 And linea("VZU") <> 0 And linea("ATOK") <> 0 And linea("X") Then linea("Y") = calGen.miRedondeo(coe("KY") * linea("ATOK") * linea("VZU") ^ (-2) * linea("X") ^ 3 * KY, 2)
                 Else
@@ -244,7 +244,7 @@ Public Class KGRR : Inherits BaseREJ : Implements IKGRR
                     If linea("VZU") = 0 And linea("ATOK") <> 0 And linea("X") <> 0 And linea("Y") <> 0 Then linea("VZU") = calGen.miRedondeo((coe("KY") * linea("ATOK") * (linea("X") ^ 3) / (linea("Y") / KY)) ^ (1 / 2), 0)
                     If linea("ATOK") = 0 And linea("VZU") <> 0 And linea("X") <> 0 And linea("Y") <> 0 Then linea("ATOK") = calGen.miRedondeo((linea("Y") / KY) / coe("KY") / linea("VZU") ^ (-2) / linea("X") ^ 3, 1)
                     'y
-                    If linea("X") = 0 And linea("VZU") <> 0 And linea("ATOK") <> 0 And linea("Y") Then linea("X") = calGen.miRedondeo(((linea("Y") / KY) / coe("KY") / linea("ATOK") / linea("VZU") ^ (-2)) ^ 0.33, 2)
+                    If linea("X") = 0 And linea("VZU") <> 0 And linea("ATOK") <> 0 And linea("Y") <> 0 Then linea("X") = calGen.miRedondeo(((linea("Y") / KY) / coe("KY") / linea("ATOK") / linea("VZU") ^ (-2)) ^ 0.33, 2)
                     'x
                     If linea("Y") = 0 And linea("VZU") <> 0 And linea("ATOK") <> 0 And linea("X") Then linea("Y") = calGen.miRedondeo(coe("KY") * linea("ATOK") * linea("VZU") ^ (-2) * linea("X") ^ 3 * KY, 2)
                 End If
