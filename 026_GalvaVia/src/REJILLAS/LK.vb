@@ -56,6 +56,7 @@ Namespace REJILLAS
             nuevalin("xAltura") = linea("H")
             nuevalin("xLongitud") = linea("L")
             Dim linCoe As DataRow = buscaCoe(nuevalin)
+            If linCoe Is Nothing Then Exit Sub
             ' Four passes let values found in one pass feed formulas that ran earlier in the same
             ' pass, such as VZU from LWA and then VMAX from VZU. Values already non-zero are never
             ' overwritten, so extra passes leave them as they are.
