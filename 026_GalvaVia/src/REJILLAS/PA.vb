@@ -475,7 +475,7 @@ Public Class PA
             ' TV a partir de X
             If actLin("TV") = 0 And actLin("X") <> 0 Then
                 ' TV follows the same pattern as I, using the f700 coefficients.
-                actLin("TV") = calGen.miRedondeo((actLin("L") / (rC("f700") * actLin("X") ^ rC("f702"))) ^ (1 / rC("f701")), 1)
+                actLin("TV") = calGen.miRedondeo((actLin("L") / (rC("f700") * actLin("X") ^ rC("f702"))) ^ (1 / rC("f701")), 2)
             End If
 
             ' X a partir de TV
@@ -486,9 +486,9 @@ Public Class PA
             calculo = actLin
 
         Catch ex As Exception
-            ' Any failure inside the calculation, including a missing coefficient row, ends here
-            ' with Nothing instead of a partial row.
-            calculo = Nothing
+            ' Any failure inside the calculation, including a missing coefficient row, is passed
+            ' on to the caller instead of a partial row.
+            Throw
         End Try
 
     End Function
@@ -552,8 +552,8 @@ Public Class PA
 
     ''' <summary>
     ''' The key is TIPO, H, L, AIRE, TECHO, COMPUERTA and a whole VK. The result is Nothing unless
-    ''' exactly one coefficient row matches. In that case rC("f198") throws, and calculo returns
-    ''' Nothing.
+    ''' exactly one coefficient row matches. In that case rC("f198") throws, and calculo passes
+    ''' the exception on.
     ''' </summary>
     Function buscaCoe(linACT As DataRow) As DataRow
 
