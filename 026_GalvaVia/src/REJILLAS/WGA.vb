@@ -247,7 +247,7 @@ Namespace REJILLAS
 						If lin("APT") = 0 And lin("VZU") <> 0 Then lin("APT") = calGen.miRedondeo((coe("F330") + coe("F331") * (coe("F101") * (lin("VZU") ^ coe("F102"))) + coe("F332") * ((coe("F101") * (lin("VZU") ^ coe("F102"))) ^ 2)) * coe("F444"), 0)
 					End If
 
-					If lin("VZU") = 0 And lin("LWA") <> 0 Then lin("VZU") = calGen.miRedondeo(VzuLwa(coe, lin("LWA"), CInt(f200)), 0)
+					If lin("VZU") = 0 And lin("LWA") <> 0 Then lin("VZU") = calGen.miRedondeo(VzuLwa(coe, lin("LWA"), f200), 0)
 					If lin("VZU") = 0 And lin("APT") <> 0 Then lin("VZU") = calGen.miRedondeo(VzuApt(coe, lin("APT"), lin("Vk")), 0)
 				End If
 				If lin("VMAX") = 0 And lin("VZU") <> 0 And lin("X") <> 0 Then lin("VMAX") = calGen.miRedondeo(coe("M101") * (lin("VZU") ^ coe("M102")) * (lin("X") ^ coe("M103")), 2)
@@ -282,7 +282,7 @@ Namespace REJILLAS
 
 				Return lin
 			Catch ex As Exception
-				Return Nothing
+				Throw
 			End Try
 		End Function
 
@@ -291,7 +291,7 @@ Namespace REJILLAS
 		''' assumes the level rises with VZU. It gives 0 (unknown) when even 50 exceeds LWA or when
 		''' 3000 never does. The range matches VZULim.
 		''' </summary>
-		Public Function VzuLwa(ByVal k As DataRow, ByVal LWA As Double, ByVal KF As Integer) As Integer
+		Public Function VzuLwa(ByVal k As DataRow, ByVal LWA As Double, ByVal KF As Double) As Integer
 			Dim reso As Integer = 0
 			For VZU As Integer = 50 To 3000
 				If CInt(Math.Round(k("F300") + k("F301") * (k("F101") * (VZU ^ k("F102"))) + k("F302") * ((k("F101") * (VZU ^ k("F102"))) ^ 2) + k("F303") * ((k("F101") * (VZU ^ k("F102"))) ^ 3) + k("F304") * ((k("F101") * (VZU ^ k("F102"))) ^ 4) + k("F305") * ((k("F101") * (VZU ^ k("F102"))) ^ 5) + KF, 0)) > LWA Then
