@@ -241,7 +241,7 @@ Public Class JK
 
             Case "VS+LWA"
                 l("APT") = Math.Round(AptVstirnLwa((l("B") * l("H")) / 1000000, CInt(l("LWA")),
-                                        CInt(l("VSTIRN")), 1, 1001, 0.1), 0)
+                                        CDbl(l("VSTIRN")), 1, 1001, 0.1), 0)
                 l("ANGULO") = Math.Round(CDec(GradosVstirnApt(l("VSTIRN"), l("APT"), kGradosConducto)))
 
             Case "APT+LWA"
@@ -361,7 +361,7 @@ Public Class JK
         Return returnV
     End Function
 
-    Public Function AptVstirnLwa(ByVal s As Double, ByVal lwa As Integer, ByVal Vstirn As Integer,
+    Public Function AptVstirnLwa(ByVal s As Double, ByVal lwa As Integer, ByVal Vstirn As Double,
                                  Optional Aptmin As Double = 1, Optional Aptmax As Double = 1001,
                                  Optional precision As Double = 0.1, Optional iter As Integer = 15) _
         As Double
