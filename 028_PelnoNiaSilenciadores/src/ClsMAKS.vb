@@ -436,7 +436,7 @@ Public Class ClsMAKS
                             lineaMO("F2000RI") = miInicial.F2000
                             lineaMO("F4000RI") = miInicial.F4000
                             lineaMO("F8000RI") = miInicial.F8000
-                            lineaMO("PoRI") = miPotencia
+                            lineaMO("PoRI") = mpt
 
 
                             ' Residual per band after the silencer, floored at 0. Inicial 80 with
@@ -1022,14 +1022,15 @@ Public Class ClsMAKS
     End Function
 
     ''' <summary>
-    ''' Same bracket search as InterAPTVS, with CInt(miLwa) as the target. Only one leading zero is
-    ''' added here, so VC2 sits at index 1 and the returned index is one below the VC column number.
+    ''' Same bracket search as InterAPTVS, with CInt(miLwa) as the target. Two leading zeros are
+    ''' added here, so VC2 sits at index 2 and the returned index equals the VC column number.
     ''' </summary>
     Private Function InterLWAVS(ByVal linAC As DataRow, ByVal linIN As DataRow, Optional ByVal linSU As DataRow = Nothing) As Double
         Try
             Dim lwaObjetivo As Integer = CInt(miLwa)
             Dim vcI, vcS As Integer, lwa1, lwa2 As Double
             Dim varV As New ArrayList
+            varV.Add(0)
             varV.Add(0)
             With varV
                 If linSU Is Nothing Then
@@ -1328,7 +1329,7 @@ Public Class ClsMAKS
     Public Function limpiaLongitudes(ByVal ls() As Integer, ByVal l As Integer, ByVal lx As Integer) As Integer()
         If lx = 0 And l = 0 Then Return ls
         Dim n As Integer = 0
-        Dim i() As Integer
+        Dim i() As Integer = New Integer() {}
         For x = 0 To ls.Length - 1
             If (lx = 0 And ls(x) = l) Or (lx = 1 And ls(x) <= l) Or (lx = 2 And ls(x) >= l) Then
                 ReDim Preserve i(n)
@@ -1336,7 +1337,7 @@ Public Class ClsMAKS
                 n += 1
             End If
         Next x
-        ' When nothing matches, i is never dimensioned and Nothing is returned.
+        ' When nothing matches, an empty array is returned.
         Return i
     End Function
 #End Region

@@ -49,8 +49,8 @@ Public Class MAKSDto
     <Xml.Serialization.XmlAttribute()> Public Property PG As String
     <Xml.Serialization.XmlAttribute()> Public Property ORIGEN As String
     ''' <summary>
-    ''' Copy of the Inicial spectrum, all zero when no Inicial was given. PoRI holds the Potencia
-    ''' limit.
+    ''' Copy of the Inicial spectrum, all zero when no Inicial was given. PoRI holds the Inicial
+    ''' spectrum's DBA.
     ''' </summary>
     <Xml.Serialization.XmlAttribute()> Public Property F63RI As Integer
     <Xml.Serialization.XmlAttribute()> Public Property F125RI As Integer
