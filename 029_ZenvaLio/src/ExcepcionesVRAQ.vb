@@ -63,9 +63,9 @@ Public Class ExcepcionesVRAQ
 
         End If
 
-        ' A Vs of Nothing still adds this filter; only a positive or Nothing Vs is filtered, zero
+        ' A Vs of Nothing adds no filter; only a positive Vs is filtered, zero
         ' or negative is not.
-        If IsNothing(params.Vs) OrElse params.Vs > 0 Then
+        If Not IsNothing(params.Vs) AndAlso params.Vs > 0 Then
             predicado = predicado.And(Function(s) s.vsMin <= params.Vs)
         End If
 
