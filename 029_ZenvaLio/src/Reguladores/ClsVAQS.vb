@@ -945,8 +945,8 @@ Public Class ClsVAQS
         Return l
     End Function
     ''' <summary>
-    ''' Only B, H and ZSQ are checked for DBNull. Any exception is swallowed, in which case no
-    ''' object is added while the caller still adds the row to dtModelos.
+    ''' Only B, H and ZSQ are checked for DBNull. Any exception is passed on to the caller, so
+    ''' neither the object nor the row is added.
     ''' </summary>
     Private Sub RowToObject(ByVal l As DataRow)
         Try
@@ -1025,6 +1025,7 @@ Public Class ClsVAQS
             itemVAQS.ZSQ = If(IsDBNull(l("ZSQ")), "", l("ZSQ"))
             _listVAQS.Add(itemVAQS)
         Catch ex As Exception
+            Throw
 
         End Try
     End Sub
