@@ -1,4 +1,5 @@
 Imports ZenvaLio.Reguladores.kLP.Services
+Imports System.Globalization
 Namespace Reguladores
     'clase VPEX
     Public Class ClsVPEX
@@ -336,11 +337,14 @@ Namespace Reguladores
                 regulacion(lNew)
                 lNew.Item("CODIGO") = creaCodigo(lNew)
                 lNew.Item("TEXTO") = sacaTexto(lNew)
-                ' RowToObject swallows its own errors. If it fails, the row is still added to
-                ' dtModelos and the table and list no longer match in length.
+                ' RowToObject swallows its own errors. If it fails, the row is not added to
+                ' dtModelos either, so the table and list keep the same length.
+                Dim nObjetos As Integer = _listVPEX.Count
                 Call RowToObject(lNew)
-                dtModelos.Rows.Add(lNew)
-                miConteo += 1
+                If _listVPEX.Count > nObjetos Then
+                    dtModelos.Rows.Add(lNew)
+                    miConteo += 1
+                End If
             Else
                 psMin = True
             End If
@@ -457,9 +461,12 @@ Namespace Reguladores
                 regulacion(lNew)
                 lNew.Item("CODIGO") = creaCodigo(lNew)
                 lNew.Item("TEXTO") = sacaTexto(lNew)
+                Dim nObjetos As Integer = _listVPEX.Count
                 Call RowToObject(lNew)
-                dtModelos.Rows.Add(lNew)
-                miConteo += 1
+                If _listVPEX.Count > nObjetos Then
+                    dtModelos.Rows.Add(lNew)
+                    miConteo += 1
+                End If
             Else
                 psMin = True
             End If
@@ -688,7 +695,7 @@ Namespace Reguladores
             If IsNothing(lrMayor) Then Return 0
 
             'si estamos aquí podemos calcular el CR
-            Return calGen.interpolar(Double.Parse(VK.Replace(".", ",")), lrMenor.Item("VK"), lrMayor.Item("VK"), lrMenor.Item("APTMIN"), lrMayor.Item("APTMIN"), 0)
+            Return calGen.interpolar(Double.Parse(VK, CultureInfo.InvariantCulture), lrMenor.Item("VK"), lrMayor.Item("VK"), lrMenor.Item("APTMIN"), lrMayor.Item("APTMIN"), 0)
         End Function
 
         Private Function buscaVKps(linACT As DataRow, vk As String, Optional seek As String = "just") As DataRow
