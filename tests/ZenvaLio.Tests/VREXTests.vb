@@ -6,7 +6,7 @@ Public Class VREXTests
 
     <Fact>
     Public Sub Calcula_DevuelveModeloConCaudalPresionYRuido()
-        ' The minimum-pressure VK is read back with the decimal comma of the program's culture.
+        ' The program's culture, with a decimal comma.
         Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
         Dim iModel As IVREX = New ClsVREX()
         iModel.Idioma = "ES"
@@ -38,6 +38,23 @@ Public Class VREXTests
         Assert.InRange(CDbl(l("VK")), 7.2, 7.4)
         Assert.InRange(CInt(l("LWAst")), 25, 80)
         Assert.Contains("Actuador antideflagrante", CStr(l("TEXTO")))
+    End Sub
+
+    <Fact>
+    Public Sub Calcula_ConPuntoDecimal_LeeElVKIgual()
+        ' A culture with a decimal point must give the same sizes as the comma culture above.
+        Dim previa = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
+        Try
+            Dim iModel As IVREX = New ClsVREX() With {.Idioma = "ES", .Modelo = "VREX", .Motor = "X101", .MotorTexto = "X101",
+                .Compuerta = "NA", .Conexion = "KA0", .Modo = "2", .Material = "V2", .DS = "DS2", .VZU = 800,
+                .limitesVS = {2, 12}, .AP = 80, .LwaST = 80, .LwaAB = 80}
+            iModel.Iniciame()
+            iModel.llenaModelos()
+            Assert.Equal({200, 250, 315}, iModel.getModelos().Rows.Cast(Of DataRow).Select(Function(r) CInt(r("NW"))).ToArray())
+        Finally
+            Thread.CurrentThread.CurrentCulture = previa
+        End Try
     End Sub
 
 End Class

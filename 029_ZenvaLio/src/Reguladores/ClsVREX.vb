@@ -526,9 +526,9 @@ Public Class ClsVREX
                 If IsNothing(linVkMax) Then
                     esteMin = 0
                 Else
-                    ' The dot is turned back into a comma before Double.Parse, which reads with
-                    ' the current culture.
-                    esteMin = calGen.interpolar(Double.Parse(VK.Replace(".", ",")),
+                    ' The dot-decimal text is read back with Double.Parse using the invariant
+                    ' culture.
+                    esteMin = calGen.interpolar(Double.Parse(VK, Globalization.CultureInfo.InvariantCulture),
                                                linVkMin("VK"),
                                                linVkMax("VK"),
                                                CDbl(linVkMin("APTMIN")),
