@@ -1,3 +1,4 @@
+Imports System.Linq
 Imports System.Xml.Serialization
 
 Namespace Reguladores.Ruidos.DTOs
@@ -8,8 +9,18 @@ Namespace Reguladores.Ruidos.DTOs
 <Serializable()>
 Public Class CoesDrGarvetraDTO(Of TValue)
 
-    <XmlElement()>
+    <XmlIgnore()>
     Public Property CoesDrGarvetraList As IEnumerable(Of TValue)
+
+    <XmlElement("CoesDrGarvetraList")>
+    Public Property CoesDrGarvetraListItems As TValue()
+        Get
+            Return If(CoesDrGarvetraList Is Nothing, Nothing, CoesDrGarvetraList.ToArray())
+        End Get
+        Set(value As TValue())
+            CoesDrGarvetraList = value
+        End Set
+    End Property
 
 End Class
 
