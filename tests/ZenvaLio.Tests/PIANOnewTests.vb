@@ -64,4 +64,15 @@ Public Class PIANOnewTests
         Assert.InRange(CDbl(l("Vw")), vwEsperado * 0.95, vwEsperado * 1.05)
     End Sub
 
+    <Fact>
+    Public Sub RuidoST_ConAtenuacion_NoCambiaLaFilaGuardada()
+        ' A tabulated point with execution S, asked twice, gives the same attenuated noise.
+        Dim servicio As New RuidosPIANO.Services.PianoRuidosService()
+        Dim primero = servicio.RuidosPianoST(10, "Z", "S", 50, 2)
+        Dim segundo = servicio.RuidosPianoST(10, "Z", "S", 50, 2)
+        Assert.Equal(10 - 2, primero.O63)
+        Assert.Equal(primero.O63, segundo.O63)
+        Assert.Equal(primero.LWA, segundo.LWA)
+    End Sub
+
 End Class

@@ -26,7 +26,7 @@ Public Class PianoRuidosService
     ''' </summary>
     Public Function RuidosPianoST(nw As Integer, aire As String, ejecucion As String, p As Integer, v As Double) As RuidoPianoDTO Implements IPianoRuidosService.RuidosPianoST
         Try
-            Dim ruido As RuidoPianoDTO = buscaRuidoExacto(nw, aire, "ST", p, v)
+            Dim ruido As RuidoPianoDTO = copiaRuido(buscaRuidoExacto(nw, aire, "ST", p, v))
             ' Interpolation runs only when no exact row exists.
             If IsNothing(ruido) Then ruido = buscaRuidoInterpolado(nw, aire, "ST", p, v)
             ' Attenuation is applied only for execution "S". Any other value returns the
@@ -55,7 +55,7 @@ Public Class PianoRuidosService
 
     Public Function RuidosPianoAB(nw As Integer, aire As String, aislamiento As String, p As Integer, v As Double) As RuidoPianoDTO Implements IPianoRuidosService.RuidosPianoAB
         Try
-            Dim ruido As RuidoPianoDTO = buscaRuidoExacto(nw, aire, "AB", p, v)
+            Dim ruido As RuidoPianoDTO = copiaRuido(buscaRuidoExacto(nw, aire, "AB", p, v))
             If IsNothing(ruido) Then ruido = buscaRuidoInterpolado(nw, aire, "AB", p, v)
             ' Insulation attenuation is applied only for "FD1".
             If Not IsNothing(ruido) And aislamiento = "FD1" Then 'debemos comprobar con aislamiento
@@ -92,8 +92,7 @@ Public Class PianoRuidosService
             ser = New System.Xml.Serialization.XmlSerializer(GetType(RuidosPianoDTO(Of RuidoPianoDTO)))
             Dim Ruidos As RuidosPianoDTO(Of RuidoPianoDTO)
             Ruidos = ser.Deserialize(s)
-            ' Only the noise rows are sorted, because the interpolation bounds depend on this
-            ' order.
+            ' Only the noise rows are sorted.
             _Ruidos = Ruidos.RuidosPianoList.OrderBy(Function(r) r.NW).ThenBy(Function(r) r.AIRE).ThenBy(Function(r) r.RUIDO).ThenBy(Function(r) r.v).ThenBy(Function(r) r.p)
         End Using
     End Sub
@@ -138,15 +137,17 @@ Public Class PianoRuidosService
             Dim ruidoP1V1 As New RuidoPianoDTO
             Dim ruidoP1V2 As New RuidoPianoDTO
             Dim ruidoP2V1 As New RuidoPianoDTO
-            ' pMin holds the first row, in the loaded order, whose pressure is at or above p, and
-            ' pMax the last at or below it. The order is set in ChargeRuidos, so changing that
-            ' sort changes which rows are picked. If no row qualifies, First or Last throws and
-            ' the method returns Nothing, so a pressure or velocity outside the table gives no
-            ' result.
-            Dim pMin As Integer = _Ruidos.First(Function(x) x.p >= p).p
-            Dim pMax As Integer = _Ruidos.Last(Function(x) x.p <= p).p
-            Dim vMin As Double = _Ruidos.First(Function(x) x.v >= v).v
-            Dim vMax As Double = _Ruidos.Last(Function(x) x.v <= v).v
+            ' pMin holds the smallest pressure at or above p among the rows of this model, air
+            ' and noise type, and pMax the largest at or below it; vMin and vMax likewise for
+            ' velocity. If no row qualifies, Min or Max throws and the method returns Nothing,
+            ' so a pressure or velocity outside the table gives no result.
+            Dim filas = _Ruidos.Where(Function(x) x.NW.Equals(nw) And
+                                                  x.AIRE.Equals(aire) And
+                                                  x.RUIDO.Equals(ruido))
+            Dim pMin As Integer = filas.Where(Function(x) x.p >= p).Min(Function(x) x.p)
+            Dim pMax As Integer = filas.Where(Function(x) x.p <= p).Max(Function(x) x.p)
+            Dim vMin As Double = filas.Where(Function(x) x.v >= v).Min(Function(x) x.v)
+            Dim vMax As Double = filas.Where(Function(x) x.v <= v).Max(Function(x) x.v)
 
             Dim ruido1Vmin As RuidoPianoDTO = buscaUnRuido(nw, aire, ruido, pMax, vMax)
             Dim ruido1Vmax As RuidoPianoDTO = buscaUnRuido(nw, aire, ruido, pMax, vMin)
@@ -166,6 +167,14 @@ Public Class PianoRuidosService
         Catch ex As Exception
             Return Nothing
         End Try
+    End Function
+
+    Private Function copiaRuido(r As RuidoPianoDTO) As RuidoPianoDTO
+        If IsNothing(r) Then Return Nothing
+        Return New RuidoPianoDTO With {.NW = r.NW, .AIRE = r.AIRE, .RUIDO = r.RUIDO, .p = r.p, .v = r.v,
+                                       .LWA = r.LWA, .O63 = r.O63, .O125 = r.O125, .O250 = r.O250,
+                                       .O500 = r.O500, .O1000 = r.O1000, .O2000 = r.O2000,
+                                       .O4000 = r.O4000, .O8000 = r.O8000}
     End Function
 
     Public Function buscaUnRuido(nw As Integer, aire As String, ruido As String, p As Integer, v As Double) As RuidoPianoDTO
