@@ -45,7 +45,7 @@ Namespace Reguladores.RuidosVAS.Services
             Try
                 ' Single throws on zero or several matches, so a missing row and a duplicated key
                 ' both return Nothing. String Equals is ordinal and case-sensitive.
-                Return _PerdidasInsercion.Where(Function(x) x.NW.Equals(nw) And x.AIRE.Equals(aire) And x.EJECUCION.Equals(ejecucion)).Single()
+                Return _PerdidasInsercion.Where(Function(x) x.NW.Equals(nw) AndAlso String.Equals(x.AIRE, aire) AndAlso String.Equals(x.EJECUCION, ejecucion)).Single()
             Catch ex As Exception
                 Return Nothing
             End Try
