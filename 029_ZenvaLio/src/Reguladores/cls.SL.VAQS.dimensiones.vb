@@ -84,10 +84,10 @@ Public Class clsVAQSdim
         If params.Base > 0 Then
             Select Case params.Comparador
                 Case ">"
-                    ' Limits on width are strict, so 300 with ">" drops B 300.
-                    myNewFilter = PredicateBuilder.And(myNewFilter, Function(s) s.B > params.Base)
+                    ' Limits on width are inclusive, so 300 with ">" keeps B 300.
+                    myNewFilter = PredicateBuilder.And(myNewFilter, Function(s) s.B >= params.Base)
                 Case "<"
-                    myNewFilter = PredicateBuilder.And(myNewFilter, Function(s) s.B < params.Base)
+                    myNewFilter = PredicateBuilder.And(myNewFilter, Function(s) s.B <= params.Base)
                 Case Else
                     myNewFilter = PredicateBuilder.And(myNewFilter, Function(s) s.B = params.Base)
             End Select
