@@ -266,8 +266,8 @@ Public Class clsEBEP
     End Sub
 
     ''' <summary>
-    ''' Matches are appended to PATRON without clearing it first, so each call adds the matching
-    ''' sizes again.
+    ''' Iniciame clears PATRON first, so each call holds only the sizes that match the current
+    ''' inputs.
     ''' </summary>
     Private Sub llenaPatron()
         ' Llena la tabla patron con aquellos modelos que !potencialmente! encajan con 
