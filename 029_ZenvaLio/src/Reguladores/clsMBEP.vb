@@ -373,8 +373,10 @@ Public Class clsMBEP
             filaRegl("CODIGO") = $"{filaRegl("MODELO").ToString.Trim}-{filaRegl("D").ToString.Trim}"
             ' The description is the one the screen gives the project line (frmMBEP.GrabarLinea).
             filaRegl("TEXTO") = $"{filaRegl("MODELO").ToString.Trim}{vbNewLine}NW = {filaRegl("D").ToString.Trim}{vbNewLine}{filaRegl("DS").ToString.Trim} {filaRegl("ZSQ").ToString.Trim}"
-            If filaFlujo IsNot Nothing Then dtModelos.Rows.Add(filaRegl)
-            miConteo += 1
+            If filaFlujo IsNot Nothing Then
+                dtModelos.Rows.Add(filaRegl)
+                miConteo += 1
+            End If
         End If
 
     End Sub
