@@ -901,7 +901,7 @@ Namespace Reguladores
                 .Columns.Add("MOTORTEXTO", GetType(String))
                 .Columns.Add("MOTORAJUSTEMINIMO", GetType(String))
                 .Columns.Add("Altitud", GetType(Integer)) 'ok
-                .Columns.Add("Traum", GetType(Integer)) 'ok
+                .Columns.Add("Traum", GetType(Double)) 'ok
                 .Columns.Add("Tew", GetType(Double)) 'ok
                 .Columns.Add("Tsw", GetType(Double)) 'ok
                 .Columns.Add("Atw", GetType(Double)) 'ok
@@ -1027,8 +1027,8 @@ Namespace Reguladores
         End Function
 
         ''' <summary>
-        ''' Any failed conversion is swallowed. That row then stays in dtModelos without a matching
-        ''' object in the list.
+        ''' Any failed conversion is passed on to the caller, so that row is not added to dtModelos
+        ''' without a matching object in the list.
         ''' </summary>
         Private Sub RowToObject(ByVal l As DataRow)
             Try
@@ -1130,6 +1130,7 @@ Namespace Reguladores
                 nuevoPiano.rTPmax = l("rTPmax")
                 _listPIANOnew.Add(nuevoPiano)
             Catch ex As Exception
+                Throw
             End Try
         End Sub
         Public Function DL(ByRef l As DataRow) As Double
