@@ -388,7 +388,7 @@ Namespace Difusores
             ' selector 1.
             Dim coP As DataRow = difPol.sacaCoeP(y, 1, tipo)
 
-            Dim Ccalc As Double = (la("VMAX") / (coe("cVmax") * coe("f704") * la("VZU") ^ coe("f705"))) ^ (1 / coe("f706"))
+            Dim Ccalc As Double = (la("VMAX") / (coe("f707") * coe("f708") * coe("cVmax")) / (coe("f704") * la("VZU") ^ coe("f705"))) ^ (1 / coe("f706"))
 
             Dim B1 As Double = coe("f702") * Log(Ccalc) + coe("f701")
 
@@ -404,7 +404,7 @@ Namespace Difusores
             If coP Is Nothing Then
                 Return 0
             Else
-                Dim Ccalc As Double = (la("VMAX") / (coe("cVmax") * coe("f704") * la("VZU") ^ coe("f705"))) ^ (1 / coe("f706"))
+                Dim Ccalc As Double = (la("VMAX") / (coe("f707") * coe("f708") * coe("cVmax")) / (coe("f704") * la("VZU") ^ coe("f705"))) ^ (1 / coe("f706"))
                 Dim B1 As Double = coe("f702") * Log(Ccalc) + coe("f701")
                 Return coP("f03") * B1 ^ 3 + coP("f02") * B1 ^ 2 + coP("f01") * B1 + coP("f00")
             End If
