@@ -261,4 +261,25 @@ Public Class DifusoresTests
         Assert.True(valores(n1).Item1 > valores(n2).Item1)
         Assert.True(valores(n1).Item2 > valores(n2).Item2)
     End Sub
+
+    ''' <summary>DSCL at L 2000: the sound level that a flow gives leads back to that flow.</summary>
+    <Fact>
+    Public Sub DSCL_RuidoDadoConLargo2000DaSuCaudal()
+        Dim m As New clsDSCL
+        m.Largo = 2000 : m.Lama = "H" : m.Sak = "NO" : m.LWA = 36
+        Dim r = Fila(Calcula(m, "DSCL-1-Z-V-9010-9010-H-0-02000-SM-15-0-0", 0), "RANURAS = 1")
+        Assert.InRange(CInt(r("VZU")), 380, 420)
+    End Sub
+
+    ''' <summary>DSXW up to L 500 lists L 400 and L 500, each code carrying its own length.</summary>
+    <Fact>
+    Public Sub DSXW_CadaLargoEnSuCodigo()
+        Dim m As New clsDSXW
+        m.TIPO = "DSXW" : m.L = 500 : m.Lx = 1 : m.Ranura = 1
+        Dim t = Calcula(m, "DSXW-1-Z-S0-ELOX-L9005-L-N-00500-VM-E0-B0", 100)
+        Assert.Equal(2, t.Rows.Count)
+        For Each r As DataRow In t.Rows
+            Assert.Equal(CInt(r("L")).ToString("00000"), CStr(r("CODIGO")).Split("-"c)(8))
+        Next
+    End Sub
 End Class
