@@ -153,6 +153,7 @@ Public Class clsDBBRR
             Dim linea1, linea2 As DataRow
             linea1 = calculo(la, mi1)
             linea2 = calculo(la, mi2)
+            If linea1 Is Nothing OrElse linea2 Is Nothing Then Return False
             ' The last argument is the number of rounding digits for each value.
             la("VZU") = calGen.interpolar(miVk, mi1, mi2, linea1("VZU"), linea2("VZU"), 0)
             la("LWA") = calGen.interpolar(miVk, mi1, mi2, linea1("LWA"), linea2("LWA"), 0)
