@@ -86,6 +86,7 @@ Public Class clsDBB
         la("CARAS") = linea("CARAS")
 
         Dim coe As DataRow = buscaCoe(la)
+        If coe Is Nothing Then Exit Sub
 
         For i As Integer = 1 To 4
             Call calculoDBB(la, coe)
