@@ -67,6 +67,7 @@ Public Class clsDQJSL
 
 
         Dim coeActivo As DataRow = buscaCoe(nL)
+        If coeActivo Is Nothing Then Exit Sub
         ' Four passes let derived values feed earlier steps. For example, with only TV given, X is
         ' found late in pass one, and VMAX is computed from it in pass two.
         For i As Integer = 1 To 4
