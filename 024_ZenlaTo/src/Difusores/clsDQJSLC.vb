@@ -82,6 +82,7 @@ Public Class clsDQJSLC
         ' The lookup keys PLENUM on the raw SAK value, so it must run before SAK is rewritten
         ' below.
         C = buscaCoe(la)
+        If C Is Nothing Then Exit Sub
         'calculando el DQJSLC
 
         la("SAK") = If(la("SAK").Equals("SI"), "SRK-Z", "")
