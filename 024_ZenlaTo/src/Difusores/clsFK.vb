@@ -76,6 +76,7 @@ Public Class clsFK
         linACT("FILTRO") = linea("FILTRO")
         'buscar coeficiente
         Dim linaK As DataRow = buscaCoe(linACT)
+        If linaK Is Nothing Then Exit Sub
 		'Guardo la linea
 		'saca la primera linea 
 		For i As Integer = 1 To 4
