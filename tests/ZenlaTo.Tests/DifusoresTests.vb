@@ -167,6 +167,25 @@ Public Class DifusoresTests
         Assert.Equal(30, r("APT")) : Assert.Equal(30, r("LWA"))
     End Sub
 
+    ''' <summary>A blank air setting is supply air (Z) for the sizes as for the coefficients.</summary>
+    <Fact>
+    Public Sub PIL_AireEnBlancoEsImpulsion()
+        Dim pil As New clsPIL
+        pil.TIPO = "PIL" : pil.Idioma = "ES" : pil.Aire = "" : pil.Compuerta = "100" : pil.VZU = 300
+        pil.NuevoCodigo = "PIL-R-Z-200-SB-9010-000-SM-0-0-0"
+        pil.misModelos()
+        Assert.Equal(31, Fila(pil.getModelos, "NW = 200")("LWA"))
+    End Sub
+
+    ''' <summary>SIA's throw found from VMAX and the flow keeps its decimals, and so does I from it.</summary>
+    <Fact>
+    Public Sub SIA_AlcanceDesdeVmaxConDecimales()
+        Dim m As New clsSIA
+        m.Largo = 1000 : m.Vmax = 0.36
+        Dim r = Fila(Calcula(m, "SIA-Z-01000", 100), "L = 1000")
+        Assert.Equal(1.25, CDbl(r("X"))) : Assert.Equal(2.5, CDbl(r("I")))
+    End Sub
+
     ''' <summary>The IKA screen's buttons send SAK NO, AK or DV, each with its own damper list.</summary>
     <Theory>
     <InlineData("NO", "0")>

@@ -76,6 +76,17 @@ Public Class RejillasObturadoresTests
         Assert.Equal(35.0, CDbl(Fila(c.getModelos, "RANURAS = 1")("APT")))
     End Sub
 
+    ''' <summary>A VK with no coefficient rows (above 5, or between 5 and 6) gives no models and no error.</summary>
+    <Theory>
+    <InlineData(6.0)>
+    <InlineData(5.5)>
+    Public Sub DBBRR_VkSinCoeficientesNoDaModelos(vk As Double)
+        Dim m As New ZenlaTo.REJILLAS.clsDBBRR
+        m.TIPO = "DBBRR" : m.NW = 315 : m.L = 1000 : m.Vk = vk : m.VZU = 300 : m.Compuerta = 100 : m.Lamas = "He"
+        m.misModelos()
+        Assert.Empty(m.getModelos.Rows)
+    End Sub
+
     <Fact>
     Public Sub ALA()
         Dim m As New ZenlaTo.Obturadores.clsALA
