@@ -71,7 +71,7 @@ Public Class DBBRR : Inherits BaseREJ : Implements IDBBRR
         ' This gives two digits, e.g. 3 becomes "03", to match the code layout.
         miLin("xRanuras") = linea("RANURAS").ToString.PadLeft(2, "0"c)
         For it As Integer = 1 To 4
-            Call calculoDBBRR(miLin)
+            If Not calculoDBBRR(miLin) Then Exit Sub
         Next
         ' Only valid lines get band levels, a code and texts, and only they are added and counted.
         If lineaValida(miLin) Then
@@ -129,12 +129,14 @@ Public Class DBBRR : Inherits BaseREJ : Implements IDBBRR
         miLin("xTuerca") = LinCodi(12)
         Return miLin
     End Function
-    Sub calculoDBBRR(ByRef la As DataRow)
+    Function calculoDBBRR(ByRef la As DataRow) As Boolean
         Dim linVk As DataRow
         ' The coefficient rows exist only for whole VK values. A fractional VK is therefore
         ' computed at floor and ceiling and interpolated, e.g. 5.4 uses rows 5 and 6.
         If Int(la("VK")) = la("VK") Then
             linVk = calculo(la, la("VK"))
+            ' Nothing, e.g. for a missing coefficient row, leaves the size out.
+            If linVk Is Nothing Then Return False
             la("VZU") = linVk("VZU")
             la("LWA") = linVk("LWA")
             la("APT") = linVk("APT")
@@ -154,6 +156,7 @@ Public Class DBBRR : Inherits BaseREJ : Implements IDBBRR
             Dim vkmax As Integer = Math.Ceiling(la("VK"))
             linVkMin = calculo(la, vkmin)
             linVkMax = calculo(la, vkmax)
+            If linVkMin Is Nothing OrElse linVkMax Is Nothing Then Return False
             ' The last argument is the number of decimals kept, and it matches the rounding used
             ' in calculo for each field.
             la("VZU") = calGen.interpolar(miVk, vkmin, vkmax, linVkMin("VZU"), linVkMax("VZU"), 0)
@@ -169,7 +172,8 @@ Public Class DBBRR : Inherits BaseREJ : Implements IDBBRR
             la("I") = calGen.interpolar(miVk, vkmin, vkmax, linVkMin("I"), linVkMax("I"), 2)
             la("TV") = calGen.interpolar(miVk, vkmin, vkmax, linVkMin("TV"), linVkMax("TV"), 2)
         End If
-    End Sub
+        Return True
+    End Function
     Public Function calculo(l As DataRow, Vk As Integer) As DataRow
         Try
             ' Clone copies only the schema. The calculation works on a detached copy so the
