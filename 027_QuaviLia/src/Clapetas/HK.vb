@@ -395,11 +395,7 @@ Namespace Clapetas
             Return vstirn
         End Function
 
-        ''' <summary>
-        ''' Vstirn is an Integer parameter, so a fractional velocity reaches LWADouble rounded to a
-        ''' whole number.
-        ''' </summary>
-        Public Function AptVstirnLwa(ByVal s As Double, ByVal lwa As Integer, ByVal Vstirn As Integer, ByVal Aptmin As Double,
+        Public Function AptVstirnLwa(ByVal s As Double, ByVal lwa As Integer, ByVal Vstirn As Double, ByVal Aptmin As Double,
                                      ByVal Aptmax As Double, ByVal precision As Double, ByVal iter As Integer) As Double
             Dim Apt As Double = 0
             Dim plwa As Func(Of Double, Double) = Function(x) Me.LWADouble("HK", s, Vstirn, x)
