@@ -11,9 +11,9 @@ Public Class RejillasTests
         Return m.getModelos.Select($"H = {h} AND L = {l}").Single()
     End Function
 
-    Private Shared Sub Impulsion(m As IRejillas, tipo As String, codigo As String)
+    Private Shared Sub Impulsion(m As IRejillas, tipo As String, codigo As String, Optional vk As Double = 3)
         m.Idioma = "EN" : m.TIPO = tipo : m.Aire = "Z" : m.Techo = "NO" : m.Temperatura = "F"
-        m.Vena = "R" : m.SS = "SI" : m.Compuerta = 100 : m.Vk = 3 : m.Lama = ""
+        m.Vena = "R" : m.SS = "SI" : m.Compuerta = 100 : m.Vk = vk : m.Lama = ""
         m.VZU = 300 : m.X = 3 : m.NuevoCodigo = codigo
         m.misModelos()
     End Sub
@@ -33,6 +33,28 @@ Public Class RejillasTests
         Impulsion(m, "KGRR-08", "KGRR-08-000-0000-000-L000-SV-0000-6U-GD0-EM")
         Dim r = Fila(m, 125, 225)
         Assert.Equal(40.0, r("LWA")) : Assert.Equal(31.0, r("APT"))
+    End Sub
+
+    ''' <summary>The coefficient table has VK 3 to 6 only: a size without its row is left out, the listing goes on.</summary>
+    <Theory> <InlineData(7.0)> <InlineData(6.5)>
+    Sub Vk_sin_coeficientes_deja_fuera_el_tamano(vk As Double)
+        Dim kg As IKG = New KG
+        Impulsion(kg, "KG-Q-08", "KG-Q-08-0000-000-N-L000-SV-0000-SM-ER0-BN", vk)
+        Assert.Equal(0, kg.getModelos.Rows.Count)
+        Dim bsg As IBSG = New BSG With {.OPC = "SB"}
+        Impulsion(bsg, "BSG-N", "BSG-N-0000-000-SB-9010-SS-ER0", vk)
+        Assert.Equal(0, bsg.getModelos.Rows.Count)
+    End Sub
+
+    ''' <summary>Wall mounting, cold air: Y at its lower limit 0.5 with VZU and ATOK gives the throw X.</summary>
+    <Fact> Sub KGRR_calcula_X_con_Y_de_medio_metro()
+        Dim m As IKGRR = New KGRR
+        m.Idioma = "EN" : m.TIPO = "KGRR-08" : m.Aire = "Z" : m.Techo = "NO" : m.Temperatura = "F"
+        m.Vena = "R" : m.SS = "SI" : m.Compuerta = 100 : m.Vk = 3 : m.Lama = ""
+        m.VZU = 300 : m.Y = 0.5 : m.Atok = 20 : m.NuevoCodigo = "KGRR-08-000-0000-000-L000-SV-0000-6U-GD0-EM"
+        m.misModelos()
+        ' (0.5 / 2 / 20 * 300^2)^0.33 = 10.16
+        Assert.Equal(10.16, Fila(m, 125, 225)("X"))
     End Sub
 
     <Fact> Sub IBQ_calcula()

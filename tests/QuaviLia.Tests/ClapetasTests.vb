@@ -44,6 +44,19 @@ Public Class ClapetasTests
         Assert.Equal(0, CInt(l("LWA")))
     End Sub
 
+    ' From speed and sound power the pressure drop is solved at the given 4.3 m/s: LWA 50 is
+    ' reached at 22-23 Pa there, at 30-31 Pa for 4 m/s.
+    <Fact>
+    Public Sub JK_pressure_drop_from_fractional_speed_and_noise()
+        Dim m As New JK()
+        m.Idioma = "ES" : m.TIPO = "JK-LP" : m.B = 400 : m.H = 400 : m.Bx = 0 : m.Hx = 0
+        m.Opciones = "C" : m.Angulo = 0 : m.VSTIRN = 4.3 : m.VZU = 0 : m.LWA = 50 : m.APT = 0
+        m.NuevoCodigo = "JK-LP-0000-0000-SV-W01-R-E000-AU-NA-ER0-RB0-ES0"
+        m.misModelos()
+        Dim l = m.getModelos.Rows.Cast(Of DataRow).Single()
+        Assert.InRange(CInt(l("APT")), 22, 23)
+    End Sub
+
     <Fact>
     Public Sub JK_angle_and_speed_give_pressure_drop_and_code()
         Dim m As IJK = New JK()
