@@ -64,7 +64,7 @@ Public Class General
 
         atenua(5, 0) = 0.3 : atenua(5, 1) = -5
 
-        atenua(6, 0) = 0.4 : atenua(6, 1) = -5
+        atenua(6, 0) = 0.4 : atenua(6, 1) = -4
 
         atenua(7, 0) = 0.5 : atenua(7, 1) = -3
 

@@ -57,7 +57,7 @@ Namespace calculo
       ' Rows must stay in ascending area order, because the search stops at the first row that is
       ' not smaller.
       atenua = New Double(,) {{0.04, -14}, {0.053, -13}, {0.1, -10}, {0.2, -7}, {0.25, -6}, {0.3, -5},
-                              {0.4, -5}, {0.5, -3}, {0.8, -1}, {1, 0}, {1.5, 2}, {2, 3}, {2.5, 4}, {4.1, 6},
+                              {0.4, -4}, {0.5, -3}, {0.8, -1}, {1, 0}, {1.5, 2}, {2, 3}, {2.5, 4}, {4.1, 6},
                               {8, 9}, {10, 10}}
 
       ' With limit never below the first row, that row can only match by equality, so index - 1 is

@@ -80,7 +80,7 @@ Namespace Global.PelnoNia.calculo
             ' Each pair is an area in m2 and the dB offset for that area. Areas must stay
             ' ascending for the search below.
             Dim matriz(,) As Double = New Double(,) {{0.04, -14}, {0.053, -13}, {0.1, -10}, {0.2, -7}, {0.25, -6},
-                                  {0.3, -5}, {0.4, -5}, {0.5, -3}, {0.8, -1}, {1, 0},
+                                  {0.3, -5}, {0.4, -4}, {0.5, -3}, {0.8, -1}, {1, 0},
                                   {1.5, 2}, {2, 3}, {2.5, 4}, {4.1, 6}, {8, 9}, {10, 10}}
             Dim retorno As Integer
             ' PADT

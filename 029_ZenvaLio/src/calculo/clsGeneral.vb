@@ -38,7 +38,7 @@ Public Class clsGeneral
     Public Function atenuaFrArea(ByVal valorFr As Double, ByVal B As Double, ByVal H As Double) As Integer
         Dim sup As Double
         sup = CDbl(IIf(((B * H) / 1000000) > 10, 10, ((B * H) / 1000000)))
-        Dim tabla(,) As Double = {{0.04, -14}, {0.053, -13}, {0.1, -10}, {0.2, -7}, {0.25, -6}, {0.3, -5}, {0.4, -5}, {0.5, -3}, {0.8, -1}, {1.0, 0}, {1.5, 2}, {2.0, 3}, {2.5, 4}, {4.1, 6}, {8.0, 9}, {10.0, 10}}
+        Dim tabla(,) As Double = {{0.04, -14}, {0.053, -13}, {0.1, -10}, {0.2, -7}, {0.25, -6}, {0.3, -5}, {0.4, -4}, {0.5, -3}, {0.8, -1}, {1.0, 0}, {1.5, 2}, {2.0, 3}, {2.5, 4}, {4.1, 6}, {8.0, 9}, {10.0, 10}}
         If sup < 0.04 Then
             sup = 0.04
         End If
