@@ -181,7 +181,7 @@ Public Class AirFlow
             Return mHr
         End Get
         Set(ByVal value As Double)
-            If value < 0 AndAlso value > 100 Then
+            If value < 0 OrElse value > 100 Then
                 Throw (New Exception(Psychrometric.ErrorParametro))
             End If
             mHr = value
