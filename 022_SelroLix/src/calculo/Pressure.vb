@@ -215,7 +215,7 @@ Namespace calculo
                 Case PressureUnit.mH2O
                     factor = 1 / 10000
                 Case PressureUnit.mmH2O
-                    factor = 1 / 0.1
+                    factor = 1 / 10
                 Case PressureUnit.Pa
                     factor = 1
                 Case PressureUnit.kPa
@@ -230,7 +230,7 @@ Namespace calculo
             Return PaTo(kPa * 1000, unit)
         End Function
         Private Shared Function mmH2OTo(ByVal mmH2O As Double, ByVal unit As PressureUnit) As Double
-            Return PaTo(mmH2O / 10, unit)
+            Return PaTo(mmH2O * 10, unit)
         End Function
         Private Shared Function mH2OTo(ByVal mH2O As Double, ByVal unit As PressureUnit) As Double
             Return PaTo(mH2O * 10000, unit)
