@@ -108,16 +108,16 @@ Public Class clsPoli
         Dim coefsC(mayorCoef - 1) As Double
         Dim ac As Double = 0
         Dim bc As Double = 0
-        ' Coefficients are paired by array index. The shorter array counts as 0 at indexes past
-        ' its end.
+        ' Coefficients are paired by power, aligned at the end of each array. The shorter array
+        ' counts as 0 for the higher powers it lacks.
         For j = mayorCoef - 1 To 0 Step -1
-            If j < coefsAL Then
-                ac = coefsA(j)
+            If j >= mayorCoef - coefsAL Then
+                ac = coefsA(j - mayorCoef + coefsAL)
             Else
                 ac = 0
             End If
-            If j < coefsBL Then
-                bc = coefsB(j)
+            If j >= mayorCoef - coefsBL Then
+                bc = coefsB(j - mayorCoef + coefsBL)
             Else
                 bc = 0
             End If
