@@ -41,6 +41,45 @@ Public Class SilenciadoresTests
         Assert.True(CInt(l("DBA")) > 0)
     End Sub
 
+    ' A noise target equal to a table column (FR 0, spacing 100: VC5 = 41 dB) gives that column's speed.
+    <Fact>
+    Public Sub MAKS_noise_target_gives_the_speed_of_its_column()
+        Dim m As IClsMAKS = New ClsMAKS()
+        m.Idioma = "EN" : m.Modelo = "MAS" : m.Material = "SV" : m.Perfil = "P1"
+        m.Base = 600 : m.BaseX = 0 : m.Altura = 500 : m.AlturaX = 0 : m.Longitud = 1200 : m.LongX = 0
+        m.Atenuaciones = New LwaDTO
+        m.VC = 16 : m.VS = 20 : m.VZU = 9000 : m.APT = 385 : m.LWA = 41 : m.Potencia = 0 : m.NUMCELDAS = 0
+        m.Calculo = PelnoNia.calculo.clsGeneral.Calculado.lwa
+        m.Iniciame()
+        m.llenaModelos(CObj(Nothing))
+        Assert.Equal(5.0, CDbl(m.getModelos.Select("NUMCELDAS = 3").Single()("VS")))
+    End Sub
+
+    <Fact>
+    Public Sub MAKS_untabulated_length_gives_no_models()
+        Dim m As IClsMAKS = New ClsMAKS()
+        m.Idioma = "EN" : m.Modelo = "MAS" : m.Material = "SV" : m.Perfil = "P1"
+        m.Base = 600 : m.BaseX = 0 : m.Altura = 500 : m.AlturaX = 0 : m.Longitud = 1000 : m.LongX = 0
+        m.Atenuaciones = New LwaDTO : m.APT = 385
+        m.Calculo = PelnoNia.calculo.clsGeneral.Calculado.directo
+        m.Iniciame()
+        m.llenaModelos(CObj(Nothing))
+        Assert.Equal(0, m.getModelos.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub MAKS_initial_power_is_the_initial_spectrum_DBA()
+        Dim inicial As New LwaDTO With {.F63 = 80, .F125 = 80, .F250 = 80, .F500 = 80, .F1000 = 80, .F2000 = 80, .F4000 = 80, .F8000 = 80}
+        Dim l = CalculaMAKS(inicial).getModelos.Select("NUMCELDAS = 3").Single()
+        Assert.Equal(87, CInt(l("PoRI")))
+    End Sub
+
+    ' 0.4 m² follows 10·log10(area) like the other rows: -4 dB.
+    <Fact>
+    Public Sub Area_correction_at_0_4_m2_is_minus_4()
+        Assert.Equal(46, New PelnoNia.calculo.clsGeneral().atenuaFrArea(50, 800, 500))
+    End Sub
+
     <Fact>
     Public Sub MAKS_length_filter_up_to_keeps_the_shorter_lengths()
         Dim m As IClsMAKS = New ClsMAKS()
