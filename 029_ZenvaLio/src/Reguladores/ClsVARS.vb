@@ -238,13 +238,15 @@ Namespace Reguladores
             End Get
         End Property
         ''' <summary>
-        ''' dtPatron, dtModelos, the GetVARS list and the counter start afresh here, so rows from
-        ''' earlier searches do not stay.
+        ''' dtPatron, dtModelos, the GetVARS list, the counter and the psMin and RegulaOut flags
+        ''' start afresh here, so rows and flags from earlier searches do not stay.
         ''' </summary>
         Public Sub Iniciame() Implements IVARS.Iniciame
             dtPatron.Rows.Clear()
             dtModelos.Rows.Clear()
             _listVARS.Clear()
+            psMin = False
+            _miRegula = False
             Call llenaPatron()
             miConteo = 0
         End Sub
@@ -383,15 +385,15 @@ Namespace Reguladores
             If l.Item("AP") >= ApMin(l) Then
                 regulacion(l)
 
-                ' _miRegula behaves the same way and stays True once set. It is raised when the
+                ' _miRegula behaves the same way and stays True until the next Iniciame. It is raised when the
                 ' top of the regulation range, as a percent of nominal, is below the motor's
                 ' minimum adjustment.
                 If l.Item("rTPmax") < _MotoresService.sacaMotor(miMotor).AjusteMin Then _miRegula = True
                 ' creaCodigo and sacaTexto read rVZUmin and rVZUmax, so regulacion must run first.
                 l.Item("CODIGO") = creaCodigo(l)
                 l.Item("TEXTO") = sacaTexto(l)
-                ' RowToObject swallows its own errors, so a row can be added to dtModelos while
-                ' missing from GetVARS.
+                ' RowToObject passes its errors on before the row is added, so a row that fails to
+                ' convert is neither added to dtModelos nor counted.
                 RowToObject(l)
                 dtModelos.Rows.Add(l)
 
@@ -402,8 +404,8 @@ Namespace Reguladores
             End If
 
             ' Reached only when AP is below the table minimum; out-of-range flows leave through
-            ' limpiasal and skip this line. psMin is never set back to False in this class, not
-            ' even by Iniciame, so it stays True for every later search on this instance.
+            ' limpiasal and skip this line. psMin is set back to False only by Iniciame, so it
+            ' stays True for the rest of the current search.
             psMin = True
 limpiasal:
         End Sub
@@ -1052,7 +1054,7 @@ salirVk:
                 _listVARS.Add(this)
 
             Catch ex As Exception
-
+                Throw
             End Try
 
         End Sub
