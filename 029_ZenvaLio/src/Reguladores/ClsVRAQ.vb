@@ -280,6 +280,7 @@ Namespace Reguladores
             dtPatron.Rows.Clear()
             dtModelos.Rows.Clear()
             _listVRAQ.Clear()
+            _miRegula = False
             llenaPatron()
             miConteo = 0
         End Sub
@@ -434,8 +435,8 @@ Namespace Reguladores
                 lin("LWAab") = IIf(lin("LWAab") < 15, 15, lin("LWAab"))
                 'regulacion
                 Regulacion(lin)
-                ' Nothing in this class sets _miRegula back to False, so once one size falls below
-                ' the actuator's AjusteMin the flag stays set for every later size and call.
+                ' Only Iniciame sets _miRegula back to False, so once one size falls below the
+                ' actuator's AjusteMin the flag stays set for every later size of that selection.
                 If lin("rTPmax") < _MotoresService.sacaMotor(miMotor).AjusteMin Then _miRegula = True
                 lin("CODIGO") = creaCodigo(lin)
                 lin("TEXTO") = sacaTexto(lin)
