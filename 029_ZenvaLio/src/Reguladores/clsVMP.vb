@@ -49,7 +49,7 @@ Public Class clsVMP : Implements IVMP
         End Set
     End Property
     ''' <summary>
-    ''' Only ever set to True in this class; no shown path resets it.
+    ''' Set to True when a variant fails only the ApMin test; Iniciame resets it.
     ''' </summary>
     Protected psMin As Boolean = False
     '---------------------------------------------------------------------------------
@@ -184,12 +184,12 @@ Public Class clsVMP : Implements IVMP
 
     '------------------------------------------------------------------------------
     Sub Iniciame() Implements IVMP.Iniciame
-        ' psMin is not reset here, so it keeps earlier results.
         dtPatron.Rows.Clear()
         dtModelos.Rows.Clear()
         _listVmpro.Clear()
         llenaPatron()
         miConteo = 0
+        psMin = False
     End Sub
     '------------------------------------------------------------------------------
     Sub New()
