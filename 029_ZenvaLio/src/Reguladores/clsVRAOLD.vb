@@ -1604,8 +1604,7 @@ Namespace Reguladores
             Dim Altura As String = 1000
             ' DataTable filter expressions need a point as the decimal separator, so VK is turned
             ' into text and any comma is replaced. The same string goes to the bracket lookups.
-            ' The final Double.Parse swaps the point back to a comma and parses with the current
-            ' culture, so that step expects a culture that uses comma decimals.
+            ' The final Double.Parse reads that point-decimal text with the invariant culture.
             Dim vk As String = If(Not bis, Replace(CStr(lineaAct("VK")), ",", "."), Replace(CStr(lineaAct("VK_bis")), ",", "."))
             Dim AP As Integer = lineaAct("AP")
             Dim Seleccion As String
@@ -1630,7 +1629,7 @@ Namespace Reguladores
                     vkFlujoMin("VZU") = vkFlujoMax("VZU")) = True Then
                     Return vkFlujoMin
                 Else
-                    Return InterVs(Double.Parse(vk.Replace(".", ",")), vkFlujoMin, vkFlujoMax)
+                    Return InterVs(Double.Parse(vk, System.Globalization.CultureInfo.InvariantCulture), vkFlujoMin, vkFlujoMax)
                 End If
             End If
         End Function
@@ -1736,7 +1735,7 @@ Namespace Reguladores
                     vkRadiadoMin("VZU") = vkRadiadoMax("VZU")) = True Then
                     Return vkRadiadoMin
                 Else
-                    Return InterVs(Double.Parse(vk.Replace(".", ",")), vkRadiadoMin, vkRadiadoMax)
+                    Return InterVs(Double.Parse(vk, System.Globalization.CultureInfo.InvariantCulture), vkRadiadoMin, vkRadiadoMax)
                 End If
             End If
         End Function
