@@ -1955,9 +1955,9 @@ Namespace Reguladores
         ''' </summary>
         Public Function CreaCodigo(ByVal l As DataRow) As String Implements IVRAOLD.CreaCodigo
             Dim Codigo As String = ""
-            ' AndAlso binds tighter than Or, so this reads as: shape R, or shape Q with STANDARD
-            ' construction.
-            If l("FORMA").ToString.Trim = "R" Or l("FORMA").ToString.Trim = "Q" AndAlso l("CONSTRUCCION") = "STANDARD" Then
+            ' AndAlso binds tighter than Or, so this reads as: shape R with any construction but
+            ' SMART, or shape Q with STANDARD construction.
+            If l("FORMA").ToString.Trim = "R" AndAlso l("CONSTRUCCION") <> "SMART" Or l("FORMA").ToString.Trim = "Q" AndAlso l("CONSTRUCCION") = "STANDARD" Then
                 Codigo = Codigo & l("MODELO").ToString.Trim & "-" & If(l("MOTOR").ToString = "2", "P", "E")
                 Codigo = Codigo & If(l("FORMA").ToString.Trim = "R", " ø " & l("D").ToString.Trim, " BxH " & l("B").ToString.Trim & "x" & l("H").ToString.Trim) & "mm"
             ElseIf l("FORMA").ToString.Trim = "Q" AndAlso l("CONSTRUCCION") = "SMART" Then
@@ -1982,7 +1982,7 @@ Namespace Reguladores
             Dim Texto As String = ""
             Dim Codigo As String = ""
 
-            If l("FORMA").ToString.Trim = "R" Or l("FORMA").ToString.Trim = "Q" AndAlso l("CONSTRUCCION") = "STANDARD" Then
+            If l("FORMA").ToString.Trim = "R" AndAlso l("CONSTRUCCION") <> "SMART" Or l("FORMA").ToString.Trim = "Q" AndAlso l("CONSTRUCCION") = "STANDARD" Then
                 Codigo = Codigo & l("MODELO").ToString.Trim & "-" & If(l("MOTOR").ToString = "2", "P", "E")
             ElseIf l("FORMA").ToString.Trim = "Q" AndAlso l("CONSTRUCCION") = "SMART" Then
                 Codigo = Codigo & "VRA-E-Q-Smart®"
