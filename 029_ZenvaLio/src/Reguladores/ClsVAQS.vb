@@ -251,6 +251,7 @@ Public Class ClsVAQS
         dtPatron.Rows.Clear()
         dtModelos.Rows.Clear()
         _listVAQS.Clear()
+        _miRegula = False
         llenaPatron() '--- genera el patron de busqueda
         miConteo = 0
     End Sub
@@ -391,7 +392,7 @@ Public Class ClsVAQS
             ' rVZUmin, rVZUmax and rTPmax.
             Regulacion(l)
             ' _miRegula turns True as soon as any accepted size has an upper percentage below the
-            ' motor's AjusteMin. Nothing in this class sets it back to False.
+            ' motor's AjusteMin. Only Iniciame sets it back to False.
             If l("rTPmax") < _MotoresService.sacaMotor(miMotor).AjusteMin Then
                 _miRegula = True
             End If
