@@ -208,13 +208,14 @@ Namespace Reguladores
             End Get
         End Property
         ''' <summary>
-        ''' Fills dtPatron afresh with the matching rows and clears dtModelos, _listVPEX and
-        ''' miConteo; psMin keeps what earlier runs set.
+        ''' Fills dtPatron afresh with the matching rows and clears dtModelos, _listVPEX,
+        ''' miConteo and psMin.
         ''' </summary>
         Public Sub Iniciame() Implements IVPEX.Iniciame
             dtPatron.Rows.Clear()
             dtModelos.Rows.Clear()
             _listVPEX.Clear()
+            psMin = False
             llenaPatron()
             miConteo = 0
         End Sub
@@ -332,7 +333,7 @@ Namespace Reguladores
             lNew.Item("LWAab") = If(lNew.Item("LWAab") < 15, 15, lNew.Item("LWAab"))
 
             ' ApMin returns 0 when no APTMIN rows bracket VK, so such rows always pass this check.
-            ' psMin is set when any candidate fails, and nothing in this class resets it.
+            ' psMin is set when any candidate fails, and only Iniciame resets it.
             If lNew.Item("AP") >= ApMin(lNew) Then
                 regulacion(lNew)
                 lNew.Item("CODIGO") = creaCodigo(lNew)
