@@ -228,6 +228,7 @@ Namespace Reguladores
             dtPatron.Rows.Clear()
             dtModelos.Rows.Clear()
             _listVRAPPS.Clear()
+            _miRegula = False
             llenaPatron()
             miConteo = 0
         End Sub
