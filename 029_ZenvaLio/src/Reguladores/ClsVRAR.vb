@@ -247,14 +247,15 @@ Namespace Reguladores
 #Region "METODOS"
 
         ''' <summary>
-        ''' dtPatron, dtModelos, _listVRAR and miConteo start afresh here; psMin and _miRegula keep
-        ''' what earlier runs put in them.
+        ''' dtPatron, dtModelos, _listVRAR, miConteo, psMin and _miRegula start afresh here.
         ''' </summary>
         Public Sub Iniciame() Implements IVRAR.Iniciame
 
             dtPatron.Rows.Clear()
             dtModelos.Rows.Clear()
             _listVRAR.Clear()
+            psMin = False
+            _miRegula = False
             llenaPatron()
             miConteo = 0
 
@@ -402,7 +403,7 @@ Namespace Reguladores
 
             ' ApMin returns 0 when VK lies outside the table data, so any non-negative AP passes
             ' then. A unit that fails is not added, and psMin stays True for the rest of the
-            ' instance.
+            ' search.
             If linact("AP") >= ApMin(linact) Then
 
                 'aqui va el CALL del calculo de regulacion
