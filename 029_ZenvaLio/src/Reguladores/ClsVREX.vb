@@ -184,13 +184,13 @@ Public Class ClsVREX
         End Get
     End Property
     ''' <summary>
-    ''' dtPatron, dtModelos, _listVREX and the counter start afresh here; psMin keeps earlier
-    ''' results.
+    ''' dtPatron, dtModelos, _listVREX, the counter and psMin start afresh here.
     ''' </summary>
     Public Sub Iniciame() Implements IVREX.Iniciame
         dtPatron.Rows.Clear()
         dtModelos.Rows.Clear()
         _listVREX.Clear()
+        psMin = False
         llenaPatron()
         miConteo = 0
     End Sub
@@ -312,8 +312,7 @@ Public Class ClsVREX
             calGen.fijaAB(esteReg, 15)
             esteReg("LWAab") = If(esteReg("LWAab") < 15, 15, esteReg("LWAab"))
             ' Only rows that reach the minimum working pressure are completed and kept. A failure
-            ' sets psMin, which nothing here resets, so it stays True for later runs on the same
-            ' instance.
+            ' sets psMin, which only Iniciame resets, so it stays True for the rest of the search.
             If esteReg("AP") >= ApMin(esteReg) Then
                 ' This must run first, because the order code and the text both read rVZUmin and
                 ' rVZUmax.
