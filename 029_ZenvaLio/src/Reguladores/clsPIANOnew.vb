@@ -59,8 +59,8 @@ Namespace Reguladores
         Protected lengList As New List(Of String)(New String() {"DE", "EN", "ES", "FR", "HU", "IT", "NL", "PL"})
         Dim _lengua As String = lengList.First
         ''' <summary>
-        ''' Set when any size fails the minimum-pressure check. Nothing in this class clears it, so
-        ''' it stays True for later runs on the same instance.
+        ''' Set when any size fails the minimum-pressure check. Only Iniciame clears it, so it
+        ''' stays True for the rest of the search.
         ''' </summary>
         Protected psMin As Boolean = False
         Protected _Motores As List(Of Motor)
@@ -284,6 +284,7 @@ Namespace Reguladores
             dtPatron.Rows.Clear()
             dtModelos.Rows.Clear()
             _listPIANOnew.Clear()
+            psMin = False
             llenaPatron()
             miConteo = 0
         End Sub
