@@ -313,6 +313,7 @@ Namespace Reguladores
             dtPatron.Rows.Clear()
             dtModelos.Rows.Clear()
             _listVAS.Clear()
+            psMin = False
             llenaPatron()
             miConteo = 0
         End Sub
