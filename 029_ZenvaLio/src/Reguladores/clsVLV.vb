@@ -227,6 +227,7 @@ Namespace Reguladores
             dtPatron.Rows.Clear()
             dtModelos.Rows.Clear()
             _listVLV.Clear()
+            psMin = False
             llenaPatron()
             miConteo = 0
         End Sub
@@ -333,8 +334,8 @@ Namespace Reguladores
             LM("LWAab") = If(LM("LWAab") < 15, 15, LM("LWAab"))
 
             ' A pressure below the minimum for this size and speed rejects the row and raises
-            ' PresionMinima. Nothing in this class sets psMin back to False, so the flag stays
-            ' True for later runs on the same instance.
+            ' PresionMinima. Only Iniciame sets psMin back to False, so the flag stays True for
+            ' the rest of the search.
             If LM("AP") < ApMin(LM, False) Then psMin = True : Exit Sub
             regulacion(LM)
             ' rTPmax is compared against the motor's minimum adjustment.
