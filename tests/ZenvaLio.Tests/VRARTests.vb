@@ -4,7 +4,7 @@ Imports ZenvaLio.Reguladores
 
 Public Class VRARTests
 
-    ' ClsVRAR reads the minimum-pressure VK back with the decimal comma of the program's culture.
+    ' The program's culture, with a decimal comma.
     Private Function Calcula(motor As String, nw As Integer, nwx As Integer, vzu As Integer, ap As Double) As IVRAR
         Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
         Dim iModel As IVRAR = New ClsVRAR()

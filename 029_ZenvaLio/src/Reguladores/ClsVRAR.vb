@@ -644,9 +644,8 @@ Namespace Reguladores
                     Return 0
                 End If
 
-                ' The point is turned back into a comma before Double.Parse, so the current
-                ' culture must use a decimal comma.
-                aptMin = CInt(calGen.interpolar(Double.Parse(VK.Replace(".", ",")), ai("VK"), ci("VK"), ai("APTMIN"), ci("APTMIN"), 0))
+                ' The point-decimal text is read with the invariant culture.
+                aptMin = CInt(calGen.interpolar(Double.Parse(VK, Globalization.CultureInfo.InvariantCulture), ai("VK"), ci("VK"), ai("APTMIN"), ci("APTMIN"), 0))
             End If
 
             Return aptMin
