@@ -6,7 +6,7 @@ Public Class VLVTests
 
     <Fact>
     Public Sub Calcula_DevuelveModeloConCaudalPresionYRuido()
-        ' The minimum-pressure VK is read back with the decimal comma of the program's culture.
+        ' The program's culture, with a decimal comma.
         Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
         ' The inputs frmVLV sets (air is always "Z").
         Dim iModel As IVLV = New clsVLV()

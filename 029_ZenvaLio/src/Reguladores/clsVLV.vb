@@ -591,10 +591,9 @@ Namespace Reguladores
 
             Dim lmaxAAP As DataRow = buscaVKps(l, VK, "max")
             If IsNothing(lmaxAAP) Then Return 0
-            ' The dot is swapped back to a comma because Double.Parse uses the current culture.
-            ' Returning 0 when there is no bracketing row means the minimum-pressure check never
-            ' rejects.
-            Return calGen.interpolar(Double.Parse(VK.Replace(".", ",")), lminAAP("VK"), lmaxAAP("VK"), lminAAP("APTMIN"), lmaxAAP("APTMIN"), 0)
+            ' The point-decimal text is read with the invariant culture. Returning 0 when there is
+            ' no bracketing row means the minimum-pressure check never rejects.
+            Return calGen.interpolar(Double.Parse(VK, Globalization.CultureInfo.InvariantCulture), lminAAP("VK"), lmaxAAP("VK"), lminAAP("APTMIN"), lmaxAAP("APTMIN"), 0)
 
         End Function
 
