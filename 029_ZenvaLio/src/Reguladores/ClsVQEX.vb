@@ -434,7 +434,7 @@ Namespace Reguladores
                 linea.Item("TEXTO") = sacaTexto(linea)
 
                 ' The list entry is built before the row is attached to the table. If the
-                ' conversion fails, the row is still added but the list gets no entry.
+                ' conversion fails, the error is passed on and the row is not added.
                 RowToObject(linea)
                 dtModelos.Rows.Add(linea)
                 miConteo += 1
@@ -1031,8 +1031,8 @@ Namespace Reguladores
         End Function
 
         ''' <summary>
-        ''' Copies the finished row into a new objVQEX for GetVQEX. Any exception is swallowed, so
-        ''' the list can end up shorter than the table.
+        ''' Copies the finished row into a new objVQEX for GetVQEX. Any exception is passed on
+        ''' before the caller adds the row, so the list and the table stay the same length.
         ''' </summary>
         Private Sub RowToObject(l As DataRow)
             Try
@@ -1113,6 +1113,7 @@ Namespace Reguladores
                 objTmp.ZSQ = If(IsDBNull(l("ZSQ")), "", l("ZSQ"))
                 _listVQEX.Add(objTmp)
             Catch ex As Exception
+                Throw
 
             End Try
 
