@@ -351,8 +351,8 @@ Namespace Reguladores
                                     ' run first. TEXTO is then read back out of CODIGO.
                                     linea("CODIGO") = creaCodigo(linea)
                                     linea("TEXTO") = descripcion(linea("CODIGO"), True)
-                                    ' If RowToObject fails, it adds nothing to _listVRAPPS, while
-                                    ' dtModelos still receives the row.
+                                    ' If RowToObject fails, it passes the error on before dtModelos
+                                    ' receives the row.
                                     RowToObject(linea)
                                     dtModelos.Rows.Add(linea)
                                     miConteo += 1
@@ -947,7 +947,7 @@ Namespace Reguladores
 
         ''' <summary>
         ''' Copies the row into an objVRAPPS and appends it to _listVRAPPS. Any conversion error is
-        ''' swallowed, and that object is skipped.
+        ''' passed on before the caller adds the row.
         ''' </summary>
         Private Sub RowToObject(l As DataRow)
             Try
@@ -1029,6 +1029,7 @@ Namespace Reguladores
                 _listVRAPPS.Add(row)
 
             Catch ex As Exception
+                Throw
 
             End Try
         End Sub
