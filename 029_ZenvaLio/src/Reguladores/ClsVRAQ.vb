@@ -1065,6 +1065,7 @@ Namespace Reguladores
                 v.ZSQ = If(IsDBNull(l("ZSQ")), "", l("ZSQ"))
                 _listVRAQ.Add(v)
             Catch ex As Exception
+                Throw
 
             End Try
 
