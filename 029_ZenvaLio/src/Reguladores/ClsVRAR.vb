@@ -416,7 +416,7 @@ Namespace Reguladores
                 linact("CODIGO") = creaCodigo(linact)
                 'texto
                 linact("TEXTO") = sacaTexto(linact)
-                ' RowToObject swallows its errors, so GetVRAR can hold fewer items than dtModelos.
+                ' RowToObject passes its errors on before the row is added to dtModelos.
                 RowToObject(linact)
                 dtModelos.Rows.Add(linact)
                 miConteo += 1
@@ -1135,6 +1135,7 @@ Namespace Reguladores
                 _listVRAR.Add(vrar)
 
             Catch ex As Exception
+                Throw
 
             End Try
 
