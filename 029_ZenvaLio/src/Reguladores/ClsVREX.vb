@@ -320,7 +320,7 @@ Public Class ClsVREX
                 esteReg("CODIGO") = creaCodigo(esteReg)
                 esteReg("TEXTO") = sacaTexto(esteReg)
                 ' The object copy is taken before the row joins dtModelos. If the copy fails, the
-                ' row is still added and counted.
+                ' error is passed on and the row is neither added nor counted.
                 Call RowToObject(esteReg)
                 dtModelos.Rows.Add(esteReg)
                 miConteo += 1
@@ -805,8 +805,8 @@ Public Class ClsVREX
         Return nRow
     End Function
     ''' <summary>
-    ''' Any failure here is swallowed and leaves the object out, so GetVREX can hold fewer entries
-    ''' than dtModelos.
+    ''' Any failure here is passed on before the caller adds the row, so GetVREX and dtModelos
+    ''' keep the same length.
     ''' </summary>
     Private Sub RowToObject(ByVal l As DataRow)
         Try
@@ -881,6 +881,7 @@ Public Class ClsVREX
             nVREX.rTPmax = l("rTPmax")
             _listVREX.Add(nVREX)
         Catch ex As Exception
+            Throw
 
         End Try
     End Sub
