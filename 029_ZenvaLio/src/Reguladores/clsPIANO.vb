@@ -1087,9 +1087,8 @@ Namespace Reguladores
         End Function
 
         ''' <summary>
-        ''' Any exception while copying is swallowed. The object is then left out of _listPIANO
-        ''' while the caller still adds the row to dtModelos and counts it, so the list and the
-        ''' table can differ.
+        ''' Any exception while copying is passed on before the caller adds the row to dtModelos
+        ''' and counts it, so the list and the table keep the same length.
         ''' </summary>
         Private Sub RowToObject(ByVal l As DataRow)
             Try
@@ -1169,6 +1168,7 @@ Namespace Reguladores
 
                 _listPIANO.Add(miPIANO)
             Catch ex As Exception
+                Throw
 
             End Try
         End Sub
