@@ -901,6 +901,7 @@ Namespace Reguladores
                 nuevoVAS.rTPmax = l("rTPmax")
                 _listVAS.Add(nuevoVAS)
             Catch ex As Exception
+                Throw
             End Try
         End Sub
         ''' <summary>
