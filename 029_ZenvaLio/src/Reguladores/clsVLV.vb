@@ -342,9 +342,8 @@ Namespace Reguladores
             If LM("rTPmax") < _MotoresService.sacaMotor(miMotor).AjusteMin Then _miRegula = True
             LM("CODIGO") = creaCodigo(LM)
             LM("TEXTO") = sacaTexto(LM)
-            ' The object is built before the row is added to dtModelos. RowToObject swallows
-            ' exceptions, so a failed conversion leaves the row out of GetVLV while it still
-            ' appears in dtModelos.
+            ' The object is built before the row is added to dtModelos. RowToObject passes
+            ' exceptions on, so a failed conversion leaves the row out of both.
             RowToObject(LM)
             dtModelos.Rows.Add(LM)
             miConteo += 1
@@ -785,6 +784,7 @@ Namespace Reguladores
                 o.rTPmax = l("rTPmax")
                 _listVLV.Add(o)
             Catch ex As Exception
+                Throw
 
             End Try
         End Sub
