@@ -385,9 +385,9 @@ Namespace Reguladores
             If l.Item("AP") >= ApMin(l) Then
                 regulacion(l)
 
-                ' _miRegula behaves the same way and stays True until the next Iniciame. It is raised when the
-                ' top of the regulation range, as a percent of nominal, is below the motor's
-                ' minimum adjustment.
+                ' _miRegula behaves the same way and stays True until the next Iniciame. It is
+                ' raised when the top of the regulation range, as a percent of nominal, is below
+                ' the motor's minimum adjustment.
                 If l.Item("rTPmax") < _MotoresService.sacaMotor(miMotor).AjusteMin Then _miRegula = True
                 ' creaCodigo and sacaTexto read rVZUmin and rVZUmax, so regulacion must run first.
                 l.Item("CODIGO") = creaCodigo(l)

@@ -1932,7 +1932,8 @@ Namespace Reguladores
                 ' Example: rVZUmin 300 against a nominal 1200 gives rTPmin 25.
                 l("rTPmin") = TpRel(l("rVZUmin"), l("rVZUnom"))
                 l("rTPmax") = TpRel(l("rVZUmax"), l("rVZUnom"))
-                ' Once set, _miRegula stays True until the next Iniciame. One model below the threshold is enough to set it.
+                ' Once set, _miRegula stays True until the next Iniciame. One model below the
+                ' threshold is enough to set it.
                 If _miMotor = "0" AndAlso l("rTPmax") < 20 Then
                     _miRegula = True
                 End If
