@@ -1694,7 +1694,7 @@ INSERT INTO tbl_Idiomas VALUES ('ES', 'menu', '9600', 'Ayuda', NULL);
 INSERT INTO tbl_Idiomas VALUES ('ES', 'menu', '9400', 'Actualizar', NULL);
 INSERT INTO tbl_Idiomas VALUES ('ES', 'menu', '9200', 'Acerca de', NULL);
 
--- Texts of the shell dialogs written for the start (issue 13).
+-- Texts of the shell dialogs written for the start.
 INSERT INTO tbl_Idiomas VALUES ('EN', 'frmProyecto', 'miTitulo', 'Projects', NULL);
 INSERT INTO tbl_Idiomas VALUES ('EN', 'frmProyecto', 'spnCabecera', 'Project', NULL);
 INSERT INTO tbl_Idiomas VALUES ('EN', 'frmProyecto', 'spnLineas', 'Lines', NULL);
@@ -2010,7 +2010,7 @@ INSERT OR IGNORE INTO tbl_Idiomas VALUES ('ES', 'frmComfort', 'lblCor', 'Corrien
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('ES', 'frmComfort', 'lblDV', 'Diferencia vertical de la temperatura del aire', NULL);
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('ES', 'frmComfort', 'lblSCF', 'Suelos calientes y fríos', NULL);
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('ES', 'frmComfort', 'lblATR', 'Asimetría de temperatura radiante', NULL);
--- Titles of the damper, valve, silencer, Audix and clapeta dialogs (issue 17).
+-- Titles of the damper, valve, silencer, Audix and clapeta dialogs.
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('EN', 'frmBKAENcode', 'miTitulo', 'BKAEN code', NULL);
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('EN', 'frmBKPENcode', 'miTitulo', 'BKPEN code', NULL);
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('EN', 'frmBSKRPRcode', 'miTitulo', 'BSKRPR code', NULL);
@@ -4885,7 +4885,7 @@ INSERT OR IGNORE INTO tbl_Idiomas VALUES ('ES', 'frmCULTRASL', 'pnRes1', 'Parám
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('EN', 'frmCULTRASL', 'pnRes2', 'Technical data', NULL);
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('ES', 'frmCULTRASL', 'pnRes2', 'Datos técnicos', NULL);
 
--- issue 25: store titles of the products that had none of their own
+-- Store titles of the products that had none of their own
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('EN', 'TEXTO', 'tDQJ', 'Square ceiling diffusers', NULL);
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('ES', 'TEXTO', 'tDQJ', 'Difusores cuadrados de techo', NULL);
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('EN', 'TEXTO', 'tPIL', 'Plenum boxes', NULL);
@@ -4917,7 +4917,7 @@ INSERT OR IGNORE INTO tbl_Idiomas VALUES ('ES', 'TEXTO', 'tCOMBIPIL', 'Difusores
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('EN', 'TEXTO', 'tKWB', 'Slot diffusers KWB', NULL);
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('ES', 'TEXTO', 'tKWB', 'Difusores de ranura KWB', NULL);
 
--- Toolbar tooltips (issue 27): every toolbar item of the screens, stores, data sheets and dialogs,
+-- Toolbar tooltips: every toolbar item of the screens, stores, data sheets and dialogs,
 -- looked up by revisaIdioma under the form's Name and the item's Tag or Name (EN, ES).
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('EN', 'frmIKA', 'tsInfo', 'Limits', NULL);
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('ES', 'frmIKA', 'tsInfo', 'Límites', NULL);
@@ -7379,7 +7379,7 @@ INSERT OR IGNORE INTO tbl_Idiomas VALUES ('ES', 'frmLimites', 'lblVk', 'Vk', NUL
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('EN', 'frmLimites', 'lblVstirn', 'Vstirn', NULL);
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('ES', 'frmLimites', 'lblVstirn', 'Vstirn', NULL);
 
--- Texts in the other offered languages (issue 27): the English rows translated
+-- Texts in the other offered languages: the English rows translated
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('DE', 'TEXTO', '103', 'Dieses Projekt löschen?', NULL);
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('DE', 'TEXTO', '104', 'Diese Zeile löschen? Zeile: ', NULL);
 INSERT OR IGNORE INTO tbl_Idiomas VALUES ('DE', 'TEXTO', '107', 'Liste schließen? Nicht gespeicherte Auswahlen gehen verloren.', NULL);
