@@ -11,13 +11,13 @@ Friend Class ey
 End Class
 
 ''' <summary>
-''' The same column test for frmCOMBIDQJ.FiltroSi: bse holds the grid column's name and bsf tells
-''' whether a filter name is that column.
+''' The same column test for frmCOMBIDQJ.FiltroSi: nombre holds the grid column's name and
+''' esColumna tells whether a filter name is that column.
 ''' </summary>
-Friend Class qg
-    Public bse As String
+Friend Class ColumnaFiltroCOMBIDQJ
+    Public nombre As String
 
-    Public Function bsf(campo As String) As Boolean
-        Return campo = bse
+    Public Function esColumna(campo As String) As Boolean
+        Return campo = nombre
     End Function
 End Class

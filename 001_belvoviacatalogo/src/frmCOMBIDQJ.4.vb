@@ -270,7 +270,7 @@ Partial Public Class frmCOMBIDQJ
 
     Private Sub FiltroSi()
         Try
-            Dim myQG As New qg
+            Dim columna As New ColumnaFiltroCOMBIDQJ
 
             ' With no visible rows there is no current value to filter by.
             If dtModels.DefaultView.Count < 1 Then Exit Sub
@@ -278,19 +278,19 @@ Partial Public Class frmCOMBIDQJ
             Dim miTexto = ""
 
             With dgModels.CurrentCell
-                myQG.bse = .DataGridView.Columns(.ColumnIndex).Name  ' MODEL NAME en la tabla
+                columna.nombre = .DataGridView.Columns(.ColumnIndex).Name  ' MODEL NAME en la tabla
                 Dim hTxt As String = .DataGridView.Columns(.ColumnIndex).HeaderText
 
                 ' Only columns listed in misFiltros can be filtered, and a column that already has a
                 ' clause in RowFilter is not added again.
-                If Array.Exists(misFiltros, AddressOf myQG.bsf) Then
-                    If Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & myQG.bse & "=") Then
+                If Array.Exists(misFiltros, AddressOf columna.esColumna) Then
+                    If Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & columna.nombre & "=") Then
                         ' String columns need their value in quotes inside the RowFilter
                         ' expression.
                         If .ValueType.Name = "String" Then
-                            miWhere = String.Format("{0}='{1}'", myQG.bse, Convert.ToString(.Value).Replace("'", "''"))
+                            miWhere = String.Format("{0}='{1}'", columna.nombre, Convert.ToString(.Value).Replace("'", "''"))
                         Else
-                            miWhere = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", myQG.bse, .Value)
+                            miWhere = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", columna.nombre, .Value)
                         End If
                         miTexto = String.Format("{0}={1} ", hTxt, .Value)
                     End If
