@@ -189,7 +189,7 @@ Partial Public Class frm4DE
         ' With a project set, the stored list opens as a modal dialog.
         If Me.Proyecto <> 0 Then
             Dim dt As DataTable = Me.almacen4DE.getAlmacen
-            frmN = New frmAlmDif(dt, "4DE", 9)
+            frmN = New frmAlmDif(dt, "4DE", tipoForm.Proyecto)
             frmN.ShowDialog() : frmN.Focus() : frmN.Dispose()
         Else
             ' Without a project, an open 4DE list is reused and restored instead of opening a
@@ -201,7 +201,7 @@ Partial Public Class frm4DE
                 End If
             Next
             Dim dt As DataTable = Me.almacen4DE.getAlmacen
-            frmN = New frmAlmDif(dt, "4DE", 0)
+            frmN = New frmAlmDif(dt, "4DE", tipoForm.Normal)
             ' The new list becomes a child of the same MDI parent as this form.
             frmN.MdiParent = Me.ParentForm : frmN.Show() : frmN.Focus()
         End If

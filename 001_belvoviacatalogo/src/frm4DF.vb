@@ -759,12 +759,12 @@ Public Class frm4DF
                 End If
             Next
 
-            Dim NM As New frmAlmDif(almacen4DF.getAlmacen, "4DF", 0)
+            Dim NM As New frmAlmDif(almacen4DF.getAlmacen, "4DF", tipoForm.Normal)
             NM.MdiParent = Me.ParentForm
             NM.Show()
             NM.Focus()
         Else
-            Dim NM As New frmAlmDif(almacen4DF.getAlmacen, "4DF", 9)
+            Dim NM As New frmAlmDif(almacen4DF.getAlmacen, "4DF", tipoForm.Proyecto)
             NM.ShowDialog()
             NM.Focus()
             NM.Dispose()

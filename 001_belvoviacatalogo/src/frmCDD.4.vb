@@ -143,7 +143,7 @@ Partial Public Class frmCDD
                 End If
             Next
             Dim almacen As DataTable = almacenCDD.getAlmacen
-            With New frmAlmDif(almacen, "CDD", 0)
+            With New frmAlmDif(almacen, "CDD", tipoForm.Normal)
                 .MdiParent = Me.ParentForm
                 .Show()
                 .Focus()
@@ -152,7 +152,7 @@ Partial Public Class frmCDD
             ' Inside a project, the store opens as a modal dialog, so this call waits until it
             ' closes.
             Dim almacen As DataTable = almacenCDD.getAlmacen
-            With New frmAlmDif(almacen, "CDD", 9)
+            With New frmAlmDif(almacen, "CDD", tipoForm.Proyecto)
                 .ShowDialog()
                 .Focus()
                 .Dispose()

@@ -28,13 +28,13 @@ Partial Public Class frmDAV
                 End If
             Next
             Dim dt As DataTable = almacenDAV.getAlmacen
-            Dim f As New frmAlmDif(dt, "DAV", 0)
+            Dim f As New frmAlmDif(dt, "DAV", tipoForm.Normal)
             f.MdiParent = Me.ParentForm()
             f.Show()
             f.Focus()
         Else
             Dim dt As DataTable = almacenDAV.getAlmacen
-            Dim f As New frmAlmDif(dt, "DAV", 9)
+            Dim f As New frmAlmDif(dt, "DAV", tipoForm.Proyecto)
             f.ShowDialog()
             f.Focus()
             f.Dispose()

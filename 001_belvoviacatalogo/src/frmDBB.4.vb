@@ -94,7 +94,7 @@ Partial Public Class frmDBB
 
         Else
             Dim dato = almacenDBB.getAlmacen
-            Dim F As New frmAlmDif(dato, "DBB", 9)
+            Dim F As New frmAlmDif(dato, "DBB", tipoForm.Proyecto)
             F.ShowDialog()
             F.Focus()
             F.Dispose()

@@ -344,14 +344,14 @@ Partial Public Class frmDQJ
             Next
             Dim dt As DataTable = Me.almacenDQJ.getAlmacen()
 
-            Dim frmDIFU As New frmAlmDif(dt, "DQJ", 0)
+            Dim frmDIFU As New frmAlmDif(dt, "DQJ", tipoForm.Normal)
             frmDIFU.MdiParent = Me.ParentForm
             frmDIFU.Show()
             frmDIFU.Focus()
         Else
             Dim dt As DataTable = Me.almacenDQJ.getAlmacen()
 
-            Dim frmDIFU2 As New frmAlmDif(dt, "DQJ", 9)
+            Dim frmDIFU2 As New frmAlmDif(dt, "DQJ", tipoForm.Proyecto)
             frmDIFU2.ShowDialog()
             frmDIFU2.Focus()
             frmDIFU2.Dispose()

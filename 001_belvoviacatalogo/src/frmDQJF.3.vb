@@ -262,14 +262,14 @@ Partial Public Class frmDQJF
             Next
             Dim dt As DataTable = Me.almacenDQJ.getAlmacen()
 
-            Dim frmDIFU As New frmAlmDif(dt, "DQJF", 0)
+            Dim frmDIFU As New frmAlmDif(dt, "DQJF", tipoForm.Normal)
             frmDIFU.MdiParent = Me.ParentForm
             frmDIFU.Show()
             frmDIFU.Focus()
         Else
             Dim dt As DataTable = Me.almacenDQJ.getAlmacen()
 
-            Dim frmDIFU2 As New frmAlmDif(dt, "DQJF", 9)
+            Dim frmDIFU2 As New frmAlmDif(dt, "DQJF", tipoForm.Proyecto)
             frmDIFU2.ShowDialog()
             frmDIFU2.Focus()
             frmDIFU2.Dispose()

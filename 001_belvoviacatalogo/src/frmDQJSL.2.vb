@@ -576,14 +576,14 @@ Partial Public Class frmDQJSL
             Next
             Dim dt As DataTable = Me.almacenDQJSL.getAlmacen()
 
-            Dim frmDIFU As New frmAlmDif(dt, Producto, 0)
+            Dim frmDIFU As New frmAlmDif(dt, Producto, tipoForm.Normal)
             frmDIFU.MdiParent = Me.ParentForm
             frmDIFU.Show()
             frmDIFU.Focus()
         Else
             Dim dt As DataTable = Me.almacenDQJSL.getAlmacen()
 
-            Dim frmDIFU2 As New frmAlmDif(dt, Producto, 9)
+            Dim frmDIFU2 As New frmAlmDif(dt, Producto, tipoForm.Proyecto)
             frmDIFU2.ShowDialog()
             frmDIFU2.Focus()
             frmDIFU2.Dispose()

@@ -800,11 +800,11 @@ Public Class frmDSA
                 End If
             Next
 
-            Dim frmAlm = New frmAlmDif(almacenDSA.getAlmacen, "DSA", 0) With {.MdiParent = ParentForm}
+            Dim frmAlm = New frmAlmDif(almacenDSA.getAlmacen, "DSA", tipoForm.Normal) With {.MdiParent = ParentForm}
             frmAlm.Show()
             frmAlm.Focus()
         Else
-            Dim frmAlm = New frmAlmDif(almacenDSA.getAlmacen, "DSA", 9)
+            Dim frmAlm = New frmAlmDif(almacenDSA.getAlmacen, "DSA", tipoForm.Proyecto)
             frmAlm.ShowDialog()
             frmAlm.Focus()
             frmAlm.Dispose()
