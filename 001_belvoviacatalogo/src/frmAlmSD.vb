@@ -67,8 +67,7 @@ Public Class frmAlmSD
 
     Sub cargaTextos()
         'textos aviso
-        Dim idiomaTextos As clsIdiomas = New clsIdiomas(idioma, "TEXTO")
-        textosTB = idiomaTextos.getListadoDT
+        textosTB = New clsIdiomas(idioma, "TEXTO").getListadoDT
     End Sub
 
     Protected Sub actDatos(ByVal dgw As controles.miDGW, ByVal tabla As DataTable)
