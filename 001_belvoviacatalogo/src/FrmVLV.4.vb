@@ -108,8 +108,8 @@ Partial Public Class frmVLV
   Sub IniCmbCaudal()
     Try
       Dim itemsWK As New List(Of cmbItems)
-      itemsWK.Add(New cmbItems("C", IdiomaObj("btnConstante", CType(idiomaForm, clsGrupo).getListadoDT)))
-      itemsWK.Add(New cmbItems("V", IdiomaObj("btnVariable", CType(idiomaForm, clsGrupo).getListadoDT)))
+      itemsWK.Add(New cmbItems("C", IdiomaObj("btnConstante", idiomaForm.getListadoDT)))
+      itemsWK.Add(New cmbItems("V", IdiomaObj("btnVariable", idiomaForm.getListadoDT)))
       IniCombo(Me.cmbCaudal, itemsWK, "C")
     Catch exc As Exception
       objError.MsgAnexo = "VLV"

@@ -210,7 +210,7 @@ Public Class frmAlmacenCTT
     ''' title falls back to the window title.
     ''' </summary>
     Public Function LoadParameters(titulo As String) As Dictionary(Of String, String)
-        Dim myTextos As DataTable = CType(New clsIdiomas(superFrm.idioma, "texto"), clsGrupo).getListadoDT.Copy()
+        Dim myTextos As DataTable = New clsIdiomas(superFrm.idioma, "texto").getListadoDT.Copy()
 
         If String.IsNullOrEmpty(titulo) Then titulo = miTitulo.Text
 

@@ -122,11 +122,11 @@ Partial Public Class frmCOMBIDQJ
         Try
             Dim lista As New List(Of cmbItems)
 
-            lista.Add(New cmbItems("Z", IdiomaObj("btnImpulsion", CType(idiomaForm, clsGrupo).getListadoDT)))
-            lista.Add(New cmbItems("A", IdiomaObj("btnRetorno", CType(idiomaForm, clsGrupo).getListadoDT)))
+            lista.Add(New cmbItems("Z", IdiomaObj("btnImpulsion", idiomaForm.getListadoDT)))
+            lista.Add(New cmbItems("A", IdiomaObj("btnRetorno", idiomaForm.getListadoDT)))
             ' "C" is offered only without BIM. The default below follows the same rule, so the
             ' preselected value is always in the list.
-            If Not superFrm.withBIM Then lista.Add(New cmbItems("C", IdiomaObj("btnCombi", CType(idiomaForm, clsGrupo).getListadoDT)))
+            If Not superFrm.withBIM Then lista.Add(New cmbItems("C", IdiomaObj("btnCombi", idiomaForm.getListadoDT)))
 
             frmBaseA.IniCombo(cmbAire, lista, If(superFrm.withBIM, "Z", "C"))
 

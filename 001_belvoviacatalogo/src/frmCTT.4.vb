@@ -14,8 +14,8 @@ Partial Public Class frmCTT
         Try
             'VARIABLES
             Dim cmbItems As New List(Of cmbItems)
-            cmbItems.Add(New cmbItems("flow", IdiomaObj("CA01", CType(idiomaForm, Aplicacion.Grupos.clsGrupo).getListadoDT)))
-            cmbItems.Add(New cmbItems("temp", IdiomaObj("CA02", CType(idiomaForm, Aplicacion.Grupos.clsGrupo).getListadoDT)))
+            cmbItems.Add(New cmbItems("flow", IdiomaObj("CA01", idiomaForm.getListadoDT)))
+            cmbItems.Add(New cmbItems("temp", IdiomaObj("CA02", idiomaForm.getListadoDT)))
             'SELECCION DEL COMBO
             IniCombo(cmbCalculo, cmbItems, "flow")
         Catch ex As Exception

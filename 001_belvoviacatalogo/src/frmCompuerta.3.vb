@@ -6,8 +6,8 @@ Partial Public Class frmCompuerta
     Public Sub IniCmbActuador()
         Try
             Dim arr As New List(Of controles.comun.cmbItems)
-            arr.Add(New controles.comun.cmbItems("M", IdiomaObj("A01", DirectCast(idiomaForm, datos.Aplicacion.Grupos.clsGrupo).getListadoDT)))
-            arr.Add(New controles.comun.cmbItems("A", IdiomaObj("A02", DirectCast(idiomaForm, datos.Aplicacion.Grupos.clsGrupo).getListadoDT)))
+            arr.Add(New controles.comun.cmbItems("M", IdiomaObj("A01", idiomaForm.getListadoDT)))
+            arr.Add(New controles.comun.cmbItems("A", IdiomaObj("A02", idiomaForm.getListadoDT)))
             IniCombo(cmbActua, arr, "")
         Catch ex As Exception
             objError.MsgAnexo = "CNVA"
