@@ -330,7 +330,7 @@ Partial Public Class frmDQJ
     End Sub
 
     Public Sub miAlmacen()
-        ' Outside a project, only one store window per product is kept open. An existing DQJF
+        ' Outside a project, only one store window per product is kept open. An existing DQJ
         ' window is brought forward instead of opening a second one.
         If (Proyecto = 0) Then
             For Each k As System.Windows.Forms.Form In Me.MdiParent.MdiChildren

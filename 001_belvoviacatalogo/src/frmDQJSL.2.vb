@@ -562,8 +562,8 @@ Partial Public Class frmDQJSL
     End Sub
 
     Public Sub miAlmacen()
-        ' Outside a project, only one store window per product is kept open. An existing DQJF
-        ' window is brought forward instead of opening a second one.
+        ' Outside a project, only one store window per product is kept open. An existing window
+        ' of this product is brought forward instead of opening a second one.
         If (Proyecto = 0) Then
             For Each k As System.Windows.Forms.Form In Me.MdiParent.MdiChildren
                 If TypeOf k Is frmAlmDif AndAlso (CType(k, frmAlmDif).miProducto = Producto) Then
