@@ -27,18 +27,14 @@ Partial Public Class frmDSC
 
                 End If
             Next
-            Dim myDt As DataTable
-            myDt = almacenDSC.getAlmacen
-            With New frmAlmDif(myDt, "DSC", tipoForm.Normal)
+            With New frmAlmDif(almacenDSC.getAlmacen, "DSC", tipoForm.Normal)
                 .MdiParent = Me.ParentForm
                 .Show()
                 .Focus()
             End With
 
         Else
-            Dim myDt As DataTable
-            myDt = almacenDSC.getAlmacen
-            With New frmAlmDif(myDt, "DSC", tipoForm.Proyecto)
+            With New frmAlmDif(almacenDSC.getAlmacen, "DSC", tipoForm.Proyecto)
                 .ShowDialog()
                 .Focus()
                 .Dispose()
@@ -102,7 +98,7 @@ Partial Public Class frmDSC
     Sub chargeTxtList()
         For Each ctr As Control In pnCalculo.Controls
             If TypeOf (ctr) Is belvovia.controles.mCaja AndAlso ctr.Name.StartsWith("txt") Then
-                CType(allTxt, List(Of belvovia.controles.mCaja)).Add(CType(ctr, belvovia.controles.mCaja))
+                allTxt.Add(CType(ctr, belvovia.controles.mCaja))
             End If
 
         Next
