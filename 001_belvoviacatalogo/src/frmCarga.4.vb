@@ -226,7 +226,7 @@ Partial Public Class frmCarga
             txtIluminacion_r.Text = calc.Iluminacion.ToString("#0")
             txtCargasInt_r.Text = calc.CargaInternaAdicional.ToString("#0")
             txtCargasInteriores_r.Text = calc.CargasInteriores.ToString("#0")
-            txtCargasExteriores_r.Text = (calc.CargasExteriores).ToString("#0")
+            txtCargasExteriores_r.Text = calc.CargasExteriores.ToString("#0")
             txtTotal_R.Text = calc.Total.ToString("#0")
             txtMomento_r.Text = calc.Momento
             mTab.SelectedTab = TabResultado
