@@ -72,8 +72,8 @@ Public Class clsClapetaAlmacen
             nRoWS = dtSilen.NewRow()
 
             ' Only columns that share a name are copied, and each value goes in as text, except
-            ' that a null stays null in the Integer columns. The
-            ' Integer columns F63str to F8000str then convert it, so non-numeric text throws.
+            ' that a null stays null in the Integer columns. The Integer columns F63str to F8000str
+            ' then convert it, so non-numeric text throws.
             For Each miCol As DataColumn In miCalculo.Table.Columns
                 If nRoWS.Table.Columns.Contains(miCol.ColumnName) Then
                     If IsDBNull(miCalculo(miCol.ColumnName)) AndAlso nRoWS.Table.Columns(miCol.ColumnName).DataType IsNot GetType(String) Then

@@ -106,8 +106,8 @@ Public Class clsDIFalmacen
             For Each clmn As DataColumn In miCalculo.Table.Columns
                 ' Only columns present in both tables are copied, matched by name without regard
                 ' to case. Each value becomes text, so a DBNull source becomes "", except in
-                ' non-text columns, where DBNull is kept. Columns the
-                ' source lacks stay DBNull in the new row.
+                ' non-text columns, where DBNull is kept. Columns the source lacks stay DBNull in
+                ' the new row.
                 If (miFilaNew.Table.Columns.Contains(clmn.ColumnName)) Then miFilaNew(clmn.ColumnName) = If(IsDBNull(miCalculo(clmn.ColumnName)) AndAlso miFilaNew.Table.Columns(clmn.ColumnName).DataType IsNot GetType(String), miCalculo(clmn.ColumnName), miCalculo(clmn.ColumnName).ToString)
             Next
             ' The running number is the row count before the add, so the third row gets ID 3 and

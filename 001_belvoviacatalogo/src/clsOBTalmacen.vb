@@ -130,8 +130,8 @@ Public Class clsOBTalmacen
                 retorno(1) &= "B = " & mirow.Item("B").ToString.Trim & " H = " & mirow.Item("H").ToString.Trim & vbCrLf
                 retorno(1) &= IIf(mirow.Item("OPCIONES") = "A", miDic.trTex("ASP"), miDic.trTex("EXP")) & vbCrLf
             Case "UK", "UK-1", "UK-2", "UK-U"
-                ' The block name is "UEKU" with no hyphen, while "UK" and "UK-1" become "UEK" and "UEK-1". The
-                ' description below still uses "UEK-U".
+                ' The block name is "UEKU" with no hyphen, while "UK" and "UK-1" become "UEK" and
+                ' "UEK-1". The description below still uses "UEK-U".
                 If mirow.Item("TIPO").Equals("UK-U") Then
                     retorno(0) = "UEKU"
                 Else

@@ -137,8 +137,7 @@ Public Class frmAlmacenAQS
                 End If
                 dialogo.Dispose()
             End If
-            ' When the list is empty, the Closed handler skips its
-            ' prompt.
+            ' When the list is empty, the Closed handler skips its prompt.
             If Almacen.Count = 0 Then
                 Me.Close()
             End If
