@@ -260,7 +260,7 @@ Partial Public Class frmDSCXL
     Sub chargeTxtList()
         For Each ctr As Control In pnCalculo.Controls
             If TypeOf (ctr) Is belvovia.controles.mCaja AndAlso ctr.Name.StartsWith("txt") Then
-                CType(allTxt, List(Of belvovia.controles.mCaja)).Add(CType(ctr, belvovia.controles.mCaja))
+                allTxt.Add(CType(ctr, belvovia.controles.mCaja))
             End If
 
         Next
