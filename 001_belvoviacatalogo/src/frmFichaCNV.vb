@@ -176,7 +176,7 @@ Public Class frmFichaCNV
       End If
 
     Catch ex As clsError
-      msgError(CType(ex, clsError))
+      msgError(ex)
     Catch ex As Exception
       objError.MsgAnexo = "Configurador"
       objError.Excepcion = ex

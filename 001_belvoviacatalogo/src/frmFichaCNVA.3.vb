@@ -193,7 +193,7 @@ Partial Public Class frmFichaCNVA
             End If
 
         Catch ex As clsError
-            msgError(CType(ex, clsError))
+            msgError(ex)
         Catch ex As Exception
             objError.MsgAnexo = "Configurador"
             objError.Excepcion = ex
