@@ -164,12 +164,12 @@ Partial Public Class frmDSCXL
             ' The line must be locked before the edit dialog opens. It is unlocked after the
             ' dialog, whether or not it was accepted.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
-                Dim coidgo As String = Lin.Item("CODIGO")
+                Dim codigo As String = Lin.Item("CODIGO")
                 Dim texto As String = Lin.Item("TEXTO")
                 ' The stored price is only carried when editing an existing line. Otherwise the
                 ' dialog starts at 0.
                 Dim elPrecio As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
-                Dim er As New frmProyectoLinea(Pos1, Pos2, coidgo, texto, Observa, Unidades, elPrecio, False, "DSCXL", Lin)
+                Dim er As New frmProyectoLinea(Pos1, Pos2, codigo, texto, Observa, Unidades, elPrecio, False, "DSCXL", Lin)
                 Try
                 er.ShowDialog()
 

@@ -165,12 +165,12 @@ Partial Public Class frmDSCXLS
             ' dialog, whether or not it was accepted.
             If modLineas.lockLinea(frmContainer.ProActID, linProyecto) Then
                 Try
-                Dim coidgo As String = Lin.Item("CODIGO")
+                Dim codigo As String = Lin.Item("CODIGO")
                 Dim texto As String = Lin.Item("TEXTO")
                 ' The stored price is only carried when editing an existing line. Otherwise the
                 ' dialog starts at 0.
                 Dim elPrecio As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
-                Using er As New frmProyectoLinea(Pos1, Pos2, coidgo, texto, Observa, Unidades, elPrecio, False, "DSCXLS", Lin)
+                Using er As New frmProyectoLinea(Pos1, Pos2, codigo, texto, Observa, Unidades, elPrecio, False, "DSCXLS", Lin)
                 er.ShowDialog()
 
                 If er.estado Then
