@@ -52,8 +52,8 @@ Partial Public Class frmDSCXL
                     ' The warehouse form opens only when the warehouse has entries.
                     If almacenDSC.getAlmacen.Rows.Count > 0 Then miAlmacen()
                 Case "tsDocumentos"
-                    Dim mam As New frmDocumentos("DSCXL")
-                    mam.Show()
+                    Dim documentos As New frmDocumentos("DSCXL")
+                    documentos.Show()
                 Case "tsSalir" : Close()
             End Select
         Catch ex As clsError
@@ -76,9 +76,9 @@ Partial Public Class frmDSCXL
             End If
         Next
         ' Limits are shown for the currently selected air mode.
-        Dim mam As New frmLimitesNew(Lista, "DSCXL", cmbAire.SelectedValue)
-        mam.MdiParent = ParentForm
-        mam.Show()
+        Dim limites As New frmLimitesNew(Lista, "DSCXL", cmbAire.SelectedValue)
+        limites.MdiParent = ParentForm
+        limites.Show()
     End Sub
 
 
@@ -211,9 +211,9 @@ Partial Public Class frmDSCXL
     Private Sub reLanza()
         Try
 
-            Dim mam As New frmComfort()
-            mam.Show()
-            mam.Focus()
+            Dim confort As New frmComfort()
+            confort.Show()
+            confort.Focus()
         Catch ex As clsError
             msgError(ex)
         Catch ex As Exception
