@@ -65,7 +65,7 @@ Partial Public Class frmDSCP
                     If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaCURV(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaDSCP(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsAlmacen"
                     If almacenDSCP.getAlmacen.Rows.Count > 0 Then miAlmacen()
@@ -123,7 +123,7 @@ Partial Public Class frmDSCP
 #End Region
 
 
-    Private Sub InformaCURV(ByVal l As DataRow)
+    Private Sub InformaDSCP(ByVal l As DataRow)
         Try
             If Not codeRefresh(l, _nwCode) Then Exit Sub
 

@@ -68,7 +68,7 @@ Partial Public Class frmDSCPLASTER
                     If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaCURV(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaDSCPL(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsAlmacen"
                     If almacenDSCPL.getAlmacen.Rows.Count > 0 Then miAlmacen()
@@ -126,7 +126,7 @@ Partial Public Class frmDSCPLASTER
 #End Region
 
 
-    Private Sub InformaCURV(ByVal l As DataRow)
+    Private Sub InformaDSCPL(ByVal l As DataRow)
         Try
             If Not codeRefresh(l, _nwCode) Then Exit Sub
 
