@@ -25,7 +25,7 @@ Partial Public Class frmDSX
         Try
             Select Case e.ClickedItem.Name
                 Case "tsBIM"
-                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootDSC(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootDSX(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsInfo"           '------------Tool Truco
                     showlimits()

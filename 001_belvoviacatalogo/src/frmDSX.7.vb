@@ -31,7 +31,7 @@ Partial Public Class frmDSX
         End If
     End Sub
 
-    Private Sub shootDSC(ByVal l As DataRow)
+    Private Sub shootDSX(ByVal l As DataRow)
         Try
             If Not codeRefresh(l, _nwCode) Then Exit Sub
 

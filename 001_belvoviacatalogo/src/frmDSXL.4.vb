@@ -25,7 +25,7 @@ Partial Public Class frmDSXL
         Try
             Select Case e.ClickedItem.Name
                 Case "tsBIM"
-                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootDSC(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then shootDSXL(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsInfo"           '------------Tool Truco
                     showlimits()
