@@ -4,7 +4,7 @@ Imports belvovia.controles
 Imports belvovia.datos.Excepcion
 
 ''' <summary>
-''' The BIM part of the DSC form: which toolbar buttons a BIM host shows, and the export of one
+''' The BIM part of the DSX form: which toolbar buttons a BIM host shows, and the export of one
 ''' model, as the other linear diffuser forms have them.
 ''' </summary>
 Partial Public Class frmDSX

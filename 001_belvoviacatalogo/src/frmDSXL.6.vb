@@ -4,13 +4,13 @@ Imports ZenlaTo.Difusores
 Imports belvovia.controles
 
 ''' <summary>
-''' The curved DSC form's store, filter, reopening, box locking and code, as the DSCXL form has them.
+''' The DSXL form's store, filter, reopening, box locking and code, as the DSCXL form has them.
 ''' </summary>
 Partial Public Class frmDSXL
     Inherits belvovia.controles.frmBaseA
 
     Public Sub miAlmacen()
-        ' Without a project, an open stock window for DSCU is reused instead of opening a second
+        ' Without a project, an open stock window for DSXL is reused instead of opening a second
         ' one. With a project, the window opens modally in calculation mode.
         If Proyecto = enumLlamaCalc.NoP Then
             For Each forma As Form In Me.MdiParent.MdiChildren
@@ -199,8 +199,8 @@ Partial Public Class frmDSXL
     End Sub
     Function codigoOn() As String
         Try
-            ' Twelve parts joined by "-", in the order of the calculator's CreaCodigo (the curved code
-            ' without the radius); L = 1200 gives the length part "01200".
+            ' Twelve parts joined by "-", in the order of the calculator's CreaCodigo; L = 1200
+            ' gives the length part "01200".
             Return String.Format("{0}-{1}-{2}-{3}-{4}-{5}-{6}-{7}-{8}-{9}-{10}-{11}",
                                   "DSXL",
                                   "1",
