@@ -23,7 +23,7 @@ Partial Public Class frmDSCPLASTER
     Public Sub Estilo(ByRef df As miDGW)
         ' Columns are cleared first, so calling Estilo again rebuilds the grid and does not add
         ' columns twice.
-        DirectCast(df, DataGridView).Columns.Clear()
+        df.Columns.Clear()
 
         df.colorBelvovia = True
         df.miStilo(False, True, misFiltros, False)
