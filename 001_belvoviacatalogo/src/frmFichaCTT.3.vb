@@ -169,7 +169,7 @@ Partial Public Class frmFichaCTT
             End If
 
         Catch ex As datos.Excepcion.clsError
-            msgError(CType(ex, datos.Excepcion.clsError))
+            msgError(ex)
         Catch ex As Exception
             objError.MsgAnexo = "Configurador"
             objError.Excepcion = ex
