@@ -160,32 +160,32 @@ Partial Public Class frmDisa
             Dim strFiltro As String = ""
             Dim strTagTex As String = ""
 
-            Dim Celda As DataGridCell = CType(dgSeleccion, DataGrid).CurrentCell
+            Dim Celda As DataGridCell = dgSeleccion.CurrentCell
 
-            Dim TipoCol As String = CType(dgSeleccion, DataGrid).TableStyles(0).GridColumnStyles(Celda.ColumnNumber).MappingName.ToString()
+            Dim TipoCol As String = dgSeleccion.TableStyles(0).GridColumnStyles(Celda.ColumnNumber).MappingName.ToString()
             ' MODELO, TOBERAS and NW are compared as quoted text; the other columns are compared
             ' unquoted as numbers. A column not listed here adds no filter.
             If TipoCol = "MODELO" Then
-                strFiltro = "MODELO ='" & dtDISA.DefaultView(CType(dgSeleccion, DataGrid).CurrentRowIndex).Row("MODELO") & "'"
-                strTagTex = "MOD=" & dtDISA.DefaultView(CType(dgSeleccion, DataGrid).CurrentRowIndex).Row("MODELO") & " "
+                strFiltro = "MODELO ='" & dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row("MODELO") & "'"
+                strTagTex = "MOD=" & dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row("MODELO") & " "
             ElseIf TipoCol = "RANURAS" Then
-                strFiltro = "RANURAS =" & dtDISA.DefaultView(CType(dgSeleccion, DataGrid).CurrentRowIndex).Row("RANURAS")
-                strTagTex = "S=" & dtDISA.DefaultView(CType(dgSeleccion, DataGrid).CurrentRowIndex).Row("RANURAS") & " "
+                strFiltro = "RANURAS =" & dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row("RANURAS")
+                strTagTex = "S=" & dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row("RANURAS") & " "
             ElseIf TipoCol = "TOBERAS" Then
-                strFiltro = "TOBERAS ='" & dtDISA.DefaultView(CType(dgSeleccion, DataGrid).CurrentRowIndex).Row("TOBERAS") & "'"
-                strTagTex = "D=" & dtDISA.DefaultView(CType(dgSeleccion, DataGrid).CurrentRowIndex).Row("TOBERAS") & " "
+                strFiltro = "TOBERAS ='" & dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row("TOBERAS") & "'"
+                strTagTex = "D=" & dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row("TOBERAS") & " "
             ElseIf TipoCol = "LONGITUD" Then
-                strFiltro = "LONGITUD =" & dtDISA.DefaultView(CType(dgSeleccion, DataGrid).CurrentRowIndex).Row("LONGITUD")
-                strTagTex = "L=" & dtDISA.DefaultView(CType(dgSeleccion, DataGrid).CurrentRowIndex).Row("LONGITUD") & " "
+                strFiltro = "LONGITUD =" & dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row("LONGITUD")
+                strTagTex = "L=" & dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row("LONGITUD") & " "
             ElseIf TipoCol = "NW" Then
-                strFiltro = "NW ='" & dtDISA.DefaultView(CType(dgSeleccion, DataGrid).CurrentRowIndex).Row("NW") & "'"
-                strTagTex = "NW=" & dtDISA.DefaultView(CType(dgSeleccion, DataGrid).CurrentRowIndex).Row("NW") & " "
+                strFiltro = "NW ='" & dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row("NW") & "'"
+                strTagTex = "NW=" & dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row("NW") & " "
             ElseIf TipoCol = "CONEXIONES" Then
-                strFiltro = "CONEXIONES =" & dtDISA.DefaultView(CType(dgSeleccion, DataGrid).CurrentRowIndex).Row("CONEXIONES")
-                strTagTex = "S=" & dtDISA.DefaultView(CType(dgSeleccion, DataGrid).CurrentRowIndex).Row("CONEXIONES") & " "
+                strFiltro = "CONEXIONES =" & dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row("CONEXIONES")
+                strTagTex = "S=" & dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row("CONEXIONES") & " "
             ElseIf TipoCol = "DIAMETRO" Then
-                strFiltro = "DIAMETRO =" & dtDISA.DefaultView(CType(dgSeleccion, DataGrid).CurrentRowIndex).Row("DIAMETRO")
-                strTagTex = "Ø=" & dtDISA.DefaultView(CType(dgSeleccion, DataGrid).CurrentRowIndex).Row("DIAMETRO") & " "
+                strFiltro = "DIAMETRO =" & dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row("DIAMETRO")
+                strTagTex = "Ø=" & dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row("DIAMETRO") & " "
             End If
 
             If strFiltro <> "" Then
@@ -289,7 +289,7 @@ Partial Public Class frmDisa
         Dim Lin As DataRow = Nothing
         ' With an empty table Lin stays Nothing, and pintaGx receives no row.
         If dtDISA.Rows.Count > 0 Then
-            Lin = dtDISA.DefaultView(CType(dgSeleccion, DataGrid).CurrentRowIndex).Row
+            Lin = dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row
         End If
 
 
@@ -330,7 +330,7 @@ Partial Public Class frmDisa
     End Sub
     Private Sub txtLG_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLG.Validated
         ' Before the first calculation the grid has no current row, and there is no line to check.
-        If CType(dgSeleccion, DataGrid).CurrentRowIndex >= 0 Then revisaLG(dtDISA.DefaultView(CType(dgSeleccion, DataGrid).CurrentRowIndex).Row)
+        If dgSeleccion.CurrentRowIndex >= 0 Then revisaLG(dtDISA.DefaultView(dgSeleccion.CurrentRowIndex).Row)
     End Sub
 
     ''' <summary>
