@@ -49,7 +49,7 @@ Public Class frmDocumentos
             rutaDoc = superFrm.rutaGaleria.Replace("\EN\", "\NL\")
         End If
 
-        ' Must be built before CargarIdiomas, which reads its list through the clsGrupo cast.
+        ' Must be built before CargarIdiomas, which reads its list.
         idiomaForm = New clsIdiomas(superFrm.idioma, Me.Name)
         CargarIdiomas()
         Me.Location = New Point(2, 50)
@@ -66,8 +66,8 @@ Public Class frmDocumentos
     Private Sub CargarIdiomas()
         Try
             'Comprueba idiomas
-            revisaIdioma(Me, CType(idiomaForm, clsGrupo).getListadoDT())
-            revisaTT(Me, CType(idiomaForm, clsGrupo).getListadoDT())
+            revisaIdioma(Me, idiomaForm.getListadoDT())
+            revisaTT(Me, idiomaForm.getListadoDT())
 
             Me.Text = miTitulo.Text
         Catch ex As Exception
