@@ -160,8 +160,8 @@ Partial Public Class frmMWSK
                     ' If no model matches but a power value was returned, offer to retry with it.
                     ' Yes writes it to txtPOI and recalculates with the default cell count of 0.
                     If iModel.oPotencia1 <> 0 Then
-                        Dim OofrmAvisoNw = New belvovia.controles.frmAvisoNw(SacaError("5207", textosTB) & " dB(A) = " & iModel.oPotencia1 & "  ?", "", 1, 1) : If OofrmAvisoNw.ShowDialog = DialogResult.Yes Then txtPOI.Text = iModel.oPotencia1 : Calcula()
-                        OofrmAvisoNw.Dispose()
+                        Dim aviso = New belvovia.controles.frmAvisoNw(SacaError("5207", textosTB) & " dB(A) = " & iModel.oPotencia1 & "  ?", "", 1, 1) : If aviso.ShowDialog = DialogResult.Yes Then txtPOI.Text = iModel.oPotencia1 : Calcula()
+                        aviso.Dispose()
                     Else
                         ' This is caught below and shown as an error message.
                         Throw New Exception(SacaError("5204", textosTB))
@@ -250,7 +250,7 @@ Partial Public Class frmMWSK
             If modProyecto.okProyecto(frmContainer.ProActID) = False Then frmContainer.ProActID = 0
 
             If frmContainer.ProActID = 0 Then
-                Dim OofrmAvisoNw = New frmAvisoNw(SacaError("202", textosTB), "", 0) : OofrmAvisoNw.ShowDialog() : OofrmAvisoNw.Dispose() : cosas.abreProDia(Me)
+                Dim aviso = New frmAvisoNw(SacaError("202", textosTB), "", 0) : aviso.ShowDialog() : aviso.Dispose() : cosas.abreProDia(Me)
                 ' The user can close the project dialog without choosing a project, which leaves
                 ' the ID at 0.
                 If frmContainer.ProActID = 0 Then Exit Sub
@@ -268,9 +268,9 @@ Partial Public Class frmMWSK
                     .ShowDialog()
                     If .estado Then
                         If linProyecto <> 0 Then
-                            Dim OofrmAvisoNw = New frmAvisoNw(SacaError("5211", textosTB) & "?", "", 3, 1) : OofrmAvisoNw.ShowDialog()
-                            If OofrmAvisoNw.DialogResult = DialogResult.Yes Then modLineas.unlockLinea(frmContainer.ProActID, linProyecto) : linProyecto = 0
-                            OofrmAvisoNw.Dispose()
+                            Dim aviso = New frmAvisoNw(SacaError("5211", textosTB) & "?", "", 3, 1) : aviso.ShowDialog()
+                            If aviso.DialogResult = DialogResult.Yes Then modLineas.unlockLinea(frmContainer.ProActID, linProyecto) : linProyecto = 0
+                            aviso.Dispose()
                         End If
                         modLineas.FichaLin(linProyecto, frmContainer.ProActID, .txtPos1.Text, .txtPos2.Text, .txtArticulo.Text, .txtDescripcion.Text, .txtUnidades.Text, .txtPrecio.Text, Lin("TIPO").ToString.Trim, .txtObservaciones.Text, "", filaXML(Lin), "", IIf(Lin("TIPO") = "MWK", "", .comercialXML))
                         modLineas.setLinea(linProyecto)
