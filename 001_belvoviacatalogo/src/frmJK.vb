@@ -510,9 +510,9 @@ Public Class frmJK
             If Not estadoProyecto Then frmContainer.ProActID = 0
 
             If frmContainer.ProActID = 0 Then
-                Dim nw As New belvovia.controles.frmAvisoNw(Me.SacaError("202", superFrm.textosTB), "", 0)
-                nw.ShowDialog()
-                nw.Dispose()
+                Dim aviso As New belvovia.controles.frmAvisoNw(Me.SacaError("202", superFrm.textosTB), "", 0)
+                aviso.ShowDialog()
+                aviso.Dispose()
                 Call cosas.abreProDia(Me)
                 If frmContainer.ProActID = 0 Then Exit Sub
             End If

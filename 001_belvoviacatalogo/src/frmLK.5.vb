@@ -341,10 +341,10 @@ Partial Public Class frmLK
                 If ctr.estado Then
 
                     If linProyecto <> 0 Then
-                        Using native As New frmAvisoNw(SacaError("5211", textosTB) + "?",
+                        Using aviso As New frmAvisoNw(SacaError("5211", textosTB) + "?",
                                                        "", frmAvisoNw.TipoAviso.Preguntar, 1, Nothing)
-                            native.ShowDialog()
-                            If native.DialogResult = DialogResult.Yes Then
+                            aviso.ShowDialog()
+                            If aviso.DialogResult = DialogResult.Yes Then
                                 modLineas.unlockLinea(
                                 FrmContainer.ProActID, linProyecto)
                                 linProyecto = 0

@@ -48,9 +48,9 @@ Partial Public Class frmLWD
                 LineaNueva.ShowDialog()
                 If LineaNueva.estado = True Then
                     If linProyecto <> 0 Then       ' ---- Si esta usando Otra tiene que Borrar la que estaba 
-                        Using dobleLinea = New belvovia.controles.frmAvisoNw(SacaError("5211", belvovia.controles.superFrm.textosTB) + "?", "", 3, 1)
-                            dobleLinea.ShowDialog()
-                            If dobleLinea.DialogResult = Windows.Forms.DialogResult.Yes Then
+                        Using aviso = New belvovia.controles.frmAvisoNw(SacaError("5211", belvovia.controles.superFrm.textosTB) + "?", "", 3, 1)
+                            aviso.ShowDialog()
+                            If aviso.DialogResult = Windows.Forms.DialogResult.Yes Then
                                 ' Releasing the old line's lock and setting linProyecto to 0 first
                                 ' means FichaLin gets 0, which marks a line that is not yet in the
                                 ' project, instead of the old line number.
@@ -293,12 +293,12 @@ Partial Public Class frmLWD
     Private Sub DataGridView1_CellMouseDoubleClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgModels.CellMouseDoubleClick
         If Not superFrm.withBIMLinear Then
             If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
-                Dim CargaLinea As New frmAvisoNw(SacaError("5206", superFrm.textosTB), "", 1, 1)
-                CargaLinea.ShowDialog()
-                If CargaLinea.DialogResult = DialogResult.Yes Then
+                Dim aviso As New frmAvisoNw(SacaError("5206", superFrm.textosTB), "", 1, 1)
+                aviso.ShowDialog()
+                If aviso.DialogResult = DialogResult.Yes Then
                     almacenLWD.cargaUno(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                 End If
-                Call CargaLinea.Dispose()
+                Call aviso.Dispose()
             End If
         End If
     End Sub

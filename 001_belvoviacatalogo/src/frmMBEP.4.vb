@@ -163,10 +163,10 @@ Partial Public Class frmMBEP
 						Case DataGrid.HitTestType.ColumnHeader
 					End Select
 				Case 2
-					Dim ConCargaMbf = New controles.frmAvisoNw(SacaError("5206", controles.superFrm.textosTB), "", 1, 1, Nothing)
-					ConCargaMbf.ShowDialog()
-					If ConCargaMbf.DialogResult = System.Windows.Forms.DialogResult.Yes Then almacenMBEP.cargaUno(dtReguladores.DefaultView(dgSeleccion.CurrentRowIndex).Row)
-					ConCargaMbf.Dispose()
+					Dim aviso = New controles.frmAvisoNw(SacaError("5206", controles.superFrm.textosTB), "", 1, 1, Nothing)
+					aviso.ShowDialog()
+					If aviso.DialogResult = System.Windows.Forms.DialogResult.Yes Then almacenMBEP.cargaUno(dtReguladores.DefaultView(dgSeleccion.CurrentRowIndex).Row)
+					aviso.Dispose()
 			End Select
 
 		Catch ex As Excepcion.clsError

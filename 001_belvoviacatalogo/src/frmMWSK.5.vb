@@ -150,13 +150,13 @@ Partial Public Class frmMWSK
         ' and are ignored.
         If superFrm.withBIMLinear = False Then
             If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
-                Dim Final = New frmAvisoNw(SacaError("5206", superFrm.textosTB), "", 1, 1, Nothing)
-                Final.ShowDialog()
-                If (Final.DialogResult = System.Windows.Forms.DialogResult.Yes) Then
+                Dim aviso = New frmAvisoNw(SacaError("5206", superFrm.textosTB), "", 1, 1, Nothing)
+                aviso.ShowDialog()
+                If (aviso.DialogResult = System.Windows.Forms.DialogResult.Yes) Then
                     ' The grid index is resolved through DefaultView, as in Gd_move.
                     almacenSD.cargaSilenciador(dtModels.DefaultView(dgModels.CurrentRow.Index).Row, Nothing)
                 End If
-                Final.Dispose()
+                aviso.Dispose()
 
             End If
         End If

@@ -351,11 +351,11 @@ Partial Public Class frmPA
                 Ficha.ShowDialog()
                 If Ficha.estado Then
                     If linProyecto <> 0 Then
-                        Using l As New frmAvisoNw(SacaError("5211", superFrm.textosTB) & "?", "", 3, 1, Nothing)
-                            l.ShowDialog()
+                        Using aviso As New frmAvisoNw(SacaError("5211", superFrm.textosTB) & "?", "", 3, 1, Nothing)
+                            aviso.ShowDialog()
                             ' Yes releases the existing line and clears linProyecto before
                             ' FichaLin, so FichaLin receives 0 instead of that line's id.
-                            If l.DialogResult = System.Windows.Forms.DialogResult.Yes Then
+                            If aviso.DialogResult = System.Windows.Forms.DialogResult.Yes Then
                                 modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                                 linProyecto = 0
                             End If

@@ -215,17 +215,17 @@ Partial Public Class frmPA
         ' When withBIMLinear is set, double-click never loads a model.
         If superFrm.withBIMLinear Then Exit Sub
         If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
-            Dim msgDemo As frmAvisoNw
+            Dim aviso As frmAvisoNw
 
-            msgDemo = New frmAvisoNw(SacaError("5206", superFrm.textosTB), "", 1, 1, Nothing)
-            msgDemo.ShowDialog()
-            If msgDemo.DialogResult = Windows.Forms.DialogResult.Yes Then
+            aviso = New frmAvisoNw(SacaError("5206", superFrm.textosTB), "", 1, 1, Nothing)
+            aviso.ShowDialog()
+            If aviso.DialogResult = Windows.Forms.DialogResult.Yes Then
                 ' The model is loaded only when the notice is answered Yes, and it is taken from
                 ' CurrentRow, not e.RowIndex.
                 almacenPA.cargaUno(Me.dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
             End If
             ' Forms shown with ShowDialog are not disposed on close, so this is done by hand.
-            msgDemo.Dispose()
+            aviso.Dispose()
         End If
     End Sub
 

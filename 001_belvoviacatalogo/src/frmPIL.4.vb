@@ -271,12 +271,12 @@ Partial Public Class frmPIL
         ' The double-click stores a model only when withBIMLinear is off and a data cell, not a
         ' header, was clicked. The row is stored only after the dialog returns Yes.
         If Not belvovia.controles.superFrm.withBIMLinear AndAlso e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
-            Dim bim As New frmAvisoNw(MyBase.SacaError("5206", controles.superFrm.textosTB), "", 1, 1, Nothing)
-            bim.ShowDialog()
-            If bim.DialogResult = DialogResult.Yes Then
+            Dim aviso As New frmAvisoNw(MyBase.SacaError("5206", controles.superFrm.textosTB), "", 1, 1, Nothing)
+            aviso.ShowDialog()
+            If aviso.DialogResult = DialogResult.Yes Then
                 Me.almacenPIL.cargaUno(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
             End If
-            bim.Dispose()
+            aviso.Dispose()
         End If
     End Sub
 

@@ -370,9 +370,9 @@ Public Class frmSVAFS
                 Proyecto.ShowDialog()
                 If Proyecto.estado Then
                     If Me.linProyecto <> 0 Then
-                        Using valido As New frmAvisoNw(Me.SacaError("5211", superFrm.textosTB) + "?", "", 3, 1, Nothing)
-                            valido.ShowDialog()
-                            If valido.DialogResult = Windows.Forms.DialogResult.Yes Then
+                        Using aviso As New frmAvisoNw(Me.SacaError("5211", superFrm.textosTB) + "?", "", 3, 1, Nothing)
+                            aviso.ShowDialog()
+                            If aviso.DialogResult = Windows.Forms.DialogResult.Yes Then
                                 modLineas.unlockLinea(frmContainer.ProActID, Me.linProyecto)
                                 Me.linProyecto = 0
                             End If
@@ -561,12 +561,12 @@ Public Class frmSVAFS
         ' Keeping a row in the store is not offered in Linear BIM mode. The index checks exclude
         ' clicks on headers.
         If Not superFrm.withBIMLinear AndAlso e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
-            Dim valido As New frmAvisoNw(Me.SacaError("5206", superFrm.textosTB), "", 1, 1, Nothing)
-            valido.ShowDialog()
-            If valido.DialogResult = Windows.Forms.DialogResult.Yes Then
+            Dim aviso As New frmAvisoNw(Me.SacaError("5206", superFrm.textosTB), "", 1, 1, Nothing)
+            aviso.ShowDialog()
+            If aviso.DialogResult = Windows.Forms.DialogResult.Yes Then
                 almacenSVAFS.cargaUno(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
             End If
-            valido.Dispose()
+            aviso.Dispose()
         End If
     End Sub
 

@@ -248,13 +248,13 @@ Partial Public Class frmVQEX
 
         ' Double-clicks on headers give negative indices and are ignored.
         If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
-            Dim frmVectDXFOpenAviso As New frmAvisoNw(Me.SacaError("5206", textosTB), "", 1, 1, Nothing)
-            frmVectDXFOpenAviso.ShowDialog()
-            If frmVectDXFOpenAviso.DialogResult = Windows.Forms.DialogResult.Yes Then
+            Dim aviso As New frmAvisoNw(Me.SacaError("5206", textosTB), "", 1, 1, Nothing)
+            aviso.ShowDialog()
+            If aviso.DialogResult = Windows.Forms.DialogResult.Yes Then
                 almacenVQEX.cargaUno(dtReguladores.DefaultView.Item(Me.dgSeleccion.CurrentRow.Index).Row)
             End If
             ' A form shown with ShowDialog is not disposed when it closes, so it is disposed here.
-            frmVectDXFOpenAviso.Dispose()
+            aviso.Dispose()
             Exit Sub
         End If
 

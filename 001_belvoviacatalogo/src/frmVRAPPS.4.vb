@@ -85,13 +85,13 @@ Partial Public Class frmVRAPPS
             If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
 
                 Dim tx As String = Me.SacaError("5206", controles.superFrm.textosTB)
-                Dim xx As New controles.frmAvisoNw(tx, "", 1, 1)
-                xx.ShowDialog()
-                If xx.DialogResult = DialogResult.Yes Then
+                Dim aviso As New controles.frmAvisoNw(tx, "", 1, 1)
+                aviso.ShowDialog()
+                If aviso.DialogResult = DialogResult.Yes Then
                     ' Loads the model only when the user answers Yes in the notice.
                     Call almacenVRAPPS.cargaUno(dtReguladores.DefaultView(dgSeleccion.CurrentRow.Index).Row)
                 End If
-                xx.Dispose()
+                aviso.Dispose()
             End If
         End If
     End Sub
