@@ -38,23 +38,23 @@ Partial Public Class frmKWBx
 
                 ' Only an existing line passes its stored price into the dialog. A new line
                 ' (number 0) starts at 0.
-                Dim Black As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
-                Using frm As New frmProyectoLinea(Pos1, Pos2, Ref, texto, Observa, Unidades, Black, False, "KWB", Lin)
+                Dim precioLinea As Double = IIf(linProyecto <> 0, CDbl(precio), 0)
+                Using frm As New frmProyectoLinea(Pos1, Pos2, Ref, texto, Observa, Unidades, precioLinea, False, "KWB", Lin)
                 frm.ShowDialog()
                 If frm.estado Then
 
                     If linProyecto <> 0 Then
-                        Dim tmp As Form = New frmAvisoNw(SacaError("5211", superFrm.textosTB) & "?", , 3)
+                        Dim aviso As Form = New frmAvisoNw(SacaError("5211", superFrm.textosTB) & "?", , 3)
 
-                        tmp.ShowDialog()
+                        aviso.ShowDialog()
 
                         ' Answering Yes releases the lock on the existing line and sets the number
                         ' to 0. FichaLin then receives 0 instead of that line's number.
-                        If tmp.DialogResult = DialogResult.Yes Then
+                        If aviso.DialogResult = DialogResult.Yes Then
                             modLineas.unlockLinea(frmContainer.ProActID, linProyecto)
                             linProyecto = 0
                         End If
-                        tmp.Dispose()
+                        aviso.Dispose()
                     End If
 
                     modLineas.FichaLin(linProyecto, frmContainer.ProActID, frm.txtPos1.Text, frm.txtPos2.Text, frm.txtArticulo.Text, frm.txtDescripcion.Text, frm.txtUnidades.Text, frm.txtPrecio.Text, "KWB", frm.txtObservaciones.Text, "", varios.filaXML(Lin), "", frm.comercialXML)
