@@ -9,7 +9,7 @@ Imports GalvaVia
 Partial Public Class frmLK
     Inherits belvovia.controles.frmBaseA
 
-    Private Sub frmKG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLK_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' Linear takes precedence when both BIM flags are set; an empty string is passed when
             ' neither is set.
