@@ -434,10 +434,10 @@ Partial Public Class frmKG
                         End Using
                     End If
 
-                    modLineas.FichaLin(linProyecto, FrmContainer.ProActID, CStr(ctr.txtPos1.Text),
-                                       CStr(ctr.txtPos2.Text), CStr(ctr.txtArticulo.Text),
-                                       CStr(ctr.txtDescripcion.Text), CDbl(ctr.txtUnidades.Text),
-                                       CDbl(ctr.txtPrecio.Text), "KG", CStr(ctr.txtObservaciones.Text), "",
+                    modLineas.FichaLin(linProyecto, FrmContainer.ProActID, ctr.txtPos1.Text,
+                                       ctr.txtPos2.Text, ctr.txtArticulo.Text,
+                                       ctr.txtDescripcion.Text, CDbl(ctr.txtUnidades.Text),
+                                       CDbl(ctr.txtPrecio.Text), "KG", ctr.txtObservaciones.Text, "",
                                        filaXML(Lin), "", ctr.comercialXML)
                     modLineas.setLinea(linProyecto)
 

@@ -352,10 +352,10 @@ Partial Public Class frmLK
                         End Using
                     End If
 
-                    modLineas.FichaLin(linProyecto, FrmContainer.ProActID, CStr(ctr.txtPos1.Text),
-                                       CStr(ctr.txtPos2.Text), CStr(ctr.txtArticulo.Text),
-                                       CStr(ctr.txtDescripcion.Text), CDbl(ctr.txtUnidades.Text),
-                                       CDbl(ctr.txtPrecio.Text), "LK", CStr(ctr.txtObservaciones.Text), "",
+                    modLineas.FichaLin(linProyecto, FrmContainer.ProActID, ctr.txtPos1.Text,
+                                       ctr.txtPos2.Text, ctr.txtArticulo.Text,
+                                       ctr.txtDescripcion.Text, CDbl(ctr.txtUnidades.Text),
+                                       CDbl(ctr.txtPrecio.Text), "LK", ctr.txtObservaciones.Text, "",
                                        filaXML(Lin), "", ctr.comercialXML)
                     modLineas.setLinea(linProyecto)
 
