@@ -14,8 +14,8 @@ Partial Public Class frmIBQ
     Public Sub IniCmbTemperatura()
         Try
             Dim items As New List(Of cmbItems)
-            items.Add(New cmbItems("F", IdiomaObj("btnFrio", CType(idiomaForm, datos.Aplicacion.Grupos.clsGrupo).getListadoDT)))
-            items.Add(New cmbItems("C", IdiomaObj("btnCalor", CType(idiomaForm, datos.Aplicacion.Grupos.clsGrupo).getListadoDT)))
+            items.Add(New cmbItems("F", IdiomaObj("btnFrio", idiomaForm.getListadoDT)))
+            items.Add(New cmbItems("C", IdiomaObj("btnCalor", idiomaForm.getListadoDT)))
             frmBaseA.IniCombo(cmbTemperatura, items, "F")
         Catch ex As Exception
             objError.MsgAnexo = "COMBI"

@@ -19,8 +19,8 @@ Partial Public Class frmKG
             Dim Data As New List(Of controles.comun.cmbItems)
             ' "F" is the cooling entry and "C" the heating entry. The ceiling and diagram logic
             ' tests these codes, and cooling is the default.
-            Data.Add(New controles.comun.cmbItems("F", IdiomaObj("btnFrio", CType(idiomaForm, datos.Aplicacion.Grupos.clsGrupo).getListadoDT)))
-            Data.Add(New controles.comun.cmbItems("C", IdiomaObj("btnCalor", CType(idiomaForm, datos.Aplicacion.Grupos.clsGrupo).getListadoDT)))
+            Data.Add(New controles.comun.cmbItems("F", IdiomaObj("btnFrio", idiomaForm.getListadoDT)))
+            Data.Add(New controles.comun.cmbItems("C", IdiomaObj("btnCalor", idiomaForm.getListadoDT)))
             IniCombo(Me.cmbTemperatura, Data, "F")
         Catch ex As Exception
             objError.MsgAnexo = "COMBI"
@@ -31,8 +31,8 @@ Partial Public Class frmKG
     Public Sub IniCmbProyeccion()
         Try
             Dim Data As New List(Of controles.comun.cmbItems)
-            Data.Add(New controles.comun.cmbItems("R", IdiomaObj("btnRvena", CType(idiomaForm, datos.Aplicacion.Grupos.clsGrupo).getListadoDT)))
-            Data.Add(New controles.comun.cmbItems("C", IdiomaObj("btnCvena", CType(idiomaForm, datos.Aplicacion.Grupos.clsGrupo).getListadoDT)))
+            Data.Add(New controles.comun.cmbItems("R", IdiomaObj("btnRvena", idiomaForm.getListadoDT)))
+            Data.Add(New controles.comun.cmbItems("C", IdiomaObj("btnCvena", idiomaForm.getListadoDT)))
             IniCombo(Me.cmbProyeccion, Data, "R")
         Catch ex As Exception
             objError.MsgAnexo = "KG"

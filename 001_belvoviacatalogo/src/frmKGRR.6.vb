@@ -105,7 +105,7 @@ Partial Public Class frmKGRR : Inherits controles.frmBaseA
             If dtModels.DefaultView.Count < 1 Then Return
             Dim oFilt As String = ""
             Dim Txt As String = ""
-            Dim miCell = CType(dgModels, DataGridView).CurrentCell
+            Dim miCell = dgModels.CurrentCell
             Dim cpg = miCell.DataGridView.Columns(miCell.ColumnIndex).Name
             Dim cphead = miCell.DataGridView.Columns(miCell.ColumnIndex).HeaderText
             ' Only columns listed in misFiltros are filtered. A column that already has a clause

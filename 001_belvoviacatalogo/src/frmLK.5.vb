@@ -21,8 +21,8 @@ Partial Public Class frmLK
             Dim Data As New List(Of controles.comun.cmbItems)
             ' "F" is the cooling entry and "C" the heating entry. The ceiling and diagram logic
             ' tests these codes, and cooling is the default.
-            Data.Add(New controles.comun.cmbItems("F", IdiomaObj("btnFrio", CType(idiomaForm, datos.Aplicacion.Grupos.clsGrupo).getListadoDT)))
-            Data.Add(New controles.comun.cmbItems("C", IdiomaObj("btnCalor", CType(idiomaForm, datos.Aplicacion.Grupos.clsGrupo).getListadoDT)))
+            Data.Add(New controles.comun.cmbItems("F", IdiomaObj("btnFrio", idiomaForm.getListadoDT)))
+            Data.Add(New controles.comun.cmbItems("C", IdiomaObj("btnCalor", idiomaForm.getListadoDT)))
             IniCombo(Me.cmbTemperatura, Data, "F")
         Catch ex As Exception
             objError.MsgAnexo = "COMBI"

@@ -285,7 +285,7 @@ Partial Public Class frmMWSK
             lista.Add(New controles.comun.cmbItems(4, "Lwa"))
             ' IDs 1 to 4 choose which quantity is solved for; ID 0 carries a translated label and
             ' disables the calculation.
-            lista.Add(New controles.comun.cmbItems(0, IdiomaObj("AT", CType(idiomaForm, belvovia.datos.Aplicacion.Grupos.clsGrupo).getListadoDT)))
+            lista.Add(New controles.comun.cmbItems(0, IdiomaObj("AT", idiomaForm.getListadoDT)))
 
             Call MyBase.IniCombo(cmbCalculo, lista, 1)
 

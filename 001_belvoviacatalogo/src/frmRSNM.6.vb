@@ -78,7 +78,7 @@ Partial Public Class frmRSNM
             ' Columns are rebuilt before binding. Estilo reads dtModels, not tabla, so dtModels
             ' must already be set.
             Estilo(dgw)
-            CType(dgw, DataGridView).DataSource = tabla
+            dgw.DataSource = tabla
             dgw.Invalidate()
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -87,7 +87,7 @@ Partial Public Class frmRSNM
 
     Public Sub Estilo(ByRef df As miDGW)
         Dim pt As miCol
-        CType(df, DataGridView).Columns.Clear()
+        df.Columns.Clear()
         df.colorBelvovia = True
         df.miStilo(False, True, misFiltros, False)
         pt = New miCol(df, "TIPO", "Typ", 35, True, alin.ctrROW, , True)
