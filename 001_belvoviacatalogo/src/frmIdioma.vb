@@ -80,7 +80,7 @@ Public Class frmIdioma
         Try
             Dim Lista As New ImageList
             Lista.ColorDepth = System.Windows.Forms.ColorDepth.Depth32Bit
-            Lista.ImageSize = New System.Drawing.Size(CInt(54), CInt(33))
+            Lista.ImageSize = New System.Drawing.Size(54, 33)
             Lista.TransparentColor = System.Drawing.Color.Transparent
 
 

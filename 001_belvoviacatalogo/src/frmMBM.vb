@@ -794,9 +794,9 @@ Public Class frmMBM
             ' × 25 = 395, inside the 420 px scale; 4.5 gives 120 + 3.5 × 25 = 207.5.
             Dim posReg As Double = 120 + (miRegulacion - 1) * 25
             Using lapiz As New Pen(Color.Red, 5), fRegla As New Font("Verdana", 10, FontStyle.Bold), bRojo As New SolidBrush(Color.Red)
-                Graphics.DrawLine(lapiz, New PointF(posReg, CSng(30)), New PointF(posReg, CSng(50)))
-                Graphics.DrawString(miRegulacion, fRegla, bRojo, New PointF(CSng(40), CSng(2)))
-                Graphics.DrawString(taVzu.Text, fRegla, bRojo, New PointF(CSng(65), CSng(38)))
+                Graphics.DrawLine(lapiz, New PointF(posReg, 30), New PointF(posReg, 50))
+                Graphics.DrawString(miRegulacion, fRegla, bRojo, New PointF(40, 2))
+                Graphics.DrawString(taVzu.Text, fRegla, bRojo, New PointF(65, 38))
             End Using
         End If
     End Sub

@@ -298,7 +298,7 @@ Partial Public Class frmMINODSA
     End Function
     Public Sub ceroAllnull(ByVal cajas As List(Of controles.mCaja))
         For Each caja In cajas
-            If String.IsNullOrEmpty(caja.Text) Then caja.Text = CStr(0)
+            If String.IsNullOrEmpty(caja.Text) Then caja.Text = "0"
         Next
     End Sub
 End Class

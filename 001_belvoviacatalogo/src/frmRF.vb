@@ -884,16 +884,16 @@ Public Class frmRF
             miStilo.MappingName = "REJILLAS"
 
             Me.dgSeleccion.Stilo(miStilo, False, False)
-            Dim col1 As New controles.miColColor(miStilo, "TIPO", "Mod.", CInt("50"), "I", "", "", 1)
-            Dim col2 As New controles.miColColor(miStilo, "H", "H", CInt("35"), "I", "", "", 1)
-            Dim col3 As New controles.miColColor(miStilo, "L", "L", CInt("35"), "I", "", "", 1)
+            Dim col1 As New controles.miColColor(miStilo, "TIPO", "Mod.", 50, "I", "", "", 1)
+            Dim col2 As New controles.miColColor(miStilo, "H", "H", 35, "I", "", "", 1)
+            Dim col3 As New controles.miColColor(miStilo, "L", "L", 35, "I", "", "", 1)
 
-            Dim col4 As New controles.miColColor(miStilo, "VSTIRN", "Vstirn", CInt("35"), "D", "", "N1", 0)
-            Dim col5 As New controles.miColColor(miStilo, "VZU", "Vab", CInt("35"), "D", "", "N0", 0)
+            Dim col4 As New controles.miColColor(miStilo, "VSTIRN", "Vstirn", 35, "D", "", "N1", 0)
+            Dim col5 As New controles.miColColor(miStilo, "VZU", "Vab", 35, "D", "", "N0", 0)
 
-            Dim col6 As New controles.miColColor(miStilo, "LWA", "Lwa", CInt("30"), "D", "", "N0", 0)
+            Dim col6 As New controles.miColColor(miStilo, "LWA", "Lwa", 30, "D", "", "N0", 0)
 
-            Dim col7 As New controles.miColColor(miStilo, "APT", "Δpt", CInt("30"), "D", "", "N0", 0)
+            Dim col7 As New controles.miColColor(miStilo, "APT", "Δpt", 30, "D", "", "N0", 0)
             Me.dgSeleccion.relleno(miStilo)
             Me.dgSeleccion.TableStyles.Add(miStilo)
             Me.dgSeleccion.Refresh()

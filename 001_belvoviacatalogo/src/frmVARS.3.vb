@@ -140,13 +140,13 @@ Partial Public Class frmVARS
     ''' </summary>
     Public Sub clear_txtFiltro()
         Try
-            Me.txtVzu.Text = String.Format("{0:#,##0}", CInt(0))
-            Me.txtVzuBis.Text = String.Format("{0:#,##0}", CInt(0))
-            Me.txtVs.Text = String.Format("{0:#0.#}", CInt(0))
-            Me.txtVsBis.Text = String.Format("{0:#0.#}", CInt(0))
-            Me.txtApt.Text = String.Format("{0:#0}", CInt(0))
-            Me.txtLwaST.Text = String.Format("{0:#0}", CInt(0))
-            Me.txtLwaAB.Text = String.Format("{0:#0}", CInt(0))
+            Me.txtVzu.Text = String.Format("{0:#,##0}", 0)
+            Me.txtVzuBis.Text = String.Format("{0:#,##0}", 0)
+            Me.txtVs.Text = String.Format("{0:#0.#}", 0)
+            Me.txtVsBis.Text = String.Format("{0:#0.#}", 0)
+            Me.txtApt.Text = String.Format("{0:#0}", 0)
+            Me.txtLwaST.Text = String.Format("{0:#0}", 0)
+            Me.txtLwaAB.Text = String.Format("{0:#0}", 0)
         Catch ex As clsError
             Call msgError(ex)
         Catch ex As Exception

@@ -235,11 +235,11 @@ Partial Public Class frmVMPQ
     Private Sub fichaRevisada()
         Try
             ' Empty fields become 0 so that CDbl below and in limitesForm does not fail on empty text.
-            If txtVzu.Text = "" Then txtVzu.Text = CStr(0)
-            If txtRs.Text = "" Then txtRs.Text = CStr(0)
-            If txtApt.Text = "" Then txtApt.Text = CStr(0)
-            If txtLwaST.Text = "" Then txtLwaST.Text = CStr(0)
-            If txtLwaAB.Text = "" Then txtLwaAB.Text = CStr(0)
+            If txtVzu.Text = "" Then txtVzu.Text = "0"
+            If txtRs.Text = "" Then txtRs.Text = "0"
+            If txtApt.Text = "" Then txtApt.Text = "0"
+            If txtLwaST.Text = "" Then txtLwaST.Text = "0"
+            If txtLwaAB.Text = "" Then txtLwaAB.Text = "0"
             ' Limits are set before the checks below, because LimitesMira tests against the limits
             ' limitesForm writes.
             limitesForm()

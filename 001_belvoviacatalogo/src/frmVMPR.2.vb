@@ -114,11 +114,11 @@ Partial Public Class frmVMPR
         ' The values are integers, so the "#0.#" format never shows a decimal. Every field reads
         ' "0".
         Try
-            txtVzu.Text = String.Format("{0:#,##0}", CInt(0))
-            txtRs.Text = String.Format("{0:#0.#}", CInt(0))
-            txtApt.Text = String.Format("{0:#0}", CInt(0))
-            txtLwaST.Text = String.Format("{0:#0}", CInt(0))
-            txtLwaAB.Text = String.Format("{0:#0}", CInt(0))
+            txtVzu.Text = String.Format("{0:#,##0}", 0)
+            txtRs.Text = String.Format("{0:#0.#}", 0)
+            txtApt.Text = String.Format("{0:#0}", 0)
+            txtLwaST.Text = String.Format("{0:#0}", 0)
+            txtLwaAB.Text = String.Format("{0:#0}", 0)
         Catch ex_B As datos.Excepcion.clsError
             Me.msgError(ex_B)
         Catch ex As Exception
