@@ -426,11 +426,11 @@ Partial Public Class frmVAQS
     End Function
 #End Region
 
-    Partial Friend NotInheritable Class vr
+    Partial Friend NotInheritable Class ListaMotores
         Public Items As List(Of belvovia.controles.comun.cmbItems)
 
         Friend Sub CargaMotor(motor As MotoresVAQSDTO)
-            cfi(motor)
+            AnadeMotor(motor)
         End Sub
     End Class
 

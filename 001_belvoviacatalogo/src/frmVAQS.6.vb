@@ -798,11 +798,11 @@ filaXML(Lin), "", frm.comercialXML)
 
     End Sub
 
-    Partial Friend NotInheritable Class vr
+    Partial Friend NotInheritable Class ListaMotores
         ''' <summary>
         ''' Adds one motor to the combo items, by its id, as IniMotores lists them.
         ''' </summary>
-        Private Sub cfi(motor As ZenvaLio.Reguladores.Motores.DTOs.MotoresVAQSDTO)
+        Private Sub AnadeMotor(motor As ZenvaLio.Reguladores.Motores.DTOs.MotoresVAQSDTO)
             Items.Add(New belvovia.controles.comun.cmbItems(motor.Id, ""))
         End Sub
     End Class
