@@ -27,9 +27,9 @@ Partial Public Class frmVRAPPS
             Dim maxLwaST As Integer = 100
             ' The list item is passed only when NW is not "0". Element 0 of the result is the
             ' minimum and element 1 is the maximum.
-            Dim vzuLsit = iModel.SacaVzuVRAPPS(Vsminimo, Vsmaximo, cmbNW.SelectedValue, CStr(If(cmbNW.SelectedValue = "0", "", lstNW.SelectedItem)))
-            vzuminimo = vzuLsit(0)
-            vzumaximo = vzuLsit(1)
+            Dim vzuLimites = iModel.SacaVzuVRAPPS(Vsminimo, Vsmaximo, cmbNW.SelectedValue, CStr(If(cmbNW.SelectedValue = "0", "", lstNW.SelectedItem)))
+            vzuminimo = vzuLimites(0)
+            vzumaximo = vzuLimites(1)
 
             txtVzu.limiteMinimo = vzuminimo
             txtVzu.limiteMaximo = vzumaximo
