@@ -24,21 +24,21 @@ Partial Public Class frmMBEP
         txtQnennV.Text = ""
         txtLeitV.Text = ""
 
-        Dim me1 As Integer = 0
-        Dim me2 As Integer = 0
+        Dim vzuMin As Integer = 0
+        Dim vzuMax As Integer = 0
         If ultCalculo = 1 Then
             ' TaDiam must hold an integer, or CInt throws. The area uses the diameter less 3, e.g.
             ' 103 gives π·100²/4 ≈ 7854.
-            me1 = calGen.VVarea(Math.PI * (CInt(TaDiam.Text) - 3) ^ 2 / 4, ultVsMin, 0)
-            me2 = calGen.VVarea(Math.PI * (CInt(TaDiam.Text) - 3) ^ 2 / 4, ultVsMax, 0)
+            vzuMin = calGen.VVarea(Math.PI * (CInt(TaDiam.Text) - 3) ^ 2 / 4, ultVsMin, 0)
+            vzuMax = calGen.VVarea(Math.PI * (CInt(TaDiam.Text) - 3) ^ 2 / 4, ultVsMax, 0)
         Else
-            me1 = ultVzuMin
-            me2 = ultVzuMax
+            vzuMin = ultVzuMin
+            vzuMax = ultVzuMax
         End If
 
         txtNwC.Text = TaDiam.Text
-        txtVzuMinC.Text = me1
-        txtVzuMaxC.Text = me2
+        txtVzuMinC.Text = vzuMin
+        txtVzuMaxC.Text = vzuMax
         ' Both combos need a selection, since a SelectedIndex of -1 makes Rows throw.
         txtQnennC.Text = calor.Rows(lCalor.SelectedIndex)("Qnenn")
         txtLeitC.Text = calor.Rows(lCalor.SelectedIndex)("Leitwert")
@@ -47,8 +47,8 @@ Partial Public Class frmMBEP
         txtTPmaxC.Text = tpRel(txtVzuMaxC.Text, txtQnennC.Text)
 
         txtNwC.Text = TaDiam.Text
-        txtVzuMinV.Text = me1
-        txtVzuMaxV.Text = me2
+        txtVzuMinV.Text = vzuMin
+        txtVzuMaxV.Text = vzuMax
         txtQnennV.Text = frio.Rows(lFrio.SelectedIndex)("Qnenn")
         txtLeitV.Text = frio.Rows(lFrio.SelectedIndex)("Leitwert")
 
