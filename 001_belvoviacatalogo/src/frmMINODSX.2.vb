@@ -344,8 +344,8 @@ Partial Public Class frmMINODSX
                         miAlmacen()
                     End If
                 Case "tsDocumentos"
-                    Dim X As Form = New frmDocumentos(producto)
-                    X.Show()
+                    Dim documentos As Form = New frmDocumentos(producto)
+                    documentos.Show()
                 Case "tsSalir"
                     Me.Close()
             End Select
