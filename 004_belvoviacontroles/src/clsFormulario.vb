@@ -253,16 +253,16 @@ Public Class superFrm
                         ' Only the first table style is used, and every column style must be a
                         ' DataGridTextBoxColumn or the cast throws and the remaining controls at
                         ' this level are skipped.
-                        For Each grid As DataGridTextBoxColumn In DirectCast(h, DataGrid).TableStyles(0).GridColumnStyles
-                            Dim texto As String = IdiomaObj(grid.MappingName, tablaOBJ).Trim()
-                            If texto <> "" Then grid.HeaderText = texto
+                        For Each columna As DataGridTextBoxColumn In DirectCast(h, DataGrid).TableStyles(0).GridColumnStyles
+                            Dim texto As String = IdiomaObj(columna.MappingName, tablaOBJ).Trim()
+                            If texto <> "" Then columna.HeaderText = texto
                         Next
                     ElseIf (TypeOf h Is DataGridView AndAlso DirectCast(h, DataGridView).ColumnCount > 0) Then
                         ' Every column must be a DataGridViewTextBoxColumn for the same reason.
-                        For Each grid As DataGridViewTextBoxColumn In DirectCast(h, DataGridView).Columns
+                        For Each columna As DataGridViewTextBoxColumn In DirectCast(h, DataGridView).Columns
 
-                            Dim texto As String = IdiomaObj(grid.Name, tablaOBJ).Trim()
-                            If texto <> "" Then grid.HeaderText = texto
+                            Dim texto As String = IdiomaObj(columna.Name, tablaOBJ).Trim()
+                            If texto <> "" Then columna.HeaderText = texto
                         Next
 
                     ElseIf (TypeOf h Is miBoton) Then
