@@ -83,19 +83,19 @@ Public Class miPaColor
         If rowNum >= source.Count Then Exit Sub
         ' Consigue el valor de una fila.
         Dim valor As Object = Me.GetColumnValueAtRow(source, rowNum)
-        Dim mivar As String = Strings.Format(IIf(IsDBNull(valor), valor.ToString, valor), Me.Format)
+        Dim texto As String = Strings.Format(IIf(IsDBNull(valor), valor.ToString, valor), Me.Format)
         Dim Fila As Integer = If(IsDBNull(valor), 0, CInt(valor))
 
         ' Non-null formatted text must convert to Double, and the test is strict: 150.5 paints red
         ' while 150 does not.
-        If Not IsDBNull(valor) AndAlso CDbl(mivar) > 150 Then
+        If Not IsDBNull(valor) AndAlso CDbl(texto) > 150 Then
             'El texto tiene color
             Using rojo As New SolidBrush(System.Drawing.Color.OrangeRed)
-                Me.PaintText(g, bounds, mivar, backBrush, rojo, alignToRight)
+                Me.PaintText(g, bounds, texto, backBrush, rojo, alignToRight)
             End Using
 
         Else
-            Me.PaintText(g, bounds, mivar, backBrush, foreBrush, alignToRight)
+            Me.PaintText(g, bounds, texto, backBrush, foreBrush, alignToRight)
         End If
 
     End Sub
