@@ -48,7 +48,6 @@ Public Class miDisaColor
 
         ' DBNull is replaced by its string form before the column Format is applied.
         Dim dato As String = Strings.Format(IIf(IsDBNull(valor), valor.ToString, valor), Me.Format)
-        Dim DatoIZ As Object = Me.GetColumnValueAtRow(source, rowNum)
         'PINTAR COLUMNA DEL DATOGRID
         '/* Si la fila esta seleccionada */
 
