@@ -174,8 +174,8 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Silenciadores
                 _SLdlRS.VZU = cal.AirFlow;
                 // VC, VS, APT and LWA are seeded from index 1 of the fresh instance's limit
                 // arrays.
-                _SLdlRS.VC = (double)_SLdlRS.VcLim[1];
-                _SLdlRS.VS = (double)_SLdlRS.VsLim[1];
+                _SLdlRS.VC = _SLdlRS.VcLim[1];
+                _SLdlRS.VS = _SLdlRS.VsLim[1];
                 _SLdlRS.APT = _SLdlRS.AptLim[1];
                 _SLdlRS.LWA = _SLdlRS.LwaLim[1];
                 // Marks airflow (VZU) as the driving input for this calculation.
