@@ -472,21 +472,21 @@ Namespace Compuertas
             miNewRow("DC_TEXTO") = ""
             miNewRow("DLLVERSION") = Me.GetType().Assembly.GetName.Version.ToString()
             miNewRow("PG") = ""
-            Dim tmp = _xCodigo.Split("-")
-            miNewRow("xTipo") = tmp(0)
-            miNewRow("xEjecucion") = tmp(1)
+            Dim partes = _xCodigo.Split("-")
+            miNewRow("xTipo") = partes(0)
+            miNewRow("xEjecucion") = partes(1)
             ' Row lookup by column name ignores case when there is no exact match, so "xNw" here
             ' and "xNW" in unaBK are the same column.
-            miNewRow("xNw") = tmp(2)
-            miNewRow("xL") = tmp(3)
-            miNewRow("xMaterial") = tmp(4)
-            miNewRow("xBarniz") = tmp(5)
-            miNewRow("xClapeta") = tmp(6)
-            miNewRow("xTemperaturadisparo") = tmp(7)
-            miNewRow("xActuador") = tmp(8)
-            miNewRow("xAccesorio") = tmp(9)
-            miNewRow("xMarcoadicional") = tmp(10)
-            miNewRow("xModulocampo") = tmp(11)
+            miNewRow("xNw") = partes(2)
+            miNewRow("xL") = partes(3)
+            miNewRow("xMaterial") = partes(4)
+            miNewRow("xBarniz") = partes(5)
+            miNewRow("xClapeta") = partes(6)
+            miNewRow("xTemperaturadisparo") = partes(7)
+            miNewRow("xActuador") = partes(8)
+            miNewRow("xAccesorio") = partes(9)
+            miNewRow("xMarcoadicional") = partes(10)
+            miNewRow("xModulocampo") = partes(11)
             '
             Return miNewRow
         End Function
@@ -811,8 +811,8 @@ Namespace Compuertas
         ''' least 12 dash-separated parts.
         ''' </summary>
         Public Function descripcion(ByVal codigo As String) As String Implements IBSKRPREU.descripcion
-            Dim tmp = codigo.Split("-")
-            Return String.Format("{0} | {1} | {2} | {3} | {4} | {5} | {6} | {7} | {8} | {9} | {10} | {11}", busTexto("TIPO", tmp(0)), busTexto("EJECUCION", tmp(1)), busTexto("NW", "-").Replace("[NW]", tmp(2)), busTexto("L", "-").Replace("[L]", tmp(3)), busTexto("MATERIAL", tmp(4)), busTexto("BARNIZ", tmp(5)), busTexto("CLAPETA", tmp(6)), busTexto("TEMPERATURADISPARO", tmp(7)), busTexto("ACTUADOR", tmp(8)), busTexto("ACCESORIO", tmp(9)), busTexto("MARCOADICIONAL", tmp(10)), busTexto("MODULOCAMPO", tmp(11)))
+            Dim partes = codigo.Split("-")
+            Return String.Format("{0} | {1} | {2} | {3} | {4} | {5} | {6} | {7} | {8} | {9} | {10} | {11}", busTexto("TIPO", partes(0)), busTexto("EJECUCION", partes(1)), busTexto("NW", "-").Replace("[NW]", partes(2)), busTexto("L", "-").Replace("[L]", partes(3)), busTexto("MATERIAL", partes(4)), busTexto("BARNIZ", partes(5)), busTexto("CLAPETA", partes(6)), busTexto("TEMPERATURADISPARO", partes(7)), busTexto("ACTUADOR", partes(8)), busTexto("ACCESORIO", partes(9)), busTexto("MARCOADICIONAL", partes(10)), busTexto("MODULOCAMPO", partes(11)))
         End Function
         '
         Private Function busTexto(ByVal var As String, Optional ByVal opc As String = "-") As String
