@@ -231,13 +231,13 @@ Namespace Valvulas
         Public Overrides Function Descripcion(codigo As String) As String
             'Adecuada a los cambios del 6-oct-2022
 
-            Dim ll = codigo.Split("-")
+            Dim partes = codigo.Split("-")
 
             Return String.Format("{0} | {1} | {2} | {3}",
-                                 oTxt("TIPO", ll(0)),
-                                 oTxt("NW", "--").Replace("[NW]", CInt(ll(1))),
-                                 oTxt("PINTURA", ll(2)),
-                                 oTxt("ACCESORIOS", ll(3))
+                                 oTxt("TIPO", partes(0)),
+                                 oTxt("NW", "--").Replace("[NW]", CInt(partes(1))),
+                                 oTxt("PINTURA", partes(2)),
+                                 oTxt("ACCESORIOS", partes(3))
                                  )
 
         End Function
