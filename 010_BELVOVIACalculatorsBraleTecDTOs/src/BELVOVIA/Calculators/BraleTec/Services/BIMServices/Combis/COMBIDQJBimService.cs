@@ -232,18 +232,18 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Combis
                 };
                 #endregion
 
-                using (var stringWriter = new MemoryStream())
+                using (var memoryStream = new MemoryStream())
                 {
-                    using (var writer = new StreamWriter(stringWriter, Encoding.UTF8))
+                    using (var writer = new StreamWriter(memoryStream, Encoding.UTF8))
                     {
                         var serializer = new XmlSerializer(typeof(COMBIDQJExportDTO));
                         serializer.Serialize(writer, orderList);
 
                         // Convertir el MemoryStream a string
-                        stringWriter.Position = 0;
+                        memoryStream.Position = 0;
                         // UTF8.GetString keeps the byte-order mark written by the UTF8 encoder as
                         // a leading U+FEFF character.
-                        ret = Encoding.UTF8.GetString(stringWriter.ToArray());
+                        ret = Encoding.UTF8.GetString(memoryStream.ToArray());
                     }
                 }
                 

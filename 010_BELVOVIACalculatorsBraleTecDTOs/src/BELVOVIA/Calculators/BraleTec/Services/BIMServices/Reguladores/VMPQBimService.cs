@@ -232,17 +232,17 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
                     new VMPQVariableGeoDTO(){ name="H",value=_dPoint.H.ToString()},
                     new VMPQVariableGeoDTO(){ name="L",value="350"},
                 };
-                using (var stringWriter = new System.IO.MemoryStream())
+                using (var memoryStream = new System.IO.MemoryStream())
                 {
-                    using (var writer = new System.IO.StreamWriter(stringWriter, System.Text.Encoding.UTF8))
+                    using (var writer = new System.IO.StreamWriter(memoryStream, System.Text.Encoding.UTF8))
                     {
                         var serializer = new System.Xml.Serialization.XmlSerializer(typeof(VMPQExportDTO));
                         serializer.Serialize(writer, sddObject);
                         // The result is read with ToArray before the writer is disposed, so it
                         // depends on the writer having flushed; the UTF-8 preamble bytes also
                         // become part of the returned string.
-                        stringWriter.Position = 0;
-                        xSDD = System.Text.Encoding.UTF8.GetString(stringWriter.ToArray());
+                        memoryStream.Position = 0;
+                        xSDD = System.Text.Encoding.UTF8.GetString(memoryStream.ToArray());
                     }
                 }
             }

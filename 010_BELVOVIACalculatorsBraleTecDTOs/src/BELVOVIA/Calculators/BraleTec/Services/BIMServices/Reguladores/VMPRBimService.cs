@@ -240,17 +240,17 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
                     new VMPRVariableGeoDTO(){ name="L",value=_Parameter.L.ToString()},
                     new VMPRVariableGeoDTO(){ name=withBIMTrimble ?"d2":"D2",value=_Parameter.d2.ToString()},
                 };
-                using (var stringWriter = new System.IO.MemoryStream())
+                using (var memoryStream = new System.IO.MemoryStream())
                 {
-                    using (var writer = new System.IO.StreamWriter(stringWriter, System.Text.Encoding.UTF8))
+                    using (var writer = new System.IO.StreamWriter(memoryStream, System.Text.Encoding.UTF8))
                     {
                         var serializer = new System.Xml.Serialization.XmlSerializer(typeof(VMPRExportDTO));
                         serializer.Serialize(writer, sddObject);
                         // The bytes are read before the writer is disposed, so the result relies
                         // on the serializer having flushed the writer; the UTF-8 preamble also
                         // ends up in the string.
-                        stringWriter.Position = 0;
-                        xSDD = System.Text.Encoding.UTF8.GetString(stringWriter.ToArray());
+                        memoryStream.Position = 0;
+                        xSDD = System.Text.Encoding.UTF8.GetString(memoryStream.ToArray());
                     }
                 }
             }

@@ -279,14 +279,14 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
                                     }
                                 };
 
-                using (var stringWriter = new MemoryStream())
-                using (var writer = new StreamWriter(stringWriter, Encoding.UTF8))
+                using (var memoryStream = new MemoryStream())
+                using (var writer = new StreamWriter(memoryStream, Encoding.UTF8))
                 {
                     XmlSerializer serializer = new XmlSerializer(typeof(VPEXExportDTO));
                     serializer.Serialize(writer, exportVPEX);
                     // The XML is read back from the whole buffer via ToArray after serialization.
-                    stringWriter.Position = 0;
-                    xml = Encoding.UTF8.GetString(stringWriter.ToArray());
+                    memoryStream.Position = 0;
+                    xml = Encoding.UTF8.GetString(memoryStream.ToArray());
                 }
             }
             catch (Exception)

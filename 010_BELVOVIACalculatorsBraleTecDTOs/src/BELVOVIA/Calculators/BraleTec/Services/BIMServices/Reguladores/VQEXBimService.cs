@@ -265,14 +265,14 @@ namespace BELVOVIA.Calculators.BraleTec.Services.BIMServices.Reguladores
                                     }
                                 };
 
-                using (var stringWriter = new MemoryStream())
-                using (var writer = new StreamWriter(stringWriter, Encoding.UTF8))
+                using (var memoryStream = new MemoryStream())
+                using (var writer = new StreamWriter(memoryStream, Encoding.UTF8))
                 {
                     XmlSerializer serializer = new XmlSerializer(typeof(VQEXExportDTO));
                     serializer.Serialize(writer, exportVQEX);
                     // The XML string is taken from the whole buffer after serialization.
-                    stringWriter.Position = 0;
-                    xml = Encoding.UTF8.GetString(stringWriter.ToArray());
+                    memoryStream.Position = 0;
+                    xml = Encoding.UTF8.GetString(memoryStream.ToArray());
                 }
             }
             catch (Exception)
