@@ -82,7 +82,6 @@ namespace BELVOVIA.Reports.Catalogo.Manager.Comp
                         // Two digit names, for example i = 8 gives Field09; the DTO needs one
                         // property per counted column or prop is null.
                         var prop = l.GetType().GetProperty("Field" + (i + 1).ToString().PadLeft(2, '0'));
-                        var value = prop.GetValue(l);
                         prop.SetValue(l, r[i].ToString());
                     }
 

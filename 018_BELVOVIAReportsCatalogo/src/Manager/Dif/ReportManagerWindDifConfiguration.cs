@@ -71,7 +71,6 @@ namespace BELVOVIA.Reports.Catalogo.Manager.Dif
                     for (int i = 0; i < numeroDeCampos; i++)
                     {
                         var prop = l.GetType().GetProperty("Field" + (i + 1).ToString().PadLeft(2, '0'));
-                        var value = prop.GetValue(l);
                         prop.SetValue(l, r[i].ToString());
                     }
                     res.Add(l);

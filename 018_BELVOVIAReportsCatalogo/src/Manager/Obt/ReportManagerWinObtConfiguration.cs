@@ -85,7 +85,6 @@ namespace BELVOVIA.Reports.Catalogo.Manager.Obt
                         // property for every kept column.
                         PropertyInfo propiedadListadoObtDTO = tipoListadoObtDTO.GetProperty(campo + (i + 1).ToString().PadLeft(2, '0'));
 
-                        var value = propiedadListadoObtDTO.GetValue(ListadoObtDTO);
 
                         propiedadListadoObtDTO.SetValue(ListadoObtDTO, dr[i].ToString());
                     }

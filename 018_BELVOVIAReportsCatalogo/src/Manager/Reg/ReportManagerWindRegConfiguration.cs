@@ -89,7 +89,6 @@ namespace BELVOVIA.Reports.Catalogo.Manager.Reg
                         // Field01 and i = 11 gives Field12; the DTO must have one per counted
                         // column or prop is null.
                         var prop = l.GetType().GetProperty("Field" + (i + 1).ToString().PadLeft(2, '0'));
-                        var value = prop.GetValue(l);
                         prop.SetValue(l, r[i].ToString());
                     }
                    

@@ -95,7 +95,6 @@ namespace BELVOVIA.Reports.Catalogo.Manager.Sd
                             {
                                 var objType = typeof(DTO.Sd.ListadoSdDTO);
                                 var propertyInfo = objType.GetProperty("Field" + (i + 1).ToString().PadLeft(2, '0'));
-                                var value = propertyInfo.GetValue(objRow);
                                 // Index 0 maps to Field01; a DBNull cell becomes an empty string.
                                 propertyInfo.SetValue(objRow, dr[i].ToString());
                             }

@@ -92,7 +92,6 @@ namespace BELVOVIA.Reports.Catalogo.Manager.Val
                                 // Index 0 maps to Field01; GetProperty returns null when the DTO
                                 // has no such field, and SetValue then throws.
                                 var propertyInfo = objType.GetProperty("Field" + (i + 1).ToString().PadLeft(2, '0'));
-                                var value = propertyInfo.GetValue(objRow);
                                 // A DBNull cell becomes an empty string through ToString.
                                 propertyInfo.SetValue(objRow, dr[i].ToString());
                             }
