@@ -127,15 +127,15 @@ Namespace Difusores
             nl("PG") = ""
 
             'partimos miCodigo "DZ-Taras-Todos-600-GalTp-Pintado-Sin-Sin"
-            Dim aaa() As String = _xCodigo.Split("-")
-            nl("xTipo") = aaa(0)
-            nl("xEjecucion") = aaa(1)
-            nl("xAire") = aaa(2)
-            nl("xNW") = aaa(3)
-            nl("xMaterial") = aaa(4)
-            nl("xBarniz") = aaa(5)
-            nl("xMontaje") = aaa(6)
-            nl("xProteccion") = aaa(7)
+            Dim aPartes() As String = _xCodigo.Split("-")
+            nl("xTipo") = aPartes(0)
+            nl("xEjecucion") = aPartes(1)
+            nl("xAire") = aPartes(2)
+            nl("xNW") = aPartes(3)
+            nl("xMaterial") = aPartes(4)
+            nl("xBarniz") = aPartes(5)
+            nl("xMontaje") = aPartes(6)
+            nl("xProteccion") = aPartes(7)
             Return nl
         End Function
 
