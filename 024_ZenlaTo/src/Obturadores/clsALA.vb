@@ -85,7 +85,7 @@ Public Class clsALA
     Private Sub unALA(ByVal linea As DataRow)
         Dim nofa As DataRow
         Dim Cale As DataRow
-        Dim lala As Integer
+        Dim pasada As Integer
         Const nA = 4
 
         nofa = nuevalinea(dtModelos)
@@ -101,7 +101,7 @@ Public Class clsALA
         '===================
         'Calculo de las incertidumbres
         '===================
-        For lala = 1 To nA
+        For pasada = 1 To nA
             ' Each pass only fills fields that are still 0, and values found late in one pass feed
             ' the earlier steps of the next. Given only LWA, pass 1 sets VSTIRN and APT, and pass
             ' 2 then sets VZU from VSTIRN.
