@@ -522,14 +522,14 @@ Public Class ClsMAKS
             l("DbRC1") = Math.Round(calGen.DB(l("F63RC1"), l("F125RC1"), l("F250RC1"), l("F500RC1"), l("F1000RC1"), l("F2000RC1"), l("F4000RC1"), l("F8000RC1")), 0)
             l("DbPO") = Math.Round(calGen.DB(l("F63PO"), l("F125PO"), l("F250PO"), l("F500PO"), l("F1000PO"), l("F2000PO"), l("F4000PO"), l("F8000PO")), 0)
             ' These offsets are the A-weighting corrections for the eight octave bands.
-            l("F63POa") = calGen.masDeCero(CInt(l("F63PO")) - 26.2)
-            l("F125POa") = calGen.masDeCero(CInt(l("F125PO")) - 16.1)
-            l("F250POa") = calGen.masDeCero(CInt(l("F250PO")) - 8.6)
-            l("F500POa") = calGen.masDeCero(CInt(l("F500PO")) - 3.2)
+            l("F63POa") = calGen.masDeCero(CInt(l("F63PO")) + clsGeneral.fp63)
+            l("F125POa") = calGen.masDeCero(CInt(l("F125PO")) + clsGeneral.fp125)
+            l("F250POa") = calGen.masDeCero(CInt(l("F250PO")) + clsGeneral.fp250)
+            l("F500POa") = calGen.masDeCero(CInt(l("F500PO")) + clsGeneral.fp500)
             l("F1000POa") = calGen.masDeCero(CInt(l("F1000PO")))
-            l("F2000POa") = calGen.masDeCero(CInt(l("F2000PO")) + 1.2)
-            l("F4000POa") = calGen.masDeCero(CInt(l("F4000PO")) + 1)
-            l("F8000POa") = calGen.masDeCero(CInt(l("F8000PO")) - 1.1)
+            l("F2000POa") = calGen.masDeCero(CInt(l("F2000PO")) + clsGeneral.fp2000)
+            l("F4000POa") = calGen.masDeCero(CInt(l("F4000PO")) + clsGeneral.fp4000)
+            l("F8000POa") = calGen.masDeCero(CInt(l("F8000PO")) + clsGeneral.fp8000)
 
         End If
         l("PESO") = peso(l)
