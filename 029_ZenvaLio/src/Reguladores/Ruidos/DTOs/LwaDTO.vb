@@ -38,14 +38,14 @@ Namespace Reguladores.Ruidos.DTOs
     Public ReadOnly Property Lwa As Integer
         Get
             Return Math.Round(10 * Math.Log10(
-                Math.Pow(10, (F63 - 26.2) / 10) +
-                Math.Pow(10, (F125 - 16.1) / 10) +
-                Math.Pow(10, (F250 - 8.6) / 10) +
-                Math.Pow(10, (F500 - 3.2) / 10) +
-                Math.Pow(10, (F1000 + 0) / 10) +
-                Math.Pow(10, (F2000 + 1.2) / 10) +
-                Math.Pow(10, (F4000 + 1) / 10) +
-                Math.Pow(10, (F8000 - 1.1) / 10)), 0)
+                Math.Pow(10, (F63 + calculo.clsGeneral.fp63) / 10) +
+                Math.Pow(10, (F125 + calculo.clsGeneral.fp125) / 10) +
+                Math.Pow(10, (F250 + calculo.clsGeneral.fp250) / 10) +
+                Math.Pow(10, (F500 + calculo.clsGeneral.fp500) / 10) +
+                Math.Pow(10, (F1000 + calculo.clsGeneral.fp1000) / 10) +
+                Math.Pow(10, (F2000 + calculo.clsGeneral.fp2000) / 10) +
+                Math.Pow(10, (F4000 + calculo.clsGeneral.fp4000) / 10) +
+                Math.Pow(10, (F8000 + calculo.clsGeneral.fp8000) / 10)), 0)
         End Get
     End Property
 End Class
