@@ -397,7 +397,7 @@ Public Class D601BaseServices
         ' This is a flow-weighted mix of pre-tower air with air at TR plus or minus the
         ' heat-driven offset. Only "R" subtracts. VI = 0 makes the offset divide by zero. Example:
         ' TP 14, VZU 100, VI 300, offset 0, TR 24 gives (1400 + 7200) / 400 = 21.5.
-        Return (TP * VZU + (AA * QW / (rhoLR * VI / 3600 * 1006) + TR) * VI) / (VZU + VI)
+        Return (TP * VZU + (AA * QW / (rhoLR * VI / 3600 * cp_0L) + TR) * VI) / (VZU + VI)
     End Function
 
     Public Sub revisaVarDTO(D601 As D601DTO)

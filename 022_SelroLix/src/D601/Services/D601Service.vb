@@ -872,7 +872,7 @@ Namespace D601.Services
                 ' using 1006 and 4187 J/(kg·K) as the specific heats of air and water. VW is
                 ' divided by 1000 to put both flows on one volume basis. At C1 exactly 1, C2 and
                 ' C3 are both 0 and the result is NaN.
-                C1 = rhoaire / rhoaguaT1_2 * VI_ / (VW / 1000) * 1006 / 4187
+                C1 = rhoaire / rhoaguaT1_2 * VI_ / (VW / 1000) * cp_0L / cp_0W
                 ' A2F is divided by 1e6 to turn the area into square metres before forming the
                 ' flux.
                 mpunto = VI_ / 3600 / (A2F / 1000000.0)
@@ -887,7 +887,7 @@ Namespace D601.Services
                 ' Despite its name, NTU holds the exchanged heat: effectiveness × air capacity
                 ' rate × |TR − TW1|. Abs keeps the value positive for both cooling and heating;
                 ' TW2 gives the direction from the mode.
-                NTU = C2 / C3 * rhoaire * VI_ / 3600 * 1006 * Math.Abs(TR - TW1)
+                NTU = C2 / C3 * rhoaire * VI_ / 3600 * cp_0L * Math.Abs(TR - TW1)
 
                 Return NTU
 
