@@ -866,7 +866,7 @@ Namespace D601.Services
                 Dim C1 As Double
                 Dim C2 As Double
                 Dim C3 As Double
-                Dim NTU As Double
+                Dim QW As Double
 
                 ' C1 is the ratio of the air heat-capacity rate to the water heat-capacity rate,
                 ' using 1006 and 4187 J/(kg·K) as the specific heats of air and water. VW is
@@ -884,12 +884,12 @@ Namespace D601.Services
                 ' C·e^(−NTU(1−C))).
                 C2 = 1 - Math.Exp(-n_NTU * (1 - C1))
                 C3 = 1 - C1 * Math.Exp(-n_NTU * (1 - C1))
-                ' Despite its name, NTU holds the exchanged heat: effectiveness × air capacity
-                ' rate × |TR − TW1|. Abs keeps the value positive for both cooling and heating;
-                ' TW2 gives the direction from the mode.
-                NTU = C2 / C3 * rhoaire * VI_ / 3600 * cp_0L * Math.Abs(TR - TW1)
+                ' QW is the exchanged heat: effectiveness × air capacity rate × |TR − TW1|. Abs keeps
+                ' the value positive for both cooling and heating; TW2 gives the direction from the
+                ' mode.
+                QW = C2 / C3 * rhoaire * VI_ / 3600 * cp_0L * Math.Abs(TR - TW1)
 
-                Return NTU
+                Return QW
 
             Catch ex As Exception
                 Return 0.0
