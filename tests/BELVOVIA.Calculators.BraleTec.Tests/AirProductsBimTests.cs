@@ -93,8 +93,7 @@ namespace BELVOVIA.Calculators.BraleTec.Tests
             var flows = Curve(p, "pressureDiffCurveX");
             var dp = Curve(p, "pressureDiffCurveY");
             var lw = Curve(p, "soundLevelCurveY");
-            var row = (string)p.Element("attributes").Elements("attribute").Single(a => (string)a.Element("name") == "airFlow").Element("value");
-            int q = int.Parse(row);
+            int q = int.Parse((string)p.Element("attributes").Elements("attribute").Single(a => (string)a.Element("name") == "airFlow").Element("value"));
             for (int i = 0; i < flows.Count; i++)
             {
                 double r = (double)flows[i] / q;
