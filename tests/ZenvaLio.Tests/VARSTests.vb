@@ -32,8 +32,7 @@ Public Class VARSTests
 
     <Fact>
     Public Sub Calcula_DevuelveModeloConCaudalPresionYRuido()
-        Dim iModel = Calcula(200, 0, 600, 150)
-        Dim dt = iModel.getModelos()
+        Dim dt = Calcula(200, 0, 600, 150).getModelos()
         Assert.Equal(1, dt.Rows.Count)
         Dim l = dt.Rows(0)
         Assert.Equal(200, CInt(l("NW")))
