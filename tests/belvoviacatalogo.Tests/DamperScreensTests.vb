@@ -45,8 +45,8 @@ Public Class DamperScreensTests
         Assert.True(datos.Rows.Count >= 4)
         Assert.All(datos.Rows.Cast(Of DataRow), Sub(x) Assert.Equal(580, CInt(x("L"))))
         ' The grid pivots by NW (rows) and L (columns): NW 160 under L 580 holds its flow.
-        Dim tabla2 = Campo(Of DataTable)(tabla, "dtTraDatos")
-        Assert.Equal("600", tabla2.Select("NW = 160")(0)("580").ToString)
+        Dim traspuesta = Campo(Of DataTable)(tabla, "dtTraDatos")
+        Assert.Equal("600", traspuesta.Select("NW = 160")(0)("580").ToString)
     End Sub
 
     <Fact>
