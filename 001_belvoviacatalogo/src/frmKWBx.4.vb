@@ -372,7 +372,7 @@ Partial Public Class frmKWBx
 
 
         Try
-            Dim li As New ey
+            Dim li As New ColumnaFiltroExacta
             ' Nothing to filter on when the view is empty.
             If dtModels.DefaultView.Count < 1 Then Exit Sub
 
@@ -381,20 +381,20 @@ Partial Public Class frmKWBx
             Dim Texto As String = ""
 
             With dgModels.CurrentCell
-                li.apo = .DataGridView.Columns(.ColumnIndex).Name
+                li.nombre = .DataGridView.Columns(.ColumnIndex).Name
                 Dim Labelcoll As String = .DataGridView.Columns(.ColumnIndex).HeaderText
 
                 ' Only columns accepted by the misFiltros check can be used as filters.
-                If Array.Exists(misFiltros, AddressOf li.app) Then
+                If Array.Exists(misFiltros, AddressOf li.esColumna) Then
 
                     ' si ya existe el filtro sobre el misumo campo o ya existe ese campo en el filtro no hacemos nada
-                    If Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & li.apo & "=") Then
+                    If Not (" AND " & dtModels.DefaultView.RowFilter).Contains(" AND " & li.nombre & "=") Then
                         ' String values are quoted in the filter expression. Other types are
                         ' inserted as written.
                         If .ValueType.Name = "String" Then
-                            laExpresion = String.Format("{0}='{1}'", li.apo, Convert.ToString(.Value).Replace("'", "''"))
+                            laExpresion = String.Format("{0}='{1}'", li.nombre, Convert.ToString(.Value).Replace("'", "''"))
                         Else
-                            laExpresion = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", li.apo, .Value)
+                            laExpresion = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", li.nombre, .Value)
                         End If
                         Texto = String.Format("{0}={1} ", Labelcoll, .Value)
 

@@ -119,16 +119,16 @@ Partial Public Class frmLWD
     ''' </summary>
     Private Sub FiltroSi()
         Try
-            Dim i As New fq
+            Dim i As New ColumnaFiltro
             If dtModels.DefaultView.Count < 1 Then Return
             Dim Valor As String = ""
             Dim ValorText As String = ""
             Dim df As DataGridViewCell = dgModels.CurrentCell
-            i.arr = df.DataGridView.Columns(df.ColumnIndex).Name
+            i.nombre = df.DataGridView.Columns(df.ColumnIndex).Name
             Dim arrText As String = df.DataGridView.Columns(df.ColumnIndex).HeaderText
-            If Array.Exists(misFiltros, AddressOf i.ars) Then
-                If Not (" " & dtModels.DefaultView.RowFilter).Contains(" " & i.arr & "=") Then
-                    If df.ValueType.Name = "String" Then Valor = String.Format("{0}='{1}'", i.arr, Convert.ToString(df.Value).Replace("'", "''")) Else Valor = String.Format(Globalization.CultureInfo.InvariantCulture, "{0}={1}", i.arr, df.Value)
+            If Array.Exists(misFiltros, AddressOf i.esColumna) Then
+                If Not (" " & dtModels.DefaultView.RowFilter).Contains(" " & i.nombre & "=") Then
+                    If df.ValueType.Name = "String" Then Valor = String.Format("{0}='{1}'", i.nombre, Convert.ToString(df.Value).Replace("'", "''")) Else Valor = String.Format(Globalization.CultureInfo.InvariantCulture, "{0}={1}", i.nombre, df.Value)
                     ValorText = String.Format("{0}={1} ", arrText, df.Value)
                 End If
             End If

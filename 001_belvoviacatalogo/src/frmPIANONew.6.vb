@@ -162,24 +162,24 @@ Partial Public Class frmPIANONew
 
     Private Sub FiltroSi()
         Try
-            Dim FIL As New vy
+            Dim FIL As New ColumnaFiltro
             If Me.dtReguladores.DefaultView.Count < 1 Then Exit Sub
             With Me
                 Dim sFiltro As String = ""
                 Dim sTextoFiltro As String = ""
                 Dim Columna As DataGridViewCell = .dgSeleccion.CurrentCell
-                FIL.cfu = (Columna.DataGridView.Columns(Columna.ColumnIndex).Name)
+                FIL.nombre = (Columna.DataGridView.Columns(Columna.ColumnIndex).Name)
                 Dim sCabecera As String = Columna.DataGridView.Columns(Columna.ColumnIndex).HeaderText
                 ' A filter is added only for columns in misFiltros whose name is not already in
                 ' RowFilter, so one column is not filtered twice.
-                If Array.Exists(Me.misFiltros, AddressOf FIL.cfv) AndAlso (Not (" AND " & Me.dtReguladores.DefaultView.RowFilter).Contains(" AND " & FIL.cfu & "=")) Then
+                If Array.Exists(Me.misFiltros, AddressOf FIL.esColumna) AndAlso (Not (" AND " & Me.dtReguladores.DefaultView.RowFilter).Contains(" AND " & FIL.nombre & "=")) Then
                     If Columna.ValueType.Name = "String" Then
                         ' String values are quoted for the DataView expression, with single quotes
                         ' doubled; d'x becomes 'd''x'.
-                        sFiltro = String.Format("{0}='{1}'", FIL.cfu, Convert.ToString(Columna.Value).Replace("'", "''"))
+                        sFiltro = String.Format("{0}='{1}'", FIL.nombre, Convert.ToString(Columna.Value).Replace("'", "''"))
                     Else
                         ' Non-string values go into the expression unquoted.
-                        sFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", FIL.cfu, Columna.Value)
+                        sFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", FIL.nombre, Columna.Value)
                     End If
                     sTextoFiltro = String.Format("{0}={1} ", sCabecera, Columna.Value)
                 End If

@@ -114,26 +114,26 @@ Partial Public Class frmVAQS
 
     Private Sub FiltroSi()
         Try
-            Dim buscador As New vv
+            Dim buscador As New ColumnaFiltro
             Dim Valor As String = ""
             Dim ValorTexto As String = ""
 
             ' Nothing is filtered when no rows are visible.
             If dtReguladores.DefaultView.Count < 1 Then Exit Sub
             Dim LaCelda = dgSeleccion.CurrentCell
-            buscador.cfn = LaCelda.DataGridView.Columns(LaCelda.ColumnIndex).Name
+            buscador.nombre = LaCelda.DataGridView.Columns(LaCelda.ColumnIndex).Name
             Dim SeleccionadaTEXTO = LaCelda.DataGridView.Columns(LaCelda.ColumnIndex).HeaderText
             ' Only columns listed in misFiltros can filter, and a column already named in
             ' RowFilter is not added again.
-            If Array.Exists(misFiltros, AddressOf buscador.cfo) Then
+            If Array.Exists(misFiltros, AddressOf buscador.esColumna) Then
                 ' filtro que coge el valor tal y como esta
-                If Not (" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & buscador.cfn & "=") Then
+                If Not (" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & buscador.nombre & "=") Then
                     ' String cells are quoted in the filter expression; other types go in as they
                     ' are.
                     If LaCelda.ValueType.Name = "String" Then
-                        Valor = String.Format("{0}='{1}'", buscador.cfn, Convert.ToString(LaCelda.Value).Replace("'", "''"))
+                        Valor = String.Format("{0}='{1}'", buscador.nombre, Convert.ToString(LaCelda.Value).Replace("'", "''"))
                     Else
-                        Valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", buscador.cfn, LaCelda.Value)
+                        Valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", buscador.nombre, LaCelda.Value)
                     End If
                     ValorTexto = String.Format("{0}={1} ", SeleccionadaTEXTO, LaCelda.Value)
                 End If

@@ -279,26 +279,26 @@ Partial Public Class frmVARS
     End Sub
     Private Sub FiltroSi()
         Try
-            Dim f As New vx
+            Dim f As New ColumnaFiltro
             ' With no visible rows there is no cell to filter on.
             If dtReguladores.DefaultView.Count < 1 Then Exit Sub
             Dim a As String = ""
             Dim t As String = ""
             With dgSeleccion.CurrentCell
-                f.cfs = .DataGridView.Columns(.ColumnIndex).Name
+                f.nombre = .DataGridView.Columns(.ColumnIndex).Name
                 Dim l As String = .DataGridView.Columns(.ColumnIndex).HeaderText
-                ' Array.Exists passes each name in misFiltros to f.cft after cfs has been set to
+                ' Array.Exists passes each name in misFiltros to f.esColumna after nombre has been set to
                 ' the clicked column's name. Only those columns can be filtered.
-                If Array.Exists(Of String)(misFiltros, AddressOf f.cft) Then
+                If Array.Exists(Of String)(misFiltros, AddressOf f.esColumna) Then
                     ' A column already present is not added twice. The test looks for its clause
                     ' (name followed by =), so VK is not taken as present while VK_BIS is.
-                    If Not (" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & f.cfs & "=") Then
+                    If Not (" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & f.nombre & "=") Then
                         ' String columns are quoted in the filter expression. Other values are
                         ' inserted unquoted.
                         If .ValueType.Name = "String" Then
-                            a = String.Format("{0}='{1}'", f.cfs, Convert.ToString(.Value).Replace("'", "''"))
+                            a = String.Format("{0}='{1}'", f.nombre, Convert.ToString(.Value).Replace("'", "''"))
                         Else
-                            a = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", f.cfs, .Value)
+                            a = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", f.nombre, .Value)
                         End If
                         t = String.Format("{0}={1} ", l, .Value)
                     End If

@@ -153,25 +153,25 @@ Partial Public Class frmVAS
     ''' </summary>
     Private Sub FiltroSi()
         Try
-            Dim miWc As New wc
+            Dim columna As New ColumnaFiltro
             ' When nothing is visible there is no current cell to filter by.
             If Me.dtReguladores.DefaultView.Count < 1 Then Exit Sub
             Dim Valor As String = ""
             Dim Texto As String = ""
             Dim MiCelda As DataGridViewCell = Me.dgSeleccion.CurrentCell
-            miWc.cgf = MiCelda.DataGridView.Columns(MiCelda.ColumnIndex).Name
+            columna.nombre = MiCelda.DataGridView.Columns(MiCelda.ColumnIndex).Name
             Dim vTitulo As String = MiCelda.DataGridView.Columns(MiCelda.ColumnIndex).HeaderText
 
             ' A column is filtered only when the current filter text has no clause for it.
             ' This keeps one condition per column. String.Contains is ordinal, so Option Compare
             ' Text does not affect this test.
-            If Array.Exists(Of String)(misFiltros, AddressOf miWc.cgg) AndAlso Not (" AND " & Me.dtReguladores.DefaultView.RowFilter).Contains(" AND " & miWc.cgf & "=") Then
+            If Array.Exists(Of String)(misFiltros, AddressOf columna.esColumna) AndAlso Not (" AND " & Me.dtReguladores.DefaultView.RowFilter).Contains(" AND " & columna.nombre & "=") Then
                 If MiCelda.ValueType.Name = "String" Then
                     ' String values are quoted, and embedded single quotes are doubled as the
                     ' DataView expression syntax requires. For example, d'x becomes 'd''x'.
-                    Valor = String.Format("{0}='{1}'", miWc.cgf, Convert.ToString(MiCelda.Value).Replace("'", "''"))
+                    Valor = String.Format("{0}='{1}'", columna.nombre, Convert.ToString(MiCelda.Value).Replace("'", "''"))
                 Else
-                    Valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", miWc.cgf, MiCelda.Value)
+                    Valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", columna.nombre, MiCelda.Value)
                 End If
                 Texto = String.Format("{0}={1} ", vTitulo, MiCelda.Value)
             End If

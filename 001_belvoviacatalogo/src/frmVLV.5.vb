@@ -296,21 +296,21 @@ Partial Public Class frmVLV
 
     Private Sub FiltroSi()
         Try
-            Dim wf As New wf
+            Dim columna As New ColumnaFiltro
             If dtReguladores.DefaultView.Count < 1 Then Exit Sub
             Dim aFiltro As String = "", Elfiltro As String = ""
             Dim dgCelda As DataGridViewCell = dgSeleccion.CurrentCell
-            wf.cgn = dgCelda.DataGridView.Columns(dgCelda.ColumnIndex).Name
+            columna.nombre = dgCelda.DataGridView.Columns(dgCelda.ColumnIndex).Name
             Dim Hfiltro As String = dgCelda.DataGridView.Columns(dgCelda.ColumnIndex).HeaderText
             ' A column is filtered only if it is listed in misFiltros and its name does not
             ' already appear in RowFilter. This stops one column being filtered twice.
-            If Array.Exists(misFiltros, AddressOf wf.cgo) AndAlso (Not (" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & wf.cgn & "=")) Then
+            If Array.Exists(misFiltros, AddressOf columna.esColumna) AndAlso (Not (" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & columna.nombre & "=")) Then
                 ' String cells are quoted in the RowFilter expression and other types are inserted
                 ' as they are, e.g. MODELO='X' but NW=100.
                 If dgCelda.ValueType.Name = "String" Then
-                    aFiltro = String.Format("{0}='{1}'", wf.cgn, Convert.ToString(dgCelda.Value).Replace("'", "''"))
+                    aFiltro = String.Format("{0}='{1}'", columna.nombre, Convert.ToString(dgCelda.Value).Replace("'", "''"))
                 Else
-                    aFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", wf.cgn, dgCelda.Value)
+                    aFiltro = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", columna.nombre, dgCelda.Value)
                 End If
                 ' The user-facing text uses the header caption, while the RowFilter uses the
                 ' column name.

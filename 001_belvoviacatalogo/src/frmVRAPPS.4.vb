@@ -213,7 +213,7 @@ Partial Public Class frmVRAPPS
         Try
 
 
-            Dim wn As New wn()
+            Dim columna As New ColumnaFiltro()
             ' With no visible rows there is no cell to take a value from.
             If Me.dtReguladores.DefaultView.Count < 1 Then
                 Exit Sub
@@ -221,19 +221,19 @@ Partial Public Class frmVRAPPS
             Dim Valor As String = ""
             Dim Texto As String = ""
             Dim c As DataGridViewCell = Me.dgSeleccion.CurrentCell
-            wn.chf = c.DataGridView.Columns(c.ColumnIndex).Name
+            columna.nombre = c.DataGridView.Columns(c.ColumnIndex).Name
             Dim Head As String = c.DataGridView.Columns(c.ColumnIndex).HeaderText
 
-            If Array.Exists(Me.misFiltros, New Predicate(Of String)(AddressOf wn.buscaf)) Then
+            If Array.Exists(Me.misFiltros, New Predicate(Of String)(AddressOf columna.esColumna)) Then
                 ' The test looks for the column's clause (name followed by =), so "VZU" does not
                 ' count as filtered while "VZU_BIS=..." is.
-                If Not (" AND " & Me.dtReguladores.DefaultView.RowFilter).Contains(" AND " & wn.chf & "=") Then  'No filtres par esa propiedad
+                If Not (" AND " & Me.dtReguladores.DefaultView.RowFilter).Contains(" AND " & columna.nombre & "=") Then  'No filtres par esa propiedad
                     If c.ValueType.Name = "String" Then
                         ' Single quotes are doubled so the value stays one literal in the DataView
                         ' expression.
-                        Valor = String.Format("{0}='{1}'", wn.chf, Convert.ToString(c.Value).Replace("'", "''"))
+                        Valor = String.Format("{0}='{1}'", columna.nombre, Convert.ToString(c.Value).Replace("'", "''"))
                     Else
-                        Valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", wn.chf, c.Value)
+                        Valor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", columna.nombre, c.Value)
                     End If
 
                     ' The trailing space keeps labels apart when FILTRO appends several of them.

@@ -201,23 +201,23 @@ Partial Public Class frmVRAQnew
         'este se usa para emparejar los datos de las restricciones
         Try
 
-            Dim w As New wu
+            Dim w As New ColumnaFiltro
             If dtReguladores.DefaultView.Count < 1 Then Exit Sub
             Dim wValor As String = ""
             Dim msj As String = ""
 
             Dim cel As DataGridViewCell = Me.dgSeleccion.CurrentCell
-            w.chx = cel.DataGridView.Columns(cel.ColumnIndex).Name
+            w.nombre = cel.DataGridView.Columns(cel.ColumnIndex).Name
             Dim wTexto As String = cel.DataGridView.Columns(cel.ColumnIndex).HeaderText
             ' A cell filters only if its column is in misFiltros and the column name does not
             ' already appear in RowFilter. Each column is therefore added at most once.
-            If Array.Exists(Me.misFiltros, AddressOf w.chy) AndAlso Not (" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & w.chx & "=") Then
+            If Array.Exists(Me.misFiltros, AddressOf w.esColumna) AndAlso Not (" AND " & dtReguladores.DefaultView.RowFilter).Contains(" AND " & w.nombre & "=") Then
                 ' String columns get quoted values and other types get bare values, as RowFilter
                 ' syntax needs. Example: MODELO='X' and H=300.
                 If cel.ValueType.Name = "String" Then
-                    wValor = String.Format("{0}='{1}'", w.chx, Convert.ToString(cel.Value).Replace("'", "''"))
+                    wValor = String.Format("{0}='{1}'", w.nombre, Convert.ToString(cel.Value).Replace("'", "''"))
                 Else
-                    wValor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", w.chx, cel.Value)
+                    wValor = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0}={1}", w.nombre, cel.Value)
                 End If
                 msj = String.Format("{0}={1} ", wTexto, cel.Value)
             End If
