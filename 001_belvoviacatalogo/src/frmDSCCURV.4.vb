@@ -23,7 +23,7 @@ Partial Public Class frmDSCCURV
     Public Sub Estilo(ByRef df As miDGW)
         ' Columns are cleared first, so calling Estilo again rebuilds the grid and does not add
         ' columns twice.
-        DirectCast(df, DataGridView).Columns.Clear()
+        df.Columns.Clear()
 
         df.colorBelvovia = True
         df.miStilo(False, True, misFiltros, False)
@@ -310,11 +310,11 @@ Partial Public Class frmDSCCURV
     Private Sub limitesForm()
 
         Try
-            Dim maxL As Integer = 200
-            Dim minL As Integer = 99999
+            Dim minL As Integer = 200
+            Dim maxL As Integer = 99999
 
-            Dim maxr As Integer = 2000
-            Dim minr As Integer = 99999
+            Dim minr As Integer = 2000
+            Dim maxr As Integer = 99999
 
             Dim minVzu As Integer
             Dim maxVzu As Integer
@@ -324,13 +324,12 @@ Partial Public Class frmDSCCURV
             maxVzu = iModel.VZULimDsc(CInt(txtL.Text))(1)
 
 
-            ' The values named max go to the minimum limit and the ones named min go to the
-            ' maximum, so L is accepted from 200 to 99999 and R from 2000 to 99999.
-            txtL.limiteMinimo = maxL
-            txtL.limiteMaximo = minL
+            ' L is accepted from 200 to 99999 and R from 2000 to 99999.
+            txtL.limiteMinimo = minL
+            txtL.limiteMaximo = maxL
 
-            txtR.limiteMinimo = maxr
-            txtR.limiteMaximo = minr
+            txtR.limiteMinimo = minr
+            txtR.limiteMaximo = maxr
             txtVZU.limiteMinimo = minVzu
             txtVZU.limiteMaximo = maxVzu
 

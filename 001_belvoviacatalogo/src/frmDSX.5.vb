@@ -305,11 +305,8 @@ Partial Public Class frmDSX
     Private Sub limitesForm()
 
         Try
-            Dim maxL As Integer = 200
-            Dim minL As Integer = 99999
-
-            Dim maxr As Integer = 2000
-            Dim minr As Integer = 99999
+            Dim minL As Integer = 200
+            Dim maxL As Integer = 99999
 
             Dim minVzu As Integer
             Dim maxVzu As Integer
@@ -319,10 +316,9 @@ Partial Public Class frmDSX
             maxVzu = iModel.VZULimDsx(CInt(txtL.Text))(1)
 
 
-            ' The values named max go to the minimum limit and the ones named min go to the
-            ' maximum, so L is accepted from 200 to 99999 and R from 2000 to 99999.
-            txtL.limiteMinimo = maxL
-            txtL.limiteMaximo = minL
+            ' L is accepted from 200 to 99999.
+            txtL.limiteMinimo = minL
+            txtL.limiteMaximo = maxL
 
             txtVZU.limiteMinimo = minVzu
             txtVZU.limiteMaximo = maxVzu

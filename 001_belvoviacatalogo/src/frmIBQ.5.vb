@@ -14,7 +14,7 @@ Partial Public Class frmIBQ
     ''' Clears and rebuilds every column, so dtModels must already be loaded.
     ''' </summary>
     Public Sub Estilo(ByRef df As miDGW)
-        DirectCast(df, DataGridView).Columns.Clear()
+        df.Columns.Clear()
         df.colorBelvovia = True
         df.miStilo(False, True, misFiltros, False)
 
