@@ -242,7 +242,7 @@ Partial Public Class frmBSG
             Select Case e.ClickedItem.Name
                 ' The grid row index is mapped through DefaultView, so the row follows the view's
                 ' current sort and filter, not the table order.
-                Case "tsBIM" : If dtModels.Rows.Count > 0 Then shootAL(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                Case "tsBIM" : If dtModels.Rows.Count > 0 Then shootBSG(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
                 Case "tsInfo" : showlimits()
                 Case "tsCalculo" : Calcula()
                 Case "tsReset" : resetForm()

@@ -89,7 +89,7 @@ Partial Public Class frmBSG
         End Try
     End Sub
 
-    Private Sub shootAL(dr As DataRow)
+    Private Sub shootBSG(dr As DataRow)
         Try
             ' When codeRefresh returns False, nothing is exported.
             If Not codeRefresh(dr, _nwCode) Then Return

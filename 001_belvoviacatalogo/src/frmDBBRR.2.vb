@@ -313,7 +313,7 @@ Partial Class frmDBBRR
                     ' The row is taken through DefaultView so it matches the grid's current sort
                     ' and filter. An empty table does nothing.
                     If dtModels.Rows.Count > 0 Then
-                        shootAL(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
+                        shootDBBRR(dtModels.DefaultView.Item(dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsInfo"
                     showlimits()

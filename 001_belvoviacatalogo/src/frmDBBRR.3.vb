@@ -190,7 +190,7 @@ Partial Public Class frmDBBRR
         End Try
     End Sub
 
-    Private Sub shootAL(l As DataRow)
+    Private Sub shootDBBRR(l As DataRow)
         Try
 
             Dim miFila = l

@@ -51,7 +51,7 @@ Partial Public Class frmDSC
                     If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then GrabarLinea(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsFicha"
-                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaCURV(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                    If dtModels.Rows.Count > 0 AndAlso dgModels.CurrentRow IsNot Nothing Then InformaDSC(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
 
                 Case "tsAlmacen"
                     If almacenDSC.getAlmacen.Rows.Count > 0 Then miAlmacen()
@@ -109,7 +109,7 @@ Partial Public Class frmDSC
 #End Region
 
 
-    Private Sub InformaCURV(ByVal l As DataRow)
+    Private Sub InformaDSC(ByVal l As DataRow)
         Try
             If Not codeRefresh(l, _nwCode) Then Exit Sub
 

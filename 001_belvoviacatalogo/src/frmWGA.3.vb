@@ -317,7 +317,7 @@ Partial Public Class frmWGA
                     ' taken through DefaultView at the grid's current index, so it follows the
                     ' view's sort and filter rather than the table order.
                     If dtModels.Rows.Count > 0 Then
-                        shootAL(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
+                        shootWGA(dtModels.DefaultView(dgModels.CurrentRow.Index).Row)
                     End If
                 Case "tsInfo"
                     showlimits()

@@ -85,7 +85,7 @@ Partial Public Class frmWGA
         End Try
     End Sub
 
-    Private Sub shootAL(ByVal l As DataRow)
+    Private Sub shootWGA(ByVal l As DataRow)
         Try
 
 
