@@ -54,8 +54,8 @@ Partial Public Class frmMWSK
 
     Private Sub CargarIdiomas()
         Try
-            MyBase.revisaIdioma(Me, CType(Me.idiomaForm, belvovia.datos.Aplicacion.Grupos.clsGrupo).getListadoDT)
-            MyBase.revisaTT(Me, CType(Me.idiomaForm, belvovia.datos.Aplicacion.Grupos.clsGrupo).getListadoDT)
+            MyBase.revisaIdioma(Me, Me.idiomaForm.getListadoDT)
+            MyBase.revisaTT(Me, Me.idiomaForm.getListadoDT)
             ' Runs after revisaIdioma so the window title takes the already translated caption.
             Me.Text = Me.miTitulo.Text
         Catch ex As Exception
