@@ -218,7 +218,7 @@ Partial Public Class frmAL
     ''' Despite its name, this handler runs on SelectedValueChanged. It rebuilds the lists that
     ''' depend on the blade setting and then reapplies the supply or return mode.
     ''' </summary>
-    Private Sub cmbLamas_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbLamas.SelectedValueChanged
+    Private Sub cmbLamas_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbLamas.SelectedValueChanged
         Try
             IniCmbProyeccion()
             IniCmbVena()
@@ -244,7 +244,7 @@ Partial Public Class frmAL
         End Try
     End Sub
 
-    Private Sub cmbAire_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbAire.SelectedValueChanged
+    Private Sub cmbAire_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbAire.SelectedValueChanged
         ' Techo is rebuilt first because its items depend on the new air value. The checks at the
         ' end then act on the refreshed lists.
         IniCmbTecho()

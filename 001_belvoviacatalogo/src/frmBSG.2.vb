@@ -152,7 +152,7 @@ Partial Public Class frmBSG
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub cmbEjecucion_CheckedChanged(sender As Object, e As EventArgs) Handles cmbEjecucion.SelectedValueChanged
+    Private Sub cmbEjecucion_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbEjecucion.SelectedValueChanged
         Try
             ' The drawing resource name is built from the execution code, giving "BSG-N" or
             ' "BSG-S".
@@ -193,7 +193,7 @@ Partial Public Class frmBSG
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub cmbAire_CheckedChanged(sender As Object, e As EventArgs) Handles cmbAire.SelectedValueChanged
+    Private Sub cmbAire_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbAire.SelectedValueChanged
         ' The ceiling and damper lists are rebuilt before visibility, variables and the picture
         ' are refreshed.
         IniCmbTecho()

@@ -45,7 +45,7 @@ Partial Public Class frmBSG
     ''' controlAire runs first because it can change cmbCompuerta and cmbTecho, and checkVar and
     ''' checkPic read cmbTecho.
     ''' </summary>
-    Private Sub cmbSSK_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSSK.SelectedValueChanged
+    Private Sub cmbSSK_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSSK.SelectedValueChanged
         controlAire(If(cmbAire.SelectedValue = "Z", True, False))
         checkVar()
         checkPic()

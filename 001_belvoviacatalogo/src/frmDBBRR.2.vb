@@ -185,7 +185,7 @@ Partial Class frmDBBRR
 
     End Sub
 
-    Private Sub cmbModImpulsion_CheckedChanged(sender As Object, e As EventArgs) Handles cmbModImpulsion.SelectedValueChanged
+    Private Sub cmbModImpulsion_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbModImpulsion.SelectedValueChanged
         Try
             checkVar()
             checkPic()
@@ -206,7 +206,7 @@ Partial Class frmDBBRR
         End Try
     End Sub
 
-    Private Sub cmbSSK_CheckedChanged(sender As Object, e As EventArgs) Handles cmbSSK.SelectedValueChanged
+    Private Sub cmbSSK_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbSSK.SelectedValueChanged
         controlSSK()
     End Sub
 

@@ -218,7 +218,7 @@ Partial Public Class frmIBQ
         End Try
     End Sub
 
-    Private Sub cmbLamas_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbLamas.SelectedValueChanged
+    Private Sub cmbLamas_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbLamas.SelectedValueChanged
         Try
 
             ' The dependent lists are refilled before controlAire reapplies the supply or return
@@ -246,7 +246,7 @@ Partial Public Class frmIBQ
         End Try
     End Sub
 
-    Private Sub cmbAire_CheckedChanged(sender As Object, e As EventArgs) Handles cmbAire.SelectedValueChanged
+    Private Sub cmbAire_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbAire.SelectedValueChanged
         ' The list is refilled first, then the air state, checks, picture and limits are applied
         ' in that order on each change.
         IniCmbCompuerta()

@@ -212,7 +212,7 @@ Partial Public Class frmIBR
             msgError(objError)
         End Try
     End Sub
-    Private Sub cmbLamas_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbLamas.SelectedValueChanged
+    Private Sub cmbLamas_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbLamas.SelectedValueChanged
         Try
             ' Changing the slat pattern rebuilds the dependent combos before the air-direction
             ' rules are reapplied.
@@ -239,7 +239,7 @@ Partial Public Class frmIBR
     ''' <summary>
     ''' This handler has no Try, so any exception propagates to the code that changed the selection.
     ''' </summary>
-    Private Sub cmbAire_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAire.SelectedValueChanged
+    Private Sub cmbAire_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAire.SelectedValueChanged
         IniCmbCompuerta()
         controlAire(If(cmbAire.SelectedValue = "Z", True, False))
         checkVar()

@@ -180,7 +180,7 @@ Partial Public Class frmKG
         End Try
     End Sub
 
-    Private Sub cmbLamas_CheckedChanged(sender As Object, e As EventArgs) Handles cmbLamas.SelectedValueChanged
+    Private Sub cmbLamas_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbLamas.SelectedValueChanged
         Try
             ' The list in cmbVena depends on the chosen louvre size, so it is rebuilt on every
             ' change.
@@ -202,7 +202,7 @@ Partial Public Class frmKG
         End Try
     End Sub
 
-    Private Sub cmbAire_CheckedChanged(sender As Object, e As EventArgs) Handles cmbAire.SelectedValueChanged
+    Private Sub cmbAire_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbAire.SelectedValueChanged
         IniCmbProyeccion()
         ' Projection applies only to supply air (Z); for return air (A) it is disabled.
         If cmbAire.SelectedValue = "Z" Then

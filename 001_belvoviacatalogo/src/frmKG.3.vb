@@ -41,7 +41,7 @@ Partial Public Class frmKG
         End Try
     End Sub
 
-    Private Sub cmbProyeccion_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbProyeccion.SelectedValueChanged
+    Private Sub cmbProyeccion_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbProyeccion.SelectedValueChanged
         Try
             ' Changing projection re-applies controlAire, which also resets the damper to "100"
             ' and Vk to its default.

@@ -182,7 +182,7 @@ Partial Public Class frmKGRR
         End Try
     End Sub
 
-    Private Sub cmbLamas_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbLamas.SelectedValueChanged
+    Private Sub cmbLamas_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbLamas.SelectedValueChanged
         Try
             ' Errors while rebuilding the vena combo are swallowed so a blade change never raises
             ' a message.
@@ -206,7 +206,7 @@ Partial Public Class frmKGRR
         End Try
     End Sub
 
-    Private Sub cmbAire_CheckedChanged(sender As Object, e As EventArgs) Handles cmbAire.SelectedValueChanged
+    Private Sub cmbAire_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbAire.SelectedValueChanged
         ' Compuerta is rebuilt first because its options depend on the air value. The checks after
         ' it run against the new value.
         IniCmbCompuerta()

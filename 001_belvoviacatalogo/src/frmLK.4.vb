@@ -168,7 +168,7 @@ Partial Public Class frmLK
         End Try
     End Sub
 
-    Private Sub cmbLamas_CheckedChanged(sender As Object, e As EventArgs) Handles cmbLamas.SelectedValueChanged
+    Private Sub cmbLamas_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbLamas.SelectedValueChanged
         Try
             ' The list in cmbVena depends on the chosen louvre size, so it is rebuilt on every
             ' change.
@@ -190,7 +190,7 @@ Partial Public Class frmLK
         End Try
     End Sub
 
-    Private Sub cmbAire_CheckedChanged(sender As Object, e As EventArgs) Handles cmbAire.SelectedValueChanged
+    Private Sub cmbAire_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbAire.SelectedValueChanged
         controlAire(If(cmbAire.SelectedValue = "Z", True, False))
         checkVar()
         checkPic()

@@ -207,7 +207,7 @@ Partial Public Class frmPA
         End Try
     End Sub
 
-    Private Sub cmbLamas_CheckedChanged(sender As Object, e As EventArgs) Handles cmbLamas.SelectedValueChanged
+    Private Sub cmbLamas_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbLamas.SelectedValueChanged
         Try
             ' A new blade arrangement rebuilds the damper list and reapplies the state that
             ' depends on air direction, which is True only for supply ("Z").
@@ -234,7 +234,7 @@ Partial Public Class frmPA
         End Try
     End Sub
 
-    Private Sub cmbAire_CheckedChanged(sender As Object, e As EventArgs) Handles cmbAire.SelectedValueChanged
+    Private Sub cmbAire_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbAire.SelectedValueChanged
         ' The ceiling list is rebuilt first because its choices depend on the new air direction.
         IniCmbTecho()
         IniCmbCompuerta()

@@ -101,7 +101,7 @@ Partial Public Class frmWGA
         End Try
     End Sub
 
-    Private Sub cmbVena_CheckedChanged(sender As Object, e As EventArgs) Handles cmbVena.SelectedValueChanged
+    Private Sub cmbVena_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbVena.SelectedValueChanged
         Try
             IniCmbSSK()
             ' The SSK list is rebuilt before the panel is toggled, because "SS" is offered only
@@ -128,7 +128,7 @@ Partial Public Class frmWGA
 
     End Sub
 
-    Private Sub cmbSSK_CheckedChanged(sender As Object, e As EventArgs) Handles cmbSSK.SelectedValueChanged
+    Private Sub cmbSSK_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbSSK.SelectedValueChanged
         controlSSK()
     End Sub
 
@@ -160,7 +160,7 @@ Partial Public Class frmWGA
         End Try
     End Sub
 
-    Private Sub cmbTecho_CheckedChanged(sender As Object, e As EventArgs) Handles cmbTecho.SelectedValueChanged
+    Private Sub cmbTecho_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbTecho.SelectedValueChanged
         Try
             ' Temperature can be chosen only without a ceiling. IniCmbTemperatura then always
             ' resets it to "F", so with ceiling "SI" the form stays in cold mode.
@@ -188,7 +188,7 @@ Partial Public Class frmWGA
         End Try
     End Sub
 
-    Private Sub cmbVarPic_CheckedChanged(sender As Object, e As EventArgs) Handles cmbVena.SelectedValueChanged, cmbTecho.SelectedValueChanged, cmbTemperatura.SelectedValueChanged
+    Private Sub cmbVarPic_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbVena.SelectedValueChanged, cmbTecho.SelectedValueChanged, cmbTemperatura.SelectedValueChanged
 
         Try
             checkVar()
