@@ -270,7 +270,7 @@ Partial Public Class frmCOMBIDQJ
 
     Private Sub FiltroSi()
         Try
-            Dim columna As New ColumnaFiltroExacta
+            Dim columna As New ColumnaFiltro
 
             ' With no visible rows there is no current value to filter by.
             If dtModels.DefaultView.Count < 1 Then Exit Sub

@@ -372,7 +372,7 @@ Partial Public Class frmKWBx
 
 
         Try
-            Dim li As New ColumnaFiltroExacta
+            Dim li As New ColumnaFiltro
             ' Nothing to filter on when the view is empty.
             If dtModels.DefaultView.Count < 1 Then Exit Sub
 
