@@ -287,8 +287,8 @@ Partial Public Class frmVARS
             With dgSeleccion.CurrentCell
                 f.nombre = .DataGridView.Columns(.ColumnIndex).Name
                 Dim l As String = .DataGridView.Columns(.ColumnIndex).HeaderText
-                ' Array.Exists passes each name in misFiltros to f.esColumna after nombre has been set to
-                ' the clicked column's name. Only those columns can be filtered.
+                ' Array.Exists passes each name in misFiltros to f.esColumna after nombre has been set
+                ' to the clicked column's name. Only those columns can be filtered.
                 If Array.Exists(Of String)(misFiltros, AddressOf f.esColumna) Then
                     ' A column already present is not added twice. The test looks for its clause
                     ' (name followed by =), so VK is not taken as present while VK_BIS is.
