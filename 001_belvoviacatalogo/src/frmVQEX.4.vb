@@ -110,8 +110,8 @@ Partial Public Class frmVQEX
 
             ' Non-numeric height text is sent as 0. lstH's selected item, set to "=" on reset,
             ' goes along with the height.
-            Dim alturas As ArrayList = iMedidas.dameBases(IIf(IsNumeric(Me.cmbH.Text), Me.cmbH.Text, 0), lstH.SelectedItem)
-            Me.cmbB.Items.AddRange(alturas.ToArray)
+            Dim bases As ArrayList = iMedidas.dameBases(IIf(IsNumeric(Me.cmbH.Text), Me.cmbH.Text, 0), lstH.SelectedItem)
+            Me.cmbB.Items.AddRange(bases.ToArray)
             ' This clears the width, so callers that need to keep it save it first and restore it
             ' afterwards.
             Me.cmbB.Text = 0

@@ -115,11 +115,10 @@ Partial Public Class frmVQEX
             dPoint.PressureLoss = CInt(row("AP"))
             dPoint.SoundLevel = CInt(row("LWAst"))
 
-            Dim vqexBim = New VQEXBimService
-            vqexBim.withBIMTrimble = superFrm.withBIMTrimble
-            vqexBim.idioma = Me.idioma
-            vqexBim.dPoint = dPoint
-            Dim service = vqexBim
+            Dim service = New VQEXBimService
+            service.withBIMTrimble = superFrm.withBIMTrimble
+            service.idioma = Me.idioma
+            service.dPoint = dPoint
 
             ' Export needs both geometry lines and limits; if either is missing, Exit Try skips
             ' the export.
