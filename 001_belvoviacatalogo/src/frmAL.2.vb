@@ -215,8 +215,8 @@ Partial Public Class frmAL
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this handler runs on SelectedValueChanged. It rebuilds the lists that
-    ''' depend on the blade setting and then reapplies the supply or return mode.
+    ''' Rebuilds the lists that depend on the blade setting and then reapplies the supply or
+    ''' return mode.
     ''' </summary>
     Private Sub cmbLamas_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbLamas.SelectedValueChanged
         Try

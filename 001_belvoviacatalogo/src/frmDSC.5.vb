@@ -4,13 +4,13 @@ Imports ZenlaTo.Difusores
 Imports belvovia.controles
 
 ''' <summary>
-''' The curved DSC form's store, filter, reopening, box locking and code, as the DSCXL form has them.
+''' The DSC form's store, filter, reopening, box locking and code, as the DSCXL form has them.
 ''' </summary>
 Partial Public Class frmDSC
     Inherits belvovia.controles.frmBaseA
 
     Public Sub miAlmacen()
-        ' Without a project, an open stock window for DSCU is reused instead of opening a second
+        ' Without a project, an open stock window for DSC is reused instead of opening a second
         ' one. With a project, the window opens modally in calculation mode.
         If Proyecto = enumLlamaCalc.NoP Then
             For Each forma As Form In Me.MdiParent.MdiChildren
