@@ -129,14 +129,14 @@ Public Class clsCosas
         Try
             Dim folder As String = ruta
             Dim securi As New System.Security.AccessControl.DirectorySecurity()
-            ' The Everyone SID is resolved to its local account name so the rule also works on
+            ' The built-in Users SID is resolved to its local account name so the rule also works on
             ' non-English Windows.
-            Dim m As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
+            Dim m As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
             Dim users As String = m.Translate(GetType(System.Security.Principal.NTAccount)).ToString
             securi = System.IO.Directory.GetAccessControl(folder)
             ' InheritOnly means the rule reaches subfolders and files but not the folder itself.
             ' Failures are silently ignored.
-            securi.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(users, System.Security.AccessControl.FileSystemRights.FullControl,
+            securi.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(users, System.Security.AccessControl.FileSystemRights.Modify,
             System.Security.AccessControl.InheritanceFlags.ContainerInherit Or System.Security.AccessControl.InheritanceFlags.ObjectInherit,
             System.Security.AccessControl.PropagationFlags.InheritOnly, System.Security.AccessControl.AccessControlType.Allow))
             System.IO.Directory.SetAccessControl(folder, securi)
