@@ -149,12 +149,12 @@ Public Class clsCosas
         Try
             Dim folder As String = ruta
             Dim securi As New System.Security.AccessControl.FileSecurity()
-            Dim m As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
+            Dim m As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
             Dim users As String = m.Translate(GetType(System.Security.Principal.NTAccount)).ToString
             securi = System.IO.File.GetAccessControl(folder)
-            ' Full control for Everyone on this single file, with no inheritance. Errors are
-            ' swallowed.
-            securi.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(users, System.Security.AccessControl.FileSystemRights.FullControl,
+            ' Modify for the built-in Users group on this single file, with no inheritance. Errors
+            ' are swallowed.
+            securi.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(users, System.Security.AccessControl.FileSystemRights.Modify,
             System.Security.AccessControl.InheritanceFlags.None, System.Security.AccessControl.PropagationFlags.None, System.Security.AccessControl.AccessControlType.Allow))
             System.IO.File.SetAccessControl(folder, securi)
         Catch ex As Exception
