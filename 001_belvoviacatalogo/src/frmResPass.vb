@@ -2,8 +2,8 @@ Option Compare Text
 Public Class frmResPass
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' Option Compare Text makes this comparison case-insensitive.
-        If txtPass.Text = "skc" Then
+        ' The password is the ResPass setting of app.config, compared case-sensitively.
+        If String.Equals(txtPass.Text, System.Configuration.ConfigurationManager.AppSettings("ResPass"), StringComparison.Ordinal) Then
             Me.Close()
         Else
             txtPass.Text = ""
@@ -24,7 +24,7 @@ Public Class frmResPass
     ''' gives Yes after a correct entry.
     ''' </summary>
     Private Sub frmResPass_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
-        If txtPass.Text = "skc" Then
+        If String.Equals(txtPass.Text, System.Configuration.ConfigurationManager.AppSettings("ResPass"), StringComparison.Ordinal) Then
             Me.DialogResult = System.Windows.Forms.DialogResult.Yes
         Else
             Me.DialogResult = System.Windows.Forms.DialogResult.Cancel

@@ -190,6 +190,17 @@ Public Class ShellTests
         pro.delProyecto(id)
         Assert.Empty(docs.DocumentoProyecto(id).Rows)
     End Sub
+
+    ''' <summary>The password window takes its password as written: the same letters in upper case are refused.</summary>
+    <Fact>
+    Public Sub PasswordWindow_RefusesThePasswordInOtherCase()
+        Using f As New frmResPass
+            f.Show()
+            f.Controls.Find("txtPass", True)(0).Text = "SKC"
+            f.Close()
+            Assert.Equal(DialogResult.Cancel, f.DialogResult)
+        End Using
+    End Sub
 End Class
 
 ''' <summary>
