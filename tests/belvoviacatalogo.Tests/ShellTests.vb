@@ -191,14 +191,20 @@ Public Class ShellTests
         Assert.Empty(docs.DocumentoProyecto(id).Rows)
     End Sub
 
-    ''' <summary>The password window takes its password as written: the same letters in upper case are refused.</summary>
+    ''' <summary>The password window takes the ResPass setting as written: the same letters in upper case are refused.</summary>
     <Fact>
-    Public Sub PasswordWindow_RefusesThePasswordInOtherCase()
+    Public Sub PasswordWindow_TakesItsPasswordAsWritten()
         Using f As New frmResPass
             f.Show()
             f.Controls.Find("txtPass", True)(0).Text = "SKC"
             f.Close()
             Assert.Equal(DialogResult.Cancel, f.DialogResult)
+        End Using
+        Using f As New frmResPass
+            f.Show()
+            f.Controls.Find("txtPass", True)(0).Text = "skc"
+            f.Close()
+            Assert.Equal(DialogResult.Yes, f.DialogResult)
         End Using
     End Sub
 End Class
