@@ -25,12 +25,12 @@ Partial Public Class frmCarga
             If btnP2inter.Text <> "Innenwand" Then cmb_p2_orientacion.SelectedIndex = 2
             If btnP3inter.Text <> "Innenwand" Then cmb_p3_orientacion.SelectedIndex = 4
             If btnP4inter.Text <> "Innenwand" Then cmb_p4_orientacion.SelectedIndex = 6
-        ElseIf btn02.Text = "Nord" Then
+        ElseIf btn22.Text = "Nord" Then
             If btnP1inter.Text <> "Innenwand" Then cmb_p1_orientacion.SelectedIndex = 6
             If btnP2inter.Text <> "Innenwand" Then cmb_p2_orientacion.SelectedIndex = 8
             If btnP3inter.Text <> "Innenwand" Then cmb_p3_orientacion.SelectedIndex = 2
             If btnP4inter.Text <> "Innenwand" Then cmb_p4_orientacion.SelectedIndex = 4
-        ElseIf btn22.Text = "Nord" Then
+        ElseIf btn02.Text = "Nord" Then
             If btnP1inter.Text <> "Innenwand" Then cmb_p1_orientacion.SelectedIndex = 4
             If btnP2inter.Text <> "Innenwand" Then cmb_p2_orientacion.SelectedIndex = 6
             If btnP3inter.Text <> "Innenwand" Then cmb_p3_orientacion.SelectedIndex = 8

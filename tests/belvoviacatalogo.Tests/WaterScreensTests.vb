@@ -354,6 +354,24 @@ Public Class WaterScreensTests
     End Sub
 
     ''' <summary>
+    ''' North on a lower corner of the compass turns the top wall between what the two edge buttons
+    ''' beside that corner give it: bottom left (south and east) south-east, bottom right south-west.
+    ''' </summary>
+    <Fact>
+    Public Sub Carga_NorthOnALowerCorner_TurnsTheTopWallBetweenItsEdges()
+        Principal().cargaFrm("frmCarga")
+        Application.DoEvents()
+        Using f = Application.OpenForms.OfType(Of frmCarga).Single
+            CType(Control(f, "mTab"), TabControl).SelectedTab = CType(Control(f, "TabOrientaG"), TabPage)
+            Application.DoEvents()
+            CType(Control(f, "btn02"), Button).PerformClick()
+            Assert.Equal(4, CType(Control(f, "cmb_p1_orientacion"), ComboBox).SelectedIndex)
+            CType(Control(f, "btn22"), Button).PerformClick()
+            Assert.Equal(6, CType(Control(f, "cmb_p1_orientacion"), ComboBox).SelectedIndex)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Duct units NBS: a double-click on a calculated row, confirmed, keeps it in the store; the
     ''' store button opens the store window, whose print hands the kept rows to the report viewer.
     ''' </summary>
