@@ -1099,7 +1099,7 @@ Public Class frmHK
 
         ElseIf l.Item("TIPO").ToString = "HKP 180" Or l.Item("TIPO").ToString = "HKP 200" Then
           cmbEjecucion.SelectedValue = "P"
-        ElseIf l.Item("TIPO").ToString = "HKP 180" Or l.Item("TIPO").ToString = "HKP 200" Then
+        ElseIf l.Item("TIPO").ToString = "HKU 180" Or l.Item("TIPO").ToString = "HKU 200" Then
           cmbEjecucion.SelectedValue = "U"
         ElseIf l.Item("TIPO").ToString = "HKU 180-K" Then
           cmbEjecucion.SelectedValue = "U"

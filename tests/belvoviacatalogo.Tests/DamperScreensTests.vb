@@ -258,6 +258,26 @@ Public Class DamperScreensTests
     End Sub
 
     ''' <summary>
+    ''' A project line of the older kind, without the filter columns, whose TIPO is HKU 180 reopens
+    ''' the screen in execution U.
+    ''' </summary>
+    <Fact>
+    Public Sub ButterflyDamperHK_OlderProjectLineOfTypeHKU_ReopensInExecutionU()
+        Dim t = Vigila()
+        Try
+            Dim dt As New DataTable
+            For Each c In {"TIPO", "B", "H", "COMPUERTA", "OPCIONES", "ANGULO", "VZU", "VSTIRN", "VLECK", "LWA", "APT"}
+                dt.Columns.Add(c)
+            Next
+            Dim l = dt.Rows.Add("HKU 180", "400", "400", "100", "C", "0", "1500", "0", "0", "0", "0")
+            Dim f = Abre(New frmHK(l, New Form With {.Name = "frmProyecto"}))
+            Assert.Equal("U", CType(Control(f, "cmbEjecucion"), ComboBox).SelectedValue)
+        Finally
+            t.Stop()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The limits window (Info) of the butterfly damper fills the row of the face velocity box with
     ''' its range.
     ''' </summary>
