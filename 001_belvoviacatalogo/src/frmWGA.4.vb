@@ -94,7 +94,7 @@ Partial Public Class frmWGA
             Dim dp As New DataPointsDTOs.WGADataPointDTO With {
                 .Type = l("CODIGO"),
                 .Model = l("xEjecucion"),
-                .NozzlePosition = l("xEjecucion"),
+                .NozzlePosition = l("xConfiguracion"),
                 .L = l("L"),
                 .H = l("H"),
                 .Vk = l("VK"),
