@@ -290,6 +290,19 @@ Public Class DifusoresTests
         Assert.InRange(CInt(r("VZU")), 380, 420)
     End Sub
 
+    ''' <summary>PUSH with the damper fully open (DV 100) tells it and takes its own octave offsets.</summary>
+    <Fact>
+    Public Sub PUSH_CompuertaAbiertaDaSusBandas()
+        Dim m As New clsPUSH
+        m.TIPO = "PUSH-03" : m.Lama = "H" : m.Compuerta = "270" : m.DV = "100"
+        m.Idioma = "ES" : m.VZU = 300
+        m.NuevoCodigo = "PUSH-03-000-SV-0000-270-W-AA-E000-DV1-KA0-AD0"
+        m.misModelos()
+        Dim r = Fila(m.getModelos, "NW = 160")
+        Assert.Equal("Compuerta abierta al 100 %", r("DC_TEXTO"))
+        Assert.Equal(40, r("LWA")) : Assert.Equal(43, r("f125str")) : Assert.Equal(32, r("f1000str"))
+    End Sub
+
     ''' <summary>DSXW up to L 500 lists L 400 and L 500, each code carrying its own length.</summary>
     <Fact>
     Public Sub DSXW_CadaLargoEnSuCodigo()
