@@ -1,16 +1,18 @@
+Imports System.Globalization
+Imports System.Threading
 Imports ZenvaLio.Reguladores
 
 Public Class MBMTests
 
-    Private Function Calcula(ap As Integer) As DataTable
+    Private Function Calcula(ap As Integer, Optional vzu As Integer = 400, Optional vk As Double = 0) As DataTable
         ' The inputs frmMBM sets.
         Dim iModel As IMBM = New clsMBM()
         iModel.Idioma = "ES"
         iModel.Modelo = "MBM"
         iModel.DS = "NO"
         iModel.Aire = "Z"
-        iModel.VZU = 400
-        iModel.VK = 0
+        iModel.VZU = vzu
+        iModel.VK = vk
         iModel.AP = ap
         iModel.Diametro = 160
         iModel.DiametroX = 0
@@ -35,6 +37,14 @@ Public Class MBMTests
         Assert.InRange(CInt(l("LWAst")), 30, 50)
         Assert.True(CInt(l("LWAab")) < CInt(l("LWAst")))
         Assert.Equal("MBM-160", CStr(l("CODIGO")))
+    End Sub
+
+    <Fact>
+    Public Sub Calcula_VKConDecimales_SeInterpolaEntreFilas()
+        ' The program's culture, with a decimal comma. VK 2.5 lies a quarter of the way from the
+        ' 2 m/s row (VZU 139) to the 4 m/s row (VZU 279) of D 160.
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
+        Assert.Equal(174, CInt(Calcula(150, 0, 2.5).Rows(0)("VZU")))
     End Sub
 
     <Theory>

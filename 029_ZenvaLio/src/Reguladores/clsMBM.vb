@@ -680,10 +680,9 @@ Namespace Reguladores
             Dim cModelo As String = lineaACT("MODELO")
             Dim cDiametro As String = lineaACT("D")
 
-            ' The same half-to-even rounding applies to VK. A requested VK of 2.5 is matched
-            ' against tabulated VK 2, while InterVK interpolates with the original 2.5 still in
-            ' lineaACT.
-            Dim cVk As Integer = lineaACT("VK")
+            ' VK keeps its decimals, written with a point as the filters need, so a requested VK of
+            ' 2.5 finds no row and InterVK interpolates between tabulated VK 2 and 4.
+            Dim cVk As String = Replace(CStr(lineaACT("VK")), ",", ".")
             Dim cAP As Integer = lineaACT("AP")
 
             Dim cPatron As String = "modelo ='" & cModelo & "' AND diametro =" & cDiametro & " AND VK =" & cVk & " AND AP =" & cAP
@@ -737,7 +736,7 @@ Namespace Reguladores
 
         End Function
 
-        Private Function VKMin(Modelo As String, diametro As Integer, VK As Integer) As Integer
+        Private Function VKMin(Modelo As String, diametro As Integer, VK As String) As Integer
 
             Dim dtPatronB As String
             Dim lineaFlujoB As DataRow()
@@ -753,7 +752,7 @@ Namespace Reguladores
 
         End Function
 
-        Private Function VKMax(Modelo As String, diametro As Integer, VK As Integer) As Integer
+        Private Function VKMax(Modelo As String, diametro As Integer, VK As String) As Integer
 
             Dim dtPatronB As String
             Dim lineaFlujoB As DataRow()
@@ -773,7 +772,7 @@ Namespace Reguladores
             Dim cModelo As String = lineaACT("MODELO")
             Dim cDiametro As String = lineaACT("D")
 
-            Dim cVk As Integer = lineaACT("VK")
+            Dim cVk As String = Replace(CStr(lineaACT("VK")), ",", ".")
             Dim cAP As Integer = lineaACT("AP")
 
             Dim cPatron As String = "modelo ='" & cModelo & "' AND diametro =" & cDiametro & " AND DS ='" & miDS & "' AND VK =" & cVk & " AND AP =" & cAP
@@ -822,7 +821,7 @@ Namespace Reguladores
 
         End Function
 
-        Private Function VKMinRa(Modelo As String, diametro As Integer, VK As Integer) As Integer
+        Private Function VKMinRa(Modelo As String, diametro As Integer, VK As String) As Integer
 
             Dim dtPatronB As String
             Dim lineaFlujoB As DataRow()
@@ -838,7 +837,7 @@ Namespace Reguladores
 
         End Function
 
-        Private Function VKMaxRa(Modelo As String, diametro As Integer, VK As Integer) As Integer
+        Private Function VKMaxRa(Modelo As String, diametro As Integer, VK As String) As Integer
 
             Dim dtPatronB As String
             Dim lineaFlujoB As DataRow()
