@@ -829,10 +829,9 @@ Public Class clsVMP : Implements IVMP
     Private Function buscaRedondoFlujoVK(ByVal lineaACT As DataRow) As DataRow
         Dim elModelo = lineaACT("MODELO")
         Dim elDiametro = lineaACT("D")                ' limite origen
-        ' Assigning to Integer rounds the requested VK half to even, so 2.5 becomes 2 and 3.5
-        ' becomes 4. Every exact and bracketing VK query below uses that rounded value, while
-        ' InterVK interpolates with the unrounded VK still held in the row.
-        Dim laVK As Integer = lineaACT("VK")          ' limite origen
+        ' VK keeps its decimals, written with a point as the filters need, so a requested 2.5
+        ' finds no row and InterVK interpolates between the tabulated VK 2 and 4.
+        Dim laVK As String = Replace(CStr(lineaACT("VK")), ",", ".")          ' limite origen
         Dim lAP = lineaACT("AP")                      ' limite requerido activo
         Dim Condicion As String = String.Format("modelo ='{0}' AND diametro ={1} AND VK ={2} AND AP ={3}", elModelo, elDiametro, laVK, lAP)
         Dim prima As DataRow() = ruidoflujo.Tables(1).Select(Condicion)
@@ -843,7 +842,7 @@ Public Class clsVMP : Implements IVMP
             If linMin Is Nothing Then Return Nothing
             Dim linMax = buscaRedondoFlujoLimitesVK(lineaACT, elModelo, elDiametro, VKMax(elModelo, elDiametro, laVK), lAP)
             If linMax Is Nothing Then Return Nothing
-            ' Equal VK on both sides means the rounded VK is in the catalogue but not at this AP.
+            ' Equal VK on both sides means the requested VK is in the catalogue but not at this AP.
             ' linMin is then already the AP-interpolated row.
             If linMin("VK") = linMax("VK") And linMin("VK") = linMax("VK") = True Then
                 Return linMin
@@ -865,12 +864,12 @@ Public Class clsVMP : Implements IVMP
             Return InterAP(lineaACT, fil1min(0), fil1max(0))
         End If
     End Function
-    Private Function VKMin(ByVal Modelo As String, ByVal diametro As Integer, ByVal VK As Integer) As Integer
+    Private Function VKMin(ByVal Modelo As String, ByVal diametro As Integer, ByVal VK As String) As Integer
         Dim condcl As String = String.Format("modelo ='{0}' AND diametro ={1} AND VK <={2}", Modelo, diametro, VK)
         Dim fil1() As DataRow = ruidoflujo.Tables(1).Select(condcl, "VK DESC")
         If fil1.Length > 0 Then Return fil1(0)("VK") Else Return 0
     End Function
-    Private Function VKMax(ByVal Modelo As String, ByVal diametro As Integer, ByVal VK As Integer) As Integer
+    Private Function VKMax(ByVal Modelo As String, ByVal diametro As Integer, ByVal VK As String) As Integer
         Dim condcl As String = String.Format("modelo ='{0}' AND diametro ={1} AND VK >={2}", Modelo, diametro, VK)
         Dim fil1() As DataRow = ruidoflujo.Tables(1).Select(condcl, "VK ASC")
         If fil1.Length > 0 Then Return fil1(0)("VK") Else Return 0
@@ -878,7 +877,7 @@ Public Class clsVMP : Implements IVMP
     Private Function buscaRedondoRadiadoVK(ByVal lineaACT As DataRow) As DataRow
         Dim elModelo = lineaACT("MODELO")
         Dim elDiametro = lineaACT("D")                ' limite origen
-        Dim laVK As Integer = lineaACT("VK")          ' limite origen
+        Dim laVK As String = Replace(CStr(lineaACT("VK")), ",", ".")          ' limite origen
         Dim lAP = lineaACT("AP")                      ' limite requerido activo
         Dim Condicion As String = String.Format("modelo ='{0}' AND diametro ={1} AND DS ='{2}' AND VK ={3} AND AP ={4}", elModelo, elDiametro, miDSdata, laVK, lAP)
         Dim prima As DataRow() = ruidoradiado.Tables(1).Select(Condicion)
@@ -909,12 +908,12 @@ Public Class clsVMP : Implements IVMP
             Return InterAP(lineaACT, fil1min(0), fil1max(0))
         End If
     End Function
-    Private Function VKMinRa(ByVal Modelo As String, ByVal diametro As Integer, ByVal VK As Integer) As Integer
+    Private Function VKMinRa(ByVal Modelo As String, ByVal diametro As Integer, ByVal VK As String) As Integer
         Dim condcl As String = String.Format("modelo ='{0}' AND diametro ={1} AND DS ='{2}' AND VK <={3}", Modelo, diametro, miDSdata, VK)
         Dim fil1() As DataRow = ruidoradiado.Tables(1).Select(condcl, "VK DESC")
         If fil1.Length > 0 Then Return fil1(0)("VK") Else Return 0
     End Function
-    Private Function VKMaxRa(ByVal Modelo As String, ByVal diametro As Integer, ByVal VK As Integer) As Integer
+    Private Function VKMaxRa(ByVal Modelo As String, ByVal diametro As Integer, ByVal VK As String) As Integer
         Dim condcl As String = String.Format("modelo ='{0}' AND diametro ={1} AND DS ='{2}' AND VK >={3}", Modelo, diametro, miDSdata, VK)
         Dim fil1() As DataRow = ruidoradiado.Tables(1).Select(condcl, "VK ASC")
         If fil1.Length > 0 Then Return fil1(0)("VK") Else Return 0
@@ -924,7 +923,7 @@ Public Class clsVMP : Implements IVMP
         Dim elModelo = lineaACT("MODELO")
         Dim elB = lineaACT("B")           'limite origen
         Dim elH = lineaACT("H")           'limite origen
-        Dim laVK As Integer = lineaACT("VK")         'limite origen
+        Dim laVK As String = Replace(CStr(lineaACT("VK")), ",", ".")         'limite origen
         Dim lAP = lineaACT("AP")                         'limite requerido activo
         Dim Condicion As String = String.Format("modelo ='{0}' AND Base ={1} AND Altura ={2} AND VK ={3} AND AP ={4}", elModelo, elB, elH, laVK, lAP)
         Dim prima As DataRow() = ruidoflujo.Tables(1).Select(Condicion)
@@ -954,12 +953,12 @@ Public Class clsVMP : Implements IVMP
             Return InterAP(lineaACT, fil1min(0), fil1max(0))
         End If
     End Function
-    Private Function VKMinQ(ByVal Modelo As String, ByVal base As Integer, ByVal altura As Integer, ByVal VK As Integer) As Integer
+    Private Function VKMinQ(ByVal Modelo As String, ByVal base As Integer, ByVal altura As Integer, ByVal VK As String) As Integer
         Dim condcl As String = String.Format("modelo ='{0}' AND Base ={1} AND Altura ={2} AND VK <={3}", Modelo, base, altura, VK)
         Dim fil1() As DataRow = ruidoflujo.Tables(1).Select(condcl, "VK DESC")
         If fil1.Length > 0 Then Return fil1(0)("VK") Else Return 0
     End Function
-    Private Function VKMaxQ(ByVal Modelo As String, ByVal base As Integer, ByVal altura As Integer, ByVal VK As Integer) As Integer
+    Private Function VKMaxQ(ByVal Modelo As String, ByVal base As Integer, ByVal altura As Integer, ByVal VK As String) As Integer
         Dim condcl As String = String.Format("modelo ='{0}' AND Base ={1} AND Altura ={2} AND VK >={3}", Modelo, base, altura, VK)
         Dim fil1() As DataRow = ruidoflujo.Tables(1).Select(condcl, "VK ASC")
         If fil1.Length > 0 Then Return fil1(0)("VK") Else Return 0
@@ -969,7 +968,7 @@ Public Class clsVMP : Implements IVMP
         Dim elModelo = lineaACT("MODELO")
         Dim elB = lineaACT("B")           'limite origen
         Dim elH = lineaACT("H")           'limite origen
-        Dim laVK As Integer = lineaACT("VK")         'limite origen
+        Dim laVK As String = Replace(CStr(lineaACT("VK")), ",", ".")         'limite origen
         Dim lAP = lineaACT("AP")                         'limite requerido activo
         Dim Condicion As String = String.Format("modelo ='{0}' AND Base ={1} AND Altura ={2} AND DS ='{3}' AND VK ={4} AND AP ={5}", elModelo, elB, elH, miDSdata, laVK, lAP)
         Dim prima As DataRow() = ruidoradiado.Tables(1).Select(Condicion)
@@ -999,12 +998,12 @@ Public Class clsVMP : Implements IVMP
             Return InterAP(lineaACT, fil1min(0), fil1max(0))
         End If
     End Function
-    Private Function VKMinRaQ(ByVal Modelo As String, ByVal base As Integer, ByVal altura As Integer, ByVal VK As Integer) As Integer
+    Private Function VKMinRaQ(ByVal Modelo As String, ByVal base As Integer, ByVal altura As Integer, ByVal VK As String) As Integer
         Dim condcl As String = String.Format("modelo ='{0}' AND Base ={1} AND Altura ={2} AND DS ='{3}' AND VK <={4}", Modelo, base, altura, miDSdata, VK)
         Dim fil1() As DataRow = ruidoradiado.Tables(1).Select(condcl, "VK DESC")
         If fil1.Length > 0 Then Return fil1(0)("VK") Else Return 0
     End Function
-    Private Function VKMaxRaQ(ByVal Modelo As String, ByVal base As Integer, ByVal altura As Integer, ByVal VK As Integer) As Integer
+    Private Function VKMaxRaQ(ByVal Modelo As String, ByVal base As Integer, ByVal altura As Integer, ByVal VK As String) As Integer
         Dim condcl As String = String.Format("modelo ='{0}' AND Base ={1} AND Altura ={2} AND DS ='{3}' AND VK >={4}", Modelo, base, altura, miDSdata, VK)
         Dim fil1() As DataRow = ruidoradiado.Tables(1).Select(condcl, "VK ASC")
         If fil1.Length > 0 Then Return fil1(0)("VK") Else Return 0
