@@ -44,6 +44,18 @@ Public Class ClapetasTests
         Assert.Equal(0, CInt(l("LWA")))
     End Sub
 
+    ' HK too solves the pressure drop from speed and sound power at the given 4.3 m/s: LWA 50
+    ' is reached at 39 Pa there, at 52 Pa for 4 m/s.
+    <Fact>
+    Public Sub HK_pressure_drop_from_fractional_speed_and_noise()
+        Dim m As IHK = New HK()
+        m.Idioma = "EN" : m.TIPO = "HK-P" : m.B = 400 : m.H = 400 : m.Bx = 0 : m.Hx = 0
+        m.Compuerta = 100 : m.Opciones = "C" : m.Angulo = 0 : m.VSTIRN = 4.3 : m.VZU = 0 : m.Vleck = 0 : m.LWA = 50 : m.APT = 0
+        m.NuevoCodigo = "HK-P-0000-0000-SV-W01-R-E000-AU-NA-ER0-RB0-ES0"
+        m.misModelos()
+        Assert.InRange(CInt(m.getModelos.Rows.Cast(Of DataRow).Single()("APT")), 38, 40)
+    End Sub
+
     ' From speed and sound power the pressure drop is solved at the given 4.3 m/s: LWA 50 is
     ' reached at 22-23 Pa there, at 30-31 Pa for 4 m/s.
     <Fact>

@@ -42,6 +42,13 @@ Public Class VLVTests
         Assert.True(CInt(l("LWAab")) < CInt(l("LWAst")))
         Assert.StartsWith("VLV55-200-SV-A119-2-0500-", CStr(l("CODIGO")))
         Assert.Contains("Tamaño nominal DN 200", CStr(l("TEXTO")))
+
+        ' A second search on the same model with another size lists that size alone.
+        iModel.NW = 250
+        iModel.Iniciame()
+        iModel.llenaModelos()
+        Assert.Equal(250, CInt(Assert.Single(iModel.getModelos().Rows.Cast(Of DataRow))("NW")))
+        Assert.Single(iModel.GetVLV)
     End Sub
 
 End Class
