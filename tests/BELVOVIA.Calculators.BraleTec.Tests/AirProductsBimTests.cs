@@ -1,4 +1,5 @@
 using BELVOVIA.Calculators.BraleTec.DTOs.DataPointsDTOs;
+using BELVOVIA.Calculators.BraleTec.DTOs.ExportsDTOs;
 using BELVOVIA.Calculators.BraleTec.Services.BIMServices.Clapetas;
 using BELVOVIA.Calculators.BraleTec.Services.BIMServices.Combis;
 using BELVOVIA.Calculators.BraleTec.Services.BIMServices.Compuertas;
@@ -9,8 +10,10 @@ using BELVOVIA.Calculators.BraleTec.Services.BIMServices.Silenciadores;
 using BELVOVIA.Calculators.BraleTec.Services.BIMServices.Valvulas;
 using System;
 using System.Collections.Generic;
+using System.IO;
 using System.Linq;
 using System.Xml.Linq;
+using System.Xml.Serialization;
 using Xunit;
 
 namespace BELVOVIA.Calculators.BraleTec.Tests
@@ -72,6 +75,16 @@ namespace BELVOVIA.Calculators.BraleTec.Tests
             Assert.Equal(8, ((string)setting.Element("pressureDiffCurveX")).Split(';').Length);
             Assert.Contains(setting.Descendants(), e => e.Name.LocalName.StartsWith("attenuation") && !string.IsNullOrEmpty((string)e));
             Assert.Equal("100", Variable(p, "S"));
+        }
+
+        // The silencers' type code goes into the XML as the plain "L_SD".
+        [Theory]
+        [InlineData(typeof(MAKSExportDTO))]
+        public void Silencer_export_writes_the_plain_type_code(Type dto)
+        {
+            var xml = new StringWriter();
+            new XmlSerializer(dto).Serialize(xml, Activator.CreateInstance(dto));
+            Assert.Equal("L_SD", (string)Export(xml.ToString()).Element("typeVentilation"));
         }
 
         // The services that take their curves from the calculated row: at the row's own air flow

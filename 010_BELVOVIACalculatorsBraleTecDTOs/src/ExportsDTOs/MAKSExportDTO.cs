@@ -60,9 +60,7 @@ namespace BELVOVIA.Calculators.BraleTec.DTOs.ExportsDTOs
 
         public MAKSExportDTO()
         {   
-            // The value keeps its two trailing spaces, so comparisons and output see all six
-            // characters.
-            _typeVentilation = "L_SD  ";
+            _typeVentilation = "L_SD";
             _internalSeries = "MAKS";
             // Contains a non-ASCII character, so the writer's encoding must carry it intact.
             _shortDescription = "Mineralwolle-Schalldämpfer";
