@@ -89,12 +89,11 @@ namespace BELVOVIA.Calculators.BraleTec.DTOs.ExportsDTOs
         public List<MWSKVariableGeoDTO> cadGeometryVariables { get => _VarialbleGeoDTO; set => _VarialbleGeoDTO = value; }
 
         /// <summary>
-        /// The base constructor runs first, and these defaults then override it. Both type codes
-        /// are six characters long, with "L_SD" padded by two spaces.
+        /// The base constructor runs first, and these defaults then override it.
         /// </summary>
         public MWSKExportDTO() : base()
         {
-            _typeVentilation = "L_SD  ";
+            _typeVentilation = "L_SD";
             _internalSeries = "MWSK";
             _shortDescription = "Mineralwolle-Schalldämpfer";
         }
