@@ -159,7 +159,7 @@ namespace BraleTec.DTOs.ExportsDTOs
         /// </summary>
         public MWSKExportDTO()
         {
-            this._typeVentilation = "L_SD  ";
+            this._typeVentilation = "L_SD";
             this._internalSeries = "MWSK";
             this._shortDescription = "Mineralwolle-Schalldämpfer";
         }
