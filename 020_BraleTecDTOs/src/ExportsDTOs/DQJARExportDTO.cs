@@ -595,10 +595,10 @@ namespace BraleTec.DTOs.ExportsDTOs
 
         public DSXWExportDTO()
         {
-            // This class writes "DSC" as internalSeries, not the class name. Readers that key on
+            // This class writes "DSX" as internalSeries, not the class name. Readers that key on
             // internalSeries see this value unless the XML gives another.
             _typeVentilation = "L_SDL";
-            _internalSeries = "DSC";
+            _internalSeries = "DSX";
             _shortDescription = "Schlitzdurchlass";
         }
     }
