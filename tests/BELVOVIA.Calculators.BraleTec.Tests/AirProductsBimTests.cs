@@ -79,7 +79,7 @@ namespace BELVOVIA.Calculators.BraleTec.Tests
 
         // The silencers' type code goes into the XML as the plain "L_SD".
         [Theory]
-        [InlineData(typeof(MAKSExportDTO))] [InlineData(typeof(MWSKExportDTO))]
+        [InlineData(typeof(MAKSExportDTO))] [InlineData(typeof(MWSKExportDTO))] [InlineData(typeof(RSExportDTO))]
         public void Silencer_export_writes_the_plain_type_code(Type dto)
         {
             var xml = new StringWriter();

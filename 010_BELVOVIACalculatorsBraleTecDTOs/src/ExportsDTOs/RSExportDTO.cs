@@ -84,8 +84,7 @@ namespace BELVOVIA.Calculators.BraleTec.DTOs.ExportsDTOs
         /// </summary>
         public RSExportDTO() : base()
         {
-            // The two trailing spaces are part of the value and keep the code at six characters.
-            _typeVentilation = "L_SD  ";
+            _typeVentilation = "L_SD";
             _internalSeries = "RSNM";
             _shortDescription = "Mineralwolle-Schalldämpfer";
         }

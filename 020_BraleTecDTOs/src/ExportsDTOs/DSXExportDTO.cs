@@ -158,7 +158,7 @@ namespace BraleTec.DTOs.ExportsDTOs
         public DSXExportDTO() : base()
         {
             _typeVentilation = "L_SDL";
-            _internalSeries = "DSC";
+            _internalSeries = "DSX";
             _shortDescription = "Schlitzdurchlass";
         }
 

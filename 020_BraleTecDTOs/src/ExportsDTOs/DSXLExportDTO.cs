@@ -160,7 +160,7 @@ namespace BraleTec.DTOs.ExportsDTOs
         public DSXLExportDTO() : base()
         {
             _typeVentilation = "L_SDL";
-            _internalSeries = "DSC";
+            _internalSeries = "DSX";
             _shortDescription = "Schlitzdurchlass";
         }
 

@@ -156,7 +156,7 @@ namespace BraleTec.DTOs.ExportsDTOs
         /// </summary>
         public RSExportDTO()
         {
-            this._typeVentilation = "L_SD  ";
+            this._typeVentilation = "L_SD";
             this._internalSeries = "RSNM";
             this._shortDescription = "Mineralwolle-Schalldämpfer";
         }
