@@ -64,7 +64,9 @@ namespace Jet.OleDb
         public override void Prepare() { }
 
         // The SQLite command that runs this one now: the Jet SQL translated, the live transaction
-        // (a finished one counts as none) and the parameter values in their order.
+        // (a finished one counts as none) and the parameter values in their order. Each is disposed
+        // once run (a reader's when the reader closes), so its statements are finalized on this
+        // thread: left to the finalizer thread, Mono's SQLite can crash the process.
         private SqliteCommand Build()
         {
             if (Connection == null) throw new InvalidOperationException("ExecuteReader: Connection property has not been initialized.");
@@ -83,7 +85,7 @@ namespace Jet.OleDb
         {
             try
             {
-                return Build().ExecuteNonQuery();
+                using (SqliteCommand command = Build()) return command.ExecuteNonQuery();
             }
             catch (SqliteException ex)
             {
@@ -95,7 +97,7 @@ namespace Jet.OleDb
         {
             try
             {
-                return Build().ExecuteScalar();
+                using (SqliteCommand command = Build()) return command.ExecuteScalar();
             }
             catch (SqliteException ex)
             {
@@ -107,7 +109,7 @@ namespace Jet.OleDb
         {
             try
             {
-                return Build().ExecuteReader(behavior);
+                using (SqliteCommand command = Build()) return command.ExecuteReader(behavior);
             }
             catch (SqliteException ex)
             {
