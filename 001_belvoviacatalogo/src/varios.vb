@@ -94,8 +94,7 @@ Module varios
     ''' <returns></returns>
     Public Function ConvertDataTable(Of T)(dt As DataTable) As List(Of T)
         Dim lst As New List(Of T)
-        ' Rows that GetItem cannot map still add an entry (Nothing), so the list length always
-        ' equals the row count.
+        ' A row that GetItem cannot map (a null cell, a column of another type) throws.
         For Each r As DataRow In dt.Rows
             Dim itm As T = GetItem(Of T)(r)
             lst.Add(itm)
@@ -126,7 +125,7 @@ Module varios
             Next
             Return obj
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
     ''' <summary>

@@ -207,6 +207,16 @@ Public Class ShellTests
             Assert.Equal(DialogResult.Yes, f.DialogResult)
         End Using
     End Sub
+
+    ''' <summary>The row converter (varios.GetItem, the D601 data sheet's) reports a row with a null cell instead of handing back Nothing.</summary>
+    <Fact>
+    Public Sub RowConverter_ReportsARowWithANullCell()
+        Dim dt As New DataTable
+        dt.Columns.Add("X", GetType(Double))
+        dt.Rows.Add(DBNull.Value)
+        Dim conv = GetType(clsProyecto).Assembly.GetType("belvovia.catalogo.varios").GetMethod("GetItem").MakeGenericMethod(GetType(SelroLix.D601.D601DTO))
+        Assert.Throws(Of TargetInvocationException)(Function() conv.Invoke(Nothing, {dt.Rows(0)}))
+    End Sub
 End Class
 
 ''' <summary>
