@@ -120,10 +120,10 @@ Partial Public Class frmD601
                 End If
             End If
             ' Results are appended, and this method never clears the list. A conversion error in
-            ' any earlier step lands in the catch below, so that run adds nothing.
+            ' any earlier step is passed on to calcula, which shows it, so that run adds nothing.
             _D601.AddRange(_iModelD601.getD601List)
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 

@@ -49,6 +49,23 @@ Public Class WaterScreensTests
         End Try
     End Sub
 
+    ''' <summary>D601 with the "V" nozzle and the pressure box left empty: the user is told why nothing was calculated.</summary>
+    <Fact>
+    Public Sub D601_EmptyPressure_SaysWhy()
+        Dim t = Vigila()
+        Dim f As Form = Nothing
+        Try
+            f = Abre("frmD601")
+            CType(Control(f, "cmbModeloTobera"), ComboBox).SelectedValue = "V"
+            Control(f, "txtPs").Text = ""
+            Pulsa(f, "tsCalculo")
+            Assert.Contains(avisos, Function(a) a.Contains("Conversion from string """""))
+        Finally
+            t.Stop()
+            If f IsNot Nothing Then f.Dispose()
+        End Try
+    End Sub
+
     ''' <summary>Duct units NBS: calculate with the screen's defaults and open the data sheet of the row.</summary>
     <Fact>
     Public Sub NBS_Calculates_AndOpensTheDataSheet()
