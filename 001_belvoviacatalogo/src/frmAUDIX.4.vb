@@ -138,9 +138,15 @@ Partial Public Class frmAUDIX
             ' model's ranges.
             limitesForm()
 
-            ' Empty H or L counts as 0, which means no size was given.
+            ' An empty box counts as 0; for H and L that means no size was given.
             If Me.txtH.Text = "" Then Me.txtH.Text = 0
             If Me.txtL.Text = "" Then Me.txtL.Text = 0
+            If Me.txtVzu.Text = "" Then Me.txtVzu.Text = 0
+            If Me.txtLwazu.Text = "" Then Me.txtLwazu.Text = 0
+            If Me.txtAptzu.Text = "" Then Me.txtAptzu.Text = 0
+            If Me.txtVab.Text = "" Then Me.txtVab.Text = 0
+            If Me.txtLwaab.Text = "" Then Me.txtLwaab.Text = 0
+            If Me.txtAptab.Text = "" Then Me.txtAptab.Text = 0
             ' Text is compared to a number here, so the text is converted to a number. A value of
             ' 0 skips the limit check.
             If Me.txtH.Text <> 0 Then

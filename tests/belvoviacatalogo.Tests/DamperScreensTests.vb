@@ -229,6 +229,21 @@ Public Class DamperScreensTests
         Assert.NotEqual("", Control(d, "xDescripcionDif").Text)
     End Sub
 
+    <Fact>
+    Public Sub PlenumAUDIX_AnEmptySoundBox_CountsAsZero()
+        Dim t = Vigila()
+        Try
+            Dim f = Abre(New frmAUDIX)
+            Escribe(f, "txtVzu", "200")
+            Escribe(f, "txtLwazu", "")
+            Pulsa(f, "tsCalculo")
+            Assert.Empty(avisos)
+            Assert.Equal("ADSXW-1", Celda(Filas(f, "dgModelsAUDIX")(0), "CODIGO_GRID"))
+        Finally
+            t.Stop()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' A flap damper line of another execution than the first, saved to the open project and
     ''' reopened from the project window: its screen comes back with that execution, the flow and
