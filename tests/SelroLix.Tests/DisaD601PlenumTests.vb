@@ -52,6 +52,22 @@ Public Class DisaD601PlenumTests
         Assert.All(m.getDISA, Sub(r) Assert.True(r.TV > 0))
     End Sub
 
+    <Theory>
+    <InlineData("DISA-H-H", 1, 2)>
+    <InlineData("DISA-B-H", 1, 2)>
+    <InlineData("DISA-360-H", 1, 2)>
+    <InlineData("DISA-H-H", 2, 4)>
+    <InlineData("DISA-B-H", 2, 4)>
+    <InlineData("DISA-360-H", 2, 4)>
+    Public Sub DISA_sin_caudal_de_agua_toma_el_primer_caudal_que_da_el_salto_pedido(modelo As String, uso As Integer, tubos As Integer)
+        Dim m = Disa(modelo, uso, tubos)
+        m.NW = "0" : m.VW_F = 0 : m.ATW_F = 15 : m.VW_C = 0 : m.ATW_C = 15
+        m.Iniciame()
+        m.misModelos()
+        Assert.Equal(4, m.getDISA.Count)              ' two nozzles x two lengths, each with its flow
+        Assert.All(m.getDISA, Sub(r) Assert.InRange(r.SaltoTermicoAgua_c, 14, 15))
+    End Sub
+
     Private Shared Function Codigo() As D601CodigoDTO
         Return New D601CodigoDTO With {.Gama = "D601", .Modelo = "A", .ViasImpulsion = "2", .NL = "", .ModeloTobera = "", .Instalacion = "2F",
                                        .PosicionBoca = "P2", .BocaAire = ""}

@@ -34,10 +34,10 @@ Partial Public Class clsDISA
             l("PotenciaAgua_C") = potenciaH(l, c, "CALOR")
             l("SaltoTermicoAgua_C") = Math.Abs(l("PotenciaAgua_C") / 1000) / (AguaCE * (Vw / 3600) * AguaD)
             potc = Math.Abs(l("PotenciaAgua_C") / 1000) / (AguaCE * (Vw / 3600) * AguaD)
-            ' A flow whose rise is not within 0.1 of the target moves on to the next one. If no
-            ' flow qualifies, the row keeps the values of the last flow tried.
+            ' A flow whose rise is above the target moves on to the next one. If no flow
+            ' qualifies, the row keeps the values of the last flow tried.
             If potc > DELTATA Then
-            ElseIf Math.Abs(potc - DELTATA) < 0.1 Then
+            Else
                Exit For
             End If
          Next
@@ -70,7 +70,7 @@ Partial Public Class clsDISA
             l("PotenciaAgua_C") = potenciaH(l, c, "CALOR")
             potc = Math.Abs(l("PotenciaAgua_C") / 1000) / (AguaCE * (Vw / 3600) * AguaD)
             If potc > DELTATA Then
-            ElseIf Math.Abs(potc - DELTATA) < 0.1 Then
+            Else
                Exit For
             End If
          Next
@@ -167,7 +167,7 @@ Partial Public Class clsDISA
             potc = Math.Abs(l("PotenciaAgua_F") / 1000) / (AguaCE * (Vw / 3600) * AguaD)
 
             If potc > DELTATA Then
-            ElseIf Math.Abs(potc - DELTATA) < 0.1 Then
+            Else
                Exit For
             End If
          Next
@@ -196,7 +196,7 @@ Partial Public Class clsDISA
             l("PotenciaAgua_F") = potenciaB(l, c, "FRIO") * (l("LONGITUD") - 225) / 1075
             potc = Math.Abs(l("PotenciaAgua_F") / 1000) / (AguaCE * (Vw / 3600) * AguaD)
             If potc > DELTATA Then
-            ElseIf Math.Abs(potc - DELTATA) < 0.1 Then
+            Else
                Exit For
             End If
          Next

@@ -40,12 +40,9 @@ Partial Public Class clsDISA
                 ' loop.
                 l("SaltoTermicoAgua_C") = Math.Abs(l("PotenciaAgua_C") / 1000.0) / (AguaCE * (wvwc / 3600) * AguaD)
                 pNUEVA = Math.Abs(l("PotenciaAgua_C") / 1000.0) / (AguaCE * (wvwc / 3600) * AguaD)
-                ' The first flow whose rise is at or below the requested one and within 0.1 K of
-                ' it is accepted.
+                ' The first flow whose rise is at or below the requested one is accepted.
                 If pNUEVA <= pENTRADA Then
-                    If Math.Abs(pNUEVA - pENTRADA) < 0.1 Then
-                        Exit For
-                    End If
+                    Exit For
                 End If
             Next
         End If
@@ -78,9 +75,7 @@ Partial Public Class clsDISA
                 ' then rounded below.
                 pNUEVA = Math.Abs(l("PotenciaAgua_C") / 1000.0) / (AguaCE * (wvwc / 3600) * AguaD)
                 If pNUEVA <= pENTRADA Then
-                    If Math.Abs(pNUEVA - pENTRADA) < 0.1 Then
-                        Exit For
-                    End If
+                    Exit For
                 End If
             Next
         End If
@@ -171,9 +166,7 @@ Partial Public Class clsDISA
                 l("PotenciaAgua_F") = potencia360(l, c, "FRIO")
                 pNUEVA = Math.Abs(l("PotenciaAgua_F") / 1000.0) / (AguaCE * (wvwf / 3600) * AguaD)
                 If pNUEVA <= pENTRADA Then
-                    If Math.Abs(pNUEVA - pENTRADA) < 0.1 Then
-                        Exit For
-                    End If
+                    Exit For
                 End If
             Next
 
@@ -209,9 +202,7 @@ Partial Public Class clsDISA
                 l("PotenciaAgua_F") = potencia360(l, c, "FRIO")
                 pNUEVA = Math.Abs(l("PotenciaAgua_F") / 1000.0) / (AguaCE * (wvwf / 3600) * AguaD)
                 If pNUEVA <= pENTRADA Then
-                    If Math.Abs(pNUEVA - pENTRADA) < 0.1 Then
-                        Exit For
-                    End If
+                    Exit For
                 End If
             Next
 

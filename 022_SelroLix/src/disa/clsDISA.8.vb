@@ -30,9 +30,9 @@ Partial Public Class clsDISA
                 l("SaltoTermicoAgua_C") = Math.Abs((l("PotenciaAgua_C") / 1000)) / (Me.AguaCE * (vw / 3600) * Me.AguaD)
                 difAnt = Math.Abs((l("PotenciaAgua_C") / 1000)) / (Me.AguaCE * (vw / 3600) * Me.AguaD)
                 If difAnt <= st Then
-                    ' Stops at the first flow whose drop lies within 0.1 at or below the target.
-                    ' If none does, the row keeps the values of the last flow tried.
-                    If Math.Abs(difAnt - st) < 0.1 Then Exit For
+                    ' Stops at the first flow whose drop is at or below the target. If none is,
+                    ' the row keeps the values of the last flow tried.
+                    Exit For
                 End If
             Next
         End If
@@ -65,7 +65,7 @@ Partial Public Class clsDISA
                 ' the target afterwards.
                 difAnt = Math.Abs((l("PotenciaAgua_C") / 1000)) / (Me.AguaCE * (vw / 3600) * Me.AguaD)
                 If difAnt <= st Then
-                    If Math.Abs(difAnt - st) < 0.1 Then Exit For
+                    Exit For
                 End If
             Next
         End If
