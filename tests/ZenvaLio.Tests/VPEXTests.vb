@@ -43,4 +43,18 @@ Public Class VPEXTests
         Assert.Contains("Actuador antideflagrante 24 V", CStr(l("TEXTO")))
     End Sub
 
+    <Fact>
+    Public Sub Calcula_PresionSinDatosDeRuido_NoDevuelveModelo()
+        ' 500 Pa is inside the screen's limits but above the noise table's 400 Pa.
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
+        Dim iModel As IVPEX = New ClsVPEX()
+        iModel.Idioma = "ES" : iModel.Modelo = "VPEX" : iModel.Motor = "A098" : iModel.MotorTexto = "A098"
+        iModel.Modo = "2" : iModel.Conexion = "KA0" : iModel.Compuerta = "NA"
+        iModel.VZU = 600 : iModel.AP = 500 : iModel.NW = 200 : iModel.LwaST = 80 : iModel.LwaAB = 80
+        iModel.limitesVS = {2, 12}
+        iModel.Iniciame()
+        iModel.llenaModelos()
+        Assert.Equal(0, iModel.getModelos().Rows.Count)
+    End Sub
+
 End Class

@@ -278,8 +278,7 @@ Namespace Reguladores
 
             'miramos si dentro de límites
             If (lNew.Item("VZU") < lNew.Item("VZUmin") Or lNew.Item("VZU") > lNew.Item("VZUmax")) Then Exit Sub
-            ' If calculoLWA returns Nothing, the ST columns keep the zeros from Nuevalinea and the
-            ' sound limit is not applied. Those zeros are later raised to 15.
+            ' A size without noise data at this VK and AP (calculoLWA gives Nothing) is left out.
             Dim lwST As DataRow = calculoLWA(lNew, "ST", False)
             If (Not lwST Is Nothing) Then
                 lNew.Item("F63str") = lwST.Item("f63")
@@ -298,6 +297,8 @@ Namespace Reguladores
                     Exit Sub
                 End If
 
+            Else
+                Exit Sub
             End If
 
             Dim lwAB As DataRow = calculoLWA(lNew, "AB", False)
@@ -314,6 +315,8 @@ Namespace Reguladores
                 If lNew.Item("LWAab") > miLwaAB Then
                     Exit Sub
                 End If
+            Else
+                Exit Sub
             End If
 
             ' CInt rounds VK to the nearest integer, with halves going to the even value, before
@@ -374,8 +377,7 @@ Namespace Reguladores
             Dim lwST_bis As DataRow = calculoLWA(lNew, "ST", True)
             Dim lwAB_bis As DataRow = calculoLWA(lNew, "AB", True)
 
-            ' Both ends need data. If either lookup failed, neither set is filled and the ST limit
-            ' is skipped.
+            ' Both ends need data. If any lookup failed, the size is left out.
             If (Not lwST Is Nothing AndAlso Not lwST_bis Is Nothing) Then
                 lNew.Item("F63str") = lwST.Item("f63")
                 lNew.Item("F125str") = lwST.Item("f125")
@@ -403,6 +405,8 @@ Namespace Reguladores
                     Exit Sub
                 End If
 
+            Else
+                Exit Sub
             End If
 
             If (Not lwAB Is Nothing AndAlso Not lwAB_bis Is Nothing) Then
@@ -429,6 +433,8 @@ Namespace Reguladores
                 If lNew.Item("LWAab") > miLwaAB Or lNew.Item("LWAab_bis") > miLwaAB Then
                     Exit Sub
                 End If
+            Else
+                Exit Sub
             End If
             lNew.Item("LPst") = lNew.Item("LWAst") - _klp.kLPst(lNew.Item("NW"), CInt(lNew.Item("VK")))
             lNew.Item("LPab") = lNew.Item("LWAab") - 8
