@@ -234,8 +234,8 @@ Partial Public Class frmBSG
         End Select
     End Sub
     ''' <summary>
-    ''' A clsError from these actions, as GrabarLinea rethrows it, is shown; any other exception ends
-    ''' here without a message.
+    ''' A clsError from these actions, as GrabarLinea rethrows it, is shown as it is; any other
+    ''' exception is wrapped in objError and shown.
     ''' </summary>
     Private Sub menu_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles tsMenu.ItemClicked
         Try
@@ -259,6 +259,8 @@ Partial Public Class frmBSG
         Catch err As datos.Excepcion.clsError
             msgError(err)
         Catch ex As Exception
+            objError.Excepcion = ex
+            msgError(objError)
         End Try
     End Sub
     Public Sub showlimits()
@@ -306,6 +308,8 @@ Partial Public Class frmBSG
             frmficha.BringToFront()
             frmficha.Focus()
         Catch ex As Exception
+            objError.Excepcion = ex
+            Throw objError
         End Try
     End Sub
     Private Sub GrabarLinea(ByVal Lin As DataRow)
@@ -389,6 +393,8 @@ Partial Public Class frmBSG
             Confor.Show()
             Confor.Focus()
         Catch ex As Exception
+            objError.Excepcion = ex
+            Throw objError
         End Try
     End Sub
 

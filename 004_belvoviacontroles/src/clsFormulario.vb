@@ -123,7 +123,7 @@ Public Class superFrm
 
             ' Containers are walked into so that nested controls are reached; with an empty tipos
             ' the containers themselves keep their state.
-            If TypeOf h Is TabControl Or TypeOf h Is Panel Or TypeOf h Is TabPage Or TypeOf h Is GroupBox Then
+            If TypeOf h Is TabControl Or TypeOf h Is Panel Or TypeOf h Is TabPage Or TypeOf h Is GroupBox Or TypeOf h Is SplitContainer Then
                 revisarControl(h, activo, tipos)
             End If
 
