@@ -13,4 +13,14 @@ public class DifusserAirThrowServiceTests
         service.creaBMP();
         Assert.Null(service.MiImageBytes);
     }
+
+    [Fact]
+    public void A_vertical_jet_with_ceiling_outside_DAV_is_drawn()
+    {
+        var service = new DifusserAirThrowService { KeyFamily = "IKA", picSize = new Size(1000, 560) };
+        service.DifusserDto = new BELVOVIA.Calculators.SLDTO.DIF.Difusor_DTO { TEMPERATURA = "C", TECHO = "SI", YH = 2.5, ATOH = 1.2 };
+        Assert.Equal("", service.ValidarDatos());
+        service.creaBMP();
+        Assert.NotNull(service.MiImageBytes);
+    }
 }

@@ -430,8 +430,8 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
         /// <summary>
         /// Maps the adjusted DTO to one TipoVena, which selects both the background image and the
         /// drawing method. Returns false for layouts with no image (Z1, A, B or X without a
-        /// ceiling). Returns false on any exception, such as a null Temperatura on a vertical jet
-        /// with a ceiling.
+        /// ceiling). Returns false on any exception, such as a null field that objTodto did not
+        /// fill.
         /// </summary>
         private bool RevisorVena(DifusserAirThrowDataDTO Difusser)
         {
@@ -631,6 +631,7 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
                         Ubicacion = "Techo",
                         Vena = (df.LAMAS.Equals("V")) ? df.LAMAS : "X",
                         Techo = df.TECHO,
+                        Temperatura = df.TEMPERATURA,
                         Esquema = "1",
                         XY = "XY",
                         x = Convert.ToDouble(df.X),
@@ -715,6 +716,7 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
                         Ubicacion = "Techo",
                         Vena = (df.LAMAS.Equals("V")) ? df.LAMAS : "X",
                         Techo = (df.LAMAS.Equals("V")) ? "XX" : "SI",
+                        Temperatura = df.TEMPERATURA,
                         Esquema = "1",
                         XY = "X+Y",
                         x = Convert.ToDouble(df.X),
@@ -757,6 +759,7 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
                         Ubicacion = "Techo",
                         Vena = (df.LAMAS.Equals("V")) ? df.LAMAS : "X",
                         Techo = df.TECHO,
+                        Temperatura = df.TEMPERATURA,
                         Esquema = "1",
                         XY = "XY",
                         x = Convert.ToDouble(df.X),
@@ -821,6 +824,7 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
                         Ubicacion = "Techo",
                         Vena = (df.LAMAS.Equals("V")) ? df.LAMAS : "X",
                         Techo = (df.LAMAS.Equals("V")) ? "XX" : "SI",
+                        Temperatura = df.TEMPERATURA,
                         Esquema = "1",
                         XY = "XY",
                         x = Convert.ToDouble(df.X),
@@ -940,6 +944,7 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
                         Ubicacion = "Techo",
                         Vena = (df.TEMPERATURA.Equals("C")) ? "V" : "X",
                         Techo = df.TECHO,
+                        Temperatura = df.TEMPERATURA,
                         Esquema = "1",
                         XY = "X+Y",
                         x = Convert.ToDouble(df.X),
@@ -962,6 +967,7 @@ namespace BELVOVIA.Calculators.ImgAirThrow.Servicios
                         Ubicacion = "Techo",
                         Vena = (df.TEMPERATURA.Equals("C")) ? "V" : "X",
                         Techo = df.TECHO,
+                        Temperatura = df.TEMPERATURA,
                         Esquema = "1",
                         XY = "X+Y",
                         x = Convert.ToDouble(df.X),
