@@ -232,6 +232,13 @@ Public Class frmProyectoDoc
         Try
 
 
+            ' A new file whose name is already in the store (another document's, perhaps from another
+            ' folder) is stored as name(1).ext, name(2).ext, ..., and the entry records that name.
+            Dim n As Integer = 0
+            While Me.idDoc = 0 AndAlso File.Exists(Replace(disco, "xFile.skc", "FileStore\") & lblArchivo.Text)
+                n += 1
+                lblArchivo.Text = Path.GetFileNameWithoutExtension(fi.Name) & "(" & n & ")" & fi.Extension
+            End While
             modDoc.FichaDoc(Me.idDoc, Me.idPro, lblArchivo.Text, txtNombre.Text, txtDescripcion.Text, 0, CInt(lblTam.Text), "\FileStore\", CDate(lblFecha.Text))
 
             msgError(SacaError("118", textosTB) & modDoc.setDocumento(Me.idDoc))
@@ -244,7 +251,7 @@ Public Class frmProyectoDoc
                     Directory.CreateDirectory(Replace(disco, "xFile.skc", "FileStore\"))
                 End If
                 ' copiar archivo dentro del directorio FileStore
-                fi.CopyTo(Replace(disco, "xFile.skc", "FileStore\") & fi.Name, True)
+                fi.CopyTo(Replace(disco, "xFile.skc", "FileStore\") & lblArchivo.Text, True)
             End If
 
         Catch oEx As Exception

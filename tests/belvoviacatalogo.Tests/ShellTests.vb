@@ -301,6 +301,50 @@ Public Class ProjectScreensTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The project's documents window: two files of the same name from two folders, each chosen
+    ''' (as lanzame takes it) and saved; each entry then opens its own file's contents.
+    ''' </summary>
+    <Fact>
+    Public Sub ProjectDocuments_SameFileNameFromAnotherFolder_EachEntryOpensItsOwnFile()
+        Dim t = Vigila()
+        Principal()
+        Dim id = NuevoProyecto("Docs")
+        Dim nombre = "plano" & Guid.NewGuid.ToString("N") & ".txt"
+        Dim guardados As New List(Of String)
+        Try
+            Dim f = Abre(New frmProyectoDoc(id))
+            For Each contenido In {"uno", "dos"}
+                Dim origen = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N"))
+                Directory.CreateDirectory(origen)
+                File.WriteAllText(Path.Combine(origen, nombre), contenido)
+                Dim fi As New FileInfo(Path.Combine(origen, nombre))
+                CType(f, frmProyectoDoc).limpiadoc()
+                GetType(frmProyectoDoc).GetField("fi", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, fi)
+                Control(f, "lblArchivo").Text = fi.Name
+                Control(f, "lblFecha").Text = Format(fi.LastWriteTime, "d")
+                Control(f, "lblTam").Text = fi.Length.ToString
+                CType(f, frmProyectoDoc).modificaDoc()
+                Boton(f, "tbProDoc", 4)
+            Next
+            Dim filas = New clsDocumento(belvovia.controles.superFrm.disco).DocumentoProyecto(id).AsEnumerable.OrderBy(Function(r) CInt(r("Id"))).ToList
+            Assert.True(filas.Count = 2, String.Join(" | ", avisos))
+            Dim leidos As New List(Of String)
+            For Each r In filas
+                CType(f, frmProyectoDoc).cargaDoc(CInt(r("Id")))
+                guardados.Add(Campo(Of String)(f, "ArchivoReal"))
+                leidos.Add(File.ReadAllText(guardados.Last))
+            Next
+            Assert.Equal({"uno", "dos"}, leidos.ToArray)
+        Finally
+            t.Stop()
+            BorraProyecto(id)
+            For Each g In guardados
+                If File.Exists(g) Then File.Delete(g)
+            Next
+        End Try
+    End Sub
+
     ''' <summary>The project window: the client data label shows the client panel, which paints its divider.</summary>
     <Fact>
     Public Sub ProjectWindow_ClientDataPanelPaints()
