@@ -73,9 +73,8 @@ Public Class DisaD601PlenumTests
                                        .PosicionBoca = "P2", .BocaAire = ""}
     End Function
 
-    <Fact>
-    Public Sub D601_con_tobera_regulable_calcula_cada_apertura_a_la_presion_dada()
-        Dim m As ID601Service = New D601Service With {.Idioma = "EN"}
+    Private Shared Function D601A60Pa() As D601Service
+        Dim m As New D601Service With {.Idioma = "EN"}
         m.Gama = "D601" : m.Modelo = "A" : m.Vias = 2 : m.Instalacion = "2" : m.Tobera = "*" : m.Uso = "R"
         m.ComparadorLongitud = "=" : m.NL = "12" : m.Longitud = 1200 : m.Bocas = "1"
         m.ComparadorDiametro = "=" : m.BocasDiametro = "0"
@@ -84,7 +83,12 @@ Public Class DisaD601PlenumTests
         m.ALTITUD = 0 : m.HR = 47
         m.CodigoDTO = Codigo()
         m.llenaModelos()
-        Dim filas = m.getD601List
+        Return m
+    End Function
+
+    <Fact>
+    Public Sub D601_con_tobera_regulable_calcula_cada_apertura_a_la_presion_dada()
+        Dim filas = D601A60Pa().getD601List
         Assert.Equal(4, filas.Count)                 ' openings 25, 50, 75 and 100 %
         Dim mitad = filas.Single(Function(x) x.AJUSTETOBERA = 50)
         Dim toda = filas.Single(Function(x) x.AJUSTETOBERA = 100)
@@ -95,6 +99,15 @@ Public Class DisaD601PlenumTests
         Assert.True(mitad.TW2_K > 15)
         Assert.InRange(mitad.LWA, 15, 50)
         Assert.Equal("D601-A-2-12-V-2F-", mitad.CODIGO.Substring(0, 17))
+    End Sub
+
+    <Fact>
+    Public Sub D601_desde_la_presion_el_caudal_de_cada_apertura_vuelve_a_dar_esa_presion()
+        Dim m = D601A60Pa()
+        Dim equipo As New SelroLix.D601.DTOs.D601EquipoDTO With {.N = 35}   ' NL 12 in D601Equipos.xml
+        Assert.Equal(4, m.getD601List.Count)
+        ' Within a whole m3/h of flow, which moves the pressure by about 2 Pa at a 25 % opening.
+        Assert.All(m.getD601List, Sub(r) Assert.InRange(m.PSvzu(equipo, r.VZU, r.AJUSTETOBERA, 24), 58, 62))
     End Sub
 
     <Fact>

@@ -1068,8 +1068,8 @@ Namespace D601.Services
                 Dim deltaP As Double
                 Dim Cd As Double
                 Dim vo As Double
-                Dim rango_vz_max As Integer
-                Dim rango_vz_min As Integer
+                Dim rango_vz_max As Double
+                Dim rango_vz_min As Double
 
                 dP0 = (37.515923566878975 * ((ajuste / 100 * 9) + DELTAS_in)) ^ (1 / 2)
                 Ab = (7.439490445859872 * ajuste / 100 * 9) ^ (1 / 2)
@@ -1080,9 +1080,7 @@ Namespace D601.Services
 
                 vo = 0.0
                 deltaP = 0.0
-                ' Bisection on the outlet air speed between 1 and 50. The bounds are Integer, so
-                ' each midpoint assigned to them is rounded: the first midpoint 25.5 becomes 26
-                ' under banker's rounding.
+                ' Bisection on the outlet air speed between 1 and 50; the first midpoint is 25.5.
                 rango_vz_max = 50
                 rango_vz_min = 1
 
