@@ -188,4 +188,16 @@ Public Class DisaD601PlenumTests
         aqs.reRuido(u)
         Assert.True(u.F_LWAI < u.LWAd)
     End Sub
+
+    <Fact>
+    Public Sub Plenum_sin_origen_falla_sin_dejar_modelos_que_no_estan_en_la_lista()
+        Dim pl As IPlServices = New PlServices With {.Idioma = "ES"}
+        pl.xGama = "PL" : pl.xFamilia = "AQS" : pl.xModelo = "000" : pl.xTamano = "2" : pl.xEjecucion = "Z"
+        pl.xLongitud = "0500" : pl.xAislamiento = "I2" : pl.xCnxAire = "M12" : pl.xCnxIzq = "L00" : pl.xCnxDcha = "R00"
+        pl.V = 700
+        ' ORIGEN stays null in the row, so the model cannot be built.
+        Assert.ThrowsAny(Of Exception)(Sub() pl.misModelos())
+        Assert.Equal(0, pl.getModelos.Rows.Count)
+        Assert.Equal(0, pl.Contador)
+    End Sub
 End Class

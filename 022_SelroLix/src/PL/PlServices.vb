@@ -140,9 +140,9 @@ Public Class PlServices
                 If lineaValida(linACT) Then
                     linACT("CODIGO") = CreaCodigo(linACT)
                     linACT("TEXTO") = Descripcion(linACT("CODIGO"))
+                    RowToObject(linACT)
                     dtModelos.Rows.Add(linACT)
                     miConteo += 1
-                    RowToObject(linACT)
                 End If
 
             Next
@@ -159,9 +159,9 @@ Public Class PlServices
             If lineaValida(linACT) Then
                 linACT("CODIGO") = CreaCodigo(linACT)
                 linACT("TEXTO") = Descripcion(linACT("CODIGO"))
+                RowToObject(linACT)
                 dtModelos.Rows.Add(linACT)
                 miConteo += 1
-                RowToObject(linACT)
             End If
 
         End If
@@ -650,8 +650,8 @@ Public Class PlServices
 
     End Function
     ''' <summary>
-    ''' If() replaces only Nothing, not DBNull. An exception here is swallowed, leaving the row in
-    ''' dtModelos but not in listPL.
+    ''' If() replaces only Nothing, not DBNull. An exception here is passed on before the row is
+    ''' added, so it is in neither dtModelos nor listPL.
     ''' </summary>
     Private Sub RowToObject(l As DataRow)
 
@@ -721,6 +721,7 @@ Public Class PlServices
 
             listPL.Add(nuevo)
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 End Class
